@@ -1,0 +1,109 @@
+Option Compare Text
+
+Module FunctionTreeModule
+
+    Public Const DMRFUNC_EXT_CFG_PARA_COL_LEN As Integer = 12
+
+    Public Function InitFunctionTreeView() As Boolean
+
+    On Error GoTo errHandle
+
+    ' BeginUpdate defers redrawing until EndUpdate, so the tree is not repainted for each added
+    ' node.
+    frmMultiMain.tvMultiMain.BeginUpdate()
+
+    frmMultiMain.tvMultiMain.Nodes.Clear()
+
+    Dim Tmp1 As String
+
+    Dim tnTmp As TreeNode
+    tnTmp = New TreeNode
+    ' Name holds the tag as text, so a node can be looked up by its tag through the Nodes key.
+    tnTmp.Tag = 30000
+    tnTmp.Name = CStr(tnTmp.Tag)
+    tnTmp.Text = StringTable.Texts(1608)
+    frmMultiMain.tvMultiMain.Nodes.Add(tnTmp)
+
+    Dim tnBranchRoot As TreeNode = Nothing
+    Dim tnBeforeRoot As TreeNode = Nothing
+
+    ' Keys FormTv_000 to FormTv_079 are read in order, and that order decides each entry's parent.
+    For iCnt_f As Integer = 0 To 79
+        Tmp1 = IniFile.ReadIniValue("DMR_FormTreeView", "FormTv_" & SoftAdjModule.PadLeftString(CStr(iCnt_f), "0", 3))
+        If Not String.IsNullOrEmpty(Tmp1) Then
+            Dim lIndexLabel As Integer
+            ' Anything after the first ";" is dropped, so a value can carry a trailing note.
+            lIndexLabel = Tmp1.IndexOf(";")
+            If lIndexLabel >= 0 Then
+                Tmp1 = Tmp1.Substring(0, lIndexLabel).Trim()
+            Else
+                Tmp1 = Tmp1.Trim()
+            End If
+            If Not String.IsNullOrEmpty(Tmp1) Then
+                'MasterRoot_30000_1608_32_32
+                Dim asTmp() As String = Tmp1.Split("_"c)
+                ' Entries with fewer than five underscore-separated fields are skipped; a
+                ' non-numeric tag or text field jumps to errHandle instead.
+                If asTmp.Length >= 5 Then
+                    Dim sTreitNodeType As String = asTmp(0)
+                    Dim sTreeNodeTag As Integer = CInt(asTmp(1))
+                    Dim sTreeNodeText As Integer = CInt(asTmp(2))
+                    Dim sImageIndex As String = asTmp(3)
+                    Dim sSelectedImageIndex As String = asTmp(4)
+
+                    Dim TvNode As New TreeNode
+                    TvNode.Tag = sTreeNodeTag
+                    TvNode.Name = CStr(sTreeNodeTag)
+                    TvNode.Text = StringTable.Texts(sTreeNodeText)
+                    ' "NONE" leaves that image index unset.
+                    If sImageIndex <> "NONE" Then
+                        TvNode.ImageIndex = CInt(sImageIndex)
+                    End If
+                    If sSelectedImageIndex <> "NONE" Then
+                        TvNode.SelectedImageIndex = CInt(sSelectedImageIndex)
+                    End If
+                    Select Case sTreitNodeType
+                        ' A MasterRoot entry becomes the parent for the BranchRoot entries that
+                        ' follow it.
+                        Case "MasterRoot"
+                            tnTmp.Nodes.Add(TvNode)
+                            tnBranchRoot = TvNode
+                        Case "BranchRoot"
+                            If tnBranchRoot IsNot Nothing Then
+                                tnBranchRoot.Nodes.Add(TvNode)
+                            Else
+                                tnTmp.Nodes.Add(TvNode)
+                            End If
+                        ' BeforeRoot makes the entry a sibling of the entry just before it, so
+                        ' only the first entry falls back.
+                        Case "BeforeRoot"
+                            If tnBeforeRoot IsNot Nothing AndAlso tnBeforeRoot.Parent IsNot Nothing Then
+                                tnBeforeRoot.Parent.Nodes.Add(TvNode)
+                            Else
+                                If tnBranchRoot IsNot Nothing Then
+                                    tnBranchRoot.Nodes.Add(TvNode)
+                                Else
+                                    tnTmp.Nodes.Add(TvNode)
+                                End If
+                            End If
+                        Case Else
+                            tnTmp.Nodes.Add(TvNode)
+                    End Select
+                    tnBeforeRoot = TvNode
+                End If
+            End If
+        End If
+    Next
+
+    frmMultiMain.tvMultiMain.ExpandAll()
+
+    frmMultiMain.tvMultiMain.EndUpdate()
+
+    InitFunctionTreeView = True
+    Exit Function
+
+errHandle:
+    ErrorHint.ShowErrorHint("modDmrFunc->DmrFunc_Init_FrmTreeView  261001_110810")
+End Function
+
+End Module

@@ -1,0 +1,49 @@
+Partial Class frmAdj4816
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cboAdj4816_2B8D As System.Windows.Forms.ComboBox
+    Friend WithEvents Label294 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4816_2B8C As System.Windows.Forms.ComboBox
+    Friend WithEvents Label295 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4816_2B8B As System.Windows.Forms.ComboBox
+    Friend WithEvents Label296 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4816_2B8A As System.Windows.Forms.ComboBox
+    Friend WithEvents Label297 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4816_2B89 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label298 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4816_2B88 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label299 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4816_2B87 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label300 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4816_2B86 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label301 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4816_2BC1 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label302 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4816_2BC0 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblAdjMode_214 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4816_2BBF As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2BAE As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2BBE As System.Windows.Forms.ComboBox
+    Friend WithEvents lblAdjMode_215 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4816_2BBD As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2B7B As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2BBC As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2BAF As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2BBB As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2BB0 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2BBA As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2BB1 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2BB9 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2BB2 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2B85 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2BB3 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblAdjMode_217 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4816_2BB4 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2BB8 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2BB5 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblAdjMode_216 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4816_2BB6 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2B84 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2BB7 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2B83 As System.Windows.Forms.ComboBox
+End Class

@@ -1,0 +1,52 @@
+Partial Class frmAdj4816
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cboAdj4816_2B7C As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2B82 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2B7D As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2B81 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2B7E As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2B80 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2B7F As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2Acc As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2A99 As System.Windows.Forms.ComboBox
+    Friend WithEvents gbAdj4816_1 As System.Windows.Forms.GroupBox
+    Friend WithEvents ComboBox102 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblAdjMode_510 As System.Windows.Forms.Label
+    Friend WithEvents lblAdjMode_509 As System.Windows.Forms.Label
+    Friend WithEvents lblAdjMode_508 As System.Windows.Forms.Label
+    Friend WithEvents lblAdjMode_507 As System.Windows.Forms.Label
+    Friend WithEvents lblAdjMode_506 As System.Windows.Forms.Label
+    Friend WithEvents lblAdjMode_505 As System.Windows.Forms.Label
+    Friend WithEvents lblAdjMode_504 As System.Windows.Forms.Label
+    Friend WithEvents lblAdjMode_503 As System.Windows.Forms.Label
+    Friend WithEvents lblAdjMode_502 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4816_2BFF As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2BFE As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2BFD As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2BFC As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2BFB As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2BFA As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2BF9 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2BF8 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2BF7 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2BF4 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2BF3 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2BF2 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2BF1 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2BF0 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2BEF As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2BEE As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2BED As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2BEC As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2BF6 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblAdjMode_501 As System.Windows.Forms.Label
+    Friend WithEvents lblAdjMode_303 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4816_2BEB As System.Windows.Forms.ComboBox
+    Friend WithEvents lblAdjMode_302 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4816_2BCC As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2B99 As System.Windows.Forms.ComboBox
+    Friend WithEvents TabPage9 As System.Windows.Forms.TabPage
+    Friend WithEvents gbMemory_0 As System.Windows.Forms.GroupBox
+    Friend WithEvents btnAdj4816_6 As System.Windows.Forms.Button
+End Class

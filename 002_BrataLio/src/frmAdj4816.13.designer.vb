@@ -1,0 +1,57 @@
+Partial Class frmAdj4816
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnAdj4816_5 As System.Windows.Forms.Button
+    Friend WithEvents btnAdj4816_8 As System.Windows.Forms.Button
+    Friend WithEvents btnAdj4816_7 As System.Windows.Forms.Button
+    Friend WithEvents lblAdj4816_1 As System.Windows.Forms.Label
+    Friend WithEvents gbMemory_1 As System.Windows.Forms.GroupBox
+    Friend WithEvents radSs_ZiMo_1 As System.Windows.Forms.RadioButton
+    Friend WithEvents radSs_ZiMo_0 As System.Windows.Forms.RadioButton
+    Friend WithEvents btnAdj4816_9 As System.Windows.Forms.Button
+    Friend WithEvents lblAdjMode_600 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4816_AnChip As System.Windows.Forms.ComboBox
+    Friend WithEvents chkAdj4816_2 As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents chkAdj4816_6 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkAdj4816_5 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkAdj4816_4 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkAdj4816_3 As System.Windows.Forms.CheckBox
+    Friend WithEvents lblAdjMode_500 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4816_2BEA As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2BF5 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblAdjMode_400 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4816_2AEA As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2AF5 As System.Windows.Forms.ComboBox
+    Friend WithEvents btnAdj4816_10 As System.Windows.Forms.Button
+    Friend WithEvents TabPage10 As System.Windows.Forms.TabPage
+    Friend WithEvents gbAdj4816_2 As System.Windows.Forms.GroupBox
+    Friend WithEvents cboAdj4816_0D5 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblAdjMode_701 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4816_0D4 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblAdjMode_700 As System.Windows.Forms.Label
+    Friend WithEvents gbAdj4816_3 As System.Windows.Forms.GroupBox
+    Friend WithEvents chkAdj4816_8 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents Label45 As System.Windows.Forms.Label
+    Friend WithEvents Label46 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4816_0DE As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_0DD As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_0DC As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_0DB As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_0DA As System.Windows.Forms.ComboBox
+    Friend WithEvents Label57 As System.Windows.Forms.Label
+    Friend WithEvents lblAdjMode_702 As System.Windows.Forms.Label
+    Friend WithEvents chkAdj4816_7 As System.Windows.Forms.CheckBox
+    Friend WithEvents gbAdj4816_4 As System.Windows.Forms.GroupBox
+    Friend WithEvents chkAdj4816_9 As System.Windows.Forms.CheckBox
+    Friend WithEvents cboAdj4816_0D7 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblAdjMode_703 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4816_0E0 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblAdjMode_705 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4816_0DF As System.Windows.Forms.ComboBox
+    Friend WithEvents lblAdjMode_704 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4816_0E4 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_0E3 As System.Windows.Forms.ComboBox
+End Class

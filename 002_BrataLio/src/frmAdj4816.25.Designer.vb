@@ -1,0 +1,53 @@
+Partial Class frmAdj4816
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cboAdj4819_AdjNarrSql_11 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_AdjWideSql_10 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label444 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4819_AdjNarrSql_10 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label445 As System.Windows.Forms.Label
+    Friend WithEvents btnAdj4819_PwrAllSet_0 As System.Windows.Forms.Button
+    Friend WithEvents lblAdj4819_PwrAllSet_0 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_PwrAllSet_1 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4819_PwrAllSet_1 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_PwrAllSet_0 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_PwrAllSet_2 As System.Windows.Forms.ComboBox
+    Friend WithEvents btnAdj4819_PwrAllSet_1 As System.Windows.Forms.Button
+    Friend WithEvents lblAdj4819_PwrAllSet_2 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_PwrAllSet_3 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4819_PwrAllSet_4 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_PwrAllSet_3 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_PwrAllSet_5 As System.Windows.Forms.ComboBox
+    Friend WithEvents btnAdj4819_PwrAllSet_2 As System.Windows.Forms.Button
+    Friend WithEvents lblAdj4819_PwrAllSet_4 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_PwrAllSet_5 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4819_PwrAllSet_7 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_PwrAllSet_6 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_PwrAllSet_8 As System.Windows.Forms.ComboBox
+    Friend WithEvents btnAdj4819_SqlAllSet_1 As System.Windows.Forms.Button
+    Friend WithEvents btnAdj4819_SqlAllSet_0 As System.Windows.Forms.Button
+    Friend WithEvents lblAdj4819_SqlAllSet_0 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_SqlAllSet_2 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_SqlAllSet_1 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4819_SqlAllSet_1 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_SqlAllSet_3 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_SqlAllSet_0 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_SqlAllSet_2 As System.Windows.Forms.ComboBox
+    Friend WithEvents gbAdj4816_13 As System.Windows.Forms.GroupBox
+    Friend WithEvents cboAdj4819_AdjVox_0 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblAdjMode_824 As System.Windows.Forms.Label
+    Friend WithEvents lblAdjMode_826 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4819_AdjVox_1 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_AdjVox_2 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_AdjVox_3 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_AdjVox_4 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_AdjVox_5 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblAdjMode_827 As System.Windows.Forms.Label
+    Friend WithEvents lblAdjMode_828 As System.Windows.Forms.Label
+    Friend WithEvents lblAdjMode_829 As System.Windows.Forms.Label
+    Friend WithEvents lblAdjMode_830 As System.Windows.Forms.Label
+    Friend WithEvents lblAdjMode_825 As System.Windows.Forms.Label
+    Friend WithEvents lblAdjMode_832 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4819_AdjVox_7 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_AdjVox_8 As System.Windows.Forms.ComboBox
+End Class

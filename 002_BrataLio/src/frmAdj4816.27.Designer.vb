@@ -1,0 +1,50 @@
+Partial Class frmAdj4816
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cboAdj4819_ModuSens_Coarse As System.Windows.Forms.ComboBox
+    Friend WithEvents lblAdjMode_802 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4819_CtcssDev As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_ModuSens_Fine As System.Windows.Forms.ComboBox
+    Friend WithEvents lblAdjMode_800 As System.Windows.Forms.Label
+    Friend WithEvents lblAdjMode_803 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4819_DcsDev As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_MicSens As System.Windows.Forms.ComboBox
+    Friend WithEvents tpOthers_6 As System.Windows.Forms.TabPage
+    Friend WithEvents gbAdj4816_14 As System.Windows.Forms.GroupBox
+    Friend WithEvents cboAdj4819_WideSql_0 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblAdjMode_846 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4819_NarrSql_0 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBox28 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblAdjMode_845 As System.Windows.Forms.Label
+    Friend WithEvents lblAdjMode_844 As System.Windows.Forms.Label
+    Friend WithEvents lblAdjMode_843 As System.Windows.Forms.Label
+    Friend WithEvents lblAdjMode_842 As System.Windows.Forms.Label
+    Friend WithEvents lblAdjMode_841 As System.Windows.Forms.Label
+    Friend WithEvents lblAdjMode_840 As System.Windows.Forms.Label
+    Friend WithEvents lblAdjMode_839 As System.Windows.Forms.Label
+    Friend WithEvents lblAdjMode_838 As System.Windows.Forms.Label
+    Friend WithEvents lblAdjMode_837 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4819_WideSql_10 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_WideSql_9 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_WideSql_8 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_WideSql_7 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_WideSql_6 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_WideSql_5 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_WideSql_4 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_WideSql_3 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_WideSql_2 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_NarrSql_10 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_NarrSql_9 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_NarrSql_8 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_NarrSql_7 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_NarrSql_6 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_NarrSql_5 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_NarrSql_4 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_NarrSql_3 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_NarrSql_2 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_WideSql_1 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblAdjMode_836 As System.Windows.Forms.Label
+    Friend WithEvents lblAdjMode_848 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4819_NarrSql_1 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblAdjMode_847 As System.Windows.Forms.Label
+End Class

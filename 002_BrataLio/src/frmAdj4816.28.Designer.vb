@@ -1,0 +1,54 @@
+Partial Class frmAdj4816
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnAdj4819_SqlAllSet_2 As System.Windows.Forms.Button
+    Friend WithEvents btnAdj4819_SqlAllSet_3 As System.Windows.Forms.Button
+    Friend WithEvents btnAdj4819_SqlAllSet_4 As System.Windows.Forms.Button
+    Friend WithEvents btnAdj4819_SqlAllSet_5 As System.Windows.Forms.Button
+    Friend WithEvents gbAdj4816_16 As System.Windows.Forms.GroupBox
+    Friend WithEvents radAdj4819_BatCfg_20 As System.Windows.Forms.RadioButton
+    Friend WithEvents radAdj4819_BatCfg_18 As System.Windows.Forms.RadioButton
+    Friend WithEvents radAdj4819_BatCfg_16 As System.Windows.Forms.RadioButton
+    Friend WithEvents radAdj4819_BatCfg_19 As System.Windows.Forms.RadioButton
+    Friend WithEvents radAdj4819_BatCfg_17 As System.Windows.Forms.RadioButton
+    Friend WithEvents radAdj4819_BatCfg_0 As System.Windows.Forms.RadioButton
+    Friend WithEvents btnAdj4819_SqlAllSet_7 As System.Windows.Forms.Button
+    Friend WithEvents btnAdj4819_SqlAllSet_6 As System.Windows.Forms.Button
+    Friend WithEvents chkAdj4819_TxPower4819Output As System.Windows.Forms.CheckBox
+    Friend WithEvents lblAdjMode_865 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4819_EndToneDev As System.Windows.Forms.ComboBox
+    Friend WithEvents chkAdj4816_10 As System.Windows.Forms.CheckBox
+    Friend WithEvents tpRxTune_2 As System.Windows.Forms.TabPage
+    Friend WithEvents btnAdj4819_RxTuneAllSet As System.Windows.Forms.Button
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4819_RxTuneAllSet_1 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_RxTuneAllSet_0 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_RxTuneAllSet_2 As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label94 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4819_RxTune_60 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label117 As System.Windows.Forms.Label
+    Friend WithEvents Label118 As System.Windows.Forms.Label
+    Friend WithEvents Label127 As System.Windows.Forms.Label
+    Friend WithEvents Label175 As System.Windows.Forms.Label
+    Friend WithEvents Label193 As System.Windows.Forms.Label
+    Friend WithEvents Label321 As System.Windows.Forms.Label
+    Friend WithEvents Label322 As System.Windows.Forms.Label
+    Friend WithEvents Label323 As System.Windows.Forms.Label
+    Friend WithEvents Label324 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4819_RxTune_9 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_RxTune_8 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_RxTune_7 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_RxTune_6 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_RxTune_5 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_RxTune_4 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_RxTune_3 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_RxTune_2 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_RxTune_1 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_RxTune_0 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label325 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox55 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBox56 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label338 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,57 @@
+Partial Class frmAdj4816
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label339 As System.Windows.Forms.Label
+    Friend WithEvents Label340 As System.Windows.Forms.Label
+    Friend WithEvents Label341 As System.Windows.Forms.Label
+    Friend WithEvents Label342 As System.Windows.Forms.Label
+    Friend WithEvents Label343 As System.Windows.Forms.Label
+    Friend WithEvents Label344 As System.Windows.Forms.Label
+    Friend WithEvents Label345 As System.Windows.Forms.Label
+    Friend WithEvents Label346 As System.Windows.Forms.Label
+    Friend WithEvents Label347 As System.Windows.Forms.Label
+    Friend WithEvents Label348 As System.Windows.Forms.Label
+    Friend WithEvents Label349 As System.Windows.Forms.Label
+    Friend WithEvents Label350 As System.Windows.Forms.Label
+    Friend WithEvents Label351 As System.Windows.Forms.Label
+    Friend WithEvents Label352 As System.Windows.Forms.Label
+    Friend WithEvents Label359 As System.Windows.Forms.Label
+    Friend WithEvents Label360 As System.Windows.Forms.Label
+    Friend WithEvents Label361 As System.Windows.Forms.Label
+    Friend WithEvents Label362 As System.Windows.Forms.Label
+    Friend WithEvents Label363 As System.Windows.Forms.Label
+    Friend WithEvents Label364 As System.Windows.Forms.Label
+    Friend WithEvents Label446 As System.Windows.Forms.Label
+    Friend WithEvents Label447 As System.Windows.Forms.Label
+    Friend WithEvents Label448 As System.Windows.Forms.Label
+    Friend WithEvents Label449 As System.Windows.Forms.Label
+    Friend WithEvents Label450 As System.Windows.Forms.Label
+    Friend WithEvents Label451 As System.Windows.Forms.Label
+    Friend WithEvents Label452 As System.Windows.Forms.Label
+    Friend WithEvents Label453 As System.Windows.Forms.Label
+    Friend WithEvents Label454 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4819_RxTune_59 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_RxTune_58 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_RxTune_57 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_RxTune_56 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_RxTune_55 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_RxTune_54 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_RxTune_53 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_RxTune_52 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_RxTune_51 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_RxTune_50 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_RxTune_49 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_RxTune_48 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_RxTune_47 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_RxTune_46 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_RxTune_45 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_RxTune_44 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_RxTune_43 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_RxTune_42 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_RxTune_41 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_RxTune_40 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_RxTune_39 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_RxTune_38 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_RxTune_37 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_RxTune_36 As System.Windows.Forms.ComboBox
+End Class

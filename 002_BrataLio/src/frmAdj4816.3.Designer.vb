@@ -1,0 +1,54 @@
+Partial Class frmAdj4816
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cboAdj4816_2A15 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblAdjMode_102 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4816_2A47 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2A46 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2A45 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2A44 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2A43 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2A42 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2A41 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2A40 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2A3F As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2A14 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2A13 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2A12 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2A11 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2A10 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2A0F As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2A0E As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2A0D As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2A0C As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2A3E As System.Windows.Forms.ComboBox
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents lblAdjMode_111 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4816_2A0B As System.Windows.Forms.ComboBox
+    Friend WithEvents lblAdjMode_101 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4816_2A3D As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2A3C As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2A3B As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2A3A As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2A39 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2A38 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2A37 As System.Windows.Forms.ComboBox
+End Class

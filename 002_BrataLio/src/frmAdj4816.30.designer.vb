@@ -1,0 +1,53 @@
+Partial Class frmAdj4816
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label58 As System.Windows.Forms.Label
+    Friend WithEvents Label89 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4819_BkLigBright_1 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_BkLigBright_2 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_BkLigBright_3 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_BkLigBright_4 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label90 As System.Windows.Forms.Label
+    Friend WithEvents Label91 As System.Windows.Forms.Label
+    Friend WithEvents Label92 As System.Windows.Forms.Label
+    Friend WithEvents Label105 As System.Windows.Forms.Label
+    Friend WithEvents Label93 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4819_BkLigBright_7 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_BkLigBright_8 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_BkLigBright_9 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label106 As System.Windows.Forms.Label
+    Friend WithEvents Label326 As System.Windows.Forms.Label
+    Friend WithEvents Label337 As System.Windows.Forms.Label
+    Friend WithEvents Label455 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4819_BkLigBright_5 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_BkLigBright_6 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblSpiStatus_2 As System.Windows.Forms.Label
+    Friend WithEvents lblSpiStatus_1 As System.Windows.Forms.Label
+    Friend WithEvents lblSpiStatus_0 As System.Windows.Forms.Label
+    Friend WithEvents btnAdj4816_21 As System.Windows.Forms.Button
+    Friend WithEvents Label458 As System.Windows.Forms.Label
+    Friend WithEvents Label457 As System.Windows.Forms.Label
+    Friend WithEvents Label456 As System.Windows.Forms.Label
+    Friend WithEvents Label459 As System.Windows.Forms.Label
+    Friend WithEvents chkAdj4819_Use360Key As System.Windows.Forms.CheckBox
+    Friend WithEvents cboAdj4819_ChTotalCnt As System.Windows.Forms.ComboBox
+    Friend WithEvents Label460 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4819_AdKeyPwrOnLong As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_AdKeyPwrOnShort As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_AdKeySk8Long As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_AdKeySk8Short As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_AdKeySk7Long As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_AdKeySk7Short As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_AdKeySk6Long As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_AdKeySk6Short As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_AdKeySk5Long As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_AdKeySk5Short As System.Windows.Forms.ComboBox
+    Friend WithEvents txtAdj4819_SoftId As System.Windows.Forms.TextBox
+    Friend WithEvents Label471 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_0 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox9 As System.Windows.Forms.GroupBox
+    Friend WithEvents radSs_ChtFont As System.Windows.Forms.RadioButton
+    Friend WithEvents radSs_ChsFont As System.Windows.Forms.RadioButton
+    Friend WithEvents Label483 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4819_RxVol_Narrow_Dac12_DeNoise As System.Windows.Forms.ComboBox
+End Class

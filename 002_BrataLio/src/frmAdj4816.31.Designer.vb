@@ -1,0 +1,49 @@
+Partial Class frmAdj4816
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cboAdj4819_RxVol_Wide_Dac12_DeNoise As System.Windows.Forms.ComboBox
+    Friend WithEvents Label484 As System.Windows.Forms.Label
+    Friend WithEvents Label472 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4819_MicSens_DeNoise As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox10 As System.Windows.Forms.GroupBox
+    Friend WithEvents radSs_W25Q128_16MB As System.Windows.Forms.RadioButton
+    Friend WithEvents radSs_W25Q64_8MB As System.Windows.Forms.RadioButton
+    Friend WithEvents radSs_W25Q32_4MB As System.Windows.Forms.RadioButton
+    Friend WithEvents Label485 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4816_DeNoiseModuStatus As System.Windows.Forms.ComboBox
+    Friend WithEvents lblAdj4816_DeNoiseModuStatus As System.Windows.Forms.Label
+    Friend WithEvents chkAdj4816_11 As System.Windows.Forms.CheckBox
+    Friend WithEvents gbAdj4816_OnLineAdj_2 As System.Windows.Forms.GroupBox
+    Friend WithEvents chkAdj4816_OnLineAdj_43 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkAdj4816_OnLineAdj_42 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkAdj4816_OnLineAdj_41 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkAdj4816_OnLineAdj_40 As System.Windows.Forms.CheckBox
+    Friend WithEvents cboAdj4816_OnLineAdj_46 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label495 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4816_OnLineAdj_47 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_OnLineAdj_44 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label496 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4816_OnLineAdj_45 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_OnLineAdj_42 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label497 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4816_OnLineAdj_43 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_OnLineAdj_40 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label498 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4816_OnLineAdj_41 As System.Windows.Forms.ComboBox
+    Friend WithEvents gbAdj4816_OnLineAdj_1 As System.Windows.Forms.GroupBox
+    Friend WithEvents chkAdj4816_OnLineAdj_23 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkAdj4816_OnLineAdj_22 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkAdj4816_OnLineAdj_21 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkAdj4816_OnLineAdj_20 As System.Windows.Forms.CheckBox
+    Friend WithEvents cboAdj4816_OnLineAdj_26 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label491 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4816_OnLineAdj_27 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_OnLineAdj_24 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label492 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4816_OnLineAdj_25 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_OnLineAdj_22 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label493 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4816_OnLineAdj_23 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_OnLineAdj_20 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label494 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,56 @@
+Partial Class frmAdj4816
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnAdj4816_OnLineAdj_Fre_100 As System.Windows.Forms.Button
+    Friend WithEvents btnAdj4816_OnLineAdj_Fre_80 As System.Windows.Forms.Button
+    Friend WithEvents btnAdj4816_OnLineAdj_Fre_60 As System.Windows.Forms.Button
+    Friend WithEvents btnAdj4816_OnLineAdj_Fre_40 As System.Windows.Forms.Button
+    Friend WithEvents btnAdj4816_OnLineAdj_Fre_20 As System.Windows.Forms.Button
+    Friend WithEvents btnAdj4816_OnLineAdj_Fre_0 As System.Windows.Forms.Button
+    Friend WithEvents chkAdj4819_MatKeySort As System.Windows.Forms.CheckBox
+    Friend WithEvents chkAdj4819_HaveDeNoiseModu As System.Windows.Forms.CheckBox
+    Friend WithEvents Label486 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4819_ShowRange_1 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_ShowRange_0 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label501 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4819_ShowRange_3 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_ShowRange_2 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label502 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4819_ShowRange_5 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_ShowRange_4 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label503 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4819_ShowRange_7 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_ShowRange_6 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblAdj4819_PwrHigh_66 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_PwrHigh_65 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_PwrHigh_64 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_PwrHigh_63 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_PwrHigh_62 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_PwrHigh_61 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_PwrHigh_60 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_PwrHigh_59 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_PwrHigh_58 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_PwrHigh_57 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_PwrHigh_56 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_PwrHigh_55 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_PwrHigh_54 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_PwrHigh_53 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_PwrHigh_52 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_PwrHigh_51 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_PwrHigh_50 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_PwrHigh_49 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_PwrHigh_48 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_PwrHigh_47 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_PwrHigh_46 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_PwrHigh_45 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_PwrHigh_44 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_PwrHigh_43 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_PwrHigh_42 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_PwrHigh_41 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_PwrHigh_40 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_PwrHigh_39 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_PwrHigh_38 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_PwrHigh_37 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_PwrHigh_36 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_PwrHigh_35 As System.Windows.Forms.Label
+End Class

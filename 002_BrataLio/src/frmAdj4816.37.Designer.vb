@@ -1,0 +1,64 @@
+Partial Class frmAdj4816
+    Inherits System.Windows.Forms.Form
+
+
+    Friend WithEvents lblAdj4819_Sql_22 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_Sql_21 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_Sql_20 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_Sql_39 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_Sql_38 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_Sql_37 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_Sql_36 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_Sql_35 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_Sql_34 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_Sql_33 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_Sql_32 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_Sql_31 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_Sql_30 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_Sql_49 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_Sql_48 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_Sql_47 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_Sql_46 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_Sql_45 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_Sql_44 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_Sql_43 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_Sql_42 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_Sql_41 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_Sql_40 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_Sql_59 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_Sql_58 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_Sql_57 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_Sql_56 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_Sql_55 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_Sql_54 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_Sql_53 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_Sql_52 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_Sql_51 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_Sql_50 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_Sql_66 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_Sql_65 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_Sql_64 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_Sql_63 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_Sql_62 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_Sql_61 As System.Windows.Forms.Label
+    Friend WithEvents lblAdj4819_Sql_60 As System.Windows.Forms.Label
+    Friend WithEvents Label128 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4819_ShowRange_11 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_ShowRange_10 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label129 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4819_ShowRange_13 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_ShowRange_12 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label167 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4819_ShowRange_15 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_ShowRange_14 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label168 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4819_ShowRange_17 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_ShowRange_16 As System.Windows.Forms.ComboBox
+    Friend WithEvents chkAdj4819_DetFreAutoNext As System.Windows.Forms.CheckBox
+    Friend WithEvents btnAdj4816_22 As System.Windows.Forms.Button
+    Friend WithEvents GroupBox11 As System.Windows.Forms.GroupBox
+    Friend WithEvents btnAdj4819_RxSense_DefSet As System.Windows.Forms.Button
+    Friend WithEvents cboAdj4819_RxSense_LnaGain As System.Windows.Forms.ComboBox
+    Friend WithEvents Label173 As System.Windows.Forms.Label
+    Friend WithEvents Label174 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,57 @@
+Partial Class frmAdj4816
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cboAdj4816_2A71 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label104 As System.Windows.Forms.Label
+    Friend WithEvents lblAdjMode_203 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4816_2AA4 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblAdjMode_202 As System.Windows.Forms.Label
+    Friend WithEvents Label107 As System.Windows.Forms.Label
+    Friend WithEvents Label108 As System.Windows.Forms.Label
+    Friend WithEvents Label109 As System.Windows.Forms.Label
+    Friend WithEvents Label110 As System.Windows.Forms.Label
+    Friend WithEvents Label111 As System.Windows.Forms.Label
+    Friend WithEvents Label112 As System.Windows.Forms.Label
+    Friend WithEvents Label113 As System.Windows.Forms.Label
+    Friend WithEvents Label114 As System.Windows.Forms.Label
+    Friend WithEvents Label115 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4816_2A70 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2A6F As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2A6E As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2A6D As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2A6C As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2A6B As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2A6A As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2A69 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2A68 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2AA3 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2AA2 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2AA1 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2AA0 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2A9F As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2A9E As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2A9D As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2A9C As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2A9B As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2A67 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label116 As System.Windows.Forms.Label
+    Friend WithEvents lblAdjMode_201 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4816_2A9A As System.Windows.Forms.ComboBox
+    Friend WithEvents lblAdjMode_200 As System.Windows.Forms.Label
+    Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
+    Friend WithEvents chkAdj4816_0 As System.Windows.Forms.CheckBox
+    Friend WithEvents btnAdj4816_0 As System.Windows.Forms.Button
+    Friend WithEvents btnAdj4816_1 As System.Windows.Forms.Button
+    Friend WithEvents chkAdj4816_1 As System.Windows.Forms.CheckBox
+    Friend WithEvents lblAdj4816_0 As System.Windows.Forms.Label
+    Friend WithEvents gbAdj4816_0 As System.Windows.Forms.GroupBox
+    Friend WithEvents ComboBox2 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblAdjMode_410 As System.Windows.Forms.Label
+    Friend WithEvents lblAdjMode_409 As System.Windows.Forms.Label
+    Friend WithEvents lblAdjMode_408 As System.Windows.Forms.Label
+    Friend WithEvents lblAdjMode_407 As System.Windows.Forms.Label
+    Friend WithEvents lblAdjMode_406 As System.Windows.Forms.Label
+    Friend WithEvents lblAdjMode_405 As System.Windows.Forms.Label
+    Friend WithEvents lblAdjMode_404 As System.Windows.Forms.Label
+    Friend WithEvents lblAdjMode_403 As System.Windows.Forms.Label
+End Class

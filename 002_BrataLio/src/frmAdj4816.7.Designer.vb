@@ -1,0 +1,54 @@
+Partial Class frmAdj4816
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblAdjMode_402 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4816_2AFF As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2AFE As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2AFD As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2AFC As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2AFB As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2AFA As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2AF9 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2AF8 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2AF7 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2AF4 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2AF3 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2AF2 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2AF1 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2AF0 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2AEF As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2AEE As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2AED As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2AEC As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2AF6 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblAdjMode_401 As System.Windows.Forms.Label
+    Friend WithEvents lblAdjMode_301 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4816_2AEB As System.Windows.Forms.ComboBox
+    Friend WithEvents lblAdjMode_300 As System.Windows.Forms.Label
+    Friend WithEvents btnAdj4816_2 As System.Windows.Forms.Button
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents radBatPara_84_30 As System.Windows.Forms.RadioButton
+    Friend WithEvents radBatPara_42_30 As System.Windows.Forms.RadioButton
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents radEncKey_1004 As System.Windows.Forms.RadioButton
+    Friend WithEvents radEncKey_1003 As System.Windows.Forms.RadioButton
+    Friend WithEvents radEncKey_1002 As System.Windows.Forms.RadioButton
+    Friend WithEvents radEncKey_1001 As System.Windows.Forms.RadioButton
+    Friend WithEvents Label119 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4816_2F89 As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label120 As System.Windows.Forms.Label
+    Friend WithEvents Label121 As System.Windows.Forms.Label
+    Friend WithEvents Label122 As System.Windows.Forms.Label
+    Friend WithEvents Label123 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4816_2AE9 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2AE8 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2AE7 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2AE6 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2AE5 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label124 As System.Windows.Forms.Label
+    Friend WithEvents Label125 As System.Windows.Forms.Label
+    Friend WithEvents cboAdj4816_2AE4 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label126 As System.Windows.Forms.Label
+    Friend WithEvents chkAdj4816_2AD0 As System.Windows.Forms.CheckBox
+End Class

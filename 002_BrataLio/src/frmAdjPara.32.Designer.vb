@@ -1,0 +1,4 @@
+Partial Class frmAdjPara
+    Inherits System.Windows.Forms.Form
+
+End Class

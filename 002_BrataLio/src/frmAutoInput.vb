@@ -1,0 +1,6 @@
+''' <summary>
+''' Holds no code; the designer part only sets size and title.
+''' </summary>
+Public Class frmAutoInput
+
+End Class

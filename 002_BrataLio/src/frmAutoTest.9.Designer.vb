@@ -1,0 +1,4 @@
+Partial Class frmAutoTest
+    Inherits System.Windows.Forms.Form
+
+End Class

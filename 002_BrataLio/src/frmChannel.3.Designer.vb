@@ -1,0 +1,4 @@
+Partial Class frmChannel
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmGwConfig
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmTrainConfig
+    Inherits System.Windows.Forms.Form
+
+End Class

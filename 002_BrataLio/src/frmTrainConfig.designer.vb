@@ -1,0 +1,59 @@
+Partial Class frmTrainConfig
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblTrainConfig_17 As System.Windows.Forms.Label
+    Friend WithEvents cboTrainConfig_17 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboTrainConfig_19 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblTrainConfig_19 As System.Windows.Forms.Label
+    Friend WithEvents cboTrainConfig_18 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblTrainConfig_18 As System.Windows.Forms.Label
+    Friend WithEvents lblTrainConfig_21 As System.Windows.Forms.Label
+    Friend WithEvents cboTrainConfig_21 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboTrainConfig_23 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblTrainConfig_23 As System.Windows.Forms.Label
+    Friend WithEvents cboTrainConfig_22 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblTrainConfig_22 As System.Windows.Forms.Label
+    Friend WithEvents grbTrainConfig_6 As System.Windows.Forms.GroupBox
+    Friend WithEvents grbTrainConfig_10 As System.Windows.Forms.GroupBox
+    Friend WithEvents grbTrainConfig_12 As System.Windows.Forms.GroupBox
+    Friend WithEvents lblTrainConfig_27 As System.Windows.Forms.Label
+    Friend WithEvents cboTrainConfig_27 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboTrainConfig_29 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblTrainConfig_29 As System.Windows.Forms.Label
+    Friend WithEvents cboTrainConfig_28 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblTrainConfig_28 As System.Windows.Forms.Label
+    Friend WithEvents chkTrainConfig_4 As System.Windows.Forms.CheckBox
+    Friend WithEvents grbTrainConfig_13 As System.Windows.Forms.GroupBox
+    Friend WithEvents lblTrainConfig_31 As System.Windows.Forms.Label
+    Friend WithEvents cboTrainConfig_31 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboTrainConfig_33 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblTrainConfig_33 As System.Windows.Forms.Label
+    Friend WithEvents cboTrainConfig_32 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblTrainConfig_32 As System.Windows.Forms.Label
+    Friend WithEvents chkTrainConfig_5 As System.Windows.Forms.CheckBox
+    Friend WithEvents lblTrainConfig_30 As System.Windows.Forms.Label
+    Friend WithEvents cboTrainConfig_30 As System.Windows.Forms.ComboBox
+    Friend WithEvents grbTrainConfig_11 As System.Windows.Forms.GroupBox
+    Friend WithEvents lblTrainConfig_24 As System.Windows.Forms.Label
+    Friend WithEvents cboTrainConfig_24 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboTrainConfig_26 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblTrainConfig_26 As System.Windows.Forms.Label
+    Friend WithEvents cboTrainConfig_25 As System.Windows.Forms.ComboBox
+    Friend WithEvents chkTrainConfig_3 As System.Windows.Forms.CheckBox
+    Friend WithEvents lblTrainConfig_25 As System.Windows.Forms.Label
+    Friend WithEvents grbTrainConfig_18 As System.Windows.Forms.GroupBox
+    Friend WithEvents cboTrainConfig_44 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblTrainConfig_44 As System.Windows.Forms.Label
+    Friend WithEvents grbTrainConfig_20 As System.Windows.Forms.GroupBox
+    Friend WithEvents lblTrainConfig_48 As System.Windows.Forms.Label
+    Friend WithEvents cboTrainConfig_48 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboTrainConfig_50 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblTrainConfig_50 As System.Windows.Forms.Label
+    Friend WithEvents cboTrainConfig_49 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblTrainConfig_49 As System.Windows.Forms.Label
+    Friend WithEvents chkTrainConfig_12 As System.Windows.Forms.CheckBox
+    Friend WithEvents grbTrainConfig_21 As System.Windows.Forms.GroupBox
+    Friend WithEvents lblTrainConfig_52 As System.Windows.Forms.Label
+    Friend WithEvents cboTrainConfig_52 As System.Windows.Forms.ComboBox
+
+End Class
