@@ -1,7 +1,7 @@
 Imports System.Security.Cryptography
 Imports System.IO
 
-Module modEncDecDat
+Public Module modEncDecDat
     'define enc code string
     Public Const ENC_CODE_STRING_P48_SOFT As String = "ENC_CODE_PLACEHOLDER"
 
