@@ -9,7 +9,6 @@ Imports NationalInstruments.NI4882
 
 Partial Module modChannel
 
-    Public Const ADJ_MODE_01A_RSSI_WIDE_ADDR_FIR As Integer = 202
 
     Public arrgiChGrpTotal_ExtGrp_ChNoList() As Integer
     Public arrgiDgvChInfoBkColorRows() As Integer

@@ -1,7 +1,5 @@
 Partial Module modChannel
 
-    Public Const COMPANY_MODIFY_REGION_TOTAL As Integer = &HFF 'Company Modify Region Total size
-    Public Const ADJ_MODE_01A_RSSI_WIDE_ADDR_FIR = 202
 
     Public mlngFreLow() As Long
 

@@ -4,14 +4,6 @@ Imports VB = Microsoft.VisualBasic
 Imports System.IO
 Partial Module modSoftAdj
 
-    ''' <summary>
-    ''' Image buffer size for non-LYCG003 files: 0x440000 bytes, or 4352 blocks of 1 KiB.
-    ''' </summary>
-    Public Const MCU_FLASH_CNT As Integer = &H440000
-    ''' <summary>
-    ''' 1 MiB, the data part of LYCG003 files; their trailer adds 1024 bytes.
-    ''' </summary>
-    Public Const MCU_FLASH_CNT_JALNOVEX32F As Integer = &H0 +    &H100000
     '********************************************************************************
     '* 功能：打开一个新文件
     '* 入参：bHintNew-是否提示新建

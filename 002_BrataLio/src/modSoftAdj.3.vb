@@ -5,10 +5,6 @@ Imports System.IO.Ports
 Imports NationalInstruments.NI4882
 Partial Module modSoftAdj
 
-    ''' <summary>
-    ''' &amp;H440000 = 4,456,448 bytes, the full size of the working flash image.
-    ''' </summary>
-    Public Const MCU_FLASH_CNT As Integer = &H440000
 
 
     Public Function SaveEncryptBinFile() As Boolean

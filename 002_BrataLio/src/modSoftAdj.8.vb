@@ -2,12 +2,6 @@ Option Strict Off
 Option Explicit On
 Partial Module modSoftAdj
 
-    ''' <summary>
-    ''' The capture ring runs from &amp;H40000 up to, but not including, &amp;H71000, which is
-    ''' &amp;H31000 bytes. giSctAnDatAddr is its write cursor.
-    ''' </summary>
-    Public Const ANDAT_START_ADDR As Integer = &H40000
-    Public Const ANDAT_END_ADDR As Integer = &H71000
 
     ''' <summary>
     ''' Walks the token table. A TX ... TL block is sent, and an RX ... RL block is awaited and

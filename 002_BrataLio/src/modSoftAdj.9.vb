@@ -1,6 +1,5 @@
 Partial Module modSoftAdj
 
-    Public Const MCU_FLASH_CNT As Int32 = 4456448
 #Region "查找MCU_FLASH中的SN:"
 
 #Region "地址文本方式读写FLASH"
