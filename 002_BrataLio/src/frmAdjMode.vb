@@ -1,0 +1,3 @@
+Public Class frmAdjMode
+
+End Class

@@ -1,0 +1,3 @@
+Public Class frmAlarmAnalog
+
+End Class

@@ -1,0 +1,3 @@
+Public Class frmAlarmDigital
+
+End Class

@@ -1,0 +1,3 @@
+Public Class frmAnChNameOp
+
+End Class

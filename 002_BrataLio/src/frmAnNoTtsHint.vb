@@ -1,0 +1,3 @@
+Public Class frmAnNoTtsHint
+
+End Class

@@ -1,0 +1,3 @@
+Public Class frmCfgFile
+
+End Class

@@ -1,0 +1,3 @@
+Public Class frmDatVisual
+
+End Class

@@ -1,0 +1,3 @@
+Public Class frmDmrDtmfTbl
+
+End Class

@@ -1,0 +1,3 @@
+Public Class frmDmrFskCfg
+
+End Class

@@ -1,0 +1,3 @@
+Public Class frmDmrKeyBoard
+
+End Class

@@ -1,0 +1,3 @@
+Public Class frmDmrMsg
+
+End Class

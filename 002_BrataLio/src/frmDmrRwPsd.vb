@@ -1,0 +1,3 @@
+Public Class frmDmrRwPsd
+
+End Class

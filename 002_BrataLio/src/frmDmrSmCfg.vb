@@ -1,0 +1,3 @@
+Public Class frmDmrSmCfg
+
+End Class

@@ -1,0 +1,3 @@
+Public Class frmGpib
+
+End Class

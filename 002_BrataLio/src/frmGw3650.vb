@@ -1,0 +1,3 @@
+Public Class frmGw3650
+
+End Class

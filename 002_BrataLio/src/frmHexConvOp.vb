@@ -1,0 +1,3 @@
+Public Class frmHexConvOp
+
+End Class

@@ -1,0 +1,3 @@
+Public Class frmInputCode
+
+End Class

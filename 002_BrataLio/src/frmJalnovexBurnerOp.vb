@@ -1,0 +1,3 @@
+Public Class frmJalnovexBurnerOp
+
+End Class

@@ -1,0 +1,3 @@
+Public Class frmJalnovexWaveAdpcm
+
+End Class

@@ -1,0 +1,3 @@
+Public Class frmKeyBoard
+
+End Class

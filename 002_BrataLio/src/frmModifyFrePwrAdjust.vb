@@ -1,0 +1,3 @@
+Public Class frmModifyFrePwrAdjust
+
+End Class

@@ -1,0 +1,3 @@
+Public Class frmMultiMain
+
+End Class

@@ -1,0 +1,3 @@
+Public Class frmRadioInfo
+
+End Class

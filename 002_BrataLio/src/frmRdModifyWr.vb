@@ -1,0 +1,3 @@
+Public Class frmRdModifyWr
+
+End Class

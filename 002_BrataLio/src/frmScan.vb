@@ -1,0 +1,3 @@
+Public Class frmScan
+
+End Class

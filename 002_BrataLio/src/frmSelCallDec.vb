@@ -1,0 +1,3 @@
+Public Class frmSelCallDec
+
+End Class

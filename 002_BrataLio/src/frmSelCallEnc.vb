@@ -1,0 +1,3 @@
+Public Class frmSelCallEnc
+
+End Class

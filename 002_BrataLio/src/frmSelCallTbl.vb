@@ -1,0 +1,3 @@
+Public Class frmSelCallTbl
+
+End Class

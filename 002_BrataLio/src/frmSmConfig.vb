@@ -1,0 +1,3 @@
+Public Class frmSmConfig
+
+End Class

@@ -1,0 +1,3 @@
+Public Class frmSmRwCode
+
+End Class

@@ -1,0 +1,3 @@
+Public Class frmSmTot
+
+End Class

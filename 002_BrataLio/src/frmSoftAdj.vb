@@ -1,0 +1,3 @@
+Public Class frmSoftAdj
+
+End Class

@@ -1,0 +1,3 @@
+Public Class frmSoftAppUpdate
+
+End Class

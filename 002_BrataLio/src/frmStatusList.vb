@@ -1,0 +1,3 @@
+Public Class frmStatusList
+
+End Class

@@ -1,0 +1,3 @@
+Public Class frmUsb
+
+End Class
