@@ -1,4 +1,91 @@
 Partial Module modKeyBoard
+    ''' <summary>
+    ''' Function codes for programmable keys. Several also act as plain numbers in
+    ''' ApplyKeyBoardSettings: some as product codes, PF_KEY_ZONE as a version mask, and
+    ''' PF_KEY_KEY_LOCK, ROGER, LCD_SHOW, BAT_SHOW and ZONE as memory offsets. Changing a value
+    ''' changes those checks and addresses too.
+    ''' </summary>
+    Public Const PF_KEY_OFF As Integer = 0
+    Public Const PF_KEY_SCAN As Integer = 3
+    Public Const PF_KEY_VOX As Integer = 7
+    Public Const PF_KEY_SQUELCH_OFF As Integer = 8
+    Public Const PF_KEY_SQLOFF_MOM As Integer = 9
+    Public Const PF_KEY_PWR_LEVEL_ADJ As Integer = 4
+    Public Const PF_KEY_EMERGENCY_ALARM As Integer = 15
+    ''' <summary>
+    ''' &amp;H1B is 27 and &amp;H1C is 28, between PF_KEY_EMERGENCY_ALARM (15) and PF_KEY_LAMP (29).
+    ''' </summary>
+    Public Const PF_KEY_CH_INC As Integer = &H1B
+    Public Const PF_KEY_CH_DEC As Integer = &H1C
+    Public Const PF_KEY_AN_CH As Integer = 12
+    Public Const PF_KEY_LAMP As Integer = 29
+    Public Const PF_KEY_ROGER As Integer = 60
+    Public Const PF_KEY_LCD_SHOW As Integer = 61
+    Public Const PF_KEY_BAT_SHOW As Integer = 62
+    Public Const PF_KEY_ZONE As Integer = 63
+    Public Const PF_KEY_KEY_LOCK As Integer = 64
+    Public Const PF_KEY_SCR As Integer = 65
+    Public Const PF_KEY_SIGLE_CALL As Integer = 74
+    Public Const PF_KEY_GROUP_CALL As Integer = 75
+    Public Const PF_KEY_ALL_CALL As Integer = 76
+    Public Const PF_KEY_RADIO As Integer = 77
+    Public Const PF_KEY_MENU As Integer = 78
+    Public Const PF_KEY_CH_GRP_SWITCH As Integer = 79
+    Public Const PF_KEY_SWI_WORK_MODE As Integer = 80
+    Public Const PF_KEY_DENOISE_SWITCH As Integer = 81
+    Public Const PF_KEY_COMPAND_SWITCH As Integer = 82
+    Public Const PF_KEY_AN_CH_PWR_BAT As Integer = 83
+    Public Const PF_KEY_DET_FRE As Integer = 84
+    Public Const PF_KEY_CALL_TONE As Integer = 85
+    Public Const PF_KEY_1750_TONE As Integer = 86
+    Public Const PF_KEY_RECORD_PLAYBACK As Integer = 87
+    Public Const PF_KEY_DTMF_SELCALL_DIAL As Integer = 88
+    Public Const PF_KEY_LOCAL_ALARM As Integer = 89
+    Public Const PF_KEY_NOAA As Integer = 90
+    Public Const PF_KEY_Bluetooth_Swi As Integer = 91
+    Public Const PF_KEY_Bluetooth_Pair_Mode As Integer = 92
+    Public Const PF_KEY_Quick_Group_Call As Integer = 93
+    Public Const PF_KEY_Relay_Offline As Integer = 94
+    Public Const PF_KEY_Flash_Light As Integer = 95
+    Public Const PF_KEY_VOL_INC As Integer = 96
+    Public Const PF_KEY_VOL_DEC As Integer = 97
+    Public Const PF_KEY_POWER_OFF As Integer = 98
+    Public Const PF_KEY_CH_VOLUME_SWI As Integer = 99
+    Public Const PF_KEY_CTL_FUNC_0 As Integer = 100
+    Public Const PF_KEY_CTL_FUNC_1 As Integer = 101
+    Public Const PF_KEY_CTL_FUNC_2 As Integer = 102
+    Public Const PF_KEY_CTL_FUNC_3 As Integer = 103
+    Public Const PF_KEY_CTL_FUNC_4 As Integer = 104
+    Public Const PF_KEY_CTL_FUNC_5 As Integer = 105
+    Public Const PF_KEY_CTL_FUNC_6 As Integer = 106
+    Public Const PF_KEY_CTL_FUNC_7 As Integer = 107
+    Public Const PF_KEY_CTL_FUNC_8 As Integer = 108
+    Public Const PF_KEY_CTL_FUNC_9 As Integer = 109
+    Public Const PF_KEY_PWR_HML_SWI As Integer = 110
+    Public Const PF_KEY_PTT_Func As Integer = 111
+    Public Const PF_KEY_Rev_Func As Integer = 112
+    Public Const PF_Encryption_Swi As Integer = 113
+    Public Const PF_Call_Func_Sel As Integer = 114
+    Public Const PF_Duplex_Switch As Integer = 115
+    Public Const PF_Cyc_Swi_Lig As Integer = 116
+    Public Const PF_AN_DIST_BEARING As Integer = 117
+
+    Public Const PF_OneTouchCall_1 As Integer = 118
+    Public Const PF_OneTouchCall_2 As Integer = 119
+    Public Const PF_OneTouchCall_3 As Integer = 120
+    Public Const PF_OneTouchCall_4 As Integer = 121
+    Public Const PF_OneTouchCall_5 As Integer = 122
+    Public Const PF_OneTouchCall_6 As Integer = 123
+    Public Const PF_OneTouchCall_7 As Integer = 124
+    Public Const PF_OneTouchCall_8 As Integer = 125
+    Public Const PF_OneTouchCall_9 As Integer = 126
+    Public Const PF_OneTouchCall_10 As Integer = 127
+    Public Const PF_OneTouchCall_11 As Integer = 128
+    Public Const PF_OneTouchCall_12 As Integer = 129
+    Public Const PF_OneTouchCall_13 As Integer = 130
+    Public Const PF_OneTouchCall_14 As Integer = 131
+    Public Const PF_OneTouchCall_15 As Integer = 132
+    Public Const PF_OneTouchCall_16 As Integer = 133
 
     ''' <summary>
     ''' Maps a side-key function code to its position in the key-setting list for the connected

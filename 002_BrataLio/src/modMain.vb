@@ -218,6 +218,82 @@ Module modMain
     ''' </summary>
     Public gbytNewRdWrCode(15) As Byte
 
+    Public Const gi_Zero As Integer = 0
+    Public Const gi_One As Integer = 1
+    Public Const gi_Two As Integer = 2
+    Public Const gi_Three As Integer = 3
+    Public Const gi_Four As Integer = 4
+
+    Public gi_RADIO_MODEL As Integer
+    Public giModel As Integer
+    Public gbytRadioIdHigh_Cfg As Byte
+    Public gbytRadioIdLow_Cfg As Byte
+    Public gstrRadioIdHightLow_Cfg As String
+    Public gbytRadioIdHigh As Byte
+    Public gbytRadioIdLow As Byte
+    ' Values as the train-config copy writes them: model 115, ID high nibbles &H10 and &H20.
+    Public Enum eRADIO_MODEL
+        RADIO_ON_BOARD = 115
+    End Enum
+    Public Enum eRADIO_ID_LOW
+        TMCS_460 = &H10
+        TMCS_460_DEBUG_SIMULATION = &H20
+    End Enum
+
+    Public gintSystem_Lang As Integer
+    Public gbAdjModeEnable As Boolean
+    Public gstrAdjFilterFile As String
+    Public gstrUpdateConfigTxt As String
+    Public gstrSct3258DpmrFiledir As String
+    Public gstrSct3258DmrFiledir As String
+    Public gstrTmpFileDir As String
+    Public gstrTmpModel As String
+
+    ' Compared field by field with gbytRdAppIdVer and gbytRdAppIdVer_Extern, so sized like them.
+    Public gbytNewSoftAppIdVer(8) As Byte
+    Public gbytNewSoftAppIdVer_Extern(15) As Byte
+    Public gbSoftHaveNewVer As Boolean
+    Public gbytCompanyCode As Byte
+    Public gbytTordavikRdCompany As Byte
+    Public gbytTordavikRdModel As Byte
+
+    Public giCONFIG_FIR_ADDR As Integer
+    Public giIIC_FLASHADDR_START As Integer
+    Public giEMBEDINFO_FIR_ADDR As Integer
+    Public gstrMcuFlashVolumeSort As String
+
+    Public giSpeechSyn_DatAddr As Integer
+    Public giSpeechSyn_CodeAddr As Integer
+    Public giSpeechSyn_StartEndAddr As Integer
+    Public giSpeechSyn_Var_DatAddr As Integer
+    Public giSpeechSyn_Var_CodeAddr As Integer
+    Public giSpeechSyn_Var_StartEndAddr As Integer
+
+    ' Indexed by a byte value.
+    Public gstrAscII(255) As String
+    ' Indices 0 to &H558D, the range that EmbedInfoToDat searches and ShowEmbedInfo reads.
+    Public gstrGbkHanZi(&H558D) As String
+    Public gstrCtdcsItem_0() As String
+    Public gstrCtdcsItem_1() As String
+    Public gstrCtdcsItem_2() As String
+    Public gstrCtdcsItem_3() As String
+    Public gstrCtdcsItem_5() As String
+    Public arrgstrSelFreOp_List() As String
+    Public arrgstrFreRange_ExtList() As String
+    Public arrgstrKeyFuncName() As String
+    Public arrgiKeyCfg(,) As Integer
+    Public arrgbytShortKeyAdVal() As Byte
+    Public mstrUniversalPsd() As String
+
+    Public arrgbytSetModeBk() As Byte
+    ' WriteAnVoice fills the first 8192 bytes of fixed code, 0 to 8191.
+    Public gbytVoiceChipCodeBuf(8191) As Byte
+    Public gi01A_UpdateFileByteCnt As Integer
+    Public arrgbyt01A_LeadFileBuf() As Byte
+    Public arrgbyt01A_StrSeqByteBuf() As Byte
+    Public gi01AAdpcm_EncodeOutBufCnt As Integer
+    Public arrgbyt01AAdpcm_EncodeOutBuf() As Byte
+
     Public Function InitMainFace() As Boolean
         InitMainFace = True
     End Function

@@ -11,6 +11,7 @@ Partial Module modSoftAdj
     Public Const FLASH_512K_BUF As Integer = 524288         ' 512K 
     Public Const MCU_FLASH_CNT As Integer = 4456448         ' 4096K + 256K
     Public Const MCU_FLASH_CNT_JALNOVEX32F As Integer = 1048576  ' 1024K
+    Public Const FLASH_64K_CNT As Integer = 65536          ' 64K, one page of the flash view
     Public Const MCU_FLASH_CNT_EXTEND As Integer = 17039360 ' 16384K + 256K
 
     ''' <summary>

@@ -17,6 +17,28 @@ Partial Module modSoftFace
     ''' NullReferenceException.
     ''' </summary>
     Public mstrModelName() As String
+    ''' <summary>
+    ''' The interface string table, indexed by string number (the highest number any screen names
+    ''' is 10204). InitSoftFaceSeq and StringSeqCodeConvToCharStr fill it from the program's encoded
+    ''' text data, which this repository does not hold: the entries stay empty.
+    ''' </summary>
+    Public mstrSoftFace(10204) As String
+
+    ''' <summary>
+    ''' Stands in for the loading of the encoded interface text: its data is not in the repository,
+    ''' so nothing is loaded and mstrSoftFace keeps empty entries.
+    ''' </summary>
+    Public Function InitSoftFaceSeq() As Boolean
+        InitSoftFaceSeq = True
+    End Function
+
+    ''' <summary>
+    ''' Stands in for the conversion of the encoded interface text into mstrSoftFace; with no encoded
+    ''' data loaded there is nothing to convert.
+    ''' </summary>
+    Public Function StringSeqCodeConvToCharStr() As Boolean
+        StringSeqCodeConvToCharStr = True
+    End Function
 
     ''' <summary>
     ''' Fills mstrModelName with names in the language picked by gintLangSel. A caller can call it
