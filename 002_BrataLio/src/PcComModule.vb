@@ -14,7 +14,7 @@ Module PcComModule
     ''' 返回接收到的数据类型
     ''' <para>0-采用前导任务  1-采用任务指令;</para>
     ''' </summary>
-    Public ResponseMode As Integer                  '返回接收到的数据类型，0-采用前导任务  1-采用任务指令
+    Public giComRxMode As Integer                  '返回接收到的数据类型，0-采用前导任务  1-采用任务指令
     ''' <summary>
     ''' 上次发送的字节数
     ''' </summary>
@@ -22,15 +22,15 @@ Module PcComModule
     ''' <summary>
     ''' 逻辑通讯口名称
     ''' </summary>
-    Public SelectedPort As String                  '逻辑通讯口名称
+    Public gstrPortName As String                  '逻辑通讯口名称
     ''' <summary>
     ''' 存放系统中所有的串口
     ''' </summary>
-    Public AvailablePorts() As String                   '存放系统中所有的串口
+    Public gstrComPortList() As String                   '存放系统中所有的串口
     ''' <summary>
     ''' 串口的比特率
     ''' </summary>
-    Public BaudRate As Integer                    '串口的比特率
+    Public giComBps As Integer                    '串口的比特率
     Public IsBusy As Boolean
     ''' <summary>
     ''' 是否在主窗体状态栏显示串口状态
@@ -60,7 +60,7 @@ Module PcComModule
     ''' <summary>
     ''' 串口命令重发次数
     ''' </summary>
-    Public RetryLimit As Integer            '串口命令重发次数
+    Public giComTryCnt As Integer            '串口命令重发次数
     ''' <summary>
     ''' 旧类型标识码
     ''' </summary>
@@ -72,7 +72,7 @@ Module PcComModule
     ''' <summary>
     ''' 设置的机型编号
     ''' </summary>
-    Public ExpectedHeader() As Byte = New Byte(19) {}   '设置的机型编号
+    Public gbytRwCode() As Byte = New Byte(19) {}   '设置的机型编号
 #End Region
 #Region "4.1.2定义串口数据存放区"
     ''' <summary>
@@ -81,7 +81,7 @@ Module PcComModule
     Public CommandSegments(50) As String                     '存放COM接收命令序列
     Public HeaderSegments(50) As String                     '存放COM发送命令序列
     Public BootSegments(50) As String                     '存放COM命令序列
-    Public CommandSequences(50) As String                      '存放复合COM命令序列
+    Public gstrComProt(50) As String                      '存放复合COM命令序列
     ''' <summary>
     ''' RxBuffer, TxBuffer and RxCommandTokens hold 1251 entries, which bounds one RX or TX block.
     ''' </summary>
@@ -91,10 +91,10 @@ Module PcComModule
     ''' <summary>
     ''' Holds 65536 two-character tokens, so a sequence string can be up to 131071 characters.
     ''' </summary>
-    Public CommandStream(65535) As String                   'COM命令序列拆分存放
-    Public SubstituteTable() As Byte                       '替换表
-    Public EncodeTable() As Byte                       '编码表
-    Public KeyStream() As Byte                       '密钥流
+    Public mstrComCodeTbl(65535) As String                   'COM命令序列拆分存放
+    Public gbytSecretCodeData() As Byte                       '替换表
+    Public gbytSecretSeqList() As Byte                       '编码表
+    Public gbytSecretRandom() As Byte                       '密钥流
     Public IsFirmwareSent As Boolean                  '固件是否已发送
 #End Region
 #Region "4.1.3定义串口变量"
@@ -131,15 +131,15 @@ Module PcComModule
     ''' Counted in polling rounds by ReceiveResponse.
     ''' </summary>
     Public ReplyDelay As Integer          '接收等待时间
-    Public LastStatusByte As Byte                   '临时使用
-    Public LastCommandByte As Byte                   '临时使用
-    Public IsLoadingCombos As Boolean              '是否正在加载下拉框
+    Public gbytAddChkH As Byte                   '临时使用
+    Public gbytAddChkL As Byte                   '临时使用
+    Public gbPcComMask As Boolean              '是否正在加载下拉框
 #End Region
 #Region "4.2.1Com命令设置及类型"
     ''' <summary>
     ''' 设置COM默认重试次数
     ''' </summary>
-    Public Const COM_TRYCNT_NORMAL As Integer = 40
+    Public Const mcnCom_Try_Cnt_Def As Integer = 40
     Public Const COM_TRYCNT_DETCOM_0 As Integer = 30
     Public Const COM_TRYCNT_DETCOM_1 As Integer = 15
     Public Const COM_TRYCNT_DETCOM_2 As Integer = 30
@@ -236,22 +236,22 @@ Module PcComModule
     ''' <summary>
     ''' PC串口的控件
     ''' </summary>
-    Public Function ApplyPcComCaptions() As Boolean
-        frmPcCom.Text = StringTable.Texts(200)
-        frmPcCom.grpComSet.Text = StringTable.Texts(201)
-        frmPcCom.btnPcCom_10.Text = StringTable.Texts(106)
-        frmPcCom.btnPcCom_11.Text = StringTable.Texts(107)
-        frmPcCom.btnPcCom_12.Text = StringTable.Texts(106)
-        frmPcCom.btnPcCom_13.Text = StringTable.Texts(107)
-        frmPcCom.btnPcCom_14.Text = StringTable.Texts(106)
-        frmPcCom.btnPcCom_15.Text = StringTable.Texts(107)
-        frmPcCom.btnPcCom_16.Text = StringTable.Texts(106)
-        frmPcCom.btnPcCom_17.Text = StringTable.Texts(107)
-        frmPcCom.chkPcCom_10.Text = StringTable.Texts(116)
-        frmPcCom.chkPcCom_11.Text = StringTable.Texts(117)
-        frmPcCom.chkPcCom_12.Text = StringTable.Texts(118)
-        frmPcCom.chkPcCom_13.Text = StringTable.Texts(119)
-        frmPcCom.chkPcCom_14.Text = StringTable.Texts(120)
+    Public Function InitPcComFace() As Boolean
+        frmPcCom.Text = mstrSoftFace(200)
+        frmPcCom.grpComSet.Text = mstrSoftFace(201)
+        frmPcCom.btnPcCom_10.Text = mstrSoftFace(106)
+        frmPcCom.btnPcCom_11.Text = mstrSoftFace(107)
+        frmPcCom.btnPcCom_12.Text = mstrSoftFace(106)
+        frmPcCom.btnPcCom_13.Text = mstrSoftFace(107)
+        frmPcCom.btnPcCom_14.Text = mstrSoftFace(106)
+        frmPcCom.btnPcCom_15.Text = mstrSoftFace(107)
+        frmPcCom.btnPcCom_16.Text = mstrSoftFace(106)
+        frmPcCom.btnPcCom_17.Text = mstrSoftFace(107)
+        frmPcCom.chkPcCom_10.Text = mstrSoftFace(116)
+        frmPcCom.chkPcCom_11.Text = mstrSoftFace(117)
+        frmPcCom.chkPcCom_12.Text = mstrSoftFace(118)
+        frmPcCom.chkPcCom_13.Text = mstrSoftFace(119)
+        frmPcCom.chkPcCom_14.Text = mstrSoftFace(120)
         Return True
     End Function
 #End Region
@@ -261,11 +261,11 @@ Module PcComModule
     ''' <para>-指定获取值ComboBox选择项；</para>
     ''' <para>-获取值/设置值ComboBox选择项；</para>
     ''' </summary>
-    Public Function FillComboBoxes() As Boolean
+    Public Function SetPcComOptList() As Boolean
         Dim strTemp As String
         ' Set while the lists are rebuilt so change handlers that check it skip the programmatic
         ' selections.
-        IsLoadingCombos = True                           '不交叉操作
+        gbPcComMask = True                           '不交叉操作
         ''------------------------------------------------------
         frmPcCom.cboPcCom_10.Items.Clear()
         frmPcCom.cboPcCom_11.Items.Clear()
@@ -342,7 +342,7 @@ Module PcComModule
         frmPcCom.cboPcCom_24.SelectedIndex = &HD0
         frmPcCom.cboPcCom_25.SelectedIndex = &HDF
         '------------------------------------------------------
-        IsLoadingCombos = False                          '不交叉操作
+        gbPcComMask = False                          '不交叉操作
         Return True
     End Function
 #End Region
@@ -350,38 +350,38 @@ Module PcComModule
     ''' <summary>
     ''' 打开串口设置
     ''' </summary>
-    Public Function OpenComPort() As Boolean
+    Public Function OpenPort() As Boolean
 
         '------------------------------------------------------
         On Error GoTo ERR_HDL_COM
         ' Under Option Compare Text "com3" also passes the prefix check. An empty name means
         ' ScanComPorts found no port.
-        If SelectedPort = "" OrElse "COM" <> Mid(SelectedPort, 1, 3) Then
-            AppendComStatus(StringTable.Texts(54))
+        If gstrPortName = "" OrElse "COM" <> Mid(gstrPortName, 1, 3) Then
+            AppendComStatus(mstrSoftFace(54))
             Return False
         Else
             ' SerialPort rejects a new PortName while open, so the port is closed first.
-            If frmPcCom.comCommun.PortName <> SelectedPort Then
+            If frmPcCom.comCommun.PortName <> gstrPortName Then
                 If frmPcCom.comCommun.IsOpen Then
                     frmPcCom.comCommun.Close()
                 End If
-                frmPcCom.comCommun.PortName = SelectedPort
+                frmPcCom.comCommun.PortName = gstrPortName
             End If
             ' The baud rate is applied on every call, so a change made by BP takes effect even on
             ' an already open port.
-            frmPcCom.comCommun.BaudRate = BaudRate
+            frmPcCom.comCommun.BaudRate = giComBps
             If Not frmPcCom.comCommun.IsOpen Then
                 frmPcCom.comCommun.Open()
             End If
-            AppendComStatus(StringTable.Texts(98) + SelectedPort)
+            AppendComStatus(mstrSoftFace(98) + gstrPortName)
             Return True
         End If
 ' Any exception from Close, PortName or Open lands here and returns False.
 ERR_HDL_COM:            '判断处理
-        RadioMain.DelayMilliseconds(COM_BUF_MAX, 1)
-        AppendComStatus(StringTable.Texts(104))
-        frmAdjMode.lblAdjMode_6.Text = StringTable.Texts(104)
-        RadioMain.DelayMilliseconds(COM_BUF_MAX, 1)
+        DelayNms(COM_BUF_MAX, 1)
+        AppendComStatus(mstrSoftFace(104))
+        frmAdjMode.lblAdjMode_6.Text = mstrSoftFace(104)
+        DelayNms(COM_BUF_MAX, 1)
         Return False
 
     End Function
@@ -438,7 +438,7 @@ ERR_RET_COM:            '判断处理
     ''' <summary>
     ''' 检测PC串口并选择当前串口
     ''' </summary>
-    Public Function ScanComPorts() As Boolean
+    Public Function GetAvailableComPorts() As Boolean
         '----------------------------------------------------------------------------------------
         Dim bolResult As Boolean                             '定义当前程序执行状态
         Dim strPortname() As String                        '获取到所支持的所有的PC逻辑Port口
@@ -451,15 +451,15 @@ ERR_RET_COM:            '判断处理
         bolResult = True                       '置功能执行结果的初始值为正常状态(TRUE)
         '----------------------------------------------------------------------------------------
         ''获取系统中可用串口信息
-        If ChannelParameters.ChannelExportPath = "USBCDC" Then
+        If ChannelExportPath = "USBCDC" Then
             ''新增USB方式后 获取系统串口信息 使用IO管理模块 
-            If UsbCdcPort.RefreshComPorts() = False Then
+            If UsbCdcPort_ScanComPort() = False Then
                 ' A failed USB-CDC refresh gives an empty list, so SelectedPort becomes "".
                 ReDim strPortname(-1)
             Else
-                ReDim strPortname(UsbCdcPort.PortNames.Count - 1)
-                For intCount = 0 To UsbCdcPort.PortNames.Count - 1
-                    strPortname(intCount) = UsbCdcPort.PortNames(intCount)
+                ReDim strPortname(glstUsb_SerialPortNumbers.Count - 1)
+                For intCount = 0 To glstUsb_SerialPortNumbers.Count - 1
+                    strPortname(intCount) = glstUsb_SerialPortNumbers(intCount)
                 Next
             End If
         Else
@@ -471,53 +471,53 @@ ERR_RET_COM:            '判断处理
         Array.Sort(strPortname)
         intIndex = 0
         If (strPortname.Count >= 1) Then
-            ReDim AvailablePorts(strPortname.Count - 1)                               '定义指定可用串口数组的大小
+            ReDim gstrComPortList(strPortname.Count - 1)                               '定义指定可用串口数组的大小
             For intCount = 0 To (strPortname.Count - 1)
                 bolRunFg = True
                 If bolRunFg Then
-                    AvailablePorts(intIndex) = strPortname(intCount)                                      '保存串口名称
+                    gstrComPortList(intIndex) = strPortname(intCount)                                      '保存串口名称
                     intIndex = intIndex + 1
                 End If
             Next
             If intIndex >= 1 Then
-                ReDim Preserve AvailablePorts(intIndex - 1)                            '设置新的串口的数组值
+                ReDim Preserve gstrComPortList(intIndex - 1)                            '设置新的串口的数组值
             Else
-                ReDim AvailablePorts(-1)
+                ReDim gstrComPortList(-1)
             End If
         Else
-            ReDim AvailablePorts(-1)
+            ReDim gstrComPortList(-1)
         End If
 
         ''自动将配置文件指定的串口加载 如果不设置此值或者设置的com口 不可用则加载 第一个可用com口
-        If AvailablePorts.Count = 1 Then
-            SelectedPort = AvailablePorts(0)
-        ElseIf AvailablePorts.Count = 0 Then
-            SelectedPort = ""
+        If gstrComPortList.Count = 1 Then
+            gstrPortName = gstrComPortList(0)
+        ElseIf gstrComPortList.Count = 0 Then
+            gstrPortName = ""
         Else
             ' "Error" marks a missing Config/Port entry. An entry naming a port that is not
             ' present also falls back to the first port.
-            strTemp = IniFile.ReadIniValue("Config", "Port")
+            strTemp = ReadIni("Config", "Port")
             If strTemp = "Error" Then
-                SelectedPort = AvailablePorts(0)
+                gstrPortName = gstrComPortList(0)
             Else
                 bolRunFg = False
-                For intCount = 0 To AvailablePorts.Count - 1
-                    If strTemp = AvailablePorts(intCount) Then
-                        SelectedPort = AvailablePorts(intCount)
+                For intCount = 0 To gstrComPortList.Count - 1
+                    If strTemp = gstrComPortList(intCount) Then
+                        gstrPortName = gstrComPortList(intCount)
                         bolRunFg = True
                         Exit For
                     End If
                 Next
                 If Not bolRunFg Then
-                    SelectedPort = AvailablePorts(0)
+                    gstrPortName = gstrComPortList(0)
                 End If
             End If
         End If
 
-        frmMain.tstatusComPort.Text = SelectedPort
+        frmMain.tstatusComPort.Text = gstrPortName
         ''界面文件设置
-        frmSetting.cboSetting_0.Text = SelectedPort
-        frmAdjMode.btnAdjMode_4.Text = StringTable.Texts(COM_RD_BUFFER) & ":" & SelectedPort
+        frmSetting.cboSetting_0.Text = gstrPortName
+        frmAdjMode.btnAdjMode_4.Text = mstrSoftFace(COM_RD_BUFFER) & ":" & gstrPortName
 
         Return bolResult
     End Function
@@ -552,13 +552,13 @@ ERR_RET_COM:            '判断处理
     ''' <summary>
     ''' 初始化系统用于检测的重要结构表
     ''' </summary>
-    Public Function LoadTables() As Boolean
+    Public Function InitCodeListRandom() As Boolean
         ' Must run before SendFirmwareImage. That method indexes SubstituteTable by a random byte
         ' 0–255, EncodeTable by data byte value and KeyStream by (n+121) mod 256, so each table
         ' needs at least 256 entries.
-        SubstituteTable = NativeCrypto.GetCodeData()
-        EncodeTable = NativeCrypto.GetSeqList()
-        KeyStream = NativeCrypto.GetRandomBytes()
+        gbytSecretCodeData = NativeCrypto.GetCodeData()
+        gbytSecretSeqList = NativeCrypto.GetSeqList()
+        gbytSecretRandom = NativeCrypto.GetRandomBytes()
         Return True
     End Function
 #End Region
@@ -579,11 +579,11 @@ ERR_RET_COM:            '判断处理
         ' Stale input is discarded before writing so leftovers are not read as the reply to this
         ' command.
         frmPcCom.comCommun.DiscardInBuffer()
-        DeviceInfo.TxByteCount = iComTxCnt
-        frmPcCom.comCommun.Write(TxBuffer, 0, DeviceInfo.TxByteCount)
+        giComTxDatCnt = iComTxCnt
+        frmPcCom.comCommun.Write(TxBuffer, 0, giComTxDatCnt)
         intTemp = frmPcCom.comCommun.BytesToWrite
         If intTemp <> 0 Then
-            RadioMain.DelayMilliseconds(2, 1)
+            DelayNms(2, 1)
         End If
         Return True
     End Function
@@ -632,23 +632,23 @@ ERR_RET_COM:            '判断处理
                 ' reply begins with the bytes just sent, so the count grows by ExpectedExtraBytes
                 ' and those leading bytes are skipped when comparing. Example: 4 bytes sent and 20
                 ' tokens expected means 24 bytes are read and tokens are matched from byte 4.
-                If ResponseMode = 1 Then
+                If giComRxMode = 1 Then
                     intNoM = iComRxCnt + ExpectedExtraBytes
                     intwaitdelay = ExpectedExtraBytes
                 Else
                     ' Any mode other than 1 is forced back to 0.
-                    ResponseMode = RX_LEAD_CODE
+                    giComRxMode = RX_LEAD_CODE
                     intNoM = iComRxCnt
                     intwaitdelay = 0
                 End If
             End If
-            RadioMain.DelayMilliseconds(2, 1)
+            DelayNms(2, 1)
             If intNum < intNoM Then
                 intwaittime = intwaittime - 1
                 If intwaittime <= 0 Then
                     bolValue = False
                     HasError = True
-                    AppendComStatus(StringTable.Texts(100))
+                    AppendComStatus(mstrSoftFace(100))
                 End If
             Else
                 bolValue = False
@@ -658,7 +658,7 @@ ERR_RET_COM:            '判断处理
                     ' A bare 06 acknowledges PROGRAM without an echo, so later replies are
                     ' compared from their first byte.
                     If RxBuffer(0) = &H6 Then
-                        ResponseMode = RX_LEAD_CODE
+                        giComRxMode = RX_LEAD_CODE
                     ElseIf RxBuffer(0) = &H50 Then
                         Dim bytFlag As Boolean = False
                         ' Polls up to 151 rounds for those seven bytes.
@@ -667,14 +667,14 @@ ERR_RET_COM:            '判断处理
                                 bytFlag = True
                                 Exit For
                             Else
-                                RadioMain.DelayMilliseconds(2, 1)
+                                DelayNms(2, 1)
                             End If
                         Next intCount
                         If bytFlag Then
                             frmPcCom.comCommun.Read(RxBuffer, 0, 7)
                             If RxBuffer(0) = &H52 And RxBuffer(1) = &H4F And RxBuffer(2) = &H47 And RxBuffer(3) = &H52 And RxBuffer(4) = &H41 And RxBuffer(5) = &H4D And RxBuffer(6) = &H6 Then
                                 '配置指令成功
-                                ResponseMode = RX_SWI_OPRADIO
+                                giComRxMode = RX_SWI_OPRADIO
                             Else
                                 HasError = True
                             End If
@@ -726,14 +726,14 @@ ERR_RET_COM:            '判断处理
                             Next intNum
                             If lngVerifyValue <> RxBuffer(intCount) * 256 + RxBuffer(intCount + 1) Then
                                 HasError = True
-                                AppendComStatus(StringTable.Texts(103))
+                                AppendComStatus(mstrSoftFace(103))
                                 Exit For
                             Else
                                 intCount = intCount + 2
                             End If
                         ElseIf RxBuffer(intCount) <> Val("&H" + RxCommandTokens(intCount - intwaitdelay)) Then
                             HasError = True
-                            AppendComStatus(StringTable.Texts(103))
+                            AppendComStatus(mstrSoftFace(103))
                             Exit For
                         End If
                     Next intCount
@@ -764,28 +764,28 @@ ERR_RET_COM:            '判断处理
         '------------------------------------------------------
         If Not (frmPcCom.comCommun.IsOpen()) Then
             HasError = True
-            AppendComStatus(StringTable.Texts(108))
-            ErrorHint.ShowErrorHint("modPcCom->ProtocolCom")
+            AppendComStatus(mstrSoftFace(108))
+            ShowErr("modPcCom->ProtocolCom")
             Return False
         Else
             HasError = False
         End If
         Dim Index As Integer = 0
         While True
-            RadioMain.DelayMilliseconds(5, 1)
-            Dim strWhat As String = CommandStream(Index)
+            DelayNms(5, 1)
+            Dim strWhat As String = mstrComCodeTbl(Index)
             Select Case strWhat
                 Case RX_DATA
                     intPreValCnt = 0                    '指定值
                     Do While True
                         Index = Index + 1
-                        strData = CommandStream(Index)
+                        strData = mstrComCodeTbl(Index)
                         Select Case strData
                             Case COM_VAL
                                 ' Inside RX, VA hhhh reserves hhhh reply positions whose bytes are
                                 ' stored into the receive area instead of compared; "VA0010"
                                 ' reserves 16.
-                                intValue = Val("&H" + CommandStream(Index + 1)) * 256 + Val("&H" + CommandStream(Index + 2))
+                                intValue = Val("&H" + mstrComCodeTbl(Index + 1)) * 256 + Val("&H" + mstrComCodeTbl(Index + 2))
                                 Index = Index + 2
                                 For intCount = 0 To intValue - 1
                                     RxCommandTokens(intPreValCnt) = strData
@@ -797,7 +797,7 @@ ERR_RET_COM:            '判断处理
                                 RxCommandTokens(intPreValCnt) = VAL_CHECK
                                 intPreValCnt = intPreValCnt + 1
                                 Index = Index + 1
-                                RxCommandTokens(intPreValCnt) = CommandStream(Index)
+                                RxCommandTokens(intPreValCnt) = mstrComCodeTbl(Index)
                                 intPreValCnt = intPreValCnt + 1
                             Case RX_LAST
                                 Index = Index + 1
@@ -820,13 +820,13 @@ ERR_RET_COM:            '判断处理
                     intNo = 0
                     Do While True                                    '指定值
                         Index = Index + 1
-                        strData = CommandStream(Index)
+                        strData = mstrComCodeTbl(Index)
                         Select Case strData
                             Case COM_VAL
                                 ' Inside TX, VA hhhh copies that many bytes from the chosen area
                                 ' starting at TxAddress. TxAddress keeps advancing across blocks
                                 ' until a VT token sets it again.
-                                intValue = Val("&H" + CommandStream(Index + 1)) * 256 + Val("&H" + CommandStream(Index + 2))
+                                intValue = Val("&H" + mstrComCodeTbl(Index + 1)) * 256 + Val("&H" + mstrComCodeTbl(Index + 2))
                                 Index = Index + 2
                                 For intCount = 0 To intValue - 1
                                     ' A TX area must be chosen with TF/TI/TE/TB before any VA in a
@@ -849,7 +849,7 @@ ERR_RET_COM:            '判断处理
                             ' VC nn appends 23205 plus the last nn bytes, mod 65536, high byte
                             ' first. Bytes 10 20 with VC02 give 23253 = 5AD5h, sent as 5A D5.
                             Case VAL_CHECK         '校验值
-                                intTemp = Val("&H" + CommandStream(Index + 1))
+                                intTemp = Val("&H" + mstrComCodeTbl(Index + 1))
                                 Index = Index + 1
                                 lngVerifyValue = COM_ADDCHK_BASE
                                 For intCount = 1 To intTemp
@@ -877,11 +877,11 @@ ERR_RET_COM:            '判断处理
                 Case COM_DLY
                     ' DL takes four hex digits, high byte first. ReceiveResponse keeps only values
                     ' from 151 to 3999 and uses 500 otherwise.
-                    ReplyDelay = Val("&H" + CommandStream(Index + 1)) * 256 + Val("&H" + CommandStream(Index + 2))
+                    ReplyDelay = Val("&H" + mstrComCodeTbl(Index + 1)) * 256 + Val("&H" + mstrComCodeTbl(Index + 2))
                     Index = Index + 3
                 Case COM_PERCENT
                     ' The PC value is hex: "PC32" is 50 % and "PC64" is 100 %.
-                    Percent = Val("&H" + CommandStream(Index + 1))
+                    Percent = Val("&H" + mstrComCodeTbl(Index + 1))
                     frmPcCom.prgComPercent.Value = Percent
                     frmPcCom.lblComPercent.Text = Percent & "%"
                     If ShowProgressOnMain Then
@@ -898,22 +898,22 @@ ERR_RET_COM:            '判断处理
                 Case COM_BPS
                     ' BP takes the first two digits of the rate: 48, 96, 19 or 38. Any other value
                     ' leaves BaudRate unchanged but still reapplies it to the port.
-                    intTemp = Val("&H" + CommandStream(Index + 1))
+                    intTemp = Val("&H" + mstrComCodeTbl(Index + 1))
                     If intTemp = &H48 Then
-                        BaudRate = 4800
+                        giComBps = 4800
                     ElseIf intTemp = &H96 Then
-                        BaudRate = 9600
+                        giComBps = 9600
                     ElseIf intTemp = &H19 Then
-                        BaudRate = 19200
+                        giComBps = 19200
                     ElseIf intTemp = &H38 Then
-                        BaudRate = 38400
+                        giComBps = 38400
                     End If
-                    frmPcCom.comCommun.BaudRate = BaudRate
+                    frmPcCom.comCommun.BaudRate = giComBps
                     Index = Index + 2
                 Case VAR_RXADDR
                     ' Addresses are four hex digits, high byte first; "VR0387" sets RxAddress to
                     ' 903.
-                    RxAddress = Val("&H" + CommandStream(Index + 1)) * 256 + Val("&H" + CommandStream(Index + 2))
+                    RxAddress = Val("&H" + mstrComCodeTbl(Index + 1)) * 256 + Val("&H" + mstrComCodeTbl(Index + 2))
                     Index = Index + 3
                 Case SORT_RXFLASH
                     RxTargetArea = VAR_FLASH
@@ -928,7 +928,7 @@ ERR_RET_COM:            '判断处理
                     RxTargetArea = VAR_BUF
                     Index = Index + 1
                 Case VAR_TXADDR
-                    TxAddress = Val("&H" + CommandStream(Index + 1)) * 256 + Val("&H" + CommandStream(Index + 2))
+                    TxAddress = Val("&H" + mstrComCodeTbl(Index + 1)) * 256 + Val("&H" + mstrComCodeTbl(Index + 2))
                     Index = Index + 3
                 Case SORT_TXFLASH
                     TxTargetArea = VAR_FLASH
@@ -963,18 +963,18 @@ ERR_RET_COM:            '判断处理
     ''' 将Com命令拆分成序列
     ''' </summary>
     ''' <param name="strComSeq">COM 序列</param>
-    Public Function ParseCommandSequence(ByVal strComSeq As String) As Boolean
+    Public Function ConvComCode(ByVal strComSeq As String) As Boolean
         Dim intNum As Integer
         Dim strTemp As String
         '------------------------------------------------------  
-        If Len(strComSeq) \ 2 > CommandStream.GetUpperBound(0) Then
+        If Len(strComSeq) \ 2 > mstrComCodeTbl.GetUpperBound(0) Then
             Return False
         End If
         ' Tokens past the end of this string keep their values from an earlier sequence, so every
         ' sequence must reach EN first. An odd length leaves a one-character last token.
         For intNum = 0 To Len(strComSeq) - 1 Step 2
             strTemp = Mid(strComSeq, intNum + 1, 2)
-            CommandStream(intNum \ 2) = strTemp
+            mstrComCodeTbl(intNum \ 2) = strTemp
         Next intNum
         Return True
     End Function
@@ -984,7 +984,7 @@ ERR_RET_COM:            '判断处理
     ''' 发送信息到端口并接收应答信息
     ''' </summary>
     ''' <param name="strComSeq">COM 字符串序列</param>
-    Public Function SendCommandSequence(ByVal strComSeq As String) As Boolean
+    Public Function ComProcSeq(ByVal strComSeq As String) As Boolean
         ' Opens the port if needed and runs the sequence. The whole sequence is repeated from the
         ' start until it succeeds or RetryLimit attempts fail. Always returns True; success shows
         ' only in HasError.
@@ -992,7 +992,7 @@ ERR_RET_COM:            '判断处理
         Dim intTxRxCnt As Integer
         '------------------------------------------------------
         If Not (frmPcCom.comCommun.IsOpen) Then    ''查询串口是否存在
-            If Not (OpenComPort()) Then
+            If Not (OpenPort()) Then
                 HasError = True
                 Return False
             End If
@@ -1002,12 +1002,12 @@ ERR_RET_COM:            '判断处理
         IsSending = True
         Dim strStatus As String = frmMain.tstatusReady.Text
         ' An unset or out-of-range retry count falls back to 40.
-        If RetryLimit < 0 Or RetryLimit >= 16777215 Then
-            RetryLimit = COM_TRYCNT_NORMAL
+        If giComTryCnt < 0 Or giComTryCnt >= 16777215 Then
+            giComTryCnt = mcnCom_Try_Cnt_Def
         End If
         Do
             intNo = 0
-            ParseCommandSequence(strComSeq)
+            ConvComCode(strComSeq)
             ProcessCommandStream()
             ' IsAborted makes every attempt count as failed, even when the radio answered
             ' correctly.
@@ -1018,8 +1018,8 @@ ERR_RET_COM:            '判断处理
                 GoTo GOTO_LINK
             Else
                 intTxRxCnt = intTxRxCnt + 1
-                frmMain.tstatusReady.Text = strStatus + "  [" & StringTable.Texts(97) & intTxRxCnt & "]"
-                RadioMain.DelayMilliseconds(2, 1)
+                frmMain.tstatusReady.Text = strStatus + "  [" & mstrSoftFace(97) & intTxRxCnt & "]"
+                DelayNms(2, 1)
                 ' After four failures the chkPcCom_0 box appears; ticking it stops retrying and
                 ' keeps the error.
                 If intTxRxCnt > 3 Then
@@ -1029,23 +1029,23 @@ ERR_RET_COM:            '判断处理
                     End If
                 End If
                 If intTxRxCnt > 6 Then
-                    AppendComStatus(StringTable.Texts(105) + " " & intTxRxCnt)
+                    AppendComStatus(mstrSoftFace(105) + " " & intTxRxCnt)
                 End If
             End If
-        Loop While (intTxRxCnt < RetryLimit)
+        Loop While (intTxRxCnt < giComTryCnt)
         GoTo GOTO_OTTERR
 GOTO_LINK:
         ' After one success, later calls also get 30 attempts instead of 40.
-        RetryLimit = COM_TRYCNT_LINK
+        giComTryCnt = COM_TRYCNT_LINK
 GOTO_OTTERR:
         ' The ignore box is unticked and hidden on every exit so it never carries over to the next
         ' sequence.
         frmPcCom.chkPcCom_0.Checked = False
         frmPcCom.chkPcCom_0.Visible = False
         If HasError Then
-            AppendComStatus(StringTable.Texts(101))
+            AppendComStatus(mstrSoftFace(101))
         Else
-            AppendComStatus(StringTable.Texts(102))
+            AppendComStatus(mstrSoftFace(102))
         End If
         IsSending = False                             '置是否正在发送指令序列的标识
         Return True
@@ -1055,7 +1055,7 @@ GOTO_OTTERR:
     ''' <summary>
     ''' 初始化发送和接收序列COM指令
     ''' </summary>
-    Public Function InitCommandTable() As Boolean
+    Public Function InitComProc() As Boolean
         CommandSegments(0) = "RX5A1394D6A775RL"
         CommandSegments(1) = "RX5A2393397447RL"
         CommandSegments(2) = "RX5A3367768448"
@@ -1088,31 +1088,31 @@ GOTO_OTTERR:
         BootSegments(5) = ""
         ' Sequence 4 sends the same lead command twice at 9600 baud. Sequence 5 does the same with
         ' PROGRAM, whose replies go through the echo check.
-        CommandSequences(4) = "BP96" & "DL0020" & HeaderSegments(0) & CommandSegments(0) & HeaderSegments(0) & CommandSegments(0) & "DL0050"               ''开启连接指令 (发送两遍)
-        CommandSequences(5) = "BP96" & "DL0020" & HeaderSegments(11) & CommandSegments(11) & HeaderSegments(11) & CommandSegments(11) & "DL0050"           ''开启连接指令
+        gstrComProt(4) = "BP96" & "DL0020" & HeaderSegments(0) & CommandSegments(0) & HeaderSegments(0) & CommandSegments(0) & "DL0050"               ''开启连接指令 (发送两遍)
+        gstrComProt(5) = "BP96" & "DL0020" & HeaderSegments(11) & CommandSegments(11) & HeaderSegments(11) & CommandSegments(11) & "DL0050"           ''开启连接指令
         ' Reads into the Buffer area. VA0001 stores one reply byte at 0, the literal bytes are
         ' compared, then VA000E stores 14 bytes at 1–14. The second part stores one byte at 0387h
         ' (903) and three more at 904–906, which the identity checks in ProgramRadioImage and
         ' ReadRadioImage test.
-        Dim checkphase As String = CommandSequences(5) & "RBVR0000TX5200010ETLRXVA000100010EVA000ERL"
+        Dim checkphase As String = gstrComProt(5) & "RBVR0000TX5200010ETLRXVA000100010EVA000ERL"
         checkphase &= "VR0387TX52038803TLRXVA0001038803VA0003RLEN"
-        CommandSequences(0) = checkphase                      '检查连接序列
-        checkphase = CommandSequences(4) & "RBVR0000TX5200010ETLRXVA000100010EVA000ERL"
+        gstrComProt(0) = checkphase                      '检查连接序列
+        checkphase = gstrComProt(4) & "RBVR0000TX5200010ETLRXVA000100010EVA000ERL"
         checkphase &= "VR0387TX52038803TLRXVA0001038803VA0003RLEN"
-        CommandSequences(1) = checkphase                  '检查连接序列
-        CommandSequences(2) = HeaderSegments(7) & "AB9A5BEATL" & CommandSegments(7)
-        CommandSequences(3) = HeaderSegments(7) & "AC9A5BEBTL" & CommandSegments(7)
-        CommandSequences(6) = HeaderSegments(7) & "AD965BE8TL" & CommandSegments(7)
-        CommandSequences(7) = HeaderSegments(7) & "AD385B8ATL" & CommandSegments(7)
+        gstrComProt(1) = checkphase                  '检查连接序列
+        gstrComProt(2) = HeaderSegments(7) & "AB9A5BEATL" & CommandSegments(7)
+        gstrComProt(3) = HeaderSegments(7) & "AC9A5BEBTL" & CommandSegments(7)
+        gstrComProt(6) = HeaderSegments(7) & "AD965BE8TL" & CommandSegments(7)
+        gstrComProt(7) = HeaderSegments(7) & "AD385B8ATL" & CommandSegments(7)
 
-        CommandSequences(10) = CommandSequences(4)
-        CommandSequences(COM_RD_EXTRAM) = CommandSequences(4)
+        gstrComProt(10) = gstrComProt(4)
+        gstrComProt(COM_RD_EXTRAM) = gstrComProt(4)
         ' checkphase now holds the CommandSequences(1) form, so entries 14–17 use the lead-code
         ' handshake, not PROGRAM.
-        CommandSequences(COM_RD_FLASH) = checkphase
-        CommandSequences(15) = checkphase
-        CommandSequences(COM_RD_BUFFER) = checkphase
-        CommandSequences(COM_WR_BUFFER) = checkphase
+        gstrComProt(COM_RD_FLASH) = checkphase
+        gstrComProt(15) = checkphase
+        gstrComProt(COM_RD_BUFFER) = checkphase
+        gstrComProt(COM_WR_BUFFER) = checkphase
         Return True
     End Function
 #End Region
@@ -1120,18 +1120,18 @@ GOTO_OTTERR:
     ''' <summary>
     ''' 将指定的内部Ram值写入电台
     ''' </summary>
-    Public Function SendInRamWrite() As Boolean
+    Public Function ComWrInRam() As Boolean
         Dim strCmd As String
         ' The combo list starts at 30h, so its index plus 30h is the internal RAM address; index
         ' A0h selects D0h.
-        strCmd = VAR_TXADDR & "00" & RadioMain.ToHexByte(frmPcCom.cboPcCom_12.SelectedIndex + &H30) & SORT_TXINRAM
-        strCmd = strCmd & CommandSequences(4) & HeaderSegments(6) & "5A"
-        strCmd = strCmd & RadioMain.ToHexByte(frmPcCom.cboPcCom_12.SelectedIndex + &H30)
+        strCmd = VAR_TXADDR & "00" & HexFormat(frmPcCom.cboPcCom_12.SelectedIndex + &H30) & SORT_TXINRAM
+        strCmd = strCmd & gstrComProt(4) & HeaderSegments(6) & "5A"
+        strCmd = strCmd & HexFormat(frmPcCom.cboPcCom_12.SelectedIndex + &H30)
         ' VA0010 takes 16 bytes from InRamTxData at that address, and VC10 appends the checksum of
         ' those 16 data bytes.
         strCmd = strCmd & COM_VAL & "0010" & VAL_CHECK & "10" & TX_LAST & CommandSegments(6) & COM_END
-        CommandSequences(11) = strCmd
-        SendCommandSequence(CommandSequences(11))
+        gstrComProt(11) = strCmd
+        ComProcSeq(gstrComProt(11))
         Return True
     End Function
 #End Region
@@ -1139,16 +1139,16 @@ GOTO_OTTERR:
     ''' <summary>
     ''' 将指定的外部Ram值写入电台
     ''' </summary>
-    Public Function SendExtRamWrite() As Boolean
+    Public Function ComWrExtRam() As Boolean
         Dim strCmd As String
         ' cboPcCom_16 lists 00h–FFh, so its index is the address itself. PC00, PC32 and PC64 show
         ' 0, 50 and 100 %.
-        strCmd = COM_PERCENT & "00" & VAR_TXADDR & "00" & RadioMain.ToHexByte(frmPcCom.cboPcCom_16.SelectedIndex) & SORT_TXEXTRAM
-        strCmd = strCmd & CommandSequences(4) & COM_PERCENT & "32" & HeaderSegments(6) & "78"
-        strCmd = strCmd & RadioMain.ToHexByte(frmPcCom.cboPcCom_16.SelectedIndex)
+        strCmd = COM_PERCENT & "00" & VAR_TXADDR & "00" & HexFormat(frmPcCom.cboPcCom_16.SelectedIndex) & SORT_TXEXTRAM
+        strCmd = strCmd & gstrComProt(4) & COM_PERCENT & "32" & HeaderSegments(6) & "78"
+        strCmd = strCmd & HexFormat(frmPcCom.cboPcCom_16.SelectedIndex)
         strCmd = strCmd & COM_VAL & "0010" & VAL_CHECK & "10" & TX_LAST & CommandSegments(6) & COM_PERCENT & "64" & COM_END
-        CommandSequences(COM_WR_EXTRAM) = strCmd
-        SendCommandSequence(CommandSequences(COM_WR_EXTRAM))
+        gstrComProt(COM_WR_EXTRAM) = strCmd
+        ComProcSeq(gstrComProt(COM_WR_EXTRAM))
         Return True
     End Function
 #End Region
@@ -1175,23 +1175,23 @@ GOTO_OTTERR:
 
 
         '------------------------------------------------------
-        strTemp = RadioMain.ToHexByte(BufferData(&H1)) & RadioMain.ToHexByte(BufferData(&H2)) & RadioMain.ToHexByte(BufferData(&H3)) & RadioMain.ToHexByte(BufferData(&H4)) & RadioMain.ToHexByte(BufferData(&H5)) & "-" & RadioMain.ToHexByte(BufferData(&HA)) & RadioMain.ToHexByte(BufferData(&HB)) & RadioMain.ToHexByte(BufferData(&HC)) & RadioMain.ToHexByte(BufferData(&HD)) & RadioMain.ToHexByte(BufferData(&HE))
+        strTemp = HexFormat(BufferData(&H1)) & HexFormat(BufferData(&H2)) & HexFormat(BufferData(&H3)) & HexFormat(BufferData(&H4)) & HexFormat(BufferData(&H5)) & "-" & HexFormat(BufferData(&HA)) & HexFormat(BufferData(&HB)) & HexFormat(BufferData(&HC)) & HexFormat(BufferData(&HD)) & HexFormat(BufferData(&HE))
         lngVerCode = Val("&H" + Mid(strTemp, 1, 10))
         lngVerTemp = Val("&H" + Mid(strTemp, 12, 10))
         ' File names are expected to start with the same 10 hex digits, then one separator
         ' character, then a 10-digit version.
-        FirmwareUpdater.FindMatchingFiles((RadioMain.RemoteUpdateDirectory), ".93LCQ")
+        GetDirSuffixFileName((gstrMcu93AFileAddr), ".93LCQ")
 
 
-        If FirmwareUpdater.MatchedFiles.Count >= 1 Then
-            Dim strFileVer(FirmwareUpdater.MatchedFiles.Count - 1) As String                                '定义机型
+        If gstrDirSuffixFileName.Count >= 1 Then
+            Dim strFileVer(gstrDirSuffixFileName.Count - 1) As String                                '定义机型
             intNo = 0
             Dim bolValue As Boolean = False
             Dim intCheckSum As Integer
             Dim intCheckAdd As Integer
-            For intCount = 0 To FirmwareUpdater.MatchedFiles.Count - 1
-                If Val("&H" + Mid(FirmwareUpdater.MatchedFiles(intCount), 1, 10)) = lngVerCode Then
-                    strFileVer(intNo) = FirmwareUpdater.MatchedFiles(intCount)
+            For intCount = 0 To gstrDirSuffixFileName.Count - 1
+                If Val("&H" + Mid(gstrDirSuffixFileName(intCount), 1, 10)) = lngVerCode Then
+                    strFileVer(intNo) = gstrDirSuffixFileName(intCount)
                     intNo = intNo + 1
                     bolValue = True
                 End If
@@ -1213,7 +1213,7 @@ GOTO_OTTERR:
                 End If
                 '''''''''''''''''''''''''''''判断Filever是否存在多个数组'''''''''''''''''''''''''''''''''''''''''''''''''''
                 If lngVerTemp < Val("&H" + Mid(strVerSign, 12, 10)) Then
-                    bytFileArray = My.Computer.FileSystem.ReadAllBytes(RadioMain.RemoteUpdateDirectory + strVerSign)  ''定义读取的文件信息以byte数组信息返回
+                    bytFileArray = My.Computer.FileSystem.ReadAllBytes(gstrMcu93AFileAddr + strVerSign)  ''定义读取的文件信息以byte数组信息返回
                     ' Only files of exactly 16384 bytes are considered.
                     If bytFileArray.Count = 16384 Then
                         ' A 24-bit sum starting at A55AA5h covers every byte except 4093–4095,
@@ -1246,7 +1246,7 @@ GOTO_OTTERR:
                                 ' The decoded image repeats the model code at 39h–3Dh and the
                                 ' version at 2FFBh–2FFFh. Both must agree with the radio before
                                 ' anything is sent.
-                                strTemp = RadioMain.ToHexByte(bytFileArray(&H39)) & RadioMain.ToHexByte(bytFileArray(&H3A)) & RadioMain.ToHexByte(bytFileArray(&H3B)) & RadioMain.ToHexByte(bytFileArray(&H3C)) & RadioMain.ToHexByte(bytFileArray(&H3D)) & "-" & RadioMain.ToHexByte(bytFileArray(&H2FFB)) & RadioMain.ToHexByte(bytFileArray(&H2FFC)) & RadioMain.ToHexByte(bytFileArray(&H2FFD)) & RadioMain.ToHexByte(bytFileArray(&H2FFE)) & RadioMain.ToHexByte(bytFileArray(&H2FFF))
+                                strTemp = HexFormat(bytFileArray(&H39)) & HexFormat(bytFileArray(&H3A)) & HexFormat(bytFileArray(&H3B)) & HexFormat(bytFileArray(&H3C)) & HexFormat(bytFileArray(&H3D)) & "-" & HexFormat(bytFileArray(&H2FFB)) & HexFormat(bytFileArray(&H2FFC)) & HexFormat(bytFileArray(&H2FFD)) & HexFormat(bytFileArray(&H2FFE)) & HexFormat(bytFileArray(&H2FFF))
                                 If Val("&H" + Mid(strTemp, 1, 10)) = lngVerCode And lngVerTemp < Val("&H" + Mid(strTemp, 12, 10)) Then
                                     Call SendFirmwareImage(bytFileArray)
                                 End If
@@ -1277,10 +1277,10 @@ GOTO_OTTERR:
             BufferTxData(intCount) = bytFile(intCount)
         Next intCount
         ' Entry step. If it fails, Exit Function returns the default False.
-        strTemp = HeaderSegments(11) & CommandSegments(11) & CommandSequences(7) & COM_END
-        SendCommandSequence(strTemp)
+        strTemp = HeaderSegments(11) & CommandSegments(11) & gstrComProt(7) & COM_END
+        ComProcSeq(strTemp)
         If HasError Then
-            UpdateProgressStatus(StringTable.Texts(77))
+            UpdateProgressStatus(mstrSoftFace(77))
             Exit Function
         End If
         Dim bolNum As Boolean
@@ -1303,13 +1303,13 @@ GOTO_OTTERR:
         ' Sends 128-byte blocks from 1000h to 2F80h, 64 in all. The percent starts at 6 and rises
         ' every second block, showing 37 on the last block.
         Do While startAdd <= lenAdd
-            strTemp &= VAR_TXADDR & RadioMain.ToHexByte((startAddWrite Mod &H10000) \ &H100) & RadioMain.ToHexByte(startAddWrite Mod &H100) & SORT_TXBUFFER
+            strTemp &= VAR_TXADDR & HexFormat((startAddWrite Mod &H10000) \ &H100) & HexFormat(startAddWrite Mod &H100) & SORT_TXBUFFER
             strTemp &= HeaderSegments(2)
-            strTemp = strTemp & RadioMain.ToHexByte((startAdd Mod &H10000) \ &H100) & RadioMain.ToHexByte(startAdd Mod &H100) & "80"
+            strTemp = strTemp & HexFormat((startAdd Mod &H10000) \ &H100) & HexFormat(startAdd Mod &H100) & "80"
             ' A fresh random byte is chosen for every block; it is sent after the data bytes and
             ' included in the send checksum.
             intRxaCmd = rnd.Next(0, 65536) Mod 256
-            intPhase = SubstituteTable(intRxaCmd)
+            intPhase = gbytSecretCodeData(intRxaCmd)
             ' The send checksum is 23205 plus both address bytes and the length 80h, then each
             ' encoded byte and the random byte, sent high byte first.
             lngCheckAdd = COM_ADDCHK_BASE + (startAddWrite Mod &H10000) \ &H100 + startAddWrite Mod &H100 + &H80
@@ -1321,19 +1321,19 @@ GOTO_OTTERR:
                 ' Each byte is mapped through EncodeTable, shifted down by SubstituteTable of the
                 ' random byte and up by KeyStream at (position+121) mod 256, all mod 256. Adding
                 ' 256 first keeps the difference from going negative.
-                intPhaseW = EncodeTable(BufferTxData(startAdd + intByte))
+                intPhaseW = gbytSecretSeqList(BufferTxData(startAdd + intByte))
                 intPhaseW = 256 + intPhaseW - intPhase
-                intPhaseW = intPhaseW + KeyStream((intByte + 121) Mod 256)
+                intPhaseW = intPhaseW + gbytSecretRandom((intByte + 121) Mod 256)
                 intPhaseW = intPhaseW Mod 256
-                strTemp &= RadioMain.ToHexByte(intPhaseW)
+                strTemp &= HexFormat(intPhaseW)
                 lngCheckAdd = lngCheckAdd + intPhaseW
             Next
-            strTemp &= RadioMain.ToHexByte(intRxaCmd)
+            strTemp &= HexFormat(intRxaCmd)
             lngCheckAdd = lngCheckAdd + intRxaCmd
-            strTemp = strTemp & RadioMain.ToHexByte((lngCheckAdd Mod &H10000) \ &H100) & RadioMain.ToHexByte(lngCheckAdd Mod &H100) & TX_LAST
+            strTemp = strTemp & HexFormat((lngCheckAdd Mod &H10000) \ &H100) & HexFormat(lngCheckAdd Mod &H100) & TX_LAST
             strTemp &= CommandSegments(2)
-            strTemp = strTemp & RadioMain.ToHexByte((intPhaseSum Mod &H10000) \ &H100) & RadioMain.ToHexByte(intPhaseSum Mod &H100) & RX_LAST
-            strTemp = strTemp & COM_PERCENT & RadioMain.ToHexByte(intPercent)                                    '更新子窗体的下载进度
+            strTemp = strTemp & HexFormat((intPhaseSum Mod &H10000) \ &H100) & HexFormat(intPhaseSum Mod &H100) & RX_LAST
+            strTemp = strTemp & COM_PERCENT & HexFormat(intPercent)                                    '更新子窗体的下载进度
             startAdd = startAdd + &H80
             startAddWrite = startAddWrite + &H80
             If bolNum Then
@@ -1344,7 +1344,7 @@ GOTO_OTTERR:
             End If
         Loop
         strTemp = strTemp & COM_END
-        SendCommandSequence(strTemp)
+        ComProcSeq(strTemp)
         If HasError = False Then
             ' Set only when every block was acknowledged; ProgramRadioImage reads it and then
             ' clears it.
@@ -1362,7 +1362,7 @@ GOTO_OTTERR:
         ShowProgressOnMain = True
         frmMain.toolprgMain.Value = 0
         frmMain.toolprgMain.Visible = False
-        frmMain.toollblPercent.Text = StringTable.Texts(71)
+        frmMain.toollblPercent.Text = mstrSoftFace(71)
         frmMain.toollblPercent.Visible = True
         '--------------------------------------------------------
         Dim strTemp As String                         '定义临时文本
@@ -1377,14 +1377,14 @@ GOTO_OTTERR:
         If Not SetReady() Then
             frmMain.toollblPercent.Visible = True
             frmMain.toolprgMain.Visible = False
-            frmMain.toollblPercent.Text = StringTable.Texts(75)
+            frmMain.toollblPercent.Text = mstrSoftFace(75)
             GoTo GOT_ERR
         End If
         ' This PROGRAM-based identity read fills BufferData 0–14 and 903–906.
-        strTemp = "PC00" & CommandSequences(0) & "PC03"                             '获取电台信息
-        SendCommandSequence(strTemp)
+        strTemp = "PC00" & gstrComProt(0) & "PC03"                             '获取电台信息
+        ComProcSeq(strTemp)
         If HasError Then
-            UpdateProgressStatus(StringTable.Texts(77))
+            UpdateProgressStatus(mstrSoftFace(77))
             GoTo GOT_ERR
         End If
         ' 5Ah at 904 requires 52h 57h at 905–906; without 5Ah the same codes are assumed. RxCode
@@ -1393,64 +1393,64 @@ GOTO_OTTERR:
             If BufferData(905) = &H52 And BufferData(906) = &H57 Then
                 RxCode = &H52
                 TxCode = &H57
-                AppendComStatus(StringTable.Texts(111))
+                AppendComStatus(mstrSoftFace(111))
             Else
-                AppendComStatus(StringTable.Texts(110))
-                MsgBox(StringTable.Texts(110), MsgBoxStyle.Critical, StringTable.Texts(70))
+                AppendComStatus(mstrSoftFace(110))
+                MsgBox(mstrSoftFace(110), MsgBoxStyle.Critical, mstrSoftFace(70))
                 GoTo GOT_ERR
             End If
         Else
             RxCode = &H52
             TxCode = &H57
-            AppendComStatus(StringTable.Texts(112))
+            AppendComStatus(mstrSoftFace(112))
         End If
         intNo = &H380
         intPercentCnt = 5
         strTemp = ""
         ' Reads 16 bytes from radio address 380h into BufferData 896–911.
-        strTemp = strTemp & VAR_RXADDR & RadioMain.ToHexByte((intNo Mod &H10000) \ &H100) & RadioMain.ToHexByte(intNo Mod &H100) & SORT_RXBUFFER
-        strTemp = strTemp & TX_DATA & RadioMain.ToHexByte(RxCode) & RadioMain.ToHexByte((intNo Mod &H10000) \ &H100) & RadioMain.ToHexByte(intNo Mod &H100) & "10" & TX_LAST
-        strTemp = strTemp & RX_DATA & RadioMain.ToHexByte(TxCode) & RadioMain.ToHexByte((intNo Mod &H10000) \ &H100) & RadioMain.ToHexByte(intNo Mod &H100) & "10"
-        strTemp = strTemp & COM_VAL & "0010" & RX_LAST & COM_PERCENT & RadioMain.ToHexByte(intPercentCnt)
-        SendCommandSequence(strTemp)
+        strTemp = strTemp & VAR_RXADDR & HexFormat((intNo Mod &H10000) \ &H100) & HexFormat(intNo Mod &H100) & SORT_RXBUFFER
+        strTemp = strTemp & TX_DATA & HexFormat(RxCode) & HexFormat((intNo Mod &H10000) \ &H100) & HexFormat(intNo Mod &H100) & "10" & TX_LAST
+        strTemp = strTemp & RX_DATA & HexFormat(TxCode) & HexFormat((intNo Mod &H10000) \ &H100) & HexFormat(intNo Mod &H100) & "10"
+        strTemp = strTemp & COM_VAL & "0010" & RX_LAST & COM_PERCENT & HexFormat(intPercentCnt)
+        ComProcSeq(strTemp)
         If HasError Then
-            UpdateProgressStatus(StringTable.Texts(77))
+            UpdateProgressStatus(mstrSoftFace(77))
             GoTo GOT_ERR
         End If
         ' Checks three little-endian pairs from that read (901/902, 903/907, 908/909). Any pair of
         ' 21902 or more only logs a message, and the write goes ahead.
         If BufferData(901) + BufferData(902) * 256 >= 21902 Or BufferData(903) + BufferData(907) * 256 >= 21902 Or BufferData(908) + BufferData(909) * 256 >= 21902 Then
-            AppendComStatus(StringTable.Texts(115))
-        ElseIf BufferData(901) = ExpectedHeader(0) And BufferData(902) = ExpectedHeader(1) And BufferData(903) = ExpectedHeader(2) And BufferData(907) = ExpectedHeader(3) And BufferData(908) = ExpectedHeader(4) And BufferData(909) = ExpectedHeader(5) Then
-            AppendComStatus(StringTable.Texts(114))
-        ElseIf BufferData(901) = RadioMain.PaddingBuffer(5) And BufferData(902) = RadioMain.PaddingBuffer(6) And BufferData(903) = RadioMain.PaddingBuffer(7) And BufferData(907) = RadioMain.PaddingBuffer(11) And BufferData(908) = RadioMain.PaddingBuffer(12) And BufferData(909) = RadioMain.PaddingBuffer(13) Then
-            AppendComStatus(StringTable.Texts(114))
+            AppendComStatus(mstrSoftFace(115))
+        ElseIf BufferData(901) = gbytRwCode(0) And BufferData(902) = gbytRwCode(1) And BufferData(903) = gbytRwCode(2) And BufferData(907) = gbytRwCode(3) And BufferData(908) = gbytRwCode(4) And BufferData(909) = gbytRwCode(5) Then
+            AppendComStatus(mstrSoftFace(114))
+        ElseIf BufferData(901) = gbytNewRdWrCode(5) And BufferData(902) = gbytNewRdWrCode(6) And BufferData(903) = gbytNewRdWrCode(7) And BufferData(907) = gbytNewRdWrCode(11) And BufferData(908) = gbytNewRdWrCode(12) And BufferData(909) = gbytNewRdWrCode(13) Then
+            AppendComStatus(mstrSoftFace(114))
         Else
             ' Otherwise one of CreditNames must equal txtMain_59 or txtMain_60, ignoring case.
             ' With no match the write stops.
             bolFound = False
-            For intCount = 0 To RadioMain.CreditNames.Count - 1
-                If RadioMain.CreditNames(intCount) = frmMain.txtMain_59.Text Or RadioMain.CreditNames(intCount) = frmMain.txtMain_60.Text Then
+            For intCount = 0 To CreditNames.Count - 1
+                If CreditNames(intCount) = frmMain.txtMain_59.Text Or CreditNames(intCount) = frmMain.txtMain_60.Text Then
                     bolFound = True
                     Exit For
                 End If
             Next intCount
             If Not bolFound Then
-                AppendComStatus(StringTable.Texts(113))
-                MsgBox(StringTable.Texts(113), MsgBoxStyle.Critical, StringTable.Texts(70))
+                AppendComStatus(mstrSoftFace(113))
+                MsgBox(mstrSoftFace(113), MsgBoxStyle.Critical, mstrSoftFace(70))
                 GoTo GOT_ERR
             End If
-            AppendComStatus(StringTable.Texts(121))
+            AppendComStatus(mstrSoftFace(121))
         End If
         ' FlashTxData is refilled from MemoryImage, which therefore needs at least 65536 entries.
         For intCount = 0 To FlashTxData.Count - 1
-            FlashTxData(intCount) = RadioMain.MemoryImage(intCount)
+            FlashTxData(intCount) = gbytFlashData(intCount)
         Next intCount
         If BufferData(6) = 8 And BufferData(7) = &H19 And BufferData(8) = &H2A And BufferData(9) = &H3B Then
             ' Cleared before and after so a result from an earlier run cannot decide this run's
             ' handshake and percent base.
             IsFirmwareSent = False
-            FindNewestFirmware(RadioMain.AutoSaveEnabled)
+            FindNewestFirmware(gbUpdateSoft)
             bolFirmware = IsFirmwareSent
             IsFirmwareSent = False
             intNo = 0
@@ -1463,17 +1463,17 @@ GOTO_OTTERR:
             End If
             ' A firmware send leaves BaudRate at 38400, so the lead-code handshake is used; at
             ' 9600 PROGRAM is used.
-            If BaudRate = 38400 Then
+            If giComBps = 38400 Then
                 strTemp = HeaderSegments(0) & CommandSegments(0) & HeaderSegments(0) & CommandSegments(0)
-            ElseIf BaudRate = 9600 Then
+            ElseIf giComBps = 9600 Then
                 strTemp = HeaderSegments(11) & CommandSegments(11) & HeaderSegments(11) & CommandSegments(11)
             End If
             ' A radio address maps to flash image address plus 3800h. Here 000h–17Fh go out in
             ' three 128-byte blocks, each acknowledged by a single 06.
             Do While intNo <= intEnd
-                strTemp = strTemp & VAR_TXADDR & RadioMain.ToHexByte((intAddr Mod &H10000) \ &H100) & RadioMain.ToHexByte(intAddr Mod &H100) & SORT_TXFLASH
-                strTemp = strTemp & TX_DATA & RadioMain.ToHexByte(TxCode) & RadioMain.ToHexByte((intNo Mod &H10000) \ &H100) & RadioMain.ToHexByte(intNo Mod &H100) & "80"
-                strTemp = strTemp & COM_VAL & "0080" & TX_LAST & RX_DATA & "06" & RX_LAST & COM_PERCENT & RadioMain.ToHexByte(intPercentCnt)
+                strTemp = strTemp & VAR_TXADDR & HexFormat((intAddr Mod &H10000) \ &H100) & HexFormat(intAddr Mod &H100) & SORT_TXFLASH
+                strTemp = strTemp & TX_DATA & HexFormat(TxCode) & HexFormat((intNo Mod &H10000) \ &H100) & HexFormat(intNo Mod &H100) & "80"
+                strTemp = strTemp & COM_VAL & "0080" & TX_LAST & RX_DATA & "06" & RX_LAST & COM_PERCENT & HexFormat(intPercentCnt)
                 intAddr = intAddr + &H80
                 intNo = intNo + &H80
                 If bolFirmware Then
@@ -1486,19 +1486,19 @@ GOTO_OTTERR:
             ' the same form as the generated ones: code, address high, address low, length.
             intPercentCnt = 55
             intAddr = &H3994
-            strTemp = strTemp & VAR_TXADDR & RadioMain.ToHexByte((intAddr Mod &H10000) \ &H100) & RadioMain.ToHexByte(intAddr Mod &H100) & SORT_TXFLASH
-            strTemp = strTemp & TX_DATA & "7501940B" & COM_VAL & "000B" & TX_LAST & RX_DATA & "06" & RX_LAST & COM_PERCENT & RadioMain.ToHexByte(intPercentCnt)
+            strTemp = strTemp & VAR_TXADDR & HexFormat((intAddr Mod &H10000) \ &H100) & HexFormat(intAddr Mod &H100) & SORT_TXFLASH
+            strTemp = strTemp & TX_DATA & "7501940B" & COM_VAL & "000B" & TX_LAST & RX_DATA & "06" & RX_LAST & COM_PERCENT & HexFormat(intPercentCnt)
             intPercentCnt = 58
             intAddr = &H39AC
-            strTemp = strTemp & VAR_TXADDR & RadioMain.ToHexByte((intAddr Mod &H10000) \ &H100) & RadioMain.ToHexByte(intAddr Mod &H100) & SORT_TXFLASH
-            strTemp = strTemp & TX_DATA & RadioMain.ToHexByte(TxCode) & "01AC04" & COM_VAL & "0004" & TX_LAST & RX_DATA & "06" & RX_LAST & COM_PERCENT & RadioMain.ToHexByte(intPercentCnt)
+            strTemp = strTemp & VAR_TXADDR & HexFormat((intAddr Mod &H10000) \ &H100) & HexFormat(intAddr Mod &H100) & SORT_TXFLASH
+            strTemp = strTemp & TX_DATA & HexFormat(TxCode) & "01AC04" & COM_VAL & "0004" & TX_LAST & RX_DATA & "06" & RX_LAST & COM_PERCENT & HexFormat(intPercentCnt)
             intNo = &H1B0
             intEnd = &H1FF
             intAddr = &H39B0
             Do While intNo <= intEnd
-                strTemp = strTemp & VAR_TXADDR & RadioMain.ToHexByte((intAddr Mod &H10000) \ &H100) & RadioMain.ToHexByte(intAddr Mod &H100) & SORT_TXFLASH
-                strTemp = strTemp & TX_DATA & RadioMain.ToHexByte(TxCode) & RadioMain.ToHexByte((intNo Mod &H10000) \ &H100) & RadioMain.ToHexByte(intNo Mod &H100) & "10"
-                strTemp = strTemp & COM_VAL & "0010" & TX_LAST & RX_DATA & "06" & RX_LAST & COM_PERCENT & RadioMain.ToHexByte(intPercentCnt)
+                strTemp = strTemp & VAR_TXADDR & HexFormat((intAddr Mod &H10000) \ &H100) & HexFormat(intAddr Mod &H100) & SORT_TXFLASH
+                strTemp = strTemp & TX_DATA & HexFormat(TxCode) & HexFormat((intNo Mod &H10000) \ &H100) & HexFormat(intNo Mod &H100) & "10"
+                strTemp = strTemp & COM_VAL & "0010" & TX_LAST & RX_DATA & "06" & RX_LAST & COM_PERCENT & HexFormat(intPercentCnt)
                 intAddr = intAddr + &H10
                 intNo = intNo + &H10
                 intPercentCnt = intPercentCnt + 2
@@ -1507,10 +1507,10 @@ GOTO_OTTERR:
             intEnd = &H2FF
             intAddr = &H3A00
             Do While intNo <= intEnd
-                strTemp = strTemp & VAR_TXADDR & RadioMain.ToHexByte((intAddr Mod &H10000) \ &H100) & RadioMain.ToHexByte(intAddr Mod &H100) & SORT_TXFLASH
+                strTemp = strTemp & VAR_TXADDR & HexFormat((intAddr Mod &H10000) \ &H100) & HexFormat(intAddr Mod &H100) & SORT_TXFLASH
                 ' This range uses the fixed code 75h instead of TxCode.
-                strTemp = strTemp & TX_DATA & RadioMain.ToHexByte(&H75) & RadioMain.ToHexByte((intNo Mod &H10000) \ &H100) & RadioMain.ToHexByte(intNo Mod &H100) & "80"
-                strTemp = strTemp & COM_VAL & "0080" & TX_LAST & RX_DATA & "06" & RX_LAST & COM_PERCENT & RadioMain.ToHexByte(intPercentCnt)
+                strTemp = strTemp & TX_DATA & HexFormat(&H75) & HexFormat((intNo Mod &H10000) \ &H100) & HexFormat(intNo Mod &H100) & "80"
+                strTemp = strTemp & COM_VAL & "0080" & TX_LAST & RX_DATA & "06" & RX_LAST & COM_PERCENT & HexFormat(intPercentCnt)
                 intAddr = intAddr + &H80
                 intNo = intNo + &H80
                 intPercentCnt = intPercentCnt + 5
@@ -1519,47 +1519,47 @@ GOTO_OTTERR:
             intEnd = &H33F
             intAddr = &H3B00
             Do While intNo <= intEnd
-                strTemp = strTemp & VAR_TXADDR & RadioMain.ToHexByte((intAddr Mod &H10000) \ &H100) & RadioMain.ToHexByte(intAddr Mod &H100) & SORT_TXFLASH
-                strTemp = strTemp & TX_DATA & RadioMain.ToHexByte(TxCode) & RadioMain.ToHexByte((intNo Mod &H10000) \ &H100) & RadioMain.ToHexByte(intNo Mod &H100) & "10"
-                strTemp = strTemp & COM_VAL & "0010" & TX_LAST & RX_DATA & "06" & RX_LAST & COM_PERCENT & RadioMain.ToHexByte(intPercentCnt)
+                strTemp = strTemp & VAR_TXADDR & HexFormat((intAddr Mod &H10000) \ &H100) & HexFormat(intAddr Mod &H100) & SORT_TXFLASH
+                strTemp = strTemp & TX_DATA & HexFormat(TxCode) & HexFormat((intNo Mod &H10000) \ &H100) & HexFormat(intNo Mod &H100) & "10"
+                strTemp = strTemp & COM_VAL & "0010" & TX_LAST & RX_DATA & "06" & RX_LAST & COM_PERCENT & HexFormat(intPercentCnt)
                 intAddr = intAddr + &H10
                 intNo = intNo + &H10
                 intPercentCnt = intPercentCnt + 1
             Loop
             intPercentCnt = intPercentCnt + 1
             intAddr = &H3B79
-            strTemp = strTemp & VAR_TXADDR & RadioMain.ToHexByte((intAddr Mod &H10000) \ &H100) & RadioMain.ToHexByte(intAddr Mod &H100) & SORT_TXFLASH
-            strTemp = strTemp & TX_DATA & RadioMain.ToHexByte(TxCode) & "037905" & COM_VAL & "0005" & TX_LAST & RX_DATA & "06" & RX_LAST & COM_PERCENT & RadioMain.ToHexByte(intPercentCnt)
+            strTemp = strTemp & VAR_TXADDR & HexFormat((intAddr Mod &H10000) \ &H100) & HexFormat(intAddr Mod &H100) & SORT_TXFLASH
+            strTemp = strTemp & TX_DATA & HexFormat(TxCode) & "037905" & COM_VAL & "0005" & TX_LAST & RX_DATA & "06" & RX_LAST & COM_PERCENT & HexFormat(intPercentCnt)
             intPercentCnt = intPercentCnt + 1
             intAddr = &H3B60
-            strTemp = strTemp & VAR_TXADDR & RadioMain.ToHexByte((intAddr Mod &H10000) \ &H100) & RadioMain.ToHexByte(intAddr Mod &H100) & SORT_TXFLASH
-            strTemp = strTemp & TX_DATA & "75036010" & COM_VAL & "0010" & TX_LAST & RX_DATA & "06" & RX_LAST & COM_PERCENT & RadioMain.ToHexByte(intPercentCnt)
+            strTemp = strTemp & VAR_TXADDR & HexFormat((intAddr Mod &H10000) \ &H100) & HexFormat(intAddr Mod &H100) & SORT_TXFLASH
+            strTemp = strTemp & TX_DATA & "75036010" & COM_VAL & "0010" & TX_LAST & RX_DATA & "06" & RX_LAST & COM_PERCENT & HexFormat(intPercentCnt)
             intPercentCnt = intPercentCnt + 1
             intAddr = &H3BD9
-            strTemp = strTemp & VAR_TXADDR & RadioMain.ToHexByte((intAddr Mod &H10000) \ &H100) & RadioMain.ToHexByte(intAddr Mod &H100) & SORT_TXFLASH
-            strTemp = strTemp & TX_DATA & "7503D907" & COM_VAL & "0007" & TX_LAST & RX_DATA & "06" & RX_LAST & COM_PERCENT & RadioMain.ToHexByte(intPercentCnt)
+            strTemp = strTemp & VAR_TXADDR & HexFormat((intAddr Mod &H10000) \ &H100) & HexFormat(intAddr Mod &H100) & SORT_TXFLASH
+            strTemp = strTemp & TX_DATA & "7503D907" & COM_VAL & "0007" & TX_LAST & RX_DATA & "06" & RX_LAST & COM_PERCENT & HexFormat(intPercentCnt)
             intPercentCnt = intPercentCnt + 1
             intAddr = &H3BE0
-            strTemp = strTemp & VAR_TXADDR & RadioMain.ToHexByte((intAddr Mod &H10000) \ &H100) & RadioMain.ToHexByte(intAddr Mod &H100) & SORT_TXFLASH
-            strTemp = strTemp & TX_DATA & "7503E00C" & COM_VAL & "000C" & TX_LAST & RX_DATA & "06" & RX_LAST & COM_PERCENT & RadioMain.ToHexByte(intPercentCnt)
+            strTemp = strTemp & VAR_TXADDR & HexFormat((intAddr Mod &H10000) \ &H100) & HexFormat(intAddr Mod &H100) & SORT_TXFLASH
+            strTemp = strTemp & TX_DATA & "7503E00C" & COM_VAL & "000C" & TX_LAST & RX_DATA & "06" & RX_LAST & COM_PERCENT & HexFormat(intPercentCnt)
             ' Writes PaddingBuffer 5–7 and 11–13 to 385h and 38Bh, the same bytes the identity
             ' check compares.
             If frmMain.chkMain_30.Checked Then
-                strTemp = strTemp & TX_DATA & "75038503" & RadioMain.ToHexByte(RadioMain.PaddingBuffer(5)) & RadioMain.ToHexByte(RadioMain.PaddingBuffer(6)) & RadioMain.ToHexByte(RadioMain.PaddingBuffer(7)) & TX_LAST & RX_DATA & "06" & RX_LAST & COM_PERCENT & RadioMain.ToHexByte(intPercentCnt)
-                strTemp = strTemp & TX_DATA & "75038B03" & RadioMain.ToHexByte(RadioMain.PaddingBuffer(11)) & RadioMain.ToHexByte(RadioMain.PaddingBuffer(12)) & RadioMain.ToHexByte(RadioMain.PaddingBuffer(13)) & TX_LAST & RX_DATA & "06" & RX_LAST & COM_PERCENT & RadioMain.ToHexByte(intPercentCnt)
+                strTemp = strTemp & TX_DATA & "75038503" & HexFormat(gbytNewRdWrCode(5)) & HexFormat(gbytNewRdWrCode(6)) & HexFormat(gbytNewRdWrCode(7)) & TX_LAST & RX_DATA & "06" & RX_LAST & COM_PERCENT & HexFormat(intPercentCnt)
+                strTemp = strTemp & TX_DATA & "75038B03" & HexFormat(gbytNewRdWrCode(11)) & HexFormat(gbytNewRdWrCode(12)) & HexFormat(gbytNewRdWrCode(13)) & TX_LAST & RX_DATA & "06" & RX_LAST & COM_PERCENT & HexFormat(intPercentCnt)
             End If
         Else
             intNo = &H3D0
             ' Without the signature, 48 bytes at 3D0h are read first. The model number is
             ' BufferData(1007), offset 1Fh in that block.
             strTemp = HeaderSegments(11) & CommandSegments(11)
-            strTemp = strTemp & VAR_RXADDR & RadioMain.ToHexByte((intNo Mod &H10000) \ &H100) & RadioMain.ToHexByte(intNo Mod &H100) & SORT_RXBUFFER
-            strTemp = strTemp & TX_DATA & RadioMain.ToHexByte(RxCode) & RadioMain.ToHexByte((intNo Mod &H10000) \ &H100) & RadioMain.ToHexByte(intNo Mod &H100) & "30" & TX_LAST
-            strTemp = strTemp & RX_DATA & RadioMain.ToHexByte(TxCode) & RadioMain.ToHexByte((intNo Mod &H10000) \ &H100) & RadioMain.ToHexByte(intNo Mod &H100) & "30"
+            strTemp = strTemp & VAR_RXADDR & HexFormat((intNo Mod &H10000) \ &H100) & HexFormat(intNo Mod &H100) & SORT_RXBUFFER
+            strTemp = strTemp & TX_DATA & HexFormat(RxCode) & HexFormat((intNo Mod &H10000) \ &H100) & HexFormat(intNo Mod &H100) & "30" & TX_LAST
+            strTemp = strTemp & RX_DATA & HexFormat(TxCode) & HexFormat((intNo Mod &H10000) \ &H100) & HexFormat(intNo Mod &H100) & "30"
             strTemp = strTemp & COM_VAL & "0030" & RX_LAST
-            SendCommandSequence(strTemp)
+            ComProcSeq(strTemp)
             If HasError Then
-                UpdateProgressStatus(StringTable.Texts(77))
+                UpdateProgressStatus(mstrSoftFace(77))
                 GoTo GOT_ERR
             End If
             intModel = BufferData(1007)
@@ -1577,25 +1577,25 @@ GOTO_OTTERR:
                         ' on to the next block.
                         intNo = 404
                         intAddr = &H3800 + intNo
-                        strTemp = strTemp & VAR_TXADDR & RadioMain.ToHexByte((intAddr Mod &H10000) \ &H100) & RadioMain.ToHexByte(intAddr Mod &H100) & SORT_TXFLASH
-                        strTemp = strTemp & TX_DATA & RadioMain.ToHexByte(&H75) & RadioMain.ToHexByte((intNo Mod &H10000) \ &H100) & RadioMain.ToHexByte(intNo Mod &H100) & "0B"
-                        strTemp = strTemp & COM_VAL & "000B" & TX_LAST & RX_DATA & "06" & RX_LAST & COM_PERCENT & RadioMain.ToHexByte(intPercentCnt)
+                        strTemp = strTemp & VAR_TXADDR & HexFormat((intAddr Mod &H10000) \ &H100) & HexFormat(intAddr Mod &H100) & SORT_TXFLASH
+                        strTemp = strTemp & TX_DATA & HexFormat(&H75) & HexFormat((intNo Mod &H10000) \ &H100) & HexFormat(intNo Mod &H100) & "0B"
+                        strTemp = strTemp & COM_VAL & "000B" & TX_LAST & RX_DATA & "06" & RX_LAST & COM_PERCENT & HexFormat(intPercentCnt)
                         intNo = 400
                     End If
                 ElseIf intNo = 416 Then
                     If Not (21 < intModel And intModel < 100 And Not (intModel = 31)) Then
                         intNo = 428
                         intAddr = &H3800 + intNo
-                        strTemp = strTemp & VAR_TXADDR & RadioMain.ToHexByte((intAddr Mod &H10000) \ &H100) & RadioMain.ToHexByte(intAddr Mod &H100) & SORT_TXFLASH
-                        strTemp = strTemp & TX_DATA & RadioMain.ToHexByte(&H75) & RadioMain.ToHexByte((intNo Mod &H10000) \ &H100) & RadioMain.ToHexByte(intNo Mod &H100) & "04"
-                        strTemp = strTemp & COM_VAL & "0004" & TX_LAST & RX_DATA & "06" & RX_LAST & COM_PERCENT & RadioMain.ToHexByte(intPercentCnt)
+                        strTemp = strTemp & VAR_TXADDR & HexFormat((intAddr Mod &H10000) \ &H100) & HexFormat(intAddr Mod &H100) & SORT_TXFLASH
+                        strTemp = strTemp & TX_DATA & HexFormat(&H75) & HexFormat((intNo Mod &H10000) \ &H100) & HexFormat(intNo Mod &H100) & "04"
+                        strTemp = strTemp & COM_VAL & "0004" & TX_LAST & RX_DATA & "06" & RX_LAST & COM_PERCENT & HexFormat(intPercentCnt)
                         intNo = 416
                     End If
                 Else
                     intAddr = &H3800 + intNo
-                    strTemp = strTemp & VAR_TXADDR & RadioMain.ToHexByte((intAddr Mod &H10000) \ &H100) & RadioMain.ToHexByte(intAddr Mod &H100) & SORT_TXFLASH
-                    strTemp = strTemp & TX_DATA & RadioMain.ToHexByte(TxCode) & RadioMain.ToHexByte((intNo Mod &H10000) \ &H100) & RadioMain.ToHexByte(intNo Mod &H100) & "10"
-                    strTemp = strTemp & COM_VAL & "0010" & TX_LAST & RX_DATA & "06" & RX_LAST & COM_PERCENT & RadioMain.ToHexByte(intPercentCnt)
+                    strTemp = strTemp & VAR_TXADDR & HexFormat((intAddr Mod &H10000) \ &H100) & HexFormat(intAddr Mod &H100) & SORT_TXFLASH
+                    strTemp = strTemp & TX_DATA & HexFormat(TxCode) & HexFormat((intNo Mod &H10000) \ &H100) & HexFormat(intNo Mod &H100) & "10"
+                    strTemp = strTemp & COM_VAL & "0010" & TX_LAST & RX_DATA & "06" & RX_LAST & COM_PERCENT & HexFormat(intPercentCnt)
                 End If
                 intNo = intNo + &H10
                 If intPercentCnt >= 80 Then
@@ -1608,35 +1608,35 @@ GOTO_OTTERR:
             If 100 <= intModel And intModel < 150 Then
                 intPercentCnt = intPercentCnt + 1
                 intAddr = &H3B79
-                strTemp = strTemp & VAR_TXADDR & RadioMain.ToHexByte((intAddr Mod &H10000) \ &H100) & RadioMain.ToHexByte(intAddr Mod &H100) & SORT_TXFLASH
-                strTemp = strTemp & TX_DATA & RadioMain.ToHexByte(TxCode) & "037905" & COM_VAL & "0005" & TX_LAST & RX_DATA & "06" & RX_LAST & COM_PERCENT & RadioMain.ToHexByte(intPercentCnt)
+                strTemp = strTemp & VAR_TXADDR & HexFormat((intAddr Mod &H10000) \ &H100) & HexFormat(intAddr Mod &H100) & SORT_TXFLASH
+                strTemp = strTemp & TX_DATA & HexFormat(TxCode) & "037905" & COM_VAL & "0005" & TX_LAST & RX_DATA & "06" & RX_LAST & COM_PERCENT & HexFormat(intPercentCnt)
                 intPercentCnt = intPercentCnt + 1
                 intAddr = &H3B60
-                strTemp = strTemp & VAR_TXADDR & RadioMain.ToHexByte((intAddr Mod &H10000) \ &H100) & RadioMain.ToHexByte(intAddr Mod &H100) & SORT_TXFLASH
-                strTemp = strTemp & TX_DATA & "75036010" & COM_VAL & "0010" & TX_LAST & RX_DATA & "06" & RX_LAST & COM_PERCENT & RadioMain.ToHexByte(intPercentCnt)
+                strTemp = strTemp & VAR_TXADDR & HexFormat((intAddr Mod &H10000) \ &H100) & HexFormat(intAddr Mod &H100) & SORT_TXFLASH
+                strTemp = strTemp & TX_DATA & "75036010" & COM_VAL & "0010" & TX_LAST & RX_DATA & "06" & RX_LAST & COM_PERCENT & HexFormat(intPercentCnt)
                 intPercentCnt = intPercentCnt + 1
                 intAddr = &H3BD9
-                strTemp = strTemp & VAR_TXADDR & RadioMain.ToHexByte((intAddr Mod &H10000) \ &H100) & RadioMain.ToHexByte(intAddr Mod &H100) & SORT_TXFLASH
-                strTemp = strTemp & TX_DATA & "7503D907" & COM_VAL & "0007" & TX_LAST & RX_DATA & "06" & RX_LAST & COM_PERCENT & RadioMain.ToHexByte(intPercentCnt)
+                strTemp = strTemp & VAR_TXADDR & HexFormat((intAddr Mod &H10000) \ &H100) & HexFormat(intAddr Mod &H100) & SORT_TXFLASH
+                strTemp = strTemp & TX_DATA & "7503D907" & COM_VAL & "0007" & TX_LAST & RX_DATA & "06" & RX_LAST & COM_PERCENT & HexFormat(intPercentCnt)
                 intPercentCnt = intPercentCnt + 1
                 intAddr = &H3BE0
-                strTemp = strTemp & VAR_TXADDR & RadioMain.ToHexByte((intAddr Mod &H10000) \ &H100) & RadioMain.ToHexByte(intAddr Mod &H100) & SORT_TXFLASH
-                strTemp = strTemp & TX_DATA & "7503E00C" & COM_VAL & "000C" & TX_LAST & RX_DATA & "06" & RX_LAST & COM_PERCENT & RadioMain.ToHexByte(intPercentCnt)
+                strTemp = strTemp & VAR_TXADDR & HexFormat((intAddr Mod &H10000) \ &H100) & HexFormat(intAddr Mod &H100) & SORT_TXFLASH
+                strTemp = strTemp & TX_DATA & "7503E00C" & COM_VAL & "000C" & TX_LAST & RX_DATA & "06" & RX_LAST & COM_PERCENT & HexFormat(intPercentCnt)
                 If frmMain.chkMain_30.Checked Then
-                    strTemp = strTemp & TX_DATA & "75038503" & RadioMain.ToHexByte(RadioMain.PaddingBuffer(5)) & RadioMain.ToHexByte(RadioMain.PaddingBuffer(6)) & RadioMain.ToHexByte(RadioMain.PaddingBuffer(7)) & TX_LAST & RX_DATA & "06" & RX_LAST & COM_PERCENT & RadioMain.ToHexByte(intPercentCnt)
-                    strTemp = strTemp & TX_DATA & "75038B03" & RadioMain.ToHexByte(RadioMain.PaddingBuffer(11)) & RadioMain.ToHexByte(RadioMain.PaddingBuffer(12)) & RadioMain.ToHexByte(RadioMain.PaddingBuffer(13)) & TX_LAST & RX_DATA & "06" & RX_LAST & COM_PERCENT & RadioMain.ToHexByte(intPercentCnt)
+                    strTemp = strTemp & TX_DATA & "75038503" & HexFormat(gbytNewRdWrCode(5)) & HexFormat(gbytNewRdWrCode(6)) & HexFormat(gbytNewRdWrCode(7)) & TX_LAST & RX_DATA & "06" & RX_LAST & COM_PERCENT & HexFormat(intPercentCnt)
+                    strTemp = strTemp & TX_DATA & "75038B03" & HexFormat(gbytNewRdWrCode(11)) & HexFormat(gbytNewRdWrCode(12)) & HexFormat(gbytNewRdWrCode(13)) & TX_LAST & RX_DATA & "06" & RX_LAST & COM_PERCENT & HexFormat(intPercentCnt)
                 End If
             End If
         End If
         ' Four single 45h bytes end the session with no reply expected.
-        strTemp = strTemp & "TX45TLTX45TLTX45TLTX45TL" & COM_PERCENT & RadioMain.ToHexByte(100) & COM_END
-        SendCommandSequence(strTemp)
+        strTemp = strTemp & "TX45TLTX45TLTX45TLTX45TL" & COM_PERCENT & HexFormat(100) & COM_END
+        ComProcSeq(strTemp)
         If HasError = True Then
-            UpdateProgressStatus(StringTable.Texts(77))                    '更新显示
+            UpdateProgressStatus(mstrSoftFace(77))                    '更新显示
             GoTo GOT_ERR
         Else
-            RadioMain.DelayMilliseconds(100, 1)
-            UpdateProgressStatus(StringTable.Texts(76))
+            DelayNms(100, 1)
+            UpdateProgressStatus(mstrSoftFace(76))
             ShowProgressOnMain = False              '置是否更新进度条的标识符
             ClosePort()                                 '关闭串口
             Return True
@@ -1657,7 +1657,7 @@ GOT_ERR:
         ShowProgressOnMain = True
         frmMain.toolprgMain.Value = 0
         frmMain.toolprgMain.Visible = False
-        frmMain.toollblPercent.Text = StringTable.Texts(71)
+        frmMain.toollblPercent.Text = mstrSoftFace(71)
         frmMain.toollblPercent.Visible = True
         '--------------------------------------------------------
         Dim strTemp As String                         '定义临时文本
@@ -1670,62 +1670,62 @@ GOT_ERR:
         If Not SetReady() Then
             frmMain.toollblPercent.Visible = True
             frmMain.toolprgMain.Visible = False
-            frmMain.toollblPercent.Text = StringTable.Texts(72)
+            frmMain.toollblPercent.Text = mstrSoftFace(72)
             GoTo GOT_ERR
         End If
-        strTemp = "PC00" & CommandSequences(0) & "PC03"                             '获取电台信息
-        SendCommandSequence(strTemp)
+        strTemp = "PC00" & gstrComProt(0) & "PC03"                             '获取电台信息
+        ComProcSeq(strTemp)
         If HasError Then
-            UpdateProgressStatus(StringTable.Texts(74))
+            UpdateProgressStatus(mstrSoftFace(74))
             GoTo GOT_ERR
         End If
         If BufferData(904) = &H5A Then
             If BufferData(905) = &H52 And BufferData(906) = &H57 Then
                 RxCode = &H52
                 TxCode = &H57
-                AppendComStatus(StringTable.Texts(111))
+                AppendComStatus(mstrSoftFace(111))
             Else
-                AppendComStatus(StringTable.Texts(110))
-                MsgBox(StringTable.Texts(110), MsgBoxStyle.Critical, StringTable.Texts(70))
+                AppendComStatus(mstrSoftFace(110))
+                MsgBox(mstrSoftFace(110), MsgBoxStyle.Critical, mstrSoftFace(70))
                 GoTo GOT_ERR
             End If
         Else
             RxCode = &H52
             TxCode = &H57
-            AppendComStatus(StringTable.Texts(112))
+            AppendComStatus(mstrSoftFace(112))
         End If
         intNo = &H380
         intPercentCnt = 5
         strTemp = ""
-        strTemp = strTemp & VAR_RXADDR & RadioMain.ToHexByte((intNo Mod &H10000) \ &H100) & RadioMain.ToHexByte(intNo Mod &H100) & SORT_RXBUFFER
-        strTemp = strTemp & TX_DATA & RadioMain.ToHexByte(RxCode) & RadioMain.ToHexByte((intNo Mod &H10000) \ &H100) & RadioMain.ToHexByte(intNo Mod &H100) & "10" & TX_LAST
-        strTemp = strTemp & RX_DATA & RadioMain.ToHexByte(TxCode) & RadioMain.ToHexByte((intNo Mod &H10000) \ &H100) & RadioMain.ToHexByte(intNo Mod &H100) & "10"
-        strTemp = strTemp & COM_VAL & "0010" & RX_LAST & COM_PERCENT & RadioMain.ToHexByte(intPercentCnt)
-        SendCommandSequence(strTemp)
+        strTemp = strTemp & VAR_RXADDR & HexFormat((intNo Mod &H10000) \ &H100) & HexFormat(intNo Mod &H100) & SORT_RXBUFFER
+        strTemp = strTemp & TX_DATA & HexFormat(RxCode) & HexFormat((intNo Mod &H10000) \ &H100) & HexFormat(intNo Mod &H100) & "10" & TX_LAST
+        strTemp = strTemp & RX_DATA & HexFormat(TxCode) & HexFormat((intNo Mod &H10000) \ &H100) & HexFormat(intNo Mod &H100) & "10"
+        strTemp = strTemp & COM_VAL & "0010" & RX_LAST & COM_PERCENT & HexFormat(intPercentCnt)
+        ComProcSeq(strTemp)
         If HasError Then
-            UpdateProgressStatus(StringTable.Texts(74))
+            UpdateProgressStatus(mstrSoftFace(74))
             GoTo GOT_ERR
         End If
         If BufferData(901) + BufferData(902) * 256 >= 21902 Or BufferData(903) + BufferData(907) * 256 >= 21902 Or BufferData(908) + BufferData(909) * 256 >= 21902 Then
-            AppendComStatus(StringTable.Texts(115))
-        ElseIf BufferData(901) = ExpectedHeader(0) And BufferData(902) = ExpectedHeader(1) And BufferData(903) = ExpectedHeader(2) And BufferData(907) = ExpectedHeader(3) And BufferData(908) = ExpectedHeader(4) And BufferData(909) = ExpectedHeader(5) Then
-            AppendComStatus(StringTable.Texts(114))
-        ElseIf BufferData(901) = RadioMain.PaddingBuffer(5) And BufferData(902) = RadioMain.PaddingBuffer(6) And BufferData(903) = RadioMain.PaddingBuffer(7) And BufferData(907) = RadioMain.PaddingBuffer(11) And BufferData(908) = RadioMain.PaddingBuffer(12) And BufferData(909) = RadioMain.PaddingBuffer(13) Then
-            AppendComStatus(StringTable.Texts(114))
+            AppendComStatus(mstrSoftFace(115))
+        ElseIf BufferData(901) = gbytRwCode(0) And BufferData(902) = gbytRwCode(1) And BufferData(903) = gbytRwCode(2) And BufferData(907) = gbytRwCode(3) And BufferData(908) = gbytRwCode(4) And BufferData(909) = gbytRwCode(5) Then
+            AppendComStatus(mstrSoftFace(114))
+        ElseIf BufferData(901) = gbytNewRdWrCode(5) And BufferData(902) = gbytNewRdWrCode(6) And BufferData(903) = gbytNewRdWrCode(7) And BufferData(907) = gbytNewRdWrCode(11) And BufferData(908) = gbytNewRdWrCode(12) And BufferData(909) = gbytNewRdWrCode(13) Then
+            AppendComStatus(mstrSoftFace(114))
         Else
             Dim bolFound As Boolean = False
-            For intCount = 0 To RadioMain.CreditNames.Count - 1
-                If RadioMain.CreditNames(intCount) = frmMain.txtMain_59.Text Or RadioMain.CreditNames(intCount) = frmMain.txtMain_60.Text Then
+            For intCount = 0 To CreditNames.Count - 1
+                If CreditNames(intCount) = frmMain.txtMain_59.Text Or CreditNames(intCount) = frmMain.txtMain_60.Text Then
                     bolFound = True
                     Exit For
                 End If
             Next intCount
             If Not bolFound Then
-                AppendComStatus(StringTable.Texts(113))
-                MsgBox(StringTable.Texts(113), MsgBoxStyle.Critical, StringTable.Texts(70))
+                AppendComStatus(mstrSoftFace(113))
+                MsgBox(mstrSoftFace(113), MsgBoxStyle.Critical, mstrSoftFace(70))
                 GoTo GOT_ERR
             End If
-            AppendComStatus(StringTable.Texts(121))
+            AppendComStatus(mstrSoftFace(121))
         End If
         ' With the signature, 000h–3FFh are read in eight 128-byte blocks into FlashData
         ' 3800h–3BFFh. The percent goes 12, 23, … and is capped at 100.
@@ -1736,10 +1736,10 @@ GOT_ERR:
             intPercentCnt = 12
             strTemp = "BP96" & HeaderSegments(11) & CommandSegments(11)
             Do While intNo <= intEnd
-                strTemp = strTemp & VAR_RXADDR & RadioMain.ToHexByte((intAddr Mod &H10000) \ &H100) & RadioMain.ToHexByte(intAddr Mod &H100) & SORT_RXFLASH
-                strTemp = strTemp & TX_DATA & RadioMain.ToHexByte(RxCode) & RadioMain.ToHexByte((intNo Mod &H10000) \ &H100) & RadioMain.ToHexByte(intNo Mod &H100) & "80" & TX_LAST
-                strTemp = strTemp & RX_DATA & RadioMain.ToHexByte(TxCode) & RadioMain.ToHexByte((intNo Mod &H10000) \ &H100) & RadioMain.ToHexByte(intNo Mod &H100) & "80"
-                strTemp = strTemp & COM_VAL & "0080" & RX_LAST & COM_PERCENT & RadioMain.ToHexByte(intPercentCnt)
+                strTemp = strTemp & VAR_RXADDR & HexFormat((intAddr Mod &H10000) \ &H100) & HexFormat(intAddr Mod &H100) & SORT_RXFLASH
+                strTemp = strTemp & TX_DATA & HexFormat(RxCode) & HexFormat((intNo Mod &H10000) \ &H100) & HexFormat(intNo Mod &H100) & "80" & TX_LAST
+                strTemp = strTemp & RX_DATA & HexFormat(TxCode) & HexFormat((intNo Mod &H10000) \ &H100) & HexFormat(intNo Mod &H100) & "80"
+                strTemp = strTemp & COM_VAL & "0080" & RX_LAST & COM_PERCENT & HexFormat(intPercentCnt)
                 intAddr = intAddr + &H80
                 intNo = intNo + &H80
                 intPercentCnt = intPercentCnt + 11
@@ -1755,10 +1755,10 @@ GOT_ERR:
             intBlock = 0
             strTemp = "BP96" & HeaderSegments(11) & CommandSegments(11)
             Do While intNo <= intEnd
-                strTemp = strTemp & VAR_RXADDR & RadioMain.ToHexByte((intAddr Mod &H10000) \ &H100) & RadioMain.ToHexByte(intAddr Mod &H100) & SORT_RXFLASH
-                strTemp = strTemp & TX_DATA & RadioMain.ToHexByte(RxCode) & RadioMain.ToHexByte((intNo Mod &H10000) \ &H100) & RadioMain.ToHexByte(intNo Mod &H100) & "40" & TX_LAST
-                strTemp = strTemp & RX_DATA & RadioMain.ToHexByte(TxCode) & RadioMain.ToHexByte((intNo Mod &H10000) \ &H100) & RadioMain.ToHexByte(intNo Mod &H100) & "40"
-                strTemp = strTemp & COM_VAL & "0040" & RX_LAST & COM_PERCENT & RadioMain.ToHexByte(intPercentCnt)
+                strTemp = strTemp & VAR_RXADDR & HexFormat((intAddr Mod &H10000) \ &H100) & HexFormat(intAddr Mod &H100) & SORT_RXFLASH
+                strTemp = strTemp & TX_DATA & HexFormat(RxCode) & HexFormat((intNo Mod &H10000) \ &H100) & HexFormat(intNo Mod &H100) & "40" & TX_LAST
+                strTemp = strTemp & RX_DATA & HexFormat(TxCode) & HexFormat((intNo Mod &H10000) \ &H100) & HexFormat(intNo Mod &H100) & "40"
+                strTemp = strTemp & COM_VAL & "0040" & RX_LAST & COM_PERCENT & HexFormat(intPercentCnt)
                 intAddr = intAddr + &H40
                 intNo = intNo + &H40
                 intBlock = intBlock + 1
@@ -1770,20 +1770,20 @@ GOT_ERR:
                 End If
             Loop
         End If
-        strTemp = strTemp & COM_PERCENT & RadioMain.ToHexByte(100) & COM_END
-        SendCommandSequence(strTemp)
+        strTemp = strTemp & COM_PERCENT & HexFormat(100) & COM_END
+        ComProcSeq(strTemp)
         If HasError Then
-            UpdateProgressStatus(StringTable.Texts(74))
+            UpdateProgressStatus(mstrSoftFace(74))
             GoTo GOT_ERR
         Else
-            RadioMain.DelayMilliseconds(100, 1)
-            UpdateProgressStatus(StringTable.Texts(73))
+            DelayNms(100, 1)
+            UpdateProgressStatus(mstrSoftFace(73))
             ' Everything from 3800h to FFFFh is copied, so bytes not read in this session keep
             ' whatever FlashData held before.
             For intCount = &H3800 To &HFFFF
-                RadioMain.MemoryImage(intCount) = FlashData(intCount)
+                gbytFlashData(intCount) = FlashData(intCount)
             Next intCount
-            RadioMain.PrepareRadioSession()
+            DatToSoftDisplay()
             ClosePort()                                 '关闭串口
             Return True
         End If
@@ -1797,7 +1797,7 @@ GOT_ERR:
     ''' <summary>
     ''' 设置InRam Extram flash Buffer控件属性 只被执行一次
     ''' </summary>
-    Public Function InitDataGridViews() As Boolean
+    Public Function PcComInitGrid() As Boolean
         ' Adds columns and rows on every call, so running it twice doubles them.
         Dim LngTemp, LngRow, LngInd As Integer
         Dim strValue As String
@@ -1898,10 +1898,10 @@ GOT_ERR:
     ''' 将所有的数值全部更新到界面上显示
     ''' </summary>
     Public Function RefreshAllGrids() As Boolean
-        FillInRamGrid()
-        FillExtRamGrid()
-        FillFlashGrid()
-        FillBufferGrid()
+        PcComGridShowInRam()
+        PcComGridShowExtRam()
+        PcComGridShowFlash()
+        PcComGridShowBuffer()
         Return True
 
     End Function
@@ -1910,7 +1910,7 @@ GOT_ERR:
     ''' <summary>
     ''' 显示内部Ram值
     ''' </summary>
-    Public Function FillInRamGrid() As Boolean
+    Public Function PcComGridShowInRam() As Boolean
         Dim LngTemp, LngRow, LngInd As Integer
         Dim strValue As String
         '------------------------------------------------------
@@ -1927,7 +1927,7 @@ GOT_ERR:
     ''' <summary>
     ''' 显示外部Ram值
     ''' </summary>
-    Public Function FillExtRamGrid() As Boolean
+    Public Function PcComGridShowExtRam() As Boolean
         Dim LngTemp, LngRow, LngInd As Integer
         Dim strValue As String
         '------------------------------------------------------
@@ -1943,7 +1943,7 @@ GOT_ERR:
     ''' <summary>
     ''' 显示Flash值
     ''' </summary>
-    Public Function FillFlashGrid() As Boolean
+    Public Function PcComGridShowFlash() As Boolean
         Dim LngTemp, LngRow, LngInd As Integer
         Dim strValue As String
         Dim bolSign As Boolean
@@ -1951,7 +1951,7 @@ GOT_ERR:
         If frmPcCom.chkPcCom_14.Checked Then
             bolSign = False
             For LngInd = 0 To &H3FFF
-                If RadioMain.MemoryImage(LngInd) <> RadioMain.BackupMemoryImage(LngInd) Then
+                If gbytFlashData(LngInd) <> gbytFlashDataCmp(LngInd) Then
                     bolSign = True
                     frmPcCom.dgvFlash.ForeColor = System.Drawing.Color.Black
                     AppendComStatus("###############################################################")
@@ -1968,15 +1968,15 @@ GOT_ERR:
                 If Not frmPcCom.chkPcCom_14.Checked Then
                     strValue = Hex(FlashData(LngInd))
                 Else
-                    strValue = Hex(RadioMain.MemoryImage(LngInd))
+                    strValue = Hex(gbytFlashData(LngInd))
                 End If
                 If Len(strValue) = 1 Then strValue = "0" + strValue
                 frmPcCom.dgvFlash.Item(LngTemp, LngRow).Value = strValue
                 ' Each changed byte is logged, marked red and copied into BackupMemoryImage, so it
                 ' is highlighted only on the first refresh after it changes.
-                If frmPcCom.chkPcCom_14.Checked AndAlso RadioMain.MemoryImage(LngInd) <> RadioMain.BackupMemoryImage(LngInd) Then
-                    AppendComStatus("地址:" & LngInd & ", 行号:" & Hex(LngRow) & ", 列号:" & Hex(LngTemp) & ", 原值:" & Hex(RadioMain.MemoryImage(LngInd)))
-                    RadioMain.BackupMemoryImage(LngInd) = RadioMain.MemoryImage(LngInd)
+                If frmPcCom.chkPcCom_14.Checked AndAlso gbytFlashData(LngInd) <> gbytFlashDataCmp(LngInd) Then
+                    AppendComStatus("地址:" & LngInd & ", 行号:" & Hex(LngRow) & ", 列号:" & Hex(LngTemp) & ", 原值:" & Hex(gbytFlashData(LngInd)))
+                    gbytFlashDataCmp(LngInd) = gbytFlashData(LngInd)
                     frmPcCom.dgvFlash.Item(LngTemp, LngRow).Selected = True
                     frmPcCom.dgvFlash.Item(LngTemp, LngRow).Style.ForeColor = System.Drawing.Color.Red
                     frmPcCom.dgvFlash.FirstDisplayedScrollingRowIndex = LngRow
@@ -1988,7 +1988,7 @@ GOT_ERR:
     ''' <summary>
     ''' 显示Buffer值
     ''' </summary>
-    Public Function FillBufferGrid() As Boolean
+    Public Function PcComGridShowBuffer() As Boolean
         Dim LngTemp, LngRow, LngInd As Integer
         Dim strValue As String
         '------------------------------------------------------

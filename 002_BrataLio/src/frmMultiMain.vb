@@ -1,3 +1,155 @@
 Public Class frmMultiMain
 
+    Private Sub frmMultiMain_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+        '-----------------------------
+        '装入机型, 初始化全局配置, 功能树和菜单
+        '-----------------------------
+        SetProgramMode(PC_PROGRAM_MODE_PC)
+        Call FetchRadioModel()
+        Call InitSoftSet()
+        Call MultiMainFormInit()
+        Call PcProgramInitOp()
+    End Sub
+
+    ''' <summary>
+    ''' The screen a node of the function tree opens, by the node's Tag (see MultiMainInitTreeView).
+    ''' Channel cells (14830 up) all open the channel screen. Nothing for a group node without a
+    ''' screen of its own.
+    ''' </summary>
+    Private Function NodeTagForm(ByVal iTag As Integer) As Form
+        Select Case iTag
+            Case 10100
+                Return frmRadioInfo
+            Case 10200, 10250
+                Return frmFskCfg
+            Case 10500, 10505, 10512, 10515
+                Return frmKeyBoard
+            Case 10520
+                Return frmSmConfig
+            Case 19510
+                Return frmTrainConfig
+            Case 19515
+                Return frmWirelessCopy
+            Case 22200, 23205
+                Return frmDtmfEnc
+            Case 24210
+                Return frmDtmfDec
+            Case 25215
+                Return frmDtmfTbl
+            Case 23253, 23255
+                Return frmSelCallEnc
+            Case 24260
+                Return frmSelCallDec
+            Case 25265
+                Return frmSelCallTbl
+            Case 25300
+                Return frmAdj4816
+            Case 25350
+                Return frmAutoTest
+            Case 25400
+                Return frmAdpcm
+            Case Is >= 14829
+                Return frmChannel
+        End Select
+        Return Nothing
+    End Function
+
+    Private Sub tvMultiMain_NodeMouseClick(sender As Object, e As System.Windows.Forms.TreeNodeMouseClickEventArgs) Handles tvMultiMain.NodeMouseClick
+        Dim frmNode As Form
+
+        If giPcProgramOptMask <> 0 Then
+            Exit Sub
+        End If
+
+        giTreeViewSelTag = CInt(e.Node.Tag)
+        frmNode = NodeTagForm(giTreeViewSelTag)
+        If frmNode Is Nothing Then
+            Exit Sub
+        End If
+
+        frmNode.MdiParent = Me
+        frmNode.WindowState = FormWindowState.Maximized
+        frmNode.Show()
+        frmNode.BringToFront()
+    End Sub
+
+    ''' <summary>
+    ''' Every item MultiMainInitMenu builds runs here; its Tag says which.
+    ''' </summary>
+    Public Sub menu_Main_Click(sender As Object, e As System.EventArgs)
+        Select Case CInt(CType(sender, MenuItem).Tag)
+            Case 10010
+                toolNew.PerformClick()
+            Case 10020
+                toolOpen.PerformClick()
+            Case 10030
+                toolSave.PerformClick()
+            Case 10040
+                toolExit.PerformClick()
+            Case 20010
+                toolRead.PerformClick()
+            Case 20020
+                toolWrite.PerformClick()
+            Case 20030
+                toolWrSysTime.PerformClick()
+            Case 30010
+                toolSet.PerformClick()
+            Case 40020
+                toolAbout.PerformClick()
+        End Select
+    End Sub
+
+    Private Sub toolNew_Click(sender As System.Object, e As System.EventArgs) Handles toolNew.Click
+        DpmrNewFile(True, False)
+    End Sub
+
+    Private Sub toolOpen_Click(sender As System.Object, e As System.EventArgs) Handles toolOpen.Click
+        DpmrOpenFile("")
+    End Sub
+
+    Private Sub toolSave_Click(sender As System.Object, e As System.EventArgs) Handles toolSave.Click
+        DpmrSaveFile()
+    End Sub
+
+    Private Sub toolRead_Click(sender As System.Object, e As System.EventArgs) Handles toolRead.Click
+        giComReadWriteFlag = COM_READ
+        frmRwCom.ShowDialog()
+    End Sub
+
+    Private Sub toolWrite_Click(sender As System.Object, e As System.EventArgs) Handles toolWrite.Click
+        giComReadWriteFlag = COM_WRITE
+        frmRwCom.ShowDialog()
+    End Sub
+
+    ''' <summary>
+    ''' Stamps the computer's time into the radio data and writes it to the radio.
+    ''' </summary>
+    Private Sub toolWrSysTime_Click(sender As System.Object, e As System.EventArgs) Handles toolWrSysTime.Click
+        If RadioInfoSetWrTime() Then
+            RadioInfoShowWrTime()
+            giComReadWriteFlag = COM_WRITE
+            frmRwCom.ShowDialog()
+        End If
+    End Sub
+
+    Private Sub toolSet_Click(sender As System.Object, e As System.EventArgs) Handles toolSet.Click
+        frmSetting.ShowDialog()
+    End Sub
+
+    Private Sub toolAbout_Click(sender As System.Object, e As System.EventArgs) Handles toolAbout.Click
+        frmAboutSoft.ShowDialog()
+    End Sub
+
+    Private Sub toolExit_Click(sender As System.Object, e As System.EventArgs) Handles toolExit.Click
+        Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' MultiMainShowComStatus starts this two minutes after a status: the bar goes back to ready.
+    ''' </summary>
+    Private Sub tmrMultiMain_4_Tick(sender As System.Object, e As System.EventArgs) Handles tmrMultiMain_4.Tick
+        tmrMultiMain_4.Enabled = False
+        tstatusReady.Text = mstrSoftFace(61)
+    End Sub
+
 End Class

@@ -65,7 +65,7 @@ chk_Error:
         giCfgFile_OpStatusCnt = 0
         ' Only direct subfolders are scanned; a Config.def in strDirPath itself or deeper down is
         ' not touched.
-        For Each dir In Directory.GetDirectories(strDirPath)
+        For Each dir As String In Directory.GetDirectories(strDirPath)
             strConfigDefFilePath = dir & "\" + "Config.def"
             strConfigDatFilePath = dir & "\" + "Config.dat"
             If My.Computer.FileSystem.FileExists(strConfigDefFilePath) Then

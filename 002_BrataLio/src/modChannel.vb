@@ -1,4 +1,25 @@
 Partial Module modChannel
+    ' Option and check function tables: (i, 0) first and (i, 1) last address of function i.
+    Public arrgiOptCfg(199, 1) As Integer
+    Public arrgstrOptFuncName(199) As String
+    Public arrgiChkCfg(199, 1) As Integer
+    Public arrgstrChkFuncName(199) As String
+    Public arrgiAnSortList_ExtList(19) As Integer
+    Public arrgiRegionChListName_ExtList(19, 1) As Integer
+    Public arrgiChGrpTotal_ExtGrp_VfoList(3) As Integer
+    ' The channel branch of the function tree: per group its cell count, its group and VFO text
+    ' numbers, and its cells' channel numbers.
+    Public arrgiTreeList_Channel_ChCnt(1) As Integer
+    Public arrgstrTreeList_Channel_ChGrp_Char(1) As String
+    Public arrgiTreeList_Channel_ChGrp_List(1, 250) As Integer
+    Public arrgstrTreeList_Channel_ChVfo_Char(1) As String
+    Public gstrChName() As String
+    ' The port kind; "USBCDC" makes GetAvailableComPorts list the USB CDC ports.
+    Public ChannelExportPath As String
+    Public gstrChSeqName() As String = {"01", "  r1", "02", "  r2", "03", "  r3", "04", "  r4", "05", "  r5", "06", "  r6", "07", "  r7", "08", "  r8", _
+                            "09", "10", "11", "12", "13", "14", "15", "16", _
+                            "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "40", "41", "  n1", "42", "  n2", "43", "  n3", "44", "  n4", "45", "  n5", "46", "  n6", "47", "  n7", "48", "  n8", "49", _
+                            "50", "51", "52", "53", "54", "55", "56", "57", "58", "59", "60", "61", "62", "63", "64", "65", "66", "67", "68", "69", "70", "71", "72", "73", "74", "75", "76", "77", "78", "79", "80"}
     Public gstrGridChInfoCfgDef() As String
     Public gstrGridChInfoCfgAll() As String
     Public gbChRxTxFreDisable As Boolean

@@ -25,6 +25,7 @@ Module modMain
     ''' </summary>
     Public gbytFlashData(65535) As Byte '全部IIC码区域写入
     Public gbytFlashDataCmp(65535) As Byte '与当前读取版本对比是否更新
+    Public CreditNames() As String = {"张伟", "王芳", "李明", "SOLDEMEX", "soldemex"}
     Public gstrSaveFileAddr(0) As String
     Public gstrOpenPwrOnFileAddr(0) As String
     Public gbytLngToByte(31) As Byte ' 12路 4 位代码

@@ -1,4 +1,0 @@
-Partial Class frmChannel
-    Inherits System.Windows.Forms.Form
-
-End Class
