@@ -53,6 +53,8 @@ Module modAnChNameOp
     Public gbAnChNameOp_AnFetchDatSoft_Running As Boolean
     Public arrbytAnChNameOp_FileBuf() As Byte
     Public arrbytAnChNameOp_AdpcmDatBuf() As Byte
+    ' The 16 type bytes read from the radio (LYCG003 read); bytes 7..10 hold the end address of the voice data.
+    Public arrgbytTordavikRdAnModel(15) As Byte
     Public Function AnChNameOp_SetOpStatus(strOpStatus As String) As Boolean
         giAnChNameOp_OpStatusCnt += 1
         frmAnChNameOp.lstAnChNameOp_0.Items.Add(System.DateTime.Now & " -- " & FormatString_Left(CType(giAnChNameOp_OpStatusCnt, String), "0", 4) & " : " & strOpStatus)
@@ -306,12 +308,12 @@ Module modAnChNameOp
             ReDim Preserve arrbytAnChNameOp_FileBuf(arrbytAnChNameOp_FileBuf.Count - 1 + AN_NAME_ONE_FILE_SIZE_MAX)
         End If
 
-        ModuSeldavikWaveAdpcm_WaveByteToAdpcmEncodeInBuf(iStartIndex, iEndIndex - iStartIndex + 1, arrbytBuf)
-        giSeldavikAdpcm_EncodeOutBufCnt = ModuSeldavikWaveAdpcm_Encode(giSeldavikAdpcm_EncodeInBufCnt)
-        ReDim arrbytAnChNameOp_AdpcmDatBuf(giSeldavikAdpcm_EncodeOutBufCnt - 1)
+        ModuHbmWaveAdpcm_WaveByteToAdpcmEncodeInBuf(iStartIndex, iEndIndex - iStartIndex + 1, arrbytBuf)
+        giHbmAdpcm_EncodeOutBufCnt = ModuHbmWaveAdpcm_Encode(giHbmAdpcm_EncodeInBufCnt)
+        ReDim arrbytAnChNameOp_AdpcmDatBuf(giHbmAdpcm_EncodeOutBufCnt - 1)
         Dim iIndex As Integer
-        For iIndex = 0 To giSeldavikAdpcm_EncodeOutBufCnt - 1
-            arrbytAnChNameOp_AdpcmDatBuf(iIndex) = arrgbytSeldavikAdpcm_EncodeOutBuf(iIndex)
+        For iIndex = 0 To giHbmAdpcm_EncodeOutBufCnt - 1
+            arrbytAnChNameOp_AdpcmDatBuf(iIndex) = arrgbytHbmAdpcm_EncodeOutBuf(iIndex)
         Next iIndex
         AnChNameOp_AdpcmDat_SaveToBuf()
 
@@ -471,14 +473,14 @@ Module modAnChNameOp
             gbytMcuFlash(iCnt + 2) = CType((giAnChNameOp_FlashBuf_VarAnDatAddr Mod 16777216) \ 65536, Byte)
             gbytMcuFlash(iCnt + 3) = CType(giAnChNameOp_FlashBuf_VarAnDatAddr \ 16777216, Byte)
             If (bSaveToFlashBufOk = True) Then
-                ModuSeldavikWaveAdpcm_SetOpStatus("####已设置可变报号数据到程序缓冲区")
+                ModuHbmWaveAdpcm_SetOpStatus("####已设置可变报号数据到程序缓冲区")
                 strTempSeq = "    " & "1: 可变语音数据的个数: " & giAnChNameOp_FlashBuf_VarAnCodeCnt & "  "
-                ModuSeldavikWaveAdpcm_SetOpStatus(strTempSeq)
+                ModuHbmWaveAdpcm_SetOpStatus(strTempSeq)
 
                 strTempChNameEn = "    " & "2: 可变语音数据末地址为: " & "0xFFFFF" & "  " & "起始地址: " & Hex(giAnChNameOp_FlashBuf_VarAnDatAddr) & "     已用时间:" & CType((((CType(&HFFFFF, Integer) - giAnChNameOp_FlashBuf_VarAnDatAddr) / 5) / 1024), String) & "秒)"
-                ModuSeldavikWaveAdpcm_SetOpStatus(strTempChNameEn)
+                ModuHbmWaveAdpcm_SetOpStatus(strTempChNameEn)
 
-                If gstrShowSeldavikMcu_AnChipStatus = "ShowSeldavikMcu_AnChipStatus" Then
+                If gstrShowHbmMcu_AnChipStatus = "ShowHbmMcu_AnChipStatus" Then
                     frmRadioInfo.lblRadioInfo_25.Top = frmRadioInfo.chkRadioInfo_1.Top
                     frmRadioInfo.lblRadioInfo_25.Left = frmRadioInfo.chkRadioInfo_1.Left + frmRadioInfo.chkRadioInfo_1.Width + 10
                     frmRadioInfo.lblRadioInfo_25.Visible = True

@@ -1,5 +1,6 @@
 Module modCommonFunc
 
+    Public Const JALNOVEX_SOFT_C_DIR As String = "C:\RadioSoft\20230716\100\"   ' LCM软件的存储路径
 
     '读入FLASH空间内部数据
 
@@ -10,5 +11,360 @@ Module modCommonFunc
 
     End Function
 
+    ''' <summary>
+    ''' 得到当前时间
+    ''' </summary>
+    ''' <returns></returns>
+    ''' <remarks></remarks>
+    Public Function GetNowTime_YmdHms_Str() As String
+        Dim strNowTime As String
+
+        strNowTime = "" _
+                + FormatString_Left(CStr(DateTime.Now.Year), "0", 4) _
+                + FormatString_Left(CStr(DateTime.Now.Month), "0", 2) _
+                + FormatString_Left(CStr(DateTime.Now.Day), "0", 2) _
+                + FormatString_Left(CStr(DateTime.Now.Hour), "0", 2) _
+                + FormatString_Left(CStr(DateTime.Now.Minute), "0", 2) _
+                + FormatString_Left(CStr(DateTime.Now.Second), "0", 2)
+        Return (strNowTime)
+    End Function
+
+    ''' <summary>
+    ''' 得到文件的修改时间(年月日时分秒)
+    ''' </summary>
+    ''' <param name="strPath">文件路径</param>
+    ''' <returns>正常返回对应的时间, 发生异常返回99999999</returns>
+    ''' <remarks></remarks>
+    Public Function GetFileModifyTime(ByVal strPath As String) As String
+        Dim strTime As String
+        On Error GoTo lblError
+
+        strTime = FormatString_Left(CStr(System.IO.File.GetLastWriteTime(strPath).Year), "0", 4) _
+                      & FormatString_Left(CStr(System.IO.File.GetLastWriteTime(strPath).Month), "0", 2) _
+                      & FormatString_Left(CStr(System.IO.File.GetLastWriteTime(strPath).Day), "0", 2) _
+                      & FormatString_Left(CStr(System.IO.File.GetLastWriteTime(strPath).Hour), "0", 2) _
+                      & FormatString_Left(CStr(System.IO.File.GetLastWriteTime(strPath).Minute), "0", 2) _
+                      & FormatString_Left(CStr(System.IO.File.GetLastWriteTime(strPath).Second), "0", 2)
+
+        GetFileModifyTime = strTime
+        Exit Function
+lblError:
+        ShowErr("modCommonFunc->GetFileModifyTime")
+        ' This has only eight digits, so read as hex it is far below any 14-digit stamp. A file
+        ' whose time cannot be read is treated as unchanged unless no time has been stored for it
+        ' yet.
+        GetFileModifyTime = "99999999"
+    End Function
+
+    ''' <summary>
+    ''' 比较内存中的程序与存档目录中的程序的版本, 同步较新的IAP和APP, 并重新保存存档文件
+    ''' </summary>
+    ''' <param name="bAllowUpdateNowSoft">是否允许用存档中较新的程序更新内存中的程序</param>
+    ''' <returns>返回true, 内存中的APP被更新</returns>
+    ''' <remarks></remarks>
+    Public Function JalnovexFetchSaveSoftNewVer(ByVal bAllowUpdateNowSoft As Boolean) As Boolean
+        Dim bAppNewer As Boolean
+        Dim bHaveNewApp As Boolean
+        Dim i As Integer
+        Dim arrbytIap(&HF) As Byte
+        Dim arrbytApp(&HF) As Byte
+        Dim strVoltCut As String
+        Dim strVoltCut2 As String
+        Dim arrbytIapFile(&HF) As Byte
+        Dim arrbytAppFile(&HF) As Byte
+        Dim strFilePath As String
+        Dim strNewName As String
+        Dim strTidHigh As String
+        Dim strTidLow As String
+        Dim strDir As String
+        Dim iSaveMode As Integer = 0
+        Dim strIapTime As String
+        Dim strAppTime As String
+        Dim strVoltCutFile As String
+        Dim strVoltCut2File As String
+
+        bHaveNewApp = False
+        ' The archive folder name is ID+1 then ID+0 in hex (ID = giAPP_ID_ADDR_START): &H34 and &H12 give
+        ' "...\1234\". This is the same order as characters 10 to 13 of the model folder name.
+        strTidLow = HexFormat(gbytMcuFlash(giAPP_ID_ADDR_START + 0))
+        strTidHigh = HexFormat(gbytMcuFlash(giAPP_ID_ADDR_START + 1))
+        strDir = JALNOVEX_SOFT_C_DIR & strTidHigh & strTidLow & "\"
+        strVoltCut = HexFormat(gbytMcuFlash(giIAP_ID_ADDR_START - 1))
+
+        ' Each 16-byte info block starts 7 bytes before its base. Offsets 10, 11 and 3 are the
+        ' year-month, day and compile-time bytes, that is base+3, base+4 and base-4.
+        For i = 0 To arrbytIap.Count - 1
+            arrbytIap(i) = gbytMcuFlash(i + giIAP_ID_ADDR_START - 7)
+        Next
+        strVoltCut2 = HexFormat(gbytMcuFlash(giAPP_ID_ADDR_START - 2)) _
+                      & HexFormat(gbytMcuFlash(giAPP_ID_ADDR_START - 1))
+        For i = 0 To arrbytApp.Count - 1
+            arrbytApp(i) = gbytMcuFlash(i + giAPP_ID_ADDR_START - 7)
+        Next
+
+        If (System.IO.Directory.Exists(strDir) = False) Then
+            My.Computer.FileSystem.CreateDirectory(strDir)
+        End If
+
+        GetDirSuffixFileName(strDir, ".la100")
+        If (gstrDirSuffixFileName.Count >= 1) Then
+            If (gstrDirSuffixFileName(0) <> "") Then
+                strFilePath = strDir & gstrDirSuffixFileName(0)
+                If (My.Computer.FileSystem.FileExists(strFilePath)) Then
+                    ' A file that cannot be loaded is deleted, and nothing is written in its place
+                    ' on this call because the save mode stays 0.
+                    If (FetchFileDecChkDec(strFilePath) = False) Then
+                        My.Computer.FileSystem.DeleteFile(strFilePath)
+                    Else
+                        strVoltCutFile = HexFormat(gbytMcuFlashTmp(giIAP_ID_ADDR_START - 1))
+                        For i = 0 To arrbytIapFile.Count - 1
+                            arrbytIapFile(i) = gbytMcuFlashTmp(i + giIAP_ID_ADDR_START - 7)
+                        Next
+                        strVoltCut2File = HexFormat(gbytMcuFlashTmp(giAPP_ID_ADDR_START - 2)) _
+                                          & HexFormat(gbytMcuFlashTmp(giAPP_ID_ADDR_START - 1))
+                        For i = 0 To arrbytAppFile.Count - 1
+                            arrbytAppFile(i) = gbytMcuFlashTmp(i + giAPP_ID_ADDR_START - 7)
+                        Next
+
+                        ' IsNewerVersion(a, b) is True only when a is strictly newer. A newer
+                        ' memory IAP is copied into the archive image; a newer archive IAP goes
+                        ' into memory only when allowed. Equal dates change nothing.
+                        Dim bIapNewer As Boolean = IsNewerVersion(arrbytIap(10), arrbytIap(11), arrbytIap(3), arrbytIapFile(10), arrbytIapFile(11), arrbytIapFile(3))
+                        If (bIapNewer) Then
+                            CopyIapBuffer(False, gbytMcuFlash, gbytMcuFlashTmp)
+                        ElseIf (bAllowUpdateNowSoft AndAlso IsNewerVersion(arrbytIapFile(10), arrbytIapFile(11), arrbytIapFile(3), arrbytIap(10), arrbytIap(11), arrbytIap(3))) Then
+                            CopyIapBuffer(False, gbytMcuFlashTmp, gbytMcuFlash)
+                        End If
+
+                        bAppNewer = False
+                        bAppNewer = IsNewerVersion(arrbytApp(10), arrbytApp(11), arrbytApp(3), arrbytAppFile(10), arrbytAppFile(11), arrbytAppFile(3))
+                        If (bAppNewer) Then
+                            CopyAppBuffer(False, gbytMcuFlash, gbytMcuFlashTmp)
+                        ElseIf (bAllowUpdateNowSoft AndAlso IsNewerVersion(arrbytAppFile(10), arrbytAppFile(11), arrbytAppFile(3), arrbytApp(10), arrbytApp(11), arrbytApp(3))) Then
+                            CopyAppBuffer(False, gbytMcuFlashTmp, gbytMcuFlash)
+                            ' Only replacing the APP in memory sets the return value; replacing
+                            ' the IAP does not.
+                            bHaveNewApp = True
+                        End If
+
+                        If (bIapNewer Or bAppNewer) Then
+                            ' Mode 1 rewrites the archive from gbytMcuFlashTmp with the newer
+                            ' memory code merged in. Mode 2 saves the memory image because no
+                            ' archive exists. Mode 0 means the archive is as new or newer, and
+                            ' nothing is saved.
+                            iSaveMode = 1
+                        End If
+                    End If
+                Else
+                    iSaveMode = 2
+                End If
+            Else
+                iSaveMode = 2
+            End If
+        Else
+            iSaveMode = 2
+        End If
+
+        If (iSaveMode > 0) Then
+            ' The blocks are rebased so IAP indices 4 and 5 are giIAP_ID_ADDR_START + 3 and + 4, and
+            ' APP indices 6 and 7 are giAPP_ID_ADDR_START + 3 and + 4: the same date bytes compared above.
+            For i = 0 To arrbytIap.Count - 1
+                If (iSaveMode = 1) Then
+                    arrbytIap(i) = gbytMcuFlashTmp(i + giIAP_ID_ADDR_START - 1)
+                Else
+                    arrbytIap(i) = gbytMcuFlash(i + giIAP_ID_ADDR_START - 1)
+                End If
+            Next
+            For i = 0 To arrbytApp.Count - 1
+                If (iSaveMode = 1) Then
+                    arrbytApp(i) = gbytMcuFlashTmp(i + giAPP_ID_ADDR_START - 3)
+                Else
+                    arrbytApp(i) = gbytMcuFlash(i + giAPP_ID_ADDR_START - 3)
+                End If
+            Next
+            If (iSaveMode = 1) Then
+                strIapTime = CompileTimeToHourMinute(gbytMcuFlashTmp(giIAP_ID_ADDR_START - 4))
+                strAppTime = CompileTimeToHourMinute(gbytMcuFlashTmp(giAPP_ID_ADDR_START - 4))
+            Else
+                strIapTime = CompileTimeToHourMinute(gbytMcuFlash(giIAP_ID_ADDR_START - 4))
+                strAppTime = CompileTimeToHourMinute(gbytMcuFlash(giAPP_ID_ADDR_START - 4))
+            End If
+
+            ' IAP ID - 1 = &HE1, APP ID - 2 = &H12 and APP ID - 1 = &H34 start the name as "E1_1234". The IAP and APP
+            ' parts follow, each with a date and two compile-time pairs.
+            strNewName = strVoltCut & "_" & strVoltCut2
+            strNewName = strNewName & "_IAP_" & (arrbytIap(4) \ 16 + 20).ToString().PadLeft(2, "0"c) _
+                         & CByte(arrbytIap(4) And &HF).ToString().PadLeft(2, "0"c) _
+                         & CByte(arrbytIap(5) And &HDF).ToString().PadLeft(2, "0"c)
+            strNewName = strNewName & "_" & Mid(strIapTime, 2, 2) & Mid(strIapTime, 5, 2)
+            strNewName = strNewName & "_APP_" & (arrbytApp(6) \ 16 + 20).ToString().PadLeft(2, "0"c) _
+                         & CByte(arrbytApp(6) And &HF).ToString().PadLeft(2, "0"c) _
+                         & CByte(arrbytApp(7) And &HDF).ToString().PadLeft(2, "0"c)
+            strNewName = strNewName & "_" & Mid(strAppTime, 2, 2) & Mid(strAppTime, 5, 2)
+            strNewName &= ".la100"
+
+            ' The folder is emptied first so it holds only the new file, which the next
+            ' GetDirSuffixFileName call on it returns first.
+            ClearFolderFiles(strDir)
+            If (iSaveMode = 1) Then
+                DpmrSaveFileOp(gbytMcuFlashTmp, strDir & strNewName)
+            Else
+                DpmrSaveFileOp(gbytMcuFlash, strDir & strNewName)
+            End If
+        End If
+
+        Return (bHaveNewApp)
+
+    End Function
+
+    ''' <summary>
+    ''' 拷贝IAP区域的程序
+    ''' </summary>
+    ''' <param name="bForceUpdate"></param>
+    ''' <param name="arrbytSrcIap"></param>
+    ''' <param name="arrbytDstIap"></param>
+    ''' <returns></returns>
+    ''' <remarks></remarks>
+    Public Function CopyIapBuffer(ByVal bForceUpdate As Boolean _
+                                            , ByRef arrbytSrcIap() As Byte _
+                                            , ByRef arrbytDstIap() As Byte) As Boolean
+
+        Dim i As Integer
+
+        ' Copies 0 to giIAP_ADDR_END with both bounds included, so both arrays must be at least
+        ' giIAP_ADDR_END + 1 long.
+        For i = 0 To giIAP_ADDR_END
+            arrbytDstIap(i) = arrbytSrcIap(i)
+        Next
+        Return (True)
+    End Function
+
+    ''' <summary>
+    ''' 拷贝APP区域的程序
+    ''' </summary>
+    ''' <param name="bForceUpdate"></param>
+    ''' <param name="arrbytSrcApp"></param>
+    ''' <param name="arrbytDstApp"></param>
+    ''' <returns></returns>
+    ''' <remarks></remarks>
+    Public Function CopyAppBuffer(ByVal bForceUpdate As Boolean _
+                                            , ByRef arrbytSrcApp() As Byte _
+                                             , ByRef arrbytDstApp() As Byte) As Boolean
+        Dim i As Integer
+        ' Copies giAPP_ADDR_START to giAPP_ADDR_END with both bounds included.
+        For i = giAPP_ADDR_START To giAPP_ADDR_END
+            arrbytDstApp(i) = arrbytSrcApp(i)
+        Next
+
+        Return (True)
+    End Function
+
+    ''' <summary>
+    ''' 计算APP区域的校验值, 并写入校验值的位置
+    ''' </summary>
+    ''' <returns></returns>
+    ''' <remarks></remarks>
+    Public Function JalnovexAppSoftAddChk() As Boolean
+        Dim i As Integer
+        Dim iChecksum As Integer
+        ' The sum starts at &H5AA5. A span whose bytes add up to &H0123 gives &H5BC8, stored as
+        ' &HC8 at giAPP_CHK_ADDR_START and &H5B at giAPP_CHK_ADDR_END. An Integer holds the running sum for
+        ' spans up to about 8 million bytes.
+        iChecksum = &H5AA5
+        For i = giAPP_ADDR_START To giAPP_CHK_ADDR_START - 1
+            iChecksum = iChecksum + gbytMcuFlash(i)
+        Next
+
+        gbytMcuFlash(giAPP_CHK_ADDR_START) = iChecksum Mod &H100
+        gbytMcuFlash(giAPP_CHK_ADDR_END) = (iChecksum Mod &H10000) \ &H100
+        Return (True)
+    End Function
+
+    ''' <summary>
+    ''' 比较两个软件的版本
+    ''' </summary>
+    ''' <param name="bytYearMonth0">之前的年月</param>
+    ''' <param name="bytDay0">之前的日</param>
+    ''' <param name="bytCompileTime0">之前的编译时间</param>
+    ''' <param name="bytYearMonth1">之后的年月</param>
+    ''' <param name="bytDay1">之后的日</param>
+    ''' <param name="bytCompileTime1">之后的编译时间</param>
+    ''' <returns>返回true, 需要更新软件. </returns>
+    Public Function IsNewerVersion(ByVal bytYearMonth0 As Byte _
+                                        , ByVal bytDay0 As Byte _
+                                        , ByVal bytCompileTime0 As Byte _
+                                        , ByVal bytYearMonth1 As Byte _
+                                        , ByVal bytDay1 As Byte _
+                                        , ByVal bytCompileTime1 As Byte) As Boolean
+        Dim bNeedUpdate As Boolean
+        bNeedUpdate = False
+        ' Compares year-month, then day, then compile time. The year sits in the high nibble of
+        ' the first byte, so a plain byte compare orders by year and then month. Equal triples
+        ' return False.
+        If (bytYearMonth0 > bytYearMonth1) Then
+            bNeedUpdate = True
+        ElseIf (bytYearMonth0 = bytYearMonth1) Then
+            If (bytDay0 > bytDay1) Then
+                bNeedUpdate = True
+            ElseIf (bytDay0 = bytDay1) Then
+                If (bytCompileTime0 > bytCompileTime1) Then
+                    bNeedUpdate = True
+                End If
+            End If
+        End If
+        Return (bNeedUpdate)
+    End Function
+
+    ''' <summary>
+    ''' 删除文件夹下所有的文件
+    ''' </summary>
+    ''' <param name="strFolderPath">文件夹的存储位置</param>
+    ''' <returns></returns>
+    ''' <remarks></remarks>
+    Public Function ClearFolderFiles(ByVal strFolderPath As String) As Boolean
+
+        On Error GoTo lblError
+        Dim strFiles() As String
+        Dim para As String
+
+
+        ' Subfolders are left alone. The first file that cannot be deleted stops the loop, and
+        ' files already deleted stay deleted.
+        strFiles = IO.Directory.GetFiles(strFolderPath)
+        For Each para In strFiles
+            System.IO.File.Delete(para)
+        Next para
+        Return (True)
+lblError:
+        MsgBox(" 230917_0931_01", MsgBoxStyle.Critical, mstrSoftFace(70))
+        Return (False)
+    End Function
+
+    ''' <summary>
+    ''' 删除文件夹中指定后缀的文件
+    ''' </summary>
+    ''' <param name="strDir">文件夹</param>
+    ''' <param name="strSuffix">后缀名, 含点, 如 ".hex" (比较方式同 GetDirSuffixFileName)</param>
+    Public Function DelFileBySuffix(ByVal strDir As String, ByVal strSuffix As String) As Boolean
+        On Error GoTo lblError
+        Dim objFile As System.IO.FileInfo
+
+        For Each objFile In New System.IO.DirectoryInfo(strDir).GetFiles
+            If System.IO.Path.GetExtension(objFile.Name) = strSuffix Then
+                objFile.Delete()
+            End If
+        Next objFile
+        Return True
+lblError:
+        ShowErr("modCommonFunc->DelFileBySuffix")
+        Return False
+    End Function
+
+    ''' <summary>
+    ''' 两个字节合成16位数据: 第一个是低字节, 第二个是高字节 (HEX记录的地址: 低字节在 (2), 高字节在 (1))
+    ''' </summary>
+    Public Function TwoU8DatToU16(ByVal bytLow As Byte, ByVal bytHigh As Byte) As Integer
+        Return CInt(bytLow) + (CInt(bytHigh) << 8)
+    End Function
 
 End Module

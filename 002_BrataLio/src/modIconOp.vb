@@ -67,4 +67,22 @@ Public Function IcopOp_OpenIconFile() As Boolean
     End If
     Return True
 End Function
+
+''' <summary>
+''' Adds the icon image area and the power-on picture areas to the ranges RwComWriteFlash writes:
+''' the 128x64 BMP area and both JPG copies, each as long as a 160x128 picture (&amp;HA000 bytes).
+''' RwComWriteFlash fills the pictures into gbytMcuFlash right after this call and adds no range
+''' for them itself. Returns False after an error hint.
+''' </summary>
+Public Function IconImage_FetchDat() As Boolean
+    On Error GoTo Err_
+    RdWrGrpAddrOp_SetAddr(giADDR_FIR_ICON_IMAGE, giADDR_LAST_ICON_IMAGE)
+    RdWrGrpAddrOp_SetAddr(giADDR_FIR_POWON_BMP, giADDR_LAST_POWON_BMP)
+    RdWrGrpAddrOp_SetAddr(giADDR_FIR_POWON_ENG_JPG, giADDR_FIR_POWON_ENG_JPG + arrgbytJpgFileBuf_160_128.Count - 1)
+    RdWrGrpAddrOp_SetAddr(giADDR_LAST_POWON_CHS_JPG, giADDR_LAST_POWON_CHS_JPG + arrgbytJpgFileBuf_160_128.Count - 1)
+    Return True
+Err_:
+    ShowErr("modIconOp->IconImage_FetchDat")
+    Return False
+End Function
 End Module

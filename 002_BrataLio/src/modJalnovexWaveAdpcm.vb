@@ -1594,6 +1594,41 @@ modErr:
     End Function
 
     '*==========================================================================================
+    '* 功能:       01A: 8K 16位 WAVE文件转ADPCM
+    '* 输入:      bLenHead---True: 数据前加3字节长度(依次异或 A5/A6/A7), 即 mod01aSpeechSyn 读出的格式
+    '*            strWavPath---WAVE文件路径(44字节文件头)
+    '* 输出:      arrgbyt01AAdpcm_EncodeOutBuf, gi01AAdpcm_EncodeOutBufCnt
+    '*==========================================================================================
+    Public Function Modu01AWaveAdpcm_Wave8K16BitToAdpcm(ByVal bLenHead As Boolean, ByVal strWavPath As String) As Boolean
+        On Error GoTo modErr
+        Dim bytWave() As Byte
+        Dim iAdpcmCnt As Integer
+        Dim iHead As Integer
+        Dim i As Integer
+
+        gi01AAdpcm_EncodeOutBufCnt = 0
+        bytWave = My.Computer.FileSystem.ReadAllBytes(strWavPath)
+        ModuHbmWaveAdpcm_WaveByteToAdpcmEncodeInBuf(44, Count(bytWave) - 44, bytWave)
+        iAdpcmCnt = ModuHbmWaveAdpcm_Encode(giHbmAdpcm_EncodeInBufCnt)
+
+        If bLenHead = True Then iHead = 3 Else iHead = 0
+        ReDim arrgbyt01AAdpcm_EncodeOutBuf(iHead + iAdpcmCnt - 1)
+        If bLenHead = True Then
+            arrgbyt01AAdpcm_EncodeOutBuf(0) = (iAdpcmCnt Mod &H100) Xor A01_SPEECH_SYN_DECENC_XOR_DAT
+            arrgbyt01AAdpcm_EncodeOutBuf(1) = ((iAdpcmCnt \ &H100) Mod &H100) Xor (A01_SPEECH_SYN_DECENC_XOR_DAT + 1)
+            arrgbyt01AAdpcm_EncodeOutBuf(2) = ((iAdpcmCnt \ &H10000) Mod &H100) Xor (A01_SPEECH_SYN_DECENC_XOR_DAT + 2)
+        End If
+        For i = 0 To iAdpcmCnt - 1
+            arrgbyt01AAdpcm_EncodeOutBuf(iHead + i) = arrgbytHbmAdpcm_EncodeOutBuf(i)
+        Next
+        gi01AAdpcm_EncodeOutBufCnt = iHead + iAdpcmCnt
+        Return (True)
+modErr:
+        ShowErr("mod01AWaveAdpcm->Modu01AWaveAdpcm_Wave8K16BitToAdpcm")
+        Return (False)
+    End Function
+
+    '*==========================================================================================
     '* 功能:       ADPCM解码操作
     '* 输入:      iBufByteCnt---字节个数
     '* 返回:      解码后的个数

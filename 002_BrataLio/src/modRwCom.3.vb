@@ -1499,4 +1499,157 @@ L0:
         Return False
     End Function
 
+    ''' <summary>
+    ''' Reads the radio into the flash image. It checks the link, the read code and the firmware ids,
+    ''' then lists the flash ranges to read from the gbRd_4816_* flags, gbRd_PocCfg and the
+    ''' company options, and returns the result of ReadFlash, which copies the read into
+    ''' gbytMcuFlash and refreshes the screens. Every failed check returns False before ReadFlash
+    ''' is reached. The display flags and gbComAutoRx saved at the top are put back at every end.
+    ''' </summary>
+    Public Function RwComReadFlash() As Boolean
+        Dim bTmp1 As Boolean
+        Dim bTmp2 As Boolean
+        Dim bTmp5 As Boolean
+        Dim W3 As Integer
+        Dim strTmp As String
+
+        ' Any runtime error jumps to L0, which reports strTmp, the last step passed.
+        On Error GoTo L0
+
+        strTmp = "Error: 000"
+        bTmp1 = gbShowInTbl
+        bTmp2 = gbShowComProgress
+        gbShowInTbl = False
+        gbShowComProgress = False
+        bTmp5 = gbComAutoRx
+        gbComAutoRx = False
+        RwComReadFlash = False
+
+        frmRwCom.prgRwCom_0.Value = gi_Zero
+        ' Starts with an empty address list; each RdWrGrpAddrOp_SetAddr below adds a range to it.
+        RdWrGrpAddrOp_ClrBuf()
+        '-----------------------------------------------
+        strTmp = "Error: 001"
+        RwComShowStatus(mstrSoftFace(1125))
+        If AutoSelPort() = False Then
+            RwComShowStatus(mstrSoftFace(1132) & mstrSoftFace(1130))
+            GoTo L1
+        End If
+        strTmp = "Error: 002"
+        RwComShowStatus(mstrSoftFace(1125) & "...")
+        ' Result 2 means no reply and 0 means the read code did not pass; both stop here. The
+        ' code typed in txtSmRwCode_4 is shown encoded for the second case.
+        W3 = RdWrCodeComChk(0)
+        If W3 = 2 Then
+            '通讯不上，提示
+            RwComShowStatus(mstrSoftFace(1132) & mstrSoftFace(1130))
+            DelayNms(500, 1)
+            GoTo L1
+        ElseIf W3 = 0 Then
+            RwComShowStatus(mstrSoftFace(1133) & "  " & RawStrSeqToEncStrSeq(frmSmRwCode.txtSmRwCode_4.Text))
+            DelayNms(2500, 1)
+            GoTo L1
+        End If
+        strTmp = "Error: 003"
+        RwComShowStatus(mstrSoftFace(1125) & "......")
+        If RdIapAppIdShowVer(3) = False Then
+            RwComShowStatus(mstrSoftFace(1132) & mstrSoftFace(1130))
+            GoTo L1
+        End If
+        '-----------------------------------------------
+        strTmp = "Error: 004"
+        If (gbRd_4816_APP = True) Then
+            RdWrGrpAddrOp_SetAddr(giAPP_ADDR_START, giAPP_ADDR_END)
+        End If
+        If (gbRd_4816_ADJMODE = True) Then
+            RdWrGrpAddrOp_SetAddr(giADJMOMDE_ADDR_START, giADJMOMDE_ADDR_END)
+        End If
+        If (gbRd_4816_SETMODE = True) Then
+            RdWrGrpAddrOp_SetAddr(giSETMOMDE_ADDR_START, giSETMOMDE_ADDR_END)
+        End If
+        If (gbRd_4816_DATTEMP = True) Then
+            RdWrGrpAddrOp_SetAddr(giDATTEMP_ADDR_START, giDATTEMP_ADDR_END)
+        End If
+        If (gbRd_4816_CHINFO = True) Then
+            RdWrGrpAddrOp_SetAddr(giCHINFO_ADDR_START, giCHINFO_ADDR_END)
+            If (gbShowCtdcsCode_ChCol = True) Or (gbShowSpeCode_ChCol = True) Then
+                RdWrGrpAddrOp_SetAddr(giADDR_FIR_SCR_CTDCS_SPE, giADDR_LAST_SCR_CTDCS_SPE)
+            End If
+            SetAddr_GroupNameUserName()
+        End If
+        strTmp = "Error: 005"
+        ' The same 32-byte rent and dealer blocks and the 256-byte region block that
+        ' RwComWriteFlash writes.
+        If (frmSmConfig.cboSmConfig_52.Visible = True) Then
+            RdWrGrpAddrOp_SetAddr(giADDR_FIR_RENT_TIME, giADDR_FIR_RENT_TIME + 31)
+        End If
+        RdWrGrpAddrOp_SetAddr(giADDR_FIR_ONLY_COMPANY_MODIFY_PARA, giADDR_FIR_ONLY_COMPANY_MODIFY_PARA + 31)
+        RdWrGrpAddrOp_SetAddr(giADDR_FIR_ONLY_COMPANY_MODIFY_REGION, giADDR_FIR_ONLY_COMPANY_MODIFY_REGION + 255)
+        If (frmGw3650.chkGw3650_4.Checked = True) Or (gbRd_PocCfg = True) Then
+            RdWrGrpAddrOp_SetAddr(giPOC_SETMODE_ADDR_FIR, giPOC_SETMODE_ADDR_LAST)
+            RdWrGrpAddrOp_SetAddr(giPOC_ACCOUNT_ADDR_FIR, giPOC_ACCOUNT_ADDR_LAST)
+        End If
+        If (frmGw3650.grbGw3650_6.Visible = True) And (gbRd_PocCfg = True) Then
+            RdWrGrpAddrOp_SetAddr(giPOC_EQ_EXT_ADDR_FIR, giPOC_EQ_EXT_ADDR_LAST)
+        End If
+        '-----------------------------------------------
+        strTmp = "Error: 006"
+        RwComReadFlash = ReadFlash(giDATTEMP_ADDR_START, giDATTEMP_ADDR_END)
+L1:
+        ' Restores the flags saved at the top before the port is closed.
+        gbComAutoRx = bTmp5
+        gbShowInTbl = bTmp1
+        gbShowComProgress = bTmp2
+        RdWrGrpAddrOp_ClrBuf()
+        ClosePort()
+
+        Exit Function
+L0:
+        ShowErr("modRwCom->RwComReadFlash  " & strTmp)
+        gbComAutoRx = bTmp5
+        gbShowInTbl = bTmp1
+        gbShowComProgress = bTmp2
+        RdWrGrpAddrOp_ClrBuf()
+        ClosePort()
+        Return False
+    End Function
+
+    ''' <summary>
+    ''' Makes sure a serial port is open for a read or write. The port already open, or the port
+    ''' set in gstrPortName, is kept. Otherwise GetAvailableComPorts lists the ports again and each
+    ''' is tried in turn; the first that opens becomes gstrPortName. Returns False when none opens,
+    ''' with gstrPortName as it was.
+    ''' </summary>
+    Public Function AutoSelPort() As Boolean
+        Dim i As Integer
+        Dim strPortNameBk As String
+
+        On Error GoTo ErrHandler
+
+        If frmPcCom.comCommun.IsOpen = True Then
+            Return True
+        End If
+        If OpenPort() = True Then
+            Return True
+        End If
+
+        strPortNameBk = gstrPortName
+        GetAvailableComPorts()
+        For i = 0 To gstrComPortList.Count - 1
+            gstrPortName = gstrComPortList(i)
+            If OpenPort() = True Then
+                HintComProcess("自动选择串口: " & gstrPortName)
+                Return True
+            End If
+        Next
+
+        gstrPortName = strPortNameBk
+        HintComProcess("自动选择串口:打开串口失败!")
+        Return False
+
+ErrHandler:
+        ShowErr("modRwCom->AutoSelPort")
+        Return False
+    End Function
+
 End Module

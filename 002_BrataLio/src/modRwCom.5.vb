@@ -37,26 +37,26 @@ Partial Module modRwCom
                         Return False
                     End If
 
-                    For j1 = 0 To (gbytRdIapIdVer_TORDAVIK.Count - 1)
-                        gbytRdIapIdVer_TORDAVIK(j1) = gbytMcuFlashTmp(giIAP_ID_ADDR_START - (4 + 3) + j1)
+                    For j1 = 0 To (gbytRdIapIdVer_LYC.Count - 1)
+                        gbytRdIapIdVer_LYC(j1) = gbytMcuFlashTmp(giIAP_ID_ADDR_START - (4 + 3) + j1)
                     Next
                     ' The byte must lie in 16..153, because 9 Or (9 << 4) = &H99 = 153.
-                    If (gbytRdIapIdVer_TORDAVIK(9) < 16) Or (gbytRdIapIdVer_TORDAVIK(9) > (9 Or (9 << 4))) Then
+                    If (gbytRdIapIdVer_LYC(9) < 16) Or (gbytRdIapIdVer_LYC(9) > (9 Or (9 << 4))) Then
                         bErr = True
                     End If
                     ' Only the low nibble is checked here; it must be 1..12. The high nibble is
                     ' ignored.
-                    If ((gbytRdIapIdVer_TORDAVIK(10) And &HF) < 1) Or ((gbytRdIapIdVer_TORDAVIK(10) And &HF) > 12) Then
+                    If ((gbytRdIapIdVer_LYC(10) And &HF) < 1) Or ((gbytRdIapIdVer_LYC(10) And &HF) > 12) Then
                         bErr = True
                     End If
                     ' When bit &H20 is set it is masked off before the 1..31 test, so &H25 passes
                     ' as 5. Any other high bits stay in, so &HE5 gives &HC5 = 197 and fails.
-                    If (gbytRdIapIdVer_TORDAVIK(11) And &H20) Then
-                        If ((gbytRdIapIdVer_TORDAVIK(11) And &HDF) < 1) Or ((gbytRdIapIdVer_TORDAVIK(11) And &HDF) > 31) Then
+                    If (gbytRdIapIdVer_LYC(11) And &H20) Then
+                        If ((gbytRdIapIdVer_LYC(11) And &HDF) < 1) Or ((gbytRdIapIdVer_LYC(11) And &HDF) > 31) Then
                             bErr = True
                         End If
                     Else
-                        If (gbytRdIapIdVer_TORDAVIK(11) < 1) Or (gbytRdIapIdVer_TORDAVIK(11) > 31) Then
+                        If (gbytRdIapIdVer_LYC(11) < 1) Or (gbytRdIapIdVer_LYC(11) > 31) Then
                             bErr = True
                         End If
                     End If
@@ -206,25 +206,25 @@ Partial Module modRwCom
                         Return False
                     End If
 
-                    For j1 = 0 To (gbytRdAppIdVer_TORDAVIK.Count - 1)
-                        gbytRdAppIdVer_TORDAVIK(j1) = gbytMcuFlashTmp(giAPP_ID_ADDR_START - (4 + 3) + j1)
+                    For j1 = 0 To (gbytRdAppIdVer_LYC.Count - 1)
+                        gbytRdAppIdVer_LYC(j1) = gbytMcuFlashTmp(giAPP_ID_ADDR_START - (4 + 3) + j1)
                     Next
                     ' Company is the first byte of the 16-byte read, 7 before the APP ID start.
                     ' Model is the next byte, 6 before it.
                     gbytTordavikRdCompany = gbytMcuFlashTmp(giAPP_ID_ADDR_START - (4 + 3))
                     gbytTordavikRdModel = gbytMcuFlashTmp(giAPP_ID_ADDR_START - (4 + 2))
-                    If (gbytRdAppIdVer_TORDAVIK(9) < 16) Or (gbytRdAppIdVer_TORDAVIK(9) > (9 Or (9 << 4))) Then
+                    If (gbytRdAppIdVer_LYC(9) < 16) Or (gbytRdAppIdVer_LYC(9) > (9 Or (9 << 4))) Then
                         bErr = True
                     End If
-                    If ((gbytRdAppIdVer_TORDAVIK(10) And &HF) < 1) Or ((gbytRdAppIdVer_TORDAVIK(10) And &HF) > 12) Then
+                    If ((gbytRdAppIdVer_LYC(10) And &HF) < 1) Or ((gbytRdAppIdVer_LYC(10) And &HF) > 12) Then
                         bErr = True
                     End If
-                    If (gbytRdAppIdVer_TORDAVIK(11) And &H20) Then
-                        If ((gbytRdAppIdVer_TORDAVIK(11) And &HDF) < 1) Or ((gbytRdAppIdVer_TORDAVIK(11) And &HDF) > 31) Then
+                    If (gbytRdAppIdVer_LYC(11) And &H20) Then
+                        If ((gbytRdAppIdVer_LYC(11) And &HDF) < 1) Or ((gbytRdAppIdVer_LYC(11) And &HDF) > 31) Then
                             bErr = True
                         End If
                     Else
-                        If (gbytRdAppIdVer_TORDAVIK(11) < 1) Or (gbytRdAppIdVer_TORDAVIK(11) > 31) Then
+                        If (gbytRdAppIdVer_LYC(11) < 1) Or (gbytRdAppIdVer_LYC(11) > 31) Then
                             bErr = True
                         End If
                     End If

@@ -668,5 +668,191 @@ Err:
 
     End Function
 
+    ''' <summary>
+    ''' Application area (giAPP_ADDR_START to giAPP_ADDR_END) of the newest stored software that
+    ''' FetchMainVerNewSoft found; NewSoftFlash_CopyTo_McuFlash copies it into gbytMcuFlash.
+    ''' </summary>
+    Public gbytNewSoftFlash() As Byte
+
+    ''''取出保存的最新软件
+    ''' <summary>
+    ''' Looks for the software that NewSoftSave keeps for this model and app ID, in
+    ''' C:\RadioSoft\48164000\Model\iModel\ID1ID0\ (the app ID bytes in hex, byte 1 first). When a
+    ''' stored file opens and passes its check, its app ID and version go to gbytNewSoftAppIdVer and
+    ''' gbytNewSoftAppIdVer_Extern, its application area to gbytNewSoftFlash, gbSoftHaveNewVer is
+    ''' set and False is returned. True means nothing is stored, so the image itself counts as the
+    ''' newest software. gbytMcuFlashTmp is overwritten when a file is opened.
+    ''' </summary>
+    Public Function FetchMainVerNewSoft(ByVal iModel As Integer, ByVal bytId0 As Byte, ByVal bytId1 As Byte) As Boolean
+        Dim strSubDir As String
+        Dim i As Integer
+
+        On Error GoTo Err
+
+        gbSoftHaveNewVer = False
+
+        strSubDir = "C:\RadioSoft\48164000\Model\" & iModel & "\" & HexFormat(bytId1) & HexFormat(bytId0) & "\"
+        If (IO.Directory.Exists(strSubDir) = False) Then
+            Return True
+        End If
+
+        ' NewSoftSave keeps only the newest file of the folder, so the first one that opens is used.
+        GetDirSuffixFileName(strSubDir, ".la" & iModel)
+        For i = 0 To gstrDirSuffixFileName.Count - 1
+            If (gstrDirSuffixFileName(i) = Nothing) Then
+                Continue For
+            End If
+            If (FetchFileDecChkDec(strSubDir & gstrDirSuffixFileName(i)) = True) Then
+                For j As Integer = 0 To (gbytNewSoftAppIdVer.Count - 1)
+                    gbytNewSoftAppIdVer(j) = gbytMcuFlashTmp(giAPP_ID_ADDR_START + j)
+                Next
+                For j As Integer = 0 To (gbytNewSoftAppIdVer_Extern.Count - 1)
+                    gbytNewSoftAppIdVer_Extern(j) = gbytMcuFlashTmp((giAPP_ID_ADDR_START And &HFFFFFFF0) + j)
+                Next
+                ReDim gbytNewSoftFlash(giAPP_ADDR_END)
+                For j As Integer = giAPP_ADDR_START To giAPP_ADDR_END
+                    gbytNewSoftFlash(j) = gbytMcuFlashTmp(j)
+                Next
+                gbSoftHaveNewVer = True
+                Return False
+            End If
+        Next
+
+        Return True
+Err:
+        ShowErr("modSoftAdj->FetchMainVerNewSoft")
+        gbSoftHaveNewVer = False
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Copies the application area of the software found by FetchMainVerNewSoft into gbytMcuFlash.
+    ''' Nothing is copied when no software was found.
+    ''' </summary>
+    Public Function NewSoftFlash_CopyTo_McuFlash() As Boolean
+        Dim i As Integer
+
+        If (gbSoftHaveNewVer = False) Then
+            Return False
+        End If
+
+        For i = giAPP_ADDR_START To giAPP_ADDR_END
+            gbytMcuFlash(i) = gbytNewSoftFlash(i)
+        Next
+        HintComProcess("已取出最新软件:" & HexFormat(gbytNewSoftAppIdVer(2)) & "-" & HexFormat(gbytNewSoftAppIdVer(3)) & "-" & HexFormat(gbytNewSoftAppIdVer(4)))
+
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Checks the software in gbytMcuFlash before a write, with the rules NewSoftSave uses: both app
+    ''' ID bytes need a nonzero high nibble, the version bytes must be valid and the model byte
+    ''' (version byte 4) must equal gi_RADIO_MODEL. Returns "" when the image passes, otherwise the
+    ''' reason.
+    ''' </summary>
+    Public Function ChkMcuFlash() As String
+        Dim bytData As Byte
+
+        On Error GoTo Err
+
+        If ((gbytMcuFlash(giAPP_ID_ADDR_START) And &HF0) = &H0) Or ((gbytMcuFlash(giAPP_ID_ADDR_END) And &HF0) = &H0) Then
+            Return "FLASH:软件ID无效!"
+        End If
+
+        bytData = gbytMcuFlash(giAPP_VER_ADDR_START + 0)
+        If (bytData < &H10) Or (bytData > &H99) Then
+            Return "FLASH:软件版本无效!"
+        End If
+        bytData = gbytMcuFlash(giAPP_VER_ADDR_START + 1)
+        If (((bytData) And &HF) > &HD) Or (bytData And &HF) = 0 Then
+            Return "FLASH:软件版本无效!"
+        End If
+        bytData = gbytMcuFlash(giAPP_VER_ADDR_START + 2)
+        If ((bytData And &HDF) = 0) Or ((bytData And &HDF) > &H1F) Then
+            Return "FLASH:软件版本无效!"
+        End If
+        bytData = gbytMcuFlash(giAPP_VER_ADDR_START + 3)
+        If (bytData < &H10) Or (bytData > &HF0) Then
+            Return "FLASH:软件版本无效!"
+        End If
+
+        If (gbytMcuFlash(giAPP_VER_ADDR_START + 4) <> gi_RADIO_MODEL) Then
+            Return "FLASH:软件机型不符!"
+        End If
+
+        Return ""
+Err:
+        ShowErr("modSoftAdj->ChkMcuFlash")
+        Return "FLASH:软件检查出错!"
+    End Function
+
+    ''' <summary>
+    ''' Puts the encrypted Chinese character glyphs of D:\BK4816\Tbl\HzZm.ZmBin into the Unicode
+    ''' glyph area for the write that follows, with the same key removal as FetchCfgZmData:
+    ''' &amp;HA34C0 bytes, 32 per 16x16 glyph of U+4E00 to U+9FA5. Without the file the area keeps
+    ''' what the image holds and False is returned.
+    ''' </summary>
+    Public Function FetchEncryptedDatChsChar() As Boolean
+        Dim strFileDir As String
+        Dim iCycNum As Integer
+        Dim i As Integer
+        Dim bytCfgZm() As Byte
+
+        On Error GoTo Err
+
+        strFileDir = "D:\BK4816\Tbl\HzZm.ZmBin"
+        If (IO.File.Exists(strFileDir) = False) Then
+            HintComProcess("取出汉字字模:文件不存在! " & strFileDir)
+            Return False
+        End If
+        bytCfgZm = My.Computer.FileSystem.ReadAllBytes(strFileDir)
+
+        iCycNum = 0
+        For i = 0 To &HA34BF
+            gbytMcuFlash(i + giADDR_FIR_ZM_UNICODE) = (bytCfgZm(i) + &H300 - gbytSecretCodeData(iCycNum) - gbytSecretSeqList(iCycNum) - gbytSecretRandom(iCycNum)) Mod 256
+            iCycNum = iCycNum + 1
+            If (iCycNum > &HFF) Then
+                iCycNum = 0
+            End If
+        Next i
+
+        Return True
+Err:
+        ShowErr("modSoftAdj->FetchEncryptedDatChsChar")
+        Return False
+    End Function
+
+    ''' <summary>
+    ''' Puts the plain 16x16 simplified Chinese glyphs of the font file norlabex.bin in the program
+    ''' folder into the Unicode glyph area (giADDR_FIR_ZM_UNICODE to giADDR_LAST_ZM_UNICODE) for the
+    ''' write that follows. A file longer than the area is cut; without the file the area keeps what
+    ''' the image holds and False is returned.
+    ''' </summary>
+    Public Function FetchChsZm1616() As Boolean
+        Dim strFileDir As String
+        Dim i As Integer
+        Dim bytZm() As Byte
+
+        On Error GoTo Err
+
+        strFileDir = Application.StartupPath & "\norlabex.bin"
+        If (IO.File.Exists(strFileDir) = False) Then
+            HintComProcess("取出汉字字模:文件不存在! " & strFileDir)
+            Return False
+        End If
+        bytZm = My.Computer.FileSystem.ReadAllBytes(strFileDir)
+
+        For i = 0 To bytZm.Count - 1
+            If (giADDR_FIR_ZM_UNICODE + i > giADDR_LAST_ZM_UNICODE) Then
+                Exit For
+            End If
+            gbytMcuFlash(giADDR_FIR_ZM_UNICODE + i) = bytZm(i)
+        Next i
+
+        Return True
+Err:
+        ShowErr("modSoftAdj->FetchChsZm1616")
+        Return False
+    End Function
 
 End Module

@@ -412,4 +412,571 @@ L0_WriteFlash:
         ReadFlash = bOK
     End Function
 
+    '写入FLASH,每次失败后自动重发,失败超过5次则退出
+    Public Function WriteFlash(ByVal iStartAddr As Integer, ByVal iEndAddr As Integer) As Boolean
+        On Error GoTo ErrHandle
+
+        Dim i As Integer, k As Integer, byt As Byte
+        Dim bln As Boolean
+        Dim iTotalCnt As Integer, iSeq As Integer, iChkSum As Integer, iTmpAddr As Integer, iCnt As Integer
+        Dim bRet As Boolean
+        Dim iTestCnt As Integer, p As Integer, m As Integer
+        Dim iPercent As Integer, iDataSum As Integer, iKeyIdx As Integer
+        Dim sm As String
+        Dim iPageLen As Integer
+        Dim tBeg As Long, tEnd As Long
+
+        If gstrMcuSort = "LYCG003" Then
+            iPageLen = 1024
+        ElseIf gi_RADIO_MODEL = 192 And gbytRadioIdLow_Cfg = 17 Or
+                gi_RADIO_MODEL = 193 And gbytRadioIdLow_Cfg = 17 Or
+                gi_RADIO_MODEL = 192 And gbytRadioIdLow_Cfg = 18 Or
+                gi_RADIO_MODEL = 193 And gbytRadioIdLow_Cfg = 18 Then
+            iPageLen = 512
+        Else
+            iPageLen = 1024
+        End If
+
+        sm = "Error: 000"
+        '
+        iTotalCnt = RdWrGrpAddrOp_GetRdWrTotalAddr()
+
+        ' With no address groups, a single range is built from the arguments.
+        ' Otherwise the arguments are overwritten by row 0 of giRdWrGrpAddr below.
+        If iTotalCnt = 0 Then
+            iTotalCnt = iEndAddr - iStartAddr + 1
+            '
+            giRdWrGrpAddr(0, 0) = iStartAddr
+            giRdWrGrpAddr(0, 1) = iEndAddr
+        End If
+
+        iSeq = 0
+        k = 0
+        '
+        iStartAddr = giRdWrGrpAddr(0, 0)
+        iEndAddr = giRdWrGrpAddr(0, 1)
+        '
+        tBeg = Microsoft.VisualBasic.Now.TimeOfDay.TotalMilliseconds
+        '
+        If frmRwCom.lblRwCom_1.Visible Then
+            frmRwCom.lblRwCom_1.Text = ""
+        End If
+        '
+        gbytMcuFlash(giSETMOMDE_ADDR_START + 86) = &H0
+        If gstrMcuSort = "LYCG003" Then
+            JalnovexAppSoftAddChk()
+        Else
+            ' The image checksum starts at 5AADh and adds every byte from giAPP_ADDR_START up to
+            ' giAPP_CHK_ADDR_START - 1. It is stored low byte first; a sum of 5BD0h gives D0h at
+            ' giAPP_CHK_ADDR_START and 5Bh at giAPP_CHK_ADDR_END.
+            iChkSum = &H5AAD&
+
+            For i = giAPP_ADDR_START To giAPP_CHK_ADDR_START - 1
+                iChkSum = iChkSum + gbytMcuFlash(i)
+            Next
+
+            gbytMcuFlash(giAPP_CHK_ADDR_START) = iChkSum Mod 256
+            gbytMcuFlash(giAPP_CHK_ADDR_END) = (iChkSum Mod &H10000) \ 256
+        End If
+
+        sm = "Error: 001"
+        '
+        HintOtherOp("Flash:写入 第0组地址--> " & iStartAddr & "  ----  " & iEndAddr)
+        '
+        bln = True
+        '
+        If Not frmPcCom.comCommun.IsOpen Then
+            If Not OpenPort() Then
+                HintComProcess("FLASH:写入:打开串口失败!")
+                ShowComStatus(mstrSoftFace(54))
+                bln = False
+            End If
+        End If
+        sm = "Error: 002"
+        If bln Then
+            sm = "Error: 003"
+            ' Both passes always run, and bln keeps only the second result.
+            For i = 0 To 1
+                bln = ComLeadConnect(12)
+                If Not bln Then
+                    HintComProcess("写入FLASH:引导码通信连接出错!")
+                    ShowComStatus(mstrSoftFace(77))
+                End If
+            Next i
+        End If
+        sm = "Error: 004"
+
+        If gstrMcuSort = "LYCG003" Then
+            If bln Then
+                bRet = False
+                iCnt = 0
+                iStartAddr = giRdWrGrpAddr(0, 0)
+                sm = "Error: 005"
+                '以76D000H为例
+                Do
+                    '
+                    iTmpAddr = iStartAddr
+                    sm = "Error: 005_0"
+                    ' A page is a full 1024 bytes only while more than 1023 addresses separate
+                    ' start and end; otherwise the rest of the range, end inclusive, is sent.
+                    If iEndAddr - iStartAddr >= 1024 Then
+                        iTestCnt = 1024
+
+                        iStartAddr = iStartAddr + 1024
+                    Else
+                        iTestCnt = iEndAddr - iStartAddr + 1
+                        iStartAddr = iStartAddr + (iEndAddr - iStartAddr + 1)
+                    End If
+                    sm = "Error: 005_1"
+                    '
+                    RandomDatToComTxBuf(0, 1)
+                    ' The LYCG003 frame header puts random bytes at 0 and 1, the length low byte
+                    ' at 2 and the command at 4. The address goes low to high in bytes 3, 5 and 6,
+                    ' and the length high byte is at 7. With 76D000H and 1024 bytes, bytes 3, 5
+                    ' and 6 are 00, D0 and 76, byte 2 is 00 and byte 7 is 04.
+                    gbytComTx(4) = &HC9
+                    ' C9H=1100 1001 U_Add[7:0]
+                    gbytComTx(3) = iTmpAddr Mod 256
+                    ' U_Add[15:8]
+                    gbytComTx(5) = (iTmpAddr Mod &H10000) \ 256
+                    'U_Add[23:16]
+                    gbytComTx(6) = (iTmpAddr \ &H10000) Mod 256
+                    gbytComTx(7) = iTestCnt \ 256
+                    ' P_Length[7:0]
+                    gbytComTx(2) = iTestCnt Mod 256
+                    '
+                    For i = 0 To iTestCnt - 1
+                        ' WriteByt
+                        p = iTmpAddr + i
+
+                        byt = gbytMcuFlash(p)
+
+                        gbytComTx(8 + i) = byt
+                    Next i
+                    '
+                    iChkSum = TxComChk(0, 7 + iTestCnt)
+
+                    ' The 16-bit checksum covers bytes 0 to 7 + iTestCnt and follows the data low
+                    ' byte first; higher bits of the sum are dropped.
+                    gbytComTx(8 + iTestCnt) = iChkSum Mod 256
+                    gbytComTx(9 + iTestCnt) = (iChkSum \ 256) Mod 256
+                    'CS_DWN[15:8]
+                    '
+                    ComDecEncCode(True, 9 + iTestCnt + 1)
+                    ' Byte 0 is the scramble seed and is sent as is; only bytes 1 to 9 + iTestCnt
+                    ' are scrambled, so the checksum must be filled in before this call.
+                    ComProtTxDat_RawData(9 + iTestCnt + 1)
+                    bln = RxSetComDat(1, 200)
+
+                    ' A page counts as accepted only if the reply's first byte in gbytComRx is
+                    ' &HA6, whatever RxSetComDat returned.
+                    If gbytComRx(0) <> &HA6 Then bln = False
+
+
+                    '20190330-adding
+                    If frmRwCom.chkRwCom_2.Checked Then
+                        ' These boxes act as cancel requests. Each is cleared so the next write
+                        ' does not stop at once, and cancelling counts as a failed write.
+                        frmRwCom.chkRwCom_2.Checked = False
+                        bln = False
+                        Exit Do
+                    End If
+
+                    If frmAdjMode.chkAdjMode_0.Checked Then
+                        frmAdjMode.chkAdjMode_0.Checked = False
+                        bln = False
+                        Exit Do
+                    End If
+                    '=========
+                    '
+                    If Not bln Then
+                        ' iCnt is never reset after a good page, so six failed pages over the
+                        ' whole write end it, not six per page.
+                        iCnt = iCnt + 1
+
+                        If iCnt >= 6 Then
+                            Exit Do
+                        Else
+                            ' Rewinding to iTmpAddr makes the next pass resend the same page; the
+                            ' progress count only grows on success.
+                            iStartAddr = iTmpAddr
+                            '重发或打印信息,可以不要
+                            If iCnt > 1 Then
+                                HintComProcess(mstrSoftFace(78) & iCnt)
+                                ShowComStatus(mstrSoftFace(78) & iCnt)
+                            End If
+                        End If
+                    Else
+                        ' For Writing FLASH
+                        sm = "Error: 006"
+                        '
+                        iSeq = iSeq + iTestCnt
+                        ' The division is floating and is rounded into the Integer. For example,
+                        ' 512 of 2048 bytes gives 25. The clamp keeps the bar within its 0 to 100
+                        ' range.
+                        iPercent = (iSeq * 100) / iTotalCnt
+                        If iPercent >= 100 Then iPercent = 100
+                        frmRwCom.prgRwCom_0.Value = iPercent
+
+                        If iPercent = 100 Then
+
+                            ShowComStatus(mstrSoftFace(128) & "100 %")
+                        Else
+                            ShowComStatus(mstrSoftFace(128) & FormatString_Left((iSeq * 100) / iTotalCnt, " ", 5) & " %")
+                        End If
+
+                        '
+                        sm = "Error: 007"
+                        ' After the last page iStartAddr has passed iEndAddr, and the next row of
+                        ' giRdWrGrpAddr is taken.
+                        If iStartAddr >= iEndAddr Then
+                            '
+                            k = k + 1
+
+                            ' An all-zero row ends the range list, so giRdWrGrpAddr must hold such
+                            ' a row after the last range, and no range after row 0 can be 0 to 0.
+                            If giRdWrGrpAddr(k, 0) = 0 And giRdWrGrpAddr(k, 1) = 0 Then
+                                bRet = True
+                            Else
+                                '附加:
+                                '存在多组地址时使用
+                                iStartAddr = giRdWrGrpAddr(k, 0)
+                                iEndAddr = giRdWrGrpAddr(k, 1)
+                            End If
+                        End If
+
+                    End If
+
+                    sm = "Error: 005_11"
+                Loop Until bRet
+                '
+                If bRet Then
+                    DelayNms(150, 1)
+                End If
+
+            End If
+        Else
+            If bln Then
+                bRet = False
+                iCnt = 0
+                iStartAddr = giRdWrGrpAddr(0, 0)
+
+                sm = "Error: 005"
+                '以76D000H为例
+                Do
+                    '
+                    iTmpAddr = iStartAddr
+                    sm = "Error: 005_0"
+                    ' Same paging rule as above, with iPageLen bytes (512 or 1024 by model).
+                    If iEndAddr - iStartAddr >= iPageLen Then
+                        iTestCnt = iPageLen
+
+                        iStartAddr = iStartAddr + iPageLen
+                    Else
+                        iTestCnt = iEndAddr - iStartAddr + 1
+                        iStartAddr = iStartAddr + (iEndAddr - iStartAddr + 1)
+                    End If
+                    sm = "Error: 005_1"
+                    ' The frame header holds six template bytes, the address big-endian in 6 to 9
+                    ' and the length big-endian in 10 and 11. Data starts at 12, then one random
+                    ' key byte and four checksum bytes follow, for 17 + iTestCnt bytes in all.
+                    FetchTxComBuf(1)
+                    sm = "Error: 005_2"
+                    ' A_Add[31:24]
+                    gbytComTx(6) = (iTmpAddr + 0) \ &H1000000
+                    ' A_Add[23:16]
+                    gbytComTx(7) = ((iTmpAddr + 0) Mod &H1000000) \ &H10000
+                    ' A_Add[15:8]
+                    gbytComTx(8) = (((iTmpAddr + 0) Mod &H10000)) \ &H100
+                    ' A_Add[7:0]
+                    gbytComTx(9) = (iTmpAddr + 0) Mod &H100
+                    gbytComTx(10) = iTestCnt \ 256
+                    gbytComTx(11) = iTestCnt Mod 256
+                    sm = "Error: 005_3"
+                    ' DCS
+                    Dim randObj As New Random(System.DateTime.UtcNow.Ticks Mod Integer.MaxValue)
+                    ' The key byte goes out in the frame as is; the data bytes are offset by its
+                    ' gbytSecretCodeData value, so both ends derive the same offset.
+                    gbytComTx(12 + iTestCnt) = randObj.Next(0, &H10000) Mod 256
+                    byt = gbytSecretCodeData(gbytComTx(12 + iTestCnt))
+                    ' WriteByt
+                    iKeyIdx = 0
+                    iDataSum = &H5AAD&
+
+                    For i = 0 To iTestCnt - 1
+                        ' WriteByt
+                        p = iTmpAddr + i
+
+                        ' gbytMcuFlash_Extern is indexed by the full address, not by an offset from
+                        ' MCU_FLASH_CNT, so it must be large enough to cover iEndAddr.
+                        If p < MCU_FLASH_CNT Then
+                            m = gbytMcuFlash(p)
+                        Else
+                            m = gbytMcuFlash_Extern(p)
+                        End If
+                        ' 只有收音机写FLASH才使用收音机的密钥进行加密,<2011-07-12> 
+                        If Not (gi_RADIO_MODEL = 39 And (gbytRadioIdLow_Cfg And &HF0) = 16 Or
+                           gi_RADIO_MODEL = 40 And (gbytRadioIdLow_Cfg And &HF0) = 16 Or
+                           gi_RADIO_MODEL = 41 And (gbytRadioIdLow_Cfg And &HF0) = 16) Then
+                            ' A ChipType high nibble of 1 (16 to 31) for models 39, 40 or 41 skips
+                            ' this key removal entirely.
+                            ' 如果是BOOT-APP结构,由于第一个地址是一个不加密的地址,所以此处要包容,否则会出现系统错误
+                            ' The key is taken off inside the speech area, from the fixed voice code to the
+                            ' last voice data address. Adding 256 before Mod keeps the result in 0 to 255.
+                            If giADDR_FIR_SP_FIXED_CODE_ADDR <= p And p <= giADDR_LAST_SP_DAT_W25Q32_ADDR Then
+                                m = (m + 256 - gbytSecretCodeData(p Mod 256)) Mod 256
+                            End If
+                        End If
+
+                        ' The data sum uses m after key removal but before encoding. Each sent
+                        ' byte is (gbytSecretSeqList(m) - byt + gbytSecretRandom(iKeyIdx)) Mod 256. With 10h,
+                        ' 20h and 05h that is (256 + 16 - 32 + 5) Mod 256 = F5h.
+                        iDataSum = iDataSum + m
+
+                        '
+
+                        gbytComTx(12 + i) = (256 + gbytSecretSeqList(m) - byt + gbytSecretRandom(iKeyIdx)) Mod 256
+                        ' The key index restarts at 0 for every page and wraps after 255.
+                        iKeyIdx = iKeyIdx + 1
+                        If iKeyIdx >= 256 Then iKeyIdx = 0
+                    Next i
+                    sm = "Error: 005_4"
+                    '
+                    gbytFlashWriteMcuChk(0) = iDataSum \ &H1000000
+                    ' The data sum is kept big-endian in gbytFlashWriteMcuChk; with 5AADh plus 0123h it
+                    ' becomes 00 00 5B D0.
+                    gbytFlashWriteMcuChk(1) = (iDataSum Mod &H1000000) \ &H10000
+                    gbytFlashWriteMcuChk(2) = (iDataSum Mod &H10000) \ &H100
+                    gbytFlashWriteMcuChk(3) = iDataSum Mod &H100
+                    sm = "Error: 005_5"
+                    ' 数据校验码
+                    iChkSum = TxComChk(6, 12 + iTestCnt)
+
+                    ' The checksum covers bytes 6 to 12 + iTestCnt, which are the address, length,
+                    ' data and key byte, but not the template header. It is stored big-endian and
+                    ' then sent through ComProtTxDat.
+                    gbytComTx(13 + iTestCnt) = iChkSum \ &H1000000
+                    gbytComTx(14 + iTestCnt) = (iChkSum Mod &H1000000) \ &H10000
+                    gbytComTx(15 + iTestCnt) = (iChkSum Mod &H10000) \ &H100
+                    gbytComTx(16 + iTestCnt) = iChkSum Mod &H100
+                    sm = "Error: 005_6"
+                    ' 校验码需要加密
+                    ComProtTxDat(17 + iTestCnt)
+                    sm = "Error: 005_7"
+                    ' The reply is checked by ComProtRxDat, which waits up to 550 ms.
+                    bln = ComProtRxDat(550)
+                    sm = "Error: 005_8"
+                    If frmRwCom.chkRwCom_2.Checked Then
+                        frmRwCom.chkRwCom_2.Checked = False
+                        bln = False
+                        Exit Do
+                    End If
+
+                    ' This model form has its own cancel box, checked only on this path.
+                    If frmGw3650.chkGw3650_5.Checked Then
+                        frmGw3650.chkGw3650_5.Checked = False
+                        bln = False
+                        Exit Do
+                    End If
+
+                    If frmAdjMode.chkAdjMode_0.Checked Then
+                        frmAdjMode.chkAdjMode_0.Checked = False
+                        bln = False
+                        Exit Do
+                    End If
+                    sm = "Error: 005_9"
+                    '
+                    If Not bln Then
+                        iCnt = iCnt + 1
+                        If iCnt >= 6 Then
+                            Exit Do
+                        Else
+                            iStartAddr = iTmpAddr
+                            '重发或打印信息,可以不要
+                            If iCnt > 1 Then
+                                HintComProcess(mstrSoftFace(78) & iCnt)
+                                ShowComStatus(mstrSoftFace(78) & iCnt)
+                            End If
+                        End If
+                    Else
+                        ' For Writing FLASH
+                        sm = "Error: 006"
+                        '
+                        iSeq = iSeq + iTestCnt
+                        iPercent = (iSeq * 100) / iTotalCnt
+                        If iPercent >= 100 Then iPercent = 100
+                        frmRwCom.prgRwCom_0.Value = iPercent
+
+                        If iPercent = 100 Then
+
+                            ShowComStatus(mstrSoftFace(128) & "100 %")
+                        Else
+                            ShowComStatus(mstrSoftFace(128) & FormatString_Left((iSeq * 100) / iTotalCnt, " ", 5) & " %")
+                        End If
+
+                        '
+                        sm = "Error: 007"
+                        If iStartAddr >= iEndAddr Then
+                            '
+                            k = k + 1
+
+                            If giRdWrGrpAddr(k, 0) = 0 And giRdWrGrpAddr(k, 1) = 0 Then
+                                bRet = True
+                            Else
+                                '附加:
+                                '存在多组地址时使用
+                                iStartAddr = giRdWrGrpAddr(k, 0)
+                                iEndAddr = giRdWrGrpAddr(k, 1)
+                            End If
+                        End If
+
+                    End If
+
+                    sm = "Error: 005_11"
+                Loop Until bRet
+                '
+                If bRet Then
+                    ' The radio gets 150 ms after the last page before it is queried.
+                    DelayNms(150, 1)
+                End If
+
+            End If
+        End If
+
+        sm = "Error: 008" '2021-04-12
+
+        If bln Then
+
+            If gstrMcuSort = "LYCG003" Then
+
+
+                ' Reading the device details back confirms the radio is reachable after the write;
+                ' a failure returns False right away.
+                bln = RdIapAppIdShowVer(3)
+
+
+                If Not bln Then
+                    RwComShowStatus(mstrSoftFace(1131) & mstrSoftFace(1130))
+                    HintComProcess("写入FLASH:读取IAP/APP相关信息出错!")
+                    ShowComStatus(mstrSoftFace(77))
+                    Return False
+                End If
+
+            Else
+
+                bln = RdIapAppIdShowVer(3)
+
+                If Not bln Then
+                    RwComShowStatus(mstrSoftFace(1131) & mstrSoftFace(1130))
+                    HintComProcess("写入FLASH:读取IAP/APP相关信息出错!")
+                    ShowComStatus(mstrSoftFace(77))
+                    Return False
+                End If
+
+                sm = "Error: 011" '2021-04-12
+
+                If bln Then
+
+                    ' The radio is restarted only when gbWrFlashRst is set. A failed
+                    ' restart is logged, and bln carries the failure out as the return value.
+                    If gbWrFlashRst Then
+                        bln = ComResetRadio()
+
+                        If Not bln Then
+                            HintComProcess("写入FLASH:重启对讲机出错!")
+                            ShowComStatus(mstrSoftFace(77))
+                        End If
+                    End If
+                End If
+            End If
+
+            sm = "Error: 012" '2021-04-12
+
+            HintComProcess("写入FLASH:成功!")
+            ShowComStatus(mstrSoftFace(76))
+
+        Else
+            ' The 2-second pause on failure gives the radio time before the port is closed.
+            HintComProcess("写入FLASH:失败!")
+            ShowComStatus(mstrSoftFace(77))
+            '
+            DelayNms(2000, 1)
+        End If
+        '
+        tEnd = Microsoft.VisualBasic.Now.TimeOfDay.TotalMilliseconds
+
+        If frmRwCom.lblRwCom_1.Visible Then
+            frmRwCom.lblRwCom_1.Text = "通信时间: " & tEnd - tBeg & "ms"
+        End If
+
+        sm = "Error: 019"
+
+        ClosePort()
+        DelayNms(400, 1)
+        RdWrGrpAddrOp_ClrBuf()
+        Return bln
+
+' No return value is set here, so the function returns False; sm names the last stage reached.
+ErrHandle:
+        ShowErr("modSoftAdj->WriteFlash  " & sm)
+        '
+        ShowComStatus(mstrSoftFace(77))
+
+        ClosePort()
+        RdWrGrpAddrOp_ClrBuf()
+    End Function
+
+    '读写分组地址: 清空全部分组
+    ''' <summary>
+    ''' Sets every row of giRdWrGrpAddr to 0 to 0 and the group count to 0. A row whose start equals
+    ''' its end ends the list for ReadFlash and PcReadFlashAddrDat, and an all-zero row ends it for
+    ''' WriteFlash, so an empty list reads as "no groups".
+    ''' </summary>
+    Public Function RdWrGrpAddrOp_ClrBuf() As Boolean
+        Dim i As Integer
+
+        For i = 0 To RDWR_GRPADDR_CNT
+            giRdWrGrpAddr(i, 0) = 0
+            giRdWrGrpAddr(i, 1) = 0
+        Next
+        giRdWrGrpAddr_AddrArr = 0
+
+        Return True
+    End Function
+
+    '读写分组地址: 增加一组地址
+    ''' <summary>
+    ''' Adds iFirAddr to iLastAddr, both inclusive, as the next group that ReadFlash, WriteFlash and
+    ''' PcReadFlashAddrDat move, and returns the number of groups now set. The last row
+    ''' (RDWR_GRPADDR_CNT) is never filled, so the list always ends with a 0 to 0 row; a group that
+    ''' does not fit is reported and left out.
+    ''' </summary>
+    Public Function RdWrGrpAddrOp_SetAddr(ByVal iFirAddr As Integer, ByVal iLastAddr As Integer) As Integer
+        If giRdWrGrpAddr_AddrArr < RDWR_GRPADDR_CNT Then
+            giRdWrGrpAddr(giRdWrGrpAddr_AddrArr, 0) = iFirAddr
+            giRdWrGrpAddr(giRdWrGrpAddr_AddrArr, 1) = iLastAddr
+            giRdWrGrpAddr_AddrArr = giRdWrGrpAddr_AddrArr + 1
+        Else
+            ShowErr("modSoftAdj->RdWrGrpAddrOp_SetAddr  " & Hex(iFirAddr) & " - " & Hex(iLastAddr))
+        End If
+
+        Return giRdWrGrpAddr_AddrArr
+    End Function
+
+    '读写分组地址: 全部分组的真实地址数
+    ''' <summary>
+    ''' Returns the number of addresses in all groups set, each counted end minus start plus 1, or
+    ''' 0 when no group is set.
+    ''' </summary>
+    Public Function RdWrGrpAddrOp_GetRdWrTotalAddr() As Integer
+        Dim i As Integer, iTotalAddr As Integer
+
+        iTotalAddr = 0
+        For i = 0 To giRdWrGrpAddr_AddrArr - 1
+            iTotalAddr = iTotalAddr + (giRdWrGrpAddr(i, 1) - giRdWrGrpAddr(i, 0) + 1)
+        Next
+
+        Return iTotalAddr
+    End Function
+
 End Module

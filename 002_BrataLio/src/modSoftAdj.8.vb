@@ -832,4 +832,1179 @@ Partial Module modSoftAdj
     Public Function AudioOpWrAnDatOp() As Boolean
         AudioOpWrAnDatOp = True
     End Function
+
+
+    '主发送数据
+    Public Function FetchTxComBuf(ByVal iTxSort As Integer) As Boolean
+
+        Dim i As Integer
+
+        ' Only the six header bytes are copied; iTxSort must be a valid row of gbytTxProtocol.
+        For i = 0 To 5
+            gbytComTx(i) = gbytTxProtocol(iTxSort, i)
+        Next i
+        Return True
+
+    End Function
+
+    Public Function RxLeadCodeSort(ByVal byt0 As Byte, ByVal byt1 As Byte, ByVal byt2 As Byte, ByVal byt3 As Byte, ByVal byt4 As Byte, ByVal byt5 As Byte) As Integer
+
+        Dim i As Integer, j As Integer
+
+        Dim byt() As Byte, bln As Boolean
+        ReDim byt(5)
+        byt(0) = byt0
+        byt(1) = byt1
+        byt(2) = byt2
+        byt(3) = byt3
+        byt(4) = byt4
+        byt(5) = byt5
+
+        ' Rows 0 to 4 are tried in order and the first match wins, so a row with more wildcards
+        ' must come after the narrower rows.
+        For i = 0 To 4
+            bln = True
+
+            For j = 0 To 5
+                ' &HFF in the table matches any received byte.
+                If Not (&HFF = gbytRxProtocol(i, j) Or gbytRxProtocol(i, j) = byt(j)) Then
+                    bln = False
+                    Exit For
+                End If
+            Next j
+            If bln Then
+                RxLeadCodeSort = i
+                Exit Function
+            End If
+        Next i
+
+        ' &HFF means no row matched; callers test for this value.
+        RxLeadCodeSort = &HFF
+
+    End Function
+
+    '---------------------------------------
+    ' 位于每帧的数据之前,之后
+    Public Function ComLeadConnect(ByVal iTryCnt As Integer) As Boolean
+        ' The link check is ComLeadConnectOp(200, 100); only a failure is logged.
+        ComLeadConnect = ComLeadConnectOp(200, 100)
+        If Not ComLeadConnect Then
+            HintComProcess("引导码通信连接:未连接!")
+        End If
+    End Function
+
+    ''' <summary>
+    ''' True scrambles gbytComTx before sending and False unscrambles gbytComRx. Byte 0 is the
+    ''' seed and is not changed. The keys depend only on the seed and the position, never on the
+    ''' data, so the same count restores the bytes.
+    ''' </summary>
+    Public Function ComDecEncCode(ByVal bDecEnc As Boolean, ByVal iDecodeCnt As Integer) As Boolean
+
+        Dim byKey1 As Byte = 150
+        Dim byKey2 As Byte = 115
+        Dim byKey3 As Byte = 105
+        Dim bySeq As Byte
+        Dim i As Integer
+        Dim byt As Byte
+        Dim bCarry As Boolean
+
+        If Not bDecEnc Then
+            bySeq = gbytComRx(0)
+        Else
+            bySeq = gbytComTx(0)
+        End If
+
+        For i = 1 To iDecodeCnt - 1
+            If Not bDecEnc Then
+                byt = gbytComRx(i)
+                byt = byt Xor bySeq
+                byt = byt Xor byKey2
+                byt = byt Xor byKey3
+                gbytComRx(i) = byt Xor byKey1
+            Else
+                byt = gbytComTx(i)
+                byt = byt Xor byKey1
+                byt = byt Xor byKey3
+                byt = byt Xor byKey2
+                gbytComTx(i) = byt Xor bySeq
+            End If
+
+            ' The three keys advance after every byte, so iDecodeCnt must match on both ends,
+            ' counting byte 0.
+            bySeq = (bySeq + 1) Mod 256
+
+            ' This and the later shift turn byKey2 right by one bit and byKey1 left by one bit,
+            ' wrapping the lost bit around.
+            If (byKey2 And 1) <> 0 Then
+                bCarry = True
+            Else
+                bCarry = False
+            End If
+            byKey2 = byKey2 >> 1
+            If bCarry Then
+                byKey2 = byKey2 Or 128
+            End If
+            byKey2 = (CInt(byKey2) + bySeq) Mod 256
+            byKey3 = (CInt(byKey3) + byKey2) Mod 256
+
+            If (byKey1 And 128) <> 0 Then
+                bCarry = True
+            Else
+                bCarry = False
+            End If
+            byKey1 = byKey1 << 1
+            If bCarry Then
+                byKey1 = byKey1 Or 1
+            End If
+            byKey1 = (CInt(byKey1) + byKey3) Mod 256
+        Next i
+
+        Return True
+
+    End Function
+
+    ''' <summary>
+    ''' Each byte is drawn again until it is none of 0, 1, 64, 128, 254 or 255.
+    ''' </summary>
+    Public Function RandomDatToComTxBuf(ByVal iStartArr As Integer, ByVal iEndArr As Integer) As Boolean
+
+        Dim i As Integer
+        Dim bln As Boolean
+        Dim byt As Byte
+
+        For i = iStartArr To iEndArr
+            bln = True
+            Dim randObj As New Random(System.DateTime.UtcNow.Ticks Mod Integer.MaxValue)
+
+            Do While bln
+                byt = randObj.Next(0, &H10000) Mod 256
+                If byt <> 0 And byt <> 1 And byt <> 128 And byt <> 64 And byt <> 255 And byt <> 254 Then
+                    bln = False
+                End If
+            Loop
+
+            gbytComTx(i) = byt
+        Next i
+
+        Return True
+
+    End Function
+
+    '接收数据
+    Public Function ComProtRxDat(ByVal iTime As Integer) As Boolean
+        ' On any runtime error the port is closed only as below, and False is returned.
+        On Error GoTo l_ContinueItErr
+
+        Dim i As Integer, n As Integer, iLen As Integer
+        Dim bIsOpenCom As Boolean
+        Dim bln As Boolean, iTimeOut As Boolean
+        Dim tBeg As Long
+
+        Dim iTmpCmd As Integer
+
+        Dim iWaitLen As Integer
+
+        Dim iPcComKeyState As Integer
+
+        ' In prefix mode giComTxDatCnt extra bytes come before the lead code and are skipped.
+        If giComRxMode = 1 Then
+            iPcComKeyState = giComTxDatCnt
+        Else
+            iPcComKeyState = 0
+        End If
+
+        '
+        ' 屏蔽对于电脑上协议的处理 <2013-04-07> 
+        If frmSoftAdj.chkSoftAdj_2.Checked Then
+            Return False
+        End If
+        If Not frmPcCom.comCommun.IsOpen Then
+            If Not OpenPort() Then
+                HintComProcess("串口协议处理:接收数据:打开串口失败!")
+                Return False
+            End If
+        End If
+        '
+        tBeg = GetNowTime()
+        '
+        bIsOpenCom = frmSoftAdj.chkSoftAdj_0.Checked
+
+        ' The port is closed at the end only if chkSoftAdj_0 was checked on entry.
+        Dim waitTime As Integer
+
+        waitTime = iTime
+
+        Dim comMax As Integer
+        Dim comNumRec As Integer
+
+        comNumRec = 0
+        comMax = 0
+        iTimeOut = False
+        bln = True
+        Dim iLenChar As Integer
+        iLenChar = 0
+
+        Do While (bln)
+
+            n = frmPcCom.comCommun.BytesToRead
+
+            ' Once any byte arrives, the idle limit drops to COM_RX_DONE_TIME (800 polls) if it
+            ' was longer.
+            If n > comMax Then
+                If waitTime > COM_RX_DONE_TIME Then
+                    waitTime = COM_RX_DONE_TIME
+                End If
+                comMax = n
+                comNumRec = 0
+            End If
+
+            ' After iTime ms in total, the idle counter is set to its limit, so the next wait
+            ' without enough bytes ends in a timeout.
+            If GetNowTime() - tBeg > iTime Then
+                comNumRec = waitTime
+            End If
+
+            ' Each idle poll waits about 2 ms, so waitTime counts polls, not milliseconds.
+            DelayNms(2, 1)
+            'Status = 0 时解码引导码
+            If 0 = iLenChar Then
+                '
+                If n >= (iPcComKeyState + 6 + 1) Then
+
+                    ' The lead read is seven bytes: a key index, then six coded lead bytes.
+                    frmPcCom.comCommun.Read(gbytComRx, 0, iPcComKeyState + 6 + 1)
+
+                    ' 2012-09-15,注意:帧头及加密方式与"写入FLASH"的不同之处
+                    If 1 = giComRxMode Then
+                        For i = 0 To 6
+                            gbytComRx(i) = gbytComRx(iPcComKeyState + i)
+                        Next
+                    End If
+
+                    ' The first byte picks the gbytSecretRandom start for everything in this frame.
+                    gbytRxRandomDat = gbytComRx(0)
+
+                    For i = 1 To 6
+                        gbytComRx(i - 1) = gbytComRx(i)
+                    Next i
+                    '解码引导码
+                    ComRxDatDec(0, 6)
+
+                    ' A valid lead code starts with 5Ah once decoded.
+                    If gbytComRx(0) = &H5A Then  '0101 1010
+                        iTmpCmd = RxLeadCodeSort(gbytComRx(0), gbytComRx(1), gbytComRx(2), gbytComRx(3), gbytComRx(4), gbytComRx(5))
+                        'One Protocol
+                        If &HFF = iTmpCmd Then
+                            bln = False
+                            iTimeOut = True
+                            frmPcCom.comCommun.DiscardInBuffer()
+                            ShowComProcess(0, 0, 6)
+                            HintComProcess("接收引导码-->协议未知")
+                        ElseIf 4 = iTmpCmd Then  '单片机发送过来数据的长度有问题!
+                            ' Protocol row 4 is always rejected.
+                            bln = False
+                            iTimeOut = True
+                            frmPcCom.comCommun.DiscardInBuffer()
+                            ShowComProcess(0, 0, 6)
+                            HintComProcess("接收:引导码-->非法协议")
+                        Else
+                            ' The lead code's row gives how many length bytes follow; 0 ends the
+                            ' frame without error.
+                            iWaitLen = giRxAddrCnt(iTmpCmd)
+
+                            If 0 = iWaitLen Then
+                                frmPcCom.comCommun.DiscardInBuffer()
+                                bln = False
+                                ShowComProcess(0, 0, 6)
+                            Else
+                                iLenChar = 1
+                                comNumRec = 0
+                            End If
+                        End If
+                    Else
+                        bln = False
+                        iTimeOut = True
+                        frmPcCom.comCommun.DiscardInBuffer()
+                        ShowComProcess(0, 0, 6)
+                        HintComProcess("接收:引导码-->协议非法")
+                    End If
+                Else
+                    comNumRec = comNumRec + 1
+                    '2016-06-20
+                    ' ,实测最长耗时不大于1秒, 
+                    ' 这样设置 100, 2发2收的复杂操作时,100有可能不够
+                    If comNumRec >= waitTime Then
+                        bln = False
+                        iTimeOut = True
+                        frmPcCom.comCommun.DiscardInBuffer()
+                        HintComProcess("接收引导码-->通信超时")
+                    End If
+                End If
+                'Status = 1, 解码数据码长度
+            ElseIf 1 = iLenChar Then
+                '
+                If n >= iWaitLen Then
+
+                    ' The six lead bytes now sit at 0 to 5, so the length bytes follow at 6.
+                    frmPcCom.comCommun.Read(gbytComRx, 6, iWaitLen)
+                    '只需要解码要求长度部分
+                    ComRxDatDec(6, iWaitLen)
+
+                    ' &HFFFF1 marks a bad length and is treated as a timeout; 0 ends quietly.
+                    iLen = RxComDatCnt(iTmpCmd)
+
+                    If iLen = &HFFFF1 Then
+                        bln = False
+                        iTimeOut = True
+                        frmPcCom.comCommun.DiscardInBuffer()
+
+                    ElseIf iLen = 0 Then
+                        frmPcCom.comCommun.DiscardInBuffer()
+                        bln = False
+                        ShowComProcess(0, 0, 6 + iWaitLen)
+                    Else
+                        iLenChar = 2
+                        comNumRec = 0
+                    End If
+                Else
+                    comNumRec = comNumRec + 1
+                    '2016-06-20 , 实测最长耗时不大于1秒, 
+                    ' 这样设置 100, 2发2收的复杂操作时,100有可能不够
+                    If comNumRec >= waitTime Then
+                        bln = False
+                        iTimeOut = True
+                        frmPcCom.comCommun.DiscardInBuffer()
+                        HintComProcess("接收:相关个数-->通信超时")
+                    End If
+                End If
+            ElseIf 2 = iLenChar Then
+                '
+                If n >= iLen Then
+                    frmPcCom.comCommun.Read(gbytComRx, 6 + iWaitLen, iLen)
+
+                    ComRxDatDec(6 + iWaitLen, iLen)
+
+                    ' Type 2 (version) is shown only after RxComDatCode accepts it; the others
+                    ' are shown before decoding.
+                    If iTmpCmd <> 2 Then
+                        ShowComProcess(0, 0, 6 + iWaitLen + iLen)
+                    End If
+
+                    frmPcCom.comCommun.DiscardInBuffer()
+                    bln = False
+
+                    ' A decode result of &HFFFF1 makes the call return False.
+                    If RxComDatCode(iTmpCmd) = &HFFFF1 Then
+                        iTimeOut = True
+                    Else
+
+                        If iTmpCmd = 2 Then '协议类型2,查看版本号
+                            ShowComProcess(0, 0, 6 + iWaitLen + iLen)
+                        End If
+
+                    End If
+                Else
+                    comNumRec = comNumRec + 1
+                    '2016-06-20 , 实测最长耗时不大于1秒, 
+                    ' 这样设置 100, 2发2收的复杂操作时,100有可能不够
+                    If comNumRec >= waitTime Then
+                        bln = False
+                        iTimeOut = True
+                        frmPcCom.comCommun.DiscardInBuffer()
+                        HintComProcess("接收:数据码-->通信超时")
+                    End If
+                End If
+
+            End If
+
+            If frmSoftAdj.chkSoftAdj_2.Checked Then
+                bln = False
+                iTimeOut = True
+                frmPcCom.comCommun.DiscardInBuffer()
+                HintOtherOp("退出接收")
+            ElseIf frmSoftAdj.chkSoftAdj_0.Checked Then
+                ' 2016-07-12
+                ' A带A->B(应答)->C(喇叭报警)->D(喇叭报警,检查闪存校验和)时,打开闪存验证窗时,一旦打开,自动读取指令后,将自动关闭闪存验证窗,所以,要重设通信超时时间
+                waitTime = iTime
+                ' While the verify window is open, each finished or failed frame restarts the
+                ' wait, so only chkSoftAdj_2 ends the loop.
+                comNumRec = 0
+
+                If iTimeOut Or (Not bln) Then
+                    iTimeOut = False
+                    bln = True
+                    iLenChar = 0
+                    comMax = 0
+                    frmPcCom.comCommun.DiscardInBuffer()
+                End If
+            End If
+
+        Loop
+        '
+
+        If (iTimeOut) Then
+            HintComProcess(mstrSoftFace(100))
+        End If
+        '
+        If (bIsOpenCom) Then
+            ClosePort()
+        End If
+        '
+        If (iTimeOut) Then
+            ComProtRxDat = False
+        Else
+            ComProtRxDat = True
+        End If
+
+        Exit Function
+l_ContinueItErr:
+        If (bIsOpenCom) Then
+            ClosePort()
+        End If
+        ComProtRxDat = False
+    End Function
+
+    Public Function ComRxDatDec(ByVal iStartArr As Integer, ByVal iDecodeCnt As Integer) As Boolean
+
+        ' Each byte is taken down by gbytSecretRandom(gbytRxRandomDat), and the index steps on, wrapping
+        ' 255 to 0. The calls must come in stream order. With 10h and key 30h the result is (16 +
+        ' 256 - 48) Mod 256 = E0h.
+        Dim i As Integer
+
+        For i = iStartArr To iStartArr + iDecodeCnt - 1
+            '格式:接收数值=接收数值-密钥(电脑计算)
+            gbytComRx(i) = (gbytComRx(i) + 256 - gbytSecretRandom(gbytRxRandomDat)) Mod 256
+            ' 初始化Byte自变量
+            If gbytRxRandomDat >= &HFF Then
+                gbytRxRandomDat = 0
+            Else
+                gbytRxRandomDat = gbytRxRandomDat + 1
+            End If
+        Next i
+
+        Return True
+
+    End Function
+
+    '校验函数,只计算数据帧的部分
+    Public Function RxComChk(ByVal iStartChk As Integer, ByVal iEndChk As Integer) As Integer
+        ' Returns 1 on a match and 0 on a mismatch or a runtime error.
+        On Error GoTo l_ContinueIt
+
+        Dim iNum As Integer, i As Integer
+
+        If (gstrMcuSort = "LYCG003") Then
+            iNum = &H5AAD&
+
+            For i = iStartChk To iEndChk
+                iNum = iNum + gbytComRx(i)
+            Next i
+
+            ' LYCG003 uses a 16-bit sum stored low byte first after iEndChk. 5AADh plus 0100h
+            ' gives 5BADh, stored as AD 5B.
+            iNum = iNum Mod &H10000
+
+            If iNum = gbytComRx(iEndChk + 1) + gbytComRx(iEndChk + 2) * &H100 Then
+                RxComChk = 1
+            Else
+                RxComChk = 0
+            End If
+
+            Exit Function
+        End If
+
+        ' Other models keep the full sum from 5AADh, compared with four bytes stored high byte
+        ' first after iEndChk.
+        iNum = &H5AAD&
+
+        For i = iStartChk To iEndChk
+            iNum = iNum + gbytComRx(i)
+        Next i
+
+        If iNum =
+        CInt(gbytComRx(iEndChk + 1) * &H1000000& + gbytComRx(iEndChk + 2) * &H10000& + gbytComRx(iEndChk + 3) * &H100& + gbytComRx(iEndChk + 4)) Then
+
+            RxComChk = 1
+        Else
+            RxComChk = 0
+        End If
+        Exit Function
+l_ContinueIt: '
+        ShowErr("modSoftAdj->RxComChk")
+        RxComChk = 0
+
+    End Function
+
+    ''' <summary>
+    ''' The range is inclusive and the sum starts at 5AADh for every model. The full sum is
+    ''' returned, and callers keep the bytes they need.
+    ''' </summary>
+    Public Function TxComChk(ByVal iStartChk As Integer, ByVal iEndChk As Integer) As Integer
+        Dim i As Integer, iChkSum As Integer
+
+        If gstrMcuSort = "LYCG003" Then
+            iChkSum = &H5AAD&
+
+            For i = iStartChk To iEndChk
+                iChkSum = iChkSum + gbytComTx(i)
+            Next i
+        Else
+            iChkSum = &H5AAD&
+
+            For i = iStartChk To iEndChk
+                iChkSum = iChkSum + gbytComTx(i)
+            Next i
+        End If
+
+        TxComChk = iChkSum
+
+    End Function
+    '接收:相关个数
+    Public Function RxComDatCnt(ByVal iComSort As Integer) As Integer
+        ' Returns how many reply bytes to expect for command kind iComSort, read from the request
+        ' header in gbytComRx. 1048561 is the error result. Kinds without a case, and kind 1
+        ' when its check passes, return 0.
+        Dim i As Integer, iNum As Integer
+        Select Case iComSort
+            Case 1
+                ' Kind 1 needs gbytComRx bytes 6 to 9 to equal the four gbytFlashWriteMcuChk bytes. Any
+                ' difference is an error.
+                If (gbytFlashWriteMcuChk(0) <> gbytComRx(6)) Or (gbytFlashWriteMcuChk(1) <> gbytComRx(7)) Or (gbytFlashWriteMcuChk(2) <> gbytComRx(8)) Or (gbytFlashWriteMcuChk(3) <> gbytComRx(9)) Then
+                    HintComProcess("接收:相关个数-->写入FLASH数据校验错误")
+                    RxComDatCnt = 1048561
+                    Exit Function
+                End If
+            Case 2
+                ' The count is big-endian in bytes 10 and 11. For example, &H01 &H00 gives 256, so
+                ' 261 reply bytes are expected. Counts above 2054 are refused.
+                iNum = gbytComRx(10) * 256 + gbytComRx(11)
+                If iNum > 2054 Then
+                    HintComProcess("接收:相关个数-->出错:读取FLASH数据的个数超过缓冲区最大值")
+                    RxComDatCnt = 1048561
+                Else
+                    RxComDatCnt = iNum + 5
+                End If
+            Case 3
+                ' Same layout as kind 2, but with 4 extra bytes and a limit of 2055.
+                iNum = gbytComRx(10) * 256 + gbytComRx(11)
+                If iNum > 2055 Then
+                    HintComProcess("接收:相关个数-->出错:读取RAM数据的个数超过缓冲区最大值")
+                    RxComDatCnt = 1048561
+                Else
+                    RxComDatCnt = iNum + 4
+                End If
+            Case 5
+                ' Byte 6 picks row 0 to 6 of giArrayAddrCnt, counted from DMR0_FILE_EXTRA_CNT.
+                ' For example, &H52 picks row 2, giving giArrayAddrCnt(2, 1) + 4. Any other
+                ' value is an error.
+                If gbytComRx(6) = DMR0_FILE_EXTRA_CNT Then
+                    RxComDatCnt = giArrayAddrCnt(0, 1) + 4
+                ElseIf gbytComRx(6) = DMR0_FILE_EXTRA_CNT + 1 Then
+                    RxComDatCnt = giArrayAddrCnt(1, 1) + 4
+                ElseIf gbytComRx(6) = DMR0_FILE_EXTRA_CNT + 2 Then
+                    RxComDatCnt = giArrayAddrCnt(2, 1) + 4
+                ElseIf gbytComRx(6) = DMR0_FILE_EXTRA_CNT + 3 Then
+                    RxComDatCnt = giArrayAddrCnt(3, 1) + 4
+                ElseIf gbytComRx(6) = DMR0_FILE_EXTRA_CNT + 4 Then
+                    RxComDatCnt = giArrayAddrCnt(4, 1) + 4
+                ElseIf gbytComRx(6) = DMR0_FILE_EXTRA_CNT + 5 Then
+                    RxComDatCnt = giArrayAddrCnt(5, 1) + 4
+                ElseIf gbytComRx(6) = DMR0_FILE_EXTRA_CNT + 6 Then
+                    RxComDatCnt = giArrayAddrCnt(6, 1) + 4
+                Else
+                    HintComProcess("接收:相关个数-->出错:读取数组未定义,请用最新版尝试解决此问题!")
+                    RxComDatCnt = 1048561
+                End If
+
+            Case 14
+                ' Kind 14 keeps its big-endian count one byte earlier, in bytes 7 and 8, and
+                ' allows up to 2058.
+                iNum = gbytComRx(7) * 256 + gbytComRx(8)
+                If iNum > 2058 Then
+                    HintComProcess("接收:相关个数-->出错:读取RAM数据的个数超过缓冲区最大值")
+                    RxComDatCnt = 1048561
+                Else
+                    RxComDatCnt = iNum + 4
+                End If
+            Case Else
+                RxComDatCnt = 0
+        End Select
+
+    End Function
+
+    '接收:数据码
+    Public Function RxComDatCode(ByVal iComSort As Integer) As Integer
+        ' Decodes a flash read reply in gbytComRx. Bytes 6 to 9 hold the address, 10 and 11 the
+        ' count, data starts at 12, and the byte after the data is the per-reply offset. Returns
+        ' 1, 1048561 on error, or 0 for other kinds.
+        Dim i As Integer, j As Integer, iChkSum As Integer, iRxWaitTime As Integer
+        Dim iNum As Integer, iDatVal As Integer, iAdd As Integer, iRet As Integer
+        Select Case iComSort
+            Case 2
+                ' Big-endian address. For example, 00 01 00 00 gives 65536.
+                iAdd = gbytComRx(6) * 16777216L + gbytComRx(7) * 65536L + gbytComRx(8) * 256L + gbytComRx(9)
+                iNum = gbytComRx(10) * 256 + gbytComRx(11)
+                ' The checked range runs from byte 6 to 12 + iNum, which covers the header, the
+                ' data and the offset byte.
+                iRet = RxComChk(6, 11 + iNum + 1)
+                ' Counts above 2054 fail even when the checksum matches, keeping the same limit as
+                ' RxComDatCnt.
+                If iNum > 2054 Then
+                    iRet = 0
+                End If
+                If iRet Then '校验和正确
+                    ' The offset byte passes through gbytSecretCodeData once and is then added to
+                    ' every data byte.
+                    iDatVal = gbytSecretCodeData(gbytComRx(12 + iNum))
+                    j = 0
+                    For i = 12 To 12 + iNum - 1
+                        ' &H100 is added before the keystream byte is subtracted, so the value
+                        ' never goes below zero before Mod. For example, &H100 + &H10 - &H20 + 5 =
+                        ' &HF5.
+                        iChkSum = &H100 + gbytComRx(i) - gbytSecretRandom(j) + iDatVal
+                        iChkSum = iChkSum Mod &H100
+                        ' Only the start address picks the target array. All bytes of one reply go
+                        ' to the same array, indexed by absolute address.
+                        If iAdd < MCU_FLASH_CNT Then
+                            gbytMcuFlashTmp(i - 12 + iAdd) = gbytSecretCodeData(iChkSum)
+                        Else
+                            gbytMcuFlashTmp_Extern(i - 12 + iAdd) = gbytSecretCodeData(iChkSum)
+                        End If
+
+                        ' The decoded byte also replaces the raw byte, so afterwards gbytComRx
+                        ' holds plain data.
+                        gbytComRx(i) = gbytSecretCodeData(iChkSum)
+                        j = j + 1
+                        ' The keystream index wraps after 256 bytes, so the key repeats every 256
+                        ' data bytes.
+                        If j >= &H100 Then j = 0
+                    Next i
+                    ShowMcuFlash(gbytMcuFlashTmp, iAdd, iAdd + iNum - 1, False)
+                    RxComDatCode = 1
+                Else
+                    HintComProcess("接收:数据码-->出错:读取FLASH数据的和校验出错或取出个数出错!")
+                    RxComDatCode = 1048561
+                End If
+            Case Else
+                RxComDatCode = 0
+        End Select
+
+    End Function
+
+    '通过串口通信:根据协议进行通信
+    Public Function ProcComSeq(ByVal strCom As String) As Boolean
+        ' Runs a parsed command string. "TX" ... "TL" sends a block, "RX" ... "RL" waits for an
+        ' expected reply, and "EN" or any unknown token ends the run. The other tokens are hex
+        ' bytes. The first failed receive, or an empty block, stops the run with False.
+        Dim iStrIdx As Integer
+        Dim iTxDatIdx As Integer, iRxDatIdx As Integer, iNow As Boolean
+        Dim strSort As String, strDat As String, i As Integer
+
+        ' The port is opened here if needed and left open; callers close it.
+        If (frmPcCom.comCommun.IsOpen = False) Then
+            If (Not OpenPort()) Then
+                HintComProcess("串口通信:根据协议进行通信:打开串口失败!")
+                ProcComSeq = False
+                Exit Function
+            End If
+        End If
+        ConvComCode(strCom)
+
+        '扫描协议:发送、接收
+        iNow = True
+        iStrIdx = 0
+        While (1)
+            strSort = mstrComCodeTbl(iStrIdx)
+            Select Case strSort
+                Case "RX"
+
+                    iRxDatIdx = 0
+                    While (1)
+                        iStrIdx = iStrIdx + 1
+                        strDat = mstrComCodeTbl(iStrIdx)
+                        Select Case strDat
+                            Case "RL"
+                                iStrIdx = iStrIdx + 1
+                                Exit While
+                            Case "VA"
+                                Dim intVa As Integer, intTmp As Integer
+                                ' "VA" and the next two hex tokens form a 16-bit count. For
+                                ' example, VA 01 00 gives 256. The -1 makes the loop run exactly
+                                ' that many times, and VA 00 00 runs it zero times.
+                                intVa = (CInt(Val("&H" & mstrComCodeTbl(iStrIdx + 1))) << 8) + CInt(Val("&H" & mstrComCodeTbl(iStrIdx + 2))) - 1
+                                For intTmp = 0 To intVa
+                                    ' &H5A marks a reply position whose byte is captured rather
+                                    ' than compared.
+                                    gbytVaDatFlag(iRxDatIdx) = &H5A  'RX a Dat
+                                    iRxDatIdx = iRxDatIdx + 1
+                                Next intTmp
+                                iStrIdx += 2
+                            Case Else
+                                ' Literal tokens become the expected reply bytes. And 255 keeps
+                                ' only the low byte.
+                                gbytComRx_Cmp(iRxDatIdx) = CInt(Val("&H" & strDat)) And 255
+                                iRxDatIdx = iRxDatIdx + 1
+                        End Select
+                    End While
+                    ' An RX block with no bytes counts as failure.
+                    If iRxDatIdx > 0 Then
+                        iNow = RxSetComDat(iRxDatIdx, COM_RX_DONE_TIME)
+                    Else
+                        iNow = False
+                    End If
+
+                Case "TX"
+
+                    iTxDatIdx = 0
+                    While (1)
+                        iStrIdx = iStrIdx + 1
+                        strDat = mstrComCodeTbl(iStrIdx)
+                        Select Case strDat
+                            Case "TL"    'TXTL  发送区
+                                iStrIdx = iStrIdx + 1
+                                Exit While
+                            Case "VA"
+                                Dim intVa As Integer, intTmp As Integer
+                                intVa = (CInt(Val("&H" & mstrComCodeTbl(iStrIdx + 1))) << 8) + CInt(Val("&H" & mstrComCodeTbl(iStrIdx + 2))) - 1
+                                For intTmp = 0 To intVa
+                                    ' Send data comes from the gbytMcuArray ring that starts at
+                                    ' VADAT_TX_BASE_ADDR. giVaDatTxArr wraps at 768 and keeps its
+                                    ' value across calls until ResetBuffers(1).
+                                    gbytComTx(iTxDatIdx) = gbytMcuArray(VADAT_TX_BASE_ADDR + giVaDatTxArr)
+                                    giVaDatTxArr = giVaDatTxArr + 1
+                                    If giVaDatTxArr >= 768 Then
+                                        giVaDatTxArr = 0
+                                    End If
+                                    iTxDatIdx = iTxDatIdx + 1
+                                Next intTmp
+                                iStrIdx += 2
+                            Case Else
+                                gbytComTx(iTxDatIdx) = CInt(Val("&H" & strDat)) And 255
+                                iTxDatIdx = iTxDatIdx + 1
+                        End Select
+                    End While
+                    If iTxDatIdx > 0 Then
+                        ' The block goes out scrambled, one byte longer than iTxDatIdx.
+                        ComProtTxDat(iTxDatIdx)
+                    Else
+                        iNow = False
+                    End If
+
+                Case "EN"
+                    Exit While
+                Case Else
+                    Exit While
+            End Select
+            If Not iNow Then Exit While
+        End While
+        ProcComSeq = iNow
+
+    End Function
+
+    '串口通信:发送设定的串口数据
+    Public Function ComProtTxDat_RawData(ByVal iTxCnt As Integer) As Boolean
+
+        ' Sends the first iTxCnt bytes of gbytComTx as they are. Stale input is discarded
+        ' first so it cannot be read as the reply. Returns False if the output has not drained
+        ' within 2000 ms or if any error is raised.
+        On Error GoTo ErrTag
+        ShowComProcess(1, 0, iTxCnt)
+        frmPcCom.comCommun.DiscardInBuffer()
+        ' RxSetComDat uses giComTxDatCnt to skip the echoed bytes when giComRxMode is 1.
+        giComTxDatCnt = iTxCnt + 0
+        Dim comTmr As New Stopwatch
+        comTmr.Start()
+
+        frmPcCom.comCommun.Write(gbytComTx, 0, giComTxDatCnt)
+        While frmPcCom.comCommun.BytesToWrite
+            If comTmr.ElapsedMilliseconds > 2000 Then
+                frmPcCom.comCommun.DiscardOutBuffer()
+                Return False
+            End If
+            DelayNms(2, 1)
+        End While
+
+        Return True
+ErrTag:
+        Return False
+
+    End Function
+
+    '串口通信:发送设定的串口数据:随机往返设定字节的伪指令
+    Public Function ComProtTxDat(ByVal iTxCnt As Integer) As Boolean
+        ' Puts a random nonzero key byte in front, shifts the payload up by one and adds the
+        ' keystream, then sends iTxCnt + 1 bytes. gbytComTx must have room for iTxCnt + 1
+        ' entries.
+        Dim comTmr As Stopwatch, i As Integer, bRun As Boolean
+        Dim uZero As Byte, uZero1 As Byte
+        Dim uLast As Byte
+        Dim uSeeds As UInt64
+
+        On Error GoTo ErrTag
+
+        ' Taking the ticks Mod Int32.MaxValue keeps the seed within range for the Random
+        ' constructor.
+        uSeeds = CULng(System.DateTime.UtcNow.Ticks Mod Int32.MaxValue)
+        bRun = True
+        Dim random1 As Random = New Random(uSeeds)
+        ' Draws again until the key byte is not zero.
+        While bRun
+            uZero = (random1.Next(0, 65536) Mod 256)
+            If uZero <> 0 Then
+                bRun = False
+            End If
+        End While
+
+        ' uLast carries the byte to be placed next, and uZero1 saves the byte about to be
+        ' overwritten. For example, [A, B] with key k becomes [k, A + gbytSecretRandom(k), B +
+        ' gbytSecretRandom(k + 1)], each Mod 256.
+        uLast = gbytComTx(0)
+        gbytComTx(0) = uZero
+        For i = 0 To iTxCnt - 1
+            uZero1 = gbytComTx(i + 1)
+            gbytComTx(i + 1) = ((CInt(uLast) + gbytSecretRandom(uZero)) Mod 256)
+            uLast = uZero1
+            ' The key index wraps from 255 to 0.
+            If uZero >= 255 Then
+                uZero = 0
+            Else
+                uZero = uZero + 1
+            End If
+        Next i
+        frmPcCom.comCommun.DiscardInBuffer()
+        ' The count includes the leading key byte.
+        giComTxDatCnt = iTxCnt + 1
+        comTmr = New Stopwatch
+        comTmr.Start()
+        frmPcCom.comCommun.Write(gbytComTx, 0, giComTxDatCnt)
+
+        While frmPcCom.comCommun.BytesToWrite
+            If comTmr.ElapsedMilliseconds > 2000 Then
+                frmPcCom.comCommun.DiscardOutBuffer()
+                Return False
+            End If
+            DelayNms(2, 1)
+        End While
+        Return True
+ErrTag:
+        Return False
+
+
+    End Function
+
+
+    '串口通信:接收设定的串口数据
+    Public Function RxSetComDat(ByVal iComRxCnt As Integer, ByVal iRxWaitTime As Integer) As Boolean
+        ' Waits for the reply and then checks it against gbytComRx_Cmp. Positions marked &H5A in
+        ' gbytVaDatFlag are stored in the receive ring instead of compared. For model "LYCG003" no
+        ' check is done, so having enough bytes is enough.
+        Dim i As Integer
+        Dim iBytesToRead As Integer
+        Dim iRxCnt As Integer, iWaitTime As Integer, iPast As Long, iBytes As Integer
+        Dim iCnt As Integer, iRxCntAll As Integer
+        Dim bRunFlg As Boolean, bRxOk As Boolean
+
+        ' Bytes to read: echo mode adds our own giComTxDatCnt echoed bytes, and models other than
+        ' "LYCG003" add one leading byte. For example, echo on, 6 payload bytes and 7 sent bytes
+        ' give 14.
+        If giComRxMode = 1 Then
+            If gstrMcuSort = "LYCG003" Then
+                iRxCntAll = iComRxCnt + giComTxDatCnt
+            Else
+                iRxCntAll = iComRxCnt + 1 + giComTxDatCnt
+            End If
+        Else
+            If gstrMcuSort = "LYCG003" Then
+                iRxCntAll = iComRxCnt
+            Else
+                iRxCntAll = iComRxCnt + 1
+            End If
+        End If
+
+        If (frmPcCom.comCommun.IsOpen = False) Then
+            If (Not OpenPort()) Then
+                HintComProcess("接收设定的串口数据:打开串口失败!")
+                RxSetComDat = False
+                Exit Function
+            End If
+        End If
+
+        iPast = GetNowTime()
+        iWaitTime = iRxWaitTime
+        iCnt = 0
+        iBytes = 0
+        bRxOk = True
+        bRunFlg = True
+        Do While (bRunFlg)
+            iBytesToRead = frmPcCom.comCommun.BytesToRead
+            ' Once new bytes arrive, the wait limit drops to COM_RX_DONE_TIME and the idle count
+            ' starts again.
+            If (iBytesToRead > iBytes) Then
+                If (iWaitTime > COM_RX_DONE_TIME) Then
+                    iWaitTime = COM_RX_DONE_TIME
+                End If
+                iBytes = iBytesToRead
+                iCnt = 0
+            End If
+            ' After the caller's wait time the count is forced to the limit, so the next pass
+            ' without enough bytes ends in a timeout.
+            If GetNowTime() - iPast > iRxWaitTime Then iCnt = iWaitTime
+            DelayNms(2, 1)
+            If iBytesToRead >= iRxCntAll Then
+                ' Reads exactly iRxCntAll bytes. Any surplus stays in the port buffer.
+                iRxCnt = frmPcCom.comCommun.Read(gbytComRx, 0, iRxCntAll)
+                If (giComRxMode = 1) Then
+                    ' Moves the reply down over the echoed bytes. iComRxCnt + 1 bytes are copied,
+                    ' which includes the leading byte.
+                    For i = 0 To iComRxCnt
+                        gbytComRx(i) = gbytComRx(giComTxDatCnt + i)
+                    Next i
+                End If
+                If Not gstrMcuSort = "LYCG003" Then
+                    ' The leading byte is kept in gbytRxRandomDat, and the payload is moved to
+                    ' start at index 0 before it is descrambled.
+                    gbytRxRandomDat = gbytComRx(0)
+                    For i = 1 To iComRxCnt
+                        gbytComRx(i - 1) = gbytComRx(i)
+                    Next i
+                    ComRxDatDec(0, iComRxCnt)
+                    ShowComProcess(0, 0, iComRxCnt)
+                    For i = 0 To iComRxCnt - 1
+                        If gbytVaDatFlag(i) = &H5A Then
+                            ' Captured bytes go into the ring at VADAT_RX_BASE_ADDR. giVaDatRxArr
+                            ' wraps at 768.
+                            gbytMcuArray(VADAT_RX_BASE_ADDR + giVaDatRxArr) = gbytComRx(i)
+                            gbytVaDatFlag(iComRxCnt) = 0
+                            giVaDatRxArr = giVaDatRxArr + 1
+                            If giVaDatRxArr >= 768 Then
+                                giVaDatRxArr = 0
+                            End If
+                        Else
+                            ' The first mismatch clears the input and fails; later bytes are not
+                            ' checked.
+                            If (gbytComRx_Cmp(i) <> gbytComRx(i)) Then
+                                bRxOk = False
+                                frmPcCom.comCommun.DiscardInBuffer()
+                                HintComProcess("接收:接收设定的串口数据-->数据校验出错!")
+                                Exit For
+                            End If
+                        End If
+                    Next i
+                End If
+                bRunFlg = False
+            Else
+                iCnt = iCnt + 1
+                ' Timeout comes when the count reaches the limit, when elapsed time passes
+                ' iWaitTime, or after 2500 ms, whichever is first. The count goes up once per
+                ' 2-unit delay.
+                If (iCnt >= iWaitTime) Or (GetNowTime() - iPast >= iWaitTime) Or (GetNowTime() - iPast >= 2500) Then
+                    bRunFlg = False
+                    bRxOk = False
+                    frmPcCom.comCommun.DiscardInBuffer()
+                    HintComProcess("接收:接收设定的串口数据-->通信超时")
+                End If
+            End If
+        Loop
+        RxSetComDat = bRxOk
+
+    End Function
+
+    '接收设定的串口数据:失败
+    Public Function ComLeadConnectOp(ByVal iTryTimes As Integer, ByVal iRxWaitTime As Integer) As Boolean
+        ' Tries to get a reply from the radio. Model "LYCG003" switches between 115200 and 230400
+        ' baud; other models send a scrambled probe. Ticking any of the four stop boxes ends the
+        ' tries.
+        Dim bOk As Boolean, iTry As Integer, i As Integer
+        Dim iTxCnt As Integer, iRxCnt As Integer, iBaud As Integer
+        Dim bErrBaud As Boolean, bErrBaud1 As Boolean, bRxOk As Boolean
+        Dim iErrBaudCnt As Integer, iErrBaud115200Cnt As Integer, iErrBaud230400Cnt As Integer
+        Dim iCnt As Integer, bChg As Boolean
+        On Error GoTo ErrTag
+
+        If (frmPcCom.comCommun.IsOpen = False) Then
+            If (Not OpenPort()) Then
+                HintComProcess("接收设定的串口数据:打开串口失败!")
+                ComLeadConnectOp = False
+                Exit Function
+            End If
+        End If
+
+        ' PcComModule.IsBusy keeps an already confirmed baud rate. Otherwise the search starts at 230400.
+        If (gstrMcuSort = "LYCG003") Then
+            If PcComModule.IsBusy = False Then
+                giComBps = 230400
+                frmPcCom.comCommun.BaudRate = giComBps
+            End If
+            iErrBaudCnt = 0
+            iErrBaud115200Cnt = 0
+            iErrBaud230400Cnt = 0
+            bErrBaud = False
+            bErrBaud1 = False
+            bRxOk = False
+            For iTry = 0 To 300 - 1
+                If frmAdjMode.chkAdjMode_0.Checked = True Or frmRwCom.chkRwCom_2.Checked = True Or _
+                     frmGw3650.chkGw3650_5.Checked = True Or frmWriteHzZm.chkWriteHzZm_0.Checked = True Then
+                    Exit For
+                End If
+                ' Each baud rate has its own fixed probe.
+                If (giComBps = 230400) Then
+                    gbytComTx(0) = &HE0
+                    gbytComTx(1) = &HE0
+                    gbytComTx(2) = &HF8
+                    gbytComTx(3) = &HF8
+                    gbytComTx(4) = &HE6
+                    gbytComTx(5) = &HE6
+                    gbytComTx(6) = &HFE
+                    gbytComTx(7) = &HFE
+                    gbytComTx(8) = &HE6
+                    gbytComTx(9) = &HE6
+                    gbytComTx(10) = &HF8
+                    gbytComTx(11) = &HF8
+                    iTxCnt = 12
+                Else
+                    gbytComTx(0) = &HAD
+                    gbytComTx(1) = &HCE
+                    gbytComTx(2) = &HEF
+                    gbytComTx(3) = &H8C
+                    gbytComTx(4) = &HCE
+                    gbytComTx(5) = &H8C
+                    iTxCnt = 6
+                End If
+                ComProtTxDat_RawData(iTxCnt)
+                bRxOk = RxSetComDat(1, 50)
+                If bRxOk Then
+                    ' A reply of &HA6 counts as a hit for the current rate. Three hits at one rate
+                    ' lock it, and since the counts are never cleared, the hits need not be in a
+                    ' row.
+                    If (gbytComRx(0) = &HA6) Then
+                        If (giComBps = 115200) Then
+                            bErrBaud = True
+                            iErrBaud115200Cnt += 1
+                        ElseIf (giComBps = 230400) Then
+                            bErrBaud1 = True
+                            iErrBaud230400Cnt += 1
+                        End If
+                        If (bErrBaud1 AndAlso iErrBaud230400Cnt >= 3) Or (bErrBaud AndAlso iErrBaud115200Cnt >= 3) Then
+                            PcComModule.IsBusy = True
+                            Exit For
+                        End If
+                    Else
+                        bRxOk = False
+                    End If
+                End If
+                If Not bRxOk Then
+                    iErrBaudCnt += 1
+                    ' More than 256 failures in a row release the lock, so switching starts again.
+                    If iErrBaudCnt > 256 Then
+                        PcComModule.IsBusy = False
+                    End If
+                    If Not PcComModule.IsBusy Then
+
+                        If (frmMultiMain.chkMultiMain_AutoWr.Checked = True) Then
+
+                            ' With auto-write ticked, the rate changes after every 25 failures in
+                            ' a row; otherwise it changes after every failure.
+                            If (iErrBaudCnt Mod 25 = 0) Then
+                                If giComBps = 115200 Then
+                                    giComBps = 230400
+                                Else
+                                    giComBps = 115200
+                                End If
+                                frmPcCom.comCommun.BaudRate = giComBps
+                            End If
+
+                        Else
+
+                            If giComBps = 115200 Then
+                                giComBps = 230400
+                            Else
+                                giComBps = 115200
+                            End If
+                            frmPcCom.comCommun.BaudRate = giComBps
+                        End If
+                    End If
+                Else
+                    iErrBaudCnt = 0
+                End If
+
+                frmAdjMode.lblAdjMode_7.Text = gstrPortName & " -> " & CStr(iTry + 1)
+
+            Next iTry
+            frmAdjMode.lblAdjMode_7.Text = ""
+
+        Else
+            iRxCnt = 0
+            bChg = True
+            bRxOk = False
+
+            ' At least 15 tries are made.
+            If iTryTimes < 15 Then iTryTimes = 15
+            For iTry = 0 To iTryTimes - 1
+                If frmAdjMode.chkAdjMode_0.Checked = True Or frmRwCom.chkRwCom_2.Checked = True Or _
+                     frmGw3650.chkGw3650_5.Checked = True Or frmWriteHzZm.chkWriteHzZm_0.Checked = True Then
+                    Exit For
+                End If
+
+                bChg = False
+                If (bChg) Then
+                    gbytComTx(0) = &HBB
+                    gbytComTx(1) = &H7A
+                    gbytComTx(2) = &H6D
+                    gbytComTx(3) = &HF5
+                    gbytComTx(4) = &H49
+                    gbytComTx(5) = &H82
+                    gbytComTx(6) = &H9
+                    bChg = False
+                    ComProtTxDat_RawData(7)
+                    DelayNms(60, 1)
+                    bRxOk = False
+                Else
+                    ' Row 0 of gbytTxProtocol is the probe, and row 0 of gbytRxProtocol is the
+                    ' expected 6-byte reply.
+                    For i = 0 To 5
+                        gbytComTx(i) = gbytTxProtocol(0, i)
+                        gbytComRx_Cmp(i) = gbytRxProtocol(0, i)
+                    Next i
+
+                    ComProtTxDat(6)
+
+                    bRxOk = RxSetComDat(6, 50)
+                End If
+
+
+                If (bRxOk) Then
+                    If (iTry > 1) Then iTry -= 1
+                    iRxCnt += 1
+                    ' One good reply is enough to stop.
+                    If (iRxCnt >= 1) Then Exit For
+                Else
+                    iRxCnt = 0
+                    If (iTry + 1) Mod 2 = 0 Then
+                        If (bChg) Then
+                            bChg = False
+                        Else
+                            bChg = True
+                        End If
+                    End If
+                End If
+
+                frmAdjMode.lblAdjMode_7.Text = gstrPortName & " -> " & CStr(iTry + 1)
+
+
+            Next iTry
+            frmAdjMode.lblAdjMode_7.Text = ""
+
+        End If
+        ComLeadConnectOp = bRxOk
+        Exit Function
+
+ErrTag:
+        Return False
+    End Function
+
+    ''' <summary>
+    ''' Base value of byte 6 that picks a giArrayAddrCnt row in kind 5 of RxComDatCnt.
+    ''' </summary>
+    Public Const DMR0_FILE_EXTRA_CNT As Integer = &H50
+
 End Module

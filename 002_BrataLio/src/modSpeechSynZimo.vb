@@ -399,4 +399,47 @@ Module modSpeechSynZimo
 
     End Function
 
+    ''' <summary>
+    ''' Gives back the image value of a voice byte read from the radio. Inside the speech area
+    ''' WriteFlash takes gbytSecretCodeData(address Mod 256) off every byte before sending, so the
+    ''' radio holds that difference; adding the same key back restores the byte. For example, a
+    ''' read &amp;H10 at an address whose key is &amp;HF5 gives &amp;H05.
+    ''' </summary>
+    Function SpeechSyn_AnDatDec(ByVal bytAnDat As Byte, ByVal iAddr As Integer) As Byte
+        Return CByte((CInt(bytAnDat) + gbytSecretCodeData(iAddr Mod 256)) Mod 256)
+    End Function
+
+    ''' <summary>
+    ''' Opens the fixed voice file of voice chip strModel and puts its bytes into the image from
+    ''' giADDR_FIR_SP_FIXED_CODE_ADDR on, the layout WriteAnVoice then reads: fixed voice code, the
+    ''' start/end table ending with the 16-byte chip sort block, and the fixed voice data. A file
+    ''' longer than the speech area (up to giADDR_LAST_SP_DAT_W25Q32_ADDR) is cut. A missing or
+    ''' unreadable file leaves the image unchanged and returns False.
+    ''' </summary>
+    Function SpeechSyn_Fixed_OpenBinFile(ByVal strModel As String, ByVal strFilePath As String) As Boolean
+        Dim i As Integer
+        Dim bytFileDat() As Byte
+
+        On Error GoTo Err_
+
+        If My.Computer.FileSystem.FileExists(strFilePath) = False Then
+            HintComProcess("语音片" & strModel & ":固定语音文件不存在! " & strFilePath)
+            Return False
+        End If
+        bytFileDat = My.Computer.FileSystem.ReadAllBytes(strFilePath)
+
+        For i = 0 To bytFileDat.Count - 1
+            If (giADDR_FIR_SP_FIXED_CODE_ADDR + i > giADDR_LAST_SP_DAT_W25Q32_ADDR) Then
+                Exit For
+            End If
+            gbytMcuFlash(giADDR_FIR_SP_FIXED_CODE_ADDR + i) = bytFileDat(i)
+        Next
+        HintComProcess("语音片" & strModel & ":已打开固定语音文件 " & strFilePath)
+
+        Return True
+Err_:
+        ShowErr("modSpeechSynZimo->SpeechSyn_Fixed_OpenBinFile")
+        Return False
+    End Function
+
 End Module

@@ -1,0 +1,3 @@
+Public Class frm01aSpeechSyn
+
+End Class
