@@ -2,7 +2,7 @@ Option Compare Text
 
 Partial Module WirelessCopyScreen
 
-    Public Function LoadWirelessCopyOptions() As Boolean
+    Public Function WirelessCopyFetchConfig() As Boolean
 
         Dim channel1 As Integer
         Dim channel2 As Integer
@@ -10,9 +10,9 @@ Partial Module WirelessCopyScreen
         Dim ctl As Control
         Dim child As Control
 
-        ' This pairs with the DecrementOptMask near the end and nests inside the pair in
-        ' RefreshWirelessCopy. Keep the two calls paired on every path.
-        MultiMain.IncrementOptMask()
+        ' This pairs with the ProgramOptMask_Dec near the end and nests inside the pair in
+        ' WirelessCopyInitOp. Keep the two calls paired on every path.
+        ProgramOptMask_Inc()
 
         ' Every BeginUpdate here needs the EndUpdate in the matching loop below. Both loops visit
         ' top-level controls and one level of children only.
@@ -32,93 +32,89 @@ Partial Module WirelessCopyScreen
 
         Next ctl
 
-        If ChannelParameters.ModelCode <> "LYCG003" Then
+        ' The channel lists are rebuilt only for models other than LYCG003. Otherwise their contents
+        ' and selections stay as they were.
+        If gstrMcuSort <> "LYCG003" Then
 
-            ' The channel lists are rebuilt only in this case. Otherwise their contents and
-            ' selections stay as they were.
-            If ChannelParameters.ConfigFieldBk <= 0 Then
+            frmWirelessCopy.cboWirelessCopy_1.Items.Clear()
 
-                frmWirelessCopy.cboWirelessCopy_1.Items.Clear()
+            ' Item i holds the text i+1, so a stored 0 shows "1".
+            For channel1 = 1 To giChannelNumTotal
 
-                ' Item i holds the text i+1, so a stored 0 shows "1".
-                For channel1 = 1 To RadioMain.TimeoutSeconds
+                frmWirelessCopy.cboWirelessCopy_1.Items.Add(CStr(channel1))
 
-                    frmWirelessCopy.cboWirelessCopy_1.Items.Add(CStr(channel1))
+            Next channel1
 
-                Next channel1
+            ' An out-of-range index falls back to 0 and is written back, so SelectedIndex
+            ' never gets a value beyond the list.
+            If gbytMcuFlash(giSETMOMDE_ADDR_START + &HA9) >= frmWirelessCopy.cboWirelessCopy_1.Items.Count Then gbytMcuFlash(giSETMOMDE_ADDR_START + &HA9) = &H0
+            frmWirelessCopy.cboWirelessCopy_1.SelectedIndex = CInt(gbytMcuFlash(giSETMOMDE_ADDR_START + &HA9))
 
-                ' An out-of-range index falls back to 0 and is written back, so SelectedIndex
-                ' never gets a value beyond the list.
-                If SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &HA9) >= frmWirelessCopy.cboWirelessCopy_1.Items.Count Then SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &HA9) = &H0
-                frmWirelessCopy.cboWirelessCopy_1.SelectedIndex = CInt(SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &HA9))
+            frmWirelessCopy.cboWirelessCopy_2.Items.Clear()
 
-                frmWirelessCopy.cboWirelessCopy_2.Items.Clear()
+            For channel2 = 1 To giChannelNumTotal
 
-                For channel2 = 1 To RadioMain.TimeoutSeconds
+                frmWirelessCopy.cboWirelessCopy_2.Items.Add(CStr(channel2))
 
-                    frmWirelessCopy.cboWirelessCopy_2.Items.Add(CStr(channel2))
+            Next channel2
 
-                Next channel2
+            ' An out-of-range second value becomes index 15 (text "16"), or the last index
+            ' when the list is shorter. With giChannelNumTotal = 10 it becomes 9 ("10"). The
+            ' corrected index is written back into the image.
+            If gbytMcuFlash(giSETMOMDE_ADDR_START + &HAA) >= frmWirelessCopy.cboWirelessCopy_2.Items.Count Then
 
-                ' An out-of-range second value becomes index 15 (text "16"), or the last index
-                ' when the list is shorter. With TimeoutSeconds = 10 it becomes 9 ("10"). The
-                ' corrected index is written back into the image.
-                If SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &HAA) >= frmWirelessCopy.cboWirelessCopy_2.Items.Count Then
+                If giChannelNumTotal >= 16 Then
 
-                    If RadioMain.TimeoutSeconds >= 16 Then
+                    gbytMcuFlash(giSETMOMDE_ADDR_START + &HAA) = &HF
 
-                        SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &HAA) = &HF
+                Else
 
-                    Else
-
-                        SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &HAA) = RadioMain.TimeoutSeconds - 1
-
-                    End If
+                    gbytMcuFlash(giSETMOMDE_ADDR_START + &HAA) = giChannelNumTotal - 1
 
                 End If
-
-                frmWirelessCopy.cboWirelessCopy_2.SelectedIndex = CInt(SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &HAA))
-
-                frmWirelessCopy.cboWirelessCopy_3.Items.Clear()
-
-                For channel3 = 1 To RadioMain.TimeoutSeconds
-
-                    frmWirelessCopy.cboWirelessCopy_3.Items.Add(CStr(channel3))
-
-                Next channel3
-
-                If SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &HAB) >= frmWirelessCopy.cboWirelessCopy_3.Items.Count Then SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &HAB) = &H0
-                frmWirelessCopy.cboWirelessCopy_3.SelectedIndex = CInt(SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &HAB))
-
-                Dim channel4 As Integer
-
-                frmWirelessCopy.cboWirelessCopy_4.Items.Clear()
-
-                For channel4 = 1 To RadioMain.TimeoutSeconds
-
-                    frmWirelessCopy.cboWirelessCopy_4.Items.Add(CStr(channel4))
-
-                Next channel4
-
-                ' The fourth value uses the same fallback as the second value, not the reset to 0
-                ' used for the first and third.
-                If SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &HAC) >= frmWirelessCopy.cboWirelessCopy_4.Items.Count Then
-
-                    If RadioMain.TimeoutSeconds >= 16 Then
-
-                        SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &HAC) = &HF
-
-                    Else
-
-                        SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &HAC) = RadioMain.TimeoutSeconds - 1
-
-                    End If
-
-                End If
-
-                frmWirelessCopy.cboWirelessCopy_4.SelectedIndex = CInt(SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &HAC))
 
             End If
+
+            frmWirelessCopy.cboWirelessCopy_2.SelectedIndex = CInt(gbytMcuFlash(giSETMOMDE_ADDR_START + &HAA))
+
+            frmWirelessCopy.cboWirelessCopy_3.Items.Clear()
+
+            For channel3 = 1 To giChannelNumTotal
+
+                frmWirelessCopy.cboWirelessCopy_3.Items.Add(CStr(channel3))
+
+            Next channel3
+
+            If gbytMcuFlash(giSETMOMDE_ADDR_START + &HAB) >= frmWirelessCopy.cboWirelessCopy_3.Items.Count Then gbytMcuFlash(giSETMOMDE_ADDR_START + &HAB) = &H0
+            frmWirelessCopy.cboWirelessCopy_3.SelectedIndex = CInt(gbytMcuFlash(giSETMOMDE_ADDR_START + &HAB))
+
+            Dim channel4 As Integer
+
+            frmWirelessCopy.cboWirelessCopy_4.Items.Clear()
+
+            For channel4 = 1 To giChannelNumTotal
+
+                frmWirelessCopy.cboWirelessCopy_4.Items.Add(CStr(channel4))
+
+            Next channel4
+
+            ' The fourth value uses the same fallback as the second value, not the reset to 0
+            ' used for the first and third.
+            If gbytMcuFlash(giSETMOMDE_ADDR_START + &HAC) >= frmWirelessCopy.cboWirelessCopy_4.Items.Count Then
+
+                If giChannelNumTotal >= 16 Then
+
+                    gbytMcuFlash(giSETMOMDE_ADDR_START + &HAC) = &HF
+
+                Else
+
+                    gbytMcuFlash(giSETMOMDE_ADDR_START + &HAC) = giChannelNumTotal - 1
+
+                End If
+
+            End If
+
+            frmWirelessCopy.cboWirelessCopy_4.SelectedIndex = CInt(gbytMcuFlash(giSETMOMDE_ADDR_START + &HAC))
 
         End If
 
@@ -126,7 +122,7 @@ Partial Module WirelessCopyScreen
         ' The And &H3F And &HF0 mask keeps bits 4 and 5 only, so the low nibble is ignored.
         ' Variant &H15 or &H55 gives &H10 and matches; &H25 gives &H20 and does not. The first
         ' test also accepts "LYCG003" no matter what the device id is.
-        If (ChannelParameters.ModelCode = "LYCG003") Or ((DeviceId.ModelType = &HCC) And ((DeviceId.ModelVariant And &H3F And &HF0) = &H10)) Then
+        If (gstrMcuSort = "LYCG003") Or ((gi_RADIO_MODEL = &HCC) And ((gbytRadioIdLow_Cfg And &H3F And &HF0) = &H10)) Then
 
             frmWirelessCopy.cboWirelessCopy_5.Items.Clear()
             frmWirelessCopy.cboWirelessCopy_5.Items.Add("150.35000MHz")
@@ -137,26 +133,26 @@ Partial Module WirelessCopyScreen
             ' Only the stored codes &H15, &H25 and &H35 select the first three entries. Any other
             ' byte selects the last entry and is rewritten to &H45, so the image always holds a
             ' code that is listed.
-            If SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &HB6) = &H15 Then
+            If gbytMcuFlash(giSETMOMDE_ADDR_START + &HB6) = &H15 Then
 
                 frmWirelessCopy.cboWirelessCopy_5.SelectedIndex = 0
 
-            ElseIf SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &HB6) = &H25 Then
+            ElseIf gbytMcuFlash(giSETMOMDE_ADDR_START + &HB6) = &H25 Then
 
                 frmWirelessCopy.cboWirelessCopy_5.SelectedIndex = 1
 
-            ElseIf SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &HB6) = &H35 Then
+            ElseIf gbytMcuFlash(giSETMOMDE_ADDR_START + &HB6) = &H35 Then
 
                 frmWirelessCopy.cboWirelessCopy_5.SelectedIndex = 2
 
             Else
 
                 frmWirelessCopy.cboWirelessCopy_5.SelectedIndex = 3
-                SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &HB6) = &H45
+                gbytMcuFlash(giSETMOMDE_ADDR_START + &HB6) = &H45
 
             End If
 
-        ElseIf (DeviceId.ModelType = &HCA) And ((DeviceId.ModelVariant And &H3F And &HF0) = &H10) Then
+        ElseIf (gi_RADIO_MODEL = &HCA) And ((gbytRadioIdLow_Cfg And &H3F And &HF0) = &H10) Then
 
             frmWirelessCopy.cboWirelessCopy_5.Items.Clear()
             frmWirelessCopy.cboWirelessCopy_5.Items.Add("145.35000MHz")
@@ -164,82 +160,82 @@ Partial Module WirelessCopyScreen
 
             ' In these two-item lists, anything other than &H14 is rewritten to &H44 and shows the
             ' second entry.
-            If SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &HB6) = &H14 Then
+            If gbytMcuFlash(giSETMOMDE_ADDR_START + &HB6) = &H14 Then
 
                 frmWirelessCopy.cboWirelessCopy_5.SelectedIndex = 0
 
             Else
 
                 frmWirelessCopy.cboWirelessCopy_5.SelectedIndex = 1
-                SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &HB6) = &H44
+                gbytMcuFlash(giSETMOMDE_ADDR_START + &HB6) = &H44
 
             End If
 
-        ElseIf (DeviceId.ModelType = &HB3) And ((DeviceId.ModelVariant And &H3F And &HF0) = &H10) Then
+        ElseIf (gi_RADIO_MODEL = &HB3) And ((gbytRadioIdLow_Cfg And &H3F And &HF0) = &H10) Then
 
             frmWirelessCopy.cboWirelessCopy_5.Items.Clear()
             frmWirelessCopy.cboWirelessCopy_5.Items.Add("145.35000MHz")
             frmWirelessCopy.cboWirelessCopy_5.Items.Add("445.35000MHz")
 
-            If SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &HB6) = &H14 Then
+            If gbytMcuFlash(giSETMOMDE_ADDR_START + &HB6) = &H14 Then
 
                 frmWirelessCopy.cboWirelessCopy_5.SelectedIndex = 0
 
             Else
 
                 frmWirelessCopy.cboWirelessCopy_5.SelectedIndex = 1
-                SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &HB6) = &H44
+                gbytMcuFlash(giSETMOMDE_ADDR_START + &HB6) = &H44
 
             End If
 
-        ElseIf (DeviceId.ModelType = &HC6) And ((DeviceId.ModelVariant And &H3F And &HF0) = &H10) Then
+        ElseIf (gi_RADIO_MODEL = &HC6) And ((gbytRadioIdLow_Cfg And &H3F And &HF0) = &H10) Then
 
             frmWirelessCopy.cboWirelessCopy_5.Items.Clear()
             frmWirelessCopy.cboWirelessCopy_5.Items.Add("145.35000MHz")
             frmWirelessCopy.cboWirelessCopy_5.Items.Add("445.35000MHz")
 
-            If SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &HB6) = &H14 Then
+            If gbytMcuFlash(giSETMOMDE_ADDR_START + &HB6) = &H14 Then
 
                 frmWirelessCopy.cboWirelessCopy_5.SelectedIndex = 0
 
             Else
 
                 frmWirelessCopy.cboWirelessCopy_5.SelectedIndex = 1
-                SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &HB6) = &H44
+                gbytMcuFlash(giSETMOMDE_ADDR_START + &HB6) = &H44
 
             End If
 
-        ElseIf (DeviceId.ModelType = &HCB) And ((DeviceId.ModelVariant And &H3F) = &H11) Then
+        ElseIf (gi_RADIO_MODEL = &HCB) And ((gbytRadioIdLow_Cfg And &H3F) = &H11) Then
 
             frmWirelessCopy.cboWirelessCopy_5.Items.Clear()
             frmWirelessCopy.cboWirelessCopy_5.Items.Add("140.35000MHz")
             frmWirelessCopy.cboWirelessCopy_5.Items.Add("440.35000MHz")
 
-            If SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &HB6) = &H14 Then
+            If gbytMcuFlash(giSETMOMDE_ADDR_START + &HB6) = &H14 Then
 
                 frmWirelessCopy.cboWirelessCopy_5.SelectedIndex = 0
 
             Else
 
                 frmWirelessCopy.cboWirelessCopy_5.SelectedIndex = 1
-                SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &HB6) = &H44
+                gbytMcuFlash(giSETMOMDE_ADDR_START + &HB6) = &H44
 
             End If
 
-        ElseIf (DeviceId.ModelType = &HCE) And ((DeviceId.ModelVariant And &H3F And &HF0) = &H10) Then
+        ElseIf (gi_RADIO_MODEL = &HCE) And ((gbytRadioIdLow_Cfg And &H3F And &HF0) = &H10) Then
 
             frmWirelessCopy.cboWirelessCopy_5.Items.Clear()
             frmWirelessCopy.cboWirelessCopy_5.Items.Add("140.35000MHz")
             frmWirelessCopy.cboWirelessCopy_5.Items.Add("440.35000MHz")
 
-            If SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &HB6) = &H14 Then
+            If gbytMcuFlash(giSETMOMDE_ADDR_START + &HB6) = &H14 Then
 
                 frmWirelessCopy.cboWirelessCopy_5.SelectedIndex = 0
 
             Else
 
                 frmWirelessCopy.cboWirelessCopy_5.SelectedIndex = 1
-                SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &HB6) = &H44
+                gbytMcuFlash(giSETMOMDE_ADDR_START + &HB6) = &H44
 
             End If
 
@@ -251,22 +247,22 @@ Partial Module WirelessCopyScreen
             frmWirelessCopy.cboWirelessCopy_5.Items.Add("340.35000MHz")
             frmWirelessCopy.cboWirelessCopy_5.Items.Add("440.35000MHz")
 
-            If SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &HB6) = &H14 Then
+            If gbytMcuFlash(giSETMOMDE_ADDR_START + &HB6) = &H14 Then
 
                 frmWirelessCopy.cboWirelessCopy_5.SelectedIndex = 0
 
-            ElseIf SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &HB6) = &H24 Then
+            ElseIf gbytMcuFlash(giSETMOMDE_ADDR_START + &HB6) = &H24 Then
 
                 frmWirelessCopy.cboWirelessCopy_5.SelectedIndex = 1
 
-            ElseIf SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &HB6) = &H34 Then
+            ElseIf gbytMcuFlash(giSETMOMDE_ADDR_START + &HB6) = &H34 Then
 
                 frmWirelessCopy.cboWirelessCopy_5.SelectedIndex = 2
 
             Else
 
                 frmWirelessCopy.cboWirelessCopy_5.SelectedIndex = 3
-                SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &HB6) = &H44
+                gbytMcuFlash(giSETMOMDE_ADDR_START + &HB6) = &H44
 
             End If
 
@@ -275,10 +271,10 @@ Partial Module WirelessCopyScreen
 
         ' Bits 5 to 7 are cleared in the image itself, not just ignored. Only five option bits
         ' survive: &H01, &H02, &H04, &H08 and &H10 drive chk 0, 1, 2, 4 and 5.
-        SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &HA8) = SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &HA8) And &H1F
+        gbytMcuFlash(giSETMOMDE_ADDR_START + &HA8) = gbytMcuFlash(giSETMOMDE_ADDR_START + &HA8) And &H1F
 
 
-        If SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &HA8) And &H1 Then
+        If gbytMcuFlash(giSETMOMDE_ADDR_START + &HA8) And &H1 Then
 
             frmWirelessCopy.chkWirelessCopy_0.Checked = True
 
@@ -288,7 +284,7 @@ Partial Module WirelessCopyScreen
 
         End If
 
-        If SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &HA8) And &H2 Then
+        If gbytMcuFlash(giSETMOMDE_ADDR_START + &HA8) And &H2 Then
 
             frmWirelessCopy.chkWirelessCopy_1.Checked = True
 
@@ -298,7 +294,7 @@ Partial Module WirelessCopyScreen
 
         End If
 
-        If SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &HA8) And &H4 Then
+        If gbytMcuFlash(giSETMOMDE_ADDR_START + &HA8) And &H4 Then
 
             frmWirelessCopy.chkWirelessCopy_2.Checked = True
 
@@ -308,7 +304,7 @@ Partial Module WirelessCopyScreen
 
         End If
 
-        If SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &HA8) And &H8 Then
+        If gbytMcuFlash(giSETMOMDE_ADDR_START + &HA8) And &H8 Then
 
             frmWirelessCopy.chkWirelessCopy_4.Checked = True
 
@@ -318,7 +314,7 @@ Partial Module WirelessCopyScreen
 
         End If
 
-        If SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &HA8) And &H10 Then
+        If gbytMcuFlash(giSETMOMDE_ADDR_START + &HA8) And &H10 Then
 
             frmWirelessCopy.chkWirelessCopy_5.Checked = True
 
@@ -338,15 +334,15 @@ Partial Module WirelessCopyScreen
 
         ' The high byte is capped at &HF before it is shown, so the group number is at most
         ' 15*256+255 = 4095. A stored high byte &H12 is written back as &HF.
-        If SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &HA7) > &HF Then SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &HA7) = &HF
+        If gbytMcuFlash(giSETMOMDE_ADDR_START + &HA7) > &HF Then gbytMcuFlash(giSETMOMDE_ADDR_START + &HA7) = &HF
 
         ' The number is high byte * 256 + low byte. For example, &H03 and &H20 give 800.
-        frmWirelessCopy.txtWirelessCopy_0.Text = CStr((CInt(SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &HA7)) << 8) + CInt(SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &HA6)))
+        frmWirelessCopy.txtWirelessCopy_0.Text = CStr((CInt(gbytMcuFlash(giSETMOMDE_ADDR_START + &HA7)) << 8) + CInt(gbytMcuFlash(giSETMOMDE_ADDR_START + &HA6)))
 
 
         ' Only the value 1 enables the group. Any other byte is normalised to 0, and the group box
         ' is disabled.
-        If SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &HAD) = &H1 Then
+        If gbytMcuFlash(giSETMOMDE_ADDR_START + &HAD) = &H1 Then
 
             frmWirelessCopy.chkWirelessCopy_3.Checked = True
             frmWirelessCopy.grbWirelessCopy_0.Enabled = True
@@ -355,12 +351,12 @@ Partial Module WirelessCopyScreen
 
             frmWirelessCopy.chkWirelessCopy_3.Checked = False
             frmWirelessCopy.grbWirelessCopy_0.Enabled = False
-            SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &HAD) = &H0
+            gbytMcuFlash(giSETMOMDE_ADDR_START + &HAD) = &H0
 
         End If
 
 
-        MultiMain.DecrementOptMask()
+        ProgramOptMask_Dec()
 
         For Each ctl In frmWirelessCopy.Controls
 
@@ -379,49 +375,49 @@ Partial Module WirelessCopyScreen
         Next ctl
 
 
-        LoadWirelessCopyOptions = True
+        WirelessCopyFetchConfig = True
     End Function
 
 
-    Public Function ApplyWirelessCopyLabels() As Boolean
+    Public Function WirelessCopyShowFace() As Boolean
 
-        frmWirelessCopy.Text = StringTable.Texts(&HA0A)
+        frmWirelessCopy.Text = mstrSoftFace(&HA0A)
 
-        frmWirelessCopy.chkWirelessCopy_3.Text = StringTable.Texts(&HA11)
+        frmWirelessCopy.chkWirelessCopy_3.Text = mstrSoftFace(&HA11)
 
-        frmWirelessCopy.chkWirelessCopy_4.Text = StringTable.Texts(&HA12)
+        frmWirelessCopy.chkWirelessCopy_4.Text = mstrSoftFace(&HA12)
 
-        frmWirelessCopy.chkWirelessCopy_5.Text = StringTable.Texts(&HA13)
+        frmWirelessCopy.chkWirelessCopy_5.Text = mstrSoftFace(&HA13)
 
-        frmWirelessCopy.lblWirelessCopy_0.Text = StringTable.Texts(&HA0B)
+        frmWirelessCopy.lblWirelessCopy_0.Text = mstrSoftFace(&HA0B)
 
-        frmWirelessCopy.chkWirelessCopy_0.Text = StringTable.Texts(&HA0F)
+        frmWirelessCopy.chkWirelessCopy_0.Text = mstrSoftFace(&HA0F)
 
-        frmWirelessCopy.lblWirelessCopy_5.Text = StringTable.Texts(&HA14)
+        frmWirelessCopy.lblWirelessCopy_5.Text = mstrSoftFace(&HA14)
 
 
         ' Model &HCA replaces two of the default texts, so this must stay after the defaults are
         ' set.
-        If DeviceId.ModelType = &HCA Then
+        If gi_RADIO_MODEL = &HCA Then
 
-            frmWirelessCopy.chkWirelessCopy_3.Text = StringTable.Texts(&HA15)
+            frmWirelessCopy.chkWirelessCopy_3.Text = mstrSoftFace(&HA15)
 
-            frmWirelessCopy.lblWirelessCopy_5.Text = StringTable.Texts(&HA16)
+            frmWirelessCopy.lblWirelessCopy_5.Text = mstrSoftFace(&HA16)
 
         End If
 
-        ' A ScanStepIndex above 1 shows the A/B pair and the third and fourth lists. Otherwise
+        ' A giChannelGrpCnt above 1 shows the A/B pair and the third and fourth lists. Otherwise
         ' they are hidden and the box is shorter.
-        If RadioMain.ScanStepIndex > 1 Then
+        If giChannelGrpCnt > 1 Then
 
             frmWirelessCopy.lblWirelessCopy_0.Visible = False
             frmWirelessCopy.txtWirelessCopy_0.Visible = False
-            frmWirelessCopy.lblWirelessCopy_1.Text = StringTable.Texts(&HA0D)
-            frmWirelessCopy.lblWirelessCopy_2.Text = StringTable.Texts(&HA0E)
-            frmWirelessCopy.lblWirelessCopy_3.Text = StringTable.Texts(&HA0D)
-            frmWirelessCopy.lblWirelessCopy_4.Text = StringTable.Texts(&HA0E)
-            frmWirelessCopy.chkWirelessCopy_1.Text = StringTable.Texts(&HA10) & "A"
-            frmWirelessCopy.chkWirelessCopy_2.Text = StringTable.Texts(&HA10) & "B"
+            frmWirelessCopy.lblWirelessCopy_1.Text = mstrSoftFace(&HA0D)
+            frmWirelessCopy.lblWirelessCopy_2.Text = mstrSoftFace(&HA0E)
+            frmWirelessCopy.lblWirelessCopy_3.Text = mstrSoftFace(&HA0D)
+            frmWirelessCopy.lblWirelessCopy_4.Text = mstrSoftFace(&HA0E)
+            frmWirelessCopy.chkWirelessCopy_1.Text = mstrSoftFace(&HA10) & "A"
+            frmWirelessCopy.chkWirelessCopy_2.Text = mstrSoftFace(&HA10) & "B"
 
             frmWirelessCopy.grbWirelessCopy_0.Height = 185
 
@@ -433,16 +429,16 @@ Partial Module WirelessCopyScreen
             frmWirelessCopy.cboWirelessCopy_3.Visible = False
             frmWirelessCopy.cboWirelessCopy_4.Visible = False
 
-            frmWirelessCopy.lblWirelessCopy_1.Text = StringTable.Texts(&HA0D)
-            frmWirelessCopy.lblWirelessCopy_2.Text = StringTable.Texts(&HA0E)
-            frmWirelessCopy.chkWirelessCopy_1.Text = StringTable.Texts(&HA10)
+            frmWirelessCopy.lblWirelessCopy_1.Text = mstrSoftFace(&HA0D)
+            frmWirelessCopy.lblWirelessCopy_2.Text = mstrSoftFace(&HA0E)
+            frmWirelessCopy.chkWirelessCopy_1.Text = mstrSoftFace(&HA10)
 
             frmWirelessCopy.grbWirelessCopy_0.Height = 148
 
         End If
 
         ' This runs after both height settings, so "LYCG003" always gets height 53.
-        If (ChannelParameters.ModelCode = "LYCG003") Then
+        If (gstrMcuSort = "LYCG003") Then
 
             frmWirelessCopy.grbWirelessCopy_0.Height = 53
 
@@ -450,7 +446,7 @@ Partial Module WirelessCopyScreen
 
         ' For &HBD the whole variant byte must be &H21 or &H22. For &HBF only the low six bits are
         ' compared, so &H55 matches as well as &H15.
-        If ((DeviceId.ModelType = &HBD) And (DeviceId.ModelVariant = &H21)) Or ((DeviceId.ModelType = &HBD) And (DeviceId.ModelVariant = &H22)) Or ((DeviceId.ModelType = &HBF) And ((DeviceId.ModelVariant And &H3F) = &H15)) Then
+        If ((gi_RADIO_MODEL = &HBD) And (gbytRadioIdLow_Cfg = &H21)) Or ((gi_RADIO_MODEL = &HBD) And (gbytRadioIdLow_Cfg = &H22)) Or ((gi_RADIO_MODEL = &HBF) And ((gbytRadioIdLow_Cfg And &H3F) = &H15)) Then
 
             frmWirelessCopy.chkWirelessCopy_4.Visible = False
             frmWirelessCopy.chkWirelessCopy_5.Visible = False
@@ -459,7 +455,7 @@ Partial Module WirelessCopyScreen
 
         End If
 
-        ApplyWirelessCopyLabels = True
+        WirelessCopyShowFace = True
     End Function
 
 End Module

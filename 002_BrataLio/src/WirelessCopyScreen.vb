@@ -2,29 +2,29 @@ Option Compare Text
 
 Partial Module WirelessCopyScreen
 
-    Public Function RefreshWirelessCopy() As Boolean
+    Public Function WirelessCopyInitOp() As Boolean
 
         ' Option Compare Text makes this match ignore case. Model "DMR0" skips the whole load and
         ' still returns True.
-        If ChannelParameters.ModelCode = "DMR0" Then
-            RefreshWirelessCopy = True
+        If gstrMcuSort = "DMR0" Then
+            WirelessCopyInitOp = True
             Exit Function
         End If
 
         frmWirelessCopy.SuspendLayout()
 
-        MultiMain.IncrementOptMask()
+        ProgramOptMask_Inc()
 
-        Call ApplyWirelessCopyLabels()
+        Call WirelessCopyShowFace()
 
-        LoadWirelessCopyOptions()
+        WirelessCopyFetchConfig()
 
-        MultiMain.DecrementOptMask()
+        ProgramOptMask_Dec()
 
         frmWirelessCopy.ResumeLayout(True)
 
 
-        RefreshWirelessCopy = True
+        WirelessCopyInitOp = True
     End Function
 
 End Module

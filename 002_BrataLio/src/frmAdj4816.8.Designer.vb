@@ -15,6 +15,7 @@ Partial Class frmAdj4816
     Friend WithEvents cboAdj4816_2B0B As System.Windows.Forms.ComboBox
     Friend WithEvents Label205 As System.Windows.Forms.Label
     Friend WithEvents lblAdjMode_106 As System.Windows.Forms.Label
+    Friend WithEvents lblAdjMode_105 As System.Windows.Forms.Label
     Friend WithEvents Label207 As System.Windows.Forms.Label
     Friend WithEvents cboAdj4816_2B0C As System.Windows.Forms.ComboBox
     Friend WithEvents Label208 As System.Windows.Forms.Label

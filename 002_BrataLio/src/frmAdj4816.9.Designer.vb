@@ -48,6 +48,8 @@ Partial Class frmAdj4816
     Friend WithEvents cboAdj4816_2B9A As System.Windows.Forms.ComboBox
     Friend WithEvents Label248 As System.Windows.Forms.Label
     Friend WithEvents lblAdjMode_211 As System.Windows.Forms.Label
+    Friend WithEvents lblAdjMode_212 As System.Windows.Forms.Label
+    Friend WithEvents lblAdjMode_213 As System.Windows.Forms.Label
     Friend WithEvents Label250 As System.Windows.Forms.Label
     Friend WithEvents Label251 As System.Windows.Forms.Label
     Friend WithEvents Label252 As System.Windows.Forms.Label

@@ -1,17 +1,12 @@
 Imports NationalInstruments.NI4882
 
-Public Class frmFskSms
+Partial Public Class frmFskSms
     '-----------------------------------------------------------------------------------
     Private Sub frmFskSms_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' ResetModules runs an increment and then a decrement, so closing leaves the main form's
+        ' FskSmsFetchConfig runs an increment and then a decrement, so closing leaves the main form's
         ' update counter at its prior value.
-        Call SmsProtocol.ResetModules()
+        Call FskSmsFetchConfig()
         '내관련 정리.
-    End Sub
-    Private Sub frmFskSms_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' The texts go to the My.Forms default instance, so a separately created frmFskSms would
-        ' not receive them.
-        Call SmsProtocol.ApplyFskSmsTexts()
     End Sub
     '-----------------------------------------------------------------------------------
     Private Sub btnFskSms_0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFskSms_0.Click, btnFskSms_1.Click, btnFskSms_2.Click, btnFskSms_3.Click
@@ -22,13 +17,13 @@ Public Class frmFskSms
         ' are equal, the first matching Case runs.
         Select Case sSender
             Case btnFskSms_0.Text
-                Call SmsProtocol.PrepareSecondary()
+                Call FskSmsInitGrid()
             Case btnFskSms_1.Text
-                Call SmsProtocol.ApplyFskSmsTexts()
+                Call FskSmsShowFace()
             Case btnFskSms_2.Text
-                Call SmsProtocol.StartModules()
+                Call FskSmsUpdateSmsTx()
             Case btnFskSms_3.Text
-                Call SmsProtocol.StopModules()
+                Call FskSmsDatToGridShow()
         End Select
     End Sub
     '-----------------------------------------------------------------------------------

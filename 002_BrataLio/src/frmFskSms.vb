@@ -1,4 +1,4 @@
-Public Class frmFskSms
+Partial Public Class frmFskSms
 
     Private Sub frmFskSms_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Loaded from the program folder at 16x16; if Icon.ico is missing this throws and
@@ -6,6 +6,7 @@ Public Class frmFskSms
         Dim dicon As New System.Drawing.Icon(Application.StartupPath & "\Icon.ico", 16, 16)
         Me.Icon = dicon
         Call FskSmsInitOp()
+        Call FskSmsShowFace()
     End Sub
 
     Private Sub frmFskSms_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed

@@ -236,6 +236,57 @@ Herr:
     End Function
 
     ''' <summary>
+    ''' Redraws channel row iRow of dgvChInfo from the image, the way ChannelChInfoGridShow draws
+    ''' each row: a record whose Rx frequency is not valid BCD in range shows blank cells.
+    ''' </summary>
+    Public Function TaskOnlyRefreshTaskCh_1Ch(ByVal iRow As Integer) As Boolean
+        On Error GoTo LabErr
+        Dim j As Integer
+        Dim lngDatArr As Integer
+        Dim blnInRangeRx As Boolean
+
+        lngDatArr = iRow * 32 + giCHINFO_ADDR_START
+        If gbytMcuFlash(lngDatArr + 0) > 153 Or gbytMcuFlash(lngDatArr + 1) > 153 _
+         Or gbytMcuFlash(lngDatArr + 2) > 153 Or gbytMcuFlash(lngDatArr + 3) > 153 Or _
+            gbytMcuFlash(lngDatArr + 3) <= 0 Or _
+            (10 <= (gbytMcuFlash(lngDatArr + 0) And MANUFACTURER_CHAR_CNT) And (gbytMcuFlash(lngDatArr + 0) And MANUFACTURER_CHAR_CNT) <= MANUFACTURER_CHAR_CNT) Or _
+            (10 <= (gbytMcuFlash(lngDatArr + 1) And MANUFACTURER_CHAR_CNT) And (gbytMcuFlash(lngDatArr + 1) And MANUFACTURER_CHAR_CNT) <= MANUFACTURER_CHAR_CNT) Or _
+            (10 <= (gbytMcuFlash(lngDatArr + 2) And MANUFACTURER_CHAR_CNT) And (gbytMcuFlash(lngDatArr + 2) And MANUFACTURER_CHAR_CNT) <= MANUFACTURER_CHAR_CNT) Or _
+            (10 <= (gbytMcuFlash(lngDatArr + 3) And MANUFACTURER_CHAR_CNT) And (gbytMcuFlash(lngDatArr + 3) And MANUFACTURER_CHAR_CNT) <= MANUFACTURER_CHAR_CNT) Then
+            blnInRangeRx = False
+        Else
+            blnInRangeRx = DetFreInRange(CDbl(HexFormat(gbytMcuFlash(lngDatArr + 3)) & HexFormat(gbytMcuFlash(lngDatArr + 2)) & _
+                                              HexFormat(gbytMcuFlash(lngDatArr + 1)) & HexFormat(gbytMcuFlash(lngDatArr + 0))))
+        End If
+
+        For j = 0 To gstrGridChInfoCfgDef.Count - 1
+            If Not blnInRangeRx Then
+                If (gstrGridChInfoCfgDef(j) = "") Then
+                    Exit For
+                End If
+                gstrChInfo(iRow, j) = ""
+                frmChannel.dgvChInfo(j, iRow).Value = gstrChInfo(iRow, j)
+            Else
+                Select Case gstrGridChInfoCfgDef(j)
+                    Case "RxFreq", "TxFreq", "OffsetFre"
+                        ChannelDatToChFreShow(iRow, j, gstrGridChInfoCfgDef(j))
+                    Case "CtdcsDec", "CtdcsEnc"
+                        ChannelDatToChCtdcsShow(iRow, j, gstrGridChInfoCfgDef(j))
+                    Case "RandomFre", "DigCall", "Power", "Wn", "Scan", "Bcl", "Vox", "CtdcsCrack", "JmpPwd", "Scr", "Comp", _
+                         "PttId", "ScrGrp", "OnlyRx", "Sft", "Rev", "CtDegree", "SpMute", "SignalSel", "SignalDec", "SignalEnc", _
+                         "ChName", "ScrFre", "CtdcsCode", "SpeCode"
+                        ChannelDatToParaShow(iRow, j, gstrGridChInfoCfgDef(j))
+                End Select
+            End If
+        Next
+
+        Return True
+LabErr:
+        ShowErr("modChannel->TaskOnlyRefreshTaskCh_1Ch")
+        Return False
+    End Function
+
+    ''' <summary>
     ''' Byte +3 is the most significant frequency byte. Zero and anything above &amp;H99, including
     ''' the 255 fill, count as out of range without being parsed.
     ''' </summary>

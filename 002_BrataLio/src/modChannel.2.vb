@@ -1,5 +1,301 @@
 Partial Module modChannel
 
+    '************************************************************************************************
+    ' ROUTINE: ChannelInitOp
+    ' Description: Applies radio and channel properties to the channel maximum scroll bar value.
+    '
+    Public Function ChannelInitOp() As Boolean
+
+        ' Any runtime error jumps to ErrorHandler. The handler returns False and still calls
+        ' ProgramOptMask_Dec, so ProgramOptMask_Inc is balanced on both paths.
+        On Error GoTo ErrorHandler
+
+        ' Set the channel fetch and save control variable
+        ProgramOptMask_Inc()
+
+        ' Panel1 follows the checkbox on every call; a checked box hides it.
+        If frmChannel.chkChannel_0.Checked Then
+            frmChannel.SplitCont_Channel_1.Panel1Collapsed = True
+        Else
+            frmChannel.SplitCont_Channel_1.Panel1Collapsed = False
+        End If
+
+        ' The channel total is fixed before the grid is built.
+        ChannelGetTotalCh()
+
+        ChannelInitChInfoGrid()
+
+        ChannelChInfoGridShow()
+
+        ' Setup channel screen form text
+        ChannelShowFace()
+
+        If gbAlreInitBatchInput Then
+            ' Skip setting
+        Else
+            ' This runs only on the first call that gets this far. The flag is set only after
+            ' ChannelInitBatchOp returns, so an error inside it leaves the flag False and the next
+            ' call tries again.
+            ChannelInitBatchOp()
+        End If
+
+        ' Set screen initialization condition
+        gbAlreInitBatchInput = True
+
+        '
+        ' Setup some custom settings
+        If gstrMcuSort = "LYCG003" And gstrChGrpNum = "2" Then
+            ' This model has two banks of channels
+            frmChannel.vsChannel_0.Maximum = giExtChTotal * 2 - 1
+        Else
+            ' Determine for all other models
+            If gi_RADIO_MODEL = 115 And ((gbytRadioIdLow_Cfg And 240) = 16 Or (gbytRadioIdLow_Cfg And 240) = 32) Then
+                ' 240 is &HF0, so (gbytRadioIdLow_Cfg And 240) keeps the upper nibble. 16 covers gbytRadioIdLow_Cfg &H10
+                ' to &H1F and 32 covers &H20 to &H2F. A Maximum of 1 leaves two positions, 0 and
+                ' 1.
+                frmChannel.vsChannel_0.Maximum = 1
+            ElseIf gi_RADIO_MODEL = 189 And gbytRadioIdLow_Cfg = 33 Then
+                frmChannel.vsChannel_0.Maximum = 32
+            ElseIf gi_RADIO_MODEL = 189 And gbytRadioIdLow_Cfg = 34 Then
+                frmChannel.vsChannel_0.Maximum = 44
+            ElseIf gi_RADIO_MODEL = 103 And gbytRadioIdLow_Cfg = 18 Then
+                ' This must stay above the upper-nibble group that also matches gi_RADIO_MODEL 103 with
+                ' gbytRadioIdLow_Cfg 18 (&H12). That group would set 198.
+                frmChannel.vsChannel_0.Maximum = 127
+            ElseIf gi_RADIO_MODEL = 101 And (gbytRadioIdLow_Cfg And 240) = 16 Or _
+                gi_RADIO_MODEL = 108 And (gbytRadioIdLow_Cfg And 240) = 16 Or _
+                gi_RADIO_MODEL = 109 And (gbytRadioIdLow_Cfg And 240) = 16 Or _
+                gi_RADIO_MODEL = 112 And (gbytRadioIdLow_Cfg And 240) = 16 Then
+                frmChannel.vsChannel_0.Maximum = 98
+            ElseIf gi_RADIO_MODEL = 105 And (gbytRadioIdLow_Cfg And 240) = 32 Then
+                frmChannel.vsChannel_0.Maximum = 79
+            ElseIf gi_RADIO_MODEL = 102 And (gbytRadioIdLow_Cfg = 22) Or gi_RADIO_MODEL = 102 And (gbytRadioIdLow_Cfg = 137) Then
+                ' This also has to come before the 102 upper-nibble group. gbytRadioIdLow_Cfg 22 (&H16) gets
+                ' 95 here, where the group would give 198.
+                frmChannel.vsChannel_0.Maximum = 95
+            ElseIf gi_RADIO_MODEL = 176 And (gbytRadioIdLow_Cfg And &H3F) = 20 Then
+                ' &H3F keeps the low six bits, so gbytRadioIdLow_Cfg &H54 gives 20. A Maximum of 159 allows
+                ' 160 positions, 0 to 159.
+                frmChannel.vsChannel_0.Maximum = 159
+            ElseIf gi_RADIO_MODEL = 176 And (gbytRadioIdLow_Cfg And &H3F) = 19 Then
+                frmChannel.vsChannel_0.Maximum = 159
+            ElseIf gi_RADIO_MODEL = 176 And (gbytRadioIdLow_Cfg And &H3F) = 21 Then
+                frmChannel.vsChannel_0.Maximum = 249
+            ElseIf gi_RADIO_MODEL = 176 And (gbytRadioIdLow_Cfg And &H3F) = 23 Then
+                frmChannel.vsChannel_0.Maximum = 249
+            ElseIf (gi_RADIO_MODEL = 191 And (gbytRadioIdLow_Cfg And &H3F) = 19) Or _
+                   (gi_RADIO_MODEL = 196 And (gbytRadioIdLow_Cfg And &H3F) = 33) Or _
+                   (gi_RADIO_MODEL = 176 And (gbytRadioIdLow_Cfg And &H3F) = 18) Or _
+                   (gi_RADIO_MODEL = 176 And (gbytRadioIdLow_Cfg And &H3F) = 29) Then
+                ' This is the same model/menu set that selects the Scan-OS and Scan-GS captions in
+                ' ChannelShowFace, without gi_RADIO_MODEL 213.
+                frmChannel.vsChannel_0.Maximum = 79
+            ElseIf (gi_RADIO_MODEL = 196 And (gbytRadioIdLow_Cfg And &H3F) = 44) Or _
+                   (gi_RADIO_MODEL = 191 And (gbytRadioIdLow_Cfg And &H3F) = 36) Then
+                frmChannel.vsChannel_0.Maximum = 15
+            ElseIf (gi_RADIO_MODEL = 196 And (gbytRadioIdLow_Cfg And &H3F) = 25) Or _
+                   (gi_RADIO_MODEL = 196 And (gbytRadioIdLow_Cfg And &H3F) = 36) Then
+                frmChannel.vsChannel_0.Maximum = 199
+            ElseIf gi_RADIO_MODEL = 196 And (gbytRadioIdLow_Cfg And &H3F) = 16 Then
+                frmChannel.vsChannel_0.Maximum = 249
+            ElseIf gi_RADIO_MODEL = 196 And (gbytRadioIdLow_Cfg And &H3F) = 27 Then
+                frmChannel.vsChannel_0.Maximum = 249
+            ElseIf gi_RADIO_MODEL = 196 And (gbytRadioIdLow_Cfg And &H3F) = 63 Then
+                frmChannel.vsChannel_0.Maximum = 249
+            ElseIf gi_RADIO_MODEL = 196 And (gbytRadioIdLow_Cfg And &H3F) = 53 Then
+                frmChannel.vsChannel_0.Maximum = 249
+            ElseIf gi_RADIO_MODEL = 196 And (gbytRadioIdLow_Cfg And &H3F And &HF0) = 48 Then
+                frmChannel.vsChannel_0.Maximum = 249
+            ElseIf gi_RADIO_MODEL = 191 And (gbytRadioIdLow_Cfg And &H3F) = 21 Then
+                ' This uses CHANNEL_TOTAL_CNT rather than a fixed value.
+                frmChannel.vsChannel_0.Maximum = CHANNEL_TOTAL_CNT - 1
+            ElseIf gi_RADIO_MODEL = 191 And (gbytRadioIdLow_Cfg And &H3F) = 26 Then
+                frmChannel.vsChannel_0.Maximum = 249
+            ElseIf gi_RADIO_MODEL = 200 And (gbytRadioIdLow_Cfg And &H3F And &HF0) = 16 Then
+                frmChannel.vsChannel_0.Maximum = 198
+            ElseIf gi_RADIO_MODEL = 102 And (gbytRadioIdLow_Cfg And 240) = 16 Or _
+                   gi_RADIO_MODEL = 103 And (gbytRadioIdLow_Cfg And 240) = 16 Or _
+                   gi_RADIO_MODEL = 104 And (gbytRadioIdLow_Cfg And 240) = 16 Or _
+                   gi_RADIO_MODEL = 107 And (gbytRadioIdLow_Cfg And 240) = 16 Or _
+                   gi_RADIO_MODEL = 110 And (gbytRadioIdLow_Cfg And 240) = 16 Or _
+                   gi_RADIO_MODEL = 111 And (gbytRadioIdLow_Cfg And 240) = 16 Or _
+                   gi_RADIO_MODEL = 116 And (gbytRadioIdLow_Cfg And 240) = 16 Or _
+                   gi_RADIO_MODEL = 105 And (gbytRadioIdLow_Cfg And 240) = 16 Or _
+                   gi_RADIO_MODEL = 170 And (gbytRadioIdLow_Cfg And 240) = 16 Then
+                frmChannel.vsChannel_0.Maximum = 198
+            ElseIf gi_RADIO_MODEL = 174 And (gbytRadioIdLow_Cfg = 19) Then
+                ' This exact test must stay above the gi_RADIO_MODEL 174 upper-nibble group further down.
+                ' That group also matches gbytRadioIdLow_Cfg 19 (&H13) and would set 15.
+                frmChannel.vsChannel_0.Maximum = 31
+            ElseIf gi_RADIO_MODEL = 41 And (gbytRadioIdLow_Cfg And &H3F) = 25 Then
+                frmChannel.vsChannel_0.Maximum = 115
+            ElseIf gi_RADIO_MODEL = 208 And (gbytRadioIdLow_Cfg And &H3F) = 18 Then
+                frmChannel.vsChannel_0.Maximum = 79
+            ElseIf gi_RADIO_MODEL = 106 And (gbytRadioIdLow_Cfg And 240) = 16 Or _
+                gi_RADIO_MODEL = 113 And (gbytRadioIdLow_Cfg And 240) = 16 Or _
+                gi_RADIO_MODEL = 118 And (gbytRadioIdLow_Cfg And 240) = 16 Or _
+                gi_RADIO_MODEL = 171 And (gbytRadioIdLow_Cfg And 240) = 16 Or _
+                gi_RADIO_MODEL = 172 And (gbytRadioIdLow_Cfg And 240) = 16 Or _
+                gi_RADIO_MODEL = 173 And gbytRadioIdLow_Cfg = 17 Or _
+                gi_RADIO_MODEL = 173 And gbytRadioIdLow_Cfg = 18 Or _
+                gi_RADIO_MODEL = 173 And gbytRadioIdLow_Cfg = 33 Or _
+                gi_RADIO_MODEL = 174 And (gbytRadioIdLow_Cfg And 240) = 16 Or _
+                gi_RADIO_MODEL = 174 And (gbytRadioIdLow_Cfg And 240) = 32 Or _
+                gi_RADIO_MODEL = 174 And (gbytRadioIdLow_Cfg And 240) = 48 Or _
+                gi_RADIO_MODEL = 174 And (gbytRadioIdLow_Cfg And 240) = 64 Or _
+                gi_RADIO_MODEL = 171 And (gbytRadioIdLow_Cfg = 33) Or _
+                gi_RADIO_MODEL = 170 And (gbytRadioIdLow_Cfg And 240) = 32 Then
+                frmChannel.vsChannel_0.Maximum = 15
+            ElseIf giChGrpTotal_ExtGrp_Cnt > 0 Then
+                Dim amount As Integer
+                ' With one segment, direction 1 uses the length itself as Maximum. Any other
+                ' direction uses length - 1, so a length of 100 gives 99.
+                If giChGrpTotal_ExtGrp_Cnt = 1 Then
+                    If arrgiChGrpTotal_ExtGrp_VfoList(0) = 1 Then
+                        amount = arrgiChGrpTotal_ExtGrp_ChNoList(0)
+                    Else
+                        amount = (arrgiChGrpTotal_ExtGrp_ChNoList(0) - 1)
+                    End If
+                    frmChannel.vsChannel_0.Maximum = amount
+                ElseIf giChGrpTotal_ExtGrp_Cnt = 2 Then
+                    If arrgiChGrpTotal_ExtGrp_VfoList(0) = 1 Then
+                        ' With two segments the top index is CHANNEL_B_GRP_FIR plus the second segment's
+                        ' length, for example 100 + 50 = 150. It is 149 when arrgiChGrpTotal_ExtGrp_VfoList(0)
+                        ' is not 1. Only the first segment's direction is read.
+                        amount = CHANNEL_B_GRP_FIR + arrgiChGrpTotal_ExtGrp_ChNoList(1)
+                    Else
+                        amount = (CHANNEL_B_GRP_FIR + arrgiChGrpTotal_ExtGrp_ChNoList(1) - 1)
+                    End If
+                    frmChannel.vsChannel_0.Maximum = amount
+                Else
+                    ' With more than two segments Maximum keeps its previous value, and the
+                    ' function still returns True.
+                    MsgBox("Error 240601_154501")
+                End If
+            Else
+                ' Maximum is the highest index, not a count, so a count of 128 gives 127.
+                frmChannel.vsChannel_0.Maximum = CHANNEL_TOTAL_CNT - 1
+            End If
+        End If
+
+        ' Clear the channel fetch and save control variable
+        ProgramOptMask_Dec()
+
+        ' This is also reached after the segment message box, because that branch raises no error.
+        Return True
+
+' -------------------------------------------------------------------------------------------
+' Routine Error Handling
+ErrorHandler:
+' -------------------------------------------------------------------------------------------
+
+        ' Set error return
+        ChannelInitOp = False
+
+        ' Clear the channel fetch and save control variable
+        ProgramOptMask_Dec()
+
+        Call ShowErr("modChannel->ChannelInitOp  260421_172905")
+    End Function
+
+    '************************************************************************************************
+    ' ROUTINE: ChannelShowFace
+    ' Description: Apply screen text to the channel form
+    '
+    Public Function ChannelShowFace() As Boolean
+
+        ' -------------------------------------------------------------------------------------------
+        ' Routine Body
+
+        ' Channel form
+        frmChannel.Text = mstrSoftFace(250)
+        ' This function has no error handler, so an exception passes to the caller. When called
+        ' from ChannelInitOp it lands in that handler, which returns False.
+        frmChannel.chkChannel_0.Text = mstrSoftFace(2540)
+        frmChannel.btnChannel_0.Text = mstrSoftFace(2541)
+        ' Channel group frames
+        frmChannel.grbChannel_0.Text = mstrSoftFace(2542)
+        frmChannel.grbChannel_1.Text = mstrSoftFace(2543)
+        frmChannel.grbChannel_2.Text = mstrSoftFace(2544)
+        frmChannel.grbChannel_3.Text = mstrSoftFace(2545)
+        ' Channel controls
+        frmChannel.lblChannel_0.Text = mstrSoftFace(2546)
+        frmChannel.lblChannel_1.Text = mstrSoftFace(2547)
+        frmChannel.lblChannel_2.Text = mstrSoftFace(2548)
+        frmChannel.lblChannel_3.Text = mstrSoftFace(2549)
+        frmChannel.lblChannel_4.Text = mstrSoftFace(2550)
+        '
+        frmChannel.lblChannel_5.Text = mstrSoftFace(2556)
+        frmChannel.lblChannel_6.Text = mstrSoftFace(2557)
+        frmChannel.lblChannel_7.Text = mstrSoftFace(2558)
+        '
+        frmChannel.radChannel_10.Text = mstrSoftFace(2551)
+        frmChannel.radChannel_11.Text = mstrSoftFace(2552)
+        frmChannel.radChannel_12.Text = mstrSoftFace(2554)
+        frmChannel.radChannel_13.Text = mstrSoftFace(2555)
+        '
+        frmChannel.radChannel_14.Text = mstrSoftFace(2553)
+        ' Entries 2551 and 2552 are shared with radChannel_10 and radChannel_11.
+        frmChannel.radChannel_15.Text = mstrSoftFace(2551)
+        frmChannel.radChannel_16.Text = mstrSoftFace(2552)
+        frmChannel.radChannel_17.Text = mstrSoftFace(2559)
+        frmChannel.radChannel_18.Text = mstrSoftFace(2560)
+        '
+        frmChannel.lblChannel_7.Text = mstrSoftFace(742)
+        frmChannel.lblChannel_8.Text = mstrSoftFace(701)
+        frmChannel.lblChannel_9.Text = mstrSoftFace(705)
+        '
+        If (gi_RADIO_MODEL = 191 And (gbytRadioIdLow_Cfg And &H3F) = 19) Or _
+           (gi_RADIO_MODEL = 196 And (gbytRadioIdLow_Cfg And &H3F) = 33) Or _
+           (gi_RADIO_MODEL = 176 And (gbytRadioIdLow_Cfg And &H3F) = 18) Or _
+           (gi_RADIO_MODEL = 176 And (gbytRadioIdLow_Cfg And &H3F) = 29) Or _
+           (gi_RADIO_MODEL = 213 And (gbytRadioIdLow_Cfg And &H3F And &HF0) = 32) Then
+            ' This condition is the 79-channel set in ChannelInitOp plus gi_RADIO_MODEL 213. The
+            ' literal does not come from the string table, so it stays the same in every language.
+            frmChannel.lblChannel_10.Text = "Scan-OS"
+        Else
+            frmChannel.lblChannel_10.Text = mstrSoftFace(707)
+        End If
+        '
+        frmChannel.lblChannel_11.Text = mstrSoftFace(713)
+        frmChannel.lblChannel_12.Text = mstrSoftFace(703)
+        frmChannel.lblChannel_13.Text = mstrSoftFace(738)
+        frmChannel.lblChannel_14.Text = mstrSoftFace(739)
+        frmChannel.lblChannel_15.Text = mstrSoftFace(733)
+        frmChannel.lblChannel_16.Text = mstrSoftFace(736)
+        frmChannel.lblChannel_17.Text = mstrSoftFace(743)
+        frmChannel.lblChannel_18.Text = mstrSoftFace(1449)
+        frmChannel.lblChannel_19.Text = mstrSoftFace(1451)
+        frmChannel.lblChannel_20.Text = mstrSoftFace(1452)
+        frmChannel.lblChannel_21.Text = mstrSoftFace(623)
+        '
+        If (gi_RADIO_MODEL = 191 And (gbytRadioIdLow_Cfg And &H3F) = 19) Or _
+           (gi_RADIO_MODEL = 196 And (gbytRadioIdLow_Cfg And &H3F) = 33) Or _
+           (gi_RADIO_MODEL = 176 And (gbytRadioIdLow_Cfg And &H3F) = 18) Or _
+           (gi_RADIO_MODEL = 176 And (gbytRadioIdLow_Cfg And &H3F) = 29) Or _
+           (gi_RADIO_MODEL = 213 And (gbytRadioIdLow_Cfg And &H3F And &HF0) = 32) Then
+            ' Keep this condition identical to the one that sets lblChannel_10.
+            frmChannel.lblChannel_22.Text = "Scan-GS"
+        Else
+            frmChannel.lblChannel_22.Text = mstrSoftFace(735)
+        End If
+        '
+        frmChannel.lblChannel_23.Text = mstrSoftFace(1728)
+        frmChannel.lblChannel_24.Text = mstrSoftFace(2722)
+        frmChannel.lblChannel_25.Text = mstrSoftFace(2723)
+        frmChannel.lblChannel_26.Text = mstrSoftFace(689)
+        frmChannel.lblChannel_27.Text = mstrSoftFace(1852)
+        frmChannel.lblChannel_28.Text = mstrSoftFace(1853)
+        frmChannel.lblChannel_29.Text = mstrSoftFace(1854)
+        frmChannel.lblChannel_30.Text = mstrSoftFace(1450)
+        frmChannel.lblChannel_31.Text = mstrSoftFace(634)
+
+        ' -------------------------------------------------------------------------------------------
+        ' Routine Return
+        Return True
+
+    End Function
+
 #Region "Initialize Ch controls and fill default value "
     'Initialize Ch controls and fill default value from cfg.ini file
     Public Function ChannelInitBatchOp() As Boolean

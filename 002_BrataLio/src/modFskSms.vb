@@ -35,6 +35,19 @@ Module modFskSms
     Public gstrSmsRxName(0 To SMS_RXITEM_CNT - 1) As String
 
     ''' <summary>
+    ''' InitSoftSet step Err:140: sets up the inbox name and code tables (sender name and sender ID
+    ''' of each of the SMS_RXITEM_CNT received messages) empty.
+    ''' </summary>
+    Public Function SetMailNameCode() As Boolean
+        Dim i As Integer
+        For i = 0 To SMS_RXITEM_CNT - 1
+            gstrSmsRxName(i) = ""
+            gstrSmsRxItemTxId(i) = ""
+        Next
+        Return True
+    End Function
+
+    ''' <summary>
     ''' Inc and Dec are called as a pair here; keep any added work between them.
     ''' </summary>
     Public Function FskSmsInitOp() As Boolean

@@ -861,6 +861,21 @@ ErrHand:
         Return (False)
     End Function
 
+    ''' <summary>
+    ''' Code of one character: its index in gstrAscII, the table Gw3650StorageToApn reads the bytes
+    ''' back through. A character the table does not hold leaves the index at 256, which does not fit
+    ''' a byte, so the conversion raises and the caller's error handler reports it.
+    ''' </summary>
+    Public Function CharToAscDat(ByVal str As String) As Byte
+        Dim j As Integer
+        For j = 0 To 255
+            If str = gstrAscII(j) Then
+                Exit For
+            End If
+        Next
+        Return CByte(j)
+    End Function
+
     ' 显示一组 Account 信息 ; sim selection 0-- sim1; 1--sim2
     Public Function Gw3650AccountStorage(iSimSel As Integer, iOp As Integer) As Boolean
         ' A nonzero iOp copies the image into the form, and zero writes the form into the image.

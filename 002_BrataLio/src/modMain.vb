@@ -249,6 +249,8 @@ Module modMain
     Public gstrSct3258DmrFiledir As String
     Public gstrTmpFileDir As String
     Public gstrTmpModel As String
+    ' Last-write time of the program file, "yyyy-MM-dd HH:mm", taken by FetchSoftTime.
+    Public gstrSoftTime As String
 
     ' Compared field by field with gbytRdAppIdVer and gbytRdAppIdVer_Extern, so sized like them.
     Public gbytNewSoftAppIdVer(8) As Byte
@@ -1261,6 +1263,107 @@ ErrHandle:
 
         Return False
 
+    End Function
+
+    ''' <summary>
+    ''' InitSoftSet step Err:5: takes the time of the program file itself (its last write) into
+    ''' gstrSoftTime.
+    ''' </summary>
+    Public Function FetchSoftTime() As Boolean
+        On Error GoTo ErrHandle
+        gstrSoftTime = Format(File.GetLastWriteTime(Application.ExecutablePath), "yyyy-MM-dd HH:mm")
+        Return True
+ErrHandle:
+        ShowErr("modMain->FetchSoftTime")
+        Return False
+    End Function
+
+    ''' <summary>
+    ''' InitSoftSet step Err:8: sets up the model-name table that InitModelName (step Err:12) fills
+    ''' at indexes 0 to 255. The model texts of the interface string table come from encoded data
+    ''' that the repository does not hold: nothing is decoded and mstrSoftFace is left as it is.
+    ''' </summary>
+    Public Function ModelSoftFaceSeq() As Boolean
+        ReDim mstrModelName(255)
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' InitSoftSet step Err:9 (also run by Gw3650FetchConfig): sets up the universal read/write
+    ''' password list that RdWrCodeComChk walks with UBound. No file of the program holds such a
+    ''' password, so the list gets one unset entry, which RdWrCodeComChk skips.
+    ''' </summary>
+    Public Function RdWrComUniversalPsd() As Boolean
+        ReDim mstrUniversalPsd(0)
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' InitSoftSet step Err:10: gbCompanyInitHaveFile tells the write routine that
+    ''' gbytMcuFlash_CompanyInit holds the company init file of the current model; DpmrNewFile sets
+    ''' it when it loads Data\CompanyInitFile_(model).la(model). The flag is kept only while that
+    ''' file is there.
+    ''' </summary>
+    Public Function InitCompanyFlag() As Boolean
+        If Not My.Computer.FileSystem.FileExists(Application.StartupPath & "\Data\CompanyInitFile_" & gi_RADIO_MODEL & ".la" & gi_RADIO_MODEL) Then
+            gbCompanyInitHaveFile = False
+        End If
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' InitSoftSet step Err:11: the dealer and author codes that show the read/write code. No file
+    ''' of the program holds them, so both are set empty.
+    ''' </summary>
+    Public Function InitShowRwCode() As Boolean
+        gstrDealerSuperCode_RwShowCode = ""
+        gstrAuthorSuperCode_RwShowCode = ""
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' InitSoftSet step Err:13: sets up the channel-range control tables read by
+    ''' Channel_DetRxFreCtl and Channel_DetTxFreCtl (rows of value, first channel, last channel).
+    ''' Tables already loaded are kept; missing ones become empty.
+    ''' </summary>
+    Public Function InitCtlInfoArray() As Boolean
+        If arrgiRxFreExtCtl Is Nothing Then
+            arrgiRxFreExtCtl = New Integer(-1, 2) {}
+        End If
+        If arrgiTxFreExtCtl Is Nothing Then
+            arrgiTxFreExtCtl = New Integer(-1, 2) {}
+        End If
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Makes the voice-prompt language (settings byte 4: 1 English, 2 Chinese, 0 other, as
+    ''' HbmAfModel_Get_AnLang numbers them) follow the interface language. Runs after a blank file is
+    ''' loaded (DpmrNewFile, InitSoftSet) and after a language change (frmSetting). A prompt set to 0
+    ''' stays as it is. LYCG003 takes its voice language from the AF model (bytes 169 and 170) and is
+    ''' left alone.
+    ''' </summary>
+    Public Function SmConfigLangSwiAn() As Boolean
+        On Error GoTo ErrHandle
+        Dim bytAnLang As Byte
+        If gstrMcuSort = "LYCG003" Then Return True
+        If gintLangSel = 3 Then
+            bytAnLang = 1
+        Else
+            bytAnLang = 2
+        End If
+        If gbytMcuFlash(giSETMOMDE_ADDR_START + 4) = 1 Or gbytMcuFlash(giSETMOMDE_ADDR_START + 4) = 2 Then
+            gbytMcuFlash(giSETMOMDE_ADDR_START + 4) = bytAnLang
+            ProgramOptMask_Inc()
+            If frmSmConfig.cboSmConfig_3.Items.Count > bytAnLang Then
+                frmSmConfig.cboSmConfig_3.SelectedIndex = bytAnLang
+            End If
+            ProgramOptMask_Dec()
+        End If
+        Return True
+ErrHandle:
+        ShowErr("modSmConfig->SmConfigLangSwiAn")
+        Return False
     End Function
 
     ''' <summary>
