@@ -2,11 +2,32 @@ Partial Class frmAdj4816
     Inherits System.Windows.Forms.Form
 
     Friend WithEvents cboAdj4816_2B95 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2B96 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2B97 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2B98 As System.Windows.Forms.ComboBox
     Friend WithEvents Label291 As System.Windows.Forms.Label
     Friend WithEvents cboAdj4816_2B94 As System.Windows.Forms.ComboBox
     Friend WithEvents cboAdj4816_2B71 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2B68 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2B69 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2B6A As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2B6B As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2B6C As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2B6D As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2B6E As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2B6F As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2B70 As System.Windows.Forms.ComboBox
     Friend WithEvents cboAdj4816_2B93 As System.Windows.Forms.ComboBox
     Friend WithEvents cboAdj4816_2BA5 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2B9C As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2B9D As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2B9E As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2B9F As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2BA0 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2BA1 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2BA2 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2BA3 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2BA4 As System.Windows.Forms.ComboBox
     Friend WithEvents cboAdj4816_2B92 As System.Windows.Forms.ComboBox
     Friend WithEvents cboAdj4816_2BA6 As System.Windows.Forms.ComboBox
     Friend WithEvents cboAdj4816_2B91 As System.Windows.Forms.ComboBox

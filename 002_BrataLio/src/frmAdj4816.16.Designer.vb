@@ -6,6 +6,7 @@ Partial Class frmAdj4816
     Friend WithEvents Label543 As System.Windows.Forms.Label
     Friend WithEvents chkAdj4816_AfPwrRevCtl As System.Windows.Forms.CheckBox
     Friend WithEvents cboAdj4816_EncKeySort As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_LcdSort As System.Windows.Forms.ComboBox
     Friend WithEvents txtAdj4819_CompanyId As System.Windows.Forms.TextBox
     Friend WithEvents cboAdj4819_TxPowerTotalAdjDat As System.Windows.Forms.ComboBox
     Friend WithEvents cboAdj4819_FreOffsetAdjDat As System.Windows.Forms.ComboBox

@@ -19,6 +19,11 @@ Partial Class frmAdj4816
     Friend WithEvents cboAdj4819_TxResp_300Hz As System.Windows.Forms.ComboBox
     Friend WithEvents gbAdj4816_11 As System.Windows.Forms.GroupBox
     Friend WithEvents cboAdj4819_VolLevel5_4819 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_VolLevel6_4819 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_VolLevel7_4819 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_VolLevel8_4819 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_VolLevel9_4819 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_VolLevel10_4819 As System.Windows.Forms.ComboBox
     Friend WithEvents lblAdjMode_813 As System.Windows.Forms.Label
     Friend WithEvents lblAdjMode_808 As System.Windows.Forms.Label
     Friend WithEvents lblAdjMode_815 As System.Windows.Forms.Label

@@ -55,10 +55,31 @@ Partial Class frmAdj4816
     Friend WithEvents cboAdj4819_ShowRange_17 As System.Windows.Forms.ComboBox
     Friend WithEvents cboAdj4819_ShowRange_16 As System.Windows.Forms.ComboBox
     Friend WithEvents chkAdj4819_DetFreAutoNext As System.Windows.Forms.CheckBox
+    Friend WithEvents chkAdj4819_SavePfKeySwiCh As System.Windows.Forms.CheckBox
+    Friend WithEvents chkAdj4819_SwiAnZone_1_2 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkAdj4819_PttAlwaysTx As System.Windows.Forms.CheckBox
+    Friend WithEvents chkAdj4819_ForbidVhfTx As System.Windows.Forms.CheckBox
+    Friend WithEvents chkAdj4819_ForbidUhfTx As System.Windows.Forms.CheckBox
+    Friend WithEvents chkAdj4819_Cfg3_Bit_0 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkAdj4819_Cfg3_Bit_1 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkAdj4819_Cfg3_Bit_2 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkAdj4819_Cfg3_Bit_3 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkAdj4819_Cfg3_Bit_4 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkAdj4819_Cfg3_Bit_5 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkAdj4819_Cfg3_Bit_6 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkAdj4819_Cfg3_Bit_7 As System.Windows.Forms.CheckBox
     Friend WithEvents btnAdj4816_22 As System.Windows.Forms.Button
     Friend WithEvents GroupBox11 As System.Windows.Forms.GroupBox
     Friend WithEvents btnAdj4819_RxSense_DefSet As System.Windows.Forms.Button
     Friend WithEvents cboAdj4819_RxSense_LnaGain As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_RxSense_MixGain As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_RxSense_PgaGain As System.Windows.Forms.ComboBox
+    Friend WithEvents Label177 As System.Windows.Forms.Label
+    Friend WithEvents chkAdj4819_RxSense_UseThisSet As System.Windows.Forms.CheckBox
+    Friend WithEvents cboAdj4819_InPwrOut_High As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_InPwrOut_Middle As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4819_InPwrOut_Low As System.Windows.Forms.ComboBox
+    Friend WithEvents chkAdj4819_InPwrOut_UseThisSet As System.Windows.Forms.CheckBox
     Friend WithEvents Label173 As System.Windows.Forms.Label
     Friend WithEvents Label174 As System.Windows.Forms.Label
 End Class

@@ -1,10 +1,6 @@
 Partial Public Class frmAdj4816
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents cboAdj4819_RxSense_MixGain As System.Windows.Forms.ComboBox
-    Friend WithEvents cboAdj4819_RxSense_PgaGain As System.Windows.Forms.ComboBox
-    Friend WithEvents Label177 As System.Windows.Forms.Label
-    Friend WithEvents chkAdj4819_RxSense_UseThisSet As System.Windows.Forms.CheckBox
 
     ''' <summary>
     ''' ProgramOptMask_Inc and ProgramOptMask_Dec are paired around all of the setup, so any early

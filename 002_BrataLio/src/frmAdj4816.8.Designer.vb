@@ -3,6 +3,11 @@ Partial Class frmAdj4816
 #Region "Windows Form Designer generated code "
 
     Friend WithEvents cboAdj4816_2B06 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2B01 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2B02 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2B03 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2B04 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboAdj4816_2B05 As System.Windows.Forms.ComboBox
     Friend WithEvents Label200 As System.Windows.Forms.Label
     Friend WithEvents cboAdj4816_2B07 As System.Windows.Forms.ComboBox
     Friend WithEvents Label201 As System.Windows.Forms.Label

@@ -8,7 +8,6 @@ Public Class frmMultiMain
         Call FetchRadioModel()
         Call InitSoftSet()
         Call MultiMainFormInit()
-        Call PcProgramInitOp()
     End Sub
 
     ''' <summary>

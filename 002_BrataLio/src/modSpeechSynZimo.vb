@@ -442,4 +442,22 @@ Err_:
         Return False
     End Function
 
+    ''' <summary>
+    ''' End address of the variable voice data of the voice library in the image, for the voice chip
+    ''' iChipId0/iChipId1 that WriteAnVoice has already checked. The library's code tables say nothing
+    ''' of their own length, so the end is where the image's variable data area stops holding data:
+    ''' its last byte that is not the erased &HFF. An empty area gives its first address, and then no
+    ''' variable voice is written.
+    ''' </summary>
+    Public Function SpeechSyn_VoiceChipSort(ByVal iChipId0 As Integer, ByVal iChipId1 As Integer) As Integer
+        Dim i As Integer
+
+        For i = giADDR_LAST_SP_DAT_W25Q32_ADDR To giADDR_FIR_SP_VAR_DAT_ADDR + 1 Step -1
+            If gbytMcuFlash(i) <> &HFF Then
+                Return i
+            End If
+        Next
+        Return giADDR_FIR_SP_VAR_DAT_ADDR
+    End Function
+
 End Module

@@ -8,7 +8,7 @@ Module modXml
         On Error GoTo EH
 
         Dim retCode As Object
-        Dim curInfo As Object
+        Dim curInfo As String
         Dim pos As Object
         Dim strName As Object
 
@@ -93,7 +93,7 @@ EH:
         Dim pos As Object
         Dim strData As Object
         Dim strName As Object
-        Dim strOut_IniInfo As Object = Space(100)
+        Dim strOut_IniInfo As String = Space(100)
         Dim errInfo As String = "1"
 
         ' Dir returns "" when the file does not exist. Only then is a 12-byte "INI Config" line
