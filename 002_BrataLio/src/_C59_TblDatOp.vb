@@ -21,7 +21,7 @@ Module VoicePackBuilder
 
         LogEntryCount = LogEntryCount + 1
         With frmTblDatOp
-            .lstTblDatOp_0.Items.Add(Date.Now & " -- " & RadioMemory._1079(LogEntryCount, "0", 4) & " : " & strOpStatus)
+            .lstTblDatOp_0.Items.Add(Date.Now & " -- " & FormatString_Left(LogEntryCount, "0", 4) & " : " & strOpStatus)
             ' Selecting the newest item keeps the latest status in view.
             .lstTblDatOp_0.SelectedItem = .lstTblDatOp_0.Items(.lstTblDatOp_0.Items.Count - 1)
         End With
@@ -150,7 +150,7 @@ ErrGo:
             If n >= nBlockUnitNum.Length - 1 Then
                 str2D = "  n+1"
             Else
-                str2D = HexParser._BDF(n, 5, " "c)
+                str2D = FormatString_Left(CStr(n), " ", 5)
             End If
             ' Keeps nNum_2 * 6 characters. strSpace is 6 shorter for each extra byte, so every row
             ' is 33 characters wide before the // column.
@@ -238,12 +238,12 @@ ErrGo:
 
         '写入时间
         arBlock = BitConverter.GetBytes(HexParser._BE4(Date.Now))
-        HexParser._BE1(arBlock, 0, bBuf, 12, arBlock.Count)
+        Array.Copy(arBlock, 0, bBuf, 12, arBlock.Count)
 
         strTime = Format(Date.Now, "yyyy-MM-dd--HH-mm-ss")
         arTime = Encoding.ASCII.GetBytes(strTime)
         ' The 20-character ASCII stamp fills bytes 28 to 47.
-        HexParser._BE1(arTime, 0, bBuf, 28, arTime.Count)
+        Array.Copy(arTime, 0, bBuf, 28, arTime.Count)
 
         Dim strExt As String
         Dim strSrcDir As String = strDir
@@ -283,7 +283,7 @@ ErrGo:
                 ' Rounds nSizeAllocated + 1 up to a multiple of 4096, so at least one spare byte
                 ' always remains: 40000 gives 40960, and 40960 gives 45056.
                 arBlock = BitConverter.GetBytes(((nSizeAllocated + 1 + 4095) \ 4096) * 4096)
-                HexParser._BE1(arBlock, 0, bBuf, 8, arBlock.Count)
+                Array.Copy(arBlock, 0, bBuf, 8, arBlock.Count)
             End If
             ' Every index from nIndexStart up to this file's index gets an entry, so missing
             ' indices become 1-byte zero entries and the offset table stays dense.
@@ -326,8 +326,8 @@ ErrGo:
                 arBlock = BitConverter.GetBytes(nSizeAllocated)
                 ' Entry n sits at 256 + 4n and holds the clip start in machine byte order, so
                 ' entry 10 lands at byte 296.
-                HexParser._BE1(arBlock, 0, bBuf, nOff + n * nCodeNum, arBlock.Count)
-                HexParser._BE1(arTemp, 0, bBuf, nSizeAllocated, arTemp.Count)
+                Array.Copy(arBlock, 0, bBuf, nOff + n * nCodeNum, arBlock.Count)
+                Array.Copy(arTemp, 0, bBuf, nSizeAllocated, arTemp.Count)
 
                 nSizeAllocated = nSizeAllocated + nSize
             Next
@@ -342,7 +342,7 @@ ErrGo:
 
             '写入SPEEX信息
             arBlock = BitConverter.GetBytes(nChipEndAddr)
-            HexParser._BE1(arBlock, 0, bBuf, 8, 4) '200701_003220
+            Array.Copy(arBlock, 0, bBuf, 8, 4) '200701_003220
         End If
 
         '加密
@@ -355,7 +355,7 @@ ErrGo:
         End If
 
         Dim arSpeex() As Byte
-        arSpeex = MirrorCodec._BA3(bBuf, MirrorCodec._BB4)
+        arSpeex = NativeCrypto.EncryptWithPassword(bBuf, NativeCrypto.EncStringAnChip)
 
         Dim strTargetDir As String, strTargetFile As String
         If String.IsNullOrEmpty(strOutDir) Then

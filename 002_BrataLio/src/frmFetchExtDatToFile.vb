@@ -13,7 +13,7 @@ Public Class frmFetchExtDatToFile
 
         lblFetchExtDatToFile_0.Text = "正在处理,请稍候..."
 
-        ExtDatCommon.gstrExtDatSingleConvFlag = IniFile.ReadValue("Config", "ExtDat_SingleConvFlag", IniFile.IniFilePath)
+        ExtDatCommon.gstrExtDatSingleConvFlag = ReadIni("Config", "ExtDat_SingleConvFlag")
         ' Option Compare Text makes this match ignore case; any other value leaves the box
         ' unchecked.
         If (ExtDatCommon.gstrExtDatSingleConvFlag = "全部转化") Then
@@ -67,7 +67,7 @@ l_exit:
                     strFlag = "根据文件转化"
                 End If
                 ExtDatCommon.gstrExtDatSingleConvFlag = strFlag
-                IniFile.WriteValue("Config", "ExtDat_SingleConvFlag", strFlag, IniFile.IniFilePath)
+                WriteIni("Config", "ExtDat_SingleConvFlag", strFlag)
         End Select
 
 l_exit:

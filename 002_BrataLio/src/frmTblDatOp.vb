@@ -5,17 +5,17 @@ Public Class frmTblDatOp
         On Error GoTo L0
         Dim FlowN, Tmp1 As String
         FlowN = " 00"
-        Tmp1 = SettingsStore.ReadValue("Config", "TblDatOp_GrpCnt", SettingsStore.FilePath)
+        Tmp1 = ReadIni("Config", "TblDatOp_GrpCnt")
         If HexParser.IsValidString(Tmp1) Then
             txtTblDatOp_0.Text = Tmp1
         End If
         FlowN = " 01"
-        Tmp1 = SettingsStore.ReadValue("Config", "TblDatOp_ByteCnt", SettingsStore.FilePath)
+        Tmp1 = ReadIni("Config", "TblDatOp_ByteCnt")
         If HexParser.IsValidString(Tmp1) Then
             txtTblDatOp_1.Text = Tmp1
         End If
         FlowN = " 02"
-        Tmp1 = SettingsStore.ReadValue("Config", "AnChipOp_GrpCnt", SettingsStore.FilePath)
+        Tmp1 = ReadIni("Config", "AnChipOp_GrpCnt")
         If HexParser.IsValidString(Tmp1) Then
             txtTblDatOp_10.Text = Tmp1
         End If
@@ -24,7 +24,7 @@ Public Class frmTblDatOp
         ' setting on every load.
         txtTblDatOp_11.Text = "4"
         FlowN = " 04"
-        Tmp1 = SettingsStore.ReadValue("Config", "AnChipOp_SelectIndex", SettingsStore.FilePath)
+        Tmp1 = ReadIni("Config", "AnChipOp_SelectIndex")
         If HexParser.IsValidString(Tmp1) Then
             Dim Ps As Integer = CInt(Tmp1)
             ' A stored index past the end of the folder list falls back to the first entry.
@@ -38,7 +38,7 @@ Public Class frmTblDatOp
         ' Compression algorithm (0-ADPCM 1-Speex 2-G.726-24 3-G.726-32)
         FlowN = " 04"
         Dim comp As Integer
-        Tmp1 = SettingsStore.ReadValue("Config", "AnChipOp_CompAlg", SettingsStore.FilePath)
+        Tmp1 = ReadIni("Config", "AnChipOp_CompAlg")
         ' A missing or non-numeric value, or one outside the item range (0 to 3 for four items),
         ' selects 0, ADPCM.
         If Not Integer.TryParse(Tmp1, comp) Then comp = 0
@@ -46,7 +46,7 @@ Public Class frmTblDatOp
         cboTblDatOp_3.SelectedIndex = comp
         Exit Sub
 L0:
-        AppLogger.LogError("260502_174142 " & FlowN)
+        ShowErr("260502_174142 " & FlowN)
     End Sub
 
     Private Sub frmTblDatOp_FormClosed(sender As System.Object, e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
@@ -58,13 +58,13 @@ L0:
         ' value at startup writes it straight back.
         Select Case CInt(CType(sender, TextBox).Tag)
             Case 0 ' txtTblDatOp_0
-                SettingsStore.WriteValue("Config", "TblDatOp_GrpCnt", CType(sender, TextBox).Text, SettingsStore.FilePath)
+                WriteIni("Config", "TblDatOp_GrpCnt", CType(sender, TextBox).Text)
             Case 1 ' txtTblDatOp_1
-                SettingsStore.WriteValue("Config", "TblDatOp_ByteCnt", CType(sender, TextBox).Text, SettingsStore.FilePath)
+                WriteIni("Config", "TblDatOp_ByteCnt", CType(sender, TextBox).Text)
             Case 10 ' txtTblDatOp_10
-                SettingsStore.WriteValue("Config", "AnChipOp_GrpCnt", CType(sender, TextBox).Text, SettingsStore.FilePath)
+                WriteIni("Config", "AnChipOp_GrpCnt", CType(sender, TextBox).Text)
             Case 11 ' txtTblDatOp_11
-                SettingsStore.WriteValue("Config", "AnChipOp_ByteCnt", CType(sender, TextBox).Text, SettingsStore.FilePath)
+                WriteIni("Config", "AnChipOp_ByteCnt", CType(sender, TextBox).Text)
         End Select
     End Sub
 
@@ -77,16 +77,16 @@ L0:
                 ' used too.
                 VoicePackBuilder.BuildVoicePack(cboTblDatOp_0.Text, "")
             Case 2 ' btnTblDatOp_2.Click
-                ItemFinder.ConvertAllWavFiles()
+                ModuHbmWaveAdpcm_ConvAllWaveToAdpcm()
         End Select
     End Sub
 
     Private Sub cboTblDatOp_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cboTblDatOp_0.SelectedIndexChanged, cboTblDatOp_3.SelectedIndexChanged
         Select Case CInt(CType(sender, ComboBox).Tag)
             Case 0 ' cboTblDatOp_0
-                SettingsStore.WriteValue("Config", "AnChipOp_SelectIndex", CStr(cboTblDatOp_0.SelectedIndex), SettingsStore.FilePath)
+                WriteIni("Config", "AnChipOp_SelectIndex", CStr(cboTblDatOp_0.SelectedIndex))
             Case 3 ' cboTblDatOp_3
-                SettingsStore.WriteValue("Config", "AnChipOp_CompAlg", CStr(cboTblDatOp_3.SelectedIndex), SettingsStore.FilePath) ' 保存压缩算法选择
+                WriteIni("Config", "AnChipOp_CompAlg", CStr(cboTblDatOp_3.SelectedIndex)) ' 保存压缩算法选择
         End Select
     End Sub
 

@@ -1,6 +1,6 @@
 Partial Module modChannel
 
-    Public mlngFreHigh() As Long
+    Public mlngFreHigh(2) As Long
 
     ''' <summary>
     ''' Converts typed MHz text to the stored value in 10 Hz units, so "433.50000" becomes 43350000.

@@ -14,8 +14,8 @@ Partial Module modChannel
     ''' This is the channel count for every model except LYCG003.
     ''' </summary>
     Public Const CHANNEL_TOTAL_CNT As Integer = 507 '手台通道数目
-    Public mlngFreMin() As Long
-    Public mlngFreMax() As Long
+    Public mlngFreMin(2) As Long
+    Public mlngFreMax(2) As Long
 #End Region
 
     Public Function ChannelRxTxFreComboInit() As Boolean

@@ -1,7 +1,7 @@
 Partial Module modChannel
 
 
-    Public mlngFreLow() As Long
+    Public mlngFreLow(2) As Long
 
     Public Function ChannelChInfoGridShow() As Boolean
         ' Any error stops the loop, so later channels stay unshown and the result is False.

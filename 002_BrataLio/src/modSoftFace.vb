@@ -26,9 +26,13 @@ Partial Module modSoftFace
 
     ''' <summary>
     ''' Stands in for the loading of the encoded interface text: its data is not in the repository,
-    ''' so nothing is loaded and mstrSoftFace keeps empty entries.
+    ''' so every entry of mstrSoftFace is left an empty text.
     ''' </summary>
     Public Function InitSoftFaceSeq() As Boolean
+        Dim i As Integer
+        For i = 0 To mstrSoftFace.Length - 1
+            mstrSoftFace(i) = ""
+        Next
         InitSoftFaceSeq = True
     End Function
 
