@@ -1,9 +1,9 @@
 Public Class frmMultiMain
 
     Private Sub frmMultiMain_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
-        '-----------------------------
-        '装入机型, 初始化全局配置, 功能树和菜单
-        '-----------------------------
+        ' The open code comes first: frmSoftOpenCode ends the program unless the code passes.
+        frmSoftOpenCode.ShowDialog()
+        ' Then the model, the settings and language, the function tree and the menu.
         SetProgramMode(PC_PROGRAM_MODE_PC)
         Call FetchRadioModel()
         Call InitSoftSet()

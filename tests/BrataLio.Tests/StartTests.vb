@@ -28,15 +28,22 @@ End Class
 <Collection("Program")>
 Public Class StartTests
 
-    Private Shared Function MainWindow() As frmMultiMain
+    ''' <summary>
+    ''' The main window after the start sequence its Load runs behind the open-code gate (the tests
+    ''' begin behind the gate and don't pass it).
+    ''' </summary>
+    Private Shared Function MainWindowBehindTheGate() As frmMultiMain
         Dim frm As frmMultiMain = Global.BrataLio.My.MyProject.Forms.frmMultiMain
-        If Not frm.Visible Then frm.Show()
+        SetProgramMode(PC_PROGRAM_MODE_PC)
+        FetchRadioModel()
+        InitSoftSet()
+        MultiMainFormInit()
         Return frm
     End Function
 
     <Fact>
     Public Sub StartBuildsTheTreeTheMenuAndTheStatusBarForTheModelInTheSettings()
-        Dim frm As frmMultiMain = MainWindow()
+        Dim frm As frmMultiMain = MainWindowBehindTheGate()
 
         Assert.Equal("102", frm.tstatusModel.Text)
         Assert.Equal(10000, CInt(frm.tvMultiMain.Nodes(0).Tag))
@@ -46,7 +53,7 @@ Public Class StartTests
 
     <Fact>
     Public Sub ClickOnATreeNodeOpensItsScreenInsideTheMainWindow()
-        Dim frm As frmMultiMain = MainWindow()
+        Dim frm As frmMultiMain = MainWindowBehindTheGate()
         Dim nodeBasicSet As TreeNode = frm.tvMultiMain.Nodes.Find("10100", True)(0)
         Dim miClick As MethodInfo = GetType(frmMultiMain).GetMethod("tvMultiMain_NodeMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance)
 
@@ -54,19 +61,31 @@ Public Class StartTests
 
         Dim frmScreen As frmRadioInfo = Global.BrataLio.My.MyProject.Forms.frmRadioInfo
         Assert.Same(frm, frmScreen.MdiParent)
-        Assert.True(frmScreen.Visible)
+        Assert.Contains(frmScreen, frm.MdiChildren)
+        Assert.Equal(FormWindowState.Maximized, frmScreen.WindowState)
         Assert.Equal(10100, giTreeViewSelTag)
     End Sub
 
     <Fact>
     Public Sub MenuExitClosesTheMainWindow()
-        Dim frm As frmMultiMain = MainWindow()
+        Dim frm As frmMultiMain = MainWindowBehindTheGate()
         Dim miFile As MenuItem = frm.Menu.MenuItems(0)
         Dim miExit As MenuItem = miFile.MenuItems.Cast(Of MenuItem)().First(Function(m) m.Tag IsNot Nothing AndAlso CInt(m.Tag) = 10040)
+        Dim bClosed As Boolean = False
+        AddHandler frm.FormClosed, Sub() bClosed = True
+        Dim h As IntPtr = frm.Handle
 
         miExit.PerformClick()
 
-        Assert.False(frm.Visible)
+        Assert.True(bClosed)
+    End Sub
+
+    <Fact>
+    Public Sub WrongOpenCodeIsRefused()
+        Dim frmGate As New frmSoftOpenCode
+
+        Assert.False(frmGate.JudgeCodeStatus("WRONG CODE"))
+        Assert.False(frmGate.JudgeCodeStatus(""))
     End Sub
 
     <Fact>
