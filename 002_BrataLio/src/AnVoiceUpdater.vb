@@ -37,7 +37,7 @@ Module AnVoiceUpdater
     Public Function ShowStatus(ByVal strOpStatus As String, Optional ByVal bPlayErrSound As Boolean = False) As Boolean
         On Error GoTo ReportError
 
-        frmUpdateAnVoice.lblUpdateAnVoice_0.Text = strOpStatus
+        frmUpdateAnVoice.TitleLabel.Text = strOpStatus
 
         If (bPlayErrSound = True) Then
             PlayErrorSound()
@@ -46,7 +46,7 @@ Module AnVoiceUpdater
         ShowStatus = True
         Exit Function
 ReportError:
-        AppLogger.LogError("260912_092336")
+        ShowErr("260912_092336")
         ShowStatus = False
     End Function
     Public Function PlayOkSound() As Boolean
@@ -57,7 +57,7 @@ ReportError:
         PlayOkSound = True
         Exit Function
 ReportError:
-        AppLogger.LogError("modUpdateAnVoice->UpdateAnVoice_PlayHintOk  260912_094915")
+        ShowErr("modUpdateAnVoice->UpdateAnVoice_PlayHintOk  260912_094915")
         PlayOkSound = False
     End Function
     Public Function PlayErrorSound() As Boolean
@@ -68,7 +68,7 @@ ReportError:
         PlayErrorSound = True
         Exit Function
 ReportError:
-        AppLogger.LogError("modUpdateAnVoice->UpdateAnVoice_PlayHintErr  260912_094915")
+        ShowErr("modUpdateAnVoice->UpdateAnVoice_PlayHintErr  260912_094915")
         PlayErrorSound = False
     End Function
     ''' <summary>
@@ -181,12 +181,12 @@ ReportError:
             strMsg = "正在计算剩余时间, 请稍候..."
         End If
 
-        frmUpdateAnVoice.lblUpdateAnVoice_2.Text = strMsg
+        frmUpdateAnVoice.StatusLabel.Text = strMsg
 
         ShowTimeLeft = True
         Exit Function
 ReportError:
-        AppLogger.LogError("modUpdateAnVoice->UpdateAnVoice_ShowTimeLeft  260912_101241")
+        ShowErr("modUpdateAnVoice->UpdateAnVoice_ShowTimeLeft  260912_101241")
         ShowTimeLeft = False
     End Function
     ''' <summary>
@@ -203,7 +203,7 @@ ReportError:
 
         blRet = False
 
-        frmUpdateAnVoice.cboUpdateAnVoice_0.Items.Clear()
+        frmUpdateAnVoice.VoiceComboBox.Items.Clear()
         IsFetchingVoices = True
 
         If (My.Computer.FileSystem.DirectoryExists(Application.StartupPath & "\Voice") = False) Then
@@ -213,11 +213,11 @@ ReportError:
             Exit Function
         End If
 
-        LycFileFinder.GetFileList(Application.StartupPath & "\Voice\", ".lfl,.lyc")
+        GetDirSuffixFileName(Application.StartupPath & "\Voice\", ".lfl,.lyc")
         ShowVoiceList()                                             '显示语音文件
 
         '检查文件列表
-        If ((LycFileFinder.FileList.Length > 0) AndAlso (LycFileFinder.FileList(0) <> "")) Then
+        If ((gstrDirSuffixFileName.Length > 0) AndAlso (gstrDirSuffixFileName(0) <> "")) Then
             blRet = True
         Else
             '提示没有文件
@@ -228,8 +228,8 @@ ReportError:
         End If
 
         '仅仅一个文件
-        If (frmUpdateAnVoice.cboUpdateAnVoice_0.Items.Count = 1) Then
-            frmUpdateAnVoice.cboUpdateAnVoice_0.SelectedIndex = 0   '选第一个文件
+        If (frmUpdateAnVoice.VoiceComboBox.Items.Count = 1) Then
+            frmUpdateAnVoice.VoiceComboBox.SelectedIndex = 0   '选第一个文件
             IsFetchingVoices = False
             FetchVoiceList = blRet
             Exit Function
@@ -240,29 +240,29 @@ ReportError:
         If (strVoiceModel <> "") Then
             Dim nCom As Integer
 
-            For nCom = 0 To frmUpdateAnVoice.cboUpdateAnVoice_0.Items.Count - 1
+            For nCom = 0 To frmUpdateAnVoice.VoiceComboBox.Items.Count - 1
                 ' Mid is 1-based, so characters 3 to 6 of the entry are compared, the same way
                 ' GetSelectedVoiceModel extracts them. Option Compare Text makes the comparison
                 ' ignore case, and the first match wins.
-                If (Mid(frmUpdateAnVoice.cboUpdateAnVoice_0.Items.Item(nCom), 3, 4) = strVoiceModel) Then
-                    frmUpdateAnVoice.cboUpdateAnVoice_0.SelectedIndex = nCom
+                If (Mid(frmUpdateAnVoice.VoiceComboBox.Items.Item(nCom), 3, 4) = strVoiceModel) Then
+                    frmUpdateAnVoice.VoiceComboBox.SelectedIndex = nCom
                     Exit For
                 End If
             Next
         End If
 
         '仍然未定的, 设置默认
-        If (frmUpdateAnVoice.cboUpdateAnVoice_0.SelectedIndex < 0) Then
-            strVoiceModel = SettingsStore.GetValue("Soft_Cfg", "AnChipDefSelIndex")
+        If (frmUpdateAnVoice.VoiceComboBox.SelectedIndex < 0) Then
+            strVoiceModel = ReadIni("Soft_Cfg", "AnChipDefSelIndex")
             ' The stored index is used only if it is numeric and below the item count.
-            If ((strVoiceModel <> "Error") AndAlso (IsNumeric(strVoiceModel) = True) AndAlso (CInt(strVoiceModel) < frmUpdateAnVoice.cboUpdateAnVoice_0.Items.Count)) Then
-                frmUpdateAnVoice.cboUpdateAnVoice_0.SelectedIndex = CInt(strVoiceModel)
+            If ((strVoiceModel <> "Error") AndAlso (IsNumeric(strVoiceModel) = True) AndAlso (CInt(strVoiceModel) < frmUpdateAnVoice.VoiceComboBox.Items.Count)) Then
+                frmUpdateAnVoice.VoiceComboBox.SelectedIndex = CInt(strVoiceModel)
             End If
         End If
 
         '再不成的设置到第一个
-        If (frmUpdateAnVoice.cboUpdateAnVoice_0.SelectedIndex < 0) Then
-            frmUpdateAnVoice.cboUpdateAnVoice_0.SelectedIndex = 0
+        If (frmUpdateAnVoice.VoiceComboBox.SelectedIndex < 0) Then
+            frmUpdateAnVoice.VoiceComboBox.SelectedIndex = 0
         End If
 
         IsFetchingVoices = False
@@ -270,7 +270,7 @@ ReportError:
         Exit Function
 ReportError:
         IsFetchingVoices = False
-        AppLogger.LogError("modUpdateAnVoice->UpdateAnVoice_FetchVoiceList  260912_092336")
+        ShowErr("modUpdateAnVoice->UpdateAnVoice_FetchVoiceList  260912_092336")
         FetchVoiceList = False
     End Function
     ''' <summary>
@@ -282,25 +282,25 @@ ReportError:
 
         Dim nCount As Integer
 
-        frmUpdateAnVoice.cboUpdateAnVoice_0.Items.Clear()
+        frmUpdateAnVoice.VoiceComboBox.Items.Clear()
 
         '没有可用的语音
-        If ((LycFileFinder.FileList.Length <= 0) OrElse (LycFileFinder.FileList(0) = "")) Then
+        If ((gstrDirSuffixFileName.Length <= 0) OrElse (gstrDirSuffixFileName(0) = "")) Then
             ShowVoiceList = True
             Exit Function
         End If
 
-        LycFileFinder.UpdateFileList()   '使用全部文件
+        ShowAnChipList()   '使用全部文件
 
         '填上文件列表
         For nCount = 0 To frmRadioInfo.cboRadioInfo_8.Items.Count - 1
-            frmUpdateAnVoice.cboUpdateAnVoice_0.Items.Add(frmRadioInfo.cboRadioInfo_8.Items.Item(nCount))
+            frmUpdateAnVoice.VoiceComboBox.Items.Add(frmRadioInfo.cboRadioInfo_8.Items.Item(nCount))
         Next
 
         ShowVoiceList = True
         Exit Function
 ReportError:
-        AppLogger.LogError("modUpdateAnVoice->UpdateAnVoice_ShowVoiceList  260912_105119")
+        ShowErr("modUpdateAnVoice->UpdateAnVoice_ShowVoiceList  260912_105119")
         ShowVoiceList = False
     End Function
     ''' <summary>
@@ -315,8 +315,8 @@ ReportError:
         GetSelectedVoiceModel = ""
         strVoiceModel = ""
 
-        If ((frmUpdateAnVoice.cboUpdateAnVoice_0.SelectedIndex >= 0) AndAlso (Len(frmUpdateAnVoice.cboUpdateAnVoice_0.Text) >= 6)) Then
-            strVoiceModel = Mid(frmUpdateAnVoice.cboUpdateAnVoice_0.Text, 3, 4)
+        If ((frmUpdateAnVoice.VoiceComboBox.SelectedIndex >= 0) AndAlso (Len(frmUpdateAnVoice.VoiceComboBox.Text) >= 6)) Then
+            strVoiceModel = Mid(frmUpdateAnVoice.VoiceComboBox.Text, 3, 4)
             If (IsNumeric(strVoiceModel) = False) Then
                 strVoiceModel = ""
             End If
@@ -325,7 +325,7 @@ ReportError:
         GetSelectedVoiceModel = strVoiceModel
         Exit Function
 ReportError:
-        AppLogger.LogError("modUpdateAnVoice->UpdateAnVoice_VoiceModelOfSel  260912_092336")
+        ShowErr("modUpdateAnVoice->UpdateAnVoice_VoiceModelOfSel  260912_092336")
         GetSelectedVoiceModel = ""
     End Function
     Public Function BuildVoiceFileName(ByVal strVoiceModel As String) As String
@@ -333,22 +333,22 @@ ReportError:
 
         ' For example, "1234" with LogFileName "lyc" gives "1234_AF1234.lyc". The extension comes
         ' from the same field the lyc/lfl checks test.
-        BuildVoiceFileName = strVoiceModel & "_AF" & strVoiceModel & "." & RadioConfig.LogFileName
+        BuildVoiceFileName = strVoiceModel & "_AF" & strVoiceModel & "." & gstrAnChipSort
         Exit Function
 ReportError:
-        AppLogger.LogError("modUpdateAnVoice->UpdateAnVoice_VoiceFileName  260912_092336")
+        ShowErr("modUpdateAnVoice->UpdateAnVoice_VoiceFileName  260912_092336")
         BuildVoiceFileName = ""
     End Function
     Public Function ShowVoicePort() As Boolean
         On Error GoTo ReportError
 
-        ShowStatus(ResourceStrings.Texts(1592) & " " & PortList.PortName & "   " & PortList.BaudRate)
-        frmUpdateAnVoice.lblUpdateAnVoice_1.Text = GetSelectedVoiceModel()
+        ShowStatus(mstrSoftFace(1592) & " " & gstrPortName & "   " & giComBps)
+        frmUpdateAnVoice.VoiceSourceLabel.Text = GetSelectedVoiceModel()
 
         ShowVoicePort = True
         Exit Function
 ReportError:
-        AppLogger.LogError("modUpdateAnVoice->UpdateAnVoice_ShowVoicePort  260912_092336")
+        ShowErr("modUpdateAnVoice->UpdateAnVoice_ShowVoicePort  260912_092336")
         ShowVoicePort = False
     End Function
     ''' <summary>
@@ -382,17 +382,17 @@ ReportError:
         End If
 
         '检查文件的制式与设备类型是否对应.
-        PortSettings.ReadRadioType()
+        RdWrGrpAddrOp_ClrBuf()
 
         ' Model LYCG003 accepts only lyc, and all other models accept only lfl.
         ' SetVoiceDataToBuffer repeats this rule, so it still holds when that function is called
         ' on its own.
-        If ((RadioConfig.ModelCode = "LYCG003") AndAlso (RadioConfig.LogFileName <> "lyc")) Then
+        If ((gstrMcuSort = "LYCG003") AndAlso (gstrAnChipSort <> "lyc")) Then
             ShowStatus("LCM机型只支持lyc语音包!", True)
             WriteVoiceToDevice = False
             Exit Function
         End If
-        If ((RadioConfig.ModelCode <> "LYCG003") AndAlso (RadioConfig.LogFileName <> "lfl")) Then
+        If ((gstrMcuSort <> "LYCG003") AndAlso (gstrAnChipSort <> "lfl")) Then
             ShowStatus("该音源请在写频软件中写入!", True)
             WriteVoiceToDevice = False
             Exit Function
@@ -408,7 +408,7 @@ ReportError:
 
         strErr = "Err:4"
         ' A write address of zero stops the process before the port is touched.
-        If (PortSettings.GetAnVoiceWriteAddress() = 0) Then
+        If (RdWrGrpAddrOp_GetRdWrTotalAddr() = 0) Then
             ShowStatus("音源的写入地址未设置!", True)
             WriteVoiceToDevice = False
             Exit Function
@@ -416,7 +416,7 @@ ReportError:
 
         strErr = "Err:5"
         ShowStatus("正在连接,请稍候...")
-        If (PortList.PrepareCom() = False) Then
+        If (SetReady() = False) Then
             ShowStatus("打开串口失败!", True)
             WriteVoiceToDevice = False
             Exit Function
@@ -425,7 +425,7 @@ ReportError:
         strErr = "Err:6"
         ' The port is opened here only if PrepareCom left it closed.
         If (frmPcCom.comCommun.IsOpen = False) Then
-            If (PortList.OpenCom() = False) Then
+            If (OpenPort() = False) Then
                 ShowStatus("打开串口失败!", True)
                 WriteVoiceToDevice = False
                 Exit Function
@@ -435,7 +435,7 @@ ReportError:
         ' Timing is reset only after confirmation, so the handshake time is left out of both the
         ' elapsed time and the estimate. If confirmation fails, nothing is written and no elapsed
         ' time is shown.
-        blRet = RadioMemory.ConfirmProgram(500)
+        blRet = ComLeadConnect(500)
         If (blRet = True) Then
             IsWriteTiming = True                        '正在写入语音到电台
             '启动计时
@@ -447,7 +447,7 @@ ReportError:
             SampleCount = 0
             IsRateSampling = False
 
-            blRet = RadioMemory.ReadWriteBlocks(True, RadioConfig.ChInfoStart, RadioConfig.ChInfoRangeEnd)
+            blRet = WriteFlash(giDATTEMP_ADDR_START, giDATTEMP_ADDR_END)
 
             ' Clearing this flag stops ShowTimeLeft, so the elapsed-time message below stays on
             ' the label.
@@ -460,7 +460,7 @@ ReportError:
                 lTimer = 0
             End If
             strTime = CStr(CLng(Math.Round(lTimer / 1000, 0))) & "秒"                                   '时间的秒数
-            frmUpdateAnVoice.lblUpdateAnVoice_2.Text = "写入耗时: " & strTime
+            frmUpdateAnVoice.StatusLabel.Text = "写入耗时: " & strTime
         End If
 
         If (blRet = True) Then
@@ -470,8 +470,8 @@ ReportError:
             ShowStatus("写报号音源:失败!", True)
         End If
 
-        DelayUtil.DelayMs(250, 1)                       '延迟
-        PortList.CloseCom()                             '关闭串口
+        DelayNms(250, 1)                       '延迟
+        ClosePort()                             '关闭串口
 
         WriteVoiceToDevice = blRet                      '返回写入的状态
         Exit Function
@@ -479,8 +479,8 @@ ReportError:
         ' Clears the timing flag and closes the port on the error path too.
         IsWriteTiming = False
         PlayErrorSound()
-        AppLogger.LogError("modUpdateAnVoice->UpdateAnVoice_WrVoice  260912_092336  " & strErr)
-        PortList.CloseCom()   '关闭串口
+        ShowErr("modUpdateAnVoice->UpdateAnVoice_WrVoice  260912_092336  " & strErr)
+        ClosePort()   '关闭串口
         WriteVoiceToDevice = False
     End Function
     ''' <summary>
@@ -493,38 +493,38 @@ ReportError:
         '从文件中读数据进入缓冲区
         Dim nAdvanceHide As Integer
 
-        If (RadioConfig.ModelCode = "LYCG003") Then
-            If (RadioConfig.LogFileName <> "lyc") Then
+        If (gstrMcuSort = "LYCG003") Then
+            If (gstrAnChipSort <> "lyc") Then
                 ShowStatus("LCM机型只支持lyc语音包!", True)
                 SetVoiceDataToBuffer = False
                 Exit Function
             Else
-                If (ItemFinder.LoadAnVoice(strVoiceModel) = False) Then
+                If (ModuHbmWaveAdpcm_ByModelGetVoiceLibDatToSoftBuf(strVoiceModel) = False) Then
                     SetVoiceDataToBuffer = False
                     Exit Function
                 End If
 
                 '获取音源的长度, nAdvanceHide为对齐后的地址
-                nAdvanceHide = RadioMemory.Buffer(RadioConfig.SmsRetryCount + 7) + RadioMemory.Buffer(RadioConfig.SmsRetryCount + 8) * 256L _
-                            + RadioMemory.Buffer(RadioConfig.SmsRetryCount + 9) * 65536L + RadioMemory.Buffer(RadioConfig.SmsRetryCount + 10) * 16777216L
+                nAdvanceHide = gbytMcuFlash(giADDR_FIR_TTS_CHIP_INFO_64_512K + 7) + gbytMcuFlash(giADDR_FIR_TTS_CHIP_INFO_64_512K + 8) * 256L _
+                            + gbytMcuFlash(giADDR_FIR_TTS_CHIP_INFO_64_512K + 9) * 65536L + gbytMcuFlash(giADDR_FIR_TTS_CHIP_INFO_64_512K + 10) * 16777216L
 
                 ' For example, bytes 10 02 00 00 give 528. The offset must lie strictly between
                 ' DtmfIndex and DtmfCount, or the result is False. A value above Integer.MaxValue
                 ' overflows, goes to ReportError, and returns False.
-                If ((RadioConfig.DtmfIndex < nAdvanceHide) AndAlso (nAdvanceHide < RadioConfig.DtmfCount)) Then
+                If ((giADDR_FIR_TTS_VOICE_DAT_64_512K < nAdvanceHide) AndAlso (nAdvanceHide < giADDR_LAST_TTS_VOICE_DAT_64_512K)) Then
                     ' Four is always added: 528 becomes 532, and 530 also becomes 532. A result
                     ' outside the section is clamped to DtmfCount.
                     nAdvanceHide = ((nAdvanceHide >> 2) << 2) + 4 '4字节对齐
-                    If ((nAdvanceHide <= RadioConfig.SmsRetryCount) OrElse (nAdvanceHide >= RadioConfig.DtmfCount)) Then
-                        nAdvanceHide = RadioConfig.DtmfCount
+                    If ((nAdvanceHide <= giADDR_FIR_TTS_CHIP_INFO_64_512K) OrElse (nAdvanceHide >= giADDR_LAST_TTS_VOICE_DAT_64_512K)) Then
+                        nAdvanceHide = giADDR_LAST_TTS_VOICE_DAT_64_512K
                     End If
 
-                    PortSettings.FillSection(RadioConfig.SmsRetryCount, RadioConfig.SmsRetryCount + 4095)
-                    PortSettings.FillSection(RadioConfig.DtmfIndex, nAdvanceHide)
+                    RdWrGrpAddrOp_SetAddr(giADDR_FIR_TTS_CHIP_INFO_64_512K, giADDR_FIR_TTS_CHIP_INFO_64_512K + 4095)
+                    RdWrGrpAddrOp_SetAddr(giADDR_FIR_TTS_VOICE_DAT_64_512K, nAdvanceHide)
                     ' The two bytes are copied before their range is passed to FillSection.
-                    RadioMemory.Buffer(RadioConfig.AlertToneIndex + 169) = RadioMemory.Buffer(RadioConfig.SmsRetryCount + 0)
-                    RadioMemory.Buffer(RadioConfig.AlertToneIndex + 170) = RadioMemory.Buffer(RadioConfig.SmsRetryCount + 1)
-                    PortSettings.FillSection(RadioConfig.AlertToneIndex + 169, RadioConfig.AlertToneIndex + 170)
+                    gbytMcuFlash(giSETMOMDE_ADDR_START + 169) = gbytMcuFlash(giADDR_FIR_TTS_CHIP_INFO_64_512K + 0)
+                    gbytMcuFlash(giSETMOMDE_ADDR_START + 170) = gbytMcuFlash(giADDR_FIR_TTS_CHIP_INFO_64_512K + 1)
+                    RdWrGrpAddrOp_SetAddr(giSETMOMDE_ADDR_START + 169, giSETMOMDE_ADDR_START + 170)
 
                     SetVoiceDataToBuffer = True
                     Exit Function
@@ -534,28 +534,28 @@ ReportError:
                 End If
             End If
         Else
-            If (RadioConfig.LogFileName <> "lfl") Then
+            If (gstrAnChipSort <> "lfl") Then
                 ShowStatus("该音源请在写频软件中写入!", True)
                 SetVoiceDataToBuffer = False
                 Exit Function
             Else
-                If (ItemFinder.LoadAnVoice(strVoiceModel) = False) Then
+                If (ModuHbmWaveAdpcm_ByModelGetVoiceLibDatToSoftBuf(strVoiceModel) = False) Then
                     SetVoiceDataToBuffer = False
                     Exit Function
                 End If
                 '获取音源的长度
-                If ((RadioMemory.Buffer(RadioConfig.EncryptCount + 9) <= 67) And (RadioMemory.Buffer(RadioConfig.EncryptCount + 10) = 0)) Then
+                If ((gbytMcuFlash(giADDR_FIR_SP_FIXED_CODE_ADDR + 9) <= 67) And (gbytMcuFlash(giADDR_FIR_SP_FIXED_CODE_ADDR + 10) = 0)) Then
                     ' Proceeds only when byte 9 is at most 67 and byte 10 is 0, so the value is at
                     ' most 67×65536+65535 = 4456447 and fits in an Integer. Otherwise the result
                     ' is False.
-                    nAdvanceHide = RadioMemory.Buffer(RadioConfig.EncryptCount + 7) + RadioMemory.Buffer(RadioConfig.EncryptCount + 8) * 256 + RadioMemory.Buffer(RadioConfig.EncryptCount + 9) * 65536 + RadioMemory.Buffer(RadioConfig.EncryptCount + 10) * 16777216
+                    nAdvanceHide = gbytMcuFlash(giADDR_FIR_SP_FIXED_CODE_ADDR + 7) + gbytMcuFlash(giADDR_FIR_SP_FIXED_CODE_ADDR + 8) * 256 + gbytMcuFlash(giADDR_FIR_SP_FIXED_CODE_ADDR + 9) * 65536 + gbytMcuFlash(giADDR_FIR_SP_FIXED_CODE_ADDR + 10) * 16777216
                     ' Same rounding as above. A result outside the section is clamped to
                     ' EncryptStatus.
                     nAdvanceHide = ((nAdvanceHide >> 2) << 2) + 4 '4字节对齐
-                    If ((nAdvanceHide <= RadioConfig.EncryptCount) Or (nAdvanceHide >= RadioConfig.EncryptStatus)) Then
-                        nAdvanceHide = RadioConfig.EncryptStatus
+                    If ((nAdvanceHide <= giADDR_FIR_SP_FIXED_CODE_ADDR) Or (nAdvanceHide >= giADDR_LAST_SP_DAT_W25Q32_ADDR)) Then
+                        nAdvanceHide = giADDR_LAST_SP_DAT_W25Q32_ADDR
                     End If
-                    PortSettings.FillSection(RadioConfig.EncryptCount, nAdvanceHide)
+                    RdWrGrpAddrOp_SetAddr(giADDR_FIR_SP_FIXED_CODE_ADDR, nAdvanceHide)
 
                     SetVoiceDataToBuffer = True
                     Exit Function
@@ -567,7 +567,7 @@ ReportError:
         End If
         Exit Function
 ReportError:
-        AppLogger.LogError("modUpdateAnVoice->UpdateAnVoice_SetVoiceDatToBuf  260912_092336")
+        ShowErr("modUpdateAnVoice->UpdateAnVoice_SetVoiceDatToBuf  260912_092336")
         SetVoiceDataToBuffer = False
     End Function
     ''' <summary>
@@ -610,7 +610,7 @@ ReportError:
         SaveLastVoiceModel = False
         Exit Function
 ReportError:
-        AppLogger.LogError("modUpdateAnVoice->UpdateAnVoice_SaveLastVoiceModel  260912_100715")
+        ShowErr("modUpdateAnVoice->UpdateAnVoice_SaveLastVoiceModel  260912_100715")
         SaveLastVoiceModel = False
     End Function
     ''' <summary>
@@ -643,9 +643,9 @@ ReportError:
         End If
 
         If (dtmFile1 > System.DateTime.MinValue) AndAlso (dtmFile1 >= dtmFile2) Then
-            strRet = SettingsStore.GetString("UpdateAnVoice", "LastVoiceModel", strPathFile1)
+            strRet = ReadCfgPathIni("UpdateAnVoice", "LastVoiceModel", strPathFile1)
         ElseIf (dtmFile2 > System.DateTime.MinValue) Then
-            strRet = SettingsStore.GetString("UpdateAnVoice", "LastVoiceModel", strPathFile2)
+            strRet = ReadCfgPathIni("UpdateAnVoice", "LastVoiceModel", strPathFile2)
         End If
 
         If ((strRet = "Error") Or (strRet = "")) Then
@@ -660,7 +660,7 @@ ReportError:
 
         Exit Function
 ReportError:
-        AppLogger.LogError("modUpdateAnVoice->UpdateAnVoice_FetchLastVoiceModel  260912_110448")
+        ShowErr("modUpdateAnVoice->UpdateAnVoice_FetchLastVoiceModel  260912_110448")
         FetchLastVoiceModel = ""
     End Function
 End Module

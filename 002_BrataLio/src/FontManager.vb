@@ -10,11 +10,11 @@ Module FontManager
     Public Function ShowUpdateStatus(strOpStatus As String) As Boolean
         On Error GoTo Label_ErrSub
 
-        frmUpdateChsZimo.lblUpdateChsZimo_0.Text = strOpStatus
+        frmUpdateChsZimo.TitleLabel.Text = strOpStatus
 
         Return True
 Label_ErrSub:
-        ShowErrorHint("260903_085208")
+        ShowErr("260903_085208")
         Return False
     End Function
 
@@ -32,7 +32,7 @@ Label_ErrSub:
         frmAdj4816.radSs_ChtFont_14.Checked = False
         frmAdj4816.radSs_ChsFont_24.Checked = False
         frmAdj4816.radSs_ChtFont_24.Checked = False
-        strOpt = IniFile.ReadIniValue("Soft_Cfg", "DefChsChtFont")
+        strOpt = ReadIni("Soft_Cfg", "DefChsChtFont")
         If strOpt = "Chs_16" Then
             frmAdj4816.radSs_ChsFont_16.Checked = True
             Return "Chs_16"
@@ -56,7 +56,7 @@ Label_ErrSub:
             Return "Chs_16"
         End If
 Label_ErrSub:
-        ShowErrorHint("260903_085355")
+        ShowErr("260903_085355")
         Return "Chs_16"
     End Function
 
@@ -84,28 +84,28 @@ Label_ErrSub:
 
         Return strFontSort
 Label_ErrSub:
-        ShowErrorHint("260903_085425")
+        ShowErr("260903_085425")
         Return ""
     End Function
 
     Public Function GetFontDisplayName(ByVal strFontSort As String) As String
         On Error GoTo Label_ErrSub
         If strFontSort = "Chs_16" Then
-            Return StringTable.Texts(1355)      ' "简体字库16"
+            Return mstrSoftFace(1355)      ' "简体字库16"
         ElseIf strFontSort = "Cht_16" Then
-            Return StringTable.Texts(1356)      ' "繁体字库16"
+            Return mstrSoftFace(1356)      ' "繁体字库16"
         ElseIf strFontSort = "Chs_14" Then
-            Return StringTable.Texts(1357)      ' "简体字库14"
+            Return mstrSoftFace(1357)      ' "简体字库14"
         ElseIf strFontSort = "Cht_14" Then
-            Return StringTable.Texts(1358)      ' "繁体字库14"
+            Return mstrSoftFace(1358)      ' "繁体字库14"
         ElseIf strFontSort = "Chs_24" Then
-            Return StringTable.Texts(1359)      ' "简体字库24"
+            Return mstrSoftFace(1359)      ' "简体字库24"
         ElseIf strFontSort = "Cht_24" Then
-            Return StringTable.Texts(1360)      ' "繁体字库24"
+            Return mstrSoftFace(1360)      ' "繁体字库24"
         End If
         Return ""
 Label_ErrSub:
-        ShowErrorHint("260903_085427")
+        ShowErr("260903_085427")
         Return ""
     End Function
 
@@ -113,15 +113,15 @@ Label_ErrSub:
     Public Function RefreshFontLabel() As Boolean
         On Error GoTo Label_ErrSub
         Dim strzk As String ' 描述-字库
-        strzk = StringTable.Texts(1592) & " " & PcComModule.SelectedPort & "   " & PcComModule.BaudRate
+        strzk = mstrSoftFace(1592) & " " & gstrPortName & "   " & giComBps
 
         ShowUpdateStatus(strzk)
         ' 显示-字库类型
-        frmUpdateChsZimo.lblUpdateChsZimo_1.Text = GetFontDisplayName(GetSelectedFontSort)
+        frmUpdateChsZimo.FontTypeLabel.Text = GetFontDisplayName(GetSelectedFontSort)
 
         Return True
 Label_ErrSub:
-        ShowErrorHint("260903_093508")
+        ShowErr("260903_093508")
         Return False
     End Function
 
@@ -144,7 +144,7 @@ Label_ErrSub:
         End If
         Return "norlabex.bin"
 Label_ErrSub:
-        ShowErrorHint("260903_100101")
+        ShowErr("260903_100101")
         Return ""
     End Function
 
@@ -156,19 +156,19 @@ Label_ErrSub:
     Public Function IsFontDataEmpty() As Boolean
         On Error GoTo Label_ErrSub
         Dim i4 As Int32
-        For i4 = ChannelParameters.ConfigFieldAq To ChannelParameters.ConfigFieldAr
-            If (i4 < SoftAdjModule.BufferLimit) Then
+        For i4 = giADDR_FIR_ZM_UNICODE To giADDR_LAST_ZM_UNICODE
+            If (i4 < MCU_FLASH_CNT) Then
                 ' Flash
-                If SoftAdjModule.FlashImage(i4) <> &H0 Then Return False
+                If gbytMcuFlash(i4) <> &H0 Then Return False
             Else
                 ' 升级内存
-                If SoftAdjModule.ExtraImage(i4) <> &H0 Then Return False
+                If gbytMcuFlash_Extern(i4) <> &H0 Then Return False
             End If
         Next i4
         ' 如果数据有一个不为0,则返回False
         Return True
 Label_ErrSub:
-        ShowErrorHint("260903_100102")
+        ShowErr("260903_100102")
         Return True
     End Function
 
@@ -189,7 +189,7 @@ Label_ErrSub:
         End If
 
 Label_ErrSub:
-        ShowErrorHint("260903_093618")
+        ShowErr("260903_093618")
         Return False
     End Function
 
@@ -203,46 +203,46 @@ Label_ErrSub:
         Dim strFontFileName As String
         Dim labLine As String
 
-        strAddr = IniFile.ReadIniValue("Soft_Cfg", "CHS_CHAR_UNICODE_ADDR_FIR")
+        strAddr = ReadIni("Soft_Cfg", "CHS_CHAR_UNICODE_ADDR_FIR")
         ' Exactly 8 hex digits are required, e.g. "00100000" gives 1048576. Otherwise the function
         ' returns False without a status message.
         If Len(strAddr) = 8 Then nAddrFir = Val("&H" & strAddr) Else Exit Function
-        strAddr = IniFile.ReadIniValue("Soft_Cfg", "CHS_CHAR_UNICODE_ADDR_LAST")
+        strAddr = ReadIni("Soft_Cfg", "CHS_CHAR_UNICODE_ADDR_LAST")
         If Len(strAddr) = 8 Then nAddrLast = Val("&H" & strAddr) Else Exit Function
         ' Stored in shared fields because IsFontDataEmpty reads the range from them.
-        ChannelParameters.ConfigFieldAq = nAddrFir
-        ChannelParameters.ConfigFieldAr = nAddrLast
+        giADDR_FIR_ZM_UNICODE = nAddrFir
+        giADDR_LAST_ZM_UNICODE = nAddrLast
 
         labLine = "Err:1"
         strFontFileName = GetFontFileName(strChsChtFontSort)
         If My.Computer.FileSystem.FileExists(Application.StartupPath & "\" & strFontFileName) = False Then ShowUpdateStatus("字模文件不存在: " & strFontFileName) : Return False
         ' The session is reset and the device selected before the range count is checked.
-        ProgramSession.Reset()
+        RdWrGrpAddrOp_ClrBuf()
         DeviceInfo.SelectDevice(1)
 
         labLine = "Err:2"
-        If ProgramSession.GetRangeCount() = 0 Then ShowUpdateStatus("字模的写入地址未设置!") : Return False
+        If RdWrGrpAddrOp_GetRdWrTotalAddr() = 0 Then ShowUpdateStatus("字模的写入地址未设置!") : Return False
         labLine = "Err:3"
         If IsFontDataEmpty() Then ShowUpdateStatus("字模数据为空,不写入!") : Return False
 
         labLine = "Err:4"
         ShowUpdateStatus("正在连接,请稍候...")
         ' 尝试打开串口
-        If PcComModule.SetReady() = False Then
+        If SetReady() = False Then
             ShowUpdateStatus("打开串口失败!")
             Return False
         End If
         labLine = "Err:6"
         If frmPcCom.comCommun.IsOpen = False Then
-            If PcComModule.OpenComPort() = False Then
+            If OpenPort() = False Then
                 ShowUpdateStatus("打开串口失败!")
                 Return False
             End If
         End If
         ' Flash is written only after the bootloader connects.
-        bFuncSta = SoftAdjModule.ConnectBootloader(500)
+        bFuncSta = ComLeadConnect(500)
         If bFuncSta = True Then
-            bFuncSta = SoftAdjModule.WriteFlash(True, ChannelParameters.ConfigFieldR, ChannelParameters.ConfigFieldS)
+            bFuncSta = WriteFlash(giDATTEMP_ADDR_START, giDATTEMP_ADDR_END)
         End If
 
         If bFuncSta = False Then
@@ -251,13 +251,13 @@ Label_ErrSub:
             ShowUpdateStatus("写入字模:成功!")
         End If
         ' The port closes after both success and failure, and also in the error handler.
-        RadioMain.DelayMilliseconds(250, 1)
-        PcComModule.ClosePort()
+        DelayNms(250, 1)
+        ClosePort()
         Return bFuncSta
 Label_ErrSub:
         ' labLine tells which step was reached.
-        ShowErrorHint("260903_090331 " & labLine)
-        PcComModule.ClosePort()
+        ShowErr("260903_090331 " & labLine)
+        ClosePort()
         Return False
     End Function
 

@@ -4,22 +4,22 @@ Public Class frmUpdateAnVoice
     Private Sub frmUpdateAnVoice_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         AnVoiceUpdater.IsUpdating = True
 
-        AppState._E96()
-        AppState._E92()
-        AppState._E8B(1)
-        If Not PortSettings._F7B Then
-            DelayUtil._FBF()
+        FetchFileExtCfgSize()
+        FetchRadioModel()
+        SetProgramMode(1)
+        If Not gbAdjModeEnable Then
+            InitSoftSet()
             '***
-            DeviceConnector._EAA(VersionCheck._9B1)
-            AppState._E9C(PortSettings._F72)
+            SetSoftModel(gi_RADIO_MODEL)
+            SetFileFilter(giModel)
         End If
         '***
-        If PortList._102F <= 0 Then PortList._102F = 115200
+        If giComBps <= 0 Then giComBps = 115200
         '***
-        RadioConfig.LogFileName = SettingsStore._1124("Soft_Cfg", "AnChipSort")
+        gstrAnChipSort = ReadIni("Soft_Cfg", "AnChipSort")
         ' Any stored value other than "lfl" or "lyc" falls back to "lfl"; Option Compare Text
         ' makes this comparison ignore case.
-        If RadioConfig.LogFileName <> "lfl" And RadioConfig.LogFileName <> "lyc" Then RadioConfig.LogFileName = "lfl"
+        If gstrAnChipSort <> "lfl" And gstrAnChipSort <> "lyc" Then gstrAnChipSort = "lfl"
 
         '***
         Call AnVoiceUpdater.FetchVoiceList()
@@ -32,7 +32,7 @@ Public Class frmUpdateAnVoice
         ' nothing.
         Select Case (CInt(DirectCast(sender, Button).Tag))
             Case 0
-                Call PortSettings._F6E()
+                Call FrmAdjMode_Btn4_Port()
                 Call AnVoiceUpdater.ShowVoicePort()
             Case 1
                 ' Both buttons stay disabled until the write call returns, so no second write or

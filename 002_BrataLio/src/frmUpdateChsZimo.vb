@@ -5,23 +5,23 @@ Public Class frmUpdateChsZimo
     ''' both see the current port; a baud rate of zero or less falls back to 115200.
     ''' </summary>
     Private Sub frmUpdateChsZimo_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
-        UpdateFlow.FormLoading = True                           '窗体开始加载
+        FontManager.FontUpdatePending = True                           '窗体开始加载
 
-        AppState.FetchAllCom()                                  '获取所有的串口
-        AppState.ListComPorts()
-        AppState.InitDisplay(1)
-        If (PortSettings.AccessingPcCom = False) Then
-            DelayUtil.Initialize()
-            DeviceConnector.LoadDevice(VersionCheck.RadioModel)
-            AppState.EnableComCoefficient(PortSettings.RadioType)
+        FetchFileExtCfgSize()
+        FetchRadioModel()
+        SetProgramMode(1)
+        If (gbAdjModeEnable = False) Then
+            InitSoftSet()
+            SetSoftModel(gi_RADIO_MODEL)
+            SetFileFilter(giModel)
         End If
 
-        If (PortList.BaudRate <= 0) Then
-            PortList.BaudRate = 115200                          '默认的波特率
+        If (giComBps <= 0) Then
+            giComBps = 115200                          '默认的波特率
         End If
 
-        UpdateFlow.StartUpdate()
-        UpdateFlow.ChangeDisplay()
+        FontManager.LoadFontSort()
+        FontManager.RefreshFontLabel()
     End Sub
 
     Private Sub btnUpdateChsZimo_Click(sender As System.Object, e As System.EventArgs) Handles PortSettingsButton.Click, UpgradeButton.Click
@@ -29,14 +29,14 @@ Public Class frmUpdateChsZimo
         ' changed Tag changes what the button does.
         Select Case (CInt(CType(sender, Button).Tag))
             Case 0
-                Call PortSettings.ShowPcComForm()               '弹出串口设置窗体
-                UpdateFlow.ChangeDisplay()                      '改变显示框
+                Call FrmAdjMode_Btn4_Port()               '弹出串口设置窗体
+                FontManager.RefreshFontLabel()                      '改变显示框
             Case 1
                 ' Both buttons stay disabled while WriteFontData runs, so the port cannot be
                 ' changed and a second write cannot start.
                 PortSettingsButton.Enabled = False
                 UpgradeButton.Enabled = False
-                UpdateFlow.WriteFontData()
+                FontManager.WriteSelectedFont()
                 PortSettingsButton.Enabled = True
                 UpgradeButton.Enabled = True
         End Select
