@@ -26,6 +26,8 @@ Partial Class frmAdj4816
     Friend WithEvents cboAdj4816_2AEB As System.Windows.Forms.ComboBox
     Friend WithEvents lblAdjMode_300 As System.Windows.Forms.Label
     Friend WithEvents btnAdj4816_2 As System.Windows.Forms.Button
+    Friend WithEvents btnAdj4816_3 As System.Windows.Forms.Button
+    Friend WithEvents btnAdj4816_4 As System.Windows.Forms.Button
     Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
     Friend WithEvents radBatPara_84_30 As System.Windows.Forms.RadioButton
     Friend WithEvents radBatPara_42_30 As System.Windows.Forms.RadioButton

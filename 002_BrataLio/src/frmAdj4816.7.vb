@@ -285,4 +285,128 @@ Partial Public Class frmAdj4816
     Private Sub ComboBox6_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboAdj4819_ShowRange_7.SelectedIndexChanged
 
     End Sub
+
+    ''' <summary>
+    ''' The online power adjust sends only while gbPwrOnLineAdjEnable is set; the box sets it, and
+    ''' Adj_OnLinePwrAdjComOp clears the box after too many failed exchanges.
+    ''' </summary>
+    Private Sub chkAdj4816_11_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkAdj4816_11.CheckedChanged
+        gbPwrOnLineAdjEnable = chkAdj4816_11.Checked
+    End Sub
+
+    ' The online item list is built from the ticked rows, as when a row's range changes.
+    Private Sub chkAdj4816_OnLineAdj_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles _
+        chkAdj4816_OnLineAdj_0.CheckedChanged, chkAdj4816_OnLineAdj_1.CheckedChanged, chkAdj4816_OnLineAdj_2.CheckedChanged, chkAdj4816_OnLineAdj_3.CheckedChanged, _
+        chkAdj4816_OnLineAdj_20.CheckedChanged, chkAdj4816_OnLineAdj_21.CheckedChanged, chkAdj4816_OnLineAdj_22.CheckedChanged, chkAdj4816_OnLineAdj_23.CheckedChanged, _
+        chkAdj4816_OnLineAdj_40.CheckedChanged, chkAdj4816_OnLineAdj_41.CheckedChanged, chkAdj4816_OnLineAdj_42.CheckedChanged, chkAdj4816_OnLineAdj_43.CheckedChanged
+        If giPcProgramOptMask <> 0 Then
+            Exit Sub
+        End If
+        Adj_InitOnLinePwrAdj()
+    End Sub
+
+    ' A ticked box stores the marker &H5A that Adj4816FetchConfig reads as on; a cleared one
+    ' stores &HFF.
+    Private Sub chkAdj4816_Flag_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles _
+        chkAdj4816_7.CheckedChanged, chkAdj4816_8.CheckedChanged, chkAdj4816_9.CheckedChanged
+        If giPcProgramOptMask <> 0 Then
+            Exit Sub
+        End If
+        Dim iAddr As Integer
+        If sender Is chkAdj4816_7 Then
+            iAddr = &HD3
+        ElseIf sender Is chkAdj4816_8 Then
+            iAddr = &HD8
+        Else
+            iAddr = &HD6
+        End If
+        If CType(sender, CheckBox).Checked Then
+            gbytMcuFlash(giADJMOMDE_ADDR_START + iAddr) = &H5A
+        Else
+            gbytMcuFlash(giADJMOMDE_ADDR_START + iAddr) = &HFF
+        End If
+    End Sub
+
+    ' Each box owns one bit of the flag bytes +504, +505 and +506 that Adj4816FetchConfig reads;
+    ' the other bits are kept.
+    Private Sub chkAdj4819_Bit_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles _
+        chkAdj4819_TxPower4819Output.CheckedChanged, chkAdj4819_ForcePfKeySwiCh.CheckedChanged, chkAdj4819_Use360Key.CheckedChanged, _
+        chkAdj4819_PwrOnSk3.CheckedChanged, chkAdj4819_SwiChEntDetFre.CheckedChanged, chkAdj4819_LongPreShortTime.CheckedChanged, _
+        chkAdj4816_TxCloseLamp.CheckedChanged, chkAdj4816_AfPwrRevCtl.CheckedChanged, chkAdj4819_HaveDeNoiseModu.CheckedChanged, _
+        chkAdj4819_MatKeySort.CheckedChanged, chkAdj4819_DetFreAutoNext.CheckedChanged
+        If giPcProgramOptMask <> 0 Then
+            Exit Sub
+        End If
+        Dim iAddr As Integer
+        Dim bytBit As Byte
+        If sender Is chkAdj4819_TxPower4819Output Then
+            iAddr = 504 : bytBit = &H80 '4819 输出发射功率 bit 7
+        ElseIf sender Is chkAdj4819_ForcePfKeySwiCh Then
+            iAddr = 505 : bytBit = &H80 '强制编程键切换 bit 7
+        ElseIf sender Is chkAdj4819_Use360Key Then
+            iAddr = 505 : bytBit = &H40 '开机只按360到设置菜单 bit 6
+        ElseIf sender Is chkAdj4819_PwrOnSk3 Then
+            iAddr = 505 : bytBit = &H20 '开机3键：菜单 bit 5
+        ElseIf sender Is chkAdj4819_SwiChEntDetFre Then
+            iAddr = 505 : bytBit = &H10 '检测到频点停止扫描 bit 4
+        ElseIf sender Is chkAdj4819_LongPreShortTime Then
+            iAddr = 505 : bytBit = &H8 '信令呼叫时间选择 bit 3
+        ElseIf sender Is chkAdj4816_TxCloseLamp Then
+            iAddr = 505 : bytBit = &H4 '发射关背光 bit 2
+        ElseIf sender Is chkAdj4816_AfPwrRevCtl Then
+            iAddr = 505 : bytBit = &H2 'AF&PWR REV设置 bit 1
+        ElseIf sender Is chkAdj4819_HaveDeNoiseModu Then
+            iAddr = 505 : bytBit = &H1 '有一键调整的去噪调谐 bit 0
+        ElseIf sender Is chkAdj4819_MatKeySort Then
+            iAddr = 506 : bytBit = &H1 '匹配密钥频道排序 bit 0
+        Else
+            iAddr = 506 : bytBit = &H2 '检测到频点自动下一个 bit 1
+        End If
+        If CType(sender, CheckBox).Checked Then
+            gbytMcuFlash(giADJMOMDE_ADDR_START + giADJ_MODE_ADDR_FIR + iAddr) = gbytMcuFlash(giADJMOMDE_ADDR_START + giADJ_MODE_ADDR_FIR + iAddr) Or bytBit
+        Else
+            gbytMcuFlash(giADJMOMDE_ADDR_START + giADJ_MODE_ADDR_FIR + iAddr) = gbytMcuFlash(giADJMOMDE_ADDR_START + giADJ_MODE_ADDR_FIR + iAddr) And (Not bytBit)
+        End If
+    End Sub
+
+    ' 频偏 使能: &H59 at +476 is on, &HFF off (as frmModifyFrePwrAdjust writes it).
+    Private Sub chkAdj4819_FreOffsetAdjEnable_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkAdj4819_FreOffsetAdjEnable.CheckedChanged
+        If giPcProgramOptMask <> 0 Then
+            Exit Sub
+        End If
+        If chkAdj4819_FreOffsetAdjEnable.Checked Then
+            gbytMcuFlash(giADJMOMDE_ADDR_START + giADJ_MODE_ADDR_FIR + 476) = &H59
+        Else
+            gbytMcuFlash(giADJMOMDE_ADDR_START + giADJ_MODE_ADDR_FIR + 476) = &HFF
+        End If
+    End Sub
+
+    ' 发射功率 使能: &H95 at +478 is on, &HFF off.
+    Private Sub chkAdj4819_TxPowerTotalAdjEnable_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkAdj4819_TxPowerTotalAdjEnable.CheckedChanged
+        If giPcProgramOptMask <> 0 Then
+            Exit Sub
+        End If
+        If chkAdj4819_TxPowerTotalAdjEnable.Checked Then
+            gbytMcuFlash(giADJMOMDE_ADDR_START + giADJ_MODE_ADDR_FIR + 478) = &H95
+        Else
+            gbytMcuFlash(giADJMOMDE_ADDR_START + giADJ_MODE_ADDR_FIR + 478) = &HFF
+        End If
+    End Sub
+
+    ' RX SENSE 使用此参数组: the low nibble of +502 holds &H5 when on; the high nibble (IN POWER
+    ' OUT) is kept.
+    Private Sub chkAdj4819_RxSense_UseThisSet_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkAdj4819_RxSense_UseThisSet.CheckedChanged
+        If giPcProgramOptMask <> 0 Then
+            Exit Sub
+        End If
+        gbytMcuFlash(giADJMOMDE_ADDR_START + giADJ_MODE_ADDR_FIR + 502) = gbytMcuFlash(giADJMOMDE_ADDR_START + giADJ_MODE_ADDR_FIR + 502) And &HF0
+        If chkAdj4819_RxSense_UseThisSet.Checked Then
+            gbytMcuFlash(giADJMOMDE_ADDR_START + giADJ_MODE_ADDR_FIR + 502) = gbytMcuFlash(giADJMOMDE_ADDR_START + giADJ_MODE_ADDR_FIR + 502) Or &H5
+        End If
+    End Sub
+
+    ' The company ID list can be changed only while this box is ticked.
+    Private Sub chkCompanyIdAllowModify_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkCompanyIdAllowModify.CheckedChanged
+        cboCompanyIdSel.Enabled = chkCompanyIdAllowModify.Checked
+    End Sub
 End Class
