@@ -48,6 +48,7 @@ Partial Module modChannel
     Public gbNoDisplayLanguage As Boolean
     Public gbNoDisplayVoiceChs As Boolean
     Public gstrMcuSort As String
+    Public ContactNameB As String
     Public gstrKeySort As String
     Public gstrChGrpNum As String
     Public giKeyCount As Integer
@@ -697,6 +698,9 @@ Partial Module modChannel
     Public giADDR_FIR_TTS_VOICE_DAT_64_512K As Integer
     Public giADDR_LAST_TTS_VOICE_DAT_64_512K As Integer
     Public giADJ_MODE_ADDR_FIR As Integer
+    Public ConfigFieldBa As Integer
+    Public ConfigTextA As String
+    Public ConfigTextB As String
     Public giPOC_EQ_EXT_ADDR_FIR As Integer
     Public giPOC_EQ_EXT_ADDR_LAST As Integer
     Public giPOC_SETMODE_ADDR_FIR As Integer

@@ -1790,4 +1790,135 @@ wErrorHandler:
 
     End Function
 
+    Public Function FetchFileExtCfgSize() As Boolean
+
+
+        Dim strFileExtSize As String
+
+        On Error GoTo ExitFunction
+
+
+        strFileExtSize = ReadIni("Soft_Cfg", "FileExtCfg_FileSize")
+        ' The size needs exactly 8 hex digits. For example, "00100000" gives 1048576. Anything
+        ' else gives 0.
+        If Len(strFileExtSize) = 8 Then
+            ConfigFieldBa = Val("&H" & strFileExtSize)
+        Else
+
+            ConfigFieldBa = 0
+
+        End If
+
+        ApplyFileExtCfg(ConfigFieldBa)
+
+        Return True
+
+ExitFunction:
+        ShowErr("2024-12-14 17:28:50")
+        Return False
+
+    End Function
+
+    Public Function ApplyFileExtCfg(iFileExtCfg_FileSize As Integer) As Boolean
+
+
+        On Error GoTo ExitFunction
+
+
+        ConfigFieldBa = iFileExtCfg_FileSize
+
+        ConfigTextA = ReadIni("Soft_Cfg", "FileExtCfg_Password")
+        If ConfigTextA = "Error" Then
+            ConfigTextA = ""
+        End If
+
+        ConfigTextB = ReadIni("Soft_Cfg", "FileExtCfg_Suffix")
+        If ConfigTextB = "Error" Then
+            ConfigTextB = ""
+        End If
+
+        Dim strSortMcu As String
+
+        strSortMcu = ReadIni("Soft_Cfg", "MCU_SORT")
+
+        ' This is 512 for an unknown MCU and 0 for LYC and DMR0.
+        giADJ_MODE_ADDR_FIR = 512
+
+        If strSortMcu = "MCU_LYC" Then
+
+            gstrMcuSort = "LYCG003"
+
+            giADJ_MODE_ADDR_FIR = 0
+
+        ElseIf strSortMcu = "MCU_DMR0" Then
+
+            gstrMcuSort = "DMR0"
+
+            giADJ_MODE_ADDR_FIR = 0
+
+        Else
+
+            ' Any other MCU_SORT value, including a missing key, sets "Unknow". The LYCG003 and
+            ' DMR0 branches elsewhere then take their default paths.
+            gstrMcuSort = "Unknow"
+
+        End If
+
+        strSortMcu = ReadIni("Soft_Cfg", "MCU_LYC_EXT_SPI_FLASH")
+
+        If strSortMcu <> "Error" _
+        AndAlso Len(strSortMcu) = 3 Then
+
+            ' Exactly three characters are accepted; anything else clears the value.
+            ContactNameB = strSortMcu
+
+        Else
+
+            ContactNameB = ""
+
+        End If
+
+        ' ReDim without Preserve creates new zero-filled arrays, so any loaded image is lost. The
+        ' buffers keep their MCU_FLASH_CNT bytes, a fixed size here.
+        ReDim gbytMcuFlash(MCU_FLASH_CNT - 1)
+        ReDim gbytMcuFlashTmp(MCU_FLASH_CNT - 1)
+        ReDim gbytMcuFlash_CompanyInit(MCU_FLASH_CNT - 1)
+
+        Return True
+
+ExitFunction:
+        ShowErr("260806_092400")
+        Return False
+
+    End Function
+
+    Public Function SetFileFilter(iModel As Integer) As Boolean
+
+        On Error GoTo ExitFunction
+
+
+        ConfigTextB = ReadIni("Soft_Cfg", "FileExtCfg_Suffix")
+
+        If ConfigTextB = "Error" Then
+            ConfigTextB = ""
+        End If
+
+        ' For example, iModel 176 with no suffix gives "Dat(*.la176)|*.la176". Suffix "xy" gives
+        ' "Dat(*.xy176)|*.xy176". The text before "|" is shown, and the part after it is the match
+        ' pattern.
+        If ConfigTextB = "" Then
+            gstrAdjFilterFile = "Dat(*.la" & iModel & ")|*.la" & iModel
+        Else
+            gstrAdjFilterFile = "Dat(*." & ConfigTextB & iModel & ")|*." & ConfigTextB & iModel
+        End If
+
+
+        Return True
+
+ExitFunction:
+        ShowErr("SetFilterSuffixFile  260421_144821")
+        Return False
+
+    End Function
+
 End Module
