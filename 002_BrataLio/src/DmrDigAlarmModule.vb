@@ -2,7 +2,7 @@ Option Compare Text
 
 ''' <summary>
 ''' Keeps the alarm table in m_iarrsDmrDigAlarm and mirrors it into the record area of
-''' SoftAdjModule.FlashImage. Every add, insert, delete or cell edit saves the whole table back to
+''' gbytMcuFlash. Every add, insert, delete or cell edit saves the whole table back to
 ''' the image at once.
 ''' </summary>
 Module DmrDigAlarmModule
@@ -153,15 +153,15 @@ Module DmrDigAlarmModule
         ' The first address of the DmrVoiceEnc_Dgv_0 region is taken as the address this region
         ' must not pass. The value must be exactly 8 hex characters and at most &HFFFFFF.
         ' Otherwise 0 is returned and DmrDigAlarm_RegionCheck skips this bound.
-        strVal = IniFile.ReadIniValue("DMR_ExtSet", "DmrVoiceEnc_Dgv_0_FirAddr")
-        If strVal <> "Error" AndAlso Len(strVal) = 8 AndAlso ByteCodec.HexToInt(strVal, iTmpVal, &HFFFFFF) Then
+        strVal = ReadIni("DMR_ExtSet", "DmrVoiceEnc_Dgv_0_FirAddr")
+        If strVal <> "Error" AndAlso Len(strVal) = 8 AndAlso ByteCodec.TryParseHex(strVal, iTmpVal, &HFFFFFF) Then
             DmrDigAlarm_RegionLastAddr = iTmpVal
             Exit Function
         End If
         DmrDigAlarm_RegionLastAddr = 0
         Exit Function
 ErrorHandler:
-        ErrorHint.ShowErrorHint("modDmrDigAlarm->DmrDigAlarm_RegionLastAddr  261001_091005")
+        ShowErr("modDmrDigAlarm->DmrDigAlarm_RegionLastAddr  261001_091005")
         DmrDigAlarm_RegionLastAddr = 0
     End Function
 
@@ -189,7 +189,7 @@ ErrorHandler:
         End If
 
         '检查内部数据区大小
-        If m_iDmrDigAlarm_FirAddr + m_iDmrDigAlarm_MaxCnt * DMR_DA_RECORD_CNT > SoftAdjModule.FlashImage.Length Then
+        If m_iDmrDigAlarm_FirAddr + m_iDmrDigAlarm_MaxCnt * DMR_DA_RECORD_CNT > gbytMcuFlash.Length Then
             MsgBox("Occour Error: 260918_123854")
             DmrDigAlarm_RegionCheck = False
             Exit Function
@@ -226,25 +226,25 @@ ErrorHandler:
         ' the next save.
         For iDaIdx = 0 To m_iDmrDigAlarm_MaxCnt - 1
             iDaBuf = m_iDmrDigAlarm_FirAddr + iDaIdx * DMR_DA_RECORD_CNT
-            If SoftAdjModule.FlashImage(iDaBuf + 47) = DMR_DA_FLAG_VALID Then                            '有效的,保存到变量中
-                iType = SoftAdjModule.FlashImage(iDaBuf + 16)
-                iMode = SoftAdjModule.FlashImage(iDaBuf + 21)
+            If gbytMcuFlash(iDaBuf + 47) = DMR_DA_FLAG_VALID Then                            '有效的,保存到变量中
+                iType = gbytMcuFlash(iDaBuf + 16)
+                iMode = gbytMcuFlash(iDaBuf + 21)
                 If iType <= DMR_DA_TYPE_MAX AndAlso
                         iMode <= DMR_DA_MODE_MAX AndAlso
-                        SoftAdjModule.FlashImage(iDaBuf + 22) <= DMR_DA_TXCNT_MAX AndAlso
-                        SoftAdjModule.FlashImage(iDaBuf + 23) <= DMR_DA_TXCNT_MAX AndAlso
-                        SoftAdjModule.FlashImage(iDaBuf + 24) <= DMR_DA_DUR_MAX AndAlso
-                        SoftAdjModule.FlashImage(iDaBuf + 25) <= DMR_DA_DUR_MAX Then
+                        gbytMcuFlash(iDaBuf + 22) <= DMR_DA_TXCNT_MAX AndAlso
+                        gbytMcuFlash(iDaBuf + 23) <= DMR_DA_TXCNT_MAX AndAlso
+                        gbytMcuFlash(iDaBuf + 24) <= DMR_DA_DUR_MAX AndAlso
+                        gbytMcuFlash(iDaBuf + 25) <= DMR_DA_DUR_MAX Then
                     ' The alias is read from the first 16 bytes of the record.
-                    m_iarrsDmrDigAlarm(m_iarrsDmrDigAlarm_RowCount, 1) = RadioInfoScreen.ReadBufferString(iDaBuf, DMR_DA_ALIAS_CNT)                         '别名
+                    m_iarrsDmrDigAlarm(m_iarrsDmrDigAlarm_RowCount, 1) = DatToShowInfo(iDaBuf, DMR_DA_ALIAS_CNT)                         '别名
                     m_iarrsDmrDigAlarm(m_iarrsDmrDigAlarm_RowCount, 2) = CStr(iType)                                        '类型
                     ' Bytes 17-18 form the channel number as one 16-bit word. 0 means no channel.
-                    m_iarrsDmrDigAlarm(m_iarrsDmrDigAlarm_RowCount, 3) = CStr(ByteCodec.BytesToWord(SoftAdjModule.FlashImage(iDaBuf + 17), SoftAdjModule.FlashImage(iDaBuf + 18)))                       '跟随信道
+                    m_iarrsDmrDigAlarm(m_iarrsDmrDigAlarm_RowCount, 3) = CStr(TwoU8DatToU16(gbytMcuFlash(iDaBuf + 17), gbytMcuFlash(iDaBuf + 18)))                       '跟随信道
                     m_iarrsDmrDigAlarm(m_iarrsDmrDigAlarm_RowCount, 4) = CStr(iMode)                                       '工作模式
-                    m_iarrsDmrDigAlarm(m_iarrsDmrDigAlarm_RowCount, 5) = CStr(SoftAdjModule.FlashImage(iDaBuf + 22))                                       '发射次数
-                    m_iarrsDmrDigAlarm(m_iarrsDmrDigAlarm_RowCount, 6) = CStr(SoftAdjModule.FlashImage(iDaBuf + 23))                                       '发射次数
-                    m_iarrsDmrDigAlarm(m_iarrsDmrDigAlarm_RowCount, 7) = CStr(SoftAdjModule.FlashImage(iDaBuf + 24))                                       '发射间隔
-                    m_iarrsDmrDigAlarm(m_iarrsDmrDigAlarm_RowCount, 8) = CStr(SoftAdjModule.FlashImage(iDaBuf + 25))                                       '发射间隔
+                    m_iarrsDmrDigAlarm(m_iarrsDmrDigAlarm_RowCount, 5) = CStr(gbytMcuFlash(iDaBuf + 22))                                       '发射次数
+                    m_iarrsDmrDigAlarm(m_iarrsDmrDigAlarm_RowCount, 6) = CStr(gbytMcuFlash(iDaBuf + 23))                                       '发射次数
+                    m_iarrsDmrDigAlarm(m_iarrsDmrDigAlarm_RowCount, 7) = CStr(gbytMcuFlash(iDaBuf + 24))                                       '发射间隔
+                    m_iarrsDmrDigAlarm(m_iarrsDmrDigAlarm_RowCount, 8) = CStr(gbytMcuFlash(iDaBuf + 25))                                       '发射间隔
                     m_iarrsDmrDigAlarm_RowCount += 1
                 End If
             End If
@@ -253,7 +253,7 @@ ErrorHandler:
         LoadAlarmsFromBuffer = True
         Exit Function
 ErrorHandler:
-        ErrorHint.ShowErrorHint("modDmrDigAlarm->DmrDigAlarm_BufToCfg  261001_091006")
+        ShowErr("modDmrDigAlarm->DmrDigAlarm_BufToCfg  261001_091006")
         LoadAlarmsFromBuffer = False
     End Function
 
@@ -281,30 +281,30 @@ ErrorHandler:
             If iDaIdx < m_iarrsDmrDigAlarm_RowCount Then                              '要保存的报警
                 ' The name is filtered again before writing. Even a name loaded with other
                 ' characters is written with '?' in their place.
-                RadioInfoScreen.WriteEncodedString(DmrDigAlarm_NumText(m_iarrsDmrDigAlarm(iDaIdx, 1)), iDaBuf, DMR_DA_ALIAS_CNT, 128)
+                ShowInfoToDat(DmrDigAlarm_NumText(m_iarrsDmrDigAlarm(iDaIdx, 1)), iDaBuf, DMR_DA_ALIAS_CNT, 128)
 
                 ' Each field is clamped to its range here, so no value in the table can produce an
                 ' out-of-range byte. Non-numeric text is written as 0.
-                SoftAdjModule.FlashImage(iDaBuf + 16) = CByte(DmrDigAlarm_NumParse(m_iarrsDmrDigAlarm(iDaIdx, 2), DMR_DA_TYPE_MAX))                      '呼叫类型
+                gbytMcuFlash(iDaBuf + 16) = CByte(DmrDigAlarm_NumParse(m_iarrsDmrDigAlarm(iDaIdx, 2), DMR_DA_TYPE_MAX))                      '呼叫类型
                 ' The channel is held to 0..&HFFFF so it fits the 16-bit word at bytes 17-18.
-                ByteCodec.WriteWord(CUShort(DmrDigAlarm_NumParse(m_iarrsDmrDigAlarm(iDaIdx, 3), &HFFFF)), SoftAdjModule.FlashImage, iDaBuf + 17)                     '跟随信道
+                ByteCodec.WriteWord(CUShort(DmrDigAlarm_NumParse(m_iarrsDmrDigAlarm(iDaIdx, 3), &HFFFF)), gbytMcuFlash, iDaBuf + 17)                     '跟随信道
                 For iTmpIdx = 19 To 20
-                    SoftAdjModule.FlashImage(iDaBuf + iTmpIdx) = &HFF              '保留位
+                    gbytMcuFlash(iDaBuf + iTmpIdx) = &HFF              '保留位
                 Next
-                SoftAdjModule.FlashImage(iDaBuf + 21) = CByte(DmrDigAlarm_NumParse(m_iarrsDmrDigAlarm(iDaIdx, 4), DMR_DA_MODE_MAX))                      '工作模式
-                SoftAdjModule.FlashImage(iDaBuf + 22) = CByte(DmrDigAlarm_NumParse(m_iarrsDmrDigAlarm(iDaIdx, 5), DMR_DA_TXCNT_MAX))                      '发射次数
-                SoftAdjModule.FlashImage(iDaBuf + 23) = CByte(DmrDigAlarm_NumParse(m_iarrsDmrDigAlarm(iDaIdx, 6), DMR_DA_TXCNT_MAX))                      '发射次数
-                SoftAdjModule.FlashImage(iDaBuf + 24) = CByte(DmrDigAlarm_NumParse(m_iarrsDmrDigAlarm(iDaIdx, 7), DMR_DA_DUR_MAX))                      '发射间隔
-                SoftAdjModule.FlashImage(iDaBuf + 25) = CByte(DmrDigAlarm_NumParse(m_iarrsDmrDigAlarm(iDaIdx, 8), DMR_DA_DUR_MAX))                      '发射间隔
+                gbytMcuFlash(iDaBuf + 21) = CByte(DmrDigAlarm_NumParse(m_iarrsDmrDigAlarm(iDaIdx, 4), DMR_DA_MODE_MAX))                      '工作模式
+                gbytMcuFlash(iDaBuf + 22) = CByte(DmrDigAlarm_NumParse(m_iarrsDmrDigAlarm(iDaIdx, 5), DMR_DA_TXCNT_MAX))                      '发射次数
+                gbytMcuFlash(iDaBuf + 23) = CByte(DmrDigAlarm_NumParse(m_iarrsDmrDigAlarm(iDaIdx, 6), DMR_DA_TXCNT_MAX))                      '发射次数
+                gbytMcuFlash(iDaBuf + 24) = CByte(DmrDigAlarm_NumParse(m_iarrsDmrDigAlarm(iDaIdx, 7), DMR_DA_DUR_MAX))                      '发射间隔
+                gbytMcuFlash(iDaBuf + 25) = CByte(DmrDigAlarm_NumParse(m_iarrsDmrDigAlarm(iDaIdx, 8), DMR_DA_DUR_MAX))                      '发射间隔
                 For iTmpIdx = 26 To 46
-                    SoftAdjModule.FlashImage(iDaBuf + iTmpIdx) = &HFF              '保留位
+                    gbytMcuFlash(iDaBuf + iTmpIdx) = &HFF              '保留位
                 Next
                 ' LoadAlarmsFromBuffer accepts a record only when it finds this byte.
-                SoftAdjModule.FlashImage(iDaBuf + 47) = DMR_DA_FLAG_VALID           '有效标记
+                gbytMcuFlash(iDaBuf + 47) = DMR_DA_FLAG_VALID           '有效标记
             Else
                 '不保存的项目,任何内容设置为&HFF
                 For iTmpIdx = 0 To 47
-                    SoftAdjModule.FlashImage(iDaBuf + iTmpIdx) = &HFF
+                    gbytMcuFlash(iDaBuf + iTmpIdx) = &HFF
                 Next
             End If
         Next
@@ -312,7 +312,7 @@ ErrorHandler:
         SaveAlarmsToBuffer = True
         Exit Function
 ErrorHandler:
-        ErrorHint.ShowErrorHint("modDmrDigAlarm->DmrDigAlarm_CfgToBuf  261001_091007")
+        ShowErr("modDmrDigAlarm->DmrDigAlarm_CfgToBuf  261001_091007")
         SaveAlarmsToBuffer = False
     End Function
 
@@ -405,7 +405,7 @@ ErrorHandler:
             DmrDigAlarm_ShowType = ""
         Else
             ' Types outside 0..DMR_DA_TYPE_MAX show as empty text.
-            DmrDigAlarm_ShowType = StringTable.Texts(DA_STR_ITEM_TYPE_0 + iType)
+            DmrDigAlarm_ShowType = mstrSoftFace(DA_STR_ITEM_TYPE_0 + iType)
         End If
     End Function
 
@@ -419,7 +419,7 @@ ErrorHandler:
         Dim iTmpIdx As Integer
         For iTmpIdx = 0 To DMR_DA_TYPE_MAX
             ' Option Compare Text at the top of the file makes this match ignore case.
-            If strShow = StringTable.Texts(DA_STR_ITEM_TYPE_0 + iTmpIdx) Then
+            If strShow = mstrSoftFace(DA_STR_ITEM_TYPE_0 + iTmpIdx) Then
                 DmrDigAlarm_ParseType = iTmpIdx
                 Exit Function
             End If
@@ -438,7 +438,7 @@ ErrorHandler:
             DmrDigAlarm_ShowMode = ""
         Else
             ' The mode texts are the three consecutive entries from 3290, one for each mode 0..2.
-            DmrDigAlarm_ShowMode = StringTable.Texts(3290 + iMode)
+            DmrDigAlarm_ShowMode = mstrSoftFace(3290 + iMode)
         End If
     End Function
 
@@ -451,7 +451,7 @@ ErrorHandler:
     Private Function DmrDigAlarm_ParseMode(ByVal strShow As String) As Integer
         Dim iTmpIdx As Integer
         For iTmpIdx = 0 To DMR_DA_MODE_MAX
-            If strShow = StringTable.Texts(3290 + iTmpIdx) Then
+            If strShow = mstrSoftFace(3290 + iTmpIdx) Then
                 DmrDigAlarm_ParseMode = iTmpIdx
                 Exit Function
             End If
@@ -559,7 +559,7 @@ ErrorHandler:
             m_iDa_ChIdxCnt = 1
             ReDim m_iarrsDa_ChIdxItm(0)
             ReDim m_iarrDa_ChIdxVal(0)
-            m_iarrsDa_ChIdxItm(0) = StringTable.Texts(3293)
+            m_iarrsDa_ChIdxItm(0) = mstrSoftFace(3293)
             m_iarrDa_ChIdxVal(0) = 0             '以值=0来标记无效项
             Exit Sub
         End If
@@ -568,7 +568,7 @@ ErrorHandler:
         ReDim m_iarrsDa_ChIdxItm(DmrChannelModule.ChannelCount)
         ReDim m_iarrDa_ChIdxVal(DmrChannelModule.ChannelCount)
 
-        m_iarrsDa_ChIdxItm(0) = StringTable.Texts(3293)
+        m_iarrsDa_ChIdxItm(0) = mstrSoftFace(3293)
         m_iarrDa_ChIdxVal(0) = 0
 
         Dim iTmpIdx As Integer
@@ -579,7 +579,7 @@ ErrorHandler:
         For iTmpIdx = 1 To DmrChannelModule.ChannelCount
             If DmrDigAlarm_ChEnable(iTmpIdx) Then                           '跟随呼叫使用的有效信道
                 '添加其项
-                strChName = RadioInfoScreen.ReadBufferString((iTmpIdx - 1) * DmrChannelModule.ActiveRecordLength + ChannelParameters.BaseOffset + 48, DMR_DA_ALIAS_CNT)
+                strChName = DatToShowInfo((iTmpIdx - 1) * DmrChannelModule.ActiveRecordLength + giCHINFO_ADDR_START + 48, DMR_DA_ALIAS_CNT)
                 strChName = strChName.Trim()
                 If strChName = "" Then
                     m_iarrsDa_ChIdxItm(iDa_ChIdx) = CStr(iTmpIdx)                               '无名称,则显示序号
@@ -601,16 +601,16 @@ ErrorHandler:
         m_iDa_ChIdxCnt = 1
         ReDim m_iarrsDa_ChIdxItm(0)
         ReDim m_iarrDa_ChIdxVal(0)
-        m_iarrsDa_ChIdxItm(0) = StringTable.Texts(3293)
+        m_iarrsDa_ChIdxItm(0) = mstrSoftFace(3293)
         m_iarrDa_ChIdxVal(0) = 0             '以值=0来标记无效项
 
-        ErrorHint.ShowErrorHint("modDmrDigAlarm->DmrDigAlarm_BuildChList  261001_091008")
+        ShowErr("modDmrDigAlarm->DmrDigAlarm_BuildChList  261001_091008")
     End Sub
 
     Private Function DmrDigAlarm_ShowJumpCh(ByVal iChNo As Integer) As String
         ' Zero or a negative number always shows the 'none' text.
         If iChNo <= 0 Then
-            DmrDigAlarm_ShowJumpCh = StringTable.Texts(3293)
+            DmrDigAlarm_ShowJumpCh = mstrSoftFace(3293)
             Exit Function
         End If
 
@@ -653,7 +653,7 @@ ErrorHandler:
     Private Function DmrDigAlarm_GetAutoAlCode() As Integer
         '查找自动分配的名称(前缀加空格加N), N从1开始
         Dim strAutoName As String
-        strAutoName = StringTable.Texts(3312)
+        strAutoName = mstrSoftFace(3312)
 
         Dim iAutoVal As Integer
         Dim iAutoLstVal As Integer
@@ -684,7 +684,7 @@ ErrorHandler:
     ''' </summary>
     Private Sub DmrDigAlarm_SetDefaultRow(ByVal iRow As Integer,
                                           ByVal iAliasNo As Integer)
-        m_iarrsDmrDigAlarm(iRow, 1) = StringTable.Texts(3312) & " " & CStr(iAliasNo)
+        m_iarrsDmrDigAlarm(iRow, 1) = mstrSoftFace(3312) & " " & CStr(iAliasNo)
         m_iarrsDmrDigAlarm(iRow, 2) = CStr(DMR_DA_DEF_TYPE)
         m_iarrsDmrDigAlarm(iRow, 3) = CStr(DMR_DA_DEF_JMPCH)              '跟随信道
         m_iarrsDmrDigAlarm(iRow, 4) = CStr(DMR_DA_DEF_MODE)               '工作模式
@@ -699,7 +699,7 @@ ErrorHandler:
 
         ' The table is full when RowCount reaches MaxCnt, the number of record slots in the image.
         If m_iarrsDmrDigAlarm_RowCount >= m_iDmrDigAlarm_MaxCnt Then
-            MsgBox(StringTable.Texts(3313), MsgBoxStyle.Exclamation, StringTable.Texts(70))
+            MsgBox(mstrSoftFace(3313), MsgBoxStyle.Exclamation, mstrSoftFace(70))
             AddAlarm = False
             Exit Function
         End If
@@ -729,7 +729,7 @@ ErrorHandler:
         AddAlarm = True
         Exit Function
 ErrorHandler:
-        ErrorHint.ShowErrorHint("modDmrDigAlarm->DmrDigAlarm_AddAlarm  261001_091009")
+        ShowErr("modDmrDigAlarm->DmrDigAlarm_AddAlarm  261001_091009")
         AddAlarm = False
     End Function
 
@@ -737,7 +737,7 @@ ErrorHandler:
         On Error GoTo ErrorHandler
 
         If m_iarrsDmrDigAlarm_RowCount >= m_iDmrDigAlarm_MaxCnt Then
-            MsgBox(StringTable.Texts(3313), MsgBoxStyle.Exclamation, StringTable.Texts(70))
+            MsgBox(mstrSoftFace(3313), MsgBoxStyle.Exclamation, mstrSoftFace(70))
             InsertAlarm = False
             Exit Function
         End If
@@ -795,7 +795,7 @@ ErrorHandler:
         InsertAlarm = True
         Exit Function
 ErrorHandler:
-        ErrorHint.ShowErrorHint("modDmrDigAlarm->DmrDigAlarm_InsertAlarm  261001_091010")
+        ShowErr("modDmrDigAlarm->DmrDigAlarm_InsertAlarm  261001_091010")
         InsertAlarm = False
     End Function
 
@@ -806,7 +806,7 @@ ErrorHandler:
         ' nothing happens.
         If m_iarrsDmrDigAlarm_RowCount <= 1 Then
             If m_iarrsDmrDigAlarm_RowCount = 1 Then
-                MsgBox(StringTable.Texts(3314), MsgBoxStyle.Exclamation, StringTable.Texts(70))
+                MsgBox(mstrSoftFace(3314), MsgBoxStyle.Exclamation, mstrSoftFace(70))
             End If
             DeleteAlarm = False
             Exit Function
@@ -820,7 +820,7 @@ ErrorHandler:
             ElseIf .SelectedRows.Count > 0 Then
                 iObjIdx = .SelectedRows(0).Index
             Else
-                MsgBox(StringTable.Texts(3309), MsgBoxStyle.Exclamation, StringTable.Texts(70))
+                MsgBox(mstrSoftFace(3309), MsgBoxStyle.Exclamation, mstrSoftFace(70))
                 DeleteAlarm = False
                 Exit Function
             End If
@@ -867,7 +867,7 @@ ErrorHandler:
         DeleteAlarm = True
         Exit Function
 ErrorHandler:
-        ErrorHint.ShowErrorHint("modDmrDigAlarm->DmrDigAlarm_DeleteAlarm  261001_091011")
+        ShowErr("modDmrDigAlarm->DmrDigAlarm_DeleteAlarm  261001_091011")
         DeleteAlarm = False
     End Function
 
@@ -877,14 +877,14 @@ ErrorHandler:
         ' Same one-alarm minimum as DeleteAlarm.
         If m_iarrsDmrDigAlarm_RowCount <= 1 Then
             If m_iarrsDmrDigAlarm_RowCount = 1 Then
-                MsgBox(StringTable.Texts(3314), MsgBoxStyle.Exclamation, StringTable.Texts(70))
+                MsgBox(mstrSoftFace(3314), MsgBoxStyle.Exclamation, mstrSoftFace(70))
             End If
             DeleteAllAlarms = False
             Exit Function
         End If
 
         '出现询问
-        If MsgBox(StringTable.Texts(3310), MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, StringTable.Texts(70)) <> MsgBoxResult.Yes Then
+        If MsgBox(mstrSoftFace(3310), MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, mstrSoftFace(70)) <> MsgBoxResult.Yes Then
             DeleteAllAlarms = False
             Exit Function
         End If
@@ -904,7 +904,7 @@ ErrorHandler:
         DeleteAllAlarms = True
         Exit Function
 ErrorHandler:
-        ErrorHint.ShowErrorHint("modDmrDigAlarm->DmrDigAlarm_DeleteAllAlarm  261001_091012")
+        ShowErr("modDmrDigAlarm->DmrDigAlarm_DeleteAllAlarm  261001_091012")
         DeleteAllAlarms = False
     End Function
 
@@ -923,7 +923,7 @@ ErrorHandler:
 
         ' Confirmation is asked only when existing alarms would be overwritten.
         If m_iarrsDmrDigAlarm_RowCount > 0 Then
-            If MsgBox(StringTable.Texts(3311), MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, StringTable.Texts(70)) <> MsgBoxResult.Yes Then
+            If MsgBox(mstrSoftFace(3311), MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, mstrSoftFace(70)) <> MsgBoxResult.Yes Then
                 AutoGenerateAlarms = False
                 Exit Function
             End If
@@ -967,7 +967,7 @@ ErrorHandler:
             frmDmrDigAlarm.dgvDmrDigAlarm_0000.Invalidate(True)
             frmDmrDigAlarm.dgvDmrDigAlarm_0000.Update()
         End If
-        ErrorHint.ShowErrorHint("modDmrDigAlarm->DmrDigAlarm_AutoGen  261001_091013")
+        ShowErr("modDmrDigAlarm->DmrDigAlarm_AutoGen  261001_091013")
         AutoGenerateAlarms = False
     End Function
 
@@ -1119,7 +1119,7 @@ ErrorHandler:
         Exit Function
 
 ErrorHandler:
-        ErrorHint.ShowErrorHint("modDmrDigAlarm->DmrDigAlarm_CommitCell  261001_091014")
+        ShowErr("modDmrDigAlarm->DmrDigAlarm_CommitCell  261001_091014")
         CommitCell = False
     End Function
 
@@ -1181,16 +1181,16 @@ ErrorHandler:
     Public Function InitOperation() As Boolean
         On Error GoTo ErrorHandler
 
-        ' This return comes before IncrementOptMask, so no decrement is due on this path.
+        ' This return comes before ProgramOptMask_Inc, so no decrement is due on this path.
         If Not ExtConfigModule.ExtensionEnabled Then Return False
 
-        ' Every later exit must call DecrementOptMask to balance this call.
-        MultiMain.IncrementOptMask()
+        ' Every later exit must call ProgramOptMask_Dec to balance this call.
+        ProgramOptMask_Inc()
         ' Edit state is cleared before InitGrid clears and rebuilds the columns.
         Call DmrDigAlarm_EditClean()
         InitOperation = LoadExtConfig("DmrDigAlarm_Dgv_0")
         If Not InitOperation Then
-            MultiMain.DecrementOptMask()
+            ProgramOptMask_Dec()
             Exit Function
         End If
 
@@ -1212,12 +1212,12 @@ ErrorHandler:
             frmDmrDigAlarm.dgvDmrDigAlarm_0000.Rows(0).Selected = True
         End If
 
-        MultiMain.DecrementOptMask()
+        ProgramOptMask_Dec()
         InitOperation = True
         Exit Function
 ErrorHandler:
-        MultiMain.DecrementOptMask()
-        ErrorHint.ShowErrorHint("modDmrDigAlarm->DmrDigAlarm_InitOp  261001_091015")
+        ProgramOptMask_Dec()
+        ShowErr("modDmrDigAlarm->DmrDigAlarm_InitOp  261001_091015")
         InitOperation = False
     End Function
 
@@ -1234,11 +1234,11 @@ ErrorHandler:
 
         Dim strVal As String
 
-        strVal = IniFile.ReadIniValue("DMR_ExtSet", strPrefixFlag & "_FirAddr")
+        strVal = ReadIni("DMR_ExtSet", strPrefixFlag & "_FirAddr")
         If strVal <> "Error" AndAlso Len(strVal) = 8 Then
             ' A value that fails to parse leaves the previous start address in place, with no
             ' message.
-            If ByteCodec.HexToInt(strVal, iTmpVal, &HFFFFFF) Then                             '最大到16M
+            If ByteCodec.TryParseHex(strVal, iTmpVal, &HFFFFFF) Then                             '最大到16M
                 m_iDmrDigAlarm_FirAddr = iTmpVal
             End If
         Else
@@ -1247,7 +1247,7 @@ ErrorHandler:
             Exit Function
         End If
 
-        strVal = IniFile.ReadIniValue("DMR_ExtSet", strPrefixFlag & "_MaxCnt")
+        strVal = ReadIni("DMR_ExtSet", strPrefixFlag & "_MaxCnt")
         If strVal <> "Error" Then
             If IsNumeric(strVal) Then
                 ' A non-numeric count leaves the previous value. Counts above 50000 are replaced
@@ -1261,7 +1261,7 @@ ErrorHandler:
             Exit Function
         End If
 
-        strVal = IniFile.ReadIniValue("DMR_ExtSet", strPrefixFlag & "_ColCode")
+        strVal = ReadIni("DMR_ExtSet", strPrefixFlag & "_ColCode")
         If strVal <> "Error" Then
             ' Column codes are separated by '_'.
             ByteCodec.SplitToStrings(m_strarrCol, strVal, "_"c)
@@ -1271,7 +1271,7 @@ ErrorHandler:
             Exit Function
         End If
 
-        strVal = IniFile.ReadIniValue("DMR_ExtSet", strPrefixFlag & "_ColName")
+        strVal = ReadIni("DMR_ExtSet", strPrefixFlag & "_ColName")
         If strVal <> "Error" Then
             ByteCodec.SplitToIntegers(m_iarrColName, strVal, "_"c)
         Else
@@ -1280,7 +1280,7 @@ ErrorHandler:
             Exit Function
         End If
 
-        strVal = IniFile.ReadIniValue("DMR_ExtSet", strPrefixFlag & "_ColWidth")
+        strVal = ReadIni("DMR_ExtSet", strPrefixFlag & "_ColWidth")
         If strVal <> "Error" Then
             ByteCodec.SplitToIntegers(m_iarrColWidth, strVal, "_"c)
         Else
@@ -1329,7 +1329,7 @@ ErrorHandler:
         Exit Function
 
 ErrorHandler:
-        ErrorHint.ShowErrorHint("modDmrDigAlarm->DmrDigAlarm_Get_ExtCfg  261001_091016")
+        ShowErr("modDmrDigAlarm->DmrDigAlarm_Get_ExtCfg  261001_091016")
         LoadExtConfig = False
     End Function
 
@@ -1370,7 +1370,7 @@ ErrorHandler:
 
         ' Width entry 0 is the row header's.
         frmDmrDigAlarm.dgvDmrDigAlarm_0000.RowHeadersWidth = m_iarrColWidth(0)
-        frmDmrDigAlarm.dgvDmrDigAlarm_0000.TopLeftHeaderCell.Value = StringTable.Texts(m_iarrColName(0))          '设置左上角项的文本
+        frmDmrDigAlarm.dgvDmrDigAlarm_0000.TopLeftHeaderCell.Value = mstrSoftFace(m_iarrColName(0))          '设置左上角项的文本
 
         Dim iColTot As Integer
         iColTot = 0
@@ -1383,7 +1383,7 @@ ErrorHandler:
             strColCode = m_strarrCol(iColIdx)       '前4位数字,指示列位置
             iColPos = CInt(Val(Mid(strColCode, 1, 4)))
             '添加列到列表中
-            frmDmrDigAlarm.dgvDmrDigAlarm_0000.Columns.Add(strColCode, StringTable.Texts(m_iarrColName(iColPos + 1)))
+            frmDmrDigAlarm.dgvDmrDigAlarm_0000.Columns.Add(strColCode, mstrSoftFace(m_iarrColName(iColPos + 1)))
             frmDmrDigAlarm.dgvDmrDigAlarm_0000.Columns(iColIdx).Width = m_iarrColWidth(iColPos + 1)
             frmDmrDigAlarm.dgvDmrDigAlarm_0000.Columns(iColIdx).SortMode = DataGridViewColumnSortMode.NotSortable          '禁止用户排序
             iColTot = iColTot + m_iarrColWidth(iColPos + 1)
@@ -1420,7 +1420,7 @@ ErrorHandler:
 
         Return True
 ErrorHandler:
-        ErrorHint.ShowErrorHint("modDmrDigAlarm->DmrDigAlarm_InitContacts  261001_091017")
+        ShowErr("modDmrDigAlarm->DmrDigAlarm_InitContacts  261001_091017")
         InitGrid = False
     End Function
 
@@ -1432,19 +1432,19 @@ ErrorHandler:
     Public Function ApplyCaptions() As Boolean
         On Error GoTo ErrorHandler
 
-        frmDmrDigAlarm.Text = StringTable.Texts(3130)         '[3130] 数字报警
+        frmDmrDigAlarm.Text = mstrSoftFace(3130)         '[3130] 数字报警
 
-        frmDmrDigAlarm.btnDmrDigAlarm_0000.Text = StringTable.Texts(3316)         '[3316] 添加
-        frmDmrDigAlarm.btnDmrDigAlarm_0001.Text = StringTable.Texts(3315)         '[3315] 插入
-        frmDmrDigAlarm.btnDmrDigAlarm_0002.Text = StringTable.Texts(3165)         '[3165] 删除
-        frmDmrDigAlarm.btnDmrDigAlarm_0003.Text = StringTable.Texts(3166)         '[3166] 全部删除
-        frmDmrDigAlarm.btnDmrDigAlarm_0004.Text = StringTable.Texts(3234)         '[3234]
-        frmDmrDigAlarm.lblDmrDigAlarm_0000.Text = StringTable.Texts(3235)         '[3235]
+        frmDmrDigAlarm.btnDmrDigAlarm_0000.Text = mstrSoftFace(3316)         '[3316] 添加
+        frmDmrDigAlarm.btnDmrDigAlarm_0001.Text = mstrSoftFace(3315)         '[3315] 插入
+        frmDmrDigAlarm.btnDmrDigAlarm_0002.Text = mstrSoftFace(3165)         '[3165] 删除
+        frmDmrDigAlarm.btnDmrDigAlarm_0003.Text = mstrSoftFace(3166)         '[3166] 全部删除
+        frmDmrDigAlarm.btnDmrDigAlarm_0004.Text = mstrSoftFace(3234)         '[3234]
+        frmDmrDigAlarm.lblDmrDigAlarm_0000.Text = mstrSoftFace(3235)         '[3235]
 
         Return True
 
 ErrorHandler:
-        ErrorHint.ShowErrorHint("modDmrDigAlarm->DmrDigAlarm_ShowFace  261001_091018")
+        ShowErr("modDmrDigAlarm->DmrDigAlarm_ShowFace  261001_091018")
         Return False
     End Function
 
@@ -1550,7 +1550,7 @@ ErrorHandler:
         RefreshGrid = True
         Exit Function
 ErrorHandler:
-        ErrorHint.ShowErrorHint("modDmrDigAlarm->DgvDmrDigAlarm_0_DatToShow  261001_091019")
+        ShowErr("modDmrDigAlarm->DgvDmrDigAlarm_0_DatToShow  261001_091019")
         RefreshGrid = False
     End Function
 
@@ -1623,7 +1623,7 @@ ErrorHandler:
 
         Return True
 ErrorHandler:
-        ErrorHint.ShowErrorHint("modDmrDigAlarm->DgvDmrDigAlarm_0_AdjustSize  261001_091020")
+        ShowErr("modDmrDigAlarm->DgvDmrDigAlarm_0_AdjustSize  261001_091020")
         Return False
     End Function
 
@@ -1640,7 +1640,7 @@ ErrorHandler:
         End If
         Exit Sub
 ErrorHandler:
-        ErrorHint.ShowErrorHint("modDmrDigAlarm->DgvDmrDigAlarm_0_FormResize  261001_091021")
+        ShowErr("modDmrDigAlarm->DgvDmrDigAlarm_0_FormResize  261001_091021")
     End Sub
 
     ''' <summary>
@@ -1715,7 +1715,7 @@ ErrorHandler:
             Case 1
                 '类型 //"呼叫类型", "单呼", "小组", "MS-InitSpecialSourceCall", "All Call", "Telelog"
                 For iSeq = 0 To DMR_DA_TYPE_MAX
-                    frmDmrDigAlarm.cboDmrDigAlarm_1000.Items.Add(StringTable.Texts(DA_STR_ITEM_TYPE_0 + iSeq))
+                    frmDmrDigAlarm.cboDmrDigAlarm_1000.Items.Add(mstrSoftFace(DA_STR_ITEM_TYPE_0 + iSeq))
                 Next
             Case 2
                 '跟随信道
@@ -1727,7 +1727,7 @@ ErrorHandler:
             Case 3
                 '工作模式 //"Operate Mode", "Amateur", "Group", "Follow",
                 For iSeq = 0 To DMR_DA_MODE_MAX
-                    frmDmrDigAlarm.cboDmrDigAlarm_1000.Items.Add(StringTable.Texts(3290 + iSeq))
+                    frmDmrDigAlarm.cboDmrDigAlarm_1000.Items.Add(mstrSoftFace(3290 + iSeq))
                 Next
             Case 4, 5
                 '发射次数 //"发射次数", "1", "2",...
@@ -1844,7 +1844,7 @@ ErrorHandler:
 
         Exit Sub
 ErrorHandler:
-        ErrorHint.ShowErrorHint("modDmrDigAlarm->DgvDmrDigAlarm_0_CellClick  261001_091022")
+        ShowErr("modDmrDigAlarm->DgvDmrDigAlarm_0_CellClick  261001_091022")
         Exit Sub
     End Sub
 
@@ -1889,7 +1889,7 @@ ErrorHandler:
                 '显示帮助
                 ShowColumnHint(dgv.Columns(m_iNewCol).Name, m_iNewRow)
             Else
-                Call ShowHint(StringTable.Texts(3308), frmDmrDigAlarm.dgvDmrDigAlarm_0000.Left)
+                Call ShowHint(mstrSoftFace(3308), frmDmrDigAlarm.dgvDmrDigAlarm_0000.Left)
             End If
         End If
 
@@ -1911,11 +1911,11 @@ ErrorHandler:
         End If
         Exit Sub
 ErrorHandler:
-        ErrorHint.ShowErrorHint("modDmrDigAlarm->DgvDmrDigAlarm_0_MouseMove  261001_091023")
+        ShowErr("modDmrDigAlarm->DgvDmrDigAlarm_0_MouseMove  261001_091023")
     End Sub
 
     Public Sub OnGridEntered(ByVal sender As Object, ByVal e As System.EventArgs)
-        Call ShowHint(StringTable.Texts(3308), frmDmrDigAlarm.dgvDmrDigAlarm_0000.Left)
+        Call ShowHint(mstrSoftFace(3308), frmDmrDigAlarm.dgvDmrDigAlarm_0000.Left)
     End Sub
 
     Public Sub OnGridLeave(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -1928,7 +1928,7 @@ ErrorHandler:
         ShowHint("", -1)
         Exit Sub
 ErrorHandler:
-        ErrorHint.ShowErrorHint("modDmrDigAlarm->DgvDmrDigAlarm_0_MouseLeave  261001_091024")
+        ShowErr("modDmrDigAlarm->DgvDmrDigAlarm_0_MouseLeave  261001_091024")
     End Sub
 
     ''' <summary>
@@ -1951,7 +1951,7 @@ ErrorHandler:
 
         Exit Sub
 ErrorHandler:
-        ErrorHint.ShowErrorHint("modDmrDigAlarm->DgvDmrDigAlarm_0_MouseClick  261001_091025")
+        ShowErr("modDmrDigAlarm->DgvDmrDigAlarm_0_MouseClick  261001_091025")
         Exit Sub
     End Sub
 
@@ -1968,7 +1968,7 @@ ErrorHandler:
 
         Exit Sub
 ErrorHandler:
-        ErrorHint.ShowErrorHint("modDmrDigAlarm->DgvDmrDigAlarm_0_Scroll  261001_091026")
+        ShowErr("modDmrDigAlarm->DgvDmrDigAlarm_0_Scroll  261001_091026")
         Exit Sub
     End Sub
 
@@ -2002,7 +2002,7 @@ ErrorHandler:
         Call EndCellEdit(True)
         Exit Sub
 ErrorHandler:
-        ErrorHint.ShowErrorHint("modDmrDigAlarm->TxtDmrDigAlarm_1000_LostFocus  261001_091027")
+        ShowErr("modDmrDigAlarm->TxtDmrDigAlarm_1000_LostFocus  261001_091027")
         Exit Sub
     End Sub
 
@@ -2031,7 +2031,7 @@ ErrorHandler:
         Exit Sub
 
 ErrorHandler:
-        ErrorHint.ShowErrorHint("modDmrDigAlarm->CboDmrDigAlarm_1000_DropDownClosed  261001_091028")
+        ShowErr("modDmrDigAlarm->CboDmrDigAlarm_1000_DropDownClosed  261001_091028")
         Exit Sub
     End Sub
 
@@ -2042,7 +2042,7 @@ ErrorHandler:
         Exit Sub
 
 ErrorHandler:
-        ErrorHint.ShowErrorHint("modDmrDigAlarm->CboDmrDigAlarm_1000_LostFocus  261001_091029")
+        ShowErr("modDmrDigAlarm->CboDmrDigAlarm_1000_LostFocus  261001_091029")
         Exit Sub
     End Sub
 
@@ -2073,29 +2073,29 @@ ErrorHandler:
 
             Select Case iCol
                 Case 0              '名称
-                    ShowHint(StringTable.Texts(3301), iLeft)
+                    ShowHint(mstrSoftFace(3301), iLeft)
                 Case 1              '呼叫类型
-                    ShowHint(StringTable.Texts(3294), iLeft)
+                    ShowHint(mstrSoftFace(3294), iLeft)
                 Case 2              '跟随信道
-                    ShowHint(StringTable.Texts(3295), iLeft)
+                    ShowHint(mstrSoftFace(3295), iLeft)
                 Case 3              '工作模式
-                    ShowHint(StringTable.Texts(3296), iLeft)
+                    ShowHint(mstrSoftFace(3296), iLeft)
                 Case 4              '发射次数
-                    ShowHint(StringTable.Texts(3297), iLeft)
+                    ShowHint(mstrSoftFace(3297), iLeft)
                 Case 5              '发射次数
-                    ShowHint(StringTable.Texts(3298), iLeft)
+                    ShowHint(mstrSoftFace(3298), iLeft)
                 Case 6              '发射间隔
-                    ShowHint(StringTable.Texts(3299), iLeft)
+                    ShowHint(mstrSoftFace(3299), iLeft)
                 Case 7              '发射间隔
-                    ShowHint(StringTable.Texts(3300), iLeft)
+                    ShowHint(mstrSoftFace(3300), iLeft)
                 Case Else
-                    ShowHint(StringTable.Texts(3308), frmDmrDigAlarm.dgvDmrDigAlarm_0000.Left)
+                    ShowHint(mstrSoftFace(3308), frmDmrDigAlarm.dgvDmrDigAlarm_0000.Left)
             End Select
         End If
         Return True
 
 ErrorHandler:
-        ErrorHint.ShowErrorHint("modDmrDigAlarm->DgvDmrDigAlarm_0_ColPrompts  261001_091030")
+        ShowErr("modDmrDigAlarm->DgvDmrDigAlarm_0_ColPrompts  261001_091030")
         Return False
     End Function
 
@@ -2165,7 +2165,7 @@ ErrorHandler:
 
         Return True
 ErrorHandler:
-        ErrorHint.ShowErrorHint("modDmrDigAlarm->DmrDigAlarm_HintText  261001_091031")
+        ShowErr("modDmrDigAlarm->DmrDigAlarm_HintText  261001_091031")
         Return False
     End Function
 
@@ -2178,23 +2178,23 @@ ErrorHandler:
     Friend Function ShowControlHint(ByVal iIndex As Integer) As Boolean
         Select Case iIndex
             Case 0          '添加
-                ShowControlHint = ShowHint(StringTable.Texts(3302), frmDmrDigAlarm.btnDmrDigAlarm_0000.Left)
+                ShowControlHint = ShowHint(mstrSoftFace(3302), frmDmrDigAlarm.btnDmrDigAlarm_0000.Left)
             Case 1          '插入
-                ShowControlHint = ShowHint(StringTable.Texts(3303), frmDmrDigAlarm.btnDmrDigAlarm_0001.Left)
+                ShowControlHint = ShowHint(mstrSoftFace(3303), frmDmrDigAlarm.btnDmrDigAlarm_0001.Left)
             Case 2          '删除
-                ShowControlHint = ShowHint(StringTable.Texts(3304), frmDmrDigAlarm.btnDmrDigAlarm_0002.Left)
+                ShowControlHint = ShowHint(mstrSoftFace(3304), frmDmrDigAlarm.btnDmrDigAlarm_0002.Left)
             Case 3          '删除所有
-                ShowControlHint = ShowHint(StringTable.Texts(3305), frmDmrDigAlarm.btnDmrDigAlarm_0003.Left)
+                ShowControlHint = ShowHint(mstrSoftFace(3305), frmDmrDigAlarm.btnDmrDigAlarm_0003.Left)
             Case 4
-                ShowControlHint = ShowHint(StringTable.Texts(3306), frmDmrDigAlarm.btnDmrDigAlarm_0004.Left)
+                ShowControlHint = ShowHint(mstrSoftFace(3306), frmDmrDigAlarm.btnDmrDigAlarm_0004.Left)
 
             ' Indexes 1000 and up are the non-button controls. 1000 and 1001 share one text.
             Case 1000
-                ShowControlHint = ShowHint(StringTable.Texts(3307), frmDmrDigAlarm.nudDmrDigAlarm_0000.Left)
+                ShowControlHint = ShowHint(mstrSoftFace(3307), frmDmrDigAlarm.nudDmrDigAlarm_0000.Left)
             Case 1001
-                ShowControlHint = ShowHint(StringTable.Texts(3307), frmDmrDigAlarm.lblDmrDigAlarm_0000.Left)
+                ShowControlHint = ShowHint(mstrSoftFace(3307), frmDmrDigAlarm.lblDmrDigAlarm_0000.Left)
             Case 1002
-                ShowControlHint = ShowHint(StringTable.Texts(3308), frmDmrDigAlarm.dgvDmrDigAlarm_0000.Left)
+                ShowControlHint = ShowHint(mstrSoftFace(3308), frmDmrDigAlarm.dgvDmrDigAlarm_0000.Left)
             Case Else
                 ShowControlHint = ShowHint("", -1)
         End Select
@@ -2213,7 +2213,7 @@ ErrorHandler:
         ShowHint(frmDmrDigAlarm.dgvDmrDigAlarm_0000.Columns(iCol).HeaderText & ": " & CStr(frmDmrDigAlarm.cboDmrDigAlarm_1000.Items(iItem)), iLeft)
         Return True
 ErrorHandler:
-        ErrorHint.ShowErrorHint("modDmrDigAlarm->DmrDigAlarm_HintByItem  261001_091032")
+        ShowErr("modDmrDigAlarm->DmrDigAlarm_HintByItem  261001_091032")
         Return False
     End Function
 #End Region
@@ -2265,7 +2265,7 @@ ErrorHander:
         Call ShowDropItemHint(DASendRedraw(hWndList.ToInt32(), DA_LB_GETTOPINDEX, 0, 0) + iMouseY \ iItemHei)         '顶项序号加偏移
         Exit Sub
 ErrorHandler1:
-        ErrorHint.ShowErrorHint("modDmrDigAlarm->DmrDigAlarm_DropItemHover  261001_091033")
+        ShowErr("modDmrDigAlarm->DmrDigAlarm_DropItemHover  261001_091033")
     End Sub
 
     Friend Function EnsureDropFilter() As Boolean
@@ -2277,7 +2277,7 @@ ErrorHandler1:
         End If
         Return True
 ErrorHandler1:
-        ErrorHint.ShowErrorHint("modDmrDigAlarm->DmrDigAlarm_EnsureDropFilter  261001_091034")
+        ShowErr("modDmrDigAlarm->DmrDigAlarm_EnsureDropFilter  261001_091034")
         Return False
     End Function
 #End Region
@@ -2328,7 +2328,7 @@ ErrorHandler1:
         BeginCellEdit = True
         Exit Function
 ErrorHandler:
-        ErrorHint.ShowErrorHint("modDmrDigAlarm->DgvDmrDigAlarm_0_Ent_EditStatus  261001_091035")
+        ShowErr("modDmrDigAlarm->DgvDmrDigAlarm_0_Ent_EditStatus  261001_091035")
         BeginCellEdit = False
     End Function
 
@@ -2421,7 +2421,7 @@ ErrorHandler:
         EndCellEdit = True
         Exit Function
 ErrorHandler:
-        ErrorHint.ShowErrorHint("modDmrDigAlarm->DgvDmrDigAlarm_0_Exit_EditStatus  261001_091036")
+        ShowErr("modDmrDigAlarm->DgvDmrDigAlarm_0_Exit_EditStatus  261001_091036")
         ' The re-entry flag is cleared on the error path too; otherwise later calls would return
         ' at once.
         m_bClosingInEnt = False

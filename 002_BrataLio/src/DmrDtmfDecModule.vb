@@ -12,12 +12,12 @@ Friend Module DmrDtmfDecModule
 
         ByteCodec.FrmDisableOnOpOtherForm(frmDmrDtmfDec)
         frmDmrDtmfDec.SuspendLayout()
-        MultiMain.IncrementOptMask()
+        ProgramOptMask_Inc()
         ' Combo items must exist before LoadSettingsToControls sets SelectedIndex; an index beyond
         ' the item count throws.
         InitializeControls()
         LoadSettingsToControls()
-        MultiMain.DecrementOptMask()
+        ProgramOptMask_Dec()
 
         frmDmrDtmfDec.ResumeLayout(True)
         ByteCodec.ApplyFormScale(frmDmrDtmfDec, 3)
@@ -29,17 +29,17 @@ Friend Module DmrDtmfDecModule
 ' This is reached only on an error. It undoes the layout suspension and re-enables the other forms
 ' so the UI is not left locked.
 PROC_ERR:
-        MultiMain.DecrementOptMask()
+        ProgramOptMask_Dec()
         frmDmrDtmfDec.ResumeLayout(True)
         ByteCodec.ApplyFormScale(frmDmrDtmfDec, 3)
         ByteCodec.FrmEnableOnOpOtherForm(frmDmrDtmfDec)
-        ErrorHint.ShowErrorHint("modDmrDtmfDec->DmrDtmfDecInitOp  261001_110738")
+        ShowErr("modDmrDtmfDec->DmrDtmfDecInitOp  261001_110738")
         Return False
 
     End Function
 
     Public Function LoadSettingsToControls() As Boolean
-        MultiMain.IncrementOptMask()
+        ProgramOptMask_Inc()
 
         ' These read encode-module slots 2, 3 and 4 from the same block.
         frmDmrDtmfDec.txtDmrDtmfDec_0.Text = ReadCodeString(2)
@@ -48,28 +48,28 @@ PROC_ERR:
 
         ' Out-of-range bytes are repaired in the image, not only in the control, so a later
         ' write-back keeps the corrected value. This combo holds 17 items, index 0 to 16.
-        If SoftAdjModule.FlashImage(DmrDtmfDecBase + 83) > 16 Then SoftAdjModule.FlashImage(DmrDtmfDecBase + 83) = 0
-        frmDmrDtmfDec.cboDmrDtmfDec_0.SelectedIndex = SoftAdjModule.FlashImage(DmrDtmfDecBase + 83)
+        If gbytMcuFlash(DmrDtmfDecBase + 83) > 16 Then gbytMcuFlash(DmrDtmfDecBase + 83) = 0
+        frmDmrDtmfDec.cboDmrDtmfDec_0.SelectedIndex = gbytMcuFlash(DmrDtmfDecBase + 83)
         ' Unlike its neighbours, an oversized value is capped at 250, the last of 251 items,
         ' instead of being reset to 0.
-        If SoftAdjModule.FlashImage(DmrDtmfDecBase + 82) > 250 Then SoftAdjModule.FlashImage(DmrDtmfDecBase + 82) = 250
-        frmDmrDtmfDec.cboDmrDtmfDec_1.SelectedIndex = SoftAdjModule.FlashImage(DmrDtmfDecBase + 82)
-        If SoftAdjModule.FlashImage(DmrDtmfDecBase + 84) > 16 Then SoftAdjModule.FlashImage(DmrDtmfDecBase + 84) = 0
-        frmDmrDtmfDec.cboDmrDtmfDec_3.SelectedIndex = SoftAdjModule.FlashImage(DmrDtmfDecBase + 84)
+        If gbytMcuFlash(DmrDtmfDecBase + 82) > 250 Then gbytMcuFlash(DmrDtmfDecBase + 82) = 250
+        frmDmrDtmfDec.cboDmrDtmfDec_1.SelectedIndex = gbytMcuFlash(DmrDtmfDecBase + 82)
+        If gbytMcuFlash(DmrDtmfDecBase + 84) > 16 Then gbytMcuFlash(DmrDtmfDecBase + 84) = 0
+        frmDmrDtmfDec.cboDmrDtmfDec_3.SelectedIndex = gbytMcuFlash(DmrDtmfDecBase + 84)
         ' cboDmrDtmfDec_4 has two items, so only 0 and 1 are valid.
-        If SoftAdjModule.FlashImage(DmrDtmfDecBase + 85) > 1 Then SoftAdjModule.FlashImage(DmrDtmfDecBase + 85) = 0
-        frmDmrDtmfDec.cboDmrDtmfDec_4.SelectedIndex = SoftAdjModule.FlashImage(DmrDtmfDecBase + 85)
+        If gbytMcuFlash(DmrDtmfDecBase + 85) > 1 Then gbytMcuFlash(DmrDtmfDecBase + 85) = 0
+        frmDmrDtmfDec.cboDmrDtmfDec_4.SelectedIndex = gbytMcuFlash(DmrDtmfDecBase + 85)
 
         ' chkDmrDtmfDec_0
-        If SoftAdjModule.FlashImage(DmrDtmfDecBase + 45) = 0 Then
+        If gbytMcuFlash(DmrDtmfDecBase + 45) = 0 Then
             frmDmrDtmfDec.chkDmrDtmfDec_0.Checked = False
         Else
             ' Any nonzero byte is normalized to 1 in the image.
-            SoftAdjModule.FlashImage(DmrDtmfDecBase + 45) = 1
+            gbytMcuFlash(DmrDtmfDecBase + 45) = 1
             frmDmrDtmfDec.chkDmrDtmfDec_0.Checked = True
         End If
 
-        MultiMain.DecrementOptMask()
+        ProgramOptMask_Dec()
 
         Return True
 
@@ -85,36 +85,36 @@ PROC_ERR:
         Next
 
         'Form
-        frmDmrDtmfDec.Text = StringTable.Texts(1257)
+        frmDmrDtmfDec.Text = mstrSoftFace(1257)
 
         'Others
-        frmDmrDtmfDec.lblDmrDtmfDec_0.Text = StringTable.Texts(1258)
-        frmDmrDtmfDec.lblDmrDtmfDec_1.Text = StringTable.Texts(1260)
-        frmDmrDtmfDec.lblDmrDtmfDec_2.Text = StringTable.Texts(1259)
-        frmDmrDtmfDec.grbDmrDtmfDec_1.Text = StringTable.Texts(1263)
-        frmDmrDtmfDec.lblDmrDtmfDec_4.Text = StringTable.Texts(1264)
-        frmDmrDtmfDec.lblDmrDtmfDec_5.Text = StringTable.Texts(1265)
-        frmDmrDtmfDec.lblDmrDtmfDec_6.Text = StringTable.Texts(1266)
-        frmDmrDtmfDec.lblDmrDtmfDec_7.Text = StringTable.Texts(1267)
-        frmDmrDtmfDec.chkDmrDtmfDec_0.Text = StringTable.Texts(688)
-        frmDmrDtmfDec.lblDmrDtmfDec_8.Text = StringTable.Texts(1546)
-        frmDmrDtmfDec.lblDmrDtmfDec_9.Text = StringTable.Texts(1546)
+        frmDmrDtmfDec.lblDmrDtmfDec_0.Text = mstrSoftFace(1258)
+        frmDmrDtmfDec.lblDmrDtmfDec_1.Text = mstrSoftFace(1260)
+        frmDmrDtmfDec.lblDmrDtmfDec_2.Text = mstrSoftFace(1259)
+        frmDmrDtmfDec.grbDmrDtmfDec_1.Text = mstrSoftFace(1263)
+        frmDmrDtmfDec.lblDmrDtmfDec_4.Text = mstrSoftFace(1264)
+        frmDmrDtmfDec.lblDmrDtmfDec_5.Text = mstrSoftFace(1265)
+        frmDmrDtmfDec.lblDmrDtmfDec_6.Text = mstrSoftFace(1266)
+        frmDmrDtmfDec.lblDmrDtmfDec_7.Text = mstrSoftFace(1267)
+        frmDmrDtmfDec.chkDmrDtmfDec_0.Text = mstrSoftFace(688)
+        frmDmrDtmfDec.lblDmrDtmfDec_8.Text = mstrSoftFace(1546)
+        frmDmrDtmfDec.lblDmrDtmfDec_9.Text = mstrSoftFace(1546)
         'Combo options
         frmDmrDtmfDec.cboDmrDtmfDec_0.Items.Clear()
         ' The extra first entry makes indices 1 to 16 line up with stored values 1 to 16.
-        frmDmrDtmfDec.cboDmrDtmfDec_0.Items.Add(StringTable.Texts(1268))
+        frmDmrDtmfDec.cboDmrDtmfDec_0.Items.Add(mstrSoftFace(1268))
         For X As Integer = 1 To 16
-            frmDmrDtmfDec.cboDmrDtmfDec_0.Items.Add(StringTable.Texts(936 + X))
+            frmDmrDtmfDec.cboDmrDtmfDec_0.Items.Add(mstrSoftFace(936 + X))
         Next X
 
         frmDmrDtmfDec.cboDmrDtmfDec_3.Items.Clear()
-        frmDmrDtmfDec.cboDmrDtmfDec_3.Items.Add(StringTable.Texts(1268))
+        frmDmrDtmfDec.cboDmrDtmfDec_3.Items.Add(mstrSoftFace(1268))
         For X As Integer = 1 To 16
-            frmDmrDtmfDec.cboDmrDtmfDec_3.Items.Add(StringTable.Texts(936 + X))
+            frmDmrDtmfDec.cboDmrDtmfDec_3.Items.Add(mstrSoftFace(936 + X))
         Next X
 
         frmDmrDtmfDec.cboDmrDtmfDec_1.Items.Clear()
-        frmDmrDtmfDec.cboDmrDtmfDec_1.Items.Add(StringTable.Texts(1268))
+        frmDmrDtmfDec.cboDmrDtmfDec_1.Items.Add(mstrSoftFace(1268))
         ' The item index equals the stored value: index 0 is the text entry, and index N shows
         ' "N".
         For X As Integer = 1 To 250
@@ -122,8 +122,8 @@ PROC_ERR:
         Next X
 
         frmDmrDtmfDec.cboDmrDtmfDec_4.Items.Clear()
-        frmDmrDtmfDec.cboDmrDtmfDec_4.Items.Add(StringTable.Texts(1276))
-        frmDmrDtmfDec.cboDmrDtmfDec_4.Items.Add(StringTable.Texts(1277))
+        frmDmrDtmfDec.cboDmrDtmfDec_4.Items.Add(mstrSoftFace(1276))
+        frmDmrDtmfDec.cboDmrDtmfDec_4.Items.Add(mstrSoftFace(1277))
 
         For Each Ctl2 As Control In frmDmrDtmfDec.Controls
             If TypeOf Ctl2 Is ComboBox Then
@@ -148,7 +148,7 @@ PROC_ERR:
         Return
 
 PROC_ERR:
-        ErrorHint.ShowErrorHint("modDmrDtmfDec->DmrDtmfDec_RefreshFromMirror  261001_110741")
+        ShowErr("modDmrDtmfDec->DmrDtmfDec_RefreshFromMirror  261001_110741")
     End Sub
 
 End Module

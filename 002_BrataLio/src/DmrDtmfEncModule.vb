@@ -23,10 +23,10 @@ Friend Module DmrDtmfEncModule
 
         ByteCodec.FrmDisableOnOpOtherForm(frmDmrDtmfEnc)
         frmDmrDtmfEnc.SuspendLayout()
-        MultiMain.IncrementOptMask()
+        ProgramOptMask_Inc()
         InitializeControls()
         LoadSettingsToControls()
-        MultiMain.DecrementOptMask()
+        ProgramOptMask_Dec()
 
         frmDmrDtmfEnc.ResumeLayout(True)
         ByteCodec.ApplyFormScale(frmDmrDtmfEnc, 3)
@@ -36,45 +36,45 @@ Friend Module DmrDtmfEncModule
         Return True
 
 PROC_ERR:
-        MultiMain.DecrementOptMask()
+        ProgramOptMask_Dec()
         frmDmrDtmfEnc.ResumeLayout(True)
         ByteCodec.ApplyFormScale(frmDmrDtmfEnc, 3)
         ByteCodec.FrmEnableOnOpOtherForm(frmDmrDtmfEnc)
-        ErrorHint.ShowErrorHint("modDmrDtmfEnc->DmrDtmfEncInitOp  261001_110742")
+        ShowErr("modDmrDtmfEnc->DmrDtmfEncInitOp  261001_110742")
         Return False
 
     End Function
 
     Public Function LoadSettingsToControls() As Boolean
-        MultiMain.IncrementOptMask()
+        ProgramOptMask_Inc()
 
         ' The index equals the stored byte and the item shows byte × 20, e.g. 30 shows "600".
         ' Values over 250 are reset to 30 in the image itself.
-        If SoftAdjModule.FlashImage(DmrDtmfEncBase + 79) > 250 Then SoftAdjModule.FlashImage(DmrDtmfEncBase + 79) = 30
-        frmDmrDtmfEnc.cboDmrDtmfEnc_0.SelectedIndex = SoftAdjModule.FlashImage(DmrDtmfEncBase + 79)
+        If gbytMcuFlash(DmrDtmfEncBase + 79) > 250 Then gbytMcuFlash(DmrDtmfEncBase + 79) = 30
+        frmDmrDtmfEnc.cboDmrDtmfEnc_0.SelectedIndex = gbytMcuFlash(DmrDtmfEncBase + 79)
 
         ' cboDmrDtmfEnc_1
-        If SoftAdjModule.FlashImage(DmrDtmfEncBase + 80) < 10 Then SoftAdjModule.FlashImage(DmrDtmfEncBase + 80) = 10
-        If SoftAdjModule.FlashImage(DmrDtmfEncBase + 80) > 250 Then SoftAdjModule.FlashImage(DmrDtmfEncBase + 80) = 10
-        frmDmrDtmfEnc.cboDmrDtmfEnc_1.SelectedIndex = SoftAdjModule.FlashImage(DmrDtmfEncBase + 80) - 10
+        If gbytMcuFlash(DmrDtmfEncBase + 80) < 10 Then gbytMcuFlash(DmrDtmfEncBase + 80) = 10
+        If gbytMcuFlash(DmrDtmfEncBase + 80) > 250 Then gbytMcuFlash(DmrDtmfEncBase + 80) = 10
+        frmDmrDtmfEnc.cboDmrDtmfEnc_1.SelectedIndex = gbytMcuFlash(DmrDtmfEncBase + 80) - 10
 
         ' cboDmrDtmfEnc_2
-        If SoftAdjModule.FlashImage(DmrDtmfEncBase + 81) < 4 Then SoftAdjModule.FlashImage(DmrDtmfEncBase + 81) = 4
-        If SoftAdjModule.FlashImage(DmrDtmfEncBase + 81) > 250 Then SoftAdjModule.FlashImage(DmrDtmfEncBase + 81) = 4
-        frmDmrDtmfEnc.cboDmrDtmfEnc_2.SelectedIndex = SoftAdjModule.FlashImage(DmrDtmfEncBase + 81) - 4
+        If gbytMcuFlash(DmrDtmfEncBase + 81) < 4 Then gbytMcuFlash(DmrDtmfEncBase + 81) = 4
+        If gbytMcuFlash(DmrDtmfEncBase + 81) > 250 Then gbytMcuFlash(DmrDtmfEncBase + 81) = 4
+        frmDmrDtmfEnc.cboDmrDtmfEnc_2.SelectedIndex = gbytMcuFlash(DmrDtmfEncBase + 81) - 4
 
         ' txtDmrDtmfEnc_0
         frmDmrDtmfEnc.txtDmrDtmfEnc_0.Text = ReadCodeString(0)
         frmDmrDtmfEnc.txtDmrDtmfEnc_1.Text = ReadCodeString(1)
 
         ' chkDmrDtmfEnc_0
-        If SoftAdjModule.FlashImage(DmrDtmfEncBase + 78) <> 0 Then
+        If gbytMcuFlash(DmrDtmfEncBase + 78) <> 0 Then
             frmDmrDtmfEnc.chkDmrDtmfEnc_0.Checked = True
         Else
             frmDmrDtmfEnc.chkDmrDtmfEnc_0.Checked = False
         End If
 
-        MultiMain.DecrementOptMask()
+        ProgramOptMask_Dec()
 
         Return True
 
@@ -90,15 +90,15 @@ PROC_ERR:
         Next
 
         'Form
-        frmDmrDtmfEnc.Text = StringTable.Texts(1247)
+        frmDmrDtmfEnc.Text = mstrSoftFace(1247)
 
         'Others
-        frmDmrDtmfEnc.lblDmrDtmfEnc_0.Text = StringTable.Texts(1248)
-        frmDmrDtmfEnc.lblDmrDtmfEnc_1.Text = StringTable.Texts(1249)
-        frmDmrDtmfEnc.lblDmrDtmfEnc_2.Text = StringTable.Texts(1250)
-        frmDmrDtmfEnc.lblDmrDtmfEnc_3.Text = StringTable.Texts(1251)
-        frmDmrDtmfEnc.lblDmrDtmfEnc_4.Text = StringTable.Texts(1252)
-        frmDmrDtmfEnc.chkDmrDtmfEnc_0.Text = StringTable.Texts(1253)
+        frmDmrDtmfEnc.lblDmrDtmfEnc_0.Text = mstrSoftFace(1248)
+        frmDmrDtmfEnc.lblDmrDtmfEnc_1.Text = mstrSoftFace(1249)
+        frmDmrDtmfEnc.lblDmrDtmfEnc_2.Text = mstrSoftFace(1250)
+        frmDmrDtmfEnc.lblDmrDtmfEnc_3.Text = mstrSoftFace(1251)
+        frmDmrDtmfEnc.lblDmrDtmfEnc_4.Text = mstrSoftFace(1252)
+        frmDmrDtmfEnc.chkDmrDtmfEnc_0.Text = mstrSoftFace(1253)
 
         ' cboDmrDtmfEnc_0
         frmDmrDtmfEnc.cboDmrDtmfEnc_0.Items.Clear()
@@ -140,7 +140,7 @@ PROC_ERR:
         For X As Integer = 0 To 15
             ' Bytes CodeToText does not map, such as the &HFF fill, add nothing, so the result can
             ' be shorter than 16 characters.
-            Tout += CodeToText(SoftAdjModule.FlashImage(Ofs + X))
+            Tout += CodeToText(gbytMcuFlash(Ofs + X))
         Next X
 
         Return Tout
@@ -154,7 +154,7 @@ PROC_ERR:
         ' The slot is blanked to &HFF first so a shorter string leaves nothing of the previous
         ' value behind. An empty string leaves the slot all &HFF.
         For X As Integer = 0 To 15
-            SoftAdjModule.FlashImage(Ofs + X) = &HFF
+            gbytMcuFlash(Ofs + X) = &HFF
         Next X
 
         If Len(strI) >= 1 Then
@@ -162,7 +162,7 @@ PROC_ERR:
                 ' Characters beyond the 16th are dropped.
                 If X > 15 Then Exit For
                 ' Characters TextToCode does not know are stored as &HFF and read back as nothing.
-                SoftAdjModule.FlashImage(Ofs + X) = CByte(TextToCode(Mid(strI, X + 1, 1)))
+                gbytMcuFlash(Ofs + X) = CByte(TextToCode(Mid(strI, X + 1, 1)))
             Next X
         End If
 
@@ -223,7 +223,7 @@ PROC_ERR:
         Return
 
 PROC_ERR:
-        ErrorHint.ShowErrorHint("modDmrDtmfEnc->DmrDtmfEnc_RefreshFromMirror  261001_110749")
+        ShowErr("modDmrDtmfEnc->DmrDtmfEnc_RefreshFromMirror  261001_110749")
     End Sub
 
 End Module

@@ -11,36 +11,36 @@ Friend Module DmrDtmfTblModule
     Public Function Initialize() As Boolean
         On Error GoTo PROC_ERR
 
-        MultiMain.IncrementOptMask()
+        ProgramOptMask_Inc()
         LocalizeTexts()
         BuildTable()
-        MultiMain.DecrementOptMask()
+        ProgramOptMask_Dec()
 
         TableInitialized = True
 
         Return True
 
 PROC_ERR:
-        MultiMain.DecrementOptMask()
-        ErrorHint.ShowErrorHint("modDmrDtmfTbl->DmrDtmfTblInitOp  261001_110750")
+        ProgramOptMask_Dec()
+        ShowErr("modDmrDtmfTbl->DmrDtmfTblInitOp  261001_110750")
         Return False
 
     End Function
 
     Public Function BuildTable() As Boolean
-        MultiMain.IncrementOptMask()
+        ProgramOptMask_Inc()
         ConfigureGrid()
         FillCellValues()
         ApplyRowHeight(frmDmrDtmfTbl.dgvDmrDtmfTbl_0)
-        MultiMain.DecrementOptMask()
+        ProgramOptMask_Dec()
         Return True
     End Function
 
     Public Function LocalizeTexts() As Boolean
-        frmDmrDtmfTbl.Text = StringTable.Texts(1280)
-        frmDmrDtmfTbl.btnDmrDtmfTbl_0.Text = StringTable.Texts(1281)
-        frmDmrDtmfTbl.btnDmrDtmfTbl_1.Text = StringTable.Texts(1282)
-        frmDmrDtmfTbl.btnDmrDtmfTbl_2.Text = StringTable.Texts(1283)
+        frmDmrDtmfTbl.Text = mstrSoftFace(1280)
+        frmDmrDtmfTbl.btnDmrDtmfTbl_0.Text = mstrSoftFace(1281)
+        frmDmrDtmfTbl.btnDmrDtmfTbl_1.Text = mstrSoftFace(1282)
+        frmDmrDtmfTbl.btnDmrDtmfTbl_2.Text = mstrSoftFace(1283)
         Return True
     End Function
 
@@ -59,9 +59,9 @@ PROC_ERR:
         frmDmrDtmfTbl.dgvDmrDtmfTbl_0.ColumnHeadersHeight = 34
         frmDmrDtmfTbl.dgvDmrDtmfTbl_0.RowTemplate.Height = DMRDTMFTBL_DGV_ROW_HEIGHT
         frmDmrDtmfTbl.dgvDmrDtmfTbl_0.RowHeadersWidth = 60
-        frmDmrDtmfTbl.dgvDmrDtmfTbl_0.TopLeftHeaderCell.Value = StringTable.Texts(1284)
+        frmDmrDtmfTbl.dgvDmrDtmfTbl_0.TopLeftHeaderCell.Value = mstrSoftFace(1284)
 
-        frmDmrDtmfTbl.dgvDmrDtmfTbl_0.Columns.Add("CallId", StringTable.Texts(1285) & " [0-9,A,B,C,D,E(*),F(#)]")
+        frmDmrDtmfTbl.dgvDmrDtmfTbl_0.Columns.Add("CallId", mstrSoftFace(1285) & " [0-9,A,B,C,D,E(*),F(#)]")
         frmDmrDtmfTbl.dgvDmrDtmfTbl_0.Columns(0).Width = 300
 
         frmDmrDtmfTbl.dgvDmrDtmfTbl_0.ColumnHeadersDefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
@@ -95,13 +95,13 @@ PROC_ERR:
     End Function
 
     Public Function FillCellValues() As Boolean
-        MultiMain.IncrementOptMask()
+        ProgramOptMask_Inc()
 
         For X As Integer = 0 To 15
             frmDmrDtmfTbl.dgvDmrDtmfTbl_0(0, X).Value = ReadCodeString(DMR_DTMF_LIST_FIR + X)
         Next X
 
-        MultiMain.DecrementOptMask()
+        ProgramOptMask_Dec()
 
         Return True
     End Function
@@ -125,7 +125,7 @@ PROC_ERR:
         Return True
 
 PROC_ERR:
-        ErrorHint.ShowErrorHint("modDmrDtmfTbl->DmrDtmfTbl_SetCellValue  261001_110755")
+        ShowErr("modDmrDtmfTbl->DmrDtmfTbl_SetCellValue  261001_110755")
         Return False
     End Function
 
@@ -141,7 +141,7 @@ PROC_ERR:
         Return
 
 PROC_ERR:
-        ErrorHint.ShowErrorHint("modDmrDtmfTbl->DmrDtmfTbl_RefreshFromMirror  261001_110756")
+        ShowErr("modDmrDtmfTbl->DmrDtmfTbl_RefreshFromMirror  261001_110756")
     End Sub
 
     Friend Function ApplyRowHeight(dgv As DataGridView) As Boolean
@@ -161,7 +161,7 @@ PROC_ERR:
         Return True
 
 PROC_ERR:
-        ErrorHint.ShowErrorHint("modDmrDtmfTbl->DmrDtmfTbl_ApplyRowHeight  261001_110757")
+        ShowErr("modDmrDtmfTbl->DmrDtmfTbl_ApplyRowHeight  261001_110757")
         Return False
     End Function
 

@@ -14,36 +14,36 @@ Module DmrSelCallDecModule
         '
         On Error GoTo errExit
 
-        ByteCodec.SuspendRedraw(My.Forms.frmDmrSelCallDec)
+        ByteCodec.FrmDisableOnOpOtherForm(My.Forms.frmDmrSelCallDec)
         My.Forms.frmDmrSelCallDec.SuspendLayout()
 
-        MultiMain.IncrementOptMask()
+        ProgramOptMask_Inc()
 
         ApplySelCallCaptions()
         LoadSelCallSettings()
 
-        MultiMain.DecrementOptMask()
+        ProgramOptMask_Dec()
 
         My.Forms.frmDmrSelCallDec.ResumeLayout(True)
-        ByteCodec.ApplyColorScheme(My.Forms.frmDmrSelCallDec, 3)
-        ByteCodec.ResumeRedraw(My.Forms.frmDmrSelCallDec)
+        ByteCodec.ApplyFormScale(My.Forms.frmDmrSelCallDec, 3)
+        ByteCodec.FrmEnableOnOpOtherForm(My.Forms.frmDmrSelCallDec)
 
         IsSelCallInitialized = True
         InitializeSelCallDec = True
         Exit Function
 
 errExit:
-        MultiMain.DecrementOptMask()
+        ProgramOptMask_Dec()
         My.Forms.frmDmrSelCallDec.ResumeLayout(True)
-        ByteCodec.ApplyColorScheme(My.Forms.frmDmrSelCallDec, 3)
-        ByteCodec.ResumeRedraw(My.Forms.frmDmrSelCallDec)
-        ErrorHint.ShowErrorHint("modDmrSelCallDec->DmrSelCallDecInitOp  261001_091320")
+        ByteCodec.ApplyFormScale(My.Forms.frmDmrSelCallDec, 3)
+        ByteCodec.FrmEnableOnOpOtherForm(My.Forms.frmDmrSelCallDec)
+        ShowErr("modDmrSelCallDec->DmrSelCallDecInitOp  261001_091320")
         InitializeSelCallDec = False
 
     End Function
 
     ''' <summary>
-    ''' Each stored byte is clamped to its list's range and written back to FlashImage before
+    ''' Each stored byte is clamped to its list's range and written back to gbytMcuFlash before
     ''' becoming SelectedIndex. The lists must be filled first, or the assignment throws.
     ''' </summary>
     Public Function LoadSelCallSettings() As Boolean
@@ -51,28 +51,28 @@ errExit:
         'Purpose : Refresh controls with current data from mirror
         '
 
-        MultiMain.IncrementOptMask()
+        ProgramOptMask_Inc()
         My.Forms.frmDmrSelCallDec.txtDmrSelCallDec_0.Text = DmrSelCallEncoder.BuildDigitString(2)
         My.Forms.frmDmrSelCallDec.txtDmrSelCallDec_1.Text = DmrSelCallEncoder.BuildDigitString(3)
         My.Forms.frmDmrSelCallDec.txtDmrSelCallDec_2.Text = DmrSelCallEncoder.BuildDigitString(4)
 
         'Own ID
-        If SoftAdjModule.FlashImage(SelCallBaseOffset + 485) >= 16 Then SoftAdjModule.FlashImage(SelCallBaseOffset + 485) = 0
-        My.Forms.frmDmrSelCallDec.cboDmrSelCallDec_0.SelectedIndex = SoftAdjModule.FlashImage(SelCallBaseOffset + 485)
+        If gbytMcuFlash(SelCallBaseOffset + 485) >= 16 Then gbytMcuFlash(SelCallBaseOffset + 485) = 0
+        My.Forms.frmDmrSelCallDec.cboDmrSelCallDec_0.SelectedIndex = gbytMcuFlash(SelCallBaseOffset + 485)
 
         'Remote ID, at most 250
-        If SoftAdjModule.FlashImage(SelCallBaseOffset + 484) > 250 Then SoftAdjModule.FlashImage(SelCallBaseOffset + 484) = 250
-        My.Forms.frmDmrSelCallDec.cboDmrSelCallDec_1.SelectedIndex = SoftAdjModule.FlashImage(SelCallBaseOffset + 484)
+        If gbytMcuFlash(SelCallBaseOffset + 484) > 250 Then gbytMcuFlash(SelCallBaseOffset + 484) = 250
+        My.Forms.frmDmrSelCallDec.cboDmrSelCallDec_1.SelectedIndex = gbytMcuFlash(SelCallBaseOffset + 484)
 
         'Call Type
-        If SoftAdjModule.FlashImage(SelCallBaseOffset + 486) >= 16 Then SoftAdjModule.FlashImage(SelCallBaseOffset + 486) = 0
-        My.Forms.frmDmrSelCallDec.cboDmrSelCallDec_3.SelectedIndex = SoftAdjModule.FlashImage(SelCallBaseOffset + 486)
+        If gbytMcuFlash(SelCallBaseOffset + 486) >= 16 Then gbytMcuFlash(SelCallBaseOffset + 486) = 0
+        My.Forms.frmDmrSelCallDec.cboDmrSelCallDec_3.SelectedIndex = gbytMcuFlash(SelCallBaseOffset + 486)
 
         ' There are two items, so anything above 1 resets to 0.
-        If SoftAdjModule.FlashImage(SelCallBaseOffset + 487) > 1 Then SoftAdjModule.FlashImage(SelCallBaseOffset + 487) = 0
-        My.Forms.frmDmrSelCallDec.cboDmrSelCallDec_4.SelectedIndex = SoftAdjModule.FlashImage(SelCallBaseOffset + 487)
+        If gbytMcuFlash(SelCallBaseOffset + 487) > 1 Then gbytMcuFlash(SelCallBaseOffset + 487) = 0
+        My.Forms.frmDmrSelCallDec.cboDmrSelCallDec_4.SelectedIndex = gbytMcuFlash(SelCallBaseOffset + 487)
 
-        MultiMain.DecrementOptMask()
+        ProgramOptMask_Dec()
         LoadSelCallSettings = True
 
     End Function
@@ -92,50 +92,50 @@ errExit:
             End If
         Next c
 
-        My.Forms.frmDmrSelCallDec.Text = StringTable.Texts(1848)
+        My.Forms.frmDmrSelCallDec.Text = mstrSoftFace(1848)
 
         'Caption, Group related
-        My.Forms.frmDmrSelCallDec.lblDmrSelCallDec_0.Text = StringTable.Texts(1258)
-        My.Forms.frmDmrSelCallDec.lblDmrSelCallDec_1.Text = StringTable.Texts(1260)
-        My.Forms.frmDmrSelCallDec.lblDmrSelCallDec_2.Text = StringTable.Texts(1259)
+        My.Forms.frmDmrSelCallDec.lblDmrSelCallDec_0.Text = mstrSoftFace(1258)
+        My.Forms.frmDmrSelCallDec.lblDmrSelCallDec_1.Text = mstrSoftFace(1260)
+        My.Forms.frmDmrSelCallDec.lblDmrSelCallDec_2.Text = mstrSoftFace(1259)
         'Caption, Single call related
 
-        My.Forms.frmDmrSelCallDec.grbDmrSelCallDec_1.Text = StringTable.Texts(1263)
-        My.Forms.frmDmrSelCallDec.lblDmrSelCallDec_4.Text = StringTable.Texts(1264)
-        My.Forms.frmDmrSelCallDec.lblDmrSelCallDec_5.Text = StringTable.Texts(1265)
-        My.Forms.frmDmrSelCallDec.lblDmrSelCallDec_6.Text = StringTable.Texts(1266)
-        My.Forms.frmDmrSelCallDec.lblDmrSelCallDec_7.Text = StringTable.Texts(1267)
-        My.Forms.frmDmrSelCallDec.chkDmrSelCallDec_0.Text = StringTable.Texts(688)
+        My.Forms.frmDmrSelCallDec.grbDmrSelCallDec_1.Text = mstrSoftFace(1263)
+        My.Forms.frmDmrSelCallDec.lblDmrSelCallDec_4.Text = mstrSoftFace(1264)
+        My.Forms.frmDmrSelCallDec.lblDmrSelCallDec_5.Text = mstrSoftFace(1265)
+        My.Forms.frmDmrSelCallDec.lblDmrSelCallDec_6.Text = mstrSoftFace(1266)
+        My.Forms.frmDmrSelCallDec.lblDmrSelCallDec_7.Text = mstrSoftFace(1267)
+        My.Forms.frmDmrSelCallDec.chkDmrSelCallDec_0.Text = mstrSoftFace(688)
 
-        My.Forms.frmDmrSelCallDec.lblDmrSelCallDec_8.Text = StringTable.Texts(1547)
-        My.Forms.frmDmrSelCallDec.lblDmrSelCallDec_9.Text = StringTable.Texts(1547)
+        My.Forms.frmDmrSelCallDec.lblDmrSelCallDec_8.Text = mstrSoftFace(1547)
+        My.Forms.frmDmrSelCallDec.lblDmrSelCallDec_9.Text = mstrSoftFace(1547)
 
         My.Forms.frmDmrSelCallDec.cboDmrSelCallDec_0.Items.Clear()   'Own ID
-        My.Forms.frmDmrSelCallDec.cboDmrSelCallDec_0.Items.Add(StringTable.Texts(1268))
+        My.Forms.frmDmrSelCallDec.cboDmrSelCallDec_0.Items.Add(mstrSoftFace(1268))
         ' Texts 937 to 950 become items 1 to 14.
         For intCtr = 1 To 14
-            My.Forms.frmDmrSelCallDec.cboDmrSelCallDec_0.Items.Add(StringTable.Texts(937 + intCtr - 1))
+            My.Forms.frmDmrSelCallDec.cboDmrSelCallDec_0.Items.Add(mstrSoftFace(937 + intCtr - 1))
         Next intCtr
         My.Forms.frmDmrSelCallDec.cboDmrSelCallDec_0.Items.Add("E")
 
 
         My.Forms.frmDmrSelCallDec.cboDmrSelCallDec_3.Items.Clear()    'Call type
-        My.Forms.frmDmrSelCallDec.cboDmrSelCallDec_3.Items.Add(StringTable.Texts(1268))
+        My.Forms.frmDmrSelCallDec.cboDmrSelCallDec_3.Items.Add(mstrSoftFace(1268))
         For intCtr = 1 To 14
-            My.Forms.frmDmrSelCallDec.cboDmrSelCallDec_3.Items.Add(StringTable.Texts(937 + intCtr - 1))
+            My.Forms.frmDmrSelCallDec.cboDmrSelCallDec_3.Items.Add(mstrSoftFace(937 + intCtr - 1))
         Next intCtr
         My.Forms.frmDmrSelCallDec.cboDmrSelCallDec_3.Items.Add("E")
 
 
         My.Forms.frmDmrSelCallDec.cboDmrSelCallDec_1.Items.Clear() 'Remote ID  (0..250).
-        My.Forms.frmDmrSelCallDec.cboDmrSelCallDec_1.Items.Add(StringTable.Texts(1268))
+        My.Forms.frmDmrSelCallDec.cboDmrSelCallDec_1.Items.Add(mstrSoftFace(1268))
         For intCtr = 1 To 250
             My.Forms.frmDmrSelCallDec.cboDmrSelCallDec_1.Items.Add(CStr(intCtr))
         Next intCtr
 
         My.Forms.frmDmrSelCallDec.cboDmrSelCallDec_4.Items.Clear()
-        My.Forms.frmDmrSelCallDec.cboDmrSelCallDec_4.Items.Add(StringTable.Texts(1276))
-        My.Forms.frmDmrSelCallDec.cboDmrSelCallDec_4.Items.Add(StringTable.Texts(1277))
+        My.Forms.frmDmrSelCallDec.cboDmrSelCallDec_4.Items.Add(mstrSoftFace(1276))
+        My.Forms.frmDmrSelCallDec.cboDmrSelCallDec_4.Items.Add(mstrSoftFace(1277))
 
         For Each c1 As Control In My.Forms.frmDmrSelCallDec.Controls
             If TypeOf c1 Is ComboBox Then
@@ -165,7 +165,7 @@ errExit:
         Exit Sub
 
 errExit:
-        ErrorHint.ShowErrorHint("modDmrSelCallDec->DmrSelCallDec_RefreshFromMirror  261001_091323")
+        ShowErr("modDmrSelCallDec->DmrSelCallDec_RefreshFromMirror  261001_091323")
 
     End Sub
 

@@ -18,22 +18,22 @@ Module DmrSelCallEncoder
 
         On Error GoTo HandleError
 
-        Call ByteCodec._B7D(frmDmrSelCallEnc)
+        Call ByteCodec.FrmDisableOnOpOtherForm(frmDmrSelCallEnc)
         frmDmrSelCallEnc.SuspendLayout()
 
-        ' Each IncrementOptMask here is paired with a DecrementOptMask, on the error path too.
-        Call MultiMain.IncrementOptMask()
+        ' Each ProgramOptMask_Inc here is paired with a ProgramOptMask_Dec, on the error path too.
+        Call ProgramOptMask_Inc()
 
         ' The lists must be filled before the stored values are applied, because SelectedIndex
         ' needs the items to exist.
         Call LocalizeAndFillControls()
         Call ApplyStoredSettings()
 
-        Call MultiMain.DecrementOptMask()
+        Call ProgramOptMask_Dec()
 
         frmDmrSelCallEnc.ResumeLayout(True)
-        Call ByteCodec._B7A(frmDmrSelCallEnc, 3)
-        Call ByteCodec._B7F(frmDmrSelCallEnc)
+        Call ByteCodec.ApplyFormScale(frmDmrSelCallEnc, 3)
+        Call ByteCodec.FrmEnableOnOpOtherForm(frmDmrSelCallEnc)
 
         ' This is set only after a successful load, so RefreshFromMirror does nothing until the
         ' form has been filled.
@@ -41,56 +41,56 @@ Module DmrSelCallEncoder
         Return True
 
 HandleError:
-        Call MultiMain.DecrementOptMask()
+        Call ProgramOptMask_Dec()
 
         frmDmrSelCallEnc.ResumeLayout(True)
-        Call ByteCodec._B7A(frmDmrSelCallEnc, 3)
-        Call ByteCodec._B7F(frmDmrSelCallEnc)
-        Call ErrorHint.ShowErrorHint("modDmrSelCallEnc->DmrSelCallEncInitOp  261001_091324")
+        Call ByteCodec.ApplyFormScale(frmDmrSelCallEnc, 3)
+        Call ByteCodec.FrmEnableOnOpOtherForm(frmDmrSelCallEnc)
+        Call ShowErr("modDmrSelCallEnc->DmrSelCallEncInitOp  261001_091324")
         Return (False)
 
     End Function
 
     Public Function ApplyStoredSettings() As Boolean
 
-        Call MultiMain.IncrementOptMask()
+        Call ProgramOptMask_Inc()
 
         ' Out-of-range bytes are reset to a default in the image itself, not only on screen. The
         ' index is the raw byte (0 to 250), shown as byte * 20, so 30 displays 600.
-        If SoftAdjModule.FlashImage(SelCallBaseOffset + 481) > 250 Then
-            SoftAdjModule.FlashImage(SelCallBaseOffset + 481) = 30
+        If gbytMcuFlash(SelCallBaseOffset + 481) > 250 Then
+            gbytMcuFlash(SelCallBaseOffset + 481) = 30
         End If
-        frmDmrSelCallEnc.cboDmrSelCallEnc_0.SelectedIndex = SoftAdjModule.FlashImage(SelCallBaseOffset + 481)
+        frmDmrSelCallEnc.cboDmrSelCallEnc_0.SelectedIndex = gbytMcuFlash(SelCallBaseOffset + 481)
 
-        If SoftAdjModule.FlashImage(SelCallBaseOffset + 482) < 10 Then
-            SoftAdjModule.FlashImage(SelCallBaseOffset + 482) = 10
+        If gbytMcuFlash(SelCallBaseOffset + 482) < 10 Then
+            gbytMcuFlash(SelCallBaseOffset + 482) = 10
         End If
-        If SoftAdjModule.FlashImage(SelCallBaseOffset + 482) > 250 Then
-            SoftAdjModule.FlashImage(SelCallBaseOffset + 482) = 10
+        If gbytMcuFlash(SelCallBaseOffset + 482) > 250 Then
+            gbytMcuFlash(SelCallBaseOffset + 482) = 10
         End If
         ' The byte range 10 to 250 maps to indexes 0 to 240. The list shows byte * 10, so 10
         ' displays 100.
-        frmDmrSelCallEnc.cboDmrSelCallEnc_1.SelectedIndex = SoftAdjModule.FlashImage(SelCallBaseOffset + 482) - 10
+        frmDmrSelCallEnc.cboDmrSelCallEnc_1.SelectedIndex = gbytMcuFlash(SelCallBaseOffset + 482) - 10
 
-        If SoftAdjModule.FlashImage(SelCallBaseOffset + 483) < 4 Then
-            SoftAdjModule.FlashImage(SelCallBaseOffset + 483) = 4
+        If gbytMcuFlash(SelCallBaseOffset + 483) < 4 Then
+            gbytMcuFlash(SelCallBaseOffset + 483) = 4
         End If
-        If SoftAdjModule.FlashImage(SelCallBaseOffset + 483) > 250 Then
-            SoftAdjModule.FlashImage(SelCallBaseOffset + 483) = 4
+        If gbytMcuFlash(SelCallBaseOffset + 483) > 250 Then
+            gbytMcuFlash(SelCallBaseOffset + 483) = 4
         End If
         ' The byte range 4 to 250 maps to indexes 0 to 246, shown as byte * 10.
-        frmDmrSelCallEnc.cboDmrSelCallEnc_2.SelectedIndex = SoftAdjModule.FlashImage(SelCallBaseOffset + 483) - 4
+        frmDmrSelCallEnc.cboDmrSelCallEnc_2.SelectedIndex = gbytMcuFlash(SelCallBaseOffset + 483) - 4
 
         frmDmrSelCallEnc.txtDmrSelCallEnc_0.Text = BuildDigitString(DMR_SELCALL_BOT)
         frmDmrSelCallEnc.txtDmrSelCallEnc_1.Text = BuildDigitString(DMR_SELCALL_EOT)
 
-        If SoftAdjModule.FlashImage(SelCallBaseOffset + 480) <> 0 Then
+        If gbytMcuFlash(SelCallBaseOffset + 480) <> 0 Then
             frmDmrSelCallEnc.chkDmrSelCallEnc_0.Checked = True
         Else
             frmDmrSelCallEnc.chkDmrSelCallEnc_0.Checked = False
         End If
 
-        Call MultiMain.DecrementOptMask()
+        Call ProgramOptMask_Dec()
 
         Return (True)
 
@@ -108,13 +108,13 @@ HandleError:
             End If
         Next
 
-        frmDmrSelCallEnc.Text = StringTable.Texts(1847)
-        frmDmrSelCallEnc.lblDmrSelCallEnc_0.Text = StringTable.Texts(1248)
-        frmDmrSelCallEnc.lblDmrSelCallEnc_1.Text = StringTable.Texts(1249)
-        frmDmrSelCallEnc.lblDmrSelCallEnc_2.Text = StringTable.Texts(1250)
-        frmDmrSelCallEnc.lblDmrSelCallEnc_3.Text = StringTable.Texts(1251)
-        frmDmrSelCallEnc.lblDmrSelCallEnc_4.Text = StringTable.Texts(1252)
-        frmDmrSelCallEnc.chkDmrSelCallEnc_0.Text = StringTable.Texts(1253)
+        frmDmrSelCallEnc.Text = mstrSoftFace(1847)
+        frmDmrSelCallEnc.lblDmrSelCallEnc_0.Text = mstrSoftFace(1248)
+        frmDmrSelCallEnc.lblDmrSelCallEnc_1.Text = mstrSoftFace(1249)
+        frmDmrSelCallEnc.lblDmrSelCallEnc_2.Text = mstrSoftFace(1250)
+        frmDmrSelCallEnc.lblDmrSelCallEnc_3.Text = mstrSoftFace(1251)
+        frmDmrSelCallEnc.lblDmrSelCallEnc_4.Text = mstrSoftFace(1252)
+        frmDmrSelCallEnc.chkDmrSelCallEnc_0.Text = mstrSoftFace(1253)
 
         frmDmrSelCallEnc.cboDmrSelCallEnc_0.Items.Clear()
         ' Item counts must match the clamp ranges in ApplyStoredSettings, or SelectedIndex would
@@ -155,7 +155,7 @@ HandleError:
         ' Digits are packed two per byte, low nibble first, and a nibble of F ends the string, so
         ' 8 bytes hold at most 16 digits. Example: bytes 21 F3 read as "123".
         For ii = 0 To 7
-            bVl = SoftAdjModule.FlashImage(iAddr + ii)
+            bVl = gbytMcuFlash(iAddr + ii)
             iHn = bVl And &HF
 
             If iHn = &HF Then Exit For
@@ -181,7 +181,7 @@ HandleError:
         For ii = 0 To 7
             ' Clearing all 8 bytes to FF first means every unused nibble reads back as the F
             ' terminator.
-            SoftAdjModule.FlashImage(iAddr + ii) = &HFF
+            gbytMcuFlash(iAddr + ii) = &HFF
         Next
 
         If Len(strI) >= 16 Then
@@ -196,11 +196,11 @@ HandleError:
                 ' Even character positions go to the low nibble and odd ones to the high nibble of
                 ' byte ii >> 1, matching the read order in BuildDigitString.
                 If ii And 1 Then
-                    SoftAdjModule.FlashImage(iAddr + (ii >> 1)) = SoftAdjModule.FlashImage(iAddr + (ii >> 1)) And &HF
-                    SoftAdjModule.FlashImage(iAddr + (ii >> 1)) = SoftAdjModule.FlashImage(iAddr + (ii >> 1)) Or (bVl << 4)
+                    gbytMcuFlash(iAddr + (ii >> 1)) = gbytMcuFlash(iAddr + (ii >> 1)) And &HF
+                    gbytMcuFlash(iAddr + (ii >> 1)) = gbytMcuFlash(iAddr + (ii >> 1)) Or (bVl << 4)
                 Else
-                    SoftAdjModule.FlashImage(iAddr + (ii >> 1)) = SoftAdjModule.FlashImage(iAddr + (ii >> 1)) And &HF0
-                    SoftAdjModule.FlashImage(iAddr + (ii >> 1)) = SoftAdjModule.FlashImage(iAddr + (ii >> 1)) Or bVl
+                    gbytMcuFlash(iAddr + (ii >> 1)) = gbytMcuFlash(iAddr + (ii >> 1)) And &HF0
+                    gbytMcuFlash(iAddr + (ii >> 1)) = gbytMcuFlash(iAddr + (ii >> 1)) Or bVl
                 End If
             Next
         End If
@@ -294,7 +294,7 @@ HandleError:
         Exit Sub
 
 HandleError:
-        Call ErrorHint.ShowErrorHint("modDmrSelCallEnc->DmrSelCallEnc_RefreshFromMirror  261001_091331")
+        Call ShowErr("modDmrSelCallEnc->DmrSelCallEnc_RefreshFromMirror  261001_091331")
 
     End Sub
 

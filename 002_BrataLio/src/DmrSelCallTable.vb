@@ -22,7 +22,7 @@ Module DmrSelCallTable
 
     Public Function Initialize() As Boolean
         On Error GoTo O_DmrSelCallTblInitOp_Error
-        MultiMain.IncrementOptMask()
+        ProgramOptMask_Inc()
 
         ApplyCaptions()
 
@@ -30,14 +30,14 @@ Module DmrSelCallTable
 
         IsInitialized = True
 
-        MultiMain.DecrementOptMask()
+        ProgramOptMask_Dec()
         Return True
 
 ' On any error the mask counter is still decremented and IsInitialized stays False.
 O_DmrSelCallTblInitOp_Error:
 
-        MultiMain.DecrementOptMask()
-        ErrorHint.ShowErrorHint("modDmrSelCallTbl->DmrSelCallTblInitOp  261001_091332")
+        ProgramOptMask_Dec()
+        ShowErr("modDmrSelCallTbl->DmrSelCallTblInitOp  261001_091332")
 
         Return False
 
@@ -45,54 +45,54 @@ O_DmrSelCallTblInitOp_Error:
 
 
     Public Function PopulateGrid() As Boolean
-        MultiMain.IncrementOptMask()
+        ProgramOptMask_Inc()
 
         ConfigureGrid()
 
         FillCallIdCells()
 
         ' Runs after the rows exist because RowTemplate.Height affects only rows added later.
-        ApplyRowHeights(frmDmrSelCallTbl.dgvDmrSelCallTbl_0)
+        ApplyRowHeights(frmDmrSelCallTbl.FrequencyGrid)
 
         ' Frequency boxes are refreshed only when channel backup is enabled. Otherwise they keep
         ' their current text.
-        If ChannelParameters.EnableChannelBackup Then
+        If gbShowSelCall Then
             For iNum = 0 To 15
                 LoadComboFrequency(iNum)
             Next
         End If
 
-        MultiMain.DecrementOptMask()
+        ProgramOptMask_Dec()
         Return True
 
     End Function
 
     Public Function ApplyCaptions() As Boolean
 
-        frmDmrSelCallTbl.Text = StringTable.Texts(1846)
-        frmDmrSelCallTbl.btnDmrSelCallTbl_0.Text = StringTable.Texts(1281)
-        frmDmrSelCallTbl.btnDmrSelCallTbl_1.Text = StringTable.Texts(1282)
-        frmDmrSelCallTbl.btnDmrSelCallTbl_2.Text = StringTable.Texts(1283)
+        frmDmrSelCallTbl.Text = mstrSoftFace(1846)
+        frmDmrSelCallTbl.AddButton.Text = mstrSoftFace(1281)
+        frmDmrSelCallTbl.InsertButton.Text = mstrSoftFace(1282)
+        frmDmrSelCallTbl.DeleteButton.Text = mstrSoftFace(1283)
 
-        frmDmrSelCallTbl.chkDmrSelCallTbl_0.Text = StringTable.Texts(1541)
-        frmDmrSelCallTbl.grbDmrSelCallTbl_1.Text = StringTable.Texts(1542)
+        frmDmrSelCallTbl.AllowEditCheck.Text = mstrSoftFace(1541)
+        frmDmrSelCallTbl.AudioFrequencyGroup.Text = mstrSoftFace(1542)
 
-        frmDmrSelCallTbl.lblDmrSelCallTbl_0.Text = StringTable.Texts(1543) & "-0"
-        frmDmrSelCallTbl.lblDmrSelCallTbl_1.Text = StringTable.Texts(1543) & "-1"
-        frmDmrSelCallTbl.lblDmrSelCallTbl_2.Text = StringTable.Texts(1543) & "-2"
-        frmDmrSelCallTbl.lblDmrSelCallTbl_3.Text = StringTable.Texts(1543) & "-3"
-        frmDmrSelCallTbl.lblDmrSelCallTbl_4.Text = StringTable.Texts(1543) & "-4"
-        frmDmrSelCallTbl.lblDmrSelCallTbl_5.Text = StringTable.Texts(1543) & "-5"
-        frmDmrSelCallTbl.lblDmrSelCallTbl_6.Text = StringTable.Texts(1543) & "-6"
-        frmDmrSelCallTbl.lblDmrSelCallTbl_7.Text = StringTable.Texts(1543) & "-7"
-        frmDmrSelCallTbl.lblDmrSelCallTbl_8.Text = StringTable.Texts(1543) & "-8"
-        frmDmrSelCallTbl.lblDmrSelCallTbl_9.Text = StringTable.Texts(1543) & "-9"
+        frmDmrSelCallTbl.ToneLabel0.Text = mstrSoftFace(1543) & "-0"
+        frmDmrSelCallTbl.ToneLabel1.Text = mstrSoftFace(1543) & "-1"
+        frmDmrSelCallTbl.ToneLabel2.Text = mstrSoftFace(1543) & "-2"
+        frmDmrSelCallTbl.ToneLabel3.Text = mstrSoftFace(1543) & "-3"
+        frmDmrSelCallTbl.ToneLabel4.Text = mstrSoftFace(1543) & "-4"
+        frmDmrSelCallTbl.ToneLabel5.Text = mstrSoftFace(1543) & "-5"
+        frmDmrSelCallTbl.ToneLabel6.Text = mstrSoftFace(1543) & "-6"
+        frmDmrSelCallTbl.ToneLabel7.Text = mstrSoftFace(1543) & "-7"
+        frmDmrSelCallTbl.ToneLabel8.Text = mstrSoftFace(1543) & "-8"
+        frmDmrSelCallTbl.ToneLabel9.Text = mstrSoftFace(1543) & "-9"
         ' Boxes 10..14 are labelled A..E, matching the call-ID digits in the column header.
-        frmDmrSelCallTbl.lblDmrSelCallTbl_10.Text = StringTable.Texts(1543) & "-A"
-        frmDmrSelCallTbl.lblDmrSelCallTbl_11.Text = StringTable.Texts(1543) & "-B"
-        frmDmrSelCallTbl.lblDmrSelCallTbl_12.Text = StringTable.Texts(1543) & "-C"
-        frmDmrSelCallTbl.lblDmrSelCallTbl_13.Text = StringTable.Texts(1543) & "-D"
-        frmDmrSelCallTbl.lblDmrSelCallTbl_14.Text = StringTable.Texts(1543) & "-E"
+        frmDmrSelCallTbl.ToneLabel10.Text = mstrSoftFace(1543) & "-A"
+        frmDmrSelCallTbl.ToneLabel11.Text = mstrSoftFace(1543) & "-B"
+        frmDmrSelCallTbl.ToneLabel12.Text = mstrSoftFace(1543) & "-C"
+        frmDmrSelCallTbl.ToneLabel13.Text = mstrSoftFace(1543) & "-D"
+        frmDmrSelCallTbl.ToneLabel14.Text = mstrSoftFace(1543) & "-E"
 
         Return True
 
@@ -101,74 +101,74 @@ O_DmrSelCallTblInitOp_Error:
     Public Function ConfigureGrid() As Boolean
         ' Clearing first lets PopulateGrid be called again without stacking a second set of rows
         ' or columns.
-        frmDmrSelCallTbl.dgvDmrSelCallTbl_0.Columns.Clear()
-        frmDmrSelCallTbl.dgvDmrSelCallTbl_0.Rows.Clear()
+        frmDmrSelCallTbl.FrequencyGrid.Columns.Clear()
+        frmDmrSelCallTbl.FrequencyGrid.Rows.Clear()
 
         ' This keeps exactly 16 rows, so row indexes line up with entries 8..23.
-        frmDmrSelCallTbl.dgvDmrSelCallTbl_0.AllowUserToAddRows = False
+        frmDmrSelCallTbl.FrequencyGrid.AllowUserToAddRows = False
 
-        frmDmrSelCallTbl.dgvDmrSelCallTbl_0.AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.None
-        frmDmrSelCallTbl.dgvDmrSelCallTbl_0.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
+        frmDmrSelCallTbl.FrequencyGrid.AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.None
+        frmDmrSelCallTbl.FrequencyGrid.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
 
-        frmDmrSelCallTbl.dgvDmrSelCallTbl_0.ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.DisableResizing
+        frmDmrSelCallTbl.FrequencyGrid.ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.DisableResizing
 
-        frmDmrSelCallTbl.dgvDmrSelCallTbl_0.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
+        frmDmrSelCallTbl.FrequencyGrid.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
 
-        frmDmrSelCallTbl.dgvDmrSelCallTbl_0.ColumnHeadersHeight = 34
-        frmDmrSelCallTbl.dgvDmrSelCallTbl_0.RowTemplate.Height = DMRSELCALLTBL_DGV_ROW_HEIGHT
-        frmDmrSelCallTbl.dgvDmrSelCallTbl_0.RowHeadersWidth = 60
+        frmDmrSelCallTbl.FrequencyGrid.ColumnHeadersHeight = 34
+        frmDmrSelCallTbl.FrequencyGrid.RowTemplate.Height = DMRSELCALLTBL_DGV_ROW_HEIGHT
+        frmDmrSelCallTbl.FrequencyGrid.RowHeadersWidth = 60
 
-        frmDmrSelCallTbl.dgvDmrSelCallTbl_0.TopLeftHeaderCell.Value = StringTable.Texts(1284)
+        frmDmrSelCallTbl.FrequencyGrid.TopLeftHeaderCell.Value = mstrSoftFace(1284)
 
-        frmDmrSelCallTbl.dgvDmrSelCallTbl_0.Columns.Add("CallId", StringTable.Texts(1285) & " [0-9,A,B,C,D,E]")
-        frmDmrSelCallTbl.dgvDmrSelCallTbl_0.Columns(0).Width = 300
+        frmDmrSelCallTbl.FrequencyGrid.Columns.Add("CallId", mstrSoftFace(1285) & " [0-9,A,B,C,D,E]")
+        frmDmrSelCallTbl.FrequencyGrid.Columns(0).Width = 300
 
-        frmDmrSelCallTbl.dgvDmrSelCallTbl_0.ColumnHeadersDefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+        frmDmrSelCallTbl.FrequencyGrid.ColumnHeadersDefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
 
         For iNum = 0 To 15 Step 1
-            frmDmrSelCallTbl.dgvDmrSelCallTbl_0.Rows.Add()
+            frmDmrSelCallTbl.FrequencyGrid.Rows.Add()
 
             ' The trailing space makes headers 1-9 two characters long, the same as 10-16.
             If iNum < 10 Then
-                frmDmrSelCallTbl.dgvDmrSelCallTbl_0.Rows(iNum).HeaderCell.Value = (iNum + 1).ToString & " "
+                frmDmrSelCallTbl.FrequencyGrid.Rows(iNum).HeaderCell.Value = (iNum + 1).ToString & " "
             Else
-                frmDmrSelCallTbl.dgvDmrSelCallTbl_0.Rows(iNum).HeaderCell.Value = (iNum + 1).ToString
+                frmDmrSelCallTbl.FrequencyGrid.Rows(iNum).HeaderCell.Value = (iNum + 1).ToString
             End If
 
             ' Odd indexes are white and even indexes are tinted, so displayed rows 1, 3, 5... are
             ' tinted.
             If iNum Mod 2 Then
-                frmDmrSelCallTbl.dgvDmrSelCallTbl_0.Rows(iNum).DefaultCellStyle.BackColor = Color.FromArgb(&HFFFFFFFF)
+                frmDmrSelCallTbl.FrequencyGrid.Rows(iNum).DefaultCellStyle.BackColor = Color.FromArgb(&HFFFFFFFF)
             Else
-                frmDmrSelCallTbl.dgvDmrSelCallTbl_0.Rows(iNum).DefaultCellStyle.BackColor = Color.FromArgb(&HFFE8F2F2)
+                frmDmrSelCallTbl.FrequencyGrid.Rows(iNum).DefaultCellStyle.BackColor = Color.FromArgb(&HFFE8F2F2)
             End If
         Next
 
-        frmDmrSelCallTbl.dgvDmrSelCallTbl_0.ColumnHeadersDefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+        frmDmrSelCallTbl.FrequencyGrid.ColumnHeadersDefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
 
-        For Each dgvColumn As DataGridViewColumn In frmDmrSelCallTbl.dgvDmrSelCallTbl_0.Columns
+        For Each dgvColumn As DataGridViewColumn In frmDmrSelCallTbl.FrequencyGrid.Columns
             dgvColumn.SortMode = DataGridViewColumnSortMode.NotSortable
         Next
 
         For iNum = 0 To 15 Step 1
-            frmDmrSelCallTbl.dgvDmrSelCallTbl_0.Item(0, iNum).Selected = False
+            frmDmrSelCallTbl.FrequencyGrid.Item(0, iNum).Selected = False
         Next
 
-        frmDmrSelCallTbl.cboDmrSelCallTbl_0.Visible = False
+        frmDmrSelCallTbl.EditCombo.Visible = False
 
         Return True
     End Function
 
     Public Function FillCallIdCells() As Boolean
-        MultiMain.IncrementOptMask()
+        ProgramOptMask_Inc()
 
         For iNum = 0 To 15
             ' Grid row i shows encoder entry 8 + i, so rows 0..15 map to entries 8..23.
             ' SetCallIdText must use the same mapping.
-            frmDmrSelCallTbl.dgvDmrSelCallTbl_0(0, iNum).Value = DmrSelCallEncoder.BuildDigitString(8 + iNum)
+            frmDmrSelCallTbl.FrequencyGrid(0, iNum).Value = DmrSelCallEncoder.BuildDigitString(8 + iNum)
         Next
 
-        MultiMain.DecrementOptMask()
+        ProgramOptMask_Dec()
         Return True
     End Function
 
@@ -179,28 +179,28 @@ O_DmrSelCallTblInitOp_Error:
     ''' </summary>
     Public Function StoreComboFrequency(ByVal iFreArr As Integer) As Boolean
 
-        MultiMain.IncrementOptMask()
+        ProgramOptMask_Inc()
 
         Dim s0 As String
         s0 = ""
 
         ' Only indexes 0..14 have a box. For any other index s0 stays empty and takes the
         ' non-numeric path.
-        If iFreArr = 0 Then s0 = frmDmrSelCallTbl.cboDmrSelCallTbl_100.Text
-        If iFreArr = 1 Then s0 = frmDmrSelCallTbl.cboDmrSelCallTbl_101.Text
-        If iFreArr = 2 Then s0 = frmDmrSelCallTbl.cboDmrSelCallTbl_102.Text
-        If iFreArr = 3 Then s0 = frmDmrSelCallTbl.cboDmrSelCallTbl_103.Text
-        If iFreArr = 4 Then s0 = frmDmrSelCallTbl.cboDmrSelCallTbl_104.Text
-        If iFreArr = 5 Then s0 = frmDmrSelCallTbl.cboDmrSelCallTbl_105.Text
-        If iFreArr = 6 Then s0 = frmDmrSelCallTbl.cboDmrSelCallTbl_106.Text
-        If iFreArr = 7 Then s0 = frmDmrSelCallTbl.cboDmrSelCallTbl_107.Text
-        If iFreArr = 8 Then s0 = frmDmrSelCallTbl.cboDmrSelCallTbl_108.Text
-        If iFreArr = 9 Then s0 = frmDmrSelCallTbl.cboDmrSelCallTbl_109.Text
-        If iFreArr = 10 Then s0 = frmDmrSelCallTbl.cboDmrSelCallTbl_110.Text
-        If iFreArr = 11 Then s0 = frmDmrSelCallTbl.cboDmrSelCallTbl_111.Text
-        If iFreArr = 12 Then s0 = frmDmrSelCallTbl.cboDmrSelCallTbl_112.Text
-        If iFreArr = 13 Then s0 = frmDmrSelCallTbl.cboDmrSelCallTbl_113.Text
-        If iFreArr = 14 Then s0 = frmDmrSelCallTbl.cboDmrSelCallTbl_114.Text
+        If iFreArr = 0 Then s0 = frmDmrSelCallTbl.ToneCombo0.Text
+        If iFreArr = 1 Then s0 = frmDmrSelCallTbl.ToneCombo1.Text
+        If iFreArr = 2 Then s0 = frmDmrSelCallTbl.ToneCombo2.Text
+        If iFreArr = 3 Then s0 = frmDmrSelCallTbl.ToneCombo3.Text
+        If iFreArr = 4 Then s0 = frmDmrSelCallTbl.ToneCombo4.Text
+        If iFreArr = 5 Then s0 = frmDmrSelCallTbl.ToneCombo5.Text
+        If iFreArr = 6 Then s0 = frmDmrSelCallTbl.ToneCombo6.Text
+        If iFreArr = 7 Then s0 = frmDmrSelCallTbl.ToneCombo7.Text
+        If iFreArr = 8 Then s0 = frmDmrSelCallTbl.ToneCombo8.Text
+        If iFreArr = 9 Then s0 = frmDmrSelCallTbl.ToneCombo9.Text
+        If iFreArr = 10 Then s0 = frmDmrSelCallTbl.ToneCombo10.Text
+        If iFreArr = 11 Then s0 = frmDmrSelCallTbl.ToneCombo11.Text
+        If iFreArr = 12 Then s0 = frmDmrSelCallTbl.ToneCombo12.Text
+        If iFreArr = 13 Then s0 = frmDmrSelCallTbl.ToneCombo13.Text
+        If iFreArr = 14 Then s0 = frmDmrSelCallTbl.ToneCombo14.Text
 
         Dim iTemp1 As Integer
         Dim iTemp2 As Integer
@@ -211,29 +211,29 @@ O_DmrSelCallTblInitOp_Error:
         If Not IsNumeric(s0) Then
             iTemp3 = MirrorBaseOffset + 800 + iFreArr * 2
 
-            SoftAdjModule.FlashImage(iTemp3 + 0) = &H41
-            SoftAdjModule.FlashImage(iTemp3 + 1) = &H99
+            gbytMcuFlash(iTemp3 + 0) = &H41
+            gbytMcuFlash(iTemp3 + 1) = &H99
 
             iTemp3 = MirrorBaseOffset + 864 + iFreArr
 
-            SoftAdjModule.FlashImage(iTemp3) = &H86
+            gbytMcuFlash(iTemp3) = &H86
 
             s0 = ""
-            If iFreArr = 0 Then frmDmrSelCallTbl.cboDmrSelCallTbl_100.Text = s0
-            If iFreArr = 1 Then frmDmrSelCallTbl.cboDmrSelCallTbl_101.Text = s0
-            If iFreArr = 2 Then frmDmrSelCallTbl.cboDmrSelCallTbl_102.Text = s0
-            If iFreArr = 3 Then frmDmrSelCallTbl.cboDmrSelCallTbl_103.Text = s0
-            If iFreArr = 4 Then frmDmrSelCallTbl.cboDmrSelCallTbl_104.Text = s0
-            If iFreArr = 5 Then frmDmrSelCallTbl.cboDmrSelCallTbl_105.Text = s0
-            If iFreArr = 6 Then frmDmrSelCallTbl.cboDmrSelCallTbl_106.Text = s0
-            If iFreArr = 7 Then frmDmrSelCallTbl.cboDmrSelCallTbl_107.Text = s0
-            If iFreArr = 8 Then frmDmrSelCallTbl.cboDmrSelCallTbl_108.Text = s0
-            If iFreArr = 9 Then frmDmrSelCallTbl.cboDmrSelCallTbl_109.Text = s0
-            If iFreArr = 10 Then frmDmrSelCallTbl.cboDmrSelCallTbl_110.Text = s0
-            If iFreArr = 11 Then frmDmrSelCallTbl.cboDmrSelCallTbl_111.Text = s0
-            If iFreArr = 12 Then frmDmrSelCallTbl.cboDmrSelCallTbl_112.Text = s0
-            If iFreArr = 13 Then frmDmrSelCallTbl.cboDmrSelCallTbl_113.Text = s0
-            If iFreArr = 14 Then frmDmrSelCallTbl.cboDmrSelCallTbl_114.Text = s0
+            If iFreArr = 0 Then frmDmrSelCallTbl.ToneCombo0.Text = s0
+            If iFreArr = 1 Then frmDmrSelCallTbl.ToneCombo1.Text = s0
+            If iFreArr = 2 Then frmDmrSelCallTbl.ToneCombo2.Text = s0
+            If iFreArr = 3 Then frmDmrSelCallTbl.ToneCombo3.Text = s0
+            If iFreArr = 4 Then frmDmrSelCallTbl.ToneCombo4.Text = s0
+            If iFreArr = 5 Then frmDmrSelCallTbl.ToneCombo5.Text = s0
+            If iFreArr = 6 Then frmDmrSelCallTbl.ToneCombo6.Text = s0
+            If iFreArr = 7 Then frmDmrSelCallTbl.ToneCombo7.Text = s0
+            If iFreArr = 8 Then frmDmrSelCallTbl.ToneCombo8.Text = s0
+            If iFreArr = 9 Then frmDmrSelCallTbl.ToneCombo9.Text = s0
+            If iFreArr = 10 Then frmDmrSelCallTbl.ToneCombo10.Text = s0
+            If iFreArr = 11 Then frmDmrSelCallTbl.ToneCombo11.Text = s0
+            If iFreArr = 12 Then frmDmrSelCallTbl.ToneCombo12.Text = s0
+            If iFreArr = 13 Then frmDmrSelCallTbl.ToneCombo13.Text = s0
+            If iFreArr = 14 Then frmDmrSelCallTbl.ToneCombo14.Text = s0
 
         Else
 
@@ -252,8 +252,8 @@ O_DmrSelCallTblInitOp_Error:
 
             ' The value is stored low byte first in a two-byte pair at base + 800 + 2 * index.
             ' LoadComboFrequency reads the same pair back, so the order must match.
-            SoftAdjModule.FlashImage(iTemp3 + 0) = CByte(iTemp2 Mod 256)
-            SoftAdjModule.FlashImage(iTemp3 + 1) = CByte(iTemp2 \ 256)
+            gbytMcuFlash(iTemp3 + 0) = CByte(iTemp2 Mod 256)
+            gbytMcuFlash(iTemp3 + 1) = CByte(iTemp2 \ 256)
 
             iTemp3 = MirrorBaseOffset + 864 + iFreArr
 
@@ -274,11 +274,11 @@ O_DmrSelCallTblInitOp_Error:
 
             iTemp2 \= 10
 
-            SoftAdjModule.FlashImage(iTemp3) = CByte(iTemp2 Mod 256)
+            gbytMcuFlash(iTemp3) = CByte(iTemp2 Mod 256)
 
         End If
 
-        MultiMain.DecrementOptMask()
+        ProgramOptMask_Dec()
         Return True
     End Function
 
@@ -288,7 +288,7 @@ O_DmrSelCallTblInitOp_Error:
     ''' </summary>
     Public Function LoadComboFrequency(ByVal iFreArr As Integer) As Boolean
 
-        MultiMain.IncrementOptMask()
+        ProgramOptMask_Inc()
 
         Dim iTemp1 As Integer
         Dim iTemp2 As Long
@@ -300,7 +300,7 @@ O_DmrSelCallTblInitOp_Error:
         ' This reverses the store scale and keeps one extra decimal digit for rounding. Bytes 84,
         ' 40 give 9999, which rounds to 10004 and is shown as 1000. Bytes FF FF give about 63476,
         ' which is out of range.
-        iTemp2 = (CLng(SoftAdjModule.FlashImage(iTemp1 + 0)) + CLng(SoftAdjModule.FlashImage(iTemp1 + 1)) * 256L) * 10L * 25000L \ 258111L
+        iTemp2 = (CLng(gbytMcuFlash(iTemp1 + 0)) + CLng(gbytMcuFlash(iTemp1 + 1)) * 256L) * 10L * 25000L \ 258111L
 
         If iTemp2 Mod 10 >= 5 Then iTemp2 += 5
 
@@ -308,8 +308,8 @@ O_DmrSelCallTblInitOp_Error:
         ' out-of-range pair is reset to FF FF and its box is left blank.
         If 2880 > iTemp2 Or iTemp2 > 31060 Then
 
-            SoftAdjModule.FlashImage(iTemp1 + 0) = &HFF
-            SoftAdjModule.FlashImage(iTemp1 + 1) = &HFF
+            gbytMcuFlash(iTemp1 + 0) = &HFF
+            gbytMcuFlash(iTemp1 + 1) = &HFF
 
             s0 = ""
 
@@ -323,26 +323,26 @@ O_DmrSelCallTblInitOp_Error:
 
         ' Offsets 830-831 are the pair for index 15, which has no box. Every load resets that pair
         ' to FF FF.
-        SoftAdjModule.FlashImage(MirrorBaseOffset + 830) = &HFF
-        SoftAdjModule.FlashImage(MirrorBaseOffset + 831) = &HFF
+        gbytMcuFlash(MirrorBaseOffset + 830) = &HFF
+        gbytMcuFlash(MirrorBaseOffset + 831) = &HFF
 
-        If iFreArr = 0 Then frmDmrSelCallTbl.cboDmrSelCallTbl_100.Text = s0
-        If iFreArr = 1 Then frmDmrSelCallTbl.cboDmrSelCallTbl_101.Text = s0
-        If iFreArr = 2 Then frmDmrSelCallTbl.cboDmrSelCallTbl_102.Text = s0
-        If iFreArr = 3 Then frmDmrSelCallTbl.cboDmrSelCallTbl_103.Text = s0
-        If iFreArr = 4 Then frmDmrSelCallTbl.cboDmrSelCallTbl_104.Text = s0
-        If iFreArr = 5 Then frmDmrSelCallTbl.cboDmrSelCallTbl_105.Text = s0
-        If iFreArr = 6 Then frmDmrSelCallTbl.cboDmrSelCallTbl_106.Text = s0
-        If iFreArr = 7 Then frmDmrSelCallTbl.cboDmrSelCallTbl_107.Text = s0
-        If iFreArr = 8 Then frmDmrSelCallTbl.cboDmrSelCallTbl_108.Text = s0
-        If iFreArr = 9 Then frmDmrSelCallTbl.cboDmrSelCallTbl_109.Text = s0
-        If iFreArr = 10 Then frmDmrSelCallTbl.cboDmrSelCallTbl_110.Text = s0
-        If iFreArr = 11 Then frmDmrSelCallTbl.cboDmrSelCallTbl_111.Text = s0
-        If iFreArr = 12 Then frmDmrSelCallTbl.cboDmrSelCallTbl_112.Text = s0
-        If iFreArr = 13 Then frmDmrSelCallTbl.cboDmrSelCallTbl_113.Text = s0
-        If iFreArr = 14 Then frmDmrSelCallTbl.cboDmrSelCallTbl_114.Text = s0
+        If iFreArr = 0 Then frmDmrSelCallTbl.ToneCombo0.Text = s0
+        If iFreArr = 1 Then frmDmrSelCallTbl.ToneCombo1.Text = s0
+        If iFreArr = 2 Then frmDmrSelCallTbl.ToneCombo2.Text = s0
+        If iFreArr = 3 Then frmDmrSelCallTbl.ToneCombo3.Text = s0
+        If iFreArr = 4 Then frmDmrSelCallTbl.ToneCombo4.Text = s0
+        If iFreArr = 5 Then frmDmrSelCallTbl.ToneCombo5.Text = s0
+        If iFreArr = 6 Then frmDmrSelCallTbl.ToneCombo6.Text = s0
+        If iFreArr = 7 Then frmDmrSelCallTbl.ToneCombo7.Text = s0
+        If iFreArr = 8 Then frmDmrSelCallTbl.ToneCombo8.Text = s0
+        If iFreArr = 9 Then frmDmrSelCallTbl.ToneCombo9.Text = s0
+        If iFreArr = 10 Then frmDmrSelCallTbl.ToneCombo10.Text = s0
+        If iFreArr = 11 Then frmDmrSelCallTbl.ToneCombo11.Text = s0
+        If iFreArr = 12 Then frmDmrSelCallTbl.ToneCombo12.Text = s0
+        If iFreArr = 13 Then frmDmrSelCallTbl.ToneCombo13.Text = s0
+        If iFreArr = 14 Then frmDmrSelCallTbl.ToneCombo14.Text = s0
 
-        MultiMain.DecrementOptMask()
+        ProgramOptMask_Dec()
         Return True
     End Function
 
@@ -380,7 +380,7 @@ O_DmrSelCallTblInitOp_Error:
         Return True
 
 DmrSelCallTblApplyRowHeight_Error:
-        ErrorHint.ShowErrorHint("modDmrSelCallTbl->DmrSelCallTbl_ApplyRowHeight" + "  260929_1330  261001_091339")
+        ShowErr("modDmrSelCallTbl->DmrSelCallTbl_ApplyRowHeight" + "  260929_1330  261001_091339")
         Return False
     End Function
 
@@ -399,14 +399,14 @@ DmrSelCallTblApplyRowHeight_Error:
 
         ' 2) Mirror the committed value back to the grid by reading it back
         '    from the encoder, so the grid always reflects the stored content.
-        If iRow < frmDmrSelCallTbl.dgvDmrSelCallTbl_0.Rows.Count AndAlso frmDmrSelCallTbl.dgvDmrSelCallTbl_0.Columns.Count > 0 Then
-            frmDmrSelCallTbl.dgvDmrSelCallTbl_0(0, iRow).Value = DmrSelCallEncoder.BuildDigitString(8 + iRow)
+        If iRow < frmDmrSelCallTbl.FrequencyGrid.Rows.Count AndAlso frmDmrSelCallTbl.FrequencyGrid.Columns.Count > 0 Then
+            frmDmrSelCallTbl.FrequencyGrid(0, iRow).Value = DmrSelCallEncoder.BuildDigitString(8 + iRow)
         End If
 
         Return True
 
 DmrSelCallTblSetCellValue_Error:
-        ErrorHint.ShowErrorHint("modDmrSelCallTbl->DmrSelCallTbl_SetCellValue" + "  260929_1330  261001_091340")
+        ShowErr("modDmrSelCallTbl->DmrSelCallTbl_SetCellValue" + "  260929_1330  261001_091340")
         Return False
     End Function
 
@@ -425,7 +425,7 @@ DmrSelCallTblSetCellValue_Error:
         Exit Sub
 
 DmrSelCallTblRefreshFromMirror_Error:
-        ErrorHint.ShowErrorHint("modDmrSelCallTbl->DmrSelCallTbl_RefreshFromMirror" + "  260929_1330  261001_091341")
+        ShowErr("modDmrSelCallTbl->DmrSelCallTbl_RefreshFromMirror" + "  260929_1330  261001_091341")
     End Sub
 
 End Module

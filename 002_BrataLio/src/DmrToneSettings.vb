@@ -130,7 +130,7 @@ Module DmrToneSettings
         Return True
 
 Label99:
-        ErrorHint.ShowErrorHint("modDmrTone->DmrTone_InitTable  261001_091349")
+        ShowErr("modDmrTone->DmrTone_InitTable  261001_091349")
         Return False
 
     End Function
@@ -146,20 +146,20 @@ Label99:
         End If
 
         ' 判断镜像是否有定义
-        If SoftAdjModule.FlashImage Is Nothing Then Return False
+        If gbytMcuFlash Is Nothing Then Return False
 
         ' The highest bit byte, &H1B2, lies inside the 8 bytes checked, and the option bytes
         ' &H10A-&H10D lie below it. Example: with base &H58A000 the image must be at least
         ' &H58A1B8 bytes long.
-        If _regionBase + DMR_TONE_CHK_OFF + 8 > SoftAdjModule.FlashImage.Length Then
-            ErrorHint.ShowErrorHint("modDmrTone->DmrTone_RegionFit 越镜像  261001_091350")
+        If _regionBase + DMR_TONE_CHK_OFF + 8 > gbytMcuFlash.Length Then
+            ShowErr("modDmrTone->DmrTone_RegionFit 越镜像  261001_091350")
             Return False
         End If
 
         Return True
 
 Label99:
-        ErrorHint.ShowErrorHint("modDmrTone->DmrTone_RegionFit  261001_091351")
+        ShowErr("modDmrTone->DmrTone_RegionFit  261001_091351")
         Return False
     End Function
 
@@ -169,7 +169,7 @@ Label99:
         _regionBase = DmrComProtocol.ReadExtSetting("DmrConfig__FirAddr", DefaultRegionAddress)
         _itemCount = DMR_TONE_ITEM_ALL
 
-        Dim strMax As String = IniFile.ReadIniValue("DMR_ExtSet", "DmrTone_Chk_MaxCnt")
+        Dim strMax As String = ReadIni("DMR_ExtSet", "DmrTone_Chk_MaxCnt")
 
         ' A value of "Error" or non-numeric text keeps all 18 items.
         If strMax <> "Error" AndAlso IsNumeric(strMax) Then
@@ -183,7 +183,7 @@ Label99:
         Return True
 
 Label99:
-        ErrorHint.ShowErrorHint("modDmrTone->DmrTone_Get_ExtCfg  261001_091352")
+        ShowErr("modDmrTone->DmrTone_Get_ExtCfg  261001_091352")
         Return False
     End Function
 
@@ -194,7 +194,7 @@ Label99:
         If iBit < 0 OrElse iBit > 7 Then Return False
         ' 2 ^ iBit is a Double; CByte turns it into the mask, up to 128 for bit 7. Any error, such
         ' as an index past the image, reads as False and shows no hint.
-        If (SoftAdjModule.FlashImage(_regionBase + iOff) And CByte(2 ^ iBit)) = 0 Then Return False
+        If (gbytMcuFlash(_regionBase + iOff) And CByte(2 ^ iBit)) = 0 Then Return False
         Return True
 Label99:
         Return False
@@ -207,7 +207,7 @@ Label99:
         ' iBit 范围校验
         If iBit < 0 OrElse iBit > 7 Then Return False
 
-        Dim byteValue As Byte = SoftAdjModule.FlashImage(_regionBase + iOff)
+        Dim byteValue As Byte = gbytMcuFlash(_regionBase + iOff)
 
         If bVal Then
             byteValue = byteValue Or CByte(2 ^ iBit)
@@ -218,11 +218,11 @@ Label99:
         End If
 
         ' 写回内存
-        SoftAdjModule.FlashImage(_regionBase + iOff) = byteValue
+        gbytMcuFlash(_regionBase + iOff) = byteValue
         Return True
 
 Label99:
-        ErrorHint.ShowErrorHint("modDmrTone->DmrTone_SetBit  261001_091353")
+        ShowErr("modDmrTone->DmrTone_SetBit  261001_091353")
         Return False
     End Function
 
@@ -230,7 +230,7 @@ Label99:
         On Error GoTo Label99
         ' A base of zero or less returns the default without reading the image.
         If _regionBase <= 0 Then Return iDef
-        Dim byteValue As Byte = SoftAdjModule.FlashImage(_regionBase + iOff)
+        Dim byteValue As Byte = gbytMcuFlash(_regionBase + iOff)
 
         ' 未编程时返回出厂默认值
         If byteValue = DMR_TONE_FLAG_BLANK Then Return iDef
@@ -247,11 +247,11 @@ Label99:
         On Error GoTo Label99
         ' A rejected value leaves the image unchanged and shows no error hint.
         If iVal < 0 OrElse iVal > iMax Then Return False
-        SoftAdjModule.FlashImage(_regionBase + iOff) = CByte(iVal)
+        gbytMcuFlash(_regionBase + iOff) = CByte(iVal)
         Return True
 
 Label99:
-        ErrorHint.ShowErrorHint("modDmrTone->DmrTone_SetVal  261001_091354")
+        ShowErr("modDmrTone->DmrTone_SetVal  261001_091354")
         Return False
     End Function
 
@@ -275,7 +275,7 @@ Label99:
         Return True
 
 Label99:
-        ErrorHint.ShowErrorHint("modDmrTone->DmrTone_BufToCfg  261001_091355")
+        ShowErr("modDmrTone->DmrTone_BufToCfg  261001_091355")
         Return False
     End Function
 
@@ -300,7 +300,7 @@ Label99:
         Return True
 
 Label99:
-        ErrorHint.ShowErrorHint("modDmrTone->DmrTone_CfgToBuf  261001_091356")
+        ShowErr("modDmrTone->DmrTone_CfgToBuf  261001_091356")
         Return False
     End Function
 
@@ -315,7 +315,7 @@ Label99:
         Return (_itemCount > 0)
 
 Label99:
-        ErrorHint.ShowErrorHint("modDmrTone->DmrTone_EnsureLoaded  261001_091357")
+        ShowErr("modDmrTone->DmrTone_EnsureLoaded  261001_091357")
         Return False
     End Function
 
@@ -333,7 +333,7 @@ Label99:
         Return True
 
 Label99:
-        ErrorHint.ShowErrorHint("modDmrTone->DmrTone_SetItem  261001_091358")
+        ShowErr("modDmrTone->DmrTone_SetItem  261001_091358")
         Return False
     End Function
 
@@ -364,7 +364,7 @@ Label99:
         Return True
 
 Label99:
-        ErrorHint.ShowErrorHint("modDmrTone->DmrTone_SetOption  261001_091359")
+        ShowErr("modDmrTone->DmrTone_SetOption  261001_091359")
         Return False
     End Function
 
@@ -373,7 +373,7 @@ Label99:
         If ToneLabelIds Is Nothing Then Return ""
         If iIndex < 0 OrElse iIndex > DMR_TONE_ITEM_ALL - 1 Then Return ""
 
-        Return StringTable.Texts(ToneLabelIds(iIndex))
+        Return mstrSoftFace(ToneLabelIds(iIndex))
 Label99:
         Return ""
     End Function
@@ -382,7 +382,7 @@ Label99:
         On Error GoTo Label99
         If ToneTipIds Is Nothing Then Return ""
         If iIndex < 0 OrElse iIndex > DMR_TONE_ITEM_ALL - 1 Then Return ""
-        Return StringTable.Texts(ToneTipIds(iIndex))
+        Return mstrSoftFace(ToneTipIds(iIndex))
 Label99:
         Return ""
     End Function
@@ -425,7 +425,7 @@ Label99:
 
 Label99:
         _isUpdatingUi = False
-        ErrorHint.ShowErrorHint("modDmrTone->DmrTone_ShowFace  261001_110931")
+        ShowErr("modDmrTone->DmrTone_ShowFace  261001_110931")
         Return False
     End Function
 
@@ -472,7 +472,7 @@ Label99:
         Return True
 
 Label99:
-        ErrorHint.ShowErrorHint("modDmrTone->DmrTone_InitOp  261001_110932")
+        ShowErr("modDmrTone->DmrTone_InitOp  261001_110932")
         Return False
     End Function
 
@@ -483,7 +483,7 @@ Label99:
     ' 获取字符串表中指定索引的静态字符串
     Private Function GetText(iIndex As Integer) As String
         On Error GoTo Label99
-        Dim strVal As String = StringTable.Texts(iIndex)
+        Dim strVal As String = mstrSoftFace(iIndex)
         If strVal Is Nothing Then Return ""
 
         Return strVal
@@ -578,7 +578,7 @@ Label99:
         Return
 Label99:
         _isUpdatingUi = False
-        ErrorHint.ShowErrorHint("modDmrTone->DmrTone_FillCbo  261001_110933")
+        ShowErr("modDmrTone->DmrTone_FillCbo  261001_110933")
     End Sub
 
     ' 计算控件相对窗口的左边距
@@ -687,7 +687,7 @@ Label99:
         Next
         Exit Sub
 Label99:
-        ErrorHint.ShowErrorHint("modDmrTone->DmrTone_WireCtl  261001_110934")
+        ShowErr("modDmrTone->DmrTone_WireCtl  261001_110934")
     End Sub
 
     Friend Sub OnCheckChanged(sender As Object, e As EventArgs)
@@ -702,7 +702,7 @@ Label99:
         SetItem(CInt(chkCtl.Tag), chkCtl.Checked)
         Exit Sub
 Label99:
-        ErrorHint.ShowErrorHint("modDmrTone->DmrTone_ChkChanged  261001_110935")
+        ShowErr("modDmrTone->DmrTone_ChkChanged  261001_110935")
     End Sub
 
     Friend Sub OnComboChanged(sender As Object, e As EventArgs)
@@ -717,7 +717,7 @@ Label99:
         SetOption(CInt(cboCtl.Tag), cboCtl.SelectedIndex)
         Exit Sub
 Label99:
-        ErrorHint.ShowErrorHint("modDmrTone->DmrTone_CboChanged  261001_110936")
+        ShowErr("modDmrTone->DmrTone_CboChanged  261001_110936")
     End Sub
 
     Friend Sub OnControlMouseEnter(sender As Object, e As EventArgs)
@@ -725,7 +725,7 @@ Label99:
         ShowControlTip(CType(sender, Control))
         Exit Sub
 Label99:
-        ErrorHint.ShowErrorHint("modDmrTone->DmrTone_CtlMouseEnter  261001_110937")
+        ShowErr("modDmrTone->DmrTone_CtlMouseEnter  261001_110937")
     End Sub
 
     Friend Sub OnControlMouseLeave(sender As Object, e As EventArgs)
@@ -739,7 +739,7 @@ Label99:
         ShowTip("")
         Exit Sub
 Label99:
-        ErrorHint.ShowErrorHint("modDmrTone->DmrTone_CtlMouseLeave  261001_110938")
+        ShowErr("modDmrTone->DmrTone_CtlMouseLeave  261001_110938")
     End Sub
 
     Friend Sub OnComboDropClosed(sender As Object, e As EventArgs)
@@ -749,7 +749,7 @@ Label99:
         ShowControlTip(CType(sender, Control))
         Exit Sub
 Label99:
-        ErrorHint.ShowErrorHint("modDmrTone->DmrTone_CboDropClosed  261001_110939")
+        ShowErr("modDmrTone->DmrTone_CboDropClosed  261001_110939")
     End Sub
 
     Friend Sub SetPageVisible(bShow As Boolean)
@@ -766,7 +766,7 @@ Label99:
         End If
         Exit Sub
 Label99:
-        ErrorHint.ShowErrorHint("modDmrTone->DmrTone_SetPageVisible  261001_110940")
+        ShowErr("modDmrTone->DmrTone_SetPageVisible  261001_110940")
     End Sub
 
     Friend Sub ResizeTip()
@@ -778,7 +778,7 @@ Label99:
         frmDmrTone.lblDmrTone_1000.Width = Math.Max(120, frmDmrTone.ClientSize.Width - 8 - frmDmrTone.lblDmrTone_1000.Left)
         Exit Sub
 Label99:
-        ErrorHint.ShowErrorHint("modDmrTone->DmrTone_ResizeOp  261001_110941")
+        ShowErr("modDmrTone->DmrTone_ResizeOp  261001_110941")
     End Sub
 
     Friend Sub RefreshFromMirror()
@@ -791,7 +791,7 @@ Label99:
         Exit Sub
 
 Label99:
-        ErrorHint.ShowErrorHint("modDmrTone->DmrTone_RefreshFromMirror  261001_110942")
+        ShowErr("modDmrTone->DmrTone_RefreshFromMirror  261001_110942")
     End Sub
 
     Friend Function AlignCheckBoxColumn(iBoxCol As Integer) As Integer
@@ -844,7 +844,7 @@ Label99:
         Next
         Return intCount  ' ----- 返回更新 Checkbox 数量 -----
 Label99:
-        ErrorHint.ShowErrorHint("modDmrTone->DmrTone_AlignChkBoxCol  261002_171000")
+        ShowErr("modDmrTone->DmrTone_AlignChkBoxCol  261002_171000")
         Return intCount  ' ----- 返回更新 Checkbox 数量 -----
     End Function
 

@@ -64,16 +64,16 @@ Module DmrVoiceEncryption
         Dim iAddr As Integer
         On Error GoTo ErrHand
 
-        Dim strValue As String = IniFile.ReadIniValue("DMR_ExtSet", "DmrMsg_Dgv_0_FirAddr")
+        Dim strValue As String = ReadIni("DMR_ExtSet", "DmrMsg_Dgv_0_FirAddr")
         ' The text "Error" is treated as an absent key. Under Option Compare Text the comparison
         ' ignores case.
-        If strValue <> "Error" AndAlso Len(strValue) = 8 AndAlso ByteCodec._B6A(strValue, iAddr, &HFFFFFF) Then
+        If strValue <> "Error" AndAlso Len(strValue) = 8 AndAlso ByteCodec.TryParseHex(strValue, iAddr, &HFFFFFF) Then
             Return iAddr
         End If
         Return 0
 
 ErrHand:
-        ErrorHint.ShowErrorHint("modDmrVoiceEnc->DmrVoiceEnc_RegionLastAddr  261001_110943")
+        ShowErr("modDmrVoiceEnc->DmrVoiceEnc_RegionLastAddr  261001_110943")
         Return 0
     End Function
     ''' <summary>
@@ -95,7 +95,7 @@ ErrHand:
             ' When the next region's start is known and the region fits below it, this
             ' image-length test still runs, because the first condition was False.
             Return False
-        ElseIf m_StartAddr + m_MaxCount * DMR_VE_RECORD_CNT > SoftAdjModule.FlashImage.Length Then
+        ElseIf m_StartAddr + m_MaxCount * DMR_VE_RECORD_CNT > gbytMcuFlash.Length Then
             MsgBox("Occour Error: 260917_121818", , Nothing)
             Return False
         End If
@@ -126,9 +126,9 @@ ErrHand:
             Dim iAddr As Integer = m_StartAddr + iIndex * DMR_VE_RECORD_CNT
             ' Only slots whose last byte is 5AH are read. Unused slots are saved as all FFH, so a
             ' cleared slot never passes this test.
-            If SoftAdjModule.FlashImage(iAddr + 63) = DMR_VE_FLAG_VALID Then   '检查标识位
-                Dim iAlgo As Integer = SoftAdjModule.FlashImage(iAddr + 48)
-                Dim iKeyLen As Integer = SoftAdjModule.FlashImage(iAddr + 62)
+            If gbytMcuFlash(iAddr + 63) = DMR_VE_FLAG_VALID Then   '检查标识位
+                Dim iAlgo As Integer = gbytMcuFlash(iAddr + 48)
+                Dim iKeyLen As Integer = gbytMcuFlash(iAddr + 62)
                 Select Case iAlgo
                     Case DMR_VE_ALGO_ARC, DMR_VE_ALGO_AES128, DMR_VE_ALGO_AES256, DMR_VE_ALGO_CUSTOM
                     ' A record with an unknown algorithm number is not loaded, so it is lost at
@@ -139,7 +139,7 @@ ErrHand:
                 ' The stored length counts hex characters, so 64 characters fill the 32 key bytes.
                 ' An odd count such as 5 needs (5 + 1) \ 2 = 3 bytes.
                 If iKeyLen <= DMR_VE_RECORD_CNT AndAlso (iKeyLen + 1) \ 2 <= DMR_VE_KEY_CNT Then
-                    m_Entries(m_EntryCount, 1) = RadioInfoScreen.ReadBufferString(iAddr, DMR_VE_ALIAS_CNT)
+                    m_Entries(m_EntryCount, 1) = DatToShowInfo(iAddr, DMR_VE_ALIAS_CNT)
                     m_Entries(m_EntryCount, 2) = CStr(iAlgo)
                     m_Entries(m_EntryCount, 3) = BufferToHex(iAddr + DMR_VE_ALIAS_CNT, iKeyLen)
                     ' Valid records are packed into consecutive rows, whatever slot they came
@@ -153,7 +153,7 @@ ErrHand:
         Return True
 
 ErrHand:
-        ErrorHint.ShowErrorHint("modDmrVoiceEnc->DmrVoiceEnc_BufToCfg  261001_110944")
+        ShowErr("modDmrVoiceEnc->DmrVoiceEnc_BufToCfg  261001_110944")
         Return False
     End Function
     Public Function SaveEntriesToBuffer() As Boolean
@@ -171,31 +171,31 @@ ErrHand:
             Dim iAddr As Integer = m_StartAddr + iIndex * DMR_VE_RECORD_CNT
             If iIndex < m_EntryCount Then '有数据的行
                 '内容:
-                RadioInfoScreen.WriteEncodedString(FilterDisplayChars(m_Entries(iIndex, 1)), iAddr, DMR_VE_ALIAS_CNT, 128)  '方案名(0-15)
+                ShowInfoToDat(FilterDisplayChars(m_Entries(iIndex, 1)), iAddr, DMR_VE_ALIAS_CNT, 128)  '方案名(0-15)
                 ' The key bytes are written even for an empty key; HexToBuffer first fills all 32
                 ' bytes with FFH.
                 HexToBuffer(UCase(m_Entries(iIndex, 3)), iAddr + DMR_VE_ALIAS_CNT)  '加密密码(16-47)
 
                 ' The algorithm column holds the number as text; Val turns an empty string into 0.
-                SoftAdjModule.FlashImage(iAddr + 48) = CByte(CInt(Val(m_Entries(iIndex, 2))))    '算法(48)
+                gbytMcuFlash(iAddr + 48) = CByte(CInt(Val(m_Entries(iIndex, 2))))    '算法(48)
                 For iOffset As Integer = 49 To 61  '保留(49-61)
-                    SoftAdjModule.FlashImage(iAddr + iOffset) = &HFF
+                    gbytMcuFlash(iAddr + iOffset) = &HFF
                 Next
                 ' The length byte is the hex character count, not the byte count. A 10-character
                 ' ARC key stores 10 here and occupies 5 key bytes.
-                SoftAdjModule.FlashImage(iAddr + 62) = CByte(Len(m_Entries(iIndex, 3)))   '实际长度(62)
-                SoftAdjModule.FlashImage(iAddr + 63) = DMR_VE_FLAG_VALID    '有效标识位(63)
+                gbytMcuFlash(iAddr + 62) = CByte(Len(m_Entries(iIndex, 3)))   '实际长度(62)
+                gbytMcuFlash(iAddr + 63) = DMR_VE_FLAG_VALID    '有效标识位(63)
             Else
                 '清空数据:
                 For iOffset As Integer = 0 To 63
-                    SoftAdjModule.FlashImage(iAddr + iOffset) = &HFF
+                    gbytMcuFlash(iAddr + iOffset) = &HFF
                 Next
             End If
         Next
         Return True
 
 ErrHand:
-        ErrorHint.ShowErrorHint("modDmrVoiceEnc->DmrVoiceEnc_CfgToBuf  261001_110945")
+        ShowErr("modDmrVoiceEnc->DmrVoiceEnc_CfgToBuf  261001_110945")
         Return False
     End Function
     ''' <summary>
@@ -296,7 +296,7 @@ ErrHand:
         End If
         '逐字节转换为16进制输出,字符数为奇数时舍弃最后一个字符
         For iPos = 0 To (iCharCnt - 1) \ 2
-            strHex &= Hex(SoftAdjModule.FlashImage(iAddr + iPos)).PadLeft(2, "0"c)
+            strHex &= Hex(gbytMcuFlash(iAddr + iPos)).PadLeft(2, "0"c)
         Next
         If (iCharCnt And 1) = 1 Then
             strHex = Mid(strHex, 1, iCharCnt)
@@ -318,7 +318,7 @@ ErrHand:
         iLen = Len(strHex)
         '多余数据处理:默认先赋值FF
         For iPos = 0 To DMR_VE_KEY_CNT - 1
-            SoftAdjModule.FlashImage(iAddr + iPos) = &HFF
+            gbytMcuFlash(iAddr + iPos) = &HFF
         Next
         '依次把2个字符转换为1个16进制数
         For iPos = 1 To iLen \ 2
@@ -328,12 +328,12 @@ ErrHand:
             End If
             iByte = Val("&H" & Mid(strHex, (iPos - 1) * 2 + 1, 2))
             If iByte >= 0 AndAlso iByte <= 255 Then
-                SoftAdjModule.FlashImage(iAddr + iPos - 1) = CByte(iByte)
+                gbytMcuFlash(iAddr + iPos - 1) = CByte(iByte)
             End If
         Next
         If (iLen And 1) = 1 AndAlso (iLen \ 2 + 1 <= DMR_VE_KEY_CNT) Then
             iByte = Val("&H" & Mid(strHex, iLen, 1) & "F")
-            SoftAdjModule.FlashImage(iAddr + iLen \ 2) = CByte(iByte)
+            gbytMcuFlash(iAddr + iLen \ 2) = CByte(iByte)
         End If
 
     End Sub
@@ -363,13 +363,13 @@ ErrHand:
         ' ----------------------------------------------------------------------
         Select Case iAlgo
             Case DMR_VE_ALGO_ARC
-                Return StringTable.Texts(3242)
+                Return mstrSoftFace(3242)
             Case DMR_VE_ALGO_AES128
-                Return StringTable.Texts(3243)
+                Return mstrSoftFace(3243)
             Case DMR_VE_ALGO_AES256
-                Return StringTable.Texts(3244)
+                Return mstrSoftFace(3244)
             Case DMR_VE_ALGO_CUSTOM
-                Return StringTable.Texts(3245)
+                Return mstrSoftFace(3245)
             Case Else
                 Return ""
         End Select
@@ -383,11 +383,11 @@ ErrHand:
         ' 获取加密方案编号(1:ARC、4:AES-128、5:AES-256,20:自定义算法)
         ' strShow:加密方案显示内容
         ' ----------------------------------------------------------------------
-        If strShow = StringTable.Texts(3242) Then        '"ARC"
+        If strShow = mstrSoftFace(3242) Then        '"ARC"
             Return DMR_VE_ALGO_ARC '1:ARC
-        ElseIf strShow = StringTable.Texts(3243) Then   '"AES-128"
+        ElseIf strShow = mstrSoftFace(3243) Then   '"AES-128"
             Return DMR_VE_ALGO_AES128 '4:AES-128
-        ElseIf strShow = StringTable.Texts(3245) Then    '"自定义"
+        ElseIf strShow = mstrSoftFace(3245) Then    '"自定义"
             Return DMR_VE_ALGO_CUSTOM
         Else  '"AES-256"
             Return DMR_VE_ALGO_AES256 '5:AES-256
@@ -401,13 +401,13 @@ ErrHand:
         ' 获取加密方案显示(1:ARC、4:AES-128、5:AES-256,20:自定义算法)iAlgo
         Select Case iAlgo
             Case DMR_VE_ALGO_ARC
-                Return StringTable.Texts(3249)
+                Return mstrSoftFace(3249)
             Case DMR_VE_ALGO_AES128
-                Return StringTable.Texts(3250)
+                Return mstrSoftFace(3250)
             Case DMR_VE_ALGO_AES256
-                Return StringTable.Texts(3251)
+                Return mstrSoftFace(3251)
             Case DMR_VE_ALGO_CUSTOM
-                Return StringTable.Texts(3252)
+                Return mstrSoftFace(3252)
             Case Else
                 Return ""
         End Select
@@ -452,9 +452,9 @@ ErrHand:
     Private Function GetAlgorithmHint(ByVal iAlgo As Integer) As String
         ' 把加密方案显示到提示区
         If iAlgo < 0 Then
-            Return StringTable.Texts(3229)
+            Return mstrSoftFace(3229)
         Else
-            Return StringTable.Texts(3229) & "   " & GetAlgorithmDropText(iAlgo)
+            Return mstrSoftFace(3229) & "   " & GetAlgorithmDropText(iAlgo)
         End If
     End Function
     ''' <summary>
@@ -504,11 +504,11 @@ ErrHand:
         If iItemHeight <= 0 Then Exit Sub
         Dim iItem As Integer = VESendRedraw(hWndList.ToInt32, VE_LB_GETTOPINDEX, 0, 0) + iMouseY \ iItemHeight
 
-        frmDmrVoiceEnc.lblDmrVoiceEnc_0001.Text = GetAlgorithmHint(GetAlgorithmByIndex(iItem))
+        frmDmrVoiceEnc.HintLabel.Text = GetAlgorithmHint(GetAlgorithmByIndex(iItem))
 
         Exit Sub
 ErrHand:
-        ErrorHint.ShowErrorHint("modDmrVoiceEnc->DmrVoiceEnc_DropItemHover  261001_110946")
+        ShowErr("modDmrVoiceEnc->DmrVoiceEnc_DropItemHover  261001_110946")
     End Sub
     Friend Function GetComboListHandle(ByVal cbo As ComboBox) As IntPtr
         ' 獲取 ComboBox 的下拉列表控制項句柄
@@ -530,7 +530,7 @@ Bye:
         ' 為下拉列表增加滑鼠過濾
         If m_DropFilter Is Nothing Then
             m_DropFilter = New ComboDropFilter
-            m_DropFilter.TargetCombo = frmDmrVoiceEnc.cboDmrVoiceEnc_1000
+            m_DropFilter.TargetCombo = frmDmrVoiceEnc.KeyComboBox
             Application.AddMessageFilter(m_DropFilter)
         End If
     End Sub
@@ -543,7 +543,7 @@ Bye:
         ' 新增記錄用當前最大ID
         Dim iRow As Integer
         Dim strName As String
-        Dim strPrefix As String = StringTable.Texts(3146) '"文本"
+        Dim strPrefix As String = mstrSoftFace(3146) '"文本"
         Dim iNum As Integer    '名稱中的數位段值
         Dim iMax As Integer = 0    '最大ID
 
@@ -575,11 +575,11 @@ Bye:
         Dim iRow As Integer
 
         If m_EntryCount >= m_MaxCount Then
-            MsgBox(StringTable.Texts(3236), MsgBoxStyle.Exclamation, StringTable.Texts(70)) '记录已达最大数
+            MsgBox(mstrSoftFace(3236), MsgBoxStyle.Exclamation, mstrSoftFace(70)) '记录已达最大数
             Return False
         End If
         iRow = m_EntryCount  '末端
-        m_Entries(iRow, 1) = StringTable.Texts(3146) & " " & GetNextNameNumber()
+        m_Entries(iRow, 1) = mstrSoftFace(3146) & " " & GetNextNameNumber()
         m_Entries(iRow, 2) = CStr(5) 'AES-256
         m_Entries(iRow, 3) = GenerateRandomKey(DMR_VE_RECORD_CNT)    '生成随机密码64字符
 
@@ -587,12 +587,12 @@ Bye:
         SaveEntriesToBuffer()   '清空数值区原来数据,并依照列表数据填充数据区
         RefreshGridRows()     '加载数据到列表
 
-        frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.CurrentCell = frmDmrVoiceEnc.dgvDmrVoiceEnc_0000(0, iRow)   '當前列掃描欄
-        frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Rows(iRow).Selected = True    '列高亮
+        frmDmrVoiceEnc.GroupGrid.CurrentCell = frmDmrVoiceEnc.GroupGrid(0, iRow)   '當前列掃描欄
+        frmDmrVoiceEnc.GroupGrid.Rows(iRow).Selected = True    '列高亮
 
         Return True
 ErrHand:
-        ErrorHint.ShowErrorHint("modDmrVoiceEnc->DmrVoiceEnc_AddVoiceEnc  261001_110947")
+        ShowErr("modDmrVoiceEnc->DmrVoiceEnc_AddVoiceEnc  261001_110947")
         Return False
     End Function
     ''' <summary>
@@ -610,12 +610,12 @@ ErrHand:
         Dim iRow As Integer
 
         If m_EntryCount >= m_MaxCount Then
-            MsgBox(StringTable.Texts(3236), MsgBoxStyle.Exclamation, StringTable.Texts(70))
+            MsgBox(mstrSoftFace(3236), MsgBoxStyle.Exclamation, mstrSoftFace(70))
             Return False
         End If
 
         iInsertRow = m_EntryCount
-        With frmDmrVoiceEnc.dgvDmrVoiceEnc_0000
+        With frmDmrVoiceEnc.GroupGrid
             If Not .CurrentRow Is Nothing Then
                 iCurRow = .CurrentRow.Index
             ElseIf .SelectedRows.Count > 0 Then
@@ -636,18 +636,18 @@ ErrHand:
             m_Entries(iRow + 1, 2) = m_Entries(iRow, 2)
             m_Entries(iRow + 1, 3) = m_Entries(iRow, 3)
         Next
-        m_Entries(iInsertRow, 1) = StringTable.Texts(3146) & " " & iNum
+        m_Entries(iInsertRow, 1) = mstrSoftFace(3146) & " " & iNum
         m_Entries(iInsertRow, 2) = CStr(5) 'AES-256
         m_Entries(iInsertRow, 3) = GenerateRandomKey(DMR_VE_RECORD_CNT)    '生成随机密码64字符
         m_EntryCount += 1
         SaveEntriesToBuffer()   '清空数值区原来数据,并依照列表数据填充数据区
         RefreshGridRows()     '加载数据到列表
 
-        frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.CurrentCell = frmDmrVoiceEnc.dgvDmrVoiceEnc_0000(0, iInsertRow)   '當前列掃描欄
-        frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Rows(iInsertRow).Selected = True    '列高亮
+        frmDmrVoiceEnc.GroupGrid.CurrentCell = frmDmrVoiceEnc.GroupGrid(0, iInsertRow)   '當前列掃描欄
+        frmDmrVoiceEnc.GroupGrid.Rows(iInsertRow).Selected = True    '列高亮
         Return True
 ErrHand:
-        ErrorHint.ShowErrorHint("modDmrVoiceEnc->DmrVoiceEnc_InsertVoiceEnc  261001_110948")
+        ShowErr("modDmrVoiceEnc->DmrVoiceEnc_InsertVoiceEnc  261001_110948")
         Return False
     End Function
     ''' <summary>
@@ -666,18 +666,18 @@ ErrHand:
         Dim iRow As Integer
         If m_EntryCount <= 1 Then
             If m_EntryCount = 1 Then   '最后一行保留
-                MsgBox(StringTable.Texts(3238), MsgBoxStyle.Exclamation, StringTable.Texts(70))   '提示仅剩下一行，不可删除
+                MsgBox(mstrSoftFace(3238), MsgBoxStyle.Exclamation, mstrSoftFace(70))   '提示仅剩下一行，不可删除
             End If
             Return False
         End If
 
-        With frmDmrVoiceEnc.dgvDmrVoiceEnc_0000
+        With frmDmrVoiceEnc.GroupGrid
             If Not .CurrentRow Is Nothing Then
                 iCurRow = .CurrentRow.Index
             ElseIf .SelectedRows.Count > 0 Then
                 iCurRow = .SelectedRows(0).Index
             Else
-                MsgBox(StringTable.Texts(3237), MsgBoxStyle.Exclamation, StringTable.Texts(70))   '提示未选择行
+                MsgBox(mstrSoftFace(3237), MsgBoxStyle.Exclamation, mstrSoftFace(70))   '提示未选择行
                 Return False
             End If
         End With
@@ -699,12 +699,12 @@ ErrHand:
         RefreshGridRows()     '加载数据到列表
         If m_EntryCount > 0 Then
             If iSelRow > m_EntryCount - 1 Then iSelRow = m_EntryCount - 1
-            frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.CurrentCell = frmDmrVoiceEnc.dgvDmrVoiceEnc_0000(0, iSelRow)   '當前列掃描欄
-            frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Rows(iSelRow).Selected = True    '列高亮
+            frmDmrVoiceEnc.GroupGrid.CurrentCell = frmDmrVoiceEnc.GroupGrid(0, iSelRow)   '當前列掃描欄
+            frmDmrVoiceEnc.GroupGrid.Rows(iSelRow).Selected = True    '列高亮
         End If
         Return True
 ErrHand:
-        ErrorHint.ShowErrorHint("modDmrVoiceEnc->DmrVoiceEnc_DeleteVoiceEnc  261001_110949")
+        ShowErr("modDmrVoiceEnc->DmrVoiceEnc_DeleteVoiceEnc  261001_110949")
         Return False
     End Function
     ''' <summary>
@@ -720,11 +720,11 @@ ErrHand:
 
         If m_EntryCount <= 1 Then
             If m_EntryCount = 1 Then   '最后一行保留
-                MsgBox(StringTable.Texts(3238), MsgBoxStyle.Exclamation, StringTable.Texts(70))   '提示仅剩下一行，不可删除
+                MsgBox(mstrSoftFace(3238), MsgBoxStyle.Exclamation, mstrSoftFace(70))   '提示仅剩下一行，不可删除
             End If
             Return False
         End If
-        If MsgBox(StringTable.Texts(3239), MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, StringTable.Texts(70)) <> MsgBoxResult.Yes Then
+        If MsgBox(mstrSoftFace(3239), MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, mstrSoftFace(70)) <> MsgBoxResult.Yes Then
             Return False
         End If
 
@@ -732,12 +732,12 @@ ErrHand:
         SaveEntriesToBuffer()   '清空数值区原来数据,并依照列表数据填充数据区
 
         RefreshGridRows()     '加载数据到列表
-        frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.CurrentCell = frmDmrVoiceEnc.dgvDmrVoiceEnc_0000(0, 0)   '當前列掃描欄
-        frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Rows(0).Selected = True    '列高亮
+        frmDmrVoiceEnc.GroupGrid.CurrentCell = frmDmrVoiceEnc.GroupGrid(0, 0)   '當前列掃描欄
+        frmDmrVoiceEnc.GroupGrid.Rows(0).Selected = True    '列高亮
 
         Return True
 ErrHand:
-        ErrorHint.ShowErrorHint("modDmrVoiceEnc->DmrVoiceEnc_DeleteAllVoiceEnc  261001_110950")
+        ShowErr("modDmrVoiceEnc->DmrVoiceEnc_DeleteAllVoiceEnc  261001_110950")
         Return False
     End Function
     ''' <summary>
@@ -761,27 +761,27 @@ ErrHand:
         Dim iAlgo As Integer
         Dim bRedrawOff As Boolean = False
 
-        Dim bKeep As Boolean = frmDmrVoiceEnc.chkDmrVoiceEnc_0000.Checked    '是否保留原来内容
-        Dim iTargetCnt As Integer = CInt(frmDmrVoiceEnc.nudDmrConfig_0000.Value)    '目标行数
+        Dim bKeep As Boolean = frmDmrVoiceEnc.KeyOnlyCheck.Checked    '是否保留原来内容
+        Dim iTargetCnt As Integer = CInt(frmDmrVoiceEnc.GroupCountBox.Value)    '目标行数
 
         If iTargetCnt < 1 Then iTargetCnt = 1
         If iTargetCnt > m_MaxCount Then iTargetCnt = m_MaxCount      '行数上限
         iOldCnt = m_EntryCount '原有行数
 
         ' No confirmation is asked when the list is empty, since nothing would be lost.
-        If m_EntryCount > 0 AndAlso MsgBox(StringTable.Texts(3240), MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, StringTable.Texts(70)) <> MsgBoxResult.Yes Then
+        If m_EntryCount > 0 AndAlso MsgBox(mstrSoftFace(3240), MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, mstrSoftFace(70)) <> MsgBoxResult.Yes Then
             Return False
         End If
 
         ' Painting is suspended while all rows are rebuilt. bRedrawOff lets the error handler turn
         ' it back on; otherwise the grid would stay frozen.
-        VESendRedraw(frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Handle.ToInt32, VE_WM_SETREDRAW, 0, 0)
+        VESendRedraw(frmDmrVoiceEnc.GroupGrid.Handle.ToInt32, VE_WM_SETREDRAW, 0, 0)
         bRedrawOff = True
         '按照目标行数循环
         For iRow = 0 To iTargetCnt - 1
             '名字
             If Not bKeep OrElse iRow >= iOldCnt OrElse m_Entries(iRow, 1) = "" Then
-                m_Entries(iRow, 1) = StringTable.Texts(3146) & " " & CStr(iRow + 1)
+                m_Entries(iRow, 1) = mstrSoftFace(3146) & " " & CStr(iRow + 1)
             End If
 
             iAlgo = CInt(Val(m_Entries(iRow, 2))) '加密算法
@@ -802,22 +802,22 @@ ErrHand:
         m_EntryCount = iTargetCnt
         SaveEntriesToBuffer()     '清空数值区原来数据,并按照列表数据填充数据区
         RefreshGridRows()       '加载数据到列表
-        frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.CurrentCell = frmDmrVoiceEnc.dgvDmrVoiceEnc_0000(0, iTargetCnt - 1)   '當前列掃描欄
-        frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Rows(iTargetCnt - 1).Selected = True    '列高亮
-        VESendRedraw(frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Handle.ToInt32, VE_WM_SETREDRAW, 1, 0)
+        frmDmrVoiceEnc.GroupGrid.CurrentCell = frmDmrVoiceEnc.GroupGrid(0, iTargetCnt - 1)   '當前列掃描欄
+        frmDmrVoiceEnc.GroupGrid.Rows(iTargetCnt - 1).Selected = True    '列高亮
+        VESendRedraw(frmDmrVoiceEnc.GroupGrid.Handle.ToInt32, VE_WM_SETREDRAW, 1, 0)
         bRedrawOff = False
-        frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Invalidate(True)
-        frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Update()
+        frmDmrVoiceEnc.GroupGrid.Invalidate(True)
+        frmDmrVoiceEnc.GroupGrid.Update()
 
         Return True
 
 ErrHand:
         If bRedrawOff Then
-            VESendRedraw(frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Handle.ToInt32, VE_WM_SETREDRAW, 1, 0)
-            frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Invalidate(True)
-            frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Update()
+            VESendRedraw(frmDmrVoiceEnc.GroupGrid.Handle.ToInt32, VE_WM_SETREDRAW, 1, 0)
+            frmDmrVoiceEnc.GroupGrid.Invalidate(True)
+            frmDmrVoiceEnc.GroupGrid.Update()
         End If
-        ErrorHint.ShowErrorHint("modDmrVoiceEnc->DmrVoiceEnc_AutoGen  261001_110951")
+        ShowErr("modDmrVoiceEnc->DmrVoiceEnc_AutoGen  261001_110951")
         Return False
     End Function
     ''' <summary>
@@ -841,7 +841,7 @@ ErrHand:
                 '非“第一行又未达到最大行数”时不处理
                 Return False
             End If
-            m_Entries(0, 1) = StringTable.Texts(3146) & " " & GetNextNameNumber()
+            m_Entries(0, 1) = mstrSoftFace(3146) & " " & GetNextNameNumber()
             m_Entries(0, 2) = CStr(5)
             m_Entries(0, 3) = GenerateRandomKey(DMR_VE_RECORD_CNT)    '64字符0-F随机
             m_EntryCount = 1
@@ -877,7 +877,7 @@ ErrHand:
                     strKey = Mid(strKey, 1, iMaxLen)
                 End If
                 If Not IsValidKey(strKey, iAlgo) Then
-                    MsgBox(StringTable.Texts(3241), MsgBoxStyle.Exclamation, StringTable.Texts(70))   '密码含有非16进制内容
+                    MsgBox(mstrSoftFace(3241), MsgBoxStyle.Exclamation, mstrSoftFace(70))   '密码含有非16进制内容
                     ' A new row keeps its default entry even though this edit is refused, so the
                     ' buffer and grid are refreshed to show it.
                     If bNewRow Then
@@ -887,7 +887,7 @@ ErrHand:
                     Return False
                 End If
                 If bTruncated Then
-                    MsgBox(StringTable.Texts(3253) & " " & CStr(iMaxLen) & " " & StringTable.Texts(3254), MsgBoxStyle.Information, StringTable.Texts(70))   '超过长度的密码被截掉了
+                    MsgBox(mstrSoftFace(3253) & " " & CStr(iMaxLen) & " " & mstrSoftFace(3254), MsgBoxStyle.Information, mstrSoftFace(70))   '超过长度的密码被截掉了
                 End If
                 m_Entries(iRow, 3) = strKey    '有效密码
 
@@ -907,27 +907,27 @@ ErrHand:
             If bNewRow Then
                 RefreshGridRows()    '加载数据到列表
             Else
-                If iRow < frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Rows.Count Then
-                    frmDmrVoiceEnc.dgvDmrVoiceEnc_0000(iCol, iRow).Value = GetCellText(iRow, iCol)
+                If iRow < frmDmrVoiceEnc.GroupGrid.Rows.Count Then
+                    frmDmrVoiceEnc.GroupGrid(iCol, iRow).Value = GetCellText(iRow, iCol)
                 End If
             End If
             Return False
         End If
 
-        If iRow < frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Rows.Count Then
-            frmDmrVoiceEnc.dgvDmrVoiceEnc_0000(iCol, iRow).Value = GetCellText(iRow, iCol)
+        If iRow < frmDmrVoiceEnc.GroupGrid.Rows.Count Then
+            frmDmrVoiceEnc.GroupGrid(iCol, iRow).Value = GetCellText(iRow, iCol)
         End If
 
         If bNewRow Then
             RefreshGridRows()    '加载数据到列表
-            frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.CurrentCell = frmDmrVoiceEnc.dgvDmrVoiceEnc_0000(0, iRow)   '當前列掃描欄
-            frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Rows(iRow).Selected = True    '高亮编辑的当前行
+            frmDmrVoiceEnc.GroupGrid.CurrentCell = frmDmrVoiceEnc.GroupGrid(0, iRow)   '當前列掃描欄
+            frmDmrVoiceEnc.GroupGrid.Rows(iRow).Selected = True    '高亮编辑的当前行
         End If
 
         Return True
 
 ErrHand:
-        ErrorHint.ShowErrorHint("modDmrVoiceEnc->DmrVoiceEnc_CommitCell  261001_110952")
+        ShowErr("modDmrVoiceEnc->DmrVoiceEnc_CommitCell  261001_110952")
         Return False
     End Function
     ''' <summary>
@@ -944,7 +944,7 @@ ErrHand:
 
     End Function
     ''' <summary>
-    ''' Every exit after IncrementOptMask calls DecrementOptMask, including the error handler. The
+    ''' Every exit after ProgramOptMask_Inc calls ProgramOptMask_Dec, including the error handler. The
     ''' early return above the increment must not decrement.
     ''' </summary>
     Public Function InitOperation() As Boolean
@@ -961,14 +961,14 @@ ErrHand:
             Return False
         End If
 
-        MultiMain.IncrementOptMask()
+        ProgramOptMask_Inc()
 
         '清空单元格编辑状态
         ClearEditState()
 
         '获取VE区域设定参数
         If LoadExtConfig("DmrVoiceEnc_Dgv_0") = False Then
-            MultiMain.DecrementOptMask()
+            ProgramOptMask_Dec()
             Return False
         End If
 
@@ -983,15 +983,15 @@ ErrHand:
         LoadEntriesFromBuffer() ' 建立记录数据(数据库:内存)与列表数据(二维数组)的关系
         RefreshGridRows() ' 绑定数据到单元格
         If m_EntryCount > 0 Then    '有至少1行
-            frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.CurrentCell = frmDmrVoiceEnc.dgvDmrVoiceEnc_0000(0, 0)   '當前列掃描欄
-            frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Rows(0).Selected = True    '列高亮
+            frmDmrVoiceEnc.GroupGrid.CurrentCell = frmDmrVoiceEnc.GroupGrid(0, 0)   '當前列掃描欄
+            frmDmrVoiceEnc.GroupGrid.Rows(0).Selected = True    '列高亮
         End If
 
-        MultiMain.DecrementOptMask()
+        ProgramOptMask_Dec()
         Return True
 ErrHand:
-        MultiMain.DecrementOptMask()
-        ErrorHint.ShowErrorHint("modDmrVoiceEnc->DmrVoiceEnc_InitOp  261001_110953")
+        ProgramOptMask_Dec()
+        ShowErr("modDmrVoiceEnc->DmrVoiceEnc_InitOp  261001_110953")
         Return False
     End Function
     ''' <summary>
@@ -1008,17 +1008,17 @@ ErrHand:
         On Error GoTo ErrHand
 
         '设定数据区域的起始地址
-        Dim strValue As String = IniFile.ReadIniValue("DMR_ExtSet", strPrefixFlag & "_FirAddr")  '起始地址
+        Dim strValue As String = ReadIni("DMR_ExtSet", strPrefixFlag & "_FirAddr")  '起始地址
         If strValue <> "Error" AndAlso Len(strValue) = 8 Then
             ' If the conversion fails, m_StartAddr keeps its previous value and loading continues.
-            If ByteCodec._B6A(strValue, iValue, &HFFFFFF) Then m_StartAddr = iValue
+            If ByteCodec.TryParseHex(strValue, iValue, &HFFFFFF) Then m_StartAddr = iValue
         Else
             MsgBox("Occour Error: 260917_121819", , Nothing)
             Return False
         End If
 
         '设定最大行数
-        strValue = IniFile.ReadIniValue("DMR_ExtSet", strPrefixFlag & "_MaxCnt")    '最大行数
+        strValue = ReadIni("DMR_ExtSet", strPrefixFlag & "_MaxCnt")    '最大行数
         If strValue <> "Error" Then
             ' A non-numeric value leaves m_MaxCount unchanged.
             If IsNumeric(strValue) Then m_MaxCount = CInt(strValue)
@@ -1029,23 +1029,23 @@ ErrHand:
         End If
 
         '显示列的设定参数
-        strValue = IniFile.ReadIniValue("DMR_ExtSet", strPrefixFlag & "_ColCode")  '内部编码
+        strValue = ReadIni("DMR_ExtSet", strPrefixFlag & "_ColCode")  '内部编码
         If strValue <> "Error" Then
-            ByteCodec._B61(m_ColCodes, strValue, "_"c) '列内部编码
+            ByteCodec.SplitToStrings(m_ColCodes, strValue, "_"c) '列内部编码
         Else
             MsgBox("Occour Error: 260917_121821", , Nothing)
             Return False
         End If
-        strValue = IniFile.ReadIniValue("DMR_ExtSet", strPrefixFlag & "_ColName")  '对应语句ID
+        strValue = ReadIni("DMR_ExtSet", strPrefixFlag & "_ColName")  '对应语句ID
         If strValue <> "Error" Then
-            ByteCodec._B62(m_ColNameIds, strValue, "_"c)   '列名称(语句ID,第1个为行头)
+            ByteCodec.SplitToIntegers(m_ColNameIds, strValue, "_"c)   '列名称(语句ID,第1个为行头)
         Else
             MsgBox("Occour Error: 260917_121822", , Nothing)
             Return False
         End If
-        strValue = IniFile.ReadIniValue("DMR_ExtSet", strPrefixFlag & "_ColWidth")  '列宽度
+        strValue = ReadIni("DMR_ExtSet", strPrefixFlag & "_ColWidth")  '列宽度
         If strValue <> "Error" Then
-            ByteCodec._B62(m_ColWidths, strValue, "_"c)   '第1个为行头宽度
+            ByteCodec.SplitToIntegers(m_ColWidths, strValue, "_"c)   '第1个为行头宽度
         Else
             MsgBox("Occour Error: 260917_121823", , Nothing)
             Return False
@@ -1078,7 +1078,7 @@ ErrHand:
         Return True
 
 ErrHand:
-        ErrorHint.ShowErrorHint("modDmrVoiceEnc->DmrVoiceEnc_Get_ExtCfg  261001_110954")
+        ShowErr("modDmrVoiceEnc->DmrVoiceEnc_Get_ExtCfg  261001_110954")
         Return False
     End Function
     Private m_HeaderBackColors As New Dictionary(Of Integer, System.Drawing.Color)
@@ -1100,29 +1100,29 @@ ErrHand:
         m_HeaderForeColors.Clear()
         m_HeaderBackColors.Clear()
         '行和列重设为0
-        frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Columns.Clear()
-        frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Rows.Clear()
+        frmDmrVoiceEnc.GroupGrid.Columns.Clear()
+        frmDmrVoiceEnc.GroupGrid.Rows.Clear()
         '整行选择
-        frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.SelectionMode = DataGridViewSelectionMode.FullRowSelect
+        frmDmrVoiceEnc.GroupGrid.SelectionMode = DataGridViewSelectionMode.FullRowSelect
         '禁止选择多行:
-        frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.MultiSelect = False
+        frmDmrVoiceEnc.GroupGrid.MultiSelect = False
         '单元格设定:
-        frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.DefaultCellStyle.SelectionBackColor = ColorSelection
-        frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.DefaultCellStyle.SelectionForeColor = System.Drawing.Color.Black
-        frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.RowHeadersDefaultCellStyle.SelectionBackColor = ColorRowHeaderSelection
-        frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.RowHeadersDefaultCellStyle.SelectionForeColor = Color.Red
-        frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.AllowUserToAddRows = False
+        frmDmrVoiceEnc.GroupGrid.DefaultCellStyle.SelectionBackColor = ColorSelection
+        frmDmrVoiceEnc.GroupGrid.DefaultCellStyle.SelectionForeColor = System.Drawing.Color.Black
+        frmDmrVoiceEnc.GroupGrid.RowHeadersDefaultCellStyle.SelectionBackColor = ColorRowHeaderSelection
+        frmDmrVoiceEnc.GroupGrid.RowHeadersDefaultCellStyle.SelectionForeColor = Color.Red
+        frmDmrVoiceEnc.GroupGrid.AllowUserToAddRows = False
 
         '设置列表头参数
-        frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.ColumnHeadersHeightSizeMode = _
+        frmDmrVoiceEnc.GroupGrid.ColumnHeadersHeightSizeMode = _
                      DataGridViewColumnHeadersHeightSizeMode.DisableResizing
-        frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
-        frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.ColumnHeadersHeight = 34
-        frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.RowTemplate.Height = 28
-        frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.RowTemplate.MinimumHeight = 28
+        frmDmrVoiceEnc.GroupGrid.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
+        frmDmrVoiceEnc.GroupGrid.ColumnHeadersHeight = 34
+        frmDmrVoiceEnc.GroupGrid.RowTemplate.Height = 28
+        frmDmrVoiceEnc.GroupGrid.RowTemplate.MinimumHeight = 28
 
-        frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.RowHeadersWidth = m_ColWidths(0)
-        frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.TopLeftHeaderCell.Value = StringTable.Texts(m_ColNameIds(0))  '第 0 个固定为行头
+        frmDmrVoiceEnc.GroupGrid.RowHeadersWidth = m_ColWidths(0)
+        frmDmrVoiceEnc.GroupGrid.TopLeftHeaderCell.Value = mstrSoftFace(m_ColNameIds(0))  '第 0 个固定为行头
 
         '添加列
         Dim iColsWidth As Integer = 0
@@ -1133,20 +1133,20 @@ ErrHand:
             iColNo = CInt(Val(Mid(strColCode, 1, 4)))
             ' The column Name is the full code, which OnGridMouseMove later passes to
             ' ShowColumnPrompt.
-            frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Columns.Add(strColCode, StringTable.Texts(m_ColNameIds(iColNo + 1)))  '第0个固定为行头
-            frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Columns(iCol).Width = m_ColWidths(iColNo + 1)
-            frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Columns(iCol).SortMode = DataGridViewColumnSortMode.NotSortable  '禁止列表头点击排序
+            frmDmrVoiceEnc.GroupGrid.Columns.Add(strColCode, mstrSoftFace(m_ColNameIds(iColNo + 1)))  '第0个固定为行头
+            frmDmrVoiceEnc.GroupGrid.Columns(iCol).Width = m_ColWidths(iColNo + 1)
+            frmDmrVoiceEnc.GroupGrid.Columns(iCol).SortMode = DataGridViewColumnSortMode.NotSortable  '禁止列表头点击排序
             iColsWidth += m_ColWidths(iColNo + 1)
         Next iCol
 
         ' This width has no scroll bar; AdjustGridSize adds the scroll bar width when not all rows
         ' are shown.
         m_GridWidth = m_ColWidths(0) + iColsWidth '库存的表格宽度.
-        frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Width = m_GridWidth
+        frmDmrVoiceEnc.GroupGrid.Width = m_GridWidth
         '表头字体居中:
-        frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.ColumnHeadersDefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+        frmDmrVoiceEnc.GroupGrid.ColumnHeadersDefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         '禁止直接编辑单元格:通过编辑框编辑
-        frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.EditMode = DataGridViewEditMode.EditProgrammatically
+        frmDmrVoiceEnc.GroupGrid.EditMode = DataGridViewEditMode.EditProgrammatically
         '双缓冲消除刷新闪烁
         Dim propInfo As System.Reflection.PropertyInfo
         ' DoubleBuffered is not public on DataGridView, so it is set through reflection. If the
@@ -1154,25 +1154,25 @@ ErrHand:
         propInfo = GetType(DataGridView).GetProperty("DoubleBuffered", Reflection.BindingFlags.Instance Or _
                             Reflection.BindingFlags.NonPublic)
         If Not propInfo Is Nothing Then
-            propInfo.SetValue(frmDmrVoiceEnc.dgvDmrVoiceEnc_0000, True, Nothing)
+            propInfo.SetValue(frmDmrVoiceEnc.GroupGrid, True, Nothing)
         End If
         '宽度
-        frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None    '禁止宽度自动适应
-        frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.RowsDefaultCellStyle.WrapMode = DataGridViewTriState.True '可自动换行
-        frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.AutoSizeRowsMode = _
+        frmDmrVoiceEnc.GroupGrid.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None    '禁止宽度自动适应
+        frmDmrVoiceEnc.GroupGrid.RowsDefaultCellStyle.WrapMode = DataGridViewTriState.True '可自动换行
+        frmDmrVoiceEnc.GroupGrid.AutoSizeRowsMode = _
                      DataGridViewAutoSizeRowsMode.AllCellsExceptHeaders '行高度:正好包住文本内容
 
         '面板参数设置
-        frmDmrVoiceEnc.nudDmrConfig_0000.Minimum = 1
+        frmDmrVoiceEnc.GroupCountBox.Minimum = 1
         ' The auto-generate count is bounded by the slot count.
-        frmDmrVoiceEnc.nudDmrConfig_0000.Maximum = m_MaxCount
-        If frmDmrVoiceEnc.nudDmrConfig_0000.Value < 1 Then frmDmrVoiceEnc.nudDmrConfig_0000.Value = 1
-        If frmDmrVoiceEnc.nudDmrConfig_0000.Value > m_MaxCount Then frmDmrVoiceEnc.nudDmrConfig_0000.Value = m_MaxCount
+        frmDmrVoiceEnc.GroupCountBox.Maximum = m_MaxCount
+        If frmDmrVoiceEnc.GroupCountBox.Value < 1 Then frmDmrVoiceEnc.GroupCountBox.Value = 1
+        If frmDmrVoiceEnc.GroupCountBox.Value > m_MaxCount Then frmDmrVoiceEnc.GroupCountBox.Value = m_MaxCount
 
         Return True
 
 ErrHand:
-        ErrorHint.ShowErrorHint("modDmrVoiceEnc->DmrVoiceEnc_InitContacts  261001_110955")
+        ShowErr("modDmrVoiceEnc->DmrVoiceEnc_InitContacts  261001_110955")
         Return False
     End Function
     Public Function ApplyCaptions() As Boolean
@@ -1183,20 +1183,20 @@ ErrHand:
         On Error GoTo ErrHand
 
         With frmDmrVoiceEnc
-            .Text = StringTable.Texts(3128)  ' 主面板标题
-            .btnDmrVoiceEnc_0000.Text = StringTable.Texts(3164)       '新增
-            .btnDmrVoiceEnc_0001.Text = StringTable.Texts(3165)    '插入
-            .btnDmrVoiceEnc_0002.Text = StringTable.Texts(3166)    '删除
-            .btnDmrVoiceEnc_0003.Text = StringTable.Texts(3234)    '导入
-            .btnDmrVoiceEnc_0004.Text = StringTable.Texts(3255)      '复制
-            .lblDmrVoiceEnc_0000.Text = StringTable.Texts(3235)   '自动生成加密方案个数
-            .chkDmrVoiceEnc_0000.Text = StringTable.Texts(3247)
+            .Text = mstrSoftFace(3128)  ' 主面板标题
+            .AddButton.Text = mstrSoftFace(3164)       '新增
+            .DeleteButton.Text = mstrSoftFace(3165)    '插入
+            .DeleteAllButton.Text = mstrSoftFace(3166)    '删除
+            .AutoGenerateButton.Text = mstrSoftFace(3234)    '导入
+            .InsertButton.Text = mstrSoftFace(3255)      '复制
+            .GroupCountLabel.Text = mstrSoftFace(3235)   '自动生成加密方案个数
+            .KeyOnlyCheck.Text = mstrSoftFace(3247)
         End With
 
         Return True
 
 ErrHand:
-        ErrorHint.ShowErrorHint("modDmrVoiceEnc->DmrVoiceEnc_ShowFace  261001_110956")
+        ShowErr("modDmrVoiceEnc->DmrVoiceEnc_ShowFace  261001_110956")
         Return False
     End Function
     Public Sub ReloadEntries()
@@ -1212,21 +1212,21 @@ ErrHand:
             '显示数据到控件
             RefreshGridRows()
             If m_EntryCount > 0 Then
-                frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.CurrentCell = frmDmrVoiceEnc.dgvDmrVoiceEnc_0000(0, 0)   '當前列掃描欄
-                frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Rows(0).Selected = True    '列高亮
+                frmDmrVoiceEnc.GroupGrid.CurrentCell = frmDmrVoiceEnc.GroupGrid(0, 0)   '當前列掃描欄
+                frmDmrVoiceEnc.GroupGrid.Rows(0).Selected = True    '列高亮
             End If
         End If
     End Sub
     Private Sub UpdateButtons()
         ' 按钮的使能情况
-        frmDmrVoiceEnc.btnDmrVoiceEnc_0000.Enabled = m_EntryCount < m_MaxCount   '新增:必须小于最大行数
-        frmDmrVoiceEnc.btnDmrVoiceEnc_0004.Enabled = m_EntryCount < m_MaxCount   '复制:必须小于最大行数
+        frmDmrVoiceEnc.AddButton.Enabled = m_EntryCount < m_MaxCount   '新增:必须小于最大行数
+        frmDmrVoiceEnc.InsertButton.Enabled = m_EntryCount < m_MaxCount   '复制:必须小于最大行数
         '插入按钮是否可用:必须2条以上才能用
-        frmDmrVoiceEnc.btnDmrVoiceEnc_0001.Enabled = m_EntryCount >= 2
+        frmDmrVoiceEnc.DeleteButton.Enabled = m_EntryCount >= 2
         '删除按钮是否可用:必须2条以上才能用
-        frmDmrVoiceEnc.btnDmrVoiceEnc_0002.Enabled = m_EntryCount >= 2
+        frmDmrVoiceEnc.DeleteAllButton.Enabled = m_EntryCount >= 2
         '导入按钮始终可用
-        frmDmrVoiceEnc.btnDmrVoiceEnc_0003.Enabled = True
+        frmDmrVoiceEnc.AutoGenerateButton.Enabled = True
     End Sub
     ''' <summary>
     ''' Rebuilds all rows and always shows at least one. When the list is empty, that row is blank
@@ -1242,7 +1242,7 @@ ErrHand:
 
         On Error GoTo ErrHand
 
-        frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Rows.Clear()
+        frmDmrVoiceEnc.GroupGrid.Rows.Clear()
         iRowCnt = m_EntryCount
         If iRowCnt < 1 Then
             iRowCnt = 1  '至少显示一行
@@ -1250,34 +1250,34 @@ ErrHand:
         For iRow = 0 To iRowCnt - 1
 
             '增加行
-            frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Rows.Add()
+            frmDmrVoiceEnc.GroupGrid.Rows.Add()
             With frmDmrVoiceEnc
-                .dgvDmrVoiceEnc_0000.Rows(iRow).HeaderCell.Value = CStr(iRow + 1)
+                .GroupGrid.Rows(iRow).HeaderCell.Value = CStr(iRow + 1)
                 '行隔色
                 If iRow Mod 2 <> 0 Then
-                    .dgvDmrVoiceEnc_0000.Rows(iRow).DefaultCellStyle.BackColor = ColorRowOdd
+                    .GroupGrid.Rows(iRow).DefaultCellStyle.BackColor = ColorRowOdd
                 Else
-                    .dgvDmrVoiceEnc_0000.Rows(iRow).DefaultCellStyle.BackColor = ColorRowEven
+                    .GroupGrid.Rows(iRow).DefaultCellStyle.BackColor = ColorRowEven
                 End If
 
                 If iRow < m_EntryCount Then
-                    .dgvDmrVoiceEnc_0000(0, iRow).Value = m_Entries(iRow, 1)    '通话方案
-                    .dgvDmrVoiceEnc_0000(1, iRow).Value = GetAlgorithmText(CInt(Val(m_Entries(iRow, 2))))    '加密方式
-                    .dgvDmrVoiceEnc_0000(2, iRow).Value = m_Entries(iRow, 3)    '加密密码
+                    .GroupGrid(0, iRow).Value = m_Entries(iRow, 1)    '通话方案
+                    .GroupGrid(1, iRow).Value = GetAlgorithmText(CInt(Val(m_Entries(iRow, 2))))    '加密方式
+                    .GroupGrid(2, iRow).Value = m_Entries(iRow, 3)    '加密密码
                 End If
             End With
         Next
-        frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.PerformLayout()
+        frmDmrVoiceEnc.GroupGrid.PerformLayout()
         '调整大小
         AdjustGridSize()
-        frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.CurrentCell = Nothing
+        frmDmrVoiceEnc.GroupGrid.CurrentCell = Nothing
 
         UpdateButtons()
 
         Return True
 
 ErrHand:
-        ErrorHint.ShowErrorHint("modDmrVoiceEnc->DgvDmrVoiceEnc_0_DatToShow  261001_110957")
+        ShowErr("modDmrVoiceEnc->DgvDmrVoiceEnc_0_DatToShow  261001_110957")
         Return False
     End Function
     Private m_GridTop As Integer = -1 '表格的顶部,默认-1表示还没取.
@@ -1301,22 +1301,22 @@ ErrHand:
 
         ' The top is captured on the first call and reapplied every time, so resizing never moves
         ' the grid vertically.
-        If m_GridTop < 0 Then m_GridTop = frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Top
-        frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Top = m_GridTop    '不改变纵向起始位置(顶部)
+        If m_GridTop < 0 Then m_GridTop = frmDmrVoiceEnc.GroupGrid.Top
+        frmDmrVoiceEnc.GroupGrid.Top = m_GridTop    '不改变纵向起始位置(顶部)
         '停靠方式:上方+左方
-        frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Anchor = AnchorStyles.Top Or AnchorStyles.Left
+        frmDmrVoiceEnc.GroupGrid.Anchor = AnchorStyles.Top Or AnchorStyles.Left
 
         '-------------------------------------------------------------------
         '  上下(高度) 可用空间
         '-------------------------------------------------------------------
         '理论高度
-        iNeedHeight = frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.ColumnHeadersHeight + Math.Max(frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Rows.GetRowsHeight(DataGridViewElementStates.None), 10 * frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.RowTemplate.Height)
+        iNeedHeight = frmDmrVoiceEnc.GroupGrid.ColumnHeadersHeight + Math.Max(frmDmrVoiceEnc.GroupGrid.Rows.GetRowsHeight(DataGridViewElementStates.None), 10 * frmDmrVoiceEnc.GroupGrid.RowTemplate.Height)
 
         '面板可用高度
         iAvailHeight = frmDmrVoiceEnc.ClientSize.Height - m_GridTop - 10
-        If iAvailHeight < frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.ColumnHeadersHeight + frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.RowTemplate.Height Then
+        If iAvailHeight < frmDmrVoiceEnc.GroupGrid.ColumnHeadersHeight + frmDmrVoiceEnc.GroupGrid.RowTemplate.Height Then
             '面板至少可以放一行
-            iAvailHeight = frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.ColumnHeadersHeight + frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.RowTemplate.Height
+            iAvailHeight = frmDmrVoiceEnc.GroupGrid.ColumnHeadersHeight + frmDmrVoiceEnc.GroupGrid.RowTemplate.Height
         End If
         '实际高度 = Min(面板高度或数据所需的高度)
         If iNeedHeight > iAvailHeight Then iNeedHeight = iAvailHeight
@@ -1324,35 +1324,35 @@ ErrHand:
         '-------------------------------------------------------------------
         '  左右(宽度) 可用空间
         '-------------------------------------------------------------------
-        iOldBottom = frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Bottom   '原下边
+        iOldBottom = frmDmrVoiceEnc.GroupGrid.Bottom   '原下边
         ' Height is set before the scroll bar test because DisplayedRowCount depends on the new
         ' height.
-        frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Height = iNeedHeight
-        iOldRight = frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Right '原右边
+        frmDmrVoiceEnc.GroupGrid.Height = iNeedHeight
+        iOldRight = frmDmrVoiceEnc.GroupGrid.Right '原右边
         '调宽:
         iWidth = m_GridWidth
-        If frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.IsHandleCreated AndAlso _
-               frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.DisplayedRowCount(False) < frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Rows.Count Then
+        If frmDmrVoiceEnc.GroupGrid.IsHandleCreated AndAlso _
+               frmDmrVoiceEnc.GroupGrid.DisplayedRowCount(False) < frmDmrVoiceEnc.GroupGrid.Rows.Count Then
             '有垂直滚动条的情况下增加宽度
             iWidth += SystemInformation.VerticalScrollBarWidth
         End If
-        frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Width = iWidth    '调整宽度不影响横向起始位置
+        frmDmrVoiceEnc.GroupGrid.Width = iWidth    '调整宽度不影响横向起始位置
         '若调窄了，重绘原来多余部分
-        If frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Right < iOldRight Then
+        If frmDmrVoiceEnc.GroupGrid.Right < iOldRight Then
             frmDmrVoiceEnc.Invalidate(New _
-                        Rectangle(frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Right, frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Top, _
-                                  iOldRight - frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Right, frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Height), False)
+                        Rectangle(frmDmrVoiceEnc.GroupGrid.Right, frmDmrVoiceEnc.GroupGrid.Top, _
+                                  iOldRight - frmDmrVoiceEnc.GroupGrid.Right, frmDmrVoiceEnc.GroupGrid.Height), False)
         End If
         '若调短了，重绘原来多余部分
-        If frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Bottom < iOldBottom Then
+        If frmDmrVoiceEnc.GroupGrid.Bottom < iOldBottom Then
             frmDmrVoiceEnc.Invalidate(New _
-            Rectangle(frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Left, frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Bottom, frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Width, _
-                      iOldBottom - frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Bottom), False)
+            Rectangle(frmDmrVoiceEnc.GroupGrid.Left, frmDmrVoiceEnc.GroupGrid.Bottom, frmDmrVoiceEnc.GroupGrid.Width, _
+                      iOldBottom - frmDmrVoiceEnc.GroupGrid.Bottom), False)
         End If
         Return True
 
 ErrHand:
-        ErrorHint.ShowErrorHint("modDmrVoiceEnc->DgvDmrVoiceEnc_0_AdjustSize  261001_110958")
+        ShowErr("modDmrVoiceEnc->DgvDmrVoiceEnc_0_AdjustSize  261001_110958")
         Return False
 
     End Function
@@ -1368,15 +1368,15 @@ ErrHand:
         ' cell when the grid changes size.
         If Not m_Editing OrElse m_EditRow < 0 Then Exit Sub
 
-        If frmDmrVoiceEnc.txtDmrVoiceEnc_1000.Visible Then
-            Call PlaceEditor(frmDmrVoiceEnc.txtDmrVoiceEnc_1000, m_EditCol, m_EditRow)    '文本输入框
-        ElseIf frmDmrVoiceEnc.cboDmrVoiceEnc_1000.Visible Then
-            Call PlaceEditor(frmDmrVoiceEnc.cboDmrVoiceEnc_1000, m_EditCol, m_EditRow)    '组合框
+        If frmDmrVoiceEnc.KeyTextBox.Visible Then
+            Call PlaceEditor(frmDmrVoiceEnc.KeyTextBox, m_EditCol, m_EditRow)    '文本输入框
+        ElseIf frmDmrVoiceEnc.KeyComboBox.Visible Then
+            Call PlaceEditor(frmDmrVoiceEnc.KeyComboBox, m_EditCol, m_EditRow)    '组合框
         End If
 
         Exit Sub
 ErrHand:
-        ErrorHint.ShowErrorHint("modDmrVoiceEnc->DgvDmrVoiceEnc_0_FormResize  261001_110959")
+        ShowErr("modDmrVoiceEnc->DgvDmrVoiceEnc_0_FormResize  261001_110959")
     End Sub
     ''' <summary>
     ''' Coordinates go from grid to screen to form because the editor is placed in the form's client
@@ -1387,7 +1387,7 @@ ErrHand:
         ' ----------------------------------------------------------------------
         ' 滚动到单元位置并定位编辑框,ctl:数据输入框
         ' ----------------------------------------------------------------------
-        Dim dgv As DataGridView = frmDmrVoiceEnc.dgvDmrVoiceEnc_0000
+        Dim dgv As DataGridView = frmDmrVoiceEnc.GroupGrid
         Dim rcCell As Rectangle
         Dim ptCell As Point
 
@@ -1466,7 +1466,7 @@ ErrHand:
         Dim iRow As Integer = e.RowIndex    '当前行坐标
         Dim iCol As Integer = e.ColumnIndex    '当前列坐标
 
-        If iRow >= frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Rows.Count Then Exit Sub
+        If iRow >= frmDmrVoiceEnc.GroupGrid.Rows.Count Then Exit Sub
 
         '当有已编辑状态时，判断新单元是否是正在编辑的单元
         If m_Editing Then
@@ -1487,19 +1487,19 @@ ErrHand:
         If iCol = 1 Then
             '加密方式
             m_FillingCombo = True
-            frmDmrVoiceEnc.cboDmrVoiceEnc_1000.Items.Clear()
-            frmDmrVoiceEnc.cboDmrVoiceEnc_1000.Items.Add(StringTable.Texts(3242))       '"ARC"
-            frmDmrVoiceEnc.cboDmrVoiceEnc_1000.Items.Add(StringTable.Texts(3243))    '"AES-128"
-            frmDmrVoiceEnc.cboDmrVoiceEnc_1000.Items.Add(StringTable.Texts(3244))    '"AES-256"
-            frmDmrVoiceEnc.cboDmrVoiceEnc_1000.Items.Add(StringTable.Texts(3245))    '"自定义"
+            frmDmrVoiceEnc.KeyComboBox.Items.Clear()
+            frmDmrVoiceEnc.KeyComboBox.Items.Add(mstrSoftFace(3242))       '"ARC"
+            frmDmrVoiceEnc.KeyComboBox.Items.Add(mstrSoftFace(3243))    '"AES-128"
+            frmDmrVoiceEnc.KeyComboBox.Items.Add(mstrSoftFace(3244))    '"AES-256"
+            frmDmrVoiceEnc.KeyComboBox.Items.Add(mstrSoftFace(3245))    '"自定义"
             m_FillingCombo = False
 
             Call InstallDropFilter()   '為下拉列表增加滑鼠過濾
             '组合列表框控件与单元格对齐
-            Call PlaceEditor(frmDmrVoiceEnc.cboDmrVoiceEnc_1000, iCol, iRow)
+            Call PlaceEditor(frmDmrVoiceEnc.KeyComboBox, iCol, iRow)
             Dim strAlgo As String = ""  '当前算法
             If iRow < m_EntryCount Then strAlgo = GetAlgorithmText(CInt(Val(m_Entries(iRow, 2))))
-            With frmDmrVoiceEnc.cboDmrVoiceEnc_1000
+            With frmDmrVoiceEnc.KeyComboBox
                 .DropDownStyle = ComboBoxStyle.DropDownList '只能选择
                 ' Cleared first so an empty new row opens with nothing selected rather than the
                 ' previous choice.
@@ -1517,21 +1517,21 @@ ErrHand:
             '通话方案/加密密码
             If iRow < m_EntryCount Then
                 ' Columns 0 and 2 share one text box; the array column is iCol + 1.
-                frmDmrVoiceEnc.txtDmrVoiceEnc_1000.Text = m_Entries(iRow, iCol + 1)
+                frmDmrVoiceEnc.KeyTextBox.Text = m_Entries(iRow, iCol + 1)
             Else
-                frmDmrVoiceEnc.txtDmrVoiceEnc_1000.Text = ""
+                frmDmrVoiceEnc.KeyTextBox.Text = ""
             End If
             '文本框
-            Call PlaceEditor(frmDmrVoiceEnc.txtDmrVoiceEnc_1000, iCol, iRow)
-            frmDmrVoiceEnc.txtDmrVoiceEnc_1000.Visible = True
-            frmDmrVoiceEnc.txtDmrVoiceEnc_1000.Focus()
-            frmDmrVoiceEnc.txtDmrVoiceEnc_1000.SelectionStart = Len(frmDmrVoiceEnc.txtDmrVoiceEnc_1000.Text()) '光标移至末尾
-            frmDmrVoiceEnc.txtDmrVoiceEnc_1000.ScrollToCaret() '防止有大量文字
+            Call PlaceEditor(frmDmrVoiceEnc.KeyTextBox, iCol, iRow)
+            frmDmrVoiceEnc.KeyTextBox.Visible = True
+            frmDmrVoiceEnc.KeyTextBox.Focus()
+            frmDmrVoiceEnc.KeyTextBox.SelectionStart = Len(frmDmrVoiceEnc.KeyTextBox.Text()) '光标移至末尾
+            frmDmrVoiceEnc.KeyTextBox.ScrollToCaret() '防止有大量文字
         End If
 
         Exit Sub
 ErrHand:
-        ErrorHint.ShowErrorHint("modDmrVoiceEnc->DgvDmrVoiceEnc_0_CellClick  261001_111000")
+        ShowErr("modDmrVoiceEnc->DgvDmrVoiceEnc_0_CellClick  261001_111000")
     End Sub
     Public Sub OnGridMouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         ' ----------------------------------------------------------------------
@@ -1584,7 +1584,7 @@ ErrHand:
         Call EndEdit(True)
         Exit Sub
 ErrHand:
-        ErrorHint.ShowErrorHint("modDmrVoiceEnc->DgvDmrVoiceEnc_0_MouseMove  261001_111001")
+        ShowErr("modDmrVoiceEnc->DgvDmrVoiceEnc_0_MouseMove  261001_111001")
     End Sub
     Public Sub OnGridMouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' ----------------------------------------------------------------------
@@ -1593,13 +1593,13 @@ ErrHand:
         On Error GoTo ErrHand
 
         '编辑状态下不清空提示行
-        If frmDmrVoiceEnc.txtDmrVoiceEnc_1000.Visible OrElse _
-                 frmDmrVoiceEnc.cboDmrVoiceEnc_1000.Visible Then Exit Sub
+        If frmDmrVoiceEnc.KeyTextBox.Visible OrElse _
+                 frmDmrVoiceEnc.KeyComboBox.Visible Then Exit Sub
         Call ShowColumnPrompt("", 0, -1)
 
         Exit Sub
 ErrHand:
-        ErrorHint.ShowErrorHint("modDmrVoiceEnc->DgvDmrVoiceEnc_0_MouseLeave  261001_111002")
+        ShowErr("modDmrVoiceEnc->DgvDmrVoiceEnc_0_MouseLeave  261001_111002")
     End Sub
     Public Sub OnGridMouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         ' ----------------------------------------------------------------------
@@ -1617,7 +1617,7 @@ ErrHand:
 
         Exit Sub
 ErrHand:
-        ErrorHint.ShowErrorHint("modDmrVoiceEnc->DgvDmrVoiceEnc_0_MouseClick  261001_111003")
+        ShowErr("modDmrVoiceEnc->DgvDmrVoiceEnc_0_MouseClick  261001_111003")
     End Sub
     Public Sub OnGridScroll(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' ----------------------------------------------------------------------
@@ -1632,7 +1632,7 @@ ErrHand:
         Call EndEdit(True)
         Exit Sub
 ErrHand:
-        ErrorHint.ShowErrorHint("modDmrVoiceEnc->DgvDmrVoiceEnc_0_Scroll  261001_111004")
+        ShowErr("modDmrVoiceEnc->DgvDmrVoiceEnc_0_Scroll  261001_111004")
     End Sub
     ''' <summary>
     ''' Enter commits through EndEdit. Escape drops the edit through ClearEditState without calling
@@ -1674,7 +1674,7 @@ ErrHand:
         Call EndEdit(True)
         Exit Sub
 ErrHand:
-        ErrorHint.ShowErrorHint("modDmrVoiceEnc->TxtDmrVoiceEnc_1000_LostFocus  261001_111005")
+        ShowErr("modDmrVoiceEnc->TxtDmrVoiceEnc_1000_LostFocus  261001_111005")
     End Sub
     ''' <summary>
     ''' The combo value is committed here, before EndEdit, because EndEdit commits only the text box
@@ -1695,15 +1695,15 @@ ErrHand:
         End If
 
         '把提示信息换成加密方式
-        frmDmrVoiceEnc.lblDmrVoiceEnc_0001.Text = GetAlgorithmHint(GetRowAlgorithm(m_EditRow))
+        frmDmrVoiceEnc.HintLabel.Text = GetAlgorithmHint(GetRowAlgorithm(m_EditRow))
 
         Call EndEdit(True)   '退出编辑状态
 
-        frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Focus()
+        frmDmrVoiceEnc.GroupGrid.Focus()
 
         Exit Sub
 ErrHand:
-        ErrorHint.ShowErrorHint("modDmrVoiceEnc->CboDmrVoiceEnc_1000_DropDownClosed  261001_111006")
+        ShowErr("modDmrVoiceEnc->CboDmrVoiceEnc_1000_DropDownClosed  261001_111006")
     End Sub
     Public Sub OnComboLostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' ----------------------------------------------------------------------
@@ -1716,7 +1716,7 @@ ErrHand:
 
         Exit Sub
 ErrHand:
-        ErrorHint.ShowErrorHint("modDmrVoiceEnc->CboDmrVoiceEnc_1000_LostFocus  261001_111007")
+        ShowErr("modDmrVoiceEnc->CboDmrVoiceEnc_1000_LostFocus  261001_111007")
     End Sub
     ''' <summary>
     ''' Row -1 gives the header cell rectangle. A column scrolled out of view gives an empty
@@ -1726,7 +1726,7 @@ ErrHand:
         ' ----------------------------------------------------------------------
         ' 获取列的左坐标
         ' ----------------------------------------------------------------------
-        Dim dgv As DataGridView = frmDmrVoiceEnc.dgvDmrVoiceEnc_0000
+        Dim dgv As DataGridView = frmDmrVoiceEnc.GroupGrid
         Dim rcCell As Rectangle, ptCell As Point
 
         On Error GoTo ErrHand
@@ -1754,15 +1754,15 @@ ErrHand:
         On Error GoTo ErrHand
 
         If strText = "" Then    '空内容消失
-            frmDmrVoiceEnc.lblDmrVoiceEnc_0001.Text = ""
-            frmDmrVoiceEnc.lblDmrVoiceEnc_0001.Visible = False
+            frmDmrVoiceEnc.HintLabel.Text = ""
+            frmDmrVoiceEnc.HintLabel.Visible = False
             Return True
         End If
 
         Dim iPosLeft As Integer
 
         If iLeft < 0 Then   '无边距时,从列表开始
-            iPosLeft = frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Left
+            iPosLeft = frmDmrVoiceEnc.GroupGrid.Left
         Else    '若参数指定值
             iPosLeft = iLeft
         End If
@@ -1770,7 +1770,7 @@ ErrHand:
 
         If iPosLeft < 8 Then iPosLeft = 8
         '位置
-        With frmDmrVoiceEnc.lblDmrVoiceEnc_0001
+        With frmDmrVoiceEnc.HintLabel
             .AutoSize = False    '固定尺寸，不随文本长度改变
             .TextAlign = ContentAlignment.MiddleLeft    '左垂中
             .Left = iPosLeft
@@ -1781,7 +1781,7 @@ ErrHand:
         Return True
 
 ErrHand:
-        ErrorHint.ShowErrorHint("modDmrVoiceEnc->DmrVoiceEnc_HintText  261001_111008")
+        ShowErr("modDmrVoiceEnc->DmrVoiceEnc_HintText  261001_111008")
         Return False
     End Function
     Friend Function ShowHintForIndex(ByVal iIndex As Integer) As Boolean
@@ -1792,19 +1792,19 @@ ErrHand:
 
         Select Case iIndex
             Case 0 '新增
-                Return ShowHint(StringTable.Texts(3231), frmDmrVoiceEnc.btnDmrVoiceEnc_0000.Left)
+                Return ShowHint(mstrSoftFace(3231), frmDmrVoiceEnc.AddButton.Left)
             Case 1 '插入
-                Return ShowHint(StringTable.Texts(3232), frmDmrVoiceEnc.btnDmrVoiceEnc_0001.Left)
+                Return ShowHint(mstrSoftFace(3232), frmDmrVoiceEnc.DeleteButton.Left)
             Case 2 '删除
-                Return ShowHint(StringTable.Texts(3233), frmDmrVoiceEnc.btnDmrVoiceEnc_0002.Left)
+                Return ShowHint(mstrSoftFace(3233), frmDmrVoiceEnc.DeleteAllButton.Left)
             Case 3 '导入
-                Return ShowHint(StringTable.Texts(3246), frmDmrVoiceEnc.btnDmrVoiceEnc_0003.Left)
+                Return ShowHint(mstrSoftFace(3246), frmDmrVoiceEnc.AutoGenerateButton.Left)
             Case 4 '复制
-                Return ShowHint(StringTable.Texts(3256), frmDmrVoiceEnc.btnDmrVoiceEnc_0004.Left)
+                Return ShowHint(mstrSoftFace(3256), frmDmrVoiceEnc.InsertButton.Left)
             Case 1000 '保留原内容
-                Return ShowHint(StringTable.Texts(3248), frmDmrVoiceEnc.chkDmrVoiceEnc_0000.Left)
+                Return ShowHint(mstrSoftFace(3248), frmDmrVoiceEnc.KeyOnlyCheck.Left)
             Case 1001 '自动生成加密方案个数
-                Return ShowHint(StringTable.Texts(3235), frmDmrVoiceEnc.lblDmrVoiceEnc_0000.Left)
+                Return ShowHint(mstrSoftFace(3235), frmDmrVoiceEnc.GroupCountLabel.Left)
             Case Else
                 Return ShowHint("")
         End Select
@@ -1831,11 +1831,11 @@ ErrHand:
             iLeft = GetColumnLeft(iColNo)    '获取列的左坐标
             Select Case iColNo '列序号
                 Case 0 '通话方案
-                    ShowHint(StringTable.Texts(3228), iLeft)
+                    ShowHint(mstrSoftFace(3228), iLeft)
                 Case 1 '加密方式
                     ShowHint(GetAlgorithmHint(GetRowAlgorithm(iRow)), iLeft)
                 Case 2 '加密密码
-                    ShowHint(StringTable.Texts(3230), iLeft)
+                    ShowHint(mstrSoftFace(3230), iLeft)
                 Case Else
                     ShowHint("")
             End Select
@@ -1843,7 +1843,7 @@ ErrHand:
         Return True
 
 ErrHand:
-        ErrorHint.ShowErrorHint("modDmrVoiceEnc->DgvDmrVoiceEnc_0_ColPrompts  261001_111009")
+        ShowErr("modDmrVoiceEnc->DgvDmrVoiceEnc_0_ColPrompts  261001_111009")
         Return False
     End Function
     ''' <summary>
@@ -1856,31 +1856,31 @@ ErrHand:
         ' ---------------------------------------------------------------------------
 
         On Error GoTo ErrHand
-        If iRow >= 0 AndAlso iRow < frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Rows.Count AndAlso iCol >= 0 AndAlso iCol < frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Columns.Count Then
+        If iRow >= 0 AndAlso iRow < frmDmrVoiceEnc.GroupGrid.Rows.Count AndAlso iCol >= 0 AndAlso iCol < frmDmrVoiceEnc.GroupGrid.Columns.Count Then
             m_Editing = True
             m_EditRow = iRow
             m_EditCol = iCol
             m_CanLeaveEdit = False
 
             If Not m_HeaderBackColors.ContainsKey(iCol) Then
-                m_HeaderBackColors(iCol) = frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Columns(iCol).HeaderCell.Style.BackColor
+                m_HeaderBackColors(iCol) = frmDmrVoiceEnc.GroupGrid.Columns(iCol).HeaderCell.Style.BackColor
             End If
             If Not m_HeaderForeColors.ContainsKey(iCol) Then
-                m_HeaderForeColors(iCol) = frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Columns(iCol).HeaderCell.Style.ForeColor
+                m_HeaderForeColors(iCol) = frmDmrVoiceEnc.GroupGrid.Columns(iCol).HeaderCell.Style.ForeColor
             End If
             ' The column is repainted only when its header colour actually changes.
-            Dim bChanged As Boolean = frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Columns(iCol).HeaderCell.Style.BackColor <> ColorEditHeaderBack
+            Dim bChanged As Boolean = frmDmrVoiceEnc.GroupGrid.Columns(iCol).HeaderCell.Style.BackColor <> ColorEditHeaderBack
             If bChanged Then
-                frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Columns(iCol).HeaderCell.Style.BackColor = ColorEditHeaderBack
-                frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Columns(iCol).HeaderCell.Style.ForeColor = ColorEditHeaderFore
+                frmDmrVoiceEnc.GroupGrid.Columns(iCol).HeaderCell.Style.BackColor = ColorEditHeaderBack
+                frmDmrVoiceEnc.GroupGrid.Columns(iCol).HeaderCell.Style.ForeColor = ColorEditHeaderFore
             End If
-            frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Rows(iRow).Cells(iCol).Style.BackColor = Color.LightYellow
-            If bChanged Then frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.InvalidateColumn(iCol)
-            frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.InvalidateRow(iRow)
+            frmDmrVoiceEnc.GroupGrid.Rows(iRow).Cells(iCol).Style.BackColor = Color.LightYellow
+            If bChanged Then frmDmrVoiceEnc.GroupGrid.InvalidateColumn(iCol)
+            frmDmrVoiceEnc.GroupGrid.InvalidateRow(iRow)
         End If
         Return True
 ErrHand:
-        ErrorHint.ShowErrorHint("modDmrVoiceEnc->DgvDmrVoiceEnc_0_Ent_EditStatus  261001_111010")
+        ShowErr("modDmrVoiceEnc->DgvDmrVoiceEnc_0_Ent_EditStatus  261001_111010")
         Return False
     End Function
     ''' <summary>
@@ -1900,64 +1900,64 @@ ErrHand:
         If m_Exiting Then Exit Function
 
         ' Nothing to do when no edit is open and no editor is visible.
-        If Not m_Editing AndAlso Not frmDmrVoiceEnc.txtDmrVoiceEnc_1000.Visible AndAlso _
-             Not frmDmrVoiceEnc.cboDmrVoiceEnc_1000.Visible Then Return True
+        If Not m_Editing AndAlso Not frmDmrVoiceEnc.KeyTextBox.Visible AndAlso _
+             Not frmDmrVoiceEnc.KeyComboBox.Visible Then Return True
 
         '退出编辑状态标记
         m_Exiting = True
 
         If m_Editing AndAlso m_EditRow >= 0 Then
             If m_EditCol = 0 OrElse m_EditCol = 2 Then    '通话方案，加密密码
-                If Not CommitCell(m_EditRow, m_EditCol, frmDmrVoiceEnc.txtDmrVoiceEnc_1000.Text) Then
+                If Not CommitCell(m_EditRow, m_EditCol, frmDmrVoiceEnc.KeyTextBox.Text) Then
                     ' After a refused or failed commit, the cell shows the stored value again.
-                    If m_EditRow < m_EntryCount AndAlso m_EditRow < frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Rows.Count Then
-                        frmDmrVoiceEnc.dgvDmrVoiceEnc_0000(m_EditCol, m_EditRow).Value = GetCellText(m_EditRow, m_EditCol)
+                    If m_EditRow < m_EntryCount AndAlso m_EditRow < frmDmrVoiceEnc.GroupGrid.Rows.Count Then
+                        frmDmrVoiceEnc.GroupGrid(m_EditCol, m_EditRow).Value = GetCellText(m_EditRow, m_EditCol)
                     End If
                 End If
             End If
         End If
 
-        If m_EditCol >= 0 AndAlso m_EditCol < frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Columns.Count Then
+        If m_EditCol >= 0 AndAlso m_EditCol < frmDmrVoiceEnc.GroupGrid.Columns.Count Then
             '恢复列表头颜色
             If m_HeaderBackColors.ContainsKey(m_EditCol) Then
-                frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Columns(m_EditCol).HeaderCell.Style.BackColor = m_HeaderBackColors(m_EditCol)
+                frmDmrVoiceEnc.GroupGrid.Columns(m_EditCol).HeaderCell.Style.BackColor = m_HeaderBackColors(m_EditCol)
                 m_HeaderBackColors.Remove(m_EditCol)
             Else
-                frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Columns(m_EditCol).HeaderCell.Style.BackColor = frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.ColumnHeadersDefaultCellStyle.BackColor
+                frmDmrVoiceEnc.GroupGrid.Columns(m_EditCol).HeaderCell.Style.BackColor = frmDmrVoiceEnc.GroupGrid.ColumnHeadersDefaultCellStyle.BackColor
             End If
             If m_HeaderForeColors.ContainsKey(m_EditCol) Then
-                frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Columns(m_EditCol).HeaderCell.Style.ForeColor = m_HeaderForeColors(m_EditCol)
+                frmDmrVoiceEnc.GroupGrid.Columns(m_EditCol).HeaderCell.Style.ForeColor = m_HeaderForeColors(m_EditCol)
                 m_HeaderForeColors.Remove(m_EditCol)
             Else
-                frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Columns(m_EditCol).HeaderCell.Style.ForeColor = frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.ColumnHeadersDefaultCellStyle.ForeColor
+                frmDmrVoiceEnc.GroupGrid.Columns(m_EditCol).HeaderCell.Style.ForeColor = frmDmrVoiceEnc.GroupGrid.ColumnHeadersDefaultCellStyle.ForeColor
             End If
-            frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.InvalidateColumn(m_EditCol)
+            frmDmrVoiceEnc.GroupGrid.InvalidateColumn(m_EditCol)
         End If
 
         '恢复单元格颜色
-        If m_EditRow >= 0 And m_EditRow < frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Rows.Count _
-          AndAlso m_EditCol >= 0 And m_EditCol < frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Columns.Count Then
+        If m_EditRow >= 0 And m_EditRow < frmDmrVoiceEnc.GroupGrid.Rows.Count _
+          AndAlso m_EditCol >= 0 And m_EditCol < frmDmrVoiceEnc.GroupGrid.Columns.Count Then
             '还原原来的色彩
             If m_EditRow Mod 2 <> 0 Then
-                frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Rows(m_EditRow).Cells(m_EditCol).Style.BackColor = ColorRowOdd
+                frmDmrVoiceEnc.GroupGrid.Rows(m_EditRow).Cells(m_EditCol).Style.BackColor = ColorRowOdd
             Else
-                frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Rows(m_EditRow).Cells(m_EditCol).Style.BackColor = ColorRowEven
+                frmDmrVoiceEnc.GroupGrid.Rows(m_EditRow).Cells(m_EditCol).Style.BackColor = ColorRowEven
             End If
         End If
 
         '关闭ComboBox和Txt控件
-        frmDmrVoiceEnc.cboDmrVoiceEnc_1000.Visible = False
-        frmDmrVoiceEnc.txtDmrVoiceEnc_1000.Visible = False
+        frmDmrVoiceEnc.KeyComboBox.Visible = False
+        frmDmrVoiceEnc.KeyTextBox.Visible = False
 
         If m_Editing Then
             If m_EditRow >= 0 Then
                 ' bSelectEditedRow moves the current cell back to the edited row; every call in
                 ' this module passes True.
                 If bSelectEditedRow Then
-                    If m_EditRow < frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Rows.Count Then
-                        frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.CurrentCell = frmDmrVoiceEnc.dgvDmrVoiceEnc_0000(0, m_EditRow)
+                    If m_EditRow < frmDmrVoiceEnc.GroupGrid.Rows.Count Then
+                        frmDmrVoiceEnc.GroupGrid.CurrentCell = frmDmrVoiceEnc.GroupGrid(0, m_EditRow)
                     End If
-                    frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Focus()
+                    frmDmrVoiceEnc.GroupGrid.Focus()
                 End If
             End If
         End If
@@ -1965,13 +1965,13 @@ ErrHand:
         m_Editing = False        '取消编辑状态
         m_EditRow = -1
         m_EditCol = -1
-        frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Invalidate()
+        frmDmrVoiceEnc.GroupGrid.Invalidate()
 
         m_Exiting = False
 
         Return True
 ErrHand:
-        ErrorHint.ShowErrorHint("modDmrVoiceEnc->DgvDmrVoiceEnc_0_Exit_EditStatus  261001_091400")
+        ShowErr("modDmrVoiceEnc->DgvDmrVoiceEnc_0_Exit_EditStatus  261001_091400")
         ' The flag is cleared on the error path too. If it stayed True, every later EndEdit would
         ' return at once and the editor would never close.
         m_Exiting = False
@@ -1988,12 +1988,12 @@ ErrHand:
         ' ----------------------------------------------------------------------
 
         If m_Editing AndAlso m_EditRow >= 0 Then
-            If m_EditRow >= 0 AndAlso m_EditRow < frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Rows.Count _
-              AndAlso m_EditCol >= 0 AndAlso m_EditCol < frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Columns.Count Then
+            If m_EditRow >= 0 AndAlso m_EditRow < frmDmrVoiceEnc.GroupGrid.Rows.Count _
+              AndAlso m_EditCol >= 0 AndAlso m_EditCol < frmDmrVoiceEnc.GroupGrid.Columns.Count Then
                 If m_EditRow Mod 2 <> 0 Then
-                    frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Rows(m_EditRow).Cells(m_EditCol).Style.BackColor = ColorRowOdd
+                    frmDmrVoiceEnc.GroupGrid.Rows(m_EditRow).Cells(m_EditCol).Style.BackColor = ColorRowOdd
                 Else
-                    frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Rows(m_EditRow).Cells(m_EditCol).Style.BackColor = ColorRowEven
+                    frmDmrVoiceEnc.GroupGrid.Rows(m_EditRow).Cells(m_EditCol).Style.BackColor = ColorRowEven
                 End If
             End If
         End If
@@ -2001,14 +2001,14 @@ ErrHand:
         m_Editing = False
         m_EditRow = -1
         m_EditCol = -1
-        frmDmrVoiceEnc.cboDmrVoiceEnc_1000.Visible = False
-        frmDmrVoiceEnc.txtDmrVoiceEnc_1000.Visible = False
+        frmDmrVoiceEnc.KeyComboBox.Visible = False
+        frmDmrVoiceEnc.KeyTextBox.Visible = False
         '恢复列表头颜色
         m_HeaderBackColors.Clear()
         m_HeaderForeColors.Clear()
-        For Each col As DataGridViewColumn In frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.Columns
-            col.HeaderCell.Style.BackColor = frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.ColumnHeadersDefaultCellStyle.BackColor
-            col.HeaderCell.Style.ForeColor = frmDmrVoiceEnc.dgvDmrVoiceEnc_0000.ColumnHeadersDefaultCellStyle.ForeColor
+        For Each col As DataGridViewColumn In frmDmrVoiceEnc.GroupGrid.Columns
+            col.HeaderCell.Style.BackColor = frmDmrVoiceEnc.GroupGrid.ColumnHeadersDefaultCellStyle.BackColor
+            col.HeaderCell.Style.ForeColor = frmDmrVoiceEnc.GroupGrid.ColumnHeadersDefaultCellStyle.ForeColor
         Next
     End Sub
     Public Sub EndEditIfActive()

@@ -42,15 +42,15 @@ Module DmrWorkAloneModule
     ''' These arrays are built from the default form instance when the module is first used. There
     ''' are only three option slots and one checkbox.
     ''' </summary>
-    Friend OptLabels As Label() = New Label() {frmDmrWorkAlone.lblDmrWorkAlone_0000, _
-                                                             frmDmrWorkAlone.lblDmrWorkAlone_0001, _
-                                                             frmDmrWorkAlone.lblDmrWorkAlone_0002 _
+    Friend OptLabels As Label() = New Label() {frmDmrWorkAlone.ResponseTimeoutLabel, _
+                                                             frmDmrWorkAlone.ReminderTimeLabel, _
+                                                             frmDmrWorkAlone.ReminderTypeLabel _
                                                           }
-    Friend OptCombos As ComboBox() = New ComboBox() {frmDmrWorkAlone.cboDmrWorkAlone_0000, _
-                                                             frmDmrWorkAlone.cboDmrWorkAlone_0001, _
-                                                             frmDmrWorkAlone.cboDmrWorkAlone_0002 _
+    Friend OptCombos As ComboBox() = New ComboBox() {frmDmrWorkAlone.ResponseTimeoutCombo, _
+                                                             frmDmrWorkAlone.ReminderTimeCombo, _
+                                                             frmDmrWorkAlone.ReminderTypeCombo _
                                                           }
-    Friend ChkBoxes As CheckBox() = New CheckBox() {frmDmrWorkAlone.chkDmrWorkAlone_0000}
+    Friend ChkBoxes As CheckBox() = New CheckBox() {frmDmrWorkAlone.SoloWorkCheck}
 
     '-------------------------------------------------------------------
     '
@@ -60,9 +60,9 @@ Module DmrWorkAloneModule
     Public Function InitializeWorkAlone() As Boolean
         If ExtConfigModule.ExtensionEnabled = False Then Return False
 
-        ' Paired with DecrementOptMask below. RefreshFromMirror also decrements on its error path
+        ' Paired with ProgramOptMask_Dec below. RefreshFromMirror also decrements on its error path
         ' to keep the pair balanced.
-        Call MultiMain.IncrementOptMask()
+        Call ProgramOptMask_Inc()
 
         ' Both loaders read the same _FirAddr key, so options and checks share one base address.
         ' The prefix already ends in "_", so the key reads DmrWorkAlone__FirAddr.
@@ -78,13 +78,13 @@ Module DmrWorkAloneModule
 
         Call InstallHoverFilter()
 
-        Call MultiMain.DecrementOptMask()
+        Call ProgramOptMask_Dec()
         Return True
     End Function
 
     Public Function SetupForm() As Boolean
 
-        frmDmrWorkAlone.Text = StringTable.Texts(3119)
+        frmDmrWorkAlone.Text = mstrSoftFace(3119)
 
         Call UpdateCheckBoxes()
         Call UpdateOptionCombos()
@@ -102,7 +102,7 @@ Module DmrWorkAloneModule
 
         For i = 0 To WORKALONE_CHK_ITEM_CNT - 1
             If WORKALONE_CHK_CFG_STR(i, 1) = WORKALONE_OPT_TYPE_ENUM Then
-                ChkBoxes(i).Text = StringTable.Texts(CInt(Val(WORKALONE_CHK_CFG_STR(i, 2))))
+                ChkBoxes(i).Text = mstrSoftFace(CInt(Val(WORKALONE_CHK_CFG_STR(i, 2))))
 
                 ChkBoxes(i).Visible = True
             Else
@@ -121,7 +121,7 @@ Module DmrWorkAloneModule
 
         For i = 0 To WORKALONE_OPT_ITEM_CNT - 1
             If WORKALONE_OPT_CFG_STR(i, 1) = WORKALONE_OPT_TYPE_ENUM Then
-                OptLabels(i).Text = StringTable.Texts(CInt(Val(WORKALONE_OPT_CFG_STR(i, 2))))
+                OptLabels(i).Text = mstrSoftFace(CInt(Val(WORKALONE_OPT_CFG_STR(i, 2))))
                 OptLabels(i).Visible = True
                 OptCombos(i).Visible = True
 
@@ -136,21 +136,21 @@ Module DmrWorkAloneModule
                     Case WORKALONE_OPT_TYPE_ENUM          '枚举类型
                         ' The two-entry list ignores min and max, so stored min and min + 1 map to
                         ' indexes 0 and 1.
-                        strCode = StringTable.Texts(3266)
+                        strCode = mstrSoftFace(3266)
                         If strCode Is Nothing Then strCode = ""    ' if not load language, the language resource text was  = Nothing
                         OptCombos(i).Items.Add(strCode)
-                        strCode = StringTable.Texts(3267)
+                        strCode = mstrSoftFace(3267)
                         If strCode Is Nothing Then strCode = ""    ' if not load language, the language resource text was  = Nothing
                         OptCombos(i).Items.Add(strCode)
                     Case WORKALONE_OPT_TYPE_ADD1_MIN          '，加1 起算， 以分钟为单位
                         ' The list shows the stored value plus one. Example: min 0, max 59 lists
                         ' "1" to "60", and a stored 4 displays as "5".
                         For j = iMinValue To iMaxValue
-                            OptCombos(i).Items.Add(CStr(j + 1) & " " & StringTable.Texts(3265))
+                            OptCombos(i).Items.Add(CStr(j + 1) & " " & mstrSoftFace(3265))
                         Next j
                     Case WORKALONE_OPT_TYPE_ADD1_SEC          '，加1 起算， 以秒钟为单位
                         For j = iMinValue To iMaxValue
-                            OptCombos(i).Items.Add(CStr(j + 1) & " " & StringTable.Texts(404))
+                            OptCombos(i).Items.Add(CStr(j + 1) & " " & mstrSoftFace(404))
                         Next j
                     Case Else
                         ' Other type codes list the raw stored values.
@@ -173,7 +173,7 @@ Module DmrWorkAloneModule
         Call ReadCheckBoxesFromBuffer()
         Call ReadOptionsFromBuffer()
 
-        Call SetOptionsEnabled(frmDmrWorkAlone.chkDmrWorkAlone_0000.Checked)
+        Call SetOptionsEnabled(frmDmrWorkAlone.SoloWorkCheck.Checked)
 
         Call ShowHoverLabel("", -1)
 
@@ -193,17 +193,17 @@ Module DmrWorkAloneModule
         For i = 0 To Math.Min(WORKALONE_CHK_ITEM_CNT - 1, ChkBoxes.Length - 1)
             ' Field 4 is a hex offset from the base address. Example: "1A" gives ADDR0 + 26.
             iByteOffset = WORKALONE_CHK_CFG_ADDR0 + Val("&H" & WORKALONE_CHK_CFG_STR(i, 4))
-            bCheck = SoftAdjModule.FlashImage(iByteOffset)
+            bCheck = gbytMcuFlash(iByteOffset)
             ' An all-ones byte is read as unset, and the whole byte is rewritten as 0. Any other
             ' bits kept in that byte are cleared too.
             If bCheck = &HFF Then
                 bCheck = 0
-                SoftAdjModule.FlashImage(iByteOffset) = bCheck
+                gbytMcuFlash(iByteOffset) = bCheck
             End If
             iBitOffset = CInt(Val(WORKALONE_CHK_CFG_STR(i, 5)))
 
             ' A nonzero result of And counts as True under Option Strict Off.
-            If (bCheck And (ByteCodec.g_iBitMask(iBitOffset))) Then
+            If (bCheck And (arrglBitSet(iBitOffset))) Then
                 ChkBoxes(i).Checked = True
             Else
                 ChkBoxes(i).Checked = False
@@ -214,7 +214,7 @@ Module DmrWorkAloneModule
         Exit Function
 
 ERR_HANDLE:
-        Call ErrorHint.ShowErrorHint("modDmrWorkAlone->DmrWorkAlone_Chk_BufToCfg 20  261001_091410")
+        Call ShowErr("modDmrWorkAlone->DmrWorkAlone_Chk_BufToCfg 20  261001_091410")
         ReadCheckBoxesFromBuffer = False
     End Function
 
@@ -237,9 +237,9 @@ ERR_HANDLE:
             bIsMultiByte = InStr(WORKALONE_OPT_CFG_STR(i, 4), "_") > 0
 
             If bIsMultiByte = True Then
-                iOptValue = ByteCodec.MMK_Make(SoftAdjModule.FlashImage(iByteOffset), SoftAdjModule.FlashImage(iByteOffset + 1))
+                iOptValue = TwoU8DatToU16(gbytMcuFlash(iByteOffset), gbytMcuFlash(iByteOffset + 1))
             Else
-                iOptValue = SoftAdjModule.FlashImage(iByteOffset)
+                iOptValue = gbytMcuFlash(iByteOffset)
             End If
 
             ' A lower bound of 0 is not checked. Out-of-range values are replaced by field 8 and
@@ -248,9 +248,9 @@ ERR_HANDLE:
             If ((iMinValue <> 0 AndAlso iOptValue < iMinValue) Or (iOptValue > iMaxValue)) Then
                 iOptValue = iOptResetFlag
                 If bIsMultiByte = True Then
-                    Call ByteCodec.ByteArr_Set16(CUShort(iOptValue), SoftAdjModule.FlashImage, iByteOffset)
+                    Call ByteCodec.WriteWord(CUShort(iOptValue), gbytMcuFlash, iByteOffset)
                 Else
-                    SoftAdjModule.FlashImage(iByteOffset) = CByte(iOptValue)
+                    gbytMcuFlash(iByteOffset) = CByte(iOptValue)
                 End If
             End If
 
@@ -267,7 +267,7 @@ ERR_HANDLE:
         Exit Function
 
 ERR_HANDLE:
-        Call ErrorHint.ShowErrorHint("modDmrWorkAlone->DmrWorkAlone_Opt_BufToCfg 20  261001_091411")
+        Call ShowErr("modDmrWorkAlone->DmrWorkAlone_Opt_BufToCfg 20  261001_091411")
         ReadOptionsFromBuffer = False
     End Function
 
@@ -294,21 +294,21 @@ ERR_HANDLE:
         iByteOffset = WORKALONE_CHK_CFG_ADDR0 + Val("&H" & WORKALONE_CHK_CFG_STR(iIndex, 4))
         iBitOffset = CInt(Val(WORKALONE_CHK_CFG_STR(iIndex, 5)))
 
-        iOptCheck = SoftAdjModule.FlashImage(iByteOffset)
+        iOptCheck = gbytMcuFlash(iByteOffset)
 
         If ChkBoxes(iIndex).Checked = True Then
-            iOptCheck = (iOptCheck Or (ByteCodec.g_iBitMask(iBitOffset)))
+            iOptCheck = (iOptCheck Or (arrglBitSet(iBitOffset)))
         Else
-            iOptCheck = (iOptCheck And (ByteCodec.g_iBitMask_Reverse(iBitOffset)))
+            iOptCheck = (iOptCheck And (arrglBitClr(iBitOffset)))
         End If
 
-        SoftAdjModule.FlashImage(iByteOffset) = CByte(iOptCheck)
+        gbytMcuFlash(iByteOffset) = CByte(iOptCheck)
 
         WriteCheckBoxToBuffer = True
         Exit Function
 
 ERR_HANDLE:
-        Call ErrorHint.ShowErrorHint("modDmrWorkAlone->DmrWorkAlone_Chk_CfgToBuf 20  261001_091412")
+        Call ShowErr("modDmrWorkAlone->DmrWorkAlone_Chk_CfgToBuf 20  261001_091412")
         WriteCheckBoxToBuffer = False
     End Function
 
@@ -344,17 +344,17 @@ ERR_HANDLE:
         iCurOptValue = OptCombos(iIndex).SelectedIndex + iMinValue
 
         If bIsMultiByte = True Then
-            Call ByteCodec.ByteArr_Set16(CUShort(iCurOptValue), SoftAdjModule.FlashImage, iByteOffset)
+            Call ByteCodec.WriteWord(CUShort(iCurOptValue), gbytMcuFlash, iByteOffset)
         Else
             ' CByte raises an overflow above 255, which ERR_HANDLE reports as False.
-            SoftAdjModule.FlashImage(iByteOffset) = CByte(iCurOptValue)
+            gbytMcuFlash(iByteOffset) = CByte(iCurOptValue)
         End If
 
         WriteOptionToBuffer = True
         Exit Function
 
 ERR_HANDLE:
-        Call ErrorHint.ShowErrorHint("modDmrWorkAlone->DmrWorkAlone_Opt_CfgToBuf 20  261001_091413")
+        Call ShowErr("modDmrWorkAlone->DmrWorkAlone_Opt_CfgToBuf 20  261001_091413")
         WriteOptionToBuffer = False
     End Function
 
@@ -384,16 +384,16 @@ ERR_HANDLE:
         If ExtConfigModule.ExtensionEnabled = False Then Return
         If WORKALONE_OPT_ITEM_CNT <= 0 Then Return
 
-        Call MultiMain.IncrementOptMask()
+        Call ProgramOptMask_Inc()
 
         Call RefreshControls()
 
-        Call MultiMain.DecrementOptMask()
+        Call ProgramOptMask_Dec()
         Exit Sub
 
 ERR_HANDLE:
-        Call MultiMain.DecrementOptMask()
-        Call ErrorHint.ShowErrorHint("modDmrWorkAlone->DmrWorkAlone_RefreshFromMirror  261001_091415")
+        Call ProgramOptMask_Dec()
+        Call ShowErr("modDmrWorkAlone->DmrWorkAlone_RefreshFromMirror  261001_091415")
     End Sub
 
 
@@ -404,18 +404,18 @@ ERR_HANDLE:
         Dim i, j As Integer
         Dim strCode As String
 
-        strCode = IniFile.ReadIniValue("DMR_ExtSet", strPrefixFlag & "_FirAddr")
+        strCode = ReadIni("DMR_ExtSet", strPrefixFlag & "_FirAddr")
         ' The value must be exactly 8 characters. If MMK_Make_For_Str fails, the previous base
         ' address is kept and loading continues.
         If (strCode <> "Error") AndAlso (Len(strCode) = 8) Then
-            If ByteCodec.MMK_Make_For_Str(strCode, lFirAddr, &HFFFFFF) Then
+            If ByteCodec.TryParseHex(strCode, lFirAddr, &HFFFFFF) Then
                 WORKALONE_CHK_CFG_ADDR0 = lFirAddr
             End If
         Else
             Return False
         End If
 
-        strCode = IniFile.ReadIniValue("DMR_ExtSet", strPrefixFlag & "_Chk_ItemCnt")
+        strCode = ReadIni("DMR_ExtSet", strPrefixFlag & "_Chk_ItemCnt")
         ' ReadIniValue returns "Error" for a missing key. A missing or non-numeric count becomes 0
         ' and stops the load.
         If (strCode <> "Error") AndAlso IsNumeric(strCode) Then
@@ -430,7 +430,7 @@ ERR_HANDLE:
 
         For i = 0 To WORKALONE_CHK_ITEM_CNT - 1
             ' Item keys carry a four-digit index, for example DmrWorkAlone__Chk_0000.
-            strCode = IniFile.ReadIniValue("DMR_ExtSet", strPrefixFlag & "_Chk_" & i.ToString("0000"))
+            strCode = ReadIni("DMR_ExtSet", strPrefixFlag & "_Chk_" & i.ToString("0000"))
             If (strCode = "Error") Then Return False
             ' One short line rejects the whole load. Longer lines are cut to the fixed length
             ' below.
@@ -449,7 +449,7 @@ ERR_HANDLE:
         Exit Function
 
 ERR_HANDLE:
-        Call ErrorHint.ShowErrorHint("modDmrWorkAlone->DmrWorkAlone_Chk_Get_ExtCfg 20  261001_091416")
+        Call ShowErr("modDmrWorkAlone->DmrWorkAlone_Chk_Get_ExtCfg 20  261001_091416")
         LoadCheckConfig = False
     End Function
 
@@ -461,16 +461,16 @@ ERR_HANDLE:
         Dim i, j As Integer
         Dim strCode As String
 
-        strCode = IniFile.ReadIniValue("DMR_ExtSet", strPrefixFlag & "_FirAddr")
+        strCode = ReadIni("DMR_ExtSet", strPrefixFlag & "_FirAddr")
         If (strCode <> "Error") AndAlso (Len(strCode) = 8) Then
-            If ByteCodec.MMK_Make_For_Str(strCode, lFirAddr, &HFFFFFF) Then
+            If ByteCodec.TryParseHex(strCode, lFirAddr, &HFFFFFF) Then
                 WORKALONE_OPT_CFG_ADDR0 = lFirAddr
             End If
         Else
             Return False
         End If
 
-        strCode = IniFile.ReadIniValue("DMR_ExtSet", strPrefixFlag & "_Opt_ItemCnt")
+        strCode = ReadIni("DMR_ExtSet", strPrefixFlag & "_Opt_ItemCnt")
         If (strCode <> "Error") AndAlso IsNumeric(strCode) Then
             WORKALONE_OPT_ITEM_CNT = CInt(strCode)
         Else
@@ -483,7 +483,7 @@ ERR_HANDLE:
         ReDim WORKALONE_OPT_CFG_STR(WORKALONE_OPT_ITEM_CNT - 1, 8)
 
         For i = 0 To WORKALONE_OPT_ITEM_CNT - 1
-            strCode = IniFile.ReadIniValue("DMR_ExtSet", strPrefixFlag & "_Opt_" & i.ToString("0000"))
+            strCode = ReadIni("DMR_ExtSet", strPrefixFlag & "_Opt_" & i.ToString("0000"))
             If (strCode = "Error") Then Return False
             If (Len(strCode) < WORKALONE_OPT_EXT_CFG_STR_LEN) Then Return False
 
@@ -498,7 +498,7 @@ ERR_HANDLE:
         Exit Function
 
 ERR_HANDLE:
-        Call ErrorHint.ShowErrorHint("modDmrWorkAlone->DmrWorkAlone_Opt_Get_ExtCfg 20  261001_091417")
+        Call ShowErr("modDmrWorkAlone->DmrWorkAlone_Opt_Get_ExtCfg 20  261001_091417")
         LoadOptionConfig = False
     End Function
 
@@ -529,8 +529,8 @@ ERR_HANDLE:
 
         ' Empty text hides the label and ignores iLeft.
         If strText = "" Then
-            frmDmrWorkAlone.lblDmrWorkAlone_1000.Text = ""
-            frmDmrWorkAlone.lblDmrWorkAlone_1000.Visible = False
+            frmDmrWorkAlone.StatusLabel.Text = ""
+            frmDmrWorkAlone.StatusLabel.Visible = False
 
             ShowHoverLabel = True
             Exit Function
@@ -538,17 +538,17 @@ ERR_HANDLE:
 
 
         ' AutoSize is set before Text so Width below reflects the new text.
-        frmDmrWorkAlone.lblDmrWorkAlone_1000.AutoSize = True
-        frmDmrWorkAlone.lblDmrWorkAlone_1000.Text = strText
+        frmDmrWorkAlone.StatusLabel.AutoSize = True
+        frmDmrWorkAlone.StatusLabel.Text = strText
 
         If iLeft >= 0 Then
             ' Keeps an 8-pixel margin on both sides. Example: client width 400, label width 150,
             ' iLeft 300 gives 242. A label wider than the form is placed at 8.
-            Dim iX As Integer = Math.Max(8, Math.Min(iLeft, frmDmrWorkAlone.ClientSize.Width - 8 - frmDmrWorkAlone.lblDmrWorkAlone_1000.Width))
-            frmDmrWorkAlone.lblDmrWorkAlone_1000.Left = Math.Max(8, iX)
+            Dim iX As Integer = Math.Max(8, Math.Min(iLeft, frmDmrWorkAlone.ClientSize.Width - 8 - frmDmrWorkAlone.StatusLabel.Width))
+            frmDmrWorkAlone.StatusLabel.Left = Math.Max(8, iX)
         End If
 
-        frmDmrWorkAlone.lblDmrWorkAlone_1000.Visible = True
+        frmDmrWorkAlone.StatusLabel.Visible = True
 
         ShowHoverLabel = True
     End Function
@@ -556,7 +556,7 @@ ERR_HANDLE:
     Friend Function ShowOptionHint(ByVal iIndex As Integer, Optional ByVal iLeft As Integer = -1) As Boolean
         ' Index 1000 is handled before the range checks and always shows the same fixed text.
         If iIndex = 1000 Then
-            ShowHoverLabel(StringTable.Texts(3273), iLeft)
+            ShowHoverLabel(mstrSoftFace(3273), iLeft)
             ShowOptionHint = True
             Exit Function
         End If
@@ -575,7 +575,7 @@ ERR_HANDLE:
         If WORKALONE_OPT_CFG_STR(iIndex, 3) = "" Then   ' for blank help strID
             ShowHoverLabel("", iLeft)
         Else
-            ShowHoverLabel(StringTable.Texts(CInt(Val(WORKALONE_OPT_CFG_STR(iIndex, 3)))), iLeft)
+            ShowHoverLabel(mstrSoftFace(CInt(Val(WORKALONE_OPT_CFG_STR(iIndex, 3)))), iLeft)
         End If
 
         ShowOptionHint = True
@@ -609,9 +609,9 @@ ERR_HANDLE:
         If WORKALONE_OPT_CFG_STR(iOpt, 5) = WORKALONE_OPT_TYPE_ENUM Then
 
             If iSelectIdx = 0 Then
-                ShowHoverLabel(StringTable.Texts(3268), GetLeftOffsetToForm(OptCombos(iOpt)))
+                ShowHoverLabel(mstrSoftFace(3268), GetLeftOffsetToForm(OptCombos(iOpt)))
             Else
-                ShowHoverLabel(StringTable.Texts(3269), GetLeftOffsetToForm(OptCombos(iOpt)))
+                ShowHoverLabel(mstrSoftFace(3269), GetLeftOffsetToForm(OptCombos(iOpt)))
             End If
         Else
 
@@ -697,7 +697,7 @@ ERR_HANDLE:
         Exit Sub
 
 ERR_HANDLE:
-        Call ErrorHint.ShowErrorHint("modDmrWorkAlone->DmrWorkAlone_DropItemHover 20  261001_091421")
+        Call ShowErr("modDmrWorkAlone->DmrWorkAlone_DropItemHover 20  261001_091421")
     End Sub
 
     Private m_objRIG_MouseHook_DmrWorkAlone As DropListHoverFilter

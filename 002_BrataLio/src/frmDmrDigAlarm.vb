@@ -9,34 +9,34 @@ Public Class frmDmrDigAlarm
         ' ignored, while later ones reach FormResize even if Load exits early.
         mbDmrDigAlarm_FormReady = True
 
-        ' Returning here skips BeginSession, so no EndSession is owed, and the icon, language and
+        ' Returning here skips ProgramOptMask_Inc, so no ProgramOptMask_Dec is owed, and the icon, language and
         ' focus are never set.
-        If ModeGate.IsInitialized = False Then
+        If ExtConfigModule.ExtensionEnabled = False Then
             Exit Sub
         End If
 
-        Call AppState.BeginSession()
+        Call ProgramOptMask_Inc()
 
         'ico图表
         Dim ico As Icon = New Icon(Application.StartupPath & "\Icon.ico", 16, 16)
         Me.Icon = ico
 
-        Call DigAlarmPage.LoadLanguage()
-        Call DigAlarmPage.ApplyLanguage(False)
+        Call DmrDigAlarmModule.InitOperation()
+        Call DmrDigAlarmModule.EndCellEdit(False)
         Me.btnDmrDigAlarm_0000.Focus()
 
-        Call AppState.EndSession()
+        Call ProgramOptMask_Dec()
 
         Exit Sub
 Err_Renamed:
-        ' The session is closed on failure too, so a BeginSession is not left open.
-        Call AppState.EndSession()
-        Call AppLogger.LogError("frmDmrDigAlarm->frmDmrDigAlarm_Load  261001_090721")
+        ' The session is closed on failure too, so a ProgramOptMask_Inc is not left open.
+        Call ProgramOptMask_Dec()
+        Call ShowErr("frmDmrDigAlarm->frmDmrDigAlarm_Load  261001_090721")
     End Sub
     '窗体关闭前执行
     Private Sub frmDmrDigAlarm_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         ' Closing is refused for as long as CanClose is False.
-        If DelayUtil.CanClose = False Then
+        If DmrConfigModule.CanClose = False Then
             '不允许关闭
             e.Cancel = True
         End If
@@ -51,9 +51,9 @@ Err_Renamed:
         Dim ind As Integer
 
         ' Clicks are dropped while a busy state is set.
-        If AppState.BusyState <> 0 Then Exit Sub
+        If giPcProgramOptMask <> 0 Then Exit Sub
 
-        Call DigAlarmPage.ApplyLanguage(False)
+        Call DmrDigAlarmModule.EndCellEdit(False)
 
         ' The button Tag picks the action; the designer gives the five buttons Tags 0 to 4, and
         ' any other Tag runs nothing.
@@ -61,22 +61,22 @@ Err_Renamed:
 
         Select Case ind
             Case 0 '新增
-                DigAlarmPage.AddClick()
+                DmrDigAlarmModule.AddAlarm()
             Case 1 '插入
-                DigAlarmPage.InsertClick()
+                DmrDigAlarmModule.InsertAlarm()
             Case 2 '删除
-                DigAlarmPage.DeleteClick()
+                DmrDigAlarmModule.DeleteAlarm()
             Case 3 '删除全部
-                DigAlarmPage.DeleteAllClick()
+                DmrDigAlarmModule.DeleteAllAlarms()
             Case 4 '自动生成
-                DigAlarmPage.MakeClick()
+                DmrDigAlarmModule.AutoGenerateAlarms()
 
         End Select
 
         Exit Sub
 Err_Renamed:
         ' ind is still 0 if the error came before it was set.
-        Call AppLogger.LogError("frmDmrDigAlarm->btnDmrDigAlarm_Click 260918_123852  Error: " & CStr(ind) & "  261001_090723")
+        Call ShowErr("frmDmrDigAlarm->btnDmrDigAlarm_Click 260918_123852  Error: " & CStr(ind) & "  261001_090723")
     End Sub
 
     Private Sub DmrDigAlarmCtl_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDmrDigAlarm_0000.MouseEnter, btnDmrDigAlarm_0001.MouseEnter, btnDmrDigAlarm_0002.MouseEnter, btnDmrDigAlarm_0003.MouseEnter, btnDmrDigAlarm_0004.MouseEnter, lblDmrDigAlarm_0000.MouseEnter, nudDmrDigAlarm_0000.MouseEnter, dgvDmrDigAlarm_0000.MouseEnter
@@ -95,76 +95,76 @@ Err_Renamed:
             inde = 1002
         End If
 
-        Call DigAlarmPage.SetToolTip(inde)
+        Call DmrDigAlarmModule.ShowControlHint(inde)
     End Sub
     ''' <summary>
     ''' The grid is not listed here; its leave is handled by GridMouseLeave.
     ''' </summary>
     Private Sub DmrDigAlarmCtl_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDmrDigAlarm_0000.MouseLeave, btnDmrDigAlarm_0001.MouseLeave, btnDmrDigAlarm_0002.MouseLeave, btnDmrDigAlarm_0003.MouseLeave, btnDmrDigAlarm_0004.MouseLeave, lblDmrDigAlarm_0000.MouseLeave, nudDmrDigAlarm_0000.MouseLeave
 
-        Call DigAlarmPage.SetToolTipText("", -1)
+        Call DmrDigAlarmModule.ShowHint("", -1)
 
     End Sub
 
     Private Sub dgvDmrDigAlarm_0_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvDmrDigAlarm_0000.CellClick
-        Call DigAlarmPage.GridCellClick(sender, e)
+        Call DmrDigAlarmModule.OnGridCellClick(sender, e)
     End Sub
 
     ''' <summary>
     ''' The form-level MouseEnter handler also runs for the grid, so both fire on entry.
     ''' </summary>
     Private Sub dgvDmrDigAlarm_0_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvDmrDigAlarm_0000.MouseEnter
-        Call DigAlarmPage.GridMouseEnter(sender, e)
+        Call DmrDigAlarmModule.OnGridEntered(sender, e)
     End Sub
 
     Private Sub dgvDmrDigAlarm_0_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgvDmrDigAlarm_0000.MouseMove
-        Call DigAlarmPage.GridMouseMove(sender, e)
+        Call DmrDigAlarmModule.OnGridMouseMove(sender, e)
     End Sub
 
     Private Sub dgvDmrDigAlarm_0_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvDmrDigAlarm_0000.MouseLeave
-        Call DigAlarmPage.GridMouseLeave(sender, e)
+        Call DmrDigAlarmModule.OnGridLeave(sender, e)
     End Sub
     Private Sub dgvDmrDigAlarm_0_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgvDmrDigAlarm_0000.MouseClick
-        Call DigAlarmPage.GridMouseClick(sender, e)
+        Call DmrDigAlarmModule.OnGridMouseClick(sender, e)
     End Sub
 
     Private Sub dgvDmrDigAlarm_0_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles dgvDmrDigAlarm_0000.Scroll
-        Call DigAlarmPage.GridScroll(sender, e)
+        Call DmrDigAlarmModule.OnGridScroll(sender, e)
     End Sub
 
     ''' <summary>
     ''' The text box and combo box are the hidden pop-up cell editors.
     ''' </summary>
     Private Sub txtDmrDigAlarm_1000_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtDmrDigAlarm_1000.KeyDown
-        Call DigAlarmPage.EditorKeyDown(sender, e)
+        Call DmrDigAlarmModule.OnGridKeyDown(sender, e)
 
     End Sub
     Private Sub txtDmrDigAlarm_1000_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDmrDigAlarm_1000.LostFocus
-        Call DigAlarmPage.EditorLostFocus(sender, e)
+        Call DmrDigAlarmModule.OnEditorLostFocus(sender, e)
 
     End Sub
     Private Sub txtDmrDigAlarm_1000_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDmrDigAlarm_1000.MouseEnter
-        Call DigAlarmPage.EditorMouseEnter(sender, e)
+        Call DmrDigAlarmModule.OnEditorMouseEnter(sender, e)
     End Sub
 
     Private Sub cboDmrDigAlarm_1000_DropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboDmrDigAlarm_1000.DropDownClosed
-        Call DigAlarmPage.ComboDropDownClosed(sender, e)
+        Call DmrDigAlarmModule.OnComboDropDownClosed(sender, e)
 
     End Sub
     Private Sub cboDmrDigAlarm_1000_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboDmrDigAlarm_1000.LostFocus
-        Call DigAlarmPage.ComboLostFocus(sender, e)
+        Call DmrDigAlarmModule.OnComboLostFocus(sender, e)
     End Sub
 
     Private Sub frmDmrDigAlarm_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
 
         If mbDmrDigAlarm_FormReady = True Then
-            Call DigAlarmPage.FormResize(sender, e)
+            Call DmrDigAlarmModule.OnFormResize(sender, e)
         End If
 
     End Sub
 
     Private Sub frmDmrDigAlarm_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseClick
-        Call DigAlarmPage.FormMouseClick()
+        Call DmrDigAlarmModule.EndEditIfActive()
     End Sub
 
     ''' <summary>
@@ -172,7 +172,7 @@ Err_Renamed:
     ''' </summary>
     Private Sub lblDmrDigAlarm_0001_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblDmrDigAlarm_0001.Click
 
-        Call DigAlarmPage.FormMouseClick()
+        Call DmrDigAlarmModule.EndEditIfActive()
 
     End Sub
 End Class

@@ -16,35 +16,35 @@ Public Class frmDmrDtmfDec
         ' that block is skipped.
         mbDmrDtmfDec_FormReady = True
 
-        If FeatureFlags.IsInitialized Then
+        If ExtConfigModule.ExtensionEnabled Then
 
-            Call AppState.BeginSession()
+            Call ProgramOptMask_Inc()
 
             ' **** set ico ****
             Dim ibIco As New Icon(Application.StartupPath + "\Icon.ico", 16, 16)
 
             Me.Icon = ibIco
 
-            Call DtmfDecPage.FormPosition()
+            Call DmrDtmfDecModule.Initialize()
 
             ' Hints are wired only after the form has been positioned.
             Call DmrDtmfDec_WireHint(Me)
 
-            Call AppState.EndSession()
+            Call ProgramOptMask_Dec()
 
         End If
     End Sub
     Private Sub frmDmrDtmfDec_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         If mbDmrDtmfDec_FormReady Then
 
-            Call DtmfDecPage.FormActivatedBg()
+            Call DmrDtmfDecModule.RefreshFromMirror()
 
         End If
     End Sub
     Private Sub frmDmrDtmfDec_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
 
-        ' The form stays open while ShutdownGuard does not allow closing.
-        If ShutdownGuard.CanClose = False Then e.Cancel = True
+        ' The form stays open while DmrConfigModule.CanClose does not allow closing.
+        If DmrConfigModule.CanClose = False Then e.Cancel = True
 
     End Sub
     Private Sub frmDmrDtmfDec_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
@@ -53,21 +53,21 @@ Public Class frmDmrDtmfDec
 
     Private Sub cboDmrDtmfDec_Click(sender As Object, e As EventArgs) Handles cboDmrDtmfDec_0.SelectedIndexChanged, cboDmrDtmfDec_1.SelectedIndexChanged, cboDmrDtmfDec_3.SelectedIndexChanged, cboDmrDtmfDec_4.SelectedIndexChanged
 
-        ' Changes raised while BusyState is nonzero are not written to the memory image.
-        If AppState.BusyState <> 0 Then Exit Sub
+        ' Changes raised while giPcProgramOptMask is nonzero are not written to the memory image.
+        If giPcProgramOptMask <> 0 Then Exit Sub
 
         ' The combo Tag picks the byte in the memory image. The stored value is the list position,
         ' so item order must match the value order the radio expects.
         Select Case CInt(CType(sender, ComboBox).Tag)
             Case 0
-                RadioMemory.gbyEEPDat(DtmfDecPage.giBoardOffset + &H53) = CByte(CType(sender, ComboBox).SelectedIndex)
+                gbytMcuFlash(DmrDtmfDecModule.DmrDtmfDecBase + &H53) = CByte(CType(sender, ComboBox).SelectedIndex)
             Case 1
-                RadioMemory.gbyEEPDat(DtmfDecPage.giBoardOffset + &H52) = CByte(CType(sender, ComboBox).SelectedIndex)
+                gbytMcuFlash(DmrDtmfDecModule.DmrDtmfDecBase + &H52) = CByte(CType(sender, ComboBox).SelectedIndex)
             Case 2
             Case 3
-                RadioMemory.gbyEEPDat(DtmfDecPage.giBoardOffset + &H54) = CByte(CType(sender, ComboBox).SelectedIndex)
+                gbytMcuFlash(DmrDtmfDecModule.DmrDtmfDecBase + &H54) = CByte(CType(sender, ComboBox).SelectedIndex)
             Case 4
-                RadioMemory.gbyEEPDat(DtmfDecPage.giBoardOffset + &H55) = CByte(CType(sender, ComboBox).SelectedIndex)
+                gbytMcuFlash(DmrDtmfDecModule.DmrDtmfDecBase + &H55) = CByte(CType(sender, ComboBox).SelectedIndex)
         End Select
 
     End Sub
@@ -97,9 +97,9 @@ Public Class frmDmrDtmfDec
     End Sub
     Private Sub txtDmrDtmfDec_LostFocus(sender As Object, e As EventArgs) Handles txtDmrDtmfDec_0.LostFocus, txtDmrDtmfDec_1.LostFocus, txtDmrDtmfDec_2.LostFocus
 
-        If AppState.BusyState <> 0 Then Exit Sub
+        If giPcProgramOptMask <> 0 Then Exit Sub
 
-        Call AppState.BeginSession()
+        Call ProgramOptMask_Inc()
 
         Dim SameChar As Boolean
         Dim iLen As Integer
@@ -110,20 +110,20 @@ Public Class frmDmrDtmfDec
             Case 0 ' ID码
                 ' Code slots 2, 3 and 4 hold the ID, disable and enable codes. They must match the
                 ' slots written in the TextChanged handler.
-                txtDmrDtmfDec_0.Text = RadioSettings.ReadDtmfCode(2)
+                txtDmrDtmfDec_0.Text = DmrDtmfEncModule.ReadCodeString(2)
                 ' An empty ID code is never treated as a clash, so two blank fields do not trigger
                 ' the message.
                 If (txtDmrDtmfDec_0.Text <> "") AndAlso (((txtDmrDtmfDec_0.Text = txtDmrDtmfDec_1.Text) Or (txtDmrDtmfDec_0.Text = txtDmrDtmfDec_2.Text))) Then
-                    Call MsgBox(StringResources.gsMsg(1258) & StringResources.gsMsg(288), , StringResources.gsMsg(70))
+                    Call MsgBox(mstrSoftFace(1258) & mstrSoftFace(288), , mstrSoftFace(70))
                     txtDmrDtmfDec_0.Text = ""
                     ' Store the blanked code and return focus so the user has to enter a different
                     ' value.
-                    Call RadioSettings.WriteDtmfCode(2, txtDmrDtmfDec_0.Text)
+                    Call DmrDtmfEncModule.WriteCodeString(2, txtDmrDtmfDec_0.Text)
                     txtDmrDtmfDec_0.Focus()
                 End If
 
             Case 1 ' 遥毙码 - 限定码至少6位，且不准相同码值
-                txtDmrDtmfDec_1.Text = RadioSettings.ReadDtmfCode(3)
+                txtDmrDtmfDec_1.Text = DmrDtmfEncModule.ReadCodeString(3)
                 ' Codes shorter than six characters are blanked. The read-back on the line above
                 ' means this check applies to the stored code, not only to what was typed.
                 If (Len(txtDmrDtmfDec_1.Text) < 6) Then txtDmrDtmfDec_1.Text = ""
@@ -147,14 +147,14 @@ Public Class frmDmrDtmfDec
                 ' The disable code must differ from both the ID code and the enable code. The
                 ' enable code is checked the same way against the other two.
                 If (txtDmrDtmfDec_1.Text <> "") AndAlso (((txtDmrDtmfDec_1.Text = txtDmrDtmfDec_0.Text) Or (txtDmrDtmfDec_1.Text = txtDmrDtmfDec_2.Text))) Then
-                    Call MsgBox(StringResources.gsMsg(1264) & StringResources.gsMsg(288), , StringResources.gsMsg(70))
+                    Call MsgBox(mstrSoftFace(1264) & mstrSoftFace(288), , mstrSoftFace(70))
                     txtDmrDtmfDec_1.Text = ""
-                    Call RadioSettings.WriteDtmfCode(3, txtDmrDtmfDec_1.Text)
+                    Call DmrDtmfEncModule.WriteCodeString(3, txtDmrDtmfDec_1.Text)
                     txtDmrDtmfDec_1.Focus()
                 End If
 
             Case 2 ' 激活码
-                txtDmrDtmfDec_2.Text = RadioSettings.ReadDtmfCode(4)
+                txtDmrDtmfDec_2.Text = DmrDtmfEncModule.ReadCodeString(4)
                 If (Len(txtDmrDtmfDec_2.Text) < 6) Then txtDmrDtmfDec_2.Text = ""
 
                 ' 至少6位,且不准相同码值
@@ -171,30 +171,30 @@ Public Class frmDmrDtmfDec
                 End If
 
                 If (txtDmrDtmfDec_2.Text <> "") AndAlso (((txtDmrDtmfDec_2.Text = txtDmrDtmfDec_0.Text) Or (txtDmrDtmfDec_2.Text = txtDmrDtmfDec_1.Text))) Then
-                    Call MsgBox(StringResources.gsMsg(1265) & StringResources.gsMsg(288), , StringResources.gsMsg(70))
+                    Call MsgBox(mstrSoftFace(1265) & mstrSoftFace(288), , mstrSoftFace(70))
                     txtDmrDtmfDec_2.Text = ""
-                    Call RadioSettings.WriteDtmfCode(4, txtDmrDtmfDec_2.Text)
+                    Call DmrDtmfEncModule.WriteCodeString(4, txtDmrDtmfDec_2.Text)
                     txtDmrDtmfDec_2.Focus()
                 End If
         End Select
 
-        Call AppState.EndSession()
+        Call ProgramOptMask_Dec()
 
     End Sub
     Private Sub txtDmrDtmfDec_TextChanged(sender As Object, e As EventArgs) Handles txtDmrDtmfDec_0.TextChanged, txtDmrDtmfDec_1.TextChanged, txtDmrDtmfDec_2.TextChanged
 
-        If AppState.BusyState <> 0 Then Exit Sub
+        If giPcProgramOptMask <> 0 Then Exit Sub
 
         Select Case CInt(CType(sender, TextBox).Tag)
 
             Case 0
-                Call RadioSettings.WriteDtmfCode(2, txtDmrDtmfDec_0.Text)
+                Call DmrDtmfEncModule.WriteCodeString(2, txtDmrDtmfDec_0.Text)
 
             Case 1
-                Call RadioSettings.WriteDtmfCode(3, txtDmrDtmfDec_1.Text)
+                Call DmrDtmfEncModule.WriteCodeString(3, txtDmrDtmfDec_1.Text)
 
             Case 2
-                Call RadioSettings.WriteDtmfCode(4, txtDmrDtmfDec_2.Text)
+                Call DmrDtmfEncModule.WriteCodeString(4, txtDmrDtmfDec_2.Text)
 
         End Select
 
@@ -202,7 +202,7 @@ Public Class frmDmrDtmfDec
 
     Private Sub chkDmrDtmfDec_CheckedChanged(sender As Object, e As EventArgs) Handles chkDmrDtmfDec_0.CheckedChanged
 
-        If AppState.BusyState <> 0 Then Exit Sub
+        If giPcProgramOptMask <> 0 Then Exit Sub
 
         Select Case CInt(CType(sender, CheckBox).Tag)
 
@@ -211,9 +211,9 @@ Public Class frmDmrDtmfDec
                 If CType(sender, CheckBox).Checked Then
                     ' This offset is decimal 45 (&H2D), unlike the hex offsets used by the combos.
                     ' Checked stores 1 and unchecked stores 0.
-                    RadioMemory.gbyEEPDat(DtmfDecPage.giBoardOffset + 45) = &H1
+                    gbytMcuFlash(DmrDtmfDecModule.DmrDtmfDecBase + 45) = &H1
                 Else
-                    RadioMemory.gbyEEPDat(DtmfDecPage.giBoardOffset + 45) = &H0
+                    gbytMcuFlash(DmrDtmfDecModule.DmrDtmfDecBase + 45) = &H0
                 End If
 
         End Select
@@ -227,7 +227,7 @@ Public Class frmDmrDtmfDec
 
         On Error GoTo ErrHandle
 
-        If RadioConfig.ModelCode = "DMR0" Then Return True
+        If gstrMcuSort = "DMR0" Then Return True
 
         Return False
 
@@ -282,14 +282,14 @@ ErrHandle:
 Exit_function:
         Exit Function
 ErrHandle:
-        Call ErrorLogger.LogError("frmDmrDtmfDec->DmrDtmfDec_HintText  261001_090734")
+        Call ShowErr("frmDmrDtmfDec->DmrDtmfDec_HintText  261001_090734")
         Resume Exit_function
     End Function
     Friend Function DmrDtmfDec_WireHint(ByVal f As Form) As Boolean
 
         On Error GoTo ErrHandle
 
-        If FeatureFlags.HintsEnabled() = False Then Return True
+        If ModeGate.IsWidgetPromptEnabled() = False Then Return True
 
         ' The flag stops handlers being attached twice if this is called again. When hints are
         ' disabled, the early return above leaves the flag unset, so a later call can still wire
@@ -336,7 +336,7 @@ ErrHandle:
 Exit_function:
         Exit Function
 ErrHandle:
-        Call ErrorLogger.LogError("frmDmrDtmfDec->DmrDtmfDec_WireHint  261001_090735")
+        Call ShowErr("frmDmrDtmfDec->DmrDtmfDec_WireHint  261001_090735")
         Resume Exit_function
     End Function
     Private Sub DmrDtmfDec_CtlMouseEnter(sender As Object, e As EventArgs)
@@ -389,7 +389,7 @@ ErrHandle:
         ' Controls with a negative Tag get no hint.
         If CInt(ctl.Tag) < 0 Then Return False
 
-        strPre = StringResources.gsMsg(10200)  ' "预设：" 
+        strPre = mstrSoftFace(10200)  ' "预设：" 
 
         chk = TryCast(ctl, CheckBox)
         cbo = TryCast(ctl, ComboBox)
@@ -399,9 +399,9 @@ ErrHandle:
             strLbl = chk.Text
             strLblHint = DmrDtmfDec_GlossOfCtl(ctl)
             If chk.Checked Then
-                strSet = StringResources.gsMsg(10202)   ' 打开
+                strSet = mstrSoftFace(10202)   ' 打开
             Else
-                strSet = StringResources.gsMsg(10203)   ' 关闭
+                strSet = mstrSoftFace(10203)   ' 关闭
             End If
         ElseIf cbo IsNot Nothing Then
             strLbl = DmrDtmfDec_NameOfCtl(cbo)
@@ -410,7 +410,7 @@ ErrHandle:
             ' shows the current text with the "preset" prefix.
             If iItem >= 0 AndAlso iItem <= cbo.Items.Count - 1 Then
                 strSet = CStr(cbo.Items(iItem))
-                strPre = StringResources.gsMsg(10204)   ' "应用：" 
+                strPre = mstrSoftFace(10204)   ' "应用：" 
             Else
                 strSet = cbo.Text
             End If
@@ -452,7 +452,7 @@ ErrHandle:
 Exit_function:
         Exit Function
 ErrHandle:
-        Call ErrorLogger.LogError("frmDmrDtmfDec->DmrDtmfDec_HintByCtl  261001_090736")
+        Call ShowErr("frmDmrDtmfDec->DmrDtmfDec_HintByCtl  261001_090736")
         Resume Exit_function
     End Function
     Private Function DmrDtmfDec_GlossOfCtl(ByVal ctl As Control) As String
@@ -470,11 +470,11 @@ ErrHandle:
         If iTag < 0 OrElse iTag > 15 Then Return ""
 
         If TypeOf ctl Is CheckBox Then
-            Return StringResources.gsMsg(4150 + iTag)
+            Return mstrSoftFace(4150 + iTag)
         ElseIf TypeOf ctl Is ComboBox Then
-            Return StringResources.gsMsg(4160 + iTag)
+            Return mstrSoftFace(4160 + iTag)
         ElseIf TypeOf ctl Is TextBox Then
-            Return StringResources.gsMsg(4170 + iTag)
+            Return mstrSoftFace(4170 + iTag)
         End If
 
         Return ""

@@ -14,17 +14,17 @@ Public Class frmDmrDtmfEnc
         ' ShowDtmfEncPage when Load exits early.
         mbDmrDtmfEnc_FormReady = True
 
-        If Not FeatureFlags.IsInitialized Then Exit Sub
-        AppState.BeginSession()
+        If Not ExtConfigModule.ExtensionEnabled Then Exit Sub
+        ProgramOptMask_Inc()
 
         ' Replaces the designer icon with Icon.ico from the startup folder, loaded at 16x16.
         Dim ico As System.Drawing.Icon = New System.Drawing.Icon((System.Windows.Forms.Application.StartupPath + "\Icon.ico"), 16, 16)
         Me.Icon = ico
 
-        RadioSettings.InitDtmfEncPage()
+        DmrDtmfEncModule.Initialize()
         DmrDtmfEnc_WireHint(Me)
 
-        AppState.EndSession()
+        ProgramOptMask_Dec()
     End Sub
 
     Private Sub frmDmrDtmfEnc_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
@@ -32,12 +32,12 @@ Public Class frmDmrDtmfEnc
         ' Does nothing until Load has run.
         If Not mbDmrDtmfEnc_FormReady Then Exit Sub
 
-        RadioSettings.ShowDtmfEncPage()
+        DmrDtmfEncModule.RefreshFromMirror()
     End Sub
 
     Private Sub frmDmrDtmfEnc_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        ' Closing is cancelled while ShutdownGuard.CanClose is False.
-        If ShutdownGuard.CanClose = False Then
+        ' Closing is cancelled while DmrConfigModule.CanClose is False.
+        If DmrConfigModule.CanClose = False Then
             e.Cancel = True
         End If
     End Sub
@@ -46,25 +46,25 @@ Public Class frmDmrDtmfEnc
     End Sub
     '-----------------------------------------------------------------------------------------------------------------------
     Private Sub chkDmrDtmfEnc_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkDmrDtmfEnc_0.CheckedChanged
-        ' While BusyState is nonzero, changes are not written to the code plug.
-        If AppState.BusyState <> 0 Then Exit Sub
+        ' While giPcProgramOptMask is nonzero, changes are not written to the code plug.
+        If giPcProgramOptMask <> 0 Then Exit Sub
         Dim iParaKey As Integer = CType(CType(sender, CheckBox).Tag, Integer)
         Select Case iParaKey
             ' Sidetone is the byte at offset 78: 1 when checked, 0 when not.
-            Case 0 : If chkDmrDtmfEnc_0.Checked = True Then RadioMemory.DmrCodePlug(RadioSettings.giDmrCodeGroup + 78) = 1 Else RadioMemory.DmrCodePlug(RadioSettings.giDmrCodeGroup + 78) = 0
+            Case 0 : If chkDmrDtmfEnc_0.Checked = True Then gbytMcuFlash(DmrDtmfEncModule.DmrDtmfEncBase + 78) = 1 Else gbytMcuFlash(DmrDtmfEncModule.DmrDtmfEncBase + 78) = 0
         End Select
     End Sub
     Private Sub cboDmrDtmfEnc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboDmrDtmfEnc_0.SelectedIndexChanged, cboDmrDtmfEnc_1.SelectedIndexChanged, cboDmrDtmfEnc_2.SelectedIndexChanged
-        If AppState.BusyState <> 0 Then Exit Sub
+        If giPcProgramOptMask <> 0 Then Exit Sub
         Dim iParaKey As Integer = CType(CType(sender, ComboBox).Tag, Integer)
         Select Case iParaKey
             ' The Tag picks the byte after giDmrCodeGroup. Pre-carrier time is offset 79 and
             ' stores the list index unchanged.
-            Case 0 : RadioMemory.DmrCodePlug(RadioSettings.giDmrCodeGroup + 79) = CType(CType(sender, ComboBox).SelectedIndex, Byte)
+            Case 0 : gbytMcuFlash(DmrDtmfEncModule.DmrDtmfEncBase + 79) = CType(CType(sender, ComboBox).SelectedIndex, Byte)
             ' Tone duration is offset 80 and stores index plus 10, so index 5 stores 15.
-            Case 1 : RadioMemory.DmrCodePlug(RadioSettings.giDmrCodeGroup + 80) = CType((CType(sender, ComboBox).SelectedIndex + 10), Byte)
+            Case 1 : gbytMcuFlash(DmrDtmfEncModule.DmrDtmfEncBase + 80) = CType((CType(sender, ComboBox).SelectedIndex + 10), Byte)
             ' The gap between tones is offset 81 and stores index plus 4, so index 3 stores 7.
-            Case 2 : RadioMemory.DmrCodePlug(RadioSettings.giDmrCodeGroup + 81) = CType((CType(sender, ComboBox).SelectedIndex + 4), Byte)
+            Case 2 : gbytMcuFlash(DmrDtmfEncModule.DmrDtmfEncBase + 81) = CType((CType(sender, ComboBox).SelectedIndex + 4), Byte)
         End Select
     End Sub
 
@@ -90,27 +90,27 @@ Public Class frmDmrDtmfEnc
         e.Handled = bDropKey
     End Sub
     ''' <summary>
-    ''' The typed text is replaced with what GetTransmitPttId returns. Setting Text raises
-    ''' TextChanged, so that value goes back through SetTransmitPttId unless BusyState is nonzero.
+    ''' The typed text is replaced with what ReadCodeString returns. Setting Text raises
+    ''' TextChanged, so that value goes back through WriteCodeString unless giPcProgramOptMask is nonzero.
     ''' </summary>
     Private Sub txtDmrDtmfEnc_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDmrDtmfEnc_0.LostFocus, txtDmrDtmfEnc_1.LostFocus
-        If AppState.BusyState <> 0 Then Exit Sub
+        If giPcProgramOptMask <> 0 Then Exit Sub
         Dim iParaKey As Integer = CType(CType(sender, TextBox).Tag, Integer)
         Select Case iParaKey
-            Case 0 : txtDmrDtmfEnc_0.Text = RadioSettings.GetTransmitPttId(0)
-            Case 1 : txtDmrDtmfEnc_1.Text = RadioSettings.GetTransmitPttId(1)
+            Case 0 : txtDmrDtmfEnc_0.Text = DmrDtmfEncModule.ReadCodeString(0)
+            Case 1 : txtDmrDtmfEnc_1.Text = DmrDtmfEncModule.ReadCodeString(1)
         End Select
     End Sub
     ''' <summary>
-    ''' Every edit goes straight to SetTransmitPttId. Tag 0 is the start-of-transmission ID and tag
+    ''' Every edit goes straight to WriteCodeString. Tag 0 is the start-of-transmission ID and tag
     ''' 1 is the end.
     ''' </summary>
     Private Sub txtDmrDtmfEnc_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDmrDtmfEnc_0.TextChanged, txtDmrDtmfEnc_1.TextChanged
-        If AppState.BusyState <> 0 Then Exit Sub
+        If giPcProgramOptMask <> 0 Then Exit Sub
         Dim iParaKey As Integer = CType(CType(sender, TextBox).Tag, Integer)
         Select Case iParaKey
-            Case 0 : RadioSettings.SetTransmitPttId(0, txtDmrDtmfEnc_0.Text)
-            Case 1 : RadioSettings.SetTransmitPttId(1, txtDmrDtmfEnc_1.Text)
+            Case 0 : DmrDtmfEncModule.WriteCodeString(0, txtDmrDtmfEnc_0.Text)
+            Case 1 : DmrDtmfEncModule.WriteCodeString(1, txtDmrDtmfEnc_1.Text)
         End Select
     End Sub
 
@@ -120,7 +120,7 @@ Public Class frmDmrDtmfEnc
         On Error GoTo bad
         ' Hints show only for ModelCode "DMR0", compared case-insensitively under Option Compare
         ' Text. Any error also hides them.
-        If RadioConfig.ModelCode = "DMR0" Then Return True
+        If gstrMcuSort = "DMR0" Then Return True
 
         ' 当型号特殊时，不显示提示信息，以重叠显示
         Return False
@@ -183,7 +183,7 @@ bad:
         Return True
 
 bad:
-        ErrorLogger.LogError("frmDmrDtmfEnc->DmrDtmfEnc_HintText  261001_090744")
+        ShowErr("frmDmrDtmfEnc->DmrDtmfEnc_HintText  261001_090744")
         Return False
     End Function
 
@@ -194,7 +194,7 @@ bad:
         '==窗体加载时，所作的初始化工作
         On Error GoTo bad
         ' Returns True without wiring anything when hints are turned off.
-        If Not FeatureFlags.IsHintEnabled() Then Return True
+        If Not ModeGate.IsWidgetPromptEnabled() Then Return True
 
         ' Wiring runs once per form instance. A second call would attach every handler twice.
         If gbDmrDtmfEnc_HintWired Then Return True
@@ -235,7 +235,7 @@ bad:
         Return True
 
 bad:
-        ErrorLogger.LogError("frmDmrDtmfEnc->DmrDtmfEnc_WireHint  261001_090745")
+        ShowErr("frmDmrDtmfEnc->DmrDtmfEnc_WireHint  261001_090745")
         Return False
     End Function
 
@@ -289,7 +289,7 @@ L0:     DmrDtmfEnc_HintText("")
         If CType(ctl.Tag, Integer) < 0 Then Return False
 
         ' 取 项 名（问题）
-        Dim strPrg As String = "", strGls As String = "", strOpt As String = "", strHits As String = StringResources.G_strHints(10200)
+        Dim strPrg As String = "", strGls As String = "", strOpt As String = "", strHits As String = mstrSoftFace(10200)
 
         ' 放宽到可以处理的类型
         Dim chk As CheckBox = TryCast(ctl, CheckBox)
@@ -299,15 +299,15 @@ L0:     DmrDtmfEnc_HintText("")
         If chk IsNot Nothing Then
             strPrg = chk.Text : strGls = DmrDtmfEnc_GlossOfCtl(ctl)
             If chk.Checked Then
-                strOpt = StringResources.G_strHints(10202) ' "“√” 选中"
+                strOpt = mstrSoftFace(10202) ' "“√” 选中"
             Else
-                strOpt = StringResources.G_strHints(10203) ' "“x” 未选中"
+                strOpt = mstrSoftFace(10203) ' "“x” 未选中"
             End If
         ElseIf cbo IsNot Nothing Then
             strPrg = DmrDtmfEnc_NameOfCtl(cbo) : strGls = DmrDtmfEnc_GlossOfCtl(ctl)
 
             If iItem >= 0 AndAlso iItem <= cbo.Items.Count - 1 Then
-                strOpt = CStr(cbo.Items.Item(iItem)) : strHits = StringResources.G_strHints(10204)
+                strOpt = CStr(cbo.Items.Item(iItem)) : strHits = mstrSoftFace(10204)
             Else
                 strOpt = cbo.Text
             End If
@@ -344,7 +344,7 @@ L0:     DmrDtmfEnc_HintText("")
         Return True
 
 bad:
-        ErrorLogger.LogError("frmDmrDtmfEnc->DmrDtmfEnc_HintByCtl  261001_090746")
+        ShowErr("frmDmrDtmfEnc->DmrDtmfEnc_HintByCtl  261001_090746")
         Return False
     End Function
 
@@ -360,9 +360,9 @@ bad:
         ' Tags 0 to 15 are accepted, and the hint index depends on the control type. For example,
         ' cboDmrDtmfEnc_2 (tag 2) reads 4132 and txtDmrDtmfEnc_1 reads 4141.
         If idx < 0 OrElse idx > 15 Then Return "" ' 留 16 个取值
-        If TypeOf ctl Is CheckBox Then Return StringResources.G_strHints(4120 + idx)
-        If TypeOf ctl Is ComboBox Then Return StringResources.G_strHints(4130 + idx)
-        If TypeOf ctl Is TextBox Then Return StringResources.G_strHints(4140 + idx)
+        If TypeOf ctl Is CheckBox Then Return mstrSoftFace(4120 + idx)
+        If TypeOf ctl Is ComboBox Then Return mstrSoftFace(4130 + idx)
+        If TypeOf ctl Is TextBox Then Return mstrSoftFace(4140 + idx)
 
         Return ""
 

@@ -13,35 +13,35 @@ Public Class frmDmrSelCallDec
     ''' </summary>
     Dim gbDmrSelCallDec_HintWired As Boolean = False
     ''' <summary>
-    ''' Activated calls SelectForm only once this is set. Load sets it even when ModeGate is not
+    ''' Activated calls RefreshSelCallFromMirror only once this is set. Load sets it even when ExtConfigModule.ExtensionEnabled is not
     ''' initialized.
     ''' </summary>
     Dim mbDmrSelCallDec_FormReady As Boolean = False
 
     Private Sub frmDmrSelCallDec_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         mbDmrSelCallDec_FormReady = True
-        If ModeGate.IsInitialized Then
-            AppState.BeginSession()
+        If ExtConfigModule.ExtensionEnabled Then
+            ProgramOptMask_Inc()
             Dim ic As Icon
             ic = New Icon(Application.StartupPath + "\Icon.ico", 16, 16)
             Me.Icon = ic
-            ' The layout restore and hint wiring run between BeginSession and EndSession, the same
+            ' The layout restore and hint wiring run between ProgramOptMask_Inc and ProgramOptMask_Dec, the same
             ' bracket the LostFocus handler puts around its text rewrites.
-            Call SelCallDecPage.LoadRestoreLayout()
+            Call DmrSelCallDecModule.InitializeSelCallDec()
             Call DmrSelCallDec_WireHint(Me)
-            AppState.EndSession()
+            ProgramOptMask_Dec()
         End If
     End Sub
 
     Private Sub frmDmrSelCallDec_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
         If mbDmrSelCallDec_FormReady Then
-            Call SelCallDecPage.SelectForm()
+            Call DmrSelCallDecModule.RefreshSelCallFromMirror()
         End If
     End Sub
 
     Private Sub frmDmrSelCallDec_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        ' Closing is cancelled whenever DelayUtil.CanClose is False.
-        If Not (DelayUtil.CanClose) Then
+        ' Closing is cancelled whenever DmrConfigModule.CanClose is False.
+        If Not (DmrConfigModule.CanClose) Then
             e.Cancel = True
         End If
 
@@ -55,19 +55,19 @@ Public Class frmDmrSelCallDec
     ''' that offset.
     ''' </summary>
     Private Sub cboDmrSelCallDec_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboDmrSelCallDec_0.SelectedIndexChanged, cboDmrSelCallDec_1.SelectedIndexChanged, cboDmrSelCallDec_3.SelectedIndexChanged, cboDmrSelCallDec_4.SelectedIndexChanged
-        If AppState.BusyState = 0 Then
+        If giPcProgramOptMask = 0 Then
             Select Case CInt(CType(sender, ComboBox).Tag)
                 Case 0
                     ' Tag 0 writes offset 485 and tag 1 writes 484, so the offsets do not follow
                     ' tag order.
-                    RadioMemory.Data(SelCallDecPage.MemOffset + 485) = CType(sender, ComboBox).SelectedIndex()
+                    gbytMcuFlash(DmrSelCallDecModule.SelCallBaseOffset + 485) = CType(sender, ComboBox).SelectedIndex()
                 Case 1
-                    RadioMemory.Data(SelCallDecPage.MemOffset + 484) = CType(sender, ComboBox).SelectedIndex()
+                    gbytMcuFlash(DmrSelCallDecModule.SelCallBaseOffset + 484) = CType(sender, ComboBox).SelectedIndex()
                 Case 2
                 Case 3
-                    RadioMemory.Data(SelCallDecPage.MemOffset + 486) = CType(sender, ComboBox).SelectedIndex()
+                    gbytMcuFlash(DmrSelCallDecModule.SelCallBaseOffset + 486) = CType(sender, ComboBox).SelectedIndex()
                 Case 4
-                    RadioMemory.Data(SelCallDecPage.MemOffset + 487) = CType(sender, ComboBox).SelectedIndex()
+                    gbytMcuFlash(DmrSelCallDecModule.SelCallBaseOffset + 487) = CType(sender, ComboBox).SelectedIndex()
             End Select
         End If
 
@@ -109,25 +109,25 @@ Public Class frmDmrSelCallDec
     ''' writes.
     ''' </summary>
     Private Sub txtDmrSelCallDec_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDmrSelCallDec_0.LostFocus, txtDmrSelCallDec_1.LostFocus, txtDmrSelCallDec_2.LostFocus
-        If AppState.BusyState = 0 Then
-            Call AppState.BeginSession()
+        If giPcProgramOptMask = 0 Then
+            Call ProgramOptMask_Inc()
             Select Case CInt(CType(sender, TextBox).Tag)
                 Case 0
-                    txtDmrSelCallDec_0.Text = SelCallEncPage.StrGet2AddrCodeProgType(2)
+                    txtDmrSelCallDec_0.Text = DmrSelCallEncoder.BuildDigitString(2)
                     If txtDmrSelCallDec_0.Text <> "" Then
                         ' Option Compare Text makes these comparisons case-insensitive. An empty
                         ' other field can't match, because this one is not empty. A match clears
                         ' both the field and the stored code, then returns focus so the code must
                         ' be entered again.
                         If txtDmrSelCallDec_0.Text = txtDmrSelCallDec_1.Text Or txtDmrSelCallDec_0.Text = txtDmrSelCallDec_2.Text Then
-                            MsgBox(ResourceStrings.Msg(1258) + ResourceStrings.Msg(288), , ResourceStrings.Msg(70))
+                            MsgBox(mstrSoftFace(1258) + mstrSoftFace(288), , mstrSoftFace(70))
                             txtDmrSelCallDec_0.Text = ""
-                            Call SelCallEncPage.StrSet2AddrCodeProgType(2, txtDmrSelCallDec_0.Text)
+                            Call DmrSelCallEncoder.StoreDigitString(2, txtDmrSelCallDec_0.Text)
                             txtDmrSelCallDec_0.Focus()
                         End If
                     End If
                 Case 1
-                    txtDmrSelCallDec_1.Text = SelCallEncPage.StrGet2AddrCodeProgType(3)
+                    txtDmrSelCallDec_1.Text = DmrSelCallEncoder.BuildDigitString(3)
                     ' A disable code shorter than 6 characters, or made of one repeated character,
                     ' is blanked in the field. For example, "AAAAAA" is blanked and "AAAAAB" is
                     ' kept.
@@ -146,14 +146,14 @@ Public Class frmDmrSelCallDec
                     End If
                     If txtDmrSelCallDec_1.Text <> "" Then
                         If txtDmrSelCallDec_1.Text = txtDmrSelCallDec_0.Text Or txtDmrSelCallDec_1.Text = txtDmrSelCallDec_2.Text Then
-                            MsgBox(ResourceStrings.Msg(1264) + ResourceStrings.Msg(288), , ResourceStrings.Msg(70))
+                            MsgBox(mstrSoftFace(1264) + mstrSoftFace(288), , mstrSoftFace(70))
                             txtDmrSelCallDec_1.Text = ""
-                            Call SelCallEncPage.StrSet2AddrCodeProgType(3, txtDmrSelCallDec_1.Text)
+                            Call DmrSelCallEncoder.StoreDigitString(3, txtDmrSelCallDec_1.Text)
                             txtDmrSelCallDec_1.Focus()
                         End If
                     End If
                 Case 2
-                    txtDmrSelCallDec_2.Text = SelCallEncPage.StrGet2AddrCodeProgType(4)
+                    txtDmrSelCallDec_2.Text = DmrSelCallEncoder.BuildDigitString(4)
                     ' The enable code follows the same length and repeated-character rules as the
                     ' disable code.
                     If Len(txtDmrSelCallDec_2.Text) < 6 Then txtDmrSelCallDec_2.Text = ""
@@ -169,37 +169,37 @@ Public Class frmDmrSelCallDec
                     End If
                     If txtDmrSelCallDec_2.Text <> "" Then
                         If txtDmrSelCallDec_2.Text = txtDmrSelCallDec_0.Text Or txtDmrSelCallDec_2.Text = txtDmrSelCallDec_1.Text Then
-                            MsgBox(ResourceStrings.Msg(1265) + ResourceStrings.Msg(288), , ResourceStrings.Msg(70))
+                            MsgBox(mstrSoftFace(1265) + mstrSoftFace(288), , mstrSoftFace(70))
                             txtDmrSelCallDec_2.Text = ""
-                            Call SelCallEncPage.StrSet2AddrCodeProgType(4, txtDmrSelCallDec_2.Text)
+                            Call DmrSelCallEncoder.StoreDigitString(4, txtDmrSelCallDec_2.Text)
                             txtDmrSelCallDec_2.Focus()
                         End If
                     End If
             End Select
-            Call AppState.EndSession()
+            Call ProgramOptMask_Dec()
         End If
     End Sub
 
     ''' <summary>
-    ''' Every edit is stored as soon as it is made while BusyState is 0. Tags 0, 1 and 2 map to
+    ''' Every edit is stored as soon as it is made while giPcProgramOptMask is 0. Tags 0, 1 and 2 map to
     ''' stored code indexes 2, 3 and 4.
     ''' </summary>
     Private Sub txtDmrSelCallDec_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDmrSelCallDec_0.TextChanged, txtDmrSelCallDec_1.TextChanged, txtDmrSelCallDec_2.TextChanged
-        If AppState.BusyState = 0 Then
+        If giPcProgramOptMask = 0 Then
             Select Case CInt(CType(sender, TextBox).Tag)
                 Case 0
-                    Call SelCallEncPage.StrSet2AddrCodeProgType(2, txtDmrSelCallDec_0.Text)
+                    Call DmrSelCallEncoder.StoreDigitString(2, txtDmrSelCallDec_0.Text)
                 Case 1
-                    Call SelCallEncPage.StrSet2AddrCodeProgType(3, txtDmrSelCallDec_1.Text)
+                    Call DmrSelCallEncoder.StoreDigitString(3, txtDmrSelCallDec_1.Text)
                 Case 2
-                    Call SelCallEncPage.StrSet2AddrCodeProgType(4, txtDmrSelCallDec_2.Text)
+                    Call DmrSelCallEncoder.StoreDigitString(4, txtDmrSelCallDec_2.Text)
 
             End Select
         End If
     End Sub
 
     Private Sub chkDmrSelCallDec_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkDmrSelCallDec_0.CheckedChanged
-        If AppState.BusyState = 0 Then
+        If giPcProgramOptMask = 0 Then
             Dim iSel As Integer = CType(sender, CheckBox).Tag
         End If
     End Sub
@@ -211,7 +211,7 @@ Public Class frmDmrSelCallDec
     ''' </summary>
     Private Function DmrSelCallDec_HintEnabled() As Boolean
         On Error GoTo Proc_Err
-        If RadioConfig.ModelCode = "DMR0" Then
+        If gstrMcuSort = "DMR0" Then
             Return True
         End If
 
@@ -266,12 +266,12 @@ Proc_Err:
 
         Return True
 Proc_Err:
-        AppLogger.LogError("frmDmrSelCallDec->DmrSelCallDec_HintText  261001_090814")
+        ShowErr("frmDmrSelCallDec->DmrSelCallDec_HintText  261001_090814")
         Return False
     End Function
 
     ''' <summary>
-    ''' Runs only when ModeGate.HintEnabled is True, and only once per form. The flag is set before
+    ''' Runs only when ModeGate.IsWidgetPromptEnabled is True, and only once per form. The flag is set before
     ''' wiring, so a failure part-way is not retried.
     ''' </summary>
     Friend Function DmrSelCallDec_WireHint(ByVal f As Form) As Boolean
@@ -281,7 +281,7 @@ Proc_Err:
         Dim ctl As Control
         Dim cbo As ComboBox
         Dim rc As List(Of Control)
-        If Not (ModeGate.HintEnabled()) Then
+        If Not (ModeGate.IsWidgetPromptEnabled()) Then
             Return True
         End If
         If gbDmrSelCallDec_HintWired Then
@@ -314,7 +314,7 @@ Proc_Err:
         Next i
         Return True
 Proc_Err:
-        AppLogger.LogError("frmDmrSelCallDec->DmrSelCallDec_WireHint  261001_090815")
+        ShowErr("frmDmrSelCallDec->DmrSelCallDec_WireHint  261001_090815")
         Return False
     End Function
 
@@ -378,14 +378,14 @@ Proc_Err:
         strName = ""
         strKey = ""
         strVal = ""
-        strFld = ResourceStrings.Msg(10200)
+        strFld = mstrSoftFace(10200)
         chk = TryCast(ctl, CheckBox)
         cbo = TryCast(ctl, ComboBox)
         txt = TryCast(ctl, TextBox)
         If chk IsNot Nothing Then
             strName = chk.Text
             strKey = DmrSelCallDec_GlossOfCtl(ctl)
-            If chk.Checked Then strVal = ResourceStrings.Msg(10202) Else strVal = ResourceStrings.Msg(10203)
+            If chk.Checked Then strVal = mstrSoftFace(10202) Else strVal = mstrSoftFace(10203)
         ElseIf cbo IsNot Nothing Then
             strName = DmrSelCallDec_NameOfCtl(cbo)
             strKey = DmrSelCallDec_GlossOfCtl(ctl)
@@ -393,7 +393,7 @@ Proc_Err:
             ' pass -1, so the current text is shown.
             If iItem >= 0 AndAlso iItem <= cbo.Items.Count - 1 Then
                 strVal = CStr(cbo.Items(iItem))
-                strFld = ResourceStrings.Msg(10204)
+                strFld = mstrSoftFace(10204)
             Else
                 strVal = cbo.Text
             End If
@@ -425,7 +425,7 @@ Proc_Err:
         DmrSelCallDec_HintText(strMsg, pt.X)
         Return True
 Proc_Err:
-        AppLogger.LogError("frmDmrSelCallDec->DmrSelCallDec_HintByCtl  261001_090816")
+        ShowErr("frmDmrSelCallDec->DmrSelCallDec_HintByCtl  261001_090816")
         Return False
     End Function
 
@@ -445,13 +445,13 @@ Proc_Err:
         If iCtlTag < 0 OrElse iCtlTag > 15 Then Return ""
         If TypeOf ctl Is CheckBox Then
             iMapVubaMsgId = 4210 + iCtlTag
-            Return ResourceStrings.Msg(iMapVubaMsgId)
+            Return mstrSoftFace(iMapVubaMsgId)
         ElseIf TypeOf ctl Is ComboBox Then
             iMapVubaMsgId = 4220 + iCtlTag
-            Return ResourceStrings.Msg(iMapVubaMsgId)
+            Return mstrSoftFace(iMapVubaMsgId)
         ElseIf TypeOf ctl Is TextBox Then
             iMapVubaMsgId = 4230 + iCtlTag
-            Return ResourceStrings.Msg(iMapVubaMsgId)
+            Return mstrSoftFace(iMapVubaMsgId)
         End If
         Return ""
 Proc_Err:

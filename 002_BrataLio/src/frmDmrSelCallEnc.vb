@@ -10,8 +10,8 @@ Public Class frmDmrSelCallEnc
     Private giDmrSelCallEnc_HintLbl_Height As Integer = -1
     Private gbDmrSelCallEnc_HintWired As Boolean = False
     ''' <summary>
-    ''' Set at the start of Load, before the FeatureFlags early return, so Activated forwards to
-    ''' ChannelCodeStore even when the rest of Load was skipped.
+    ''' Set at the start of Load, before the ExtensionEnabled early return, so Activated forwards to
+    ''' DmrSelCallEncoder even when the rest of Load was skipped.
     ''' </summary>
     Private mbDmrSelCallEnc_FormReady As Boolean = False    '窗体是否加载完毕，加载完毕前尽量禁止客户用鼠标进行操作
 
@@ -21,17 +21,17 @@ Public Class frmDmrSelCallEnc
         '产品名称: Radio，DMR工作状态检测
         '模块名称: DmrSelCallEnc----窗体: "frmDmrSelCallEnc"----2音&5音编码
         '创建时间: 2010年5月27日15:19:01
-        If Not FeatureFlags.IsInitialized Then Return
-        AppState.BeginSession()
+        If Not ExtConfigModule.ExtensionEnabled Then Return
+        ProgramOptMask_Inc()
         '----载入DMR选呼编码窗体----260602_060409
         '调入图标
         formIcon = New System.Drawing.Icon(Application.StartupPath & "\Icon.ico", 16, 16)
         Me.Icon = formIcon
-        ChannelCodeStore.FormLoad()
-        ' Runs after ChannelCodeStore.FormLoad. Only the first successful call subscribes
+        DmrSelCallEncoder.InitializeForm()
+        ' Runs after DmrSelCallEncoder.InitializeForm. Only the first successful call subscribes
         ' handlers, because of gbDmrSelCallEnc_HintWired.
         DmrSelCallEnc_WireHint(Me)
-        AppState.EndSession()
+        ProgramOptMask_Dec()
     End Sub
     Private Sub frmDmrSelCallEnc_Activated(sender As System.Object, e As System.EventArgs) Handles MyBase.Activated
         If mbDmrSelCallEnc_FormReady Then
@@ -39,7 +39,7 @@ Public Class frmDmrSelCallEnc
             '模块名称: DmrSelCallEnc----窗体: "frmDmrSelCallEnc"----2音&5音编码
             '创建时间: 2010年5月27日15:25:01
             '----切换为DMR选呼编码窗体----260602_060411
-            ChannelCodeStore.FormActivate()
+            DmrSelCallEncoder.RefreshFromMirror()
         End If
     End Sub
     Private Sub frmDmrSelCallEnc_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
@@ -47,8 +47,8 @@ Public Class frmDmrSelCallEnc
         '模块名称: DmrSelCallEnc----窗体: "frmDmrSelCallEnc"----2音&5音编码
         '创建时间: 2010年5月27日15:21:01
         '----关闭DMR选呼编码窗体----260602_060410
-        If Not ShutdownGuard.CanClose Then
-            ' Closing is refused while ShutdownGuard.CanClose is false.
+        If Not DmrConfigModule.CanClose Then
+            ' Closing is refused while DmrConfigModule.CanClose is false.
             e.Cancel = True
         End If
     End Sub
@@ -62,7 +62,7 @@ Public Class frmDmrSelCallEnc
         Dim iTag As Integer
         '----操作"2音&5音侧音"560201-----260602_060412
         '运行标记
-        If AppState.BusyState <> 0 Then
+        If giPcProgramOptMask <> 0 Then
             Return
         End If
         iTag = CInt(DirectCast(sender, CheckBox).Tag)
@@ -73,9 +73,9 @@ Public Class frmDmrSelCallEnc
                 If chkDmrSelCallEnc_0.Checked Then
                     ' Side tone is one byte at SysIniPosition + 480: 1 when checked, 0 when
                     ' unchecked.
-                    RadioMemory.Buffer(ChannelCodeStore.SysIniPosition + 480) = 1
+                    gbytMcuFlash(DmrSelCallEncoder.SelCallBaseOffset + 480) = 1
                 Else
-                    RadioMemory.Buffer(ChannelCodeStore.SysIniPosition + 480) = 0
+                    gbytMcuFlash(DmrSelCallEncoder.SelCallBaseOffset + 480) = 0
                 End If
             Case Else
         End Select
@@ -88,7 +88,7 @@ Public Class frmDmrSelCallEnc
         Dim iTag As Integer
         '----操作"2音&5音类型[01-10]"560201-----260602_060414
         '运行标记
-        If AppState.BusyState <> 0 Then
+        If giPcProgramOptMask <> 0 Then
             Return
         End If
         iTag = CInt(DirectCast(sender, ComboBox).Tag)
@@ -98,13 +98,13 @@ Public Class frmDmrSelCallEnc
             Case 0
                 ' The three combos write to consecutive bytes 481, 482 and 483, each with its own
                 ' offset. Here the index is stored as is.
-                RadioMemory.Buffer(ChannelCodeStore.SysIniPosition + 481) = CByte(DirectCast(sender, ComboBox).SelectedIndex)
+                gbytMcuFlash(DmrSelCallEncoder.SelCallBaseOffset + 481) = CByte(DirectCast(sender, ComboBox).SelectedIndex)
             Case 1
                 ' Index 0 is stored as 10, so index 5 stores 15. A SelectedIndex of -1 stores 9.
-                RadioMemory.Buffer(ChannelCodeStore.SysIniPosition + 482) = CByte(DirectCast(sender, ComboBox).SelectedIndex + 10)
+                gbytMcuFlash(DmrSelCallEncoder.SelCallBaseOffset + 482) = CByte(DirectCast(sender, ComboBox).SelectedIndex + 10)
             Case 2
                 ' Index 0 is stored as 4, so index 3 stores 7.
-                RadioMemory.Buffer(ChannelCodeStore.SysIniPosition + 483) = CByte(DirectCast(sender, ComboBox).SelectedIndex + 4)
+                gbytMcuFlash(DmrSelCallEncoder.SelCallBaseOffset + 483) = CByte(DirectCast(sender, ComboBox).SelectedIndex + 4)
             Case Else
         End Select
     End Sub
@@ -141,7 +141,7 @@ Public Class frmDmrSelCallEnc
         '模块名称: DmrSelCallEnc----窗体: "frmDmrSelCallEnc"----2音&5音编码
         '创建时间: 2010年5月27日15:37:01
         Dim iTag As Integer
-        If AppState.BusyState <> 0 Then
+        If giPcProgramOptMask <> 0 Then
             Return
         End If
         '----操作"2音&5音类型[01-09]"560201-----260602_060418
@@ -151,11 +151,11 @@ Public Class frmDmrSelCallEnc
             '2音&5音类型[01-09]
             Case 0
                 ' Assigning Text raises TextChanged, which hands GetCodeText's result back to
-                ' SetCodeText unless BusyState is nonzero. The box then shows the stored form of
+                ' StoreDigitString unless giPcProgramOptMask is nonzero. The box then shows the stored form of
                 ' the code, not the keystrokes.
-                txtDmrSelCallEnc_0.Text = ChannelCodeStore.GetCodeText(0)
+                txtDmrSelCallEnc_0.Text = DmrSelCallEncoder.BuildDigitString(0)
             Case 1
-                txtDmrSelCallEnc_1.Text = ChannelCodeStore.GetCodeText(1)
+                txtDmrSelCallEnc_1.Text = DmrSelCallEncoder.BuildDigitString(1)
             Case Else
         End Select
     End Sub
@@ -164,7 +164,7 @@ Public Class frmDmrSelCallEnc
         '模块名称: DmrSelCallEnc----窗体: "frmDmrSelCallEnc"----2音&5音编码
         '创建时间: 2010年5月27日15:32:01
         Dim iTag As Integer
-        If AppState.BusyState <> 0 Then
+        If giPcProgramOptMask <> 0 Then
             Return
         End If
         '----操作"2音&5音类型[01-09]"560201-----260602_060413
@@ -174,9 +174,9 @@ Public Class frmDmrSelCallEnc
             '2音&5音类型[01-09]
             Case 0
                 ' Called on every edit, not only when focus leaves.
-                ChannelCodeStore.SetCodeText(0, txtDmrSelCallEnc_0.Text)
+                DmrSelCallEncoder.StoreDigitString(0, txtDmrSelCallEnc_0.Text)
             Case 1
-                ChannelCodeStore.SetCodeText(1, txtDmrSelCallEnc_1.Text)
+                DmrSelCallEncoder.StoreDigitString(1, txtDmrSelCallEnc_1.Text)
             Case Else
 
         End Select
@@ -185,7 +185,7 @@ Public Class frmDmrSelCallEnc
     Private Function DmrSelCallEnc_HintEnabled() As Boolean
         On Error GoTo ErrH
         ' DMR0 显示提示
-        If RadioConfig.ModelCode = "DMR0" Then
+        If gstrMcuSort = "DMR0" Then
             Return True
         End If
         Return False
@@ -238,7 +238,7 @@ ErrH:
         Me.lblDmrSelCallEnc_1000.Visible = True
         Return True
 ErrH:
-        ErrorLogger.LogError("frmDmrSelCallEnc->DmrSelCallEnc_HintText  261001_090824")
+        ShowErr("frmDmrSelCallEnc->DmrSelCallEnc_HintText  261001_090824")
         Return False
     End Function
 
@@ -246,7 +246,7 @@ ErrH:
     Friend Function DmrSelCallEnc_WireHint(ByVal f As Form) As Boolean
         On Error GoTo ErrH
         ' If hints are off, the flag stays False, so a later call can still wire.
-        If Not FeatureFlags.ShowHelpHint() Then Return True
+        If Not ModeGate.IsWidgetPromptEnabled() Then Return True
         If gbDmrSelCallEnc_HintWired Then Return True
         ' Set before the loop so a repeat call cannot subscribe the same handlers twice.
         gbDmrSelCallEnc_HintWired = True
@@ -284,7 +284,7 @@ ErrH:
         Next
         Return True
 ErrH:
-        ErrorLogger.LogError("frmDmrSelCallEnc->DmrSelCallEnc_WireHint  261001_090825")
+        ShowErr("frmDmrSelCallEnc->DmrSelCallEnc_WireHint  261001_090825")
         Return False
     End Function
 
@@ -337,7 +337,7 @@ ErrH:
         If CInt(ctl.Tag) < 0 Then Return False
 
         Dim strName, strGloss, strValue, strItemHint As String
-        strName = "" : strGloss = "" : strValue = "" : strItemHint = StringResources.Texts(10200)
+        strName = "" : strGloss = "" : strValue = "" : strItemHint = mstrSoftFace(10200)
         chkBuf = TryCast(ctl, CheckBox)
         cboBuf = TryCast(ctl, ComboBox)
         txtBuf = TryCast(ctl, TextBox)
@@ -345,9 +345,9 @@ ErrH:
             strName = chkBuf.Text
             strGloss = Me.DmrSelCallEnc_GlossOfCtl(ctl)
             If chkBuf.Checked Then
-                strValue = StringResources.Texts(10202)
+                strValue = mstrSoftFace(10202)
             Else
-                strValue = StringResources.Texts(10203)
+                strValue = mstrSoftFace(10203)
             End If
         ElseIf cboBuf IsNot Nothing Then
             strName = Me.DmrSelCallEnc_NameOfCtl(cboBuf)
@@ -356,7 +356,7 @@ ErrH:
             ' never pass iItem.
             If iItem >= 0 AndAlso iItem <= cboBuf.Items.Count - 1 Then
                 strValue = CStr(cboBuf.Items(iItem))
-                strItemHint = StringResources.Texts(10204)
+                strItemHint = mstrSoftFace(10204)
             Else
                 strValue = cboBuf.Text
             End If
@@ -391,7 +391,7 @@ ErrH:
         Me.DmrSelCallEnc_HintText(strHint, ptInForm.X)
         Return True
 ErrH:
-        ErrorLogger.LogError("frmDmrSelCallEnc->DmrSelCallEnc_HintByCtl  261001_090826")
+        ShowErr("frmDmrSelCallEnc->DmrSelCallEnc_HintByCtl  261001_090826")
         Return False
     End Function
 
@@ -407,11 +407,11 @@ ErrH:
         ' ranges distinct.
         If iTag < 0 OrElse iTag > 15 Then Return ""
         If TypeOf ctl Is CheckBox Then
-            Return StringResources.Texts(4180 + iTag)
+            Return mstrSoftFace(4180 + iTag)
         ElseIf TypeOf ctl Is ComboBox Then
-            Return StringResources.Texts(4190 + iTag)
+            Return mstrSoftFace(4190 + iTag)
         ElseIf TypeOf ctl Is TextBox Then
-            Return StringResources.Texts(4200 + iTag)
+            Return mstrSoftFace(4200 + iTag)
         End If
         Return ""
 ErrH:

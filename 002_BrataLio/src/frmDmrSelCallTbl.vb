@@ -15,26 +15,26 @@ Public Class frmDmrSelCallTbl
 
     Private Sub frmDmrSelCallTbl_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
-        ' Set before the ModeGate check, so Activated still ends edits even when initialization
+        ' Set before the ExtensionEnabled check, so Activated still ends edits even when initialization
         ' was skipped.
         Me.mbDmrSelCallTbl_FormReady = True
 
-        If ModeGate.IsInitialized Then
+        If ExtConfigModule.ExtensionEnabled Then
 
-            Call AppState.BeginSession()
+            Call ProgramOptMask_Inc()
 
             ' Icon.ico must be in the startup folder; the Icon constructor throws when the file is
             ' missing.
             Dim ic As New Drawing.Icon(Application.StartupPath & "\Icon.ico", 16, 16)
             Me.Icon = ic
 
-            Call SelCallTablePage.DmrFuncLayout_FormLayout_Main()
+            Call DmrSelCallTable.Initialize()
 
             Me.DmrSelCallTbl_WireHint(Me)
 
             Me.DmrSelCallTbl_InitGridEdit(Me.FrequencyGrid)
 
-            Call AppState.EndSession()
+            Call ProgramOptMask_Dec()
         End If
 
     End Sub
@@ -46,7 +46,7 @@ Public Class frmDmrSelCallTbl
             ' Any pending grid edit is committed and closed whenever the form is reactivated.
             Me.DmrSelCallTbl_EndEdit()
 
-            Call SelCallTablePage.DmrFuncLayout_FormActivated()
+            Call DmrSelCallTable.RefreshFromMirror()
         End If
 
     End Sub
@@ -54,7 +54,7 @@ Public Class frmDmrSelCallTbl
 
     Private Sub frmDmrSelCallTbl_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
 
-        If (DelayUtil.CanClose) = False Then '非系统关闭时
+        If (DmrConfigModule.CanClose) = False Then '非系统关闭时
             e.Cancel = True '屏蔽窗口关闭
 
             Return
@@ -109,10 +109,9 @@ Public Class frmDmrSelCallTbl
 
             Case 100 To 114
 
-                ' Tone values are logged on focus loss only when RadioConfig.IsImageExported is
-                ' set.
-                If RadioConfig.IsImageExported Then
-                    Call SelCallTablePage.DmrFuncLayout_FormDataLogSave(iTag - 100)
+                ' Tone values are stored on focus loss only when gbShowSelCall is set.
+                If gbShowSelCall Then
+                    Call DmrSelCallTable.StoreComboFrequency(iTag - 100)
                 End If
         End Select
 
@@ -163,7 +162,7 @@ Public Class frmDmrSelCallTbl
 
     Private Sub cboDmrSelCallTbl_TextChanged(sender As Object, e As System.EventArgs) Handles EditCombo.TextChanged
 
-        If (AppState.BusyState <> 0) Then Return
+        If (giPcProgramOptMask <> 0) Then Return
         Dim iTag As Integer = CInt(CType(sender, ComboBox).Tag)
 
         Select Case iTag
@@ -172,12 +171,11 @@ Public Class frmDmrSelCallTbl
             Case 0
 
                 ' Storage index is 8 + grid row; EntEdit reads with the same offset, so both must
-                ' change together. The row and column come from SelCallTablePage, not from this
-                ' form's edit fields.
-                Call SelCallEncPage.SaveSelCall(8 + SelCallTablePage.giDmrSelCallTbl_0_CurRow, Me.EditCombo.Text)
+                ' change together. The row and column are those of the cell being edited.
+                Call DmrSelCallEncoder.StoreDigitString(8 + giDmrSelCallTbl_EditRow, Me.EditCombo.Text)
 
-                Me.FrequencyGrid.Item(SelCallTablePage.giDmrSelCallTbl_0_CurCol, SelCallTablePage.giDmrSelCallTbl_0_CurRow).Value = _
-                        SelCallEncPage.GetSelCall(8 + SelCallTablePage.giDmrSelCallTbl_0_CurRow)
+                Me.FrequencyGrid.Item(giDmrSelCallTbl_EditCol, giDmrSelCallTbl_EditRow).Value = _
+                        DmrSelCallEncoder.BuildDigitString(8 + giDmrSelCallTbl_EditRow)
 
         End Select
     End Sub
@@ -185,7 +183,7 @@ Public Class frmDmrSelCallTbl
 
     Private Sub chkDmrSelCallTbl_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles AllowEditCheck.CheckedChanged
 
-        If (AppState.BusyState <> 0) Then Return
+        If (giPcProgramOptMask <> 0) Then Return
         Dim iTag As Integer = CInt(CType(sender, CheckBox).Tag)
 
         Select Case iTag
@@ -236,7 +234,7 @@ Public Class frmDmrSelCallTbl
         On Error GoTo errExit
 
         ' Option Compare Text makes this match case-insensitive.
-        If RadioConfig.ModelCode = "DMR0" Then
+        If gstrMcuSort = "DMR0" Then
             Return True
         End If
 
@@ -299,7 +297,7 @@ errExit:
 
 errExit:
 
-        Call AppLogger.LogError("frmDmrSelCallTbl->DmrSelCallTbl_HintText  261001_090834")
+        Call ShowErr("frmDmrSelCallTbl->DmrSelCallTbl_HintText  261001_090834")
 
     End Function
 
@@ -310,7 +308,7 @@ errExit:
 
         ' Hooks are added only in debug mode and only once; repeated AddHandler calls would fire
         ' each handler several times.
-        If Not ModeGate.DebugMode_On() Then Return True
+        If Not ModeGate.IsWidgetPromptEnabled() Then Return True
         If gbDmrSelCallTbl_HintWired Then Return True
         gbDmrSelCallTbl_HintWired = True
 
@@ -343,7 +341,7 @@ errExit:
 
 errExit:
 
-        Call AppLogger.LogError("frmDmrSelCallTbl->DmrSelCallTbl_WireHint  261001_090835")
+        Call ShowErr("frmDmrSelCallTbl->DmrSelCallTbl_WireHint  261001_090835")
 
 
     End Function
@@ -403,7 +401,7 @@ errExit:
         Dim ctlGloss As String = DmrSelCallTbl_GlossOfCtl(ctl)
 
         Dim strValue As String = ""
-        Dim strKeyValue As String = ResourceStrings.Texts(10200)
+        Dim strKeyValue As String = mstrSoftFace(10200)
 
         dgv = TryCast(ctl, DataGridView)
         cbx = TryCast(ctl, ComboBox)
@@ -420,12 +418,12 @@ errExit:
                 strValue = CStr(cbx.Items(iItem)) '取指定项值
                 ' When a specific list item is described, the value label switches to the item
                 ' wording.
-                strKeyValue = ResourceStrings.Texts(10204) '值
+                strKeyValue = mstrSoftFace(10204) '值
             Else
                 strValue = cbx.Text '取编辑中的文本
             End If
         ElseIf chk IsNot Nothing Then
-            If chk.Checked Then strValue = ResourceStrings.Texts(10202) Else strValue = ResourceStrings.Texts(10203)
+            If chk.Checked Then strValue = mstrSoftFace(10202) Else strValue = mstrSoftFace(10203)
         Else
             ' Any other control type, including an unrouted label, gets no hint, and the current
             ' hint is left unchanged.
@@ -458,7 +456,7 @@ errExit:
 
 errExit:
 
-        Call AppLogger.LogError("frmDmrSelCallTbl->DmrSelCallTbl_HintByCtl  261001_090836")
+        Call ShowErr("frmDmrSelCallTbl->DmrSelCallTbl_HintByCtl  261001_090836")
 
     End Function
 
@@ -503,18 +501,18 @@ errExit:
         Select Case ctl.Name
 
             Case "dgvDmrSelCallTbl_0"
-                Return ResourceStrings.Texts(4076)
+                Return mstrSoftFace(4076)
 
             Case "cboDmrSelCallTbl_0"
-                Return ResourceStrings.Texts(4077)
+                Return mstrSoftFace(4077)
 
             Case "chkDmrSelCallTbl_0"
-                Return ResourceStrings.Texts(4078)
+                Return mstrSoftFace(4078)
         End Select
 
         '呼叫选择矩阵 --  cboDmrSelCallTbl_[100-114]
         If (ctl.Name.StartsWith("cboDmrSelCallTbl_1")) Then
-            Return ResourceStrings.Texts(4079)
+            Return mstrSoftFace(4079)
         End If
 
         Return ""
@@ -616,12 +614,12 @@ errExit:
         AddHandler dgv.MouseMove, AddressOf DmrSelCallTbl_DgvMouseMove
         AddHandler dgv.MouseLeave, AddressOf DmrSelCallTbl_DgvMouseLeave
 
-        Call SelCallTablePage.DmrSelCall_InitGridLayout(dgv)
+        Call DmrSelCallTable.ApplyRowHeights(dgv)
         Return True
 
 errExit:
 
-        Call AppLogger.LogError("frmDmrSelCallTbl->DmrSelCallTbl_InitGridEdit  261001_090837")
+        Call ShowErr("frmDmrSelCallTbl->DmrSelCallTbl_InitGridEdit  261001_090837")
 
 
     End Function
@@ -649,7 +647,7 @@ errExit:
         Exit Sub
 errExit:
 
-        Call AppLogger.LogError("frmDmrSelCallTbl->DmrSelCallTbl_DgvCellClick  261001_090838")
+        Call ShowErr("frmDmrSelCallTbl->DmrSelCallTbl_DgvCellClick  261001_090838")
 
     End Sub
 
@@ -678,7 +676,7 @@ errExit:
         Call DmrSelCallTbl_PlaceEditor(dgv, iRow, iCol)
 
         '写入当前值，并显示编辑控件
-        EditCombo.Text = SelCallEncPage.GetSelCall(8 + iRow)
+        EditCombo.Text = DmrSelCallEncoder.BuildDigitString(8 + iRow)
         EditCombo.BackColor = DMRSELCALLTBL_SELECT_ROW_COLOR
         EditCombo.Visible = True
         ' Focus is needed so that losing it later raises LostFocus, which ends the edit.
@@ -688,7 +686,7 @@ errExit:
 
 errExit:
 
-        Call AppLogger.LogError("frmDmrSelCallTbl->DmrSelCallTbl_EntEdit  261001_090839")
+        Call ShowErr("frmDmrSelCallTbl->DmrSelCallTbl_EntEdit  261001_090839")
 
     End Function
 
@@ -713,7 +711,7 @@ errExit:
         Exit Sub
 errExit:
 
-        Call AppLogger.LogError("frmDmrSelCallTbl->DmrSelCallTbl_PlaceEditor  261001_090840")
+        Call ShowErr("frmDmrSelCallTbl->DmrSelCallTbl_PlaceEditor  261001_090840")
 
     End Sub
 
@@ -729,7 +727,7 @@ errExit:
             ' Only column 0 is written back; edits in any other column are not committed.
             If giDmrSelCallTbl_EditCol = 0 Then
                 '将 cbo 文本提交到网格
-                Call SelCallTablePage.DmrSelCall_SetModuleDial(giDmrSelCallTbl_EditRow, EditCombo.Text)
+                Call DmrSelCallTable.SetCallIdText(giDmrSelCallTbl_EditRow, EditCombo.Text)
             End If
         End If
 
@@ -737,7 +735,7 @@ errExit:
 
 errExit:
 
-        Call AppLogger.LogError("frmDmrSelCallTbl->DmrSelCallTbl_CommitEdit  261001_090841")
+        Call ShowErr("frmDmrSelCallTbl->DmrSelCallTbl_CommitEdit  261001_090841")
 
     End Function
 
@@ -785,7 +783,7 @@ errExit:
         ' Release the guard on failure too, or every later EndEdit would return without doing
         ' anything.
         gbDmrSelCallTbl_InEndEdit = False
-        Call AppLogger.LogError("frmDmrSelCallTbl->DmrSelCallTbl_EndEdit  261001_090842")
+        Call ShowErr("frmDmrSelCallTbl->DmrSelCallTbl_EndEdit  261001_090842")
 
     End Function
 
@@ -813,7 +811,7 @@ errExit:
         Exit Sub
 errExit:
 
-        Call AppLogger.LogError("frmDmrSelCallTbl->DmrSelCallTbl_DgvMouseMove  261001_090843")
+        Call ShowErr("frmDmrSelCallTbl->DmrSelCallTbl_DgvMouseMove  261001_090843")
 
     End Sub
 
@@ -830,7 +828,7 @@ errExit:
         Exit Sub
 errExit:
 
-        Call AppLogger.LogError("frmDmrSelCallTbl->DmrSelCallTbl_DgvMouseLeave  261001_090844")
+        Call ShowErr("frmDmrSelCallTbl->DmrSelCallTbl_DgvMouseLeave  261001_090844")
 
     End Sub
 

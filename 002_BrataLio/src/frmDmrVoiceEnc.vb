@@ -9,30 +9,30 @@ Public Class frmDmrVoiceEnc
         ' early exit below is taken.
         mbDmrVoiceEnc_FormReady = True
 
-        If Not FeatureFlags.IsInitialized Then Exit Sub
+        If Not ExtConfigModule.ExtensionEnabled Then Exit Sub
 
-        AppState.BeginSession()
+        ProgramOptMask_Inc()
 
         Dim Icon As New Icon(Application.StartupPath & "\Icon.ico", 16, 16)
         Me.Icon = Icon
-        Call VoiceEncHandler.Initialize()
-        Call VoiceEncHandler.SetBusy(False)
+        Call DmrVoiceEncryption.InitOperation()
+        Call DmrVoiceEncryption.EndEdit(False)
 
         AddButton.Focus()
 
-        AppState.EndSession()
+        ProgramOptMask_Dec()
 
         Exit Sub
 pErr:
-        ' The session is closed on the error path too, so a failure after BeginSession does not
+        ' The session is closed on the error path too, so a failure after ProgramOptMask_Inc does not
         ' leave it open.
-        AppState.EndSession()
-        ErrorLogger.LogError("frmDmrVoiceEnc->frmDmrVoiceEnc_Load  261001_110611")
+        ProgramOptMask_Dec()
+        ShowErr("frmDmrVoiceEnc->frmDmrVoiceEnc_Load  261001_110611")
     End Sub
 
     Private Sub frmDmrVoiceEnc_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         ' Closing is blocked whenever the guard refuses it.
-        If Not ShutdownGuard.CanClose Then e.Cancel = True
+        If Not DmrConfigModule.CanClose Then e.Cancel = True
     End Sub
 
     Private Sub btnDmrVoiceEnc_Click(sender As Object, e As EventArgs) Handles DeleteButton.Click, AddButton.Click, DeleteAllButton.Click, AutoGenerateButton.Click, InsertButton.Click
@@ -40,9 +40,9 @@ pErr:
         On Error GoTo pErr
 
         ' Clicks are ignored while the app reports a busy state other than 0.
-        If AppState.BusyState <> 0 Then Exit Sub
+        If giPcProgramOptMask <> 0 Then Exit Sub
 
-        Call VoiceEncHandler.SetBusy(False)
+        Call DmrVoiceEncryption.EndEdit(False)
 
         ' The button's Tag picks the action: Add 0, Delete 1, Delete All 2, Auto Generate 3,
         ' Insert 4. A Tag that is not numeric makes CInt raise, which jumps to pErr with lPeriod
@@ -51,19 +51,19 @@ pErr:
 
         Select Case lPeriod
             Case 0
-                Call VoiceEncHandler.AddGroup()
+                Call DmrVoiceEncryption.AddEntry()
 
             Case 1
-                Call VoiceEncHandler.DeleteGroup()
+                Call DmrVoiceEncryption.DeleteEntry()
 
             Case 2
-                Call VoiceEncHandler.DeleteAllGroups()
+                Call DmrVoiceEncryption.DeleteAllEntries()
 
             Case 3
-                Call VoiceEncHandler.AutoGenerateGroups()
+                Call DmrVoiceEncryption.AutoGenerateEntries()
 
             Case 4
-                Call VoiceEncHandler.InsertGroup()
+                Call DmrVoiceEncryption.InsertEntry()
 
             ' Unknown Tags do nothing.
             Case Else
@@ -73,60 +73,60 @@ pErr:
 pErr:
         ' lPeriod names the button that failed, but it reads 0 both for Add and for a Tag that
         ' could not be converted.
-        ErrorLogger.LogError("frmDmrVoiceEnc->btnDmrVoiceEnc_Click 260917_121816" & "  Error: " & CStr(lPeriod) & "  261001_110612")
+        ShowErr("frmDmrVoiceEnc->btnDmrVoiceEnc_Click 260917_121816" & "  Error: " & CStr(lPeriod) & "  261001_110612")
     End Sub
 
     Private Sub dgvDmrVoiceEnc_0_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles GroupGrid.CellClick
-        Call VoiceEncHandler.HandleCellClick(sender, e)
+        Call DmrVoiceEncryption.OnCellClick(sender, e)
     End Sub
 
     Private Sub dgvDmrVoiceEnc_0_MouseMove(sender As Object, e As MouseEventArgs) Handles GroupGrid.MouseMove
-        Call VoiceEncHandler.HandleCellMouseMove(sender, e)
+        Call DmrVoiceEncryption.OnGridMouseMove(sender, e)
     End Sub
     Private Sub dgvDmrVoiceEnc_0_MouseLeave(sender As Object, e As EventArgs) Handles GroupGrid.MouseLeave
-        Call VoiceEncHandler.HandleCellMouseLeave(sender, e)
+        Call DmrVoiceEncryption.OnGridMouseLeave(sender, e)
     End Sub
 
     Private Sub dgvDmrVoiceEnc_0_MouseClick(sender As Object, e As MouseEventArgs) Handles GroupGrid.MouseClick
-        Call VoiceEncHandler.HandleCellMouseClick(sender, e)
+        Call DmrVoiceEncryption.OnGridMouseClick(sender, e)
     End Sub
 
     Private Sub dgvDmrVoiceEnc_0_Scroll(sender As Object, e As ScrollEventArgs) Handles GroupGrid.Scroll
-        Call VoiceEncHandler.HandleScroll(sender, e)
+        Call DmrVoiceEncryption.OnGridScroll(sender, e)
     End Sub
 
     Private Sub txtDmrVoiceEnc_1000_KeyDown(sender As Object, e As KeyEventArgs) Handles KeyTextBox.KeyDown
-        Call VoiceEncHandler.HandleKeyDown(sender, e)
+        Call DmrVoiceEncryption.OnGridKeyDown(sender, e)
     End Sub
 
     Private Sub txtDmrVoiceEnc_1000_LostFocus(sender As Object, e As EventArgs) Handles KeyTextBox.LostFocus
-        Call VoiceEncHandler.HandleKeyTextLostFocus(sender, e)
+        Call DmrVoiceEncryption.OnEditorLostFocus(sender, e)
     End Sub
 
     Private Sub txtDmrVoiceEnc_1000_MouseEnter(sender As Object, e As EventArgs) Handles KeyTextBox.MouseEnter
-        Call VoiceEncHandler.HandleKeyTextMouseEnter(sender, e)
+        Call DmrVoiceEncryption.OnEditorMouseLeave(sender, e)
     End Sub
 
     Private Sub cboDmrVoiceEnc_1000_DropDownClosed(sender As Object, e As EventArgs) Handles KeyComboBox.DropDownClosed
-        Call VoiceEncHandler.HandleComboDropDownClosed(sender, e)
+        Call DmrVoiceEncryption.OnComboDropDownClosed(sender, e)
     End Sub
 
     Private Sub cboDmrVoiceEnc_1000_LostFocus(sender As Object, e As EventArgs) Handles KeyComboBox.LostFocus
-        Call VoiceEncHandler.HandleComboLostFocus(sender, e)
+        Call DmrVoiceEncryption.OnComboLostFocus(sender, e)
     End Sub
 
     Private Sub frmDmrVoiceEnc_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         If mbDmrVoiceEnc_FormReady Then
-            Call VoiceEncHandler.HandleResize(sender, e)
+            Call DmrVoiceEncryption.OnFormResize(sender, e)
         End If
     End Sub
 
     Private Sub frmDmrVoiceEnc_MouseClick(sender As Object, e As MouseEventArgs) Handles Me.MouseClick
-        Call VoiceEncHandler.HideTip()
+        Call DmrVoiceEncryption.EndEditIfActive()
     End Sub
 
     Private Sub lblDmrVoiceEnc_0001_Click(sender As Object, e As EventArgs) Handles HintLabel.Click
-        Call VoiceEncHandler.HideTip()
+        Call DmrVoiceEncryption.EndEditIfActive()
     End Sub
 
     Private Sub DmrVoiceEncCtl_MouseEnter(sender As Object, e As EventArgs) Handles AddButton.MouseEnter, DeleteButton.MouseEnter, DeleteAllButton.MouseEnter, AutoGenerateButton.MouseEnter, InsertButton.MouseEnter, GroupCountBox.MouseEnter, GroupCountLabel.MouseEnter, KeyOnlyCheck.MouseEnter
@@ -143,11 +143,11 @@ pErr:
             lInd = 1001
         End If
 
-        Call VoiceEncHandler.ShowTip(lInd)
+        Call DmrVoiceEncryption.ShowHintForIndex(lInd)
     End Sub
 
     Private Sub DmrVoiceEncCtl_MouseLeave(sender As Object, e As EventArgs) Handles AddButton.MouseLeave, DeleteButton.MouseLeave, DeleteAllButton.MouseLeave, AutoGenerateButton.MouseLeave, InsertButton.MouseLeave, GroupCountBox.MouseLeave, GroupCountLabel.MouseLeave, KeyOnlyCheck.MouseLeave
-        Call VoiceEncHandler.HideTipAt("", -1)
+        Call DmrVoiceEncryption.ShowHint("", -1)
     End Sub
 
 End Class

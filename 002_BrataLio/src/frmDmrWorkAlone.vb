@@ -1,19 +1,19 @@
 Public Class frmDmrWorkAlone
     Private Sub frmDmrWorkAlone_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        If FeatureFlags.IsInitialized Then
-            AppState.BeginSession()
+        If ExtConfigModule.ExtensionEnabled Then
+            ProgramOptMask_Inc()
             Dim icon_2 As New Icon(Application.StartupPath + "\Icon.ico", 16, 16)
             Me.Icon = icon_2
-            RadioController.InitializePage()
-            AppState.EndSession()
+            DmrWorkAloneModule.InitializeWorkAlone()
+            ProgramOptMask_Dec()
 
         End If
 
     End Sub
 
     Private Sub frmDmrWorkAlone_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If Not ShutdownGuard.CanClose Then
-            ' The form stays open while ShutdownGuard.CanClose is false.
+        If Not DmrConfigModule.CanClose Then
+            ' The form stays open while DmrConfigModule.CanClose is false.
             e.Cancel = True
         End If
     End Sub
@@ -22,24 +22,24 @@ Public Class frmDmrWorkAlone
     End Sub
 
     Private Sub chkDmrWorkAlone_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SoloWorkCheck.CheckedChanged
-        ' Settings are written only while BusyState is 0, so change events raised while it is
+        ' Settings are written only while giPcProgramOptMask is 0, so change events raised while it is
         ' nonzero leave stored settings untouched.
-        If AppState.BusyState = 0 Then
+        If giPcProgramOptMask = 0 Then
             Dim tag As Integer = Val(CType(sender, CheckBox).Tag.ToString)
             If tag = 0 Then
-                RadioController.ApplyCheckSetting(tag)
+                DmrWorkAloneModule.WriteCheckBoxToBuffer(tag)
                 ' The other controls' enabled state always follows the checkbox.
-                RadioController.UpdateControlsEnabled(CType(sender, CheckBox).Checked)
+                DmrWorkAloneModule.SetOptionsEnabled(CType(sender, CheckBox).Checked)
             End If
         End If
     End Sub
 
     Private Sub cboDmrWorkAlone_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResponseTimeoutCombo.SelectedIndexChanged, ReminderTimeCombo.SelectedIndexChanged, ReminderTypeCombo.SelectedIndexChanged
-        If AppState.BusyState = 0 Then
+        If giPcProgramOptMask = 0 Then
             ' Combo tags 0, 1 and 2 pick which setting is written; a non-numeric Tag gives 0
             ' through Val.
             Dim tag As Integer = Val(CType(sender, ComboBox).Tag.ToString)
-            RadioController.ApplyComboSetting(tag)
+            DmrWorkAloneModule.WriteOptionToBuffer(tag)
         End If
     End Sub
 
@@ -52,9 +52,9 @@ Public Class frmDmrWorkAlone
         Else
             tag_int = Val(CType(sender, Control).Tag.ToString)
         End If
-        RadioController.ShowControlHelp(tag_int, RadioController.GetControlText(CType(sender, Control)))
+        DmrWorkAloneModule.ShowOptionHint(tag_int, DmrWorkAloneModule.GetLeftOffsetToForm(CType(sender, Control)))
     End Sub
     Private Sub DmrWorkAloneCtl_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ResponseTimeoutCombo.MouseLeave, ReminderTimeCombo.MouseLeave, ReminderTypeCombo.MouseLeave, SoloWorkCheck.MouseLeave, ResponseTimeoutLabel.MouseLeave, ReminderTimeLabel.MouseLeave, ReminderTypeLabel.MouseLeave
-        RadioController.ShowStatusText([String].Empty, -1)
+        DmrWorkAloneModule.ShowHoverLabel([String].Empty, -1)
     End Sub
 End Class
