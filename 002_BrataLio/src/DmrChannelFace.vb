@@ -131,15 +131,15 @@ Module DmrChannelFace
 
         ' Every exit path below, including the error handler, must call DecrementOptMask exactly
         ' once to balance this.
-        MultiMain.IncrementOptMask()
+        ProgramOptMask_Inc()
 
         If LoadExtendedConfig() = False Then
-            MultiMain.DecrementOptMask()
+            ProgramOptMask_Dec()
             Return False
         End If
 
         If BuildParamDefinitions() = False Then
-            MultiMain.DecrementOptMask()
+            ProgramOptMask_Dec()
             Return False
         End If
 
@@ -177,13 +177,13 @@ Module DmrChannelFace
 
         LoadColumnVisibility()
 
-        MultiMain.DecrementOptMask()
+        ProgramOptMask_Dec()
 
         Return True
 
 EH:
-        MultiMain.DecrementOptMask()
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_InitOp  261001_090912")
+        ProgramOptMask_Dec()
+        ShowErr("modDmrChannelFace->DmrChannelFace_InitOp  261001_090912")
         Return False
     End Function
 
@@ -217,7 +217,7 @@ EH:
         Return True
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_OnFormActivated  261001_090913")
+        ShowErr("modDmrChannelFace->DmrChannelFace_OnFormActivated  261001_090913")
         Return False
     End Function
 
@@ -245,7 +245,7 @@ EH:
         Return True
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_CopyCur 261008_113906")
+        ShowErr("modDmrChannelFace->DmrChannelFace_CopyCur 261008_113906")
         Return False
     End Function
 
@@ -269,7 +269,7 @@ EH:
         Return True
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_PasteCur 261008_113906")
+        ShowErr("modDmrChannelFace->DmrChannelFace_PasteCur 261008_113906")
         Return False
     End Function
 
@@ -303,7 +303,7 @@ EH:
         Return iNewNo
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_PasteAsNew 261008_113906")
+        ShowErr("modDmrChannelFace->DmrChannelFace_PasteAsNew 261008_113906")
         Return 0
     End Function
 
@@ -336,7 +336,7 @@ EH:
         Return True
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_CrossCopy 261008_113906")
+        ShowErr("modDmrChannelFace->DmrChannelFace_CrossCopy 261008_113906")
         Return False
     End Function
 
@@ -351,16 +351,16 @@ EH:
 
         If ObjectMode = 0 Then
             ' Menu tags "1" to "5" identify the action; the VFO menu has no "3" or "5".
-            AddMenuItem(cms, StringTable.Texts(3319), "1", True)
-            AddMenuItem(cms, StringTable.Texts(3338), "2", HasClipboard())
-            AddMenuItem(cms, StringTable.Texts(3345), "3", HasClipboard())
-            AddMenuItem(cms, StringTable.Texts(3346), "4", HasClipboard())
+            AddMenuItem(cms, mstrSoftFace(3319), "1", True)
+            AddMenuItem(cms, mstrSoftFace(3338), "2", HasClipboard())
+            AddMenuItem(cms, mstrSoftFace(3345), "3", HasClipboard())
+            AddMenuItem(cms, mstrSoftFace(3346), "4", HasClipboard())
             cms.Items.Add(New ToolStripSeparator)
-            AddMenuItem(cms, StringTable.Texts(3347), "5", True)
+            AddMenuItem(cms, mstrSoftFace(3347), "5", True)
         Else
-            AddMenuItem(cms, StringTable.Texts(3349), "1", True)
-            AddMenuItem(cms, StringTable.Texts(3350), "2", HasClipboard())
-            AddMenuItem(cms, StringTable.Texts(3352), "4", HasClipboard())
+            AddMenuItem(cms, mstrSoftFace(3349), "1", True)
+            AddMenuItem(cms, mstrSoftFace(3350), "2", HasClipboard())
+            AddMenuItem(cms, mstrSoftFace(3352), "4", HasClipboard())
         End If
 
         ' The previous menu is disposed before it is replaced.
@@ -375,7 +375,7 @@ EH:
         Return True
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_MenuShow 261008_113906")
+        ShowErr("modDmrChannelFace->DmrChannelFace_MenuShow 261008_113906")
         Return False
     End Function
 
@@ -425,7 +425,7 @@ EH:
         Return True
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_Get_ExtCfg  261001_090914")
+        ShowErr("modDmrChannelFace->DmrChannelFace_Get_ExtCfg  261001_090914")
         Return False
     End Function
 
@@ -526,7 +526,7 @@ EH:
         Dim i As Integer
 
         For i = 0 To 124
-            If IniFile.ReadIniValue("DMR_Channel", GetRowCheckKey(i)) = "1" Then
+            If ReadIni("DMR_Channel", GetRowCheckKey(i)) = "1" Then
                 _rowChecks(i) = True
             Else
                 _rowChecks(i) = False
@@ -535,7 +535,7 @@ EH:
 
         Return True
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_RowChkLoad  261001_090915")
+        ShowErr("modDmrChannelFace->DmrChannelFace_RowChkLoad  261001_090915")
         Return False
     End Function
 
@@ -546,7 +546,7 @@ EH:
         Dim strV As String
 
         For i = 0 To 3
-            strV = IniFile.ReadIniValue("DMR_Channel", GetColumnKey(i))
+            strV = ReadIni("DMR_Channel", GetColumnKey(i))
             ' A missing value (empty or "Error") shows the column. The row checks below count only
             ' "1".
             If strV = "1" OrElse strV = "Error" OrElse strV = "" Then
@@ -562,7 +562,7 @@ EH:
         Return True
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_ColLoad  261001_090916")
+        ShowErr("modDmrChannelFace->DmrChannelFace_ColLoad  261001_090916")
         Return False
     End Function
 
@@ -715,7 +715,7 @@ EH:
 
         Return True
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_ColFit  261001_090917")
+        ShowErr("modDmrChannelFace->DmrChannelFace_ColFit  261001_090917")
         Return False
     End Function
 
@@ -747,9 +747,9 @@ EH:
         If bSave = True Then
             For i = 0 To 3
                 If _columnVisible(i) = True Then
-                    IniFile.WriteIniValue("DMR_Channel", GetColumnKey(i), "1")
+                    WriteIni("DMR_Channel", GetColumnKey(i), "1")
                 Else
-                    IniFile.WriteIniValue("DMR_Channel", GetColumnKey(i), "0")
+                    WriteIni("DMR_Channel", GetColumnKey(i), "0")
                 End If
             Next
         End If
@@ -757,7 +757,7 @@ EH:
         Return True
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_ColApply  261001_090918")
+        ShowErr("modDmrChannelFace->DmrChannelFace_ColApply  261001_090918")
         Return False
     End Function
 
@@ -782,18 +782,18 @@ EH:
             _columnVisible(iCol) = Not _columnVisible(iCol)
             ApplyColumnVisibility(True)
             If _columnVisible(iCol) = True Then
-                ShowHint(String.Format(StringTable.Texts(3436), GetColumnTitle(iCol)))
+                ShowHint(String.Format(mstrSoftFace(3436), GetColumnTitle(iCol)))
             Else
-                ShowHint(String.Format(StringTable.Texts(3437), GetColumnTitle(iCol)))
+                ShowHint(String.Format(mstrSoftFace(3437), GetColumnTitle(iCol)))
             End If
         ElseIf iCode >= 0 AndAlso iCode <= 124 Then
             _rowChecks(iCode) = Not _rowChecks(iCode)
             If _rowChecks(iCode) = True Then
-                IniFile.WriteIniValue("DMR_Channel", GetRowCheckKey(iCode), "1")
-                ShowHint(String.Format(StringTable.Texts(3438), _paramNames(iRow)))
+                WriteIni("DMR_Channel", GetRowCheckKey(iCode), "1")
+                ShowHint(String.Format(mstrSoftFace(3438), _paramNames(iRow)))
             Else
-                IniFile.WriteIniValue("DMR_Channel", GetRowCheckKey(iCode), "0")
-                ShowHint(String.Format(StringTable.Texts(3439), _paramNames(iRow)))
+                WriteIni("DMR_Channel", GetRowCheckKey(iCode), "0")
+                ShowHint(String.Format(mstrSoftFace(3439), _paramNames(iRow)))
             End If
 
             BuildChannelColumns()
@@ -805,7 +805,7 @@ EH:
         Return 1
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_RowToggle  261001_090919")
+        ShowErr("modDmrChannelFace->DmrChannelFace_RowToggle  261001_090919")
         Return 0
     End Function
 
@@ -925,20 +925,20 @@ EH:
         Return pt.X
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_ColLeft  261001_090920")
+        ShowErr("modDmrChannelFace->DmrChannelFace_ColLeft  261001_090920")
         Return DMRCHF_FACE_LEFT
     End Function
 
     Friend Function GetColumnTitle(ByVal iCol As Integer) As String  ' iCol 0~3
         Select Case iCol
             Case 0
-                Return StringTable.Texts(3440)
+                Return mstrSoftFace(3440)
             Case 1
-                Return StringTable.Texts(3441)
+                Return mstrSoftFace(3441)
             Case 2
-                Return StringTable.Texts(3442)
+                Return mstrSoftFace(3442)
             Case 3
-                Return StringTable.Texts(3443)
+                Return mstrSoftFace(3443)
             Case Else
                 Return ""
         End Select
@@ -971,7 +971,7 @@ EH:
         Return True
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_EditColHeader  261001_090921")
+        ShowErr("modDmrChannelFace->DmrChannelFace_EditColHeader  261001_090921")
         Return False
     End Function
 
@@ -1010,7 +1010,7 @@ EH:
         Return True
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_EditColHeaderRestore  261001_090922")
+        ShowErr("modDmrChannelFace->DmrChannelFace_EditColHeaderRestore  261001_090922")
         Return False
     End Function
 
@@ -1026,13 +1026,13 @@ EH:
         ' updated to the current language.
         If frmDmrChannel.dgvDmrChannel_0001.Columns.Count <> 3 Then
             frmDmrChannel.dgvDmrChannel_0001.Columns.Clear()
-            frmDmrChannel.dgvDmrChannel_0001.Columns.Add("colName", StringTable.Texts(3444))
-            frmDmrChannel.dgvDmrChannel_0001.Columns.Add("colVal", StringTable.Texts(3445))
-            frmDmrChannel.dgvDmrChannel_0001.Columns.Add("colChk", StringTable.Texts(3446))
+            frmDmrChannel.dgvDmrChannel_0001.Columns.Add("colName", mstrSoftFace(3444))
+            frmDmrChannel.dgvDmrChannel_0001.Columns.Add("colVal", mstrSoftFace(3445))
+            frmDmrChannel.dgvDmrChannel_0001.Columns.Add("colChk", mstrSoftFace(3446))
         Else
-            frmDmrChannel.dgvDmrChannel_0001.Columns(0).HeaderText = StringTable.Texts(3444)
-            frmDmrChannel.dgvDmrChannel_0001.Columns(1).HeaderText = StringTable.Texts(3445)
-            frmDmrChannel.dgvDmrChannel_0001.Columns(2).HeaderText = StringTable.Texts(3446)
+            frmDmrChannel.dgvDmrChannel_0001.Columns(0).HeaderText = mstrSoftFace(3444)
+            frmDmrChannel.dgvDmrChannel_0001.Columns(1).HeaderText = mstrSoftFace(3445)
+            frmDmrChannel.dgvDmrChannel_0001.Columns(2).HeaderText = mstrSoftFace(3446)
         End If
 
         frmDmrChannel.dgvDmrChannel_0001.Columns(2).Width = 46
@@ -1062,7 +1062,7 @@ EH:
 
 EH:
         frmDmrChannel.dgvDmrChannel_0001.ResumeLayout(True)
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_BuildParamRows  261001_090923")
+        ShowErr("modDmrChannelFace->DmrChannelFace_BuildParamRows  261001_090923")
         Return False
     End Function
 
@@ -1095,10 +1095,10 @@ EH:
 
         dgv.Columns.Clear()
 
-        dgv.Columns.Add("colName", StringTable.Texts(3440))
-        dgv.Columns.Add("colType", StringTable.Texts(1020))
-        dgv.Columns.Add("colRx", StringTable.Texts(3442))
-        dgv.Columns.Add("colTx", StringTable.Texts(3443))
+        dgv.Columns.Add("colName", mstrSoftFace(3440))
+        dgv.Columns.Add("colType", mstrSoftFace(1020))
+        dgv.Columns.Add("colRx", mstrSoftFace(3442))
+        dgv.Columns.Add("colTx", mstrSoftFace(3443))
 
         dgv.Columns(0).Width = DMRCHF_NAME_W_BASE
         dgv.Columns(1).Width = 60
@@ -1127,14 +1127,14 @@ EH:
 
         dgv.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         dgv.RowHeadersDefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        dgv.TopLeftHeaderCell.Value = StringTable.Texts(3447)
+        dgv.TopLeftHeaderCell.Value = mstrSoftFace(3447)
 
         ApplyColumnVisibility(False)
 
         Return True
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_BuildListCols  261001_090924")
+        ShowErr("modDmrChannelFace->DmrChannelFace_BuildListCols  261001_090924")
         Return False
     End Function
 
@@ -1194,189 +1194,189 @@ EH:
 
         ' What _paramMax means depends on the type: the maximum for numbers, the bit number for
         ' bits, the mask for enum bits, and the table index for references.
-        SetParamDefinition(iCodeX, 3, StringTable.Texts(3448), DMRCHF_TYP_ENUM, 64, -1, StringTable.Texts(3449))
+        SetParamDefinition(iCodeX, 3, mstrSoftFace(3448), DMRCHF_TYP_ENUM, 64, -1, mstrSoftFace(3449))
         iCodeX += 1
 
-        SetParamDefinition(iCodeX, 0, StringTable.Texts(3440), DMRCHF_TYP_TEXT, 48, 16, "")
+        SetParamDefinition(iCodeX, 0, mstrSoftFace(3440), DMRCHF_TYP_TEXT, 48, 16, "")
         iCodeX += 1
 
-        SetParamDefinition(iCodeX, 1, StringTable.Texts(3442), DMRCHF_TYP_TEXT, 0, 0, "")
+        SetParamDefinition(iCodeX, 1, mstrSoftFace(3442), DMRCHF_TYP_TEXT, 0, 0, "")
         iCodeX += 1
 
-        SetParamDefinition(iCodeX, 2, StringTable.Texts(3443), DMRCHF_TYP_TEXT, 4, 0, "")
+        SetParamDefinition(iCodeX, 2, mstrSoftFace(3443), DMRCHF_TYP_TEXT, 4, 0, "")
         iCodeX += 1
 
         If iOneVfo = 0 Then
 
-            SetParamDefinition(iCodeX, 4, StringTable.Texts(3450), DMRCHF_TYP_ENUM, 65, -1, "1|2")
+            SetParamDefinition(iCodeX, 4, mstrSoftFace(3450), DMRCHF_TYP_ENUM, 65, -1, "1|2")
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 5, StringTable.Texts(3451), DMRCHF_TYP_NUM, 66, 15, "")
+            SetParamDefinition(iCodeX, 5, mstrSoftFace(3451), DMRCHF_TYP_NUM, 66, 15, "")
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 6, StringTable.Texts(3452), DMRCHF_TYP_NUM, 67, 15, "")
+            SetParamDefinition(iCodeX, 6, mstrSoftFace(3452), DMRCHF_TYP_NUM, 67, 15, "")
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 7, StringTable.Texts(3453), DMRCHF_TYP_ENUM, 70, -1, StringTable.Texts(3454))
+            SetParamDefinition(iCodeX, 7, mstrSoftFace(3453), DMRCHF_TYP_ENUM, 70, -1, mstrSoftFace(3454))
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 8, StringTable.Texts(3455), DMRCHF_TYP_NUM, 89, 16, "")
+            SetParamDefinition(iCodeX, 8, mstrSoftFace(3455), DMRCHF_TYP_NUM, 89, 16, "")
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 9, StringTable.Texts(3456), DMRCHF_TYP_NUM, 90, &HFF, "")
+            SetParamDefinition(iCodeX, 9, mstrSoftFace(3456), DMRCHF_TYP_NUM, 90, &HFF, "")
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 10, StringTable.Texts(3457), DMRCHF_TYP_NUM, 91, &HFF, "")
+            SetParamDefinition(iCodeX, 10, mstrSoftFace(3457), DMRCHF_TYP_NUM, 91, &HFF, "")
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 11, StringTable.Texts(3458), DMRCHF_TYP_ENUM, 81, -1, StringTable.Texts(3459))
+            SetParamDefinition(iCodeX, 11, mstrSoftFace(3458), DMRCHF_TYP_ENUM, 81, -1, mstrSoftFace(3459))
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 12, StringTable.Texts(3460), DMRCHF_TYP_ENUM, 86, 0, StringTable.Texts(3461))
+            SetParamDefinition(iCodeX, 12, mstrSoftFace(3460), DMRCHF_TYP_ENUM, 86, 0, mstrSoftFace(3461))
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 13, "GPS", DMRCHF_TYP_ENUM, 87, 0, StringTable.Texts(3461))
+            SetParamDefinition(iCodeX, 13, "GPS", DMRCHF_TYP_ENUM, 87, 0, mstrSoftFace(3461))
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 14, StringTable.Texts(3462), DMRCHF_TYP_ENUM, 88, 0, StringTable.Texts(3461))
+            SetParamDefinition(iCodeX, 14, mstrSoftFace(3462), DMRCHF_TYP_ENUM, 88, 0, mstrSoftFace(3461))
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 15, StringTable.Texts(3463), DMRCHF_TYP_NUM, 95, 495, "")
+            SetParamDefinition(iCodeX, 15, mstrSoftFace(3463), DMRCHF_TYP_NUM, 95, 495, "")
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 16, StringTable.Texts(3464), DMRCHF_TYP_NUM, 97, 60, "")
+            SetParamDefinition(iCodeX, 16, mstrSoftFace(3464), DMRCHF_TYP_NUM, 97, 60, "")
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 17, StringTable.Texts(3465), DMRCHF_TYP_NUM, 98, 60, "")
+            SetParamDefinition(iCodeX, 17, mstrSoftFace(3465), DMRCHF_TYP_NUM, 98, 60, "")
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 18, StringTable.Texts(3466), DMRCHF_TYP_REF, 68, DMRCHF_REF_CONTACT, "")
+            SetParamDefinition(iCodeX, 18, mstrSoftFace(3466), DMRCHF_TYP_REF, 68, DMRCHF_REF_CONTACT, "")
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 19, StringTable.Texts(3467), DMRCHF_TYP_REF, 69, DMRCHF_REF_RXGRP, "")
+            SetParamDefinition(iCodeX, 19, mstrSoftFace(3467), DMRCHF_TYP_REF, 69, DMRCHF_REF_RXGRP, "")
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 20, StringTable.Texts(3468), DMRCHF_TYP_REF, 92, DMRCHF_REF_SCAN, "")
+            SetParamDefinition(iCodeX, 20, mstrSoftFace(3468), DMRCHF_TYP_REF, 92, DMRCHF_REF_SCAN, "")
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 21, StringTable.Texts(3469), DMRCHF_TYP_REF, 80, DMRCHF_REF_ENC, "")
+            SetParamDefinition(iCodeX, 21, mstrSoftFace(3469), DMRCHF_TYP_REF, 80, DMRCHF_REF_ENC, "")
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 22, StringTable.Texts(3470), DMRCHF_TYP_REF, 99, DMRCHF_REF_RADIOID, "")
+            SetParamDefinition(iCodeX, 22, mstrSoftFace(3470), DMRCHF_TYP_REF, 99, DMRCHF_REF_RADIOID, "")
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 23, StringTable.Texts(3471), DMRCHF_TYP_REF, 71, DMRCHF_REF_EMG, "")
+            SetParamDefinition(iCodeX, 23, mstrSoftFace(3471), DMRCHF_TYP_REF, 71, DMRCHF_REF_EMG, "")
             iCodeX += 1
 
             ' The type row also writes offset 64 as a whole byte (1 or 255); these bit rows share
             ' that byte.
-            SetParamDefinition(iCodeX, 24, StringTable.Texts(3642), DMRCHF_TYP_BIT, 64, 1, "")
+            SetParamDefinition(iCodeX, 24, mstrSoftFace(3642), DMRCHF_TYP_BIT, 64, 1, "")
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 25, StringTable.Texts(3643), DMRCHF_TYP_BIT, 64, 2, "")
+            SetParamDefinition(iCodeX, 25, mstrSoftFace(3643), DMRCHF_TYP_BIT, 64, 2, "")
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 26, StringTable.Texts(3644), DMRCHF_TYP_ENUMBIT, 64, 8, StringTable.Texts(3645))
+            SetParamDefinition(iCodeX, 26, mstrSoftFace(3644), DMRCHF_TYP_ENUMBIT, 64, 8, mstrSoftFace(3645))
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 27, StringTable.Texts(3646), DMRCHF_TYP_BIT, 64, 5, "")
+            SetParamDefinition(iCodeX, 27, mstrSoftFace(3646), DMRCHF_TYP_BIT, 64, 5, "")
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 28, StringTable.Texts(3474), DMRCHF_TYP_ENUMBIT, 13, 5, StringTable.Texts(3475))
+            SetParamDefinition(iCodeX, 28, mstrSoftFace(3474), DMRCHF_TYP_ENUMBIT, 13, 5, mstrSoftFace(3475))
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 29, StringTable.Texts(3485), DMRCHF_TYP_ENUMBIT, 12, 1, StringTable.Texts(3486))
+            SetParamDefinition(iCodeX, 29, mstrSoftFace(3485), DMRCHF_TYP_ENUMBIT, 12, 1, mstrSoftFace(3486))
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 30, StringTable.Texts(3473), DMRCHF_TYP_BIT, 12, 7, "")
+            SetParamDefinition(iCodeX, 30, mstrSoftFace(3473), DMRCHF_TYP_BIT, 12, 7, "")
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 31, StringTable.Texts(3647), DMRCHF_TYP_REF, 94, DMRCHF_REF_MSG, "")
+            SetParamDefinition(iCodeX, 31, mstrSoftFace(3647), DMRCHF_TYP_REF, 94, DMRCHF_REF_MSG, "")
             iCodeX += 1
         Else
 
-            SetParamDefinition(iCodeX, 100, StringTable.Texts(3472), DMRCHF_TYP_TEXT, 16, 4, "")
+            SetParamDefinition(iCodeX, 100, mstrSoftFace(3472), DMRCHF_TYP_TEXT, 16, 4, "")
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 101, StringTable.Texts(3473), DMRCHF_TYP_BIT, 12, 7, "")
+            SetParamDefinition(iCodeX, 101, mstrSoftFace(3473), DMRCHF_TYP_BIT, 12, 7, "")
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 102, StringTable.Texts(3474), DMRCHF_TYP_ENUMBIT, 13, 5, StringTable.Texts(3475))
+            SetParamDefinition(iCodeX, 102, mstrSoftFace(3474), DMRCHF_TYP_ENUMBIT, 13, 5, mstrSoftFace(3475))
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 103, StringTable.Texts(3476), DMRCHF_TYP_ENUMBIT, 13, 4, StringTable.Texts(3477))
+            SetParamDefinition(iCodeX, 103, mstrSoftFace(3476), DMRCHF_TYP_ENUMBIT, 13, 4, mstrSoftFace(3477))
             iCodeX += 1
 
             SetParamDefinition(iCodeX, 104, "VOX", DMRCHF_TYP_BIT, 13, 7, "")
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 105, StringTable.Texts(3478), DMRCHF_TYP_BIT, 14, 0, "")
+            SetParamDefinition(iCodeX, 105, mstrSoftFace(3478), DMRCHF_TYP_BIT, 14, 0, "")
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 106, StringTable.Texts(3479), DMRCHF_TYP_BIT, 14, 1, "")
+            SetParamDefinition(iCodeX, 106, mstrSoftFace(3479), DMRCHF_TYP_BIT, 14, 1, "")
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 107, StringTable.Texts(3480), DMRCHF_TYP_BIT, 14, 2, "")
+            SetParamDefinition(iCodeX, 107, mstrSoftFace(3480), DMRCHF_TYP_BIT, 14, 2, "")
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 108, StringTable.Texts(3481), DMRCHF_TYP_BIT, 14, 3, "")
+            SetParamDefinition(iCodeX, 108, mstrSoftFace(3481), DMRCHF_TYP_BIT, 14, 3, "")
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 109, StringTable.Texts(3482), DMRCHF_TYP_BIT, 14, 5, "")
+            SetParamDefinition(iCodeX, 109, mstrSoftFace(3482), DMRCHF_TYP_BIT, 14, 5, "")
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 110, StringTable.Texts(3483), DMRCHF_TYP_ENUMBIT, 15, 7, StringTable.Texts(3484))
+            SetParamDefinition(iCodeX, 110, mstrSoftFace(3483), DMRCHF_TYP_ENUMBIT, 15, 7, mstrSoftFace(3484))
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 111, StringTable.Texts(3485), DMRCHF_TYP_ENUMBIT, 12, 1, StringTable.Texts(3486))
+            SetParamDefinition(iCodeX, 111, mstrSoftFace(3485), DMRCHF_TYP_ENUMBIT, 12, 1, mstrSoftFace(3486))
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 112, StringTable.Texts(3487), DMRCHF_TYP_ENUMBIT, 12, 6, StringTable.Texts(3488))
+            SetParamDefinition(iCodeX, 112, mstrSoftFace(3487), DMRCHF_TYP_ENUMBIT, 12, 6, mstrSoftFace(3488))
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 113, StringTable.Texts(3489), DMRCHF_TYP_ENUMBIT, 12, 24, StringTable.Texts(3490))
+            SetParamDefinition(iCodeX, 113, mstrSoftFace(3489), DMRCHF_TYP_ENUMBIT, 12, 24, mstrSoftFace(3490))
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 114, StringTable.Texts(3491), DMRCHF_TYP_ENUMBIT, 12, 96, StringTable.Texts(3492))
+            SetParamDefinition(iCodeX, 114, mstrSoftFace(3491), DMRCHF_TYP_ENUMBIT, 12, 96, mstrSoftFace(3492))
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 115, StringTable.Texts(3493), DMRCHF_TYP_ENUMBIT, 15, &HC0, StringTable.Texts(3494))
+            SetParamDefinition(iCodeX, 115, mstrSoftFace(3493), DMRCHF_TYP_ENUMBIT, 15, &HC0, mstrSoftFace(3494))
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 116, StringTable.Texts(3495), DMRCHF_TYP_BIT, 13, 3, "")
+            SetParamDefinition(iCodeX, 116, mstrSoftFace(3495), DMRCHF_TYP_BIT, 13, 3, "")
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 117, StringTable.Texts(3496), DMRCHF_TYP_BIT, 13, 2, "")
+            SetParamDefinition(iCodeX, 117, mstrSoftFace(3496), DMRCHF_TYP_BIT, 13, 2, "")
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 118, StringTable.Texts(3497), DMRCHF_TYP_BIT, 14, 4, "")
+            SetParamDefinition(iCodeX, 118, mstrSoftFace(3497), DMRCHF_TYP_BIT, 14, 4, "")
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 119, "PTT ID", DMRCHF_TYP_ENUMBIT, 13, 3, StringTable.Texts(3498))
+            SetParamDefinition(iCodeX, 119, "PTT ID", DMRCHF_TYP_ENUMBIT, 13, 3, mstrSoftFace(3498))
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 120, StringTable.Texts(3499), DMRCHF_TYP_TONE, 8, -1, "")
+            SetParamDefinition(iCodeX, 120, mstrSoftFace(3499), DMRCHF_TYP_TONE, 8, -1, "")
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 121, StringTable.Texts(3500), DMRCHF_TYP_TONE, 10, -1, "")
+            SetParamDefinition(iCodeX, 121, mstrSoftFace(3500), DMRCHF_TYP_TONE, 10, -1, "")
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 122, StringTable.Texts(3501), DMRCHF_TYP_SCPFRE, 33, -1, "")
+            SetParamDefinition(iCodeX, 122, mstrSoftFace(3501), DMRCHF_TYP_SCPFRE, 33, -1, "")
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 123, StringTable.Texts(3502), DMRCHF_TYP_MEASCODE, 35, 8, "")
+            SetParamDefinition(iCodeX, 123, mstrSoftFace(3502), DMRCHF_TYP_MEASCODE, 35, 8, "")
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 124, StringTable.Texts(3503), DMRCHF_TYP_SPECODE, 40, 4, "")
+            SetParamDefinition(iCodeX, 124, mstrSoftFace(3503), DMRCHF_TYP_SPECODE, 40, 4, "")
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 125, StringTable.Texts(3648), DMRCHF_TYP_ENUMBIT, 15, &H18, StringTable.Texts(3649))
+            SetParamDefinition(iCodeX, 125, mstrSoftFace(3648), DMRCHF_TYP_ENUMBIT, 15, &H18, mstrSoftFace(3649))
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 126, StringTable.Texts(3650), DMRCHF_TYP_ENUMBIT, 32, &HF, "0|1|2|3|4|5|6|7|8|9|10|11|12|13|14|15")
+            SetParamDefinition(iCodeX, 126, mstrSoftFace(3650), DMRCHF_TYP_ENUMBIT, 32, &HF, "0|1|2|3|4|5|6|7|8|9|10|11|12|13|14|15")
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 127, StringTable.Texts(3651), DMRCHF_TYP_ENUMBIT, 32, &HF0, "0|1|2|3|4|5|6|7|8|9|10|11|12|13|14|15")
+            SetParamDefinition(iCodeX, 127, mstrSoftFace(3651), DMRCHF_TYP_ENUMBIT, 32, &HF0, "0|1|2|3|4|5|6|7|8|9|10|11|12|13|14|15")
             iCodeX += 1
         End If
 
@@ -1391,7 +1391,7 @@ EH:
         BuildChannelColumns()
 
         BeautifyGrid(frmDmrChannel.dgvDmrChannel_0001)
-        frmDmrChannel.dgvDmrChannel_0001.TopLeftHeaderCell.Value = StringTable.Texts(3447)
+        frmDmrChannel.dgvDmrChannel_0001.TopLeftHeaderCell.Value = mstrSoftFace(3447)
 
         frmDmrChannel.dgvDmrChannel_0000.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         frmDmrChannel.dgvDmrChannel_0000.RowHeadersDefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
@@ -1401,7 +1401,7 @@ EH:
         Return True
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_InitContacts  261001_090925")
+        ShowErr("modDmrChannelFace->DmrChannelFace_InitContacts  261001_090925")
         Return False
     End Function
 
@@ -1418,28 +1418,28 @@ EH:
         Return True
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_SetRow  261001_090926")
+        ShowErr("modDmrChannelFace->DmrChannelFace_SetRow  261001_090926")
         Return False
     End Function
 
     Friend Function ShowFace() As Boolean
         On Error GoTo EH
 
-        frmDmrChannel.btnDmrChannel_0000.Text = StringTable.Texts(3623)
-        frmDmrChannel.btnDmrChannel_0001.Text = StringTable.Texts(3624)
-        frmDmrChannel.btnDmrChannel_0002.Text = StringTable.Texts(3625)
-        frmDmrChannel.btnDmrChannel_0003.Text = StringTable.Texts(3626)
-        frmDmrChannel.btnDmrChannel_0004.Text = StringTable.Texts(3627)
+        frmDmrChannel.btnDmrChannel_0000.Text = mstrSoftFace(3623)
+        frmDmrChannel.btnDmrChannel_0001.Text = mstrSoftFace(3624)
+        frmDmrChannel.btnDmrChannel_0002.Text = mstrSoftFace(3625)
+        frmDmrChannel.btnDmrChannel_0003.Text = mstrSoftFace(3626)
+        frmDmrChannel.btnDmrChannel_0004.Text = mstrSoftFace(3627)
 
-        frmDmrChannel.lblDmrChannel_0002.Text = StringTable.Texts(3628)
-        frmDmrChannel.lblDmrChannel_0003.Text = StringTable.Texts(3652)
+        frmDmrChannel.lblDmrChannel_0002.Text = mstrSoftFace(3628)
+        frmDmrChannel.lblDmrChannel_0003.Text = mstrSoftFace(3652)
         FillZoneCombo()
 
         _suppressComboEvents = True
-        frmDmrChannel.lblDmrChannel_0004.Text = StringTable.Texts(3658)
+        frmDmrChannel.lblDmrChannel_0004.Text = mstrSoftFace(3658)
         frmDmrChannel.cboDmrChannel_4000.Items.Clear()
-        frmDmrChannel.cboDmrChannel_4000.Items.Add(StringTable.Texts(3659))
-        frmDmrChannel.cboDmrChannel_4000.Items.Add(StringTable.Texts(3660))
+        frmDmrChannel.cboDmrChannel_4000.Items.Add(mstrSoftFace(3659))
+        frmDmrChannel.cboDmrChannel_4000.Items.Add(mstrSoftFace(3660))
         frmDmrChannel.cboDmrChannel_4000.SelectedIndex = ObjectMode
         frmDmrChannel.cboDmrChannel_2000.Enabled = (ObjectMode = 0)
         _suppressComboEvents = False
@@ -1453,7 +1453,7 @@ EH:
         frmDmrChannel.cboDmrChannel_3000.Left = iCtlZ
         frmDmrChannel.cboDmrChannel_3000.Width = iCtlW
 
-        frmDmrChannel.Text = StringTable.Texts(3121)
+        frmDmrChannel.Text = mstrSoftFace(3121)
         frmDmrChannel.lblDmrChannel_1000.Text = ""
         frmDmrChannel.lblDmrChannel_1000.Visible = False
         _hintText = ""
@@ -1463,7 +1463,7 @@ EH:
         Return True
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_ShowFace  261001_090927")
+        ShowErr("modDmrChannelFace->DmrChannelFace_ShowFace  261001_090927")
         Return False
     End Function
 
@@ -1550,12 +1550,12 @@ EH:
             DmrChannelModule.WriteFrequency(400000000L, DmrChannelModule.VfoAddress(iNewNo) + 4)
         End If
 
-        SetChannelName(iNewNo, String.Format(StringTable.Texts(3675), CStr(iNewNo)))
+        SetChannelName(iNewNo, String.Format(mstrSoftFace(3675), CStr(iNewNo)))
 
         Return True
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_EnsureVfoOne  261009_234204")
+        ShowErr("modDmrChannelFace->DmrChannelFace_EnsureVfoOne  261009_234204")
         Return False
     End Function
 
@@ -1615,7 +1615,7 @@ EH:
         SyncChannelCombo()
 
         If ObjectMode = 1 Then
-            ShowHint(StringTable.Texts(3669))
+            ShowHint(mstrSoftFace(3669))
             ShowVfoZoneHint()
         Else
             ShowHint("")
@@ -1624,7 +1624,7 @@ EH:
         Return True
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_ObjChanged  261001_090928")
+        ShowErr("modDmrChannelFace->DmrChannelFace_ObjChanged  261001_090928")
         Return False
     End Function
 
@@ -1642,7 +1642,7 @@ EH:
         Return 0
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_ObjFirstNo  261001_090929")
+        ShowErr("modDmrChannelFace->DmrChannelFace_ObjFirstNo  261001_090929")
         Return 0
     End Function
 
@@ -1661,7 +1661,7 @@ EH:
 
         For i = 1 To DmrZoneList.ZoneCount
             If DmrZoneList.ZoneVfos(i) = CurrentChannel Then
-                ShowHint(String.Format(StringTable.Texts(3668), CStr(i) & " " & DmrZoneList.GetZoneNameText(i)))
+                ShowHint(String.Format(mstrSoftFace(3668), CStr(i) & " " & DmrZoneList.GetZoneNameText(i)))
                 Return True
             End If
         Next i
@@ -1669,7 +1669,7 @@ EH:
         Return False
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_VfoZoneHint  261001_090930")
+        ShowErr("modDmrChannelFace->DmrChannelFace_VfoZoneHint  261001_090930")
         Return False
     End Function
 
@@ -1692,12 +1692,12 @@ EH:
 
         ' Both numbers must name used entries; the hint says which one is missing.
         If iVfo < 1 OrElse iVfo > 128 OrElse DmrChannelModule.IsVfoEmpty(iVfo) = True Then
-            ShowHint(StringTable.Texts(3674))
+            ShowHint(mstrSoftFace(3674))
             Return False
         End If
 
         If iCh < 1 OrElse DmrChannelModule.IsChannelEmpty(iCh) = True Then
-            ShowHint(StringTable.Texts(3673))
+            ShowHint(mstrSoftFace(3673))
             Return False
         End If
 
@@ -1714,11 +1714,11 @@ EH:
 
         RefreshParamGrid()
 
-        ShowHint(String.Format(StringTable.Texts(3672), CStr(iCh), CStr(DmrChannelModule.RecordLength)))
+        ShowHint(String.Format(mstrSoftFace(3672), CStr(iCh), CStr(DmrChannelModule.RecordLength)))
         Return True
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_FillVfoFromCh  261001_090931")
+        ShowErr("modDmrChannelFace->DmrChannelFace_FillVfoFromCh  261001_090931")
         Return False
     End Function
 
@@ -1735,14 +1735,14 @@ EH:
         End If
 
         If iVfo < 1 OrElse iVfo > 128 OrElse DmrChannelModule.IsVfoEmpty(iVfo) = True Then
-            ShowHint(StringTable.Texts(3674))
+            ShowHint(mstrSoftFace(3674))
             Return False
         End If
 
         Dim iNewNo As Integer = DmrChannelModule.AddChannel()
 
         If iNewNo < 1 Then
-            ShowHint(StringTable.Texts(3415))
+            ShowHint(mstrSoftFace(3415))
             Return False
         End If
 
@@ -1769,12 +1769,12 @@ EH:
 
         SelectChannelRow(iNewNo)
 
-        ShowHint(String.Format(StringTable.Texts(3672), "VFO " & CStr(iVfo), CStr(DmrChannelModule.RecordLength)))
+        ShowHint(String.Format(mstrSoftFace(3672), "VFO " & CStr(iVfo), CStr(DmrChannelModule.RecordLength)))
 
         Return True
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_NewChFromVfo  261001_090932")
+        ShowErr("modDmrChannelFace->DmrChannelFace_NewChFromVfo  261001_090932")
         Return False
     End Function
 
@@ -1811,9 +1811,9 @@ EH:
             frmDmrChannel.dgvDmrChannel_0000.Rows(iRow).Cells(0).Value = GetChannelName(i)
 
             If IsDigitalChannel(i) = True Then
-                frmDmrChannel.dgvDmrChannel_0000.Rows(iRow).Cells(1).Value = StringTable.Texts(3504)
+                frmDmrChannel.dgvDmrChannel_0000.Rows(iRow).Cells(1).Value = mstrSoftFace(3504)
             Else
-                frmDmrChannel.dgvDmrChannel_0000.Rows(iRow).Cells(1).Value = StringTable.Texts(3505)
+                frmDmrChannel.dgvDmrChannel_0000.Rows(iRow).Cells(1).Value = mstrSoftFace(3505)
             End If
 
             frmDmrChannel.dgvDmrChannel_0000.Rows(iRow).Cells(2).Value = GetChannelFrequency(i, False)
@@ -1829,9 +1829,9 @@ EH:
         Next i
 
         If ObjectMode = 1 Then
-            frmDmrChannel.lblDmrChannel_0000.Text = String.Format(StringTable.Texts(3661), DmrChannelModule.CountUsedVfos(), 128)
+            frmDmrChannel.lblDmrChannel_0000.Text = String.Format(mstrSoftFace(3661), DmrChannelModule.CountUsedVfos(), 128)
         Else
-            frmDmrChannel.lblDmrChannel_0000.Text = String.Format(StringTable.Texts(3506), frmDmrChannel.dgvDmrChannel_0000.Rows.Count, DmrChannelModule.ChannelCount)
+            frmDmrChannel.lblDmrChannel_0000.Text = String.Format(mstrSoftFace(3506), frmDmrChannel.dgvDmrChannel_0000.Rows.Count, DmrChannelModule.ChannelCount)
         End If
 
         AdjustLayout()
@@ -1840,7 +1840,7 @@ EH:
         Return True
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_DatToShow  261001_090933")
+        ShowErr("modDmrChannelFace->DmrChannelFace_DatToShow  261001_090933")
         Return False
     End Function
 
@@ -1979,7 +1979,7 @@ EH:
         Return True
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_AdjustSize  261001_090934")
+        ShowErr("modDmrChannelFace->DmrChannelFace_AdjustSize  261001_090934")
         Return False
     End Function
 
@@ -2024,31 +2024,31 @@ EH:
                     Return GetChannelFrequency(iNo, True)
                 End If
             Case DMRCHF_TYP_BIT
-                iByte = SoftAdjModule.FlashImage(iKey + _paramOffsets(iRow))
+                iByte = gbytMcuFlash(iKey + _paramOffsets(iRow))
                 ' For bit rows _paramMax is the bit number (0 to 7), not a mask.
                 If (iByte And (1 << _paramMax(iRow))) <> 0 Then
-                    Return StringTable.Texts(3507)
+                    Return mstrSoftFace(3507)
                 Else
-                    Return StringTable.Texts(3508)
+                    Return mstrSoftFace(3508)
                 End If
             Case DMRCHF_TYP_ENUMBIT
-                iByte = SoftAdjModule.FlashImage(iKey + _paramOffsets(iRow))
+                iByte = gbytMcuFlash(iKey + _paramOffsets(iRow))
                 ' Offset 13 with value 5 takes this path in both layouts. Here the bits are fixed
                 ' at 5 and 6 (32 and 64), and _paramMax is not used as a mask. Bit 5 is tested
                 ' first, so a byte with both bits set reads as the first choice.
                 If iCode = 102 OrElse (_paramOffsets(iRow) = 13 AndAlso _paramMax(iRow) = 5) Then
                     If (iByte And 32) <> 0 Then
-                        Return StringTable.Texts(3509)
+                        Return mstrSoftFace(3509)
                     ElseIf (iByte And 64) <> 0 Then
-                        Return StringTable.Texts(3510)
+                        Return mstrSoftFace(3510)
                     Else
-                        Return StringTable.Texts(3511)
+                        Return mstrSoftFace(3511)
                     End If
                 ElseIf iCode = 103 OrElse (_paramOffsets(iRow) = 13 AndAlso _paramMax(iRow) = 4) Then
                     If (iByte And 16) <> 0 Then
-                        Return StringTable.Texts(3512)
+                        Return mstrSoftFace(3512)
                     Else
-                        Return StringTable.Texts(3513)
+                        Return mstrSoftFace(3513)
                     End If
                 Else
                     Dim iBitOff As Integer = 0
@@ -2073,7 +2073,7 @@ EH:
                     Return ""
                 End If
                 ' The two tone bytes are passed with the higher offset first.
-                Return ChannelParameters.DecodeToneCode(SoftAdjModule.FlashImage(iKey + _paramOffsets(iRow) + 1), SoftAdjModule.FlashImage(iKey + _paramOffsets(iRow)))
+                Return modChannel.QtDqtIicToChar(gbytMcuFlash(iKey + _paramOffsets(iRow) + 1), gbytMcuFlash(iKey + _paramOffsets(iRow)))
             Case DMRCHF_TYP_SCPFRE
                 Return ReadCtcssTone(iKey + 33)
             Case DMRCHF_TYP_MEASCODE
@@ -2083,31 +2083,31 @@ EH:
             Case DMRCHF_TYP_ENUM
                 If iCode = 3 Then
                     If IsDigitalChannel(iNo) = True Then
-                        Return StringTable.Texts(3504)
+                        Return mstrSoftFace(3504)
                     Else
-                        Return StringTable.Texts(3505)
+                        Return mstrSoftFace(3505)
                     End If
                 ElseIf iCode = 4 Then
-                    iV = SoftAdjModule.FlashImage(iKey + 65)
+                    iV = gbytMcuFlash(iKey + 65)
                     If iV = 2 Then
                         Return "2"
                     Else
                         Return "1"
                     End If
                 ElseIf iCode = 7 Then
-                    If SoftAdjModule.FlashImage(iKey + 70) = 1 Then
-                        Return StringTable.Texts(3514)
+                    If gbytMcuFlash(iKey + 70) = 1 Then
+                        Return mstrSoftFace(3514)
                     Else
-                        Return StringTable.Texts(3515)
+                        Return mstrSoftFace(3515)
                     End If
                 ElseIf iCode = 11 Then
-                    Return GetCallTypeText(SoftAdjModule.FlashImage(iKey + 81))
+                    Return GetCallTypeText(gbytMcuFlash(iKey + 81))
                 ElseIf iCode = 12 OrElse iCode = 13 OrElse iCode = 14 Then
-                    iByte = SoftAdjModule.FlashImage(iKey + _paramOffsets(iRow))
+                    iByte = gbytMcuFlash(iKey + _paramOffsets(iRow))
                     If (iByte And 1) = 1 Then
-                        Return StringTable.Texts(3507)
+                        Return mstrSoftFace(3507)
                     Else
-                        Return StringTable.Texts(3508)
+                        Return mstrSoftFace(3508)
                     End If
                 End If
             Case DMRCHF_TYP_NUM
@@ -2115,9 +2115,9 @@ EH:
                     ' Code 15 is a 16-bit value at offsets 95 and 96, low byte first. All other
                     ' numbers are single bytes, where 255 means unset and bit 7 is ignored on
                     ' read.
-                    iV = SoftAdjModule.FlashImage(iKey + 95) + SoftAdjModule.FlashImage(iKey + 95 + 1) * 256
+                    iV = gbytMcuFlash(iKey + 95) + gbytMcuFlash(iKey + 95 + 1) * 256
                 Else
-                    iByte = SoftAdjModule.FlashImage(iKey + _paramOffsets(iRow))
+                    iByte = gbytMcuFlash(iKey + _paramOffsets(iRow))
                     If iByte = 255 Then
                         Return ""
                     End If
@@ -2127,7 +2127,7 @@ EH:
 
                 Return CStr(iV)
             Case DMRCHF_TYP_REF
-                iV = SoftAdjModule.FlashImage(iKey + _paramOffsets(iRow))
+                iV = gbytMcuFlash(iKey + _paramOffsets(iRow))
                 ' Reference bytes 0 and 255 both mean no reference. Any other value shows as
                 ' "number name".
                 If iV = 0 OrElse iV = &HFF Then
@@ -2140,14 +2140,14 @@ EH:
         Return ""
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_ParamGet  261001_090935")
+        ShowErr("modDmrChannelFace->DmrChannelFace_ParamGet  261001_090935")
         Return ""
     End Function
 
     Friend Function GetCallTypeText(ByVal iVal As Integer) As String
         On Error GoTo EH
 
-        Dim arr() As String = Split(StringTable.Texts(3459), "|", , CompareMethod.Text)
+        Dim arr() As String = Split(mstrSoftFace(3459), "|", , CompareMethod.Text)
         ' Stored call-type bytes map through _callTypeCodes by position; for example, byte 4 is
         ' index 3. Unknown bytes show the first entry.
         Dim iIdx As Integer = Array.IndexOf(_callTypeCodes, iVal)
@@ -2158,14 +2158,14 @@ EH:
         Return arr(iIdx)
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_CallTypeText  261001_090936")
+        ShowErr("modDmrChannelFace->DmrChannelFace_CallTypeText  261001_090936")
         Return ""
     End Function
 
     Friend Function GetCallTypeCode(ByVal strText As String) As Integer
         On Error GoTo EH
 
-        Dim arr() As String = Split(StringTable.Texts(3459), "|", , CompareMethod.Text)
+        Dim arr() As String = Split(mstrSoftFace(3459), "|", , CompareMethod.Text)
         Dim iIdx As Integer
 
         For iIdx = 0 To UBound(arr, 1)
@@ -2181,7 +2181,7 @@ EH:
         Return 0
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_CallTypeVal  261001_090937")
+        ShowErr("modDmrChannelFace->DmrChannelFace_CallTypeVal  261001_090937")
         Return 0
     End Function
 
@@ -2225,10 +2225,10 @@ EH:
         ' Table 6 holds a longer text. It counts only when byte 127 holds 90, and the text is cut
         ' to 32 width units.
         If iRef = 6 Then
-            If SoftAdjModule.FlashImage(iAddr + 127) <> 90 Then
+            If gbytMcuFlash(iAddr + 127) <> 90 Then
                 Return ""
             Else
-                Return CutToWidth(RadioInfoScreen.ReadBufferString(iAddr, 126), 32)
+                Return CutToWidth(DatToShowInfo(iAddr, 126), 32)
             End If
         End If
 
@@ -2236,15 +2236,15 @@ EH:
         ' returns the record size minus one, which must match _refRecordSize.
         iX = GetRefValidOffset(iRef)
         If iX >= 0 Then
-            If SoftAdjModule.FlashImage(iAddr + iX) <> 90 Then
+            If gbytMcuFlash(iAddr + iX) <> 90 Then
                 Return ""
             End If
         End If
 
-        Return RadioInfoScreen.ReadBufferString(iAddr, 16)
+        Return DatToShowInfo(iAddr, 16)
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_RefName  261001_090938")
+        ShowErr("modDmrChannelFace->DmrChannelFace_RefName  261001_090938")
         Return ""
     End Function
 
@@ -2268,7 +2268,7 @@ EH:
         Return strLst
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_RefList  261001_090939")
+        ShowErr("modDmrChannelFace->DmrChannelFace_RefList  261001_090939")
         Return ""
     End Function
 
@@ -2357,26 +2357,26 @@ EH:
                 End If
 
             Case DMRCHF_TYP_TONE
-                If ChannelParameters.EncodeCtdcsToBytes(strValue) = False Then
+                If modChannel.QtDqtCharToIic(strValue) = False Then
                     Return 2
                 End If
 
                 ' EncodeCtdcsToBytes leaves its result in RadioMain.HeaderBytes, so the bytes are
                 ' taken from there right after a successful call.
-                SoftAdjModule.FlashImage(iKey + _paramOffsets(iRow)) = RadioMain.HeaderBytes(0)
-                SoftAdjModule.FlashImage(iKey + _paramOffsets(iRow) + 1) = RadioMain.HeaderBytes(1)
+                gbytMcuFlash(iKey + _paramOffsets(iRow)) = gbytSeqChar(0)
+                gbytMcuFlash(iKey + _paramOffsets(iRow) + 1) = gbytSeqChar(1)
                 ' Setting the decode tone also copies it to the encode tone at offsets 10 and 11
                 ' when a transmit frequency exists, which keeps the two in step.
                 If iCode = 120 AndAlso GetChannelFrequency(iNo, True) <> "" Then
-                    SoftAdjModule.FlashImage(iKey + 10) = RadioMain.HeaderBytes(0)
-                    SoftAdjModule.FlashImage(iKey + 11) = RadioMain.HeaderBytes(1)
+                    gbytMcuFlash(iKey + 10) = gbytSeqChar(0)
+                    gbytMcuFlash(iKey + 11) = gbytSeqChar(1)
                 End If
                 Return 0
             Case DMRCHF_TYP_SCPFRE
                 ' Empty clears both bytes to &HFF, which ReadCtcssTone shows as empty.
                 If strValue = "" Then
-                    SoftAdjModule.FlashImage(iKey + 33) = &HFF
-                    SoftAdjModule.FlashImage(iKey + 34) = &HFF
+                    gbytMcuFlash(iKey + 33) = &HFF
+                    gbytMcuFlash(iKey + 34) = &HFF
                     Return 0
                 ElseIf IsNumeric(strValue) = False Then
                     Return 2
@@ -2391,8 +2391,8 @@ EH:
                 ' Worked: 3000 gives 30973.32, rounded to 30973 (&H78FD). 3600 gives 37168, so the
                 ' whole accepted range fits in two bytes.
                 iV = CInt(iV * 258111L / 25000)
-                SoftAdjModule.FlashImage(iKey + 33) = CByte(iV Mod 256)
-                SoftAdjModule.FlashImage(iKey + 34) = CByte(iV \ 256)
+                gbytMcuFlash(iKey + 33) = CByte(iV Mod 256)
+                gbytMcuFlash(iKey + 34) = CByte(iV \ 256)
 
                 Return 0
             Case DMRCHF_TYP_MEASCODE
@@ -2406,37 +2406,37 @@ EH:
                 End If
                 Return 0
             Case DMRCHF_TYP_BIT
-                _byteValue = SoftAdjModule.FlashImage(iKey + _paramOffsets(iRow))
-                If strValue = StringTable.Texts(3507) Then
+                _byteValue = gbytMcuFlash(iKey + _paramOffsets(iRow))
+                If strValue = mstrSoftFace(3507) Then
                     _byteValue = _byteValue Or (1 << _paramMax(iRow))
-                ElseIf strValue = StringTable.Texts(3508) Then
+                ElseIf strValue = mstrSoftFace(3508) Then
                     _byteValue = _byteValue And Not (1 << _paramMax(iRow))
                 Else
                     Return 2
                 End If
-                SoftAdjModule.FlashImage(iKey + _paramOffsets(iRow)) = CByte(_byteValue And &HFF)
+                gbytMcuFlash(iKey + _paramOffsets(iRow)) = CByte(_byteValue And &HFF)
 
                 Return 0
             Case DMRCHF_TYP_ENUMBIT
-                _byteValue = SoftAdjModule.FlashImage(iKey + _paramOffsets(iRow))
+                _byteValue = gbytMcuFlash(iKey + _paramOffsets(iRow))
 
                 If iCode = 102 OrElse (_paramOffsets(iRow) = 13 AndAlso _paramMax(iRow) = 5) Then
                     ' Both choice bits (3*32 = 96) are cleared first. That way exactly one ends up
                     ' set, or neither for the third choice.
                     _byteValue = _byteValue And Not (3 * 32)
-                    If strValue = StringTable.Texts(3509) Then
+                    If strValue = mstrSoftFace(3509) Then
                         _byteValue = _byteValue Or (1 * 32)
-                    ElseIf strValue = StringTable.Texts(3510) Then
+                    ElseIf strValue = mstrSoftFace(3510) Then
                         _byteValue = _byteValue Or (2 * 32)
-                    ElseIf strValue <> StringTable.Texts(3511) Then
+                    ElseIf strValue <> mstrSoftFace(3511) Then
                         Return 2
                     End If
                 ElseIf iCode = 103 OrElse (_paramOffsets(iRow) = 13 AndAlso _paramMax(iRow) = 4) Then
                     ' Bit 4 is cleared, then set only for the first choice.
                     _byteValue = _byteValue And Not (1 * 16)
-                    If strValue = StringTable.Texts(3512) Then
+                    If strValue = mstrSoftFace(3512) Then
                         _byteValue = _byteValue Or (1 * 16)
-                    ElseIf strValue <> StringTable.Texts(3513) Then
+                    ElseIf strValue <> mstrSoftFace(3513) Then
                         Return 2
                     End If
                 Else
@@ -2463,21 +2463,21 @@ EH:
                     _byteValue = _byteValue Or (iEV << iBitOff)
                 End If
 
-                SoftAdjModule.FlashImage(iKey + _paramOffsets(iRow)) = CByte(_byteValue And &HFF)
+                gbytMcuFlash(iKey + _paramOffsets(iRow)) = CByte(_byteValue And &HFF)
                 Return 0
             Case DMRCHF_TYP_ENUM
                 If iCode = 3 Then  '类型
-                    If strValue = StringTable.Texts(3504) Then  'VFO
-                        SoftAdjModule.FlashImage(iKey + 64) = 1
+                    If strValue = mstrSoftFace(3504) Then  'VFO
+                        gbytMcuFlash(iKey + 64) = 1
                         ' Changing the type fills in defaults only when the target mode's area
                         ' still holds &HFF, so values set earlier are kept. ApplyDefaults skips
                         ' code 3, so this does not recurse.
-                        If SoftAdjModule.FlashImage(iKey + 65) = 255 Then
+                        If gbytMcuFlash(iKey + 65) = 255 Then
                             ApplyDefaults(0)
                         End If
-                    ElseIf strValue = StringTable.Texts(3505) Then
-                        SoftAdjModule.FlashImage(iKey + 64) = 255
-                        If SoftAdjModule.FlashImage(iKey + 12) = 255 Then
+                    ElseIf strValue = mstrSoftFace(3505) Then
+                        gbytMcuFlash(iKey + 64) = 255
+                        If gbytMcuFlash(iKey + 12) = 255 Then
                             ApplyDefaults(1)
                         End If
                     Else
@@ -2487,31 +2487,31 @@ EH:
                     Return 0
                 ElseIf iCode = 4 Then
                     If strValue = "1" Then
-                        SoftAdjModule.FlashImage(iKey + 65) = 1
+                        gbytMcuFlash(iKey + 65) = 1
                     ElseIf strValue = "2" Then
-                        SoftAdjModule.FlashImage(iKey + 65) = 2
+                        gbytMcuFlash(iKey + 65) = 2
                     Else
                         Return 2
                     End If
                     Return 0
                 ElseIf iCode = 7 Then
-                    If strValue = StringTable.Texts(3514) Then
-                        SoftAdjModule.FlashImage(iKey + 70) = 1
-                    ElseIf strValue = StringTable.Texts(3515) Then
-                        SoftAdjModule.FlashImage(iKey + 70) = 0
+                    If strValue = mstrSoftFace(3514) Then
+                        gbytMcuFlash(iKey + 70) = 1
+                    ElseIf strValue = mstrSoftFace(3515) Then
+                        gbytMcuFlash(iKey + 70) = 0
                     Else
                         Return 2
                     End If
                     Return 0
                 ElseIf iCode = 11 Then
                     ' Text that matches no call-type entry is written as 0.
-                    SoftAdjModule.FlashImage(iKey + 81) = CByte(GetCallTypeCode(strValue))
+                    gbytMcuFlash(iKey + 81) = CByte(GetCallTypeCode(strValue))
                     Return 0
                 ElseIf iCode = 12 OrElse iCode = 13 OrElse iCode = 14 Then
-                    If strValue = StringTable.Texts(3507) Then
-                        SoftAdjModule.FlashImage(iKey + _paramOffsets(iRow)) = 1
-                    ElseIf strValue = StringTable.Texts(3508) Then
-                        SoftAdjModule.FlashImage(iKey + _paramOffsets(iRow)) = 0
+                    If strValue = mstrSoftFace(3507) Then
+                        gbytMcuFlash(iKey + _paramOffsets(iRow)) = 1
+                    ElseIf strValue = mstrSoftFace(3508) Then
+                        gbytMcuFlash(iKey + _paramOffsets(iRow)) = 0
                     Else
                         Return 2
                     End If
@@ -2522,10 +2522,10 @@ EH:
                 ' GetParamValue shows as empty.
                 If strValue = "" Then
                     If iCode = 15 Then
-                        SoftAdjModule.FlashImage(iKey + 95) = 0
-                        SoftAdjModule.FlashImage(iKey + 95 + 1) = 0
+                        gbytMcuFlash(iKey + 95) = 0
+                        gbytMcuFlash(iKey + 95 + 1) = 0
                     Else
-                        SoftAdjModule.FlashImage(iKey + _paramOffsets(iRow)) = 255
+                        gbytMcuFlash(iKey + _paramOffsets(iRow)) = 255
                     End If
 
                     Return 0
@@ -2545,10 +2545,10 @@ EH:
                 End If
 
                 If iCode = 15 Then
-                    SoftAdjModule.FlashImage(iKey + 95) = CByte(iV And &HFF)
-                    SoftAdjModule.FlashImage(iKey + 95 + 1) = CByte((iV >> 8) And &HFF)
+                    gbytMcuFlash(iKey + 95) = CByte(iV And &HFF)
+                    gbytMcuFlash(iKey + 95 + 1) = CByte((iV >> 8) And &HFF)
                 Else
-                    SoftAdjModule.FlashImage(iKey + _paramOffsets(iRow)) = CByte(iV)
+                    gbytMcuFlash(iKey + _paramOffsets(iRow)) = CByte(iV)
                 End If
 
                 Return 0
@@ -2566,7 +2566,7 @@ EH:
                     Return 3
                 End If
 
-                SoftAdjModule.FlashImage(iKey + _paramOffsets(iRow)) = CByte(iV)
+                gbytMcuFlash(iKey + _paramOffsets(iRow)) = CByte(iV)
 
                 Return 0
         End Select
@@ -2574,7 +2574,7 @@ EH:
         Return 2
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_ParamSet  261001_090940")
+        ShowErr("modDmrChannelFace->DmrChannelFace_ParamSet  261001_090940")
         Return 2
     End Function
 
@@ -2615,7 +2615,7 @@ EH:
         Return True
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_SelCh  261001_090941")
+        ShowErr("modDmrChannelFace->DmrChannelFace_SelCh  261001_090941")
         Return False
     End Function
 #End Region
@@ -2629,7 +2629,7 @@ EH:
         ' Item 0 stands for all channels, so ZoneIndex equals the zone number, and 0 means no
         ' filter.
         frmDmrChannel.cboDmrChannel_2000.Items.Clear()
-        frmDmrChannel.cboDmrChannel_2000.Items.Add(StringTable.Texts(3582))
+        frmDmrChannel.cboDmrChannel_2000.Items.Add(mstrSoftFace(3582))
 
         Dim i As Integer
         For i = 1 To DmrZoneList.ZoneCount
@@ -2649,7 +2649,7 @@ EH:
 
 EH:
         _isFillingZones = False
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_FillZoneCombo  261001_090942")
+        ShowErr("modDmrChannelFace->DmrChannelFace_FillZoneCombo  261001_090942")
         Return False
     End Function
 
@@ -2694,7 +2694,7 @@ EH:
 
             iArr(iCount) = i
             If ObjectMode = 1 Then
-                v(iCount) = StringTable.Texts(3660) & " " & CStr(i) & " " & GetChannelName(i)
+                v(iCount) = mstrSoftFace(3660) & " " & CStr(i) & " " & GetChannelName(i)
             Else
                 v(iCount) = CStr(i) & " " & GetChannelName(i)
             End If
@@ -2723,7 +2723,7 @@ SK0:
 
 EH:
         _suppressComboEvents = False
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_ChSelFill  261001_090943")
+        ShowErr("modDmrChannelFace->DmrChannelFace_ChSelFill  261001_090943")
         Return False
     End Function
 
@@ -2767,7 +2767,7 @@ EH:
 
 EH:
         _suppressComboEvents = False
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_ChSelSync  261001_090944")
+        ShowErr("modDmrChannelFace->DmrChannelFace_ChSelSync  261001_090944")
         Return False
     End Function
 
@@ -2796,9 +2796,9 @@ EH:
 
             frmDmrChannel.dgvDmrChannel_0000.Rows(iRowGrid).Cells(0).Value = GetChannelName(iChNo)
             If IsDigitalChannel(iChNo) = True Then
-                frmDmrChannel.dgvDmrChannel_0000.Rows(iRowGrid).Cells(1).Value = StringTable.Texts(3504)
+                frmDmrChannel.dgvDmrChannel_0000.Rows(iRowGrid).Cells(1).Value = mstrSoftFace(3504)
             Else
-                frmDmrChannel.dgvDmrChannel_0000.Rows(iRowGrid).Cells(1).Value = StringTable.Texts(3505)
+                frmDmrChannel.dgvDmrChannel_0000.Rows(iRowGrid).Cells(1).Value = mstrSoftFace(3505)
             End If
 
             frmDmrChannel.dgvDmrChannel_0000.Rows(iRowGrid).Cells(2).Value = GetChannelFrequency(iChNo, False)
@@ -2817,7 +2817,7 @@ EH:
         Return False
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_ListRowRefresh  261001_090945")
+        ShowErr("modDmrChannelFace->DmrChannelFace_ListRowRefresh  261001_090945")
         Return False
 
     End Function
@@ -2840,7 +2840,7 @@ EH:
 
         _suppressComboEvents = True
         If ObjectMode = 1 Then
-            frmDmrChannel.cboDmrChannel_3000.Items(iIdx) = StringTable.Texts(3660) & " " & CStr(iChNo) & " " & GetChannelName(iChNo)
+            frmDmrChannel.cboDmrChannel_3000.Items(iIdx) = mstrSoftFace(3660) & " " & CStr(iChNo) & " " & GetChannelName(iChNo)
         Else
             frmDmrChannel.cboDmrChannel_3000.Items(iIdx) = CStr(iChNo) & " " & GetChannelName(iChNo)
         End If
@@ -2872,11 +2872,11 @@ EH:
         SelectChannelRow(iChNo)
 
         SyncChannelCombo()
-        ShowHint(String.Format(StringTable.Texts(3654), iChNo, GetChannelName(iChNo)))
+        ShowHint(String.Format(mstrSoftFace(3654), iChNo, GetChannelName(iChNo)))
         Return True
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_ChSelPick  261001_090946")
+        ShowErr("modDmrChannelFace->DmrChannelFace_ChSelPick  261001_090946")
         Return False
     End Function
 
@@ -2909,7 +2909,7 @@ EH:
         Return PickChannel(iChNo)
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_ChSelChanged  261001_090947")
+        ShowErr("modDmrChannelFace->DmrChannelFace_ChSelChanged  261001_090947")
         Return False
     End Function
 
@@ -2940,19 +2940,19 @@ EH:
         End If
 
         If iIdx < 0 Then
-            ShowHint(StringTable.Texts(3655))
+            ShowHint(mstrSoftFace(3655))
             Return False
         End If
 
         If iIdx > _comboChannels.Length - 1 Then
-            ShowHint(StringTable.Texts(3656))
+            ShowHint(mstrSoftFace(3656))
             Return False
         End If
 
         Return PickChannel(_comboChannels(iIdx))
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_WheelSwitch  261001_090948")
+        ShowErr("modDmrChannelFace->DmrChannelFace_WheelSwitch  261001_090948")
         Return False
     End Function
 #End Region
@@ -2990,7 +2990,7 @@ EH:
         Return True
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_ShowParam  261001_090949")
+        ShowErr("modDmrChannelFace->DmrChannelFace_ShowParam  261001_090949")
         Return False
     End Function
 
@@ -3021,7 +3021,7 @@ EH:
         Return True
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_ValColorApply  261001_090950")
+        ShowErr("modDmrChannelFace->DmrChannelFace_ValColorApply  261001_090950")
         Return False
     End Function
 
@@ -3032,7 +3032,7 @@ EH:
         iType = _paramTypes(iRow)
         iVal = GetParamValue(iRow)
         If iType = DMRCHF_TYP_BIT Then
-            If iVal = StringTable.Texts(3507) Then
+            If iVal = mstrSoftFace(3507) Then
                 Return 1
             Else
                 Return 0
@@ -3093,7 +3093,7 @@ EH:
         iType = _paramTypes(iRow)
         iVal = GetValueForChannel(iRow, iChNo)
         If iType = DMRCHF_TYP_BIT Then
-            If iVal = StringTable.Texts(3507) Then
+            If iVal = mstrSoftFace(3507) Then
                 Return 1
             Else
                 Return 0
@@ -3114,7 +3114,7 @@ EH:
 
         Return 0
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_ValIdxOf  261001_090951")
+        ShowErr("modDmrChannelFace->DmrChannelFace_ValIdxOf  261001_090951")
         Return 0
     End Function
 
@@ -3154,7 +3154,7 @@ EH:
         Return True
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_ListColorApply  261001_090952")
+        ShowErr("modDmrChannelFace->DmrChannelFace_ListColorApply  261001_090952")
         Return False
     End Function
 
@@ -3209,13 +3209,13 @@ EH:
         Return True
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_HintText  261001_090953")
+        ShowErr("modDmrChannelFace->DmrChannelFace_HintText  261001_090953")
         Return False
     End Function
 
     Friend Function GetCtdcsEditMode() As Integer
         On Error GoTo EH
-        If Trim(IniFile.ReadIniValue("DMR_Channel", "Dmr_Ctdcs_EditMode")) = "1" Then
+        If Trim(ReadIni("DMR_Channel", "Dmr_Ctdcs_EditMode")) = "1" Then
             Return 1
         Else
             Return 0
@@ -3227,112 +3227,112 @@ EH:
 
     Private Function GetCodeEditTip() As String
         If GetCtdcsEditMode() = 1 Then
-            Return StringTable.Texts(3521)
+            Return mstrSoftFace(3521)
         Else
-            Return StringTable.Texts(3522)
+            Return mstrSoftFace(3522)
         End If
     End Function
 
     Friend Function GetParamLabel(ByVal iCode As Integer) As String
         Select Case iCode
             Case 0
-                Return StringTable.Texts(3523)
+                Return mstrSoftFace(3523)
             Case 1
-                Return StringTable.Texts(3524)
+                Return mstrSoftFace(3524)
             Case 2
-                Return StringTable.Texts(3525)
+                Return mstrSoftFace(3525)
             Case 3
-                Return StringTable.Texts(3526)
+                Return mstrSoftFace(3526)
             Case 4
-                Return StringTable.Texts(3527)
+                Return mstrSoftFace(3527)
             Case 5
-                Return StringTable.Texts(3528)
+                Return mstrSoftFace(3528)
             Case 6
-                Return StringTable.Texts(3529)
+                Return mstrSoftFace(3529)
             Case 7
-                Return StringTable.Texts(3530)
+                Return mstrSoftFace(3530)
             Case 8
-                Return StringTable.Texts(3531)
+                Return mstrSoftFace(3531)
             Case 9
-                Return StringTable.Texts(3532)
+                Return mstrSoftFace(3532)
             Case 10
-                Return StringTable.Texts(3533)
+                Return mstrSoftFace(3533)
             Case 11
-                Return StringTable.Texts(3534)
+                Return mstrSoftFace(3534)
             Case 12
-                Return StringTable.Texts(3535)
+                Return mstrSoftFace(3535)
             Case 13
-                Return StringTable.Texts(3536)
+                Return mstrSoftFace(3536)
             Case 14
-                Return StringTable.Texts(3537)
+                Return mstrSoftFace(3537)
             Case 15
-                Return StringTable.Texts(3538)
+                Return mstrSoftFace(3538)
             Case 16
-                Return StringTable.Texts(3539)
+                Return mstrSoftFace(3539)
             Case 17
-                Return StringTable.Texts(3540)
+                Return mstrSoftFace(3540)
             Case 18
-                Return StringTable.Texts(3541)
+                Return mstrSoftFace(3541)
             Case 19
-                Return StringTable.Texts(3542)
+                Return mstrSoftFace(3542)
             Case 20
-                Return StringTable.Texts(3543)
+                Return mstrSoftFace(3543)
             Case 21
-                Return StringTable.Texts(3544)
+                Return mstrSoftFace(3544)
             Case 22
-                Return StringTable.Texts(3545)
+                Return mstrSoftFace(3545)
             Case 23
-                Return StringTable.Texts(3546)
+                Return mstrSoftFace(3546)
             Case 100
-                Return StringTable.Texts(3547)
+                Return mstrSoftFace(3547)
             Case 101
-                Return StringTable.Texts(3548)
+                Return mstrSoftFace(3548)
             Case 102
-                Return StringTable.Texts(3549)
+                Return mstrSoftFace(3549)
             Case 103
-                Return StringTable.Texts(3550)
+                Return mstrSoftFace(3550)
             Case 104
-                Return StringTable.Texts(3551)
+                Return mstrSoftFace(3551)
             Case 105
-                Return StringTable.Texts(3552)
+                Return mstrSoftFace(3552)
             Case 106
-                Return StringTable.Texts(3553)
+                Return mstrSoftFace(3553)
             Case 107
-                Return StringTable.Texts(3554)
+                Return mstrSoftFace(3554)
             Case 108
-                Return StringTable.Texts(3555)
+                Return mstrSoftFace(3555)
             Case 109
-                Return StringTable.Texts(3556)
+                Return mstrSoftFace(3556)
             Case 110
-                Return StringTable.Texts(3557)
+                Return mstrSoftFace(3557)
             Case 111
-                Return StringTable.Texts(3558)
+                Return mstrSoftFace(3558)
             Case 112
-                Return StringTable.Texts(3559)
+                Return mstrSoftFace(3559)
             Case 113
-                Return StringTable.Texts(3560)
+                Return mstrSoftFace(3560)
             Case 114
-                Return StringTable.Texts(3561)
+                Return mstrSoftFace(3561)
             Case 115
-                Return StringTable.Texts(3562)
+                Return mstrSoftFace(3562)
             Case 116
-                Return StringTable.Texts(3563)
+                Return mstrSoftFace(3563)
             Case 117
-                Return StringTable.Texts(3564)
+                Return mstrSoftFace(3564)
             Case 118
-                Return StringTable.Texts(3565)
+                Return mstrSoftFace(3565)
             Case 119
-                Return StringTable.Texts(3566)
+                Return mstrSoftFace(3566)
             Case 120
-                Return StringTable.Texts(3567) & GetCodeEditTip()
+                Return mstrSoftFace(3567) & GetCodeEditTip()
             Case 121
-                Return StringTable.Texts(3568) & GetCodeEditTip()
+                Return mstrSoftFace(3568) & GetCodeEditTip()
             Case 122
-                Return StringTable.Texts(3569)
+                Return mstrSoftFace(3569)
             Case 123
-                Return StringTable.Texts(3570)
+                Return mstrSoftFace(3570)
             Case 124
-                Return StringTable.Texts(3571)
+                Return mstrSoftFace(3571)
             Case Else
                 Return ""
         End Select
@@ -3344,9 +3344,9 @@ EH:
 
         If iCol < 0 Then
             If dgv Is frmDmrChannel.dgvDmrChannel_0000 Then
-                Return StringTable.Texts(3572)
+                Return mstrSoftFace(3572)
             Else
-                Return StringTable.Texts(3573)
+                Return mstrSoftFace(3573)
             End If
         End If
 
@@ -3358,22 +3358,22 @@ EH:
                         ' Row hints come from the parameter's label.
                         Return GetParamLabel(_paramCodes(GetParamIndex(iRow)))
                     End If
-                    Return StringTable.Texts(3574)
+                    Return mstrSoftFace(3574)
                 Case "colVal"
-                    Return StringTable.Texts(3575)
+                    Return mstrSoftFace(3575)
                 Case Else
-                    Return StringTable.Texts(3576)
+                    Return mstrSoftFace(3576)
             End Select
         Else
             Select Case strCaption
                 Case "colName"
-                    Return StringTable.Texts(3577)
+                    Return mstrSoftFace(3577)
                 Case "colType"
-                    Return StringTable.Texts(3578)
+                    Return mstrSoftFace(3578)
                 Case "colRx"
-                    Return StringTable.Texts(3579)
+                    Return mstrSoftFace(3579)
                 Case "colTx"
-                    Return StringTable.Texts(3580)
+                    Return mstrSoftFace(3580)
                 Case Else
                     ' Extra list columns are named "colP" plus the code, which gives the label.
                     ' GetParamCodeForColumn reads the same name.
@@ -3413,7 +3413,7 @@ EH:
         Return
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_GridMouseMove  261001_090954")
+        ShowErr("modDmrChannelFace->DmrChannelFace_GridMouseMove  261001_090954")
     End Sub
 
     Friend Sub OnGridMouseLeave()
@@ -3429,7 +3429,7 @@ EH:
         Return
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_GridMouseLeave  261001_090955")
+        ShowErr("modDmrChannelFace->DmrChannelFace_GridMouseLeave  261001_090955")
     End Sub
 
     Friend Function GetComboListHandle(ByVal cbo As ComboBox) As IntPtr
@@ -3465,7 +3465,7 @@ EH:
         Return
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_DropItemHover  261001_090956")
+        ShowErr("modDmrChannelFace->DmrChannelFace_DropItemHover  261001_090956")
     End Sub
 
     Friend Function ShowHintForItem(ByVal iItem As Integer) As Boolean
@@ -3490,12 +3490,12 @@ EH:
         End If
 
         ' The label falls back to the row name for codes that have none, such as 125 to 127.
-        ShowHint(strName & String.Format(StringTable.Texts(3581), frmDmrChannel.cboDmrChannel_1000.Items(iItem)), frmDmrChannel.cboDmrChannel_1000.Left)
+        ShowHint(strName & String.Format(mstrSoftFace(3581), frmDmrChannel.cboDmrChannel_1000.Items(iItem)), frmDmrChannel.cboDmrChannel_1000.Left)
 
         Return True
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_HintByItem  261001_090957")
+        ShowErr("modDmrChannelFace->DmrChannelFace_HintByItem  261001_090957")
         Return False
     End Function
 
@@ -3626,7 +3626,7 @@ EH:
 
 EH:
         _isScrolling = False
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_SelectChRow  261001_090958")
+        ShowErr("modDmrChannelFace->DmrChannelFace_SelectChRow  261001_090958")
         Return False
     End Function
 
@@ -3662,7 +3662,7 @@ EH:
         Return iRet
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_DelAllCh  261001_090959")
+        ShowErr("modDmrChannelFace->DmrChannelFace_DelAllCh  261001_090959")
         Return 0
     End Function
 
@@ -3679,7 +3679,7 @@ EH:
 
         Return 0
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannel_FirstChNo  261001_110651")
+        ShowErr("modDmrChannelFace->DmrChannel_FirstChNo  261001_110651")
         Return 0
     End Function
 
@@ -3724,7 +3724,7 @@ EH:
         Return iCount
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_ListByZone  261001_110652")
+        ShowErr("modDmrChannelFace->DmrChannelFace_ListByZone  261001_110652")
         Return 0
     End Function
 #End Region
@@ -3771,7 +3771,7 @@ EH:
 
 EH:
         _isScrolling = False
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_PlaceEditor  261001_110653")
+        ShowErr("modDmrChannelFace->DmrChannelFace_PlaceEditor  261001_110653")
         Return False
     End Function
 #End Region
@@ -3791,7 +3791,7 @@ EH:
         End If
 
         If iType = DMRCHF_TYP_BIT Then
-            Return StringTable.Texts(3461)
+            Return mstrSoftFace(3461)
         End If
         '数值
 
@@ -3817,15 +3817,15 @@ EH:
             If GetCtdcsEditMode() = 1 Then
                 Return ""
             End If
-            strList = StringTable.Texts(746)
-            For iInd = 0 To UBound(CallOptions.ToneCodes, 1)
-                strList = strList & "|" & CallOptions.ToneCodes(iInd)
+            strList = mstrSoftFace(746)
+            For iInd = 0 To UBound(gstrCtdcsItem_0, 1)
+                strList = strList & "|" & gstrCtdcsItem_0(iInd)
             Next iInd
             Return strList
         ElseIf iType = DMRCHF_TYP_SCPFRE Then
             Return "|2700|2800|2900|3000|3100|3200|3300|3400"
         ElseIf iType = DMRCHF_TYP_REF Then
-            strList = StringTable.Texts(3583)
+            strList = mstrSoftFace(3583)
             strS = BuildRefList(iMax)
             ' Starts at 1 to skip the empty first element that BuildRefList leaves.
             For iInd = 1 To UBound(Split(strS, "|", , CompareMethod.Text), 1)
@@ -3837,12 +3837,52 @@ EH:
         Return ""
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_ComboItems  261001_110654")
+        ShowErr("modDmrChannelFace->DmrChannelFace_ComboItems  261001_110654")
         Return ""
     End Function
 #End Region
 
 #Region "3.3 ParamEditor"
+    Friend Function GetRowIndex(ByVal iChNo As Integer) As Integer  ' 返回列表行号，失败-1
+        Dim iRowGrid As Integer
+        On Error GoTo EH
+
+        For iRowGrid = 0 To frmDmrChannel.dgvDmrChannel_0000.Rows.Count - 1
+            If CInt(Val(CStr(frmDmrChannel.dgvDmrChannel_0000.Rows(iRowGrid).HeaderCell.Value))) = iChNo Then
+                Return iRowGrid
+            End If
+        Next iRowGrid
+
+        Return -1
+
+EH:
+        ShowErr("modDmrChannelFace->DmrChannelFace_GetRowIndex")
+        Return -1
+    End Function
+
+    Friend Function SelectRowNear(ByVal iRowGrid As Integer) As Boolean
+        On Error GoTo EH
+
+        If frmDmrChannel.dgvDmrChannel_0000.Rows.Count < 1 Then
+            CurrentChannel = 0
+            RefreshParamGrid()
+            Return False
+        End If
+
+        If iRowGrid > frmDmrChannel.dgvDmrChannel_0000.Rows.Count - 1 Then
+            iRowGrid = frmDmrChannel.dgvDmrChannel_0000.Rows.Count - 1
+        End If
+        If iRowGrid < 0 Then
+            iRowGrid = 0
+        End If
+
+        Return PickChannel(CInt(Val(CStr(frmDmrChannel.dgvDmrChannel_0000.Rows(iRowGrid).HeaderCell.Value))))
+
+EH:
+        ShowErr("modDmrChannelFace->DmrChannelFace_SelectRowNear")
+        Return False
+    End Function
+
     Private Sub ResetClickState()
         _clickGrid = Nothing
         _clickRow = -1
@@ -3862,7 +3902,7 @@ EH:
         Return True
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_CurCellChanged  261001_110655")
+        ShowErr("modDmrChannelFace->DmrChannelFace_CurCellChanged  261001_110655")
         Return False
     End Function
 
@@ -3884,7 +3924,7 @@ EH:
         Return bEditStatus
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_ClickIsEdit  261001_110656")
+        ShowErr("modDmrChannelFace->DmrChannelFace_ClickIsEdit  261001_110656")
         Return False
     End Function
 
@@ -4015,7 +4055,7 @@ EH:
             frmDmrChannel.txtDmrChannel_1000.Text = GetChannelFrequency(CurrentChannel, True)
         ElseIf iCode = 15 Then
             ' Code 15 is edited as its raw 16-bit value.
-            frmDmrChannel.txtDmrChannel_1000.Text = CStr(SoftAdjModule.FlashImage(ResolveSlot(CurrentChannel) + 95) + SoftAdjModule.FlashImage(ResolveSlot(CurrentChannel) + 95 + 1) * 256)
+            frmDmrChannel.txtDmrChannel_1000.Text = CStr(gbytMcuFlash(ResolveSlot(CurrentChannel) + 95) + gbytMcuFlash(ResolveSlot(CurrentChannel) + 95 + 1) * 256)
         Else
             frmDmrChannel.txtDmrChannel_1000.Text = GetParamValue(iR)
         End If
@@ -4038,7 +4078,7 @@ EH:
         Return 0
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_BeginEdit  261001_110657")
+        ShowErr("modDmrChannelFace->DmrChannelFace_BeginEdit  261001_110657")
         _isBeginningEdit = False
         Return 9
     End Function
@@ -4050,7 +4090,7 @@ EH:
             Return ""
         End If
 
-        Return StringTable.Texts(3414) & " " & CStr(iChNo)
+        Return mstrSoftFace(3414) & " " & CStr(iChNo)
 
 EH:
         Return ""
@@ -4070,7 +4110,7 @@ EH:
         Return True
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_SetDefName  261001_110658")
+        ShowErr("modDmrChannelFace->DmrChannelFace_SetDefName  261001_110658")
         Return False
     End Function
 
@@ -4128,7 +4168,7 @@ EH:
         CurrentChannel = iChNo
         iR = FindRowByCode(iCode)
         If iR < 0 Then
-            ShowHint(StringTable.Texts(3584))
+            ShowHint(mstrSoftFace(3584))
             Return 9
         End If
 
@@ -4141,7 +4181,7 @@ EH:
         Return BeginEdit(sX, dgvAt, iColAt, iRowAt)
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_BeginEditParam  261001_110659")
+        ShowErr("modDmrChannelFace->DmrChannelFace_BeginEditParam  261001_110659")
         Return 9
     End Function
 
@@ -4178,7 +4218,7 @@ EH:
 
 EH:
         _isBeginningEdit = False
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_BeginEditChName  261001_110700")
+        ShowErr("modDmrChannelFace->DmrChannelFace_BeginEditChName  261001_110700")
         Return 9
     End Function
 
@@ -4223,7 +4263,7 @@ EH:
             strV = CutToWidth(CleanText(Trim(strV)), 128)
             SetChannelName(CurrentChannel, strV)
             If Len(Trim(strV)) = 0 Then
-                ShowHint(StringTable.Texts(3585))
+                ShowHint(mstrSoftFace(3585))
             Else
                 ShowHint("")
             End If
@@ -4238,7 +4278,7 @@ EH:
         End If
 
         If SetParamValue(_editRow, strV) <> 0 Then
-            ShowHint(StringTable.Texts(3586))
+            ShowHint(mstrSoftFace(3586))
         Else
             ShowHint("")
         End If
@@ -4259,7 +4299,7 @@ EH:
         Return True
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_CommitEdit  261001_110701")
+        ShowErr("modDmrChannelFace->DmrChannelFace_CommitEdit  261001_110701")
         Return False
     End Function
 
@@ -4279,7 +4319,7 @@ EH:
         SelectChannelRow(CurrentChannel)
         Return True
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_CancelEdit  261001_110702")
+        ShowErr("modDmrChannelFace->DmrChannelFace_CancelEdit  261001_110702")
         Return False
     End Function
 
@@ -4307,7 +4347,7 @@ EH:
         Return True
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_ExitEditStatus  261001_110703")
+        ShowErr("modDmrChannelFace->DmrChannelFace_ExitEditStatus  261001_110703")
         Return False
     End Function
 
@@ -4326,7 +4366,7 @@ EH:
 
         Return True
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_ParamScroll  261001_110704")
+        ShowErr("modDmrChannelFace->DmrChannelFace_ParamScroll  261001_110704")
         Return False
     End Function
 
@@ -4342,7 +4382,7 @@ EH:
 
         Return True
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_ParamMouseClick  261001_110705")
+        ShowErr("modDmrChannelFace->DmrChannelFace_ParamMouseClick  261001_110705")
         Return False
     End Function
 
@@ -4531,7 +4571,7 @@ EH:
         End Select
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_DefBuiltIn  261001_110706")
+        ShowErr("modDmrChannelFace->DmrChannelFace_DefBuiltIn  261001_110706")
         Return ""
 
     End Function
@@ -4548,14 +4588,14 @@ EH:
         If iSet = 0 Then
             ' Lookup order is the user "Set" value, then the "Def" value, then the built-in
             ' default. "Error" counts as missing.
-            GetDefaultValue = IniFile.ReadIniValue("DMR_Channel", "DmrCh_DigSet_" & strName)
+            GetDefaultValue = ReadIni("DMR_Channel", "DmrCh_DigSet_" & strName)
             If GetDefaultValue = "" OrElse GetDefaultValue = "Error" Then
-                GetDefaultValue = IniFile.ReadIniValue("DMR_Channel", "DmrCh_DigDef_" & strName)
+                GetDefaultValue = ReadIni("DMR_Channel", "DmrCh_DigDef_" & strName)
             End If
         Else
-            GetDefaultValue = IniFile.ReadIniValue("DMR_Channel", "DmrCh_AnaSet_" & strName)
+            GetDefaultValue = ReadIni("DMR_Channel", "DmrCh_AnaSet_" & strName)
             If GetDefaultValue = "" OrElse GetDefaultValue = "Error" Then
-                GetDefaultValue = IniFile.ReadIniValue("DMR_Channel", "DmrCh_AnaDef_" & strName)
+                GetDefaultValue = ReadIni("DMR_Channel", "DmrCh_AnaDef_" & strName)
             End If
         End If
 
@@ -4570,7 +4610,7 @@ EH:
         Return GetDefaultValue
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_DefVal  261001_110707")
+        ShowErr("modDmrChannelFace->DmrChannelFace_DefVal  261001_110707")
         Return ""
     End Function
 
@@ -4589,9 +4629,9 @@ EH:
         ' tone index starting at 1, and "0" for no scramble frequency.
         If iType = DMRCHF_TYP_BIT Then
             If strRaw = "1" Then
-                Return StringTable.Texts(3507)
+                Return mstrSoftFace(3507)
             Else
-                Return StringTable.Texts(3508)
+                Return mstrSoftFace(3508)
             End If
         End If
 
@@ -4629,10 +4669,10 @@ EH:
                 Return ""
             End If
             ' Tone defaults start at 1; 0, or an index past the table, gives no tone.
-            If iV > UBound(CallOptions.ToneCodes, 1) + 1 Then
+            If iV > UBound(gstrCtdcsItem_0, 1) + 1 Then
                 Return ""
             End If
-            Return CallOptions.ToneCodes(iV - 1)
+            Return gstrCtdcsItem_0(iV - 1)
         End If
 
         If iType = DMRCHF_TYP_SCPFRE Then
@@ -4646,7 +4686,7 @@ EH:
         Return strRaw
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_DefConv  261001_110708")
+        ShowErr("modDmrChannelFace->DmrChannelFace_DefConv  261001_110708")
         Return ""
     End Function
 
@@ -4659,7 +4699,7 @@ EH:
         strUi = Trim(strUi)
 
         If iType = DMRCHF_TYP_BIT Then
-            If strUi = StringTable.Texts(3507) Then
+            If strUi = mstrSoftFace(3507) Then
                 Return "1"
             Else
                 Return "0"
@@ -4685,11 +4725,11 @@ EH:
         End If
 
         If iType = DMRCHF_TYP_TONE Then
-            If strUi = "" OrElse strUi = StringTable.Texts(746) Then
+            If strUi = "" OrElse strUi = mstrSoftFace(746) Then
                 Return "0"
             End If
-            For iX = 0 To UBound(CallOptions.ToneCodes, 1)
-                If CallOptions.ToneCodes(iX) = strUi Then
+            For iX = 0 To UBound(gstrCtdcsItem_0, 1)
+                If gstrCtdcsItem_0(iX) = strUi Then
                     ' Tones are saved starting at 1; 0 means none.
                     Return CStr(iX + 1)
                 End If
@@ -4708,7 +4748,7 @@ EH:
         Return strUi
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_DefInv  261001_110709")
+        ShowErr("modDmrChannelFace->DmrChannelFace_DefInv  261001_110709")
         Return ""
     End Function
 #End Region
@@ -4723,11 +4763,11 @@ EH:
         ' Byte 65 (digital area) or byte 12 (analog area) still holding &HFF means that area was
         ' never set.
         If iSet = 0 Then
-            If SoftAdjModule.FlashImage(iKey + 65) = &HFF Then
+            If gbytMcuFlash(iKey + 65) = &HFF Then
                 Return True
             End If
         Else
-            If SoftAdjModule.FlashImage(iKey + 12) = &HFF Then
+            If gbytMcuFlash(iKey + 12) = &HFF Then
                 Return True
             End If
         End If
@@ -4735,7 +4775,7 @@ EH:
         Return False
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_AreaVirgin  261001_110710")
+        ShowErr("modDmrChannelFace->DmrChannelFace_AreaVirgin  261001_110710")
         Return False
     End Function
 
@@ -4749,9 +4789,9 @@ EH:
         If iSet = 0 Then
             ' The type byte at offset 64 is written first and the layout forced, so the defaults
             ' go to the rows of the mode just chosen.
-            SoftAdjModule.FlashImage(ResolveSlot(CurrentChannel) + 64) = 1
+            gbytMcuFlash(ResolveSlot(CurrentChannel) + 64) = 1
         Else
-            SoftAdjModule.FlashImage(ResolveSlot(CurrentChannel) + 64) = &HFF
+            gbytMcuFlash(ResolveSlot(CurrentChannel) + 64) = &HFF
         End If
 
         _currentLayout = -1
@@ -4781,7 +4821,7 @@ EH:
         Return True
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_ApplyDef  261001_110711")
+        ShowErr("modDmrChannelFace->DmrChannelFace_ApplyDef  261001_110711")
         Return False
     End Function
 
@@ -4807,14 +4847,14 @@ EH:
             If strCode <> "" Then
                 ' The current values are stored in the mode's "Set" keys, converted back to the
                 ' raw default form.
-                IniFile.WriteIniValue("DMR_Channel", strKey & strCode, DisplayToDefault(iRow, GetParamValue(iRow)))
+                WriteIni("DMR_Channel", strKey & strCode, DisplayToDefault(iRow, GetParamValue(iRow)))
             End If
         Next
 
         Return True
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_SaveDef  261001_110712")
+        ShowErr("modDmrChannelFace->DmrChannelFace_SaveDef  261001_110712")
         Return False
     End Function
 
@@ -4836,14 +4876,14 @@ EH:
             If strCode <> "" Then
                 ' Writing "" makes GetDefaultValue fall back to the "Def" key and then to the
                 ' built-in value.
-                IniFile.WriteIniValue("DMR_Channel", strKey & strCode, "")
+                WriteIni("DMR_Channel", strKey & strCode, "")
             End If
         Next
 
         Return True
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_ClearDef  261001_110713")
+        ShowErr("modDmrChannelFace->DmrChannelFace_ClearDef  261001_110713")
         Return False
     End Function
 
@@ -4878,7 +4918,7 @@ EH:
         Return False
 
 EH:
-        ErrorHint.ShowErrorHint("modDmrChannelFace->DmrChannelFace_InZone  261001_110714")
+        ShowErr("modDmrChannelFace->DmrChannelFace_InZone  261001_110714")
         Return True
     End Function
 #End Region
@@ -4887,11 +4927,11 @@ EH:
     Friend Function ReadCtcssTone(ByVal iAddr As Integer) As String
         On Error GoTo EH
 
-        If SoftAdjModule.FlashImage(iAddr) = 255 AndAlso SoftAdjModule.FlashImage(iAddr + 1) = 255 Then
+        If gbytMcuFlash(iAddr) = 255 AndAlso gbytMcuFlash(iAddr + 1) = 255 Then
             Return ""
         End If
 
-        Dim iV As Long = CLng(SoftAdjModule.FlashImage(iAddr + 1)) * 256 + CLng(SoftAdjModule.FlashImage(iAddr))
+        Dim iV As Long = CLng(gbytMcuFlash(iAddr + 1)) * 256 + CLng(gbytMcuFlash(iAddr))
         ' This reverses the write scaling of 258111/25000. The value is kept in tenths so the next
         ' step can round half up. Worked: stored 30973 gives 30973*250000\258111 = 29999 tenths,
         ' plus 5 is 30004, and \10 gives 3000.
@@ -4923,15 +4963,15 @@ EH:
         ' Only a byte of 90 at iAddr counts as a stored code; any other value reads as no code.
         ' The next four bytes decode into eight hex digits. The first is xor'd on its own and the
         ' others are shifted by it, so WriteMeasCode must apply exactly the reverse steps.
-        If SoftAdjModule.FlashImage(iAddr) <> &H5A Then
+        If gbytMcuFlash(iAddr) <> &H5A Then
             Return ""
         End If
 
-        iKey = SoftAdjModule.FlashImage(iAddr + 1)
+        iKey = gbytMcuFlash(iAddr + 1)
         abV(0) = CByte(iKey Xor &HA6)
-        abV(1) = CByte(((SoftAdjModule.FlashImage(iAddr + 2) Xor &H1C) + iKey + &HEA) And &HFF)
-        abV(2) = CByte(((SoftAdjModule.FlashImage(iAddr + 3) Xor &HC4) + iKey + &HA5) And &HFF)
-        abV(3) = CByte(((SoftAdjModule.FlashImage(iAddr + 4) Xor &H5D) + iKey + &H53) And &HFF)
+        abV(1) = CByte(((gbytMcuFlash(iAddr + 2) Xor &H1C) + iKey + &HEA) And &HFF)
+        abV(2) = CByte(((gbytMcuFlash(iAddr + 3) Xor &HC4) + iKey + &HA5) And &HFF)
+        abV(3) = CByte(((gbytMcuFlash(iAddr + 4) Xor &H5D) + iKey + &H53) And &HFF)
 
         Dim strR As String = ""
         For i = 0 To 3
@@ -4958,10 +4998,10 @@ EH:
         ' the first byte is no longer 90.
         If strCode = "" Then
             For i = 0 To 4
-                SoftAdjModule.FlashImage(iAddr + i) = &HFF
+                gbytMcuFlash(iAddr + i) = &HFF
             Next
 
-            SoftAdjModule.FlashImage(iAddr + 12) = CByte(SoftAdjModule.FlashImage(iAddr + 12) And &HFD)
+            gbytMcuFlash(iAddr + 12) = CByte(gbytMcuFlash(iAddr + 12) And &HFD)
             Return True
         End If
 
@@ -4973,7 +5013,7 @@ EH:
 
         strAll = ""
         For i = 1 To 8
-            strX = RadioInfoScreen.NormalizeHexChar(Mid(strCode, i, 1))
+            strX = JudgeChar_0_9_A_F(Mid(strCode, i, 1))
             strAll = strAll & strX
             If strX = "" Then
                 Return False
@@ -4993,17 +5033,17 @@ EH:
         iV(2) = ((iV(2) + &H200 - iV(0) - &HA5) Xor &HC4) And &HFF
         iV(3) = ((iV(3) + &H200 - iV(0) - &H53) Xor &H5D) And &HFF
 
-        SoftAdjModule.FlashImage(iAddr) = &H5A
+        gbytMcuFlash(iAddr) = &H5A
         For i = 0 To 3
-            SoftAdjModule.FlashImage(iAddr + 1 + i) = CByte(iV(i))
+            gbytMcuFlash(iAddr + 1 + i) = CByte(iV(i))
         Next
 
         ' Bit 1 of byte iAddr + 12 follows bit 1 of the first stored byte. The empty case above
         ' clears the same bit, so both paths keep it in step.
         If (iV(0) And &H2) <> 0 Then
-            SoftAdjModule.FlashImage(iAddr + 12) = CByte(SoftAdjModule.FlashImage(iAddr + 12) Or &H2)
+            gbytMcuFlash(iAddr + 12) = CByte(gbytMcuFlash(iAddr + 12) Or &H2)
         Else
-            SoftAdjModule.FlashImage(iAddr + 12) = CByte(SoftAdjModule.FlashImage(iAddr + 12) And &HFD)
+            gbytMcuFlash(iAddr + 12) = CByte(gbytMcuFlash(iAddr + 12) And &HFD)
         End If
 
         Return True
@@ -5020,17 +5060,17 @@ EH:
 
         ' The four record bytes are joined high byte first, so iSeq is the little-endian value of
         ' bytes iRec+0 to iRec+3. It is then split into abSeq low byte first for the CRC.
-        iSeq = CLng(Val("&H" & Hex(SoftAdjModule.FlashImage(iRec + 3)).PadLeft(2, "0"c) & Hex(SoftAdjModule.FlashImage(iRec + 2)).PadLeft(2, "0"c) & Hex(SoftAdjModule.FlashImage(iRec + 1)).PadLeft(2, "0"c) & Hex(SoftAdjModule.FlashImage(iRec + 0)).PadLeft(2, "0"c)))
+        iSeq = CLng(Val("&H" & Hex(gbytMcuFlash(iRec + 3)).PadLeft(2, "0"c) & Hex(gbytMcuFlash(iRec + 2)).PadLeft(2, "0"c) & Hex(gbytMcuFlash(iRec + 1)).PadLeft(2, "0"c) & Hex(gbytMcuFlash(iRec + 0)).PadLeft(2, "0"c)))
         abSeq(0) = CByte(iSeq And &HFF)
         abSeq(1) = CByte(CInt(iSeq / 256) And &HFF)
         abSeq(2) = CByte(CInt(iSeq / 65536) And &HFF)
         abSeq(3) = CByte(CInt(iSeq / 16777216) And &HFF)
 
-        Dim abD() As Byte = TextCodec.ComputeCrc16(abSeq)
+        Dim abD() As Byte = DatCrc16Chk(abSeq)
         ' Seed byte 1 is the xor of the two CRC bytes. A special code therefore depends on the
         ' first four bytes of its own record, and changing those bytes changes how stored codes
         ' decode.
-        TextCodec.SeedBytes(1) = abD(0) Xor abD(1)
+        arrgbytRdWrCodeKeyRandom(1) = abD(0) Xor abD(1)
 
 EH:
     End Sub
@@ -5038,23 +5078,23 @@ EH:
     Friend Function ReadSpeCode(ByVal iAddr As Integer, ByVal iRec As Integer) As String
         On Error GoTo EH
 
-        If SoftAdjModule.FlashImage(iAddr) <> &H5A Then
+        If gbytMcuFlash(iAddr) <> &H5A Then
             Return ""
         End If
 
         Dim i As Integer
         Dim strHex As String = ""
         For i = 1 To 5
-            strHex = strHex & Hex(SoftAdjModule.FlashImage(iAddr + i)).PadLeft(2, "0"c)
+            strHex = strHex & Hex(gbytMcuFlash(iAddr + i)).PadLeft(2, "0"c)
         Next
 
         ' The key must be prepared from the same record before decoding. Seed byte 0 is set only
         ' around the codec call and put back to 0 afterwards, also on the error path, so other
         ' TextCodec callers see it cleared.
         PrepareCipherKey(iRec)
-        TextCodec.SeedBytes(0) = &H9A
-        strHex = TextCodec.DecodeText(strHex)
-        TextCodec.SeedBytes(0) = 0
+        arrgbytRdWrCodeKeyRandom(0) = &H9A
+        strHex = RwCodeDec(strHex)
+        arrgbytRdWrCodeKeyRandom(0) = 0
 
         ' Only a four-character result counts as a code; any other length reads as none.
         If Len(strHex) = 4 Then
@@ -5064,7 +5104,7 @@ EH:
         Return ""
 
 EH:
-        TextCodec.SeedBytes(0) = 0
+        arrgbytRdWrCodeKeyRandom(0) = 0
         Return ""
     End Function
 
@@ -5079,7 +5119,7 @@ EH:
         If strCode = "" Then
             ' Empty input clears the marker and all five code bytes, six bytes from iAddr.
             For i = 0 To 5
-                SoftAdjModule.FlashImage(iAddr + i) = &HFF
+                gbytMcuFlash(iAddr + i) = &HFF
             Next
             Return True
         End If
@@ -5097,9 +5137,9 @@ EH:
         Next
 
         PrepareCipherKey(iRec)
-        TextCodec.SeedBytes(0) = &H9A
-        strCodeY = TextCodec.EncodeText(strCode)
-        TextCodec.SeedBytes(0) = 0
+        arrgbytRdWrCodeKeyRandom(0) = &H9A
+        strCodeY = RwCodeEnc(strCode)
+        arrgbytRdWrCodeKeyRandom(0) = 0
 
         ' The encoded text must give at least ten hex digits. The first ten become the five bytes
         ' after the 90 marker; anything beyond them is not stored.
@@ -5107,15 +5147,15 @@ EH:
             Return False
         End If
 
-        SoftAdjModule.FlashImage(iAddr) = &H5A
+        gbytMcuFlash(iAddr) = &H5A
         For i = 0 To 4
-            SoftAdjModule.FlashImage(iAddr + 1 + i) = CByte(Val("&H" & Mid(strCodeY, 1 + 2 * i, 2)))
+            gbytMcuFlash(iAddr + 1 + i) = CByte(Val("&H" & Mid(strCodeY, 1 + 2 * i, 2)))
         Next
 
         Return True
 
 EH:
-        TextCodec.SeedBytes(0) = 0
+        arrgbytRdWrCodeKeyRandom(0) = 0
         Return False
     End Function
 

@@ -113,10 +113,10 @@ Module DmrChannelModule
       End If
 
       ' fit FlashImage.Length
-      If SoftAdjModule.FlashImage IsNot Nothing Then
+      If gbytMcuFlash IsNot Nothing Then
          ' Shrink the count so no record runs past the end of the loaded image.
-         If tmpLngAddr > SoftAdjModule.FlashImage.Length - 1 Then
-            ChannelCount = (SoftAdjModule.FlashImage.Length - ChannelStartAddr) \ RecordLength
+         If tmpLngAddr > gbytMcuFlash.Length - 1 Then
+            ChannelCount = (gbytMcuFlash.Length - ChannelStartAddr) \ RecordLength
          End If
       End If
 
@@ -130,7 +130,7 @@ Module DmrChannelModule
       Return True
 
 ErrHnd:
-      ErrorHint.ShowErrorHint("modDmrChannel->DmrChannel_RegionFit  261001_110630")
+      ShowErr("modDmrChannel->DmrChannel_RegionFit  261001_110630")
       Return False
    End Function
 
@@ -141,7 +141,7 @@ ErrHnd:
       Dim strBuf As String
 
       ' DmrChannel
-      strBuf = IniFile.ReadIniValue("DMR_Channel", "DmrCh_RecLen")
+      strBuf = ReadIni("DMR_Channel", "DmrCh_RecLen")
       If IsNumeric(strBuf) Then
          RecordLength = CInt(strBuf)
       End If
@@ -151,7 +151,7 @@ ErrHnd:
       End If
 
       ' [channel] addr_fir
-      strBuf = IniFile.ReadIniValue("DMR_Channel", "DmrCh_ADDR_FIR")
+      strBuf = ReadIni("DMR_Channel", "DmrCh_ADDR_FIR")
       ' An address is taken only as exactly eight hex digits. Any other text keeps the current
       ' value.
       If Len(strBuf) = 8 Then
@@ -159,13 +159,13 @@ ErrHnd:
       End If
 
       ' [channel] addr_last
-      strBuf = IniFile.ReadIniValue("DMR_Channel", "DmrCh_ADDR_LAST")
+      strBuf = ReadIni("DMR_Channel", "DmrCh_ADDR_LAST")
       If Len(strBuf) = 8 Then
          ChannelLastAddr = CInt(Val("&H" & strBuf))
       End If
 
       ' [vfo] addr_fir
-      strBuf = IniFile.ReadIniValue("DMR_Channel", "DmrCh_Vfo_Addr_Fir")
+      strBuf = ReadIni("DMR_Channel", "DmrCh_Vfo_Addr_Fir")
       If Len(strBuf) = 8 Then
          VfoStartAddr = CInt(Val("&H" & strBuf))
       End If
@@ -181,7 +181,7 @@ ErrHnd:
       Return True
 
 ErrHnd:
-      ErrorHint.ShowErrorHint("modDmrChannel->DmrChannel_Get_ExtCfg  261001_110631")
+      ShowErr("modDmrChannel->DmrChannel_Get_ExtCfg  261001_110631")
       Return False
    End Function
 
@@ -216,10 +216,10 @@ ErrHnd:
 
    Friend Function ReadBcdFrequency(ByVal iAddr As Integer) As Long
       On Error GoTo ErrHnd
-      Return DecodeBcdFrequency(SoftAdjModule.FlashImage, iAddr)
+      Return DecodeBcdFrequency(gbytMcuFlash, iAddr)
 
 ErrHnd:
-      ErrorHint.ShowErrorHint("modDmrChannel->DmrChannel_BcdToHz  261001_110632")
+      ShowErr("modDmrChannel->DmrChannel_BcdToHz  261001_110632")
       Return 0
    End Function
 
@@ -253,7 +253,7 @@ ErrHnd:
       Return tmpHz * 10
 
 ErrHnd:
-      ErrorHint.ShowErrorHint("modDmrChannel->DmrChannel_BcdToHzArr  261001_110633")
+      ShowErr("modDmrChannel->DmrChannel_BcdToHzArr  261001_110633")
       Return 0
    End Function
 
@@ -266,15 +266,15 @@ ErrHnd:
          Return False
       End If
 
-      SoftAdjModule.FlashImage(iAddr) = tmpByt(0)
-      SoftAdjModule.FlashImage(iAddr + 1) = tmpByt(1)
-      SoftAdjModule.FlashImage(iAddr + 2) = tmpByt(2)
-      SoftAdjModule.FlashImage(iAddr + 3) = tmpByt(3)
+      gbytMcuFlash(iAddr) = tmpByt(0)
+      gbytMcuFlash(iAddr + 1) = tmpByt(1)
+      gbytMcuFlash(iAddr + 2) = tmpByt(2)
+      gbytMcuFlash(iAddr + 3) = tmpByt(3)
 
       Return True
 
 ErrHnd:
-      ErrorHint.ShowErrorHint("modDmrChannel->DmrChannel_HzToBcd  261001_110634")
+      ShowErr("modDmrChannel->DmrChannel_HzToBcd  261001_110634")
       Return False
    End Function
 
@@ -305,7 +305,7 @@ ErrHnd:
       Return True
 
 ErrHnd:
-      ErrorHint.ShowErrorHint("modDmrChannel->DmrChannel_HzToBcdArr  261001_110635")
+      ShowErr("modDmrChannel->DmrChannel_HzToBcdArr  261001_110635")
       Return False
    End Function
 
@@ -315,7 +315,7 @@ ErrHnd:
       Return FrequencyTextAt(ChannelAddress(iChNo), bTx)
 
 ErrHnd:
-      ErrorHint.ShowErrorHint("modDmrChannel->DmrChannel_FreText  261001_110636")
+      ShowErr("modDmrChannel->DmrChannel_FreText  261001_110636")
       Return ""
    End Function
 
@@ -387,7 +387,7 @@ ErrHnd:
       Return lHz * 10
 
 ErrHnd:
-      ErrorHint.ShowErrorHint("modDmrChannel->DmrChannel_FreTextToHz  261001_110637")
+      ShowErr("modDmrChannel->DmrChannel_FreTextToHz  261001_110637")
       Return -1
    End Function
 
@@ -401,14 +401,14 @@ ErrHnd:
 
       Dim lKhz As Long
       ' The clamp works in 10 Hz units. A zero or negative result leaves the input unchanged.
-      lKhz = ChannelParameters.ClampFrequencyToRange(lHz \ 10)
+      lKhz = FreRangeChkOp(lHz \ 10)
       If lKhz <= 0 Then
          Return lHz
       End If
       Return lKhz * 10
 
 ErrHnd:
-      ErrorHint.ShowErrorHint("modDmrChannel->DmrChannel_FreRangeFix  261001_110638")
+      ShowErr("modDmrChannel->DmrChannel_FreRangeFix  261001_110638")
       Return lHz
    End Function
 
@@ -428,7 +428,7 @@ ErrHnd:
       Return IsAddressEmpty(ChannelAddress(iChNo))
 
 ErrHnd:
-      ErrorHint.ShowErrorHint("modDmrChannel->DmrChannel_IsEmpty  261001_110639")
+      ShowErr("modDmrChannel->DmrChannel_IsEmpty  261001_110639")
       Return True
    End Function
 
@@ -437,7 +437,7 @@ ErrHnd:
       Return IsAddressDigital(ChannelAddress(iChNo))
 
 ErrHnd:
-      ErrorHint.ShowErrorHint("modDmrChannel->DmrChannel_IsDigital  261001_110640")
+      ShowErr("modDmrChannel->DmrChannel_IsDigital  261001_110640")
       Return False
    End Function
 
@@ -449,7 +449,7 @@ ErrHnd:
       ' A 0xFF byte, as written by add and delete, fails the nibble test, so erased records read
       ' as empty.
       For i = 0 To 3
-         tmpByt = SoftAdjModule.FlashImage(iAddr + DMRCH_OFF_RX + i)
+         tmpByt = gbytMcuFlash(iAddr + DMRCH_OFF_RX + i)
 
          If tmpByt > &H99 OrElse (tmpByt >> 4 And 15) > 9 OrElse (tmpByt And 15) > 9 Then
             Return True
@@ -458,14 +458,14 @@ ErrHnd:
 
       ' A zero top digit pair means an rx value under 10 MHz, and that also marks the slot empty.
       ' An all-zero record is therefore empty too.
-      If SoftAdjModule.FlashImage(iAddr + DMRCH_OFF_RX + 3) = &H0 Then
+      If gbytMcuFlash(iAddr + DMRCH_OFF_RX + 3) = &H0 Then
          Return True
       End If
 
       Return False
 
 ErrHnd:
-      ErrorHint.ShowErrorHint("modDmrChannel->DmrChannel_AddrIsEmpty  261001_110641")
+      ShowErr("modDmrChannel->DmrChannel_AddrIsEmpty  261001_110641")
       Return True
    End Function
 
@@ -474,13 +474,13 @@ ErrHnd:
       On Error GoTo ErrHnd
       ' 0xFF at the flag offset means not digital. AddChannel leaves it at 0xFF, so a new channel
       ' starts out not digital.
-      If SoftAdjModule.FlashImage(iAddr + DMRCH_OFF_DMRFLAG) = &HFF Then
+      If gbytMcuFlash(iAddr + DMRCH_OFF_DMRFLAG) = &HFF Then
          Return False
       End If
       Return True
 
 ErrHnd:
-      ErrorHint.ShowErrorHint("modDmrChannel->DmrChannel_AddrIsDigital  261001_110642")
+      ShowErr("modDmrChannel->DmrChannel_AddrIsDigital  261001_110642")
       Return False
    End Function
 
@@ -495,10 +495,10 @@ ErrHnd:
    Friend Function ReadNameAt(ByVal iAddr As Integer) As String
       On Error GoTo ErrHnd
 
-      Return RadioInfoScreen.ReadBufferString(iAddr + DMRCH_OFF_NAME, DMRCH_NAME_CHAR_CNT)
+      Return DatToShowInfo(iAddr + DMRCH_OFF_NAME, DMRCH_NAME_CHAR_CNT)
 
 ErrHnd:
-      ErrorHint.ShowErrorHint("modDmrChannel->DmrChannel_AddrGetName  261001_110643")
+      ShowErr("modDmrChannel->DmrChannel_AddrGetName  261001_110643")
       Return ""
    End Function
 
@@ -508,13 +508,13 @@ ErrHnd:
 
       ' The 16-character name lives at offset 48. The older 12-byte field at offset 20 is
       ' rewritten empty on every rename.
-      RadioInfoScreen.WriteEncodedString(strName, iAddr + DMRCH_OFF_NAME, DMRCH_NAME_CHAR_CNT, &H80)
-      RadioInfoScreen.WriteEncodedString("", iAddr + DMRCH_OFF_NAME_OLD, DMRCH_NAME_OLD_LEN, &H60)
+      ShowInfoToDat(strName, iAddr + DMRCH_OFF_NAME, DMRCH_NAME_CHAR_CNT, &H80)
+      ShowInfoToDat("", iAddr + DMRCH_OFF_NAME_OLD, DMRCH_NAME_OLD_LEN, &H60)
 
       Return True
 
 ErrHnd:
-      ErrorHint.ShowErrorHint("modDmrChannel->DmrChannel_AddrSetName  261001_110644")
+      ShowErr("modDmrChannel->DmrChannel_AddrSetName  261001_110644")
       Return False
    End Function
 
@@ -550,7 +550,7 @@ ErrHnd:
       Return (lHz \ 1000000).ToString("000") & "." & (lHz \ 10 Mod 100000).ToString("00000")
 
 ErrHnd:
-      ErrorHint.ShowErrorHint("modDmrChannel->DmrChannel_AddrFreText  261001_110645")
+      ShowErr("modDmrChannel->DmrChannel_AddrFreText  261001_110645")
       Return ""
    End Function
 
@@ -574,12 +574,12 @@ ErrHnd:
          Return False
       End If
       For i = 0 To RecordLength - 1
-         bytBuf(i) = SoftAdjModule.FlashImage(iAddr + i)
+         bytBuf(i) = gbytMcuFlash(iAddr + i)
       Next
 
       Return True
 ErrHnd:
-      ErrorHint.ShowErrorHint("modDmrChannel->DmrChannel_AddrGetRecBuf  261001_110646")
+      ShowErr("modDmrChannel->DmrChannel_AddrGetRecBuf  261001_110646")
       Return False
    End Function
 
@@ -593,12 +593,12 @@ ErrHnd:
          Return False
       End If
       For i = 0 To RecordLength - 1
-         SoftAdjModule.FlashImage(iAddr + i) = bytBuf(i)
+         gbytMcuFlash(iAddr + i) = bytBuf(i)
       Next
 
       Return True
 ErrHnd:
-      ErrorHint.ShowErrorHint("modDmrChannel->DmrChannel_AddrSetRecBuf  261001_110647")
+      ShowErr("modDmrChannel->DmrChannel_AddrSetRecBuf  261001_110647")
       Return False
    End Function
 
@@ -618,7 +618,7 @@ ErrHnd:
       End If
       Return IsAddressEmpty(VfoAddress(iVfoNo))
 ErrHnd:
-      ErrorHint.ShowErrorHint("modDmrChannel->DmrChannel_VfoIsEmpty  261001_110648")
+      ShowErr("modDmrChannel->DmrChannel_VfoIsEmpty  261001_110648")
       Return True
    End Function
 
@@ -634,7 +634,7 @@ ErrHnd:
       Return 0
 
 ErrHnd:
-      ErrorHint.ShowErrorHint("modDmrChannel->DmrChannel_VfoMaxNo  261001_110649")
+      ShowErr("modDmrChannel->DmrChannel_VfoMaxNo  261001_110649")
       Return 0
    End Function
 
@@ -652,7 +652,7 @@ ErrHnd:
       Return iCnt
 
 ErrHnd:
-      ErrorHint.ShowErrorHint("modDmrChannel->DmrChannel_VfoUsedCnt  261001_110650")
+      ShowErr("modDmrChannel->DmrChannel_VfoUsedCnt  261001_110650")
       Return 0
    End Function
 
@@ -669,7 +669,7 @@ ErrHnd:
       Return 0
 
 ErrHnd:
-      ErrorHint.ShowErrorHint("modDmrChannel->DmrChannel_VfoFirstNo  261009_234201")
+      ShowErr("modDmrChannel->DmrChannel_VfoFirstNo  261009_234201")
       Return 0
    End Function
 
@@ -686,7 +686,7 @@ ErrHnd:
       Return 0
 
 ErrHnd:
-      ErrorHint.ShowErrorHint("modDmrChannel->DmrChannel_NewVfo  261001_090900")
+      ShowErr("modDmrChannel->DmrChannel_NewVfo  261001_090900")
       Return 0
    End Function
 
@@ -706,12 +706,12 @@ ErrHnd:
       iAddr = VfoAddress(iVfoNo)
       For i = 0 To RecordLength - 1
          ' The 0xFF fill makes IsAddressEmpty report the slot empty.
-         SoftAdjModule.FlashImage(iAddr + i) = &HFF
+         gbytMcuFlash(iAddr + i) = &HFF
       Next
 
       Return True
 ErrHnd:
-      ErrorHint.ShowErrorHint("modDmrChannel->DmrChannel_DelVfo  261001_090901")
+      ShowErr("modDmrChannel->DmrChannel_DelVfo  261001_090901")
       Return False
    End Function
 
@@ -737,7 +737,7 @@ ErrHnd:
       Return iCnt
 
 ErrHnd:
-      ErrorHint.ShowErrorHint("modDmrChannel->DmrChannel_DelAllVfo  261001_090902")
+      ShowErr("modDmrChannel->DmrChannel_DelAllVfo  261001_090902")
       Return 0
    End Function
 
@@ -753,7 +753,7 @@ ErrHnd:
       Return ReadNameAt(ChannelAddress(iChNo))
 
 ErrHnd:
-      ErrorHint.ShowErrorHint("modDmrChannel->DmrChannel_GetName  261001_090903")
+      ShowErr("modDmrChannel->DmrChannel_GetName  261001_090903")
       Return ""
    End Function
 
@@ -763,7 +763,7 @@ ErrHnd:
       Return WriteNameAt(ChannelAddress(iChNo), strName)
 
 ErrHnd:
-      ErrorHint.ShowErrorHint("modDmrChannel->DmrChannel_SetName  261001_090904")
+      ShowErr("modDmrChannel->DmrChannel_SetName  261001_090904")
       Return False
    End Function
 
@@ -791,7 +791,7 @@ ErrHnd:
       Return 0
 
 ErrHnd:
-      ErrorHint.ShowErrorHint("modDmrChannel->DmrChannel_MaxChNo  261001_090905")
+      ShowErr("modDmrChannel->DmrChannel_MaxChNo  261001_090905")
       Return 0
    End Function
 
@@ -813,7 +813,7 @@ ErrHnd:
             ' Wipe to 0xFF first so no old data survives. The 400 MHz rx value written next makes
             ' the slot read as used.
             For j = 0 To RecordLength - 1
-               SoftAdjModule.FlashImage(iAddr + j) = &HFF
+               gbytMcuFlash(iAddr + j) = &HFF
             Next
 
             WriteFrequency(DMRCH_DEF_FRE_HZ, iAddr + DMRCH_OFF_RX)
@@ -826,7 +826,7 @@ ErrHnd:
       Return 0
 
 ErrHnd:
-      ErrorHint.ShowErrorHint("modDmrChannel->DmrChannel_NewChannel  261001_090906")
+      ShowErr("modDmrChannel->DmrChannel_NewChannel  261001_090906")
       Return 0
    End Function
 
@@ -838,7 +838,7 @@ ErrHnd:
       Return ReadRecordAt(ChannelAddress(iChNo), bytBuf)
 
 ErrHnd:
-      ErrorHint.ShowErrorHint("modDmrChannel->DmrChannel_GetRecBuf  261001_090907")
+      ShowErr("modDmrChannel->DmrChannel_GetRecBuf  261001_090907")
       Return False
    End Function
 
@@ -850,7 +850,7 @@ ErrHnd:
       Return WriteRecordAt(ChannelAddress(iChNo), bytBuf)
 
 ErrHnd:
-      ErrorHint.ShowErrorHint("modDmrChannel->DmrChannel_SetRecBuf  261001_090908")
+      ShowErr("modDmrChannel->DmrChannel_SetRecBuf  261001_090908")
       Return False
    End Function
 
@@ -870,7 +870,7 @@ ErrHnd:
       Return iCnt
 
 ErrHnd:
-      ErrorHint.ShowErrorHint("modDmrChannel->DmrChannel_UsedCnt  261001_090909")
+      ShowErr("modDmrChannel->DmrChannel_UsedCnt  261001_090909")
       Return 0
    End Function
 
@@ -894,7 +894,7 @@ ErrHnd:
       iAddr = ChannelAddress(iChNo)
 
       For i = 0 To RecordLength - 1
-         SoftAdjModule.FlashImage(iAddr + i) = &HFF
+         gbytMcuFlash(iAddr + i) = &HFF
       Next
 
       ' Keeps the cached MaxChannelNo in step after the erase.
@@ -902,7 +902,7 @@ ErrHnd:
 
       Return True
 ErrHnd:
-      ErrorHint.ShowErrorHint("modDmrChannel->DmrChannel_DelChannel  261001_090910")
+      ShowErr("modDmrChannel->DmrChannel_DelChannel  261001_090910")
       Return False
    End Function
 
@@ -913,7 +913,7 @@ ErrHnd:
 
       Return True
 ErrHnd:
-      ErrorHint.ShowErrorHint("modDmrChannel->DmrChannel_BufToCfg  261001_090911")
+      ShowErr("modDmrChannel->DmrChannel_BufToCfg  261001_090911")
       Return False
    End Function
 

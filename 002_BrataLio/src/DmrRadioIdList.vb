@@ -97,7 +97,7 @@ Module DmrRadioIdList
 
         ' The upper bound is the first address configured for the DmrDigAlarm_Dgv_0 region. This
         ' list must end at or before the address where that region starts.
-        Dim strAddr As String = IniFile.ReadIniValue("DMR_ExtSet", "DmrDigAlarm_Dgv_0_FirAddr")
+        Dim strAddr As String = ReadIni("DMR_ExtSet", "DmrDigAlarm_Dgv_0_FirAddr")
         If strAddr <> "Error" AndAlso _
            Len(strAddr) = 8 AndAlso _
            ByteCodec.TryParseHexAddr(strAddr, iInt, 16777215) Then
@@ -108,7 +108,7 @@ Module DmrRadioIdList
         Return 0
 
 ERR_DMR_RL_RecordFirstAddr_CFG:                                                '(260918_231003_99)
-        ErrorHint.ShowErrorHint("modRadioIdList->RadioIdList_RegionLastAddr  261001_110826")
+        ShowErr("modRadioIdList->RadioIdList_RegionLastAddr  261001_110826")
         Return 0
     End Function
 
@@ -132,7 +132,7 @@ ERR_DMR_RL_RecordFirstAddr_CFG:                                                '
         End If
 
         ' This check keeps every index used by the load and save loops inside FlashImage.
-        If firstAddr + maxCount * DMR_RL_RECORD_CNT > SoftAdjModule.FlashImage.Length Then                 '(260918_231006) 缓冲需有足够的长度
+        If firstAddr + maxCount * DMR_RL_RECORD_CNT > gbytMcuFlash.Length Then                 '(260918_231006) 缓冲需有足够的长度
             MsgBox("Occour Error: 260918_234003")
             Return False
         End If
@@ -160,15 +160,15 @@ ERR_DMR_RL_RecordFirstAddr_CFG:                                                '
             ' A slot counts only when its last byte (offset 19) equals the valid flag. The alias
             ' takes offsets 0-15 and the ID offsets 16-18. Example: row 3 starts at firstAddr +
             ' 60, and its flag is at firstAddr + 79.
-            If SoftAdjModule.FlashImage(iBaseAddr + DMR_RL_RECORD_CNT - 1) = DMR_RL_FLAG_VALID Then
-                lId = ByteCodec.BytesToUInt24(SoftAdjModule.FlashImage(iBaseAddr + DMR_RL_ALIAS_CNT), SoftAdjModule.FlashImage(iBaseAddr + DMR_RL_ALIAS_CNT + 1), SoftAdjModule.FlashImage(iBaseAddr + DMR_RL_ALIAS_CNT + 2))
+            If gbytMcuFlash(iBaseAddr + DMR_RL_RECORD_CNT - 1) = DMR_RL_FLAG_VALID Then
+                lId = ByteCodec.BytesToUInt24(gbytMcuFlash(iBaseAddr + DMR_RL_ALIAS_CNT), gbytMcuFlash(iBaseAddr + DMR_RL_ALIAS_CNT + 1), gbytMcuFlash(iBaseAddr + DMR_RL_ALIAS_CNT + 2))
                 ' Flagged slots with ID 0 or an ID above DMR_RL_ID_MAX are dropped. Entries are
                 ' packed from index 0, so gaps in the image close up and later slots move down on
                 ' the next save.
                 If lId >= 1 AndAlso _
                    lId <= DMR_RL_ID_MAX Then
                     entries(entryCount, 1) = CStr(lId)
-                    entries(entryCount, 2) = RadioInfoScreen.ReadBufferString(iBaseAddr, DMR_RL_ALIAS_CNT)
+                    entries(entryCount, 2) = DatToShowInfo(iBaseAddr, DMR_RL_ALIAS_CNT)
                     entryCount += 1
                 End If
             End If
@@ -177,7 +177,7 @@ ERR_DMR_RL_RecordFirstAddr_CFG:                                                '
         Return True
 
 ERR_RadioIdList_BufToCfg:                                                        '(260918_231013_99)
-        ErrorHint.ShowErrorHint("modRadioIdList->RadioIdList_BufToCfg  261001_110827")
+        ShowErr("modRadioIdList->RadioIdList_BufToCfg  261001_110827")
         Return False
     End Function
 
@@ -199,14 +199,14 @@ ERR_RadioIdList_BufToCfg:                                                       
             If iRow < entryCount Then
                 ' &H80 is the same 128-bit budget that TrimToBudget applies, i.e. the 16 alias
                 ' bytes. Here the alias is sanitized but not trimmed.
-                RadioInfoScreen.WriteEncodedString(SanitizeText(entries(iRow, 2)), iBaseAddr, DMR_RL_ALIAS_CNT, &H80)
+                ShowInfoToDat(SanitizeText(entries(iRow, 2)), iBaseAddr, DMR_RL_ALIAS_CNT, &H80)
                 ' ToRadioId keeps the value in 1..DMR_RL_ID_MAX, which is below 2^24, so CUInt and
                 ' the 3-byte store cannot overflow. Non-numeric text is stored as ID 1.
-                ByteCodec.UInt24ToBytes(CUInt(ToRadioId(entries(iRow, 1))), SoftAdjModule.FlashImage, iBaseAddr + DMR_RL_ALIAS_CNT)
-                SoftAdjModule.FlashImage(iBaseAddr + DMR_RL_RECORD_CNT - 1) = DMR_RL_FLAG_VALID
+                ByteCodec.UInt24ToBytes(CUInt(ToRadioId(entries(iRow, 1))), gbytMcuFlash, iBaseAddr + DMR_RL_ALIAS_CNT)
+                gbytMcuFlash(iBaseAddr + DMR_RL_RECORD_CNT - 1) = DMR_RL_FLAG_VALID
             Else
                 For iCnt = 0 To DMR_RL_RECORD_CNT - 1
-                    SoftAdjModule.FlashImage(iBaseAddr + iCnt) = &HFF
+                    gbytMcuFlash(iBaseAddr + iCnt) = &HFF
                 Next iCnt
             End If
         Next iRow
@@ -214,7 +214,7 @@ ERR_RadioIdList_BufToCfg:                                                       
         Return True
 
 ERR_RadioIdList_CfgToBuf:                                                       '(260918_231016_99)
-        ErrorHint.ShowErrorHint("modRadioIdList->RadioIdList_CfgToBuf  261001_110828")
+        ShowErr("modRadioIdList->RadioIdList_CfgToBuf  261001_110828")
         Return False
     End Function
 
@@ -333,7 +333,7 @@ ERR_RadioIdList_CfgToBuf:                                                       
     '(260918_231055) 获取缺省的 Alias 序号
     Private Function GetNextAliasNo() As Integer
         '(260918_231055_01)
-        Dim strSel As String = StringTable.Texts(3331)
+        Dim strSel As String = mstrSoftFace(3331)
         Dim iRow As Integer
         Dim strAlias As String
         Dim iMaxNo As Integer
@@ -358,7 +358,7 @@ ERR_RadioIdList_CfgToBuf:                                                       
     '(260918_231086) 设置一个缺省记录
     Private Sub SetDefaultEntry(ByVal iRow As Integer, ByVal lId As Long, ByVal iAliasNo As Integer)
         entries(iRow, 1) = CStr(lId)
-        entries(iRow, 2) = StringTable.Texts(3331) & " " & CStr(iAliasNo)
+        entries(iRow, 2) = mstrSoftFace(3331) & " " & CStr(iAliasNo)
     End Sub
 
     '(260918_231091) 追加一个记录
@@ -367,7 +367,7 @@ ERR_RadioIdList_CfgToBuf:                                                       
 
         ' entries holds exactly maxCount rows, and this check keeps the writes below in bounds.
         If entryCount >= maxCount Then                                                       '(260918_231092) (140910_211092)
-            MsgBox(StringTable.Texts(3327), MsgBoxStyle.Exclamation, StringTable.Texts(70))
+            MsgBox(mstrSoftFace(3327), MsgBoxStyle.Exclamation, mstrSoftFace(70))
             Return False
         End If
 
@@ -391,7 +391,7 @@ ERR_RadioIdList_CfgToBuf:                                                       
         Return True
 
 ERR_RadioIdList_AddEntry_NG:                                                    '(260918_231099_99)
-        ErrorHint.ShowErrorHint("modRadioIdList->RadioIdList_AddEntry  261001_110829")
+        ShowErr("modRadioIdList->RadioIdList_AddEntry  261001_110829")
         Return False
     End Function
 
@@ -400,7 +400,7 @@ ERR_RadioIdList_AddEntry_NG:                                                    
         On Error GoTo ERR_RadioIdList_InsertEntry_NG                                  '(260918_231121) (140910_211121)
 
         If entryCount >= maxCount Then                                                       '(260918_231122) (140910_211122)
-            MsgBox(StringTable.Texts(3327), MsgBoxStyle.Exclamation, StringTable.Texts(70))
+            MsgBox(mstrSoftFace(3327), MsgBoxStyle.Exclamation, mstrSoftFace(70))
             Return False
         End If
 
@@ -448,7 +448,7 @@ ERR_RadioIdList_AddEntry_NG:                                                    
 
 
 ERR_RadioIdList_InsertEntry_NG:                                                    '(260918_231129_99) (140910_211129)
-        ErrorHint.ShowErrorHint("modRadioIdList->RadioIdList_InsertEntry  261001_110830")
+        ShowErr("modRadioIdList->RadioIdList_InsertEntry  261001_110830")
         Return False
     End Function
 
@@ -466,7 +466,7 @@ ERR_RadioIdList_InsertEntry_NG:                                                 
             ElseIf .SelectedRows.Count > 0 Then                                                            '(260918_231092)   (260817-131134)
                 iSel = .SelectedRows(0).Index
             Else
-                MsgBox(StringTable.Texts(3324), MsgBoxStyle.Exclamation, StringTable.Texts(70))       '(260817-131135) The row to deleted must be selected.
+                MsgBox(mstrSoftFace(3324), MsgBoxStyle.Exclamation, mstrSoftFace(70))       '(260817-131135) The row to deleted must be selected.
                 Return False
             End If
         End With
@@ -500,7 +500,7 @@ ERR_RadioIdList_InsertEntry_NG:                                                 
 
 
 ERR_RadioIdList_DeleteEntry_NG:                                                    '(260918_231176_99) (140910_211176)
-        ErrorHint.ShowErrorHint("modRadioIdList->RadioIdList_DeleteEntry  261001_110831")
+        ShowErr("modRadioIdList->RadioIdList_DeleteEntry  261001_110831")
         Return False
     End Function
 
@@ -511,7 +511,7 @@ ERR_RadioIdList_DeleteEntry_NG:                                                 
         If entryCount <= 0 Then Return False
 
         ' DefaultButton2 makes No the default answer.
-        If MsgBox(StringTable.Texts(3325), MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, StringTable.Texts(70)) <> MsgBoxResult.Yes Then Return False
+        If MsgBox(mstrSoftFace(3325), MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, mstrSoftFace(70)) <> MsgBoxResult.Yes Then Return False
 
         ' Only the count is reset. The save fills every slot with &HFF, and the old strings left
         ' in entries are overwritten by later adds.
@@ -522,7 +522,7 @@ ERR_RadioIdList_DeleteEntry_NG:                                                 
         Return True
 
 ERR_RadioIdList_DeleteAllEntry_NG:                                              '(260918_231185_99) (140910_211185)
-        ErrorHint.ShowErrorHint("modRadioIdList->RadioIdList_DeleteAllEntry  261001_110832")
+        ShowErr("modRadioIdList->RadioIdList_DeleteAllEntry  261001_110832")
         Return False
     End Function
 
@@ -554,7 +554,7 @@ ERR_RadioIdList_DeleteAllEntry_NG:                                              
             Case 0                                                                  '(260918_231202)
                 lId = ParseDisplayId(strValue)                                                                    '(260918_231203)
                 If lId < 0 Then                                                                         '(260918_231202) 提取不合法
-                    MsgBox(StringTable.Texts(3332), MsgBoxStyle.Exclamation, StringTable.Texts(70)) '(260817-131230) Radio ID error.
+                    MsgBox(mstrSoftFace(3332), MsgBoxStyle.Exclamation, mstrSoftFace(70)) '(260817-131230) Radio ID error.
                     ' The default record created above stays in the list. Saving and refreshing
                     ' make the image and the grid show it.
                     If bNewAdd Then                                                                     '(260918_231205)
@@ -565,7 +565,7 @@ ERR_RadioIdList_DeleteAllEntry_NG:                                              
                 End If
                 ' The edited row itself is excluded, so re-entering a row's own ID is accepted.
                 If CountIdUses(lId, iRow) > 0 Then                                                              '(260918_231206)
-                    MsgBox(StringTable.Texts(3333) & "  " & CStr(lId), MsgBoxStyle.Exclamation, StringTable.Texts(70)) '(260817-131241) Selected Radio ID already exist.
+                    MsgBox(mstrSoftFace(3333) & "  " & CStr(lId), MsgBoxStyle.Exclamation, mstrSoftFace(70)) '(260817-131241) Selected Radio ID already exist.
                     If bNewAdd Then                                                                     '(260918_231207)
                         SaveRowsToBuffer()
                         RefreshGridRows()
@@ -611,7 +611,7 @@ ERR_RadioIdList_DeleteAllEntry_NG:                                              
         Return True
 
 ERR_RadioIdList_CommitCell_NG:                                                     '(260815-131021_07)
-        ErrorHint.ShowErrorHint("modRadioIdList->RadioIdList_CommitCell  261001_110833")
+        ShowErr("modRadioIdList->RadioIdList_CommitCell  261001_110833")
         Return False
     End Function
 
@@ -650,14 +650,14 @@ ERR_RadioIdList_CommitCell_NG:                                                  
 
         ' IncrementOptMask is paired with DecrementOptMask on every exit after it, the error path
         ' included.
-        MultiMain.IncrementOptMask()
+        ProgramOptMask_Inc()
         ' Any open edit is dropped first because the grid's rows and columns are rebuilt below.
         CancelCellEdit()
 
         ' firstAddr, maxCount and the column arrays set by LoadExtConfig are used by every step
         ' below, so it must succeed first.
         If Not LoadExtConfig("DmrRadioIdList_Dgv_0") Then                                            '(260918_231252)
-            MultiMain.DecrementOptMask()
+            ProgramOptMask_Dec()
             Return False
         End If
 
@@ -672,13 +672,13 @@ ERR_RadioIdList_CommitCell_NG:                                                  
             frmDmrRadioIdList.dgvRadioIdList_0000.Rows(0).Selected = True                                                             '(260919_213029_07)
         End If
 
-        MultiMain.DecrementOptMask()
+        ProgramOptMask_Dec()
         Return True
 
 
 ERR_RadioIdList_InitOp_NG:
-        MultiMain.DecrementOptMask()
-        ErrorHint.ShowErrorHint("modRadioIdList->RadioIdList_InitOp  261001_110834")
+        ProgramOptMask_Dec()
+        ShowErr("modRadioIdList->RadioIdList_InitOp  261001_110834")
         Return False
     End Function
 
@@ -692,7 +692,7 @@ ERR_RadioIdList_InitOp_NG:
         On Error GoTo ERR_RadioIdList_Get_ExtCfg_NG                                   '(420-100) {180327}
 
         Dim strAddr As String                                                       '(420-100) {180327}
-        strAddr = IniFile.ReadIniValue("DMR_ExtSet", strPrefixFlag & "_FirAddr")            '(260918_231261_01)
+        strAddr = ReadIni("DMR_ExtSet", strPrefixFlag & "_FirAddr")            '(260918_231261_01)
         If strAddr <> "Error" AndAlso Len(strAddr) = 8 Then
             ' If the 8 characters do not parse, firstAddr keeps its previous value and no message
             ' is shown.
@@ -703,7 +703,7 @@ ERR_RadioIdList_InitOp_NG:
             MsgBox("Occour Error: 260918_234004")
             Return False
         End If
-        strAddr = IniFile.ReadIniValue("DMR_ExtSet", strPrefixFlag & "_MaxCnt")            '(260918_231262_01)
+        strAddr = ReadIni("DMR_ExtSet", strPrefixFlag & "_MaxCnt")            '(260918_231262_01)
         If strAddr <> "Error" Then
             ' A non-numeric count leaves maxCount at its previous value, which is 0 before the
             ' first load.
@@ -718,21 +718,21 @@ ERR_RadioIdList_InitOp_NG:
             MsgBox("Occour Error: 260918_234005")
             Return False
         End If
-        strAddr = IniFile.ReadIniValue("DMR_ExtSet", strPrefixFlag & "_ColCode")            '(260618_231262_11)
+        strAddr = ReadIni("DMR_ExtSet", strPrefixFlag & "_ColCode")            '(260618_231262_11)
         If strAddr <> "Error" Then                                              '附加文字化列码配置(260618_231262_11)
             ByteCodec.SplitToStrings(colCodes, strAddr, CChar("_"))
         Else
             MsgBox("Occour Error: 260918_234006")
             Return False
         End If
-        strAddr = IniFile.ReadIniValue("DMR_ExtSet", strPrefixFlag & "_ColName")            '附加文字化列头配置(260618_231262_12)
+        strAddr = ReadIni("DMR_ExtSet", strPrefixFlag & "_ColName")            '附加文字化列头配置(260618_231262_12)
         If strAddr <> "Error" Then                              '120822
             ByteCodec.SplitToIntegers(colNameCodes, strAddr, CChar("_"))  '120822
         Else
             MsgBox("Occour Error: 260918_234007")
             Return False
         End If
-        strAddr = IniFile.ReadIniValue("DMR_ExtSet", strPrefixFlag & "_ColWidth")            '附加列宽度配置
+        strAddr = ReadIni("DMR_ExtSet", strPrefixFlag & "_ColWidth")            '附加列宽度配置
         If strAddr <> "Error" Then                              '120822
             ByteCodec.SplitToIntegers(colWidths, strAddr, CChar("_"))  '120822
         Else
@@ -774,7 +774,7 @@ ERR_RadioIdList_InitOp_NG:
         Return True
 
 ERR_RadioIdList_Get_ExtCfg_NG:
-        ErrorHint.ShowErrorHint("modRadioIdList->RadioIdList_Get_ExtCfg  261001_110835")
+        ShowErr("modRadioIdList->RadioIdList_Get_ExtCfg  261001_110835")
         Return False
     End Function
 
@@ -812,7 +812,7 @@ ERR_RadioIdList_Get_ExtCfg_NG:
         frmDmrRadioIdList.dgvRadioIdList_0000.RowTemplate.Height = 28                                                   '(260726_233033)
         frmDmrRadioIdList.dgvRadioIdList_0000.RowTemplate.MinimumHeight = 28                                            '(260726_233034)
         frmDmrRadioIdList.dgvRadioIdList_0000.RowHeadersWidth = colWidths(0)                                              '(260713.A.09:40032)
-        frmDmrRadioIdList.dgvRadioIdList_0000.TopLeftHeaderCell.Value = StringTable.Texts(colNameCodes(0))                                  '(260713.A.09:40033)
+        frmDmrRadioIdList.dgvRadioIdList_0000.TopLeftHeaderCell.Value = mstrSoftFace(colNameCodes(0))                                  '(260713.A.09:40033)
 
         '(260714.C.09:40120) Init Columns
         For iLoop1 = 0 To colCodes.Count - 1                                        '(260713.A.09:40034)
@@ -821,7 +821,7 @@ ERR_RadioIdList_Get_ExtCfg_NG:
             ' item n + 1, after the row header. Data placement ignores the code. RefreshGridRows
             ' always writes the ID into grid column 0 and the alias into grid column 1.
             iColNo = CInt(Val(Mid(strColCode, 1, 4)))                                                  '(120816)
-            frmDmrRadioIdList.dgvRadioIdList_0000.Columns.Add(strColCode, StringTable.Texts(colNameCodes(iColNo + 1)))                            '(260713.A.09:40035)
+            frmDmrRadioIdList.dgvRadioIdList_0000.Columns.Add(strColCode, mstrSoftFace(colNameCodes(iColNo + 1)))                            '(260713.A.09:40035)
             frmDmrRadioIdList.dgvRadioIdList_0000.Columns(iLoop1).Width = colWidths(iColNo + 1)                                              '(260713.A.09:40036)
             ' Sorting is disabled because a grid row index is used directly as an index into
             ' entries. A sorted grid would edit and delete the wrong records.
@@ -848,7 +848,7 @@ ERR_RadioIdList_Get_ExtCfg_NG:
         Return True
 
 ERR_RadioIdList_InitContacts_NG:
-        ErrorHint.ShowErrorHint("modRadioIdList->RadioIdList_InitContacts  261001_110836")
+        ShowErr("modRadioIdList->RadioIdList_InitContacts  261001_110836")
         Return False
     End Function
 
@@ -856,16 +856,16 @@ ERR_RadioIdList_InitContacts_NG:
     Public Function ApplyFormTexts() As Boolean
         On Error GoTo ERR_RadioIdList_ShowFace_NG                                                            '(150-016) {150102}
 
-        frmDmrRadioIdList.Text = StringTable.Texts(3317)
-        frmDmrRadioIdList.btnRadioIdList_0000.Text = StringTable.Texts(3164)
-        frmDmrRadioIdList.btnRadioIdList_0001.Text = StringTable.Texts(3255)
-        frmDmrRadioIdList.btnRadioIdList_0002.Text = StringTable.Texts(3165)
-        frmDmrRadioIdList.btnRadioIdList_0003.Text = StringTable.Texts(3166)
+        frmDmrRadioIdList.Text = mstrSoftFace(3317)
+        frmDmrRadioIdList.btnRadioIdList_0000.Text = mstrSoftFace(3164)
+        frmDmrRadioIdList.btnRadioIdList_0001.Text = mstrSoftFace(3255)
+        frmDmrRadioIdList.btnRadioIdList_0002.Text = mstrSoftFace(3165)
+        frmDmrRadioIdList.btnRadioIdList_0003.Text = mstrSoftFace(3166)
 
         Return True
 
 ERR_RadioIdList_ShowFace_NG:
-        ErrorHint.ShowErrorHint("modRadioIdList->RadioIdList_ShowFace  261001_110837")
+        ShowErr("modRadioIdList->RadioIdList_ShowFace  261001_110837")
         Return False
     End Function
 
@@ -933,7 +933,7 @@ ERR_RadioIdList_ShowFace_NG:
         Return True
 
 ERR_RadioIdList_DgvToShow_NG:
-        ErrorHint.ShowErrorHint("modRadioIdList->DgvRadioIdList_0_DatToShow  261001_110838")
+        ShowErr("modRadioIdList->DgvRadioIdList_0_DatToShow  261001_110838")
         Return False
     End Function
 
@@ -979,7 +979,7 @@ ERR_RadioIdList_DgvToShow_NG:
         Return True
 
 ERR_RadioIdList_DgvAdjustSize_NG:
-        ErrorHint.ShowErrorHint("modRadioIdList->DgvRadioIdList_0_AdjustSize  261001_110839")
+        ShowErr("modRadioIdList->DgvRadioIdList_0_AdjustSize  261001_110839")
         Return False
     End Function
 
@@ -998,7 +998,7 @@ ERR_RadioIdList_DgvAdjustSize_NG:
         Exit Sub
 
 ERR_RadioIdList_FormResize_NG:
-        ErrorHint.ShowErrorHint("modRadioIdList->DgvRadioIdList_0_FormResize  261001_110840")
+        ShowErr("modRadioIdList->DgvRadioIdList_0_FormResize  261001_110840")
     End Sub
 
     '(140616-141113-1155) 改变输入控件的位置到和表格对应的单元格
@@ -1079,7 +1079,7 @@ ERR_RadioIdList_FormResize_NG:
         Exit Sub
 
 ERR_RadioIdList_DgvColEndNo_0_CellClick_NG:
-        ErrorHint.ShowErrorHint("modRadioIdList->DgvRadioIdList_0_CellClick  261001_110841")
+        ShowErr("modRadioIdList->DgvRadioIdList_0_CellClick  261001_110841")
     End Sub
 
     '(260918_231321) 鼠标移动时显示提示
@@ -1112,7 +1112,7 @@ ERR_RadioIdList_DgvColEndNo_0_CellClick_NG:
                 ' in InitGridColumns.
                 ShowColumnHint(dgv.Columns(iCurCol).Name)
             Else
-                ShowHint(StringTable.Texts(3330), dgv.Left) '140719
+                ShowHint(mstrSoftFace(3330), dgv.Left) '140719
             End If
         End If
 
@@ -1131,12 +1131,12 @@ ERR_RadioIdList_DgvColEndNo_0_CellClick_NG:
         Exit Sub
 
 ERR_RadioIdList_DgvRadioIdList_0_MouseMove_NG:
-        ErrorHint.ShowErrorHint("modRadioIdList->DgvRadioIdList_0_MouseMove  261001_110842")
+        ShowErr("modRadioIdList->DgvRadioIdList_0_MouseMove  261001_110842")
     End Sub
 
     '(260918_231359) 鼠标进入 Dgv 时显示一般提示.
     Public Sub OnGridEnter(sender As Object, e As EventArgs)
-        ShowHint(StringTable.Texts(3330), frmDmrRadioIdList.dgvRadioIdList_0000.Left) '140719
+        ShowHint(mstrSoftFace(3330), frmDmrRadioIdList.dgvRadioIdList_0000.Left) '140719
     End Sub
 
     '(260918_231409) 离开 Dgv 时隐藏提示
@@ -1151,7 +1151,7 @@ ERR_RadioIdList_DgvRadioIdList_0_MouseMove_NG:
         Exit Sub
 
 ERR_RadioIdList_DgvRadioIdList_0_MouseLeave_NG:
-        ErrorHint.ShowErrorHint("modRadioIdList->DgvRadioIdList_0_MouseLeave  261001_110843")
+        ShowErr("modRadioIdList->DgvRadioIdList_0_MouseLeave  261001_110843")
     End Sub
 
     '(260918_231411) mouse left button is clicked
@@ -1168,7 +1168,7 @@ ERR_RadioIdList_DgvRadioIdList_0_MouseLeave_NG:
         Exit Sub
 
 ERR_RadioIdList_DgvRadioIdList_0_MouseClick_NG:
-        ErrorHint.ShowErrorHint("modRadioIdList->DgvRadioIdList_0_MouseClick  261001_110844")
+        ShowErr("modRadioIdList->DgvRadioIdList_0_MouseClick  261001_110844")
     End Sub
 
     '(140804-130083) 用户滚动时，如果正在编辑则提交编辑
@@ -1183,7 +1183,7 @@ ERR_RadioIdList_DgvRadioIdList_0_MouseClick_NG:
         Exit Sub
 
 ERR_RadioIdList_DgvRadioIdList_0_Scroll_NG:
-        ErrorHint.ShowErrorHint("modRadioIdList->DgvRadioIdList_0_Scroll  261001_110845")
+        ShowErr("modRadioIdList->DgvRadioIdList_0_Scroll  261001_110845")
     End Sub
 
     '(260918_231451) 处理特殊按键
@@ -1219,7 +1219,7 @@ ERR_RadioIdList_DgvRadioIdList_0_Scroll_NG:
         Exit Sub
 
 ERR_RadioIdList_TxtRadioIdList_1000_LostFocus_NG:
-        ErrorHint.ShowErrorHint("modRadioIdList->TxtRadioIdList_1000_LostFocus  261001_110846")
+        ShowErr("modRadioIdList->TxtRadioIdList_1000_LostFocus  261001_110846")
     End Sub
 
 
@@ -1275,19 +1275,19 @@ ERR_RadioIdList_ColPromptX_NG:
         Return True
 
 ERR_RadioIdList_HintText_NG:                                                       '(260618.A.09:42732_99)
-        ErrorHint.ShowErrorHint("modRadioIdList->RadioIdList_HintText  261001_110847")
+        ShowErr("modRadioIdList->RadioIdList_HintText  261001_110847")
         Return False
     End Function
 
     '(260720.C.10:42085) 按钮的提示显示过程
     Friend Function ShowButtonHint(ByVal iIndex As Integer) As Boolean
         Select Case iIndex
-            Case 0 : Return ShowHint(StringTable.Texts(3320), frmDmrRadioIdList.btnRadioIdList_0000.Left)
-            Case 1 : Return ShowHint(StringTable.Texts(3321), frmDmrRadioIdList.btnRadioIdList_0001.Left)
-            Case 2 : Return ShowHint(StringTable.Texts(3322), frmDmrRadioIdList.btnRadioIdList_0002.Left)
-            Case 3 : Return ShowHint(StringTable.Texts(3323), frmDmrRadioIdList.btnRadioIdList_0003.Left)
+            Case 0 : Return ShowHint(mstrSoftFace(3320), frmDmrRadioIdList.btnRadioIdList_0000.Left)
+            Case 1 : Return ShowHint(mstrSoftFace(3321), frmDmrRadioIdList.btnRadioIdList_0001.Left)
+            Case 2 : Return ShowHint(mstrSoftFace(3322), frmDmrRadioIdList.btnRadioIdList_0002.Left)
+            Case 3 : Return ShowHint(mstrSoftFace(3323), frmDmrRadioIdList.btnRadioIdList_0003.Left)
             ' Index 1001 shows the general grid hint. Any index not listed hides the hint.
-            Case 1001 : Return ShowHint(StringTable.Texts(3330), frmDmrRadioIdList.dgvRadioIdList_0000.Left)
+            Case 1001 : Return ShowHint(mstrSoftFace(3330), frmDmrRadioIdList.dgvRadioIdList_0000.Left)
         End Select
         Return ShowHint("")
     End Function
@@ -1307,17 +1307,17 @@ ERR_RadioIdList_HintText_NG:                                                    
             ' hint at the grid's left edge.
             Select Case iColNo                                                                                      '(260720.C.10:42087) 列码分类 Column Code
                 Case 0                                                                                              '(260720.C.10:42088)
-                    ShowHint(StringTable.Texts(3328), iX)
+                    ShowHint(mstrSoftFace(3328), iX)
                 Case 1                                                                                              '(260720.C.10:42089)
-                    ShowHint(StringTable.Texts(3329), iX)
+                    ShowHint(mstrSoftFace(3329), iX)
                 Case Else                                                                                           '(260720.C.10:42090) Type Unknown
-                    ShowHint(StringTable.Texts(3330), frmDmrRadioIdList.dgvRadioIdList_0000.Left)
+                    ShowHint(mstrSoftFace(3330), frmDmrRadioIdList.dgvRadioIdList_0000.Left)
             End Select
         End If
         Return True
 
 ERR_DgvRadioIdList_0_ColPrompts_NG:
-        ErrorHint.ShowErrorHint("modRadioIdList->DgvRadioIdList_0_ColPrompts  261001_110848")
+        ShowErr("modRadioIdList->DgvRadioIdList_0_ColPrompts  261001_110848")
         Return False
     End Function
 
@@ -1354,7 +1354,7 @@ ERR_DgvRadioIdList_0_ColPrompts_NG:
         Return True
 
 ERR_DgvRadioIdList_0_Ent_EditStatus_NG:                                                        '(150-371_99)
-        ErrorHint.ShowErrorHint("modRadioIdList->DgvRadioIdList_0_Ent_EditStatus  261001_110849")
+        ShowErr("modRadioIdList->DgvRadioIdList_0_Ent_EditStatus  261001_110849")
         Return False
     End Function
 
@@ -1430,7 +1430,7 @@ ERR_DgvRadioIdList_0_Ent_EditStatus_NG:                                         
         Return True
 
 ERR_DgvRadioIdList_0_Exit_EditStatus_NG:
-        ErrorHint.ShowErrorHint("modRadioIdList->DgvRadioIdList_0_Exit_EditStatus  261001_110850")
+        ShowErr("modRadioIdList->DgvRadioIdList_0_Exit_EditStatus  261001_110850")
         ' The guard flag must also be cleared on the error path. Otherwise every later call would
         ' stop at the guard above, and no edit could be committed again.
         isExitingEdit = False                                                                '(160207-110433)

@@ -184,7 +184,7 @@ Module DmrRxGroups
 
         Dim strAddrHex As String
 
-        strAddrHex = IniFile.ReadIniValue("DMR_ExtSet", "DmrRadioIdList_Dgv_0_FirAddr")
+        strAddrHex = ReadIni("DMR_ExtSet", "DmrRadioIdList_Dgv_0_FirAddr")
         If strAddrHex <> "Error" Then
             If Len(strAddrHex) = 8 Then
                 If ByteCodec.HexToInteger(strAddrHex, curAddr, 16777215) = True Then
@@ -195,7 +195,7 @@ Module DmrRxGroups
 
         Return 0
 LABEL_ERR:
-        ErrorHint.ShowErrorHint("modDmrRxGroups->DmrRxGroups_RegionLastAddr  261001_091206")
+        ShowErr("modDmrRxGroups->DmrRxGroups_RegionLastAddr  261001_091206")
         Return 0
     End Function
 
@@ -232,7 +232,7 @@ LABEL_ERR:
             MsgBox("Occour Error: 260919_124648")
             Return False
         End If
-        If groupFirstAddr + groupMaxCount * DMR_RXG_RECORD_CNT > SoftAdjModule.FlashImage.Length Then
+        If groupFirstAddr + groupMaxCount * DMR_RXG_RECORD_CNT > gbytMcuFlash.Length Then
             MsgBox("Occour Error: 260919_124649")
             Return False
         End If
@@ -240,7 +240,7 @@ LABEL_ERR:
         Return True
 
 LABEL_ERR:
-        ErrorHint.ShowErrorHint("modDmrRxGroups->DmrRxGroups_RegionFit  261001_091207")
+        ShowErr("modDmrRxGroups->DmrRxGroups_RegionFit  261001_091207")
         Return False
     End Function
 
@@ -270,16 +270,16 @@ LABEL_ERR:
 
         For i = 0 To groupMaxCount - 1
             recAddr = groupFirstAddr + i * DMR_RXG_RECORD_CNT
-            If SoftAdjModule.FlashImage(recAddr + DMR_RXG_FLAG_OFFSET) = DMR_RXG_FLAG_VALID Then
+            If gbytMcuFlash(recAddr + DMR_RXG_FLAG_OFFSET) = DMR_RXG_FLAG_VALID Then
                 slotValid(i) = True
-                groupAliases(i) = RadioInfoScreen.ReadBufferString(recAddr, DMR_RXG_ALIAS_CNT)
-                cnt = SoftAdjModule.FlashImage(recAddr + DMR_RXG_CNT_OFFSET)
+                groupAliases(i) = DatToShowInfo(recAddr, DMR_RXG_ALIAS_CNT)
+                cnt = gbytMcuFlash(recAddr + DMR_RXG_CNT_OFFSET)
                 ' A count byte above memberMax, such as 255 from erased flash, is clamped so
                 ' indexing stays inside memberIds.
                 If cnt > memberMax Then cnt = memberMax
                 memberCounts(i) = cnt
                 For j = 0 To cnt - 1
-                    idVal = ByteCodec.Bytes3ToId(SoftAdjModule.FlashImage(recAddr + DMR_RXG_MEMBER_OFFSET + j * DMR_RXG_MEMBER_BYTES), SoftAdjModule.FlashImage(recAddr + DMR_RXG_MEMBER_OFFSET + j * DMR_RXG_MEMBER_BYTES + 1), SoftAdjModule.FlashImage(recAddr + DMR_RXG_MEMBER_OFFSET + j * DMR_RXG_MEMBER_BYTES + 2))
+                    idVal = ByteCodec.Bytes3ToId(gbytMcuFlash(recAddr + DMR_RXG_MEMBER_OFFSET + j * DMR_RXG_MEMBER_BYTES), gbytMcuFlash(recAddr + DMR_RXG_MEMBER_OFFSET + j * DMR_RXG_MEMBER_BYTES + 1), gbytMcuFlash(recAddr + DMR_RXG_MEMBER_OFFSET + j * DMR_RXG_MEMBER_BYTES + 2))
                     ' Out-of-range IDs are kept as 0 and still counted. ShowMembers stops listing
                     ' at the first 0, and CascadeRemoveRefs drops them.
                     If idVal >= 1 AndAlso idVal <= DMR_RXG_ID_MAX Then
@@ -295,7 +295,7 @@ LABEL_ERR:
         Return True
 
 LABEL_ERR:
-        ErrorHint.ShowErrorHint("modDmrRxGroups->DmrRxGroups_BufToCfg  261001_091208")
+        ShowErr("modDmrRxGroups->DmrRxGroups_BufToCfg  261001_091208")
         Return False
     End Function
 
@@ -319,22 +319,22 @@ LABEL_ERR:
                 ' The whole record is first set to 255, so name padding and member positions past
                 ' the count never keep old bytes.
                 For k = 0 To DMR_RXG_FLAG_OFFSET
-                    SoftAdjModule.FlashImage(recAddr + k) = 255
+                    gbytMcuFlash(recAddr + k) = 255
                 Next k
-                RadioInfoScreen.WriteEncodedString(SanitizeAlias(groupAliases(i)), recAddr, DMR_RXG_ALIAS_CNT, DMR_RXG_RECORD_CNT)
+                ShowInfoToDat(SanitizeAlias(groupAliases(i)), recAddr, DMR_RXG_ALIAS_CNT, DMR_RXG_RECORD_CNT)
                 For j = 0 To memberCounts(i) - 1
                     idVal = memberIds(i, j)
                     ' IDs below 1 are written as 0.
                     If idVal < 1 Then idVal = 0
-                    ByteCodec.IdToBytes3(CUInt(idVal), SoftAdjModule.FlashImage, recAddr + DMR_RXG_MEMBER_OFFSET + j * DMR_RXG_MEMBER_BYTES)
+                    ByteCodec.IdToBytes3(CUInt(idVal), gbytMcuFlash, recAddr + DMR_RXG_MEMBER_OFFSET + j * DMR_RXG_MEMBER_BYTES)
                 Next j
                 ' Only the low 8 bits are stored; with memberMax at most 36 nothing is lost.
-                SoftAdjModule.FlashImage(recAddr + DMR_RXG_CNT_OFFSET) = CType(memberCounts(i) And 255, Byte)
+                gbytMcuFlash(recAddr + DMR_RXG_CNT_OFFSET) = CType(memberCounts(i) And 255, Byte)
                 ' The valid flag is written last, after the name, members and count.
-                SoftAdjModule.FlashImage(recAddr + DMR_RXG_FLAG_OFFSET) = DMR_RXG_FLAG_VALID
+                gbytMcuFlash(recAddr + DMR_RXG_FLAG_OFFSET) = DMR_RXG_FLAG_VALID
             Else
                 For k = 0 To DMR_RXG_FLAG_OFFSET
-                    SoftAdjModule.FlashImage(recAddr + k) = 255
+                    gbytMcuFlash(recAddr + k) = 255
                 Next k
             End If
         Next i
@@ -342,7 +342,7 @@ LABEL_ERR:
         Return True
 
 LABEL_ERR:
-        ErrorHint.ShowErrorHint("modDmrRxGroups->DmrRxGroups_CfgToBuf  261001_091209")
+        ShowErr("modDmrRxGroups->DmrRxGroups_CfgToBuf  261001_091209")
         Return False
     End Function
 
@@ -405,7 +405,7 @@ LABEL_ERR:
         Dim curNameVal As Integer = 0
         On Error GoTo LABEL_ERR
 
-        strPrefix = StringTable.Texts(3361) & " "
+        strPrefix = mstrSoftFace(3361) & " "
 
         Dim checkName As String
         Dim candidateStr As String
@@ -438,7 +438,7 @@ LABEL_ERR:
         Return curNameVal + 1
 
 LABEL_ERR:
-        ErrorHint.ShowErrorHint("modDmrRxGroups->DmrRxGroups_NextDefaultAliasNo  261001_091210")
+        ShowErr("modDmrRxGroups->DmrRxGroups_NextDefaultAliasNo  261001_091210")
         Return 1
     End Function
 
@@ -448,7 +448,7 @@ LABEL_ERR:
     '=========================================================================
     Private Function IsDefaultAliasUsed(iNo As Integer) As Boolean
         ' Exact string match, so a name ending in "07" does not count as number 7.
-        Dim strTarget As String = StringTable.Texts(3361) & " " & iNo
+        Dim strTarget As String = mstrSoftFace(3361) & " " & iNo
         Dim i As Integer
         For i = 0 To groupMaxCount - 1
             If slotValid(i) = True AndAlso groupAliases(i) = strTarget Then Return True
@@ -457,7 +457,7 @@ LABEL_ERR:
     End Function
 
     Private Function DefaultAlias(iNo As Integer) As String
-        Return StringTable.Texts(3361) & " " & iNo
+        Return mstrSoftFace(3361) & " " & iNo
     End Function
 
     '=========================================================================
@@ -546,7 +546,7 @@ LABEL_ERR:
 
         iSlot = FindFirstEmptySlot()
         If iSlot < 0 Then
-            MsgBox(StringTable.Texts(3351), MsgBoxStyle.Exclamation, StringTable.Texts(DMR_RXG_CH_REF_NEED))
+            MsgBox(mstrSoftFace(3351), MsgBoxStyle.Exclamation, mstrSoftFace(DMR_RXG_CH_REF_NEED))
             Return False
         End If
 
@@ -577,7 +577,7 @@ LABEL_ERR:
         Return True
 
 LABEL_ERR:
-        ErrorHint.ShowErrorHint("modDmrRxGroups->DmrRxGroups_AddEntry 260919_1830  261001_091211")
+        ShowErr("modDmrRxGroups->DmrRxGroups_AddEntry 260919_1830  261001_091211")
         Return False
     End Function
 
@@ -600,7 +600,7 @@ LABEL_ERR:
         End If
 
         If validGroupCount >= groupMaxCount Then
-            MsgBox(StringTable.Texts(3351), MsgBoxStyle.Exclamation, StringTable.Texts(DMR_RXG_CH_REF_NEED))
+            MsgBox(mstrSoftFace(3351), MsgBoxStyle.Exclamation, mstrSoftFace(DMR_RXG_CH_REF_NEED))
             Return False
         End If
 
@@ -608,7 +608,7 @@ LABEL_ERR:
         If ShiftSlotsRight(iCurSlot) = False Then
             ' This is also reached when the last slot is in use even though an earlier slot is
             ' free.
-            MsgBox(StringTable.Texts(3351), MsgBoxStyle.Exclamation, StringTable.Texts(DMR_RXG_CH_REF_NEED))
+            MsgBox(mstrSoftFace(3351), MsgBoxStyle.Exclamation, mstrSoftFace(DMR_RXG_CH_REF_NEED))
             Return False
         End If
 
@@ -636,7 +636,7 @@ LABEL_ERR:
         Return True
 
 LABEL_ERR:
-        ErrorHint.ShowErrorHint("modDmrRxGroups->DmrRxGroups_InsertEntry 260919_2340  261001_091212")
+        ShowErr("modDmrRxGroups->DmrRxGroups_InsertEntry 260919_2340  261001_091212")
         Return False
     End Function
 
@@ -666,7 +666,7 @@ LABEL_ERR:
                 memberIds(i, b) = memberIds(i - 1, b)
             Next b
             For j = 0 To DMR_RXG_FLAG_OFFSET
-                SoftAdjModule.FlashImage(dstAddr + j) = SoftAdjModule.FlashImage(srcAddr + j)
+                gbytMcuFlash(dstAddr + j) = gbytMcuFlash(srcAddr + j)
             Next j
         Next i
 
@@ -683,12 +683,12 @@ LABEL_ERR:
             ' Channels number slots from 1, so the moved slots are numbers iFromSlot + 1 and up.
             ' The hint appears only when renumbering failed and a channel still holds such a
             ' number.
-            ShowHint(StringTable.Texts(3372), frmDmrRxGroups.dgvDmrRxGroups_0000.Left)
+            ShowHint(mstrSoftFace(3372), frmDmrRxGroups.dgvDmrRxGroups_0000.Left)
         End If
         Return True
 
 LABEL_ERR:
-        ErrorHint.ShowErrorHint("modDmrRxGroups->DmrRxGroups_ShiftSlotsRight 260919_2340  261001_091213")
+        ShowErr("modDmrRxGroups->DmrRxGroups_ShiftSlotsRight 260919_2340  261001_091213")
         Return False
     End Function
 
@@ -711,20 +711,20 @@ LABEL_ERR:
 
         For iCh = 0 To DmrChannelModule.ChannelCount - 1
             ' Reference address = ChannelParameters.BaseOffset + channel × record length + 69.
-            iRefAddr = ChannelParameters.BaseOffset + iCh * DmrChannelModule.ActiveRecordLength + DMR_RXG_CH_REF_OFFSET
+            iRefAddr = giCHINFO_ADDR_START + iCh * DmrChannelModule.ActiveRecordLength + DMR_RXG_CH_REF_OFFSET
             ' Returns False at the first reference outside the image. Channels before it have
             ' already been changed.
-            If iRefAddr < 0 OrElse iRefAddr >= SoftAdjModule.FlashImage.Length Then Return False
-            iRefVal = SoftAdjModule.FlashImage(iRefAddr)
+            If iRefAddr < 0 OrElse iRefAddr >= gbytMcuFlash.Length Then Return False
+            iRefVal = gbytMcuFlash(iRefAddr)
             If iRefVal >= iFromNo Then
-                SoftAdjModule.FlashImage(iRefAddr) = CByte((iRefVal + 1) And 255)
+                gbytMcuFlash(iRefAddr) = CByte((iRefVal + 1) And 255)
             End If
         Next iCh
 
         Return True
 
 LABEL_ERR:
-        ErrorHint.ShowErrorHint("modDmrRxGroups->DmrRxGroups_RemapChRefsForShift 260919_2340  261001_091214")
+        ShowErr("modDmrRxGroups->DmrRxGroups_RemapChRefsForShift 260919_2340  261001_091214")
         Return False
     End Function
 
@@ -742,9 +742,9 @@ LABEL_ERR:
         If DmrChannelModule.ActiveRecordLength <= 0 OrElse DmrChannelModule.ChannelCount <= 0 Then Return False
 
         For iCh = 0 To DmrChannelModule.ChannelCount - 1
-            iRefAddr = ChannelParameters.BaseOffset + iCh * DmrChannelModule.ActiveRecordLength + DMR_RXG_CH_REF_OFFSET
-            If iRefAddr < 0 OrElse iRefAddr + 1 > SoftAdjModule.FlashImage.Length Then Return False
-            If SoftAdjModule.FlashImage(iRefAddr) >= iFromNo Then
+            iRefAddr = giCHINFO_ADDR_START + iCh * DmrChannelModule.ActiveRecordLength + DMR_RXG_CH_REF_OFFSET
+            If iRefAddr < 0 OrElse iRefAddr + 1 > gbytMcuFlash.Length Then Return False
+            If gbytMcuFlash(iRefAddr) >= iFromNo Then
                 Return True
             End If
         Next iCh
@@ -752,7 +752,7 @@ LABEL_ERR:
         Return False
 
 LABEL_ERR:
-        ErrorHint.ShowErrorHint("modDmrRxGroups->DmrRxGroups_IsChRefUsedFrom 260919_2340  261001_091215")
+        ShowErr("modDmrRxGroups->DmrRxGroups_IsChRefUsedFrom 260919_2340  261001_091215")
         Return False
     End Function
 
@@ -774,17 +774,17 @@ LABEL_ERR:
         iRow = GetGroupCurrentRow()
         iSlot = SlotOfRow(iRow)
         If iRow < 0 OrElse iSlot < 0 OrElse iSlot > groupMaxCount - 1 Then
-            ShowHint(StringTable.Texts(3348), frmDmrRxGroups.dgvDmrRxGroups_0000.Left)
+            ShowHint(mstrSoftFace(3348), frmDmrRxGroups.dgvDmrRxGroups_0000.Left)
             Return False
         End If
         If slotValid(iSlot) = False Then
-            ShowHint(StringTable.Texts(3348), frmDmrRxGroups.dgvDmrRxGroups_0000.Left)
+            ShowHint(mstrSoftFace(3348), frmDmrRxGroups.dgvDmrRxGroups_0000.Left)
             Return False
         End If
 
         ' 至少保留 1 个数字群组
         If CountUsedSlots() <= 1 Then
-            ShowHint(StringTable.Texts(3366), frmDmrRxGroups.dgvDmrRxGroups_0000.Left)
+            ShowHint(mstrSoftFace(3366), frmDmrRxGroups.dgvDmrRxGroups_0000.Left)
             Return False
         End If
 
@@ -802,9 +802,9 @@ LABEL_ERR:
         ' 4. 清除记录 (0xFF)
         iCurRow = groupFirstAddr + iSlot * DMR_RXG_RECORD_CNT
         ' iCurRow holds the record address here. SaveToBuffer below also sets this record to 255.
-        If iCurRow >= 0 AndAlso iCurRow + DMR_RXG_RECORD_CNT <= SoftAdjModule.FlashImage.Length Then
+        If iCurRow >= 0 AndAlso iCurRow + DMR_RXG_RECORD_CNT <= gbytMcuFlash.Length Then
             For j = 0 To DMR_RXG_FLAG_OFFSET
-                SoftAdjModule.FlashImage(iCurRow + j) = &HFF
+                gbytMcuFlash(iCurRow + j) = &HFF
             Next j
         End If
 
@@ -825,7 +825,7 @@ LABEL_ERR:
         Return True
 
 LABEL_ERR:
-        ErrorHint.ShowErrorHint("modDmrRxGroups->DmrRxGroups_DeleteEntry 260919_1830  261001_091216")
+        ShowErr("modDmrRxGroups->DmrRxGroups_DeleteEntry 260919_1830  261001_091216")
         Return False
     End Function
 
@@ -846,7 +846,7 @@ LABEL_ERR:
         ' 1. 获取当前选中群组槽位
         iSlot = SlotOfRow(GetGroupCurrentRow())
         If iSlot < 0 OrElse slotValid(iSlot) = False Then
-            ShowHint(StringTable.Texts(3348), frmDmrRxGroups.dgvDmrRxGroups_0000.Left)
+            ShowHint(mstrSoftFace(3348), frmDmrRxGroups.dgvDmrRxGroups_0000.Left)
             Return False
         End If
 
@@ -855,7 +855,7 @@ LABEL_ERR:
         ' This is a pool grid row, not an index into the pool arrays. The ID is read back from
         ' that row's ID cell.
         If iPoolIdx < 0 Then
-            ShowHint(StringTable.Texts(3363), frmDmrRxGroups.dgvDmrRxGroups_0002.Left)
+            ShowHint(mstrSoftFace(3363), frmDmrRxGroups.dgvDmrRxGroups_0002.Left)
             Return False
         End If
         If iPoolIdx >= frmDmrRxGroups.dgvDmrRxGroups_0002.Rows.Count Then Return False
@@ -863,7 +863,7 @@ LABEL_ERR:
         ' 3. 成员数上限检查
         Dim iCurMaxMemberCnt As Integer = memberCounts(iSlot)
         If iCurMaxMemberCnt >= memberMax Then
-            MsgBox(StringTable.Texts(3362), MsgBoxStyle.Exclamation, StringTable.Texts(DMR_RXG_CH_REF_NEED))
+            MsgBox(mstrSoftFace(3362), MsgBoxStyle.Exclamation, mstrSoftFace(DMR_RXG_CH_REF_NEED))
             Return False
         End If
 
@@ -875,7 +875,7 @@ LABEL_ERR:
         For j = 0 To iCurMaxMemberCnt - 1
             ' A contact can appear only once in a group.
             If memberIds(iSlot, j) = lPoolId Then
-                ShowHint(StringTable.Texts(3365), frmDmrRxGroups.dgvDmrRxGroups_0002.Left)       ' 联系人已在群组中
+                ShowHint(mstrSoftFace(3365), frmDmrRxGroups.dgvDmrRxGroups_0002.Left)       ' 联系人已在群组中
                 Return False
             End If
         Next j
@@ -917,12 +917,12 @@ LABEL_ERR:
         End If
 
         ' 提示信息
-        ShowHint(String.Format(StringTable.Texts(3723), ContactDisplayName(lPoolId)), frmDmrRxGroups.dgvDmrRxGroups_0001.Left)
+        ShowHint(String.Format(mstrSoftFace(3723), ContactDisplayName(lPoolId)), frmDmrRxGroups.dgvDmrRxGroups_0001.Left)
 
         Return True
 
 LABEL_ERR:
-        ErrorHint.ShowErrorHint("modDmrRxGroups->DmrRxGroups_AddMemberFromPool 260919_1830  261001_091217")
+        ShowErr("modDmrRxGroups->DmrRxGroups_AddMemberFromPool 260919_1830  261001_091217")
         Return False
     End Function
 
@@ -944,14 +944,14 @@ LABEL_ERR:
         ' 1. 获取当前选中群组槽位
         iSlot = SlotOfRow(GetGroupCurrentRow())
         If iSlot < 0 OrElse slotValid(iSlot) = False Then
-            ShowHint(StringTable.Texts(3348), frmDmrRxGroups.dgvDmrRxGroups_0000.Left)
+            ShowHint(mstrSoftFace(3348), frmDmrRxGroups.dgvDmrRxGroups_0000.Left)
             Return False
         End If
 
         ' 2. 获取成员表选中行
         iMemIdx = GetCurrentRow(frmDmrRxGroups.dgvDmrRxGroups_0001)
         If iMemIdx < 0 Then
-            ShowHint(StringTable.Texts(3364), frmDmrRxGroups.dgvDmrRxGroups_0001.Left)
+            ShowHint(mstrSoftFace(3364), frmDmrRxGroups.dgvDmrRxGroups_0001.Left)
             Return False
         End If
 
@@ -1000,13 +1000,13 @@ LABEL_ERR:
             End If
 
             ' 提示信息
-            ShowHint(String.Format(StringTable.Texts(3724), ContactDisplayName(lMemId)), frmDmrRxGroups.dgvDmrRxGroups_0002.Left)
+            ShowHint(String.Format(mstrSoftFace(3724), ContactDisplayName(lMemId)), frmDmrRxGroups.dgvDmrRxGroups_0002.Left)
         End If
 
         Return True
 
 LABEL_ERR:
-        ErrorHint.ShowErrorHint("modDmrRxGroups->DmrRxGroups_DeleteMember 260919_1830  261001_091218")
+        ShowErr("modDmrRxGroups->DmrRxGroups_DeleteMember 260919_1830  261001_091218")
         Return False
     End Function
 
@@ -1069,7 +1069,7 @@ LABEL_ERR:
         Return True
 
 LABEL_ERR:
-        ErrorHint.ShowErrorHint("modDmrRxGroups->DmrRxGroups_AddDefMember  261001_091219")
+        ShowErr("modDmrRxGroups->DmrRxGroups_AddDefMember  261001_091219")
         Return False
     End Function
 
@@ -1129,7 +1129,7 @@ LABEL_ERR:
         Return lId
 
 LABEL_ERR:
-        ErrorHint.ShowErrorHint("modDmrRxGroups->DmrRxGroups_IdOfPoolRow  261001_091220")
+        ShowErr("modDmrRxGroups->DmrRxGroups_IdOfPoolRow  261001_091220")
         Return -1
     End Function
 
@@ -1147,7 +1147,7 @@ LABEL_ERR:
         Dim iRemarkAddr As Integer = &H8000
         On Error GoTo LABEL_ERR
 
-        strAddrHex = IniFile.ReadIniValue("DMR_ExtSet", "DmrDigContacts_Dgv_0_FirAddr")
+        strAddrHex = ReadIni("DMR_ExtSet", "DmrDigContacts_Dgv_0_FirAddr")
         If strAddrHex <> "Error" Then
             If Len(strAddrHex) = 8 Then
                 If ByteCodec.HexToInteger(strAddrHex, curAddr, 16777215) = True Then
@@ -1155,13 +1155,13 @@ LABEL_ERR:
                 End If
             End If
         End If
-        strAddrHex = IniFile.ReadIniValue("DMR_ExtSet", "DmrDigContacts_Dgv_0_MaxCnt")
+        strAddrHex = ReadIni("DMR_ExtSet", "DmrDigContacts_Dgv_0_MaxCnt")
         If strAddrHex <> "Error" Then
             If IsNumeric(strAddrHex) = True Then
                 iTotalCnt = CInt(strAddrHex)
             End If
         End If
-        strAddrHex = IniFile.ReadIniValue("DMR_ExtSet", "DmrDigContacts_Remark_Addr_Offset")
+        strAddrHex = ReadIni("DMR_ExtSet", "DmrDigContacts_Remark_Addr_Offset")
         If strAddrHex <> "Error" Then
             If Len(strAddrHex) = 8 Then
                 If ByteCodec.HexToInteger(strAddrHex, curAddr, 16777215) = True Then
@@ -1187,8 +1187,8 @@ LABEL_ERR:
         If contactsFirAddr <= 0 OrElse iTotalCnt <= 0 Then Return True
 
         '越界检查
-        If contactsFirAddr + iTotalCnt * DMR_RXG_CT_RECORD_CNT > SoftAdjModule.FlashImage.Length Then Return True
-        If remarkBaseAddr + iTotalCnt * 16 > SoftAdjModule.FlashImage.Length Then Return True
+        If contactsFirAddr + iTotalCnt * DMR_RXG_CT_RECORD_CNT > gbytMcuFlash.Length Then Return True
+        If remarkBaseAddr + iTotalCnt * 16 > gbytMcuFlash.Length Then Return True
 
         ReDim poolIds(iTotalCnt - 1)
         ReDim poolNames(iTotalCnt - 1)
@@ -1202,19 +1202,19 @@ LABEL_ERR:
         Dim idVal As Long
         For idx = 0 To iTotalCnt - 1
             recAddr = contactsFirAddr + idx * DMR_RXG_CT_RECORD_CNT
-            If SoftAdjModule.FlashImage(recAddr + DMR_RXG_CT_FLAG_OFFSET) = DMR_RXG_CT_FLAG_VALID Then
-                idVal = ByteCodec.Bytes3ToId(SoftAdjModule.FlashImage(recAddr + 16), SoftAdjModule.FlashImage(recAddr + 17), SoftAdjModule.FlashImage(recAddr + 18))
+            If gbytMcuFlash(recAddr + DMR_RXG_CT_FLAG_OFFSET) = DMR_RXG_CT_FLAG_VALID Then
+                idVal = ByteCodec.Bytes3ToId(gbytMcuFlash(recAddr + 16), gbytMcuFlash(recAddr + 17), gbytMcuFlash(recAddr + 18))
                 If idVal >= 1 AndAlso idVal <= DMR_RXG_ID_MAX Then
                     poolIds(poolCount) = idVal
-                    poolNames(poolCount) = RadioInfoScreen.ReadBufferString(recAddr, DMR_RXG_CT_ALIAS_CNT)
+                    poolNames(poolCount) = DatToShowInfo(recAddr, DMR_RXG_CT_ALIAS_CNT)
                     ' Example: a type byte of &H32 gives type 2 (group call) and alert 3.
-                    poolTypes(poolCount) = SoftAdjModule.FlashImage(recAddr + DMR_RXG_CT_TYPE_OFFSET) And 15
-                    poolAlerts(poolCount) = (SoftAdjModule.FlashImage(recAddr + DMR_RXG_CT_TYPE_OFFSET) >> 4) And 15
-                    poolCallSigns(poolCount) = RadioInfoScreen.ReadBufferString(recAddr + DMR_RXG_CT_CALLSIGN_OFFSET, DMR_RXG_CT_CALLSIGN_CNT)
+                    poolTypes(poolCount) = gbytMcuFlash(recAddr + DMR_RXG_CT_TYPE_OFFSET) And 15
+                    poolAlerts(poolCount) = (gbytMcuFlash(recAddr + DMR_RXG_CT_TYPE_OFFSET) >> 4) And 15
+                    poolCallSigns(poolCount) = DatToShowInfo(recAddr + DMR_RXG_CT_CALLSIGN_OFFSET, DMR_RXG_CT_CALLSIGN_CNT)
                     ' Remarks are 16 bytes each in a separate area. The index is the record number
                     ' idx, not poolCount, so each remark stays with its record even when earlier
                     ' records were skipped.
-                    poolRemarks(poolCount) = RadioInfoScreen.ReadBufferString(remarkBaseAddr + idx * 16, 16)
+                    poolRemarks(poolCount) = DatToShowInfo(remarkBaseAddr + idx * 16, 16)
                     poolCount += 1
                 End If
             End If
@@ -1223,7 +1223,7 @@ LABEL_ERR:
         Return True
 
 LABEL_ERR:
-        ErrorHint.ShowErrorHint("modDmrRxGroups->DmrRxGroups_LoadContacts  261001_091221")
+        ShowErr("modDmrRxGroups->DmrRxGroups_LoadContacts  261001_091221")
         Return False
     End Function
 
@@ -1239,7 +1239,7 @@ LABEL_ERR:
     '  @brief 联系人提示标记的显示文本
     Private Function AlertText(iAlert As Integer) As String
         ' Zero or below shows Texts(420) instead of a number.
-        If iAlert <= 0 Then Return StringTable.Texts(420)
+        If iAlert <= 0 Then Return mstrSoftFace(420)
         Return CStr(iAlert)
     End Function
 
@@ -1258,11 +1258,11 @@ LABEL_ERR:
         On Error GoTo LABEL_ERR
 
         If ExtConfigModule.ExtensionEnabled = False Then Return False
-        MultiMain.IncrementOptMask()
+        ProgramOptMask_Inc()
         ' Drops any editor left open, so it does not point at rows about to be rebuilt.
         CancelEdit()
         If ReadGridConfig("DmrRxGroups_Dgv_0") = False Then
-            MultiMain.DecrementOptMask()
+            ProgramOptMask_Dec()
             Return False
         End If
         ApplyFormTexts()
@@ -1272,12 +1272,12 @@ LABEL_ERR:
         LoadFromBuffer()
         LoadContacts()
         RefreshGroupsGrid()
-        MultiMain.DecrementOptMask()
+        ProgramOptMask_Dec()
         Return True
 
 LABEL_ERR:
-        MultiMain.DecrementOptMask()
-        ErrorHint.ShowErrorHint("modDmrRxGroups->DmrRxGroups_InitOp  261001_091222")
+        ProgramOptMask_Dec()
+        ShowErr("modDmrRxGroups->DmrRxGroups_InitOp  261001_091222")
         Return False
     End Function
 
@@ -1299,7 +1299,7 @@ LABEL_ERR:
         Dim strColCode As String
         Dim iColCnt As Integer
 
-        strAddrHex = IniFile.ReadIniValue("DMR_ExtSet", strPrefixFlag & "_FirAddr")
+        strAddrHex = ReadIni("DMR_ExtSet", strPrefixFlag & "_FirAddr")
         If strAddrHex <> "Error" AndAlso Len(strAddrHex) = 8 Then
             If ByteCodec.HexToInteger(strAddrHex, curAddr, 16777215) = True Then
                 groupFirstAddr = curAddr
@@ -1308,7 +1308,7 @@ LABEL_ERR:
             MsgBox("Occour Error: 260919_124650")
             Return False
         End If
-        strAddrHex = IniFile.ReadIniValue("DMR_ExtSet", strPrefixFlag & "_MaxCnt")
+        strAddrHex = ReadIni("DMR_ExtSet", strPrefixFlag & "_MaxCnt")
         If strAddrHex <> "Error" Then
             If IsNumeric(strAddrHex) = True Then
                 groupMaxCount = CInt(strAddrHex)
@@ -1317,7 +1317,7 @@ LABEL_ERR:
             MsgBox("Occour Error: 260919_124651")
             Return False
         End If
-        strAddrHex = IniFile.ReadIniValue("DMR_ExtSet", strPrefixFlag & "_MemberMax")
+        strAddrHex = ReadIni("DMR_ExtSet", strPrefixFlag & "_MemberMax")
         If strAddrHex <> "Error" Then
             If IsNumeric(strAddrHex) = True Then
                 memberMax = CInt(strAddrHex)
@@ -1326,21 +1326,21 @@ LABEL_ERR:
             MsgBox("Occour Error: 260919_124652")
             Return False
         End If
-        strColCode = IniFile.ReadIniValue("DMR_ExtSet", strPrefixFlag & "_ColCode")
+        strColCode = ReadIni("DMR_ExtSet", strPrefixFlag & "_ColCode")
         If strColCode <> "Error" Then
             ByteCodec.SplitToStrings(colCodes, strColCode, "_"c)
         Else
             MsgBox("Occour Error: 260919_124653")
             Return False
         End If
-        strColCode = IniFile.ReadIniValue("DMR_ExtSet", strPrefixFlag & "_ColName")
+        strColCode = ReadIni("DMR_ExtSet", strPrefixFlag & "_ColName")
         If strColCode <> "Error" Then
             ByteCodec.SplitToIntegers(colNames, strColCode, "_"c)
         Else
             MsgBox("Occour Error: 260919_124654")
             Return False
         End If
-        strColCode = IniFile.ReadIniValue("DMR_ExtSet", strPrefixFlag & "_ColWidth")
+        strColCode = ReadIni("DMR_ExtSet", strPrefixFlag & "_ColWidth")
         If strColCode <> "Error" Then
             ByteCodec.SplitToIntegers(colWidths, strColCode, "_"c)
         Else
@@ -1374,7 +1374,7 @@ LABEL_ERR:
         Return True
 
 LABEL_ERR:
-        ErrorHint.ShowErrorHint("modDmrRxGroups->DmrRxGroups_Get_ExtCfg  261001_091223")
+        ShowErr("modDmrRxGroups->DmrRxGroups_Get_ExtCfg  261001_091223")
         Return False
     End Function
 
@@ -1417,7 +1417,7 @@ LABEL_ERR:
         frmDmrRxGroups.dgvDmrRxGroups_0000.RowTemplate.MinimumHeight = 28
         ' 行头
         frmDmrRxGroups.dgvDmrRxGroups_0000.RowHeadersWidth = colWidths(0)
-        frmDmrRxGroups.dgvDmrRxGroups_0000.TopLeftHeaderCell.Value = StringTable.Texts(colNames(0))
+        frmDmrRxGroups.dgvDmrRxGroups_0000.TopLeftHeaderCell.Value = mstrSoftFace(colNames(0))
         ' 各列
         For i = 0 To colCodes.Count() - 1
             strDgvCode = colCodes(i)
@@ -1426,7 +1426,7 @@ LABEL_ERR:
             j = CInt(Val(Mid$(strDgvCode, 1, 4)))    ' 序号
             ' The column name is the full code. Lookups use its suffix (RxGrpAlias,
             ' RxGrpMemberCnt), and ShowColumnPrompt uses its leading number.
-            frmDmrRxGroups.dgvDmrRxGroups_0000.Columns.Add(strDgvCode, StringTable.Texts(colNames(j + 1)))
+            frmDmrRxGroups.dgvDmrRxGroups_0000.Columns.Add(strDgvCode, mstrSoftFace(colNames(j + 1)))
             frmDmrRxGroups.dgvDmrRxGroups_0000.Columns(i).Width = colWidths(j + 1)
             frmDmrRxGroups.dgvDmrRxGroups_0000.Columns(i).SortMode = DataGridViewColumnSortMode.NotSortable
             k += colWidths(j + 1)
@@ -1449,7 +1449,7 @@ LABEL_ERR:
         Return True
 
 LABEL_ERR:
-        ErrorHint.ShowErrorHint("modDmrRxGroups->DmrRxGroups_InitContacts  261001_091224")
+        ShowErr("modDmrRxGroups->DmrRxGroups_InitContacts  261001_091224")
         Return False
     End Function
 
@@ -1481,14 +1481,14 @@ LABEL_ERR:
         dgv.RowTemplate.MinimumHeight = 28
         ' 行头
         dgv.RowHeadersWidth = defaultDetailWidths(0)
-        dgv.TopLeftHeaderCell.Value = StringTable.Texts(3160)
+        dgv.TopLeftHeaderCell.Value = mstrSoftFace(3160)
         ' 各列
-        dgv.Columns.Add("RxGrpDetailAlias", StringTable.Texts(3161))       '名称
-        dgv.Columns.Add("RxGrpDetailId", StringTable.Texts(3162))          'ID
-        dgv.Columns.Add("RxGrpDetailPrompt", StringTable.Texts(3174))      '提示
-        dgv.Columns.Add("RxGrpDetailCallSign", StringTable.Texts(3175))    '呼号
-        dgv.Columns.Add("RxGrpDetailRemark", StringTable.Texts(3176))      '备注
-        dgv.Columns.Add("RxGrpDetailMore", StringTable.Texts(3367))        '展开/收起
+        dgv.Columns.Add("RxGrpDetailAlias", mstrSoftFace(3161))       '名称
+        dgv.Columns.Add("RxGrpDetailId", mstrSoftFace(3162))          'ID
+        dgv.Columns.Add("RxGrpDetailPrompt", mstrSoftFace(3174))      '提示
+        dgv.Columns.Add("RxGrpDetailCallSign", mstrSoftFace(3175))    '呼号
+        dgv.Columns.Add("RxGrpDetailRemark", mstrSoftFace(3176))      '备注
+        dgv.Columns.Add("RxGrpDetailMore", mstrSoftFace(3367))        '展开/收起
         For i = 0 To dgv.Columns.Count - 1
             dgv.Columns(i).Width = defaultDetailWidths(i + 1)
             dgv.Columns(i).SortMode = DataGridViewColumnSortMode.NotSortable
@@ -1506,7 +1506,7 @@ LABEL_ERR:
         Return True
 
 LABEL_ERR:
-        ErrorHint.ShowErrorHint("modDmrRxGroups->DmrRxGroups_InitDetailGrid  261001_091225")
+        ShowErr("modDmrRxGroups->DmrRxGroups_InitDetailGrid  261001_091225")
         Return False
     End Function
 
@@ -1525,7 +1525,7 @@ LABEL_ERR:
         Return
 
 LABEL_ERR:
-        ErrorHint.ShowErrorHint("modDmrRxGroups->DmrRxGroups_SetDoubleBuffered  261001_091226")
+        ShowErr("modDmrRxGroups->DmrRxGroups_SetDoubleBuffered  261001_091226")
     End Sub
 
     '  @brief 隔行背景色
@@ -1542,19 +1542,19 @@ LABEL_ERR:
     Public Function ApplyFormTexts() As Boolean
         On Error GoTo LABEL_ERR
 
-        frmDmrRxGroups.Text = StringTable.Texts(3127)
+        frmDmrRxGroups.Text = mstrSoftFace(3127)
 
         ' 按钮
-        frmDmrRxGroups.btnDmrRxGroups_0000.Text = StringTable.Texts(3316)       ' 添加群组
-        frmDmrRxGroups.btnDmrRxGroups_0001.Text = StringTable.Texts(3315)       ' 插入群组
-        frmDmrRxGroups.btnDmrRxGroups_0002.Text = StringTable.Texts(3165)       ' 删除群组
-        frmDmrRxGroups.btnDmrRxGroups_0007.Text = StringTable.Texts(3632)       ' 加入成员
-        frmDmrRxGroups.btnDmrRxGroups_0008.Text = StringTable.Texts(3633)       ' 移出成员
+        frmDmrRxGroups.btnDmrRxGroups_0000.Text = mstrSoftFace(3316)       ' 添加群组
+        frmDmrRxGroups.btnDmrRxGroups_0001.Text = mstrSoftFace(3315)       ' 插入群组
+        frmDmrRxGroups.btnDmrRxGroups_0002.Text = mstrSoftFace(3165)       ' 删除群组
+        frmDmrRxGroups.btnDmrRxGroups_0007.Text = mstrSoftFace(3632)       ' 加入成员
+        frmDmrRxGroups.btnDmrRxGroups_0008.Text = mstrSoftFace(3633)       ' 移出成员
 
         Return True
 
 LABEL_ERR:
-        ErrorHint.ShowErrorHint("modDmrRxGroups->DmrRxGroups_ShowFace  261001_091227")
+        ShowErr("modDmrRxGroups->DmrRxGroups_ShowFace  261001_091227")
         Return False
     End Function
 
@@ -1593,7 +1593,7 @@ LABEL_ERR:
         Return
 
 LABEL_ERR:
-        ErrorHint.ShowErrorHint("modDmrRxGroups->DmrRxGroups_UpdateBtnState  261001_091228")
+        ShowErr("modDmrRxGroups->DmrRxGroups_UpdateBtnState  261001_091228")
     End Sub
 
     ' ====================================================================================
@@ -1683,7 +1683,7 @@ LABEL_ERR:
 
 LABEL_ERR:
         suppressSelection = False
-        ErrorHint.ShowErrorHint("modDmrRxGroups->DgvDmrRxGroups_0_DatToShow 260919_1830  261001_091229")
+        ShowErr("modDmrRxGroups->DgvDmrRxGroups_0_DatToShow 260919_1830  261001_091229")
         Return False
     End Function
 
@@ -1719,7 +1719,7 @@ LABEL_ERR:
         Return True
 
 LABEL_ERR:
-        ErrorHint.ShowErrorHint("modDmrRxGroups->DmrRxGroups_ShowLinkage  261001_091230")
+        ShowErr("modDmrRxGroups->DmrRxGroups_ShowLinkage  261001_091230")
         Return False
     End Function
 
@@ -1767,7 +1767,7 @@ LABEL_ERR:
 
 LABEL_ERR:
         suppressSelection = False
-        ErrorHint.ShowErrorHint("modDmrRxGroups->DmrRxGroups_ShowMembers  261001_091231")
+        ShowErr("modDmrRxGroups->DmrRxGroups_ShowMembers  261001_091231")
         Return False
     End Function
 
@@ -1814,7 +1814,7 @@ LABEL_ERR:
 
 LABEL_ERR:
         suppressSelection = False
-        ErrorHint.ShowErrorHint("modDmrRxGroups->DmrRxGroups_ShowPool  261001_091232")
+        ShowErr("modDmrRxGroups->DmrRxGroups_ShowPool  261001_091232")
         Return False
     End Function
 
@@ -1926,7 +1926,7 @@ LABEL_ERR:
         Return True
 
 LABEL_ERR:
-        ErrorHint.ShowErrorHint("modDmrRxGroups->DgvDmrRxGroups_AdjustSize 260919_1700  261001_091233")
+        ShowErr("modDmrRxGroups->DgvDmrRxGroups_AdjustSize 260919_1700  261001_091233")
         Return False
     End Function
 
@@ -1944,7 +1944,7 @@ LABEL_ERR:
         Return
 
 LABEL_ERR:
-        ErrorHint.ShowErrorHint("modDmrRxGroups->DgvDmrRxGroups_FormResize  261001_091234")
+        ShowErr("modDmrRxGroups->DgvDmrRxGroups_FormResize  261001_091234")
     End Sub
 
     ' ====================================================================================
@@ -1965,7 +1965,7 @@ LABEL_ERR:
         Return
 
 LABEL_ERR:
-        ErrorHint.ShowErrorHint("modDmrRxGroups->DgvDmrRxGroups_0_SelectionChanged  261001_091235")
+        ShowErr("modDmrRxGroups->DgvDmrRxGroups_0_SelectionChanged  261001_091235")
     End Sub
 
     '  @brief 群组表单元格单击: 名称列进入编辑模式
@@ -2024,7 +2024,7 @@ LABEL_ERR:
         Return
 
 LABEL_ERR:
-        ErrorHint.ShowErrorHint("modDmrRxGroups->DgvDmrRxGroups_0_CellClick  261001_091236")
+        ShowErr("modDmrRxGroups->DgvDmrRxGroups_0_CellClick  261001_091236")
     End Sub
 
     '  @brief 群组表单元格以外区域单击: 提交编辑
@@ -2038,7 +2038,7 @@ LABEL_ERR:
         Return
 
 LABEL_ERR:
-        ErrorHint.ShowErrorHint("modDmrRxGroups->DgvDmrRxGroups_0_MouseClick  261001_091237")
+        ShowErr("modDmrRxGroups->DgvDmrRxGroups_0_MouseClick  261001_091237")
     End Sub
 
     '  @brief 群组表滚动: 提交编辑 (程序主导的滚动除外)
@@ -2053,7 +2053,7 @@ LABEL_ERR:
         Return
 
 LABEL_ERR:
-        ErrorHint.ShowErrorHint("modDmrRxGroups->DgvDmrRxGroups_0_Scroll  261001_091238")
+        ShowErr("modDmrRxGroups->DgvDmrRxGroups_0_Scroll  261001_091238")
     End Sub
 
     '  @brief 群组表鼠标移动: 列提示, 鼠标移到其他行时提交编辑
@@ -2087,7 +2087,7 @@ LABEL_ERR:
                 End If
             Else
                 hoverMode = 0
-                ShowHint(StringTable.Texts(3341), dgv.Left)
+                ShowHint(mstrSoftFace(3341), dgv.Left)
             End If
         End If
 
@@ -2108,7 +2108,7 @@ LABEL_ERR:
         Return
 
 LABEL_ERR:
-        ErrorHint.ShowErrorHint("modDmrRxGroups->DgvDmrRxGroups_0_MouseMove  261001_091239")
+        ShowErr("modDmrRxGroups->DgvDmrRxGroups_0_MouseMove  261001_091239")
     End Sub
 
     '  @brief 鼠标离开群组表: 清除提示
@@ -2121,7 +2121,7 @@ LABEL_ERR:
         Return
 
 LABEL_ERR:
-        ErrorHint.ShowErrorHint("modDmrRxGroups->DgvDmrRxGroups_0_MouseLeave  261001_091240")
+        ShowErr("modDmrRxGroups->DgvDmrRxGroups_0_MouseLeave  261001_091240")
     End Sub
 
     '  @brief 编辑框按键: Enter 提交, Esc 取消
@@ -2152,7 +2152,7 @@ LABEL_ERR:
         Return
 
 LABEL_ERR:
-        ErrorHint.ShowErrorHint("modDmrRxGroups->TxtDmrRxGroups_1000_LostFocus  261001_091241")
+        ShowErr("modDmrRxGroups->TxtDmrRxGroups_1000_LostFocus  261001_091241")
     End Sub
 
     '************************************************************************************
@@ -2233,7 +2233,7 @@ LABEL_ERR:
         Return True
 
 LABEL_ERR:
-        ErrorHint.ShowErrorHint("modDmrRxGroups->DgvDmrRxGroups_0_Ent_EditStatus  261001_091242")
+        ShowErr("modDmrRxGroups->DgvDmrRxGroups_0_Ent_EditStatus  261001_091242")
         Return False
     End Function
 
@@ -2298,7 +2298,7 @@ LABEL_ERR:
         Return True
 
 LABEL_ERR:
-        ErrorHint.ShowErrorHint("modDmrRxGroups->DgvDmrRxGroups_0_Exit_EditStatus  261001_091243")
+        ShowErr("modDmrRxGroups->DgvDmrRxGroups_0_Exit_EditStatus  261001_091243")
         inEndEdit = False
         Return False
     End Function
@@ -2329,7 +2329,7 @@ LABEL_ERR:
         Return
 
 LABEL_ERR:
-        ErrorHint.ShowErrorHint("modDmrRxGroups->DmrRxGroups_CancelEditNoCommit  261001_091244")
+        ShowErr("modDmrRxGroups->DmrRxGroups_CancelEditNoCommit  261001_091244")
     End Sub
 
     '  @brief 编辑中则提交
@@ -2403,7 +2403,7 @@ LABEL_ERR:
         Return True
 
 LABEL_ERR:
-        ErrorHint.ShowErrorHint("modDmrRxGroups->DmrRxGroups_CommitCell 260919_1830  261001_091245")
+        ShowErr("modDmrRxGroups->DmrRxGroups_CommitCell 260919_1830  261001_091245")
         Return False
     End Function
 
@@ -2445,9 +2445,9 @@ LABEL_ERR:
 
         If RXG_DETAIL_COL_MORE < dgv.Columns.Count Then
             If bShow Then
-                dgv.Columns(RXG_DETAIL_COL_MORE).HeaderText = StringTable.Texts(3368)
+                dgv.Columns(RXG_DETAIL_COL_MORE).HeaderText = mstrSoftFace(3368)
             Else
-                dgv.Columns(RXG_DETAIL_COL_MORE).HeaderText = StringTable.Texts(3367)
+                dgv.Columns(RXG_DETAIL_COL_MORE).HeaderText = mstrSoftFace(3367)
             End If
             dgv.Columns(RXG_DETAIL_COL_MORE).Width = RXG_DETAIL_MORE_W
         End If
@@ -2455,7 +2455,7 @@ LABEL_ERR:
         Return True
 
 LABEL_ERR:
-        ErrorHint.ShowErrorHint("modDmrRxGroups->DmrRxGroups_DetailShow 260919_1700  261001_091246")
+        ShowErr("modDmrRxGroups->DmrRxGroups_DetailShow 260919_1700  261001_091246")
         Return False
     End Function
 
@@ -2474,7 +2474,7 @@ LABEL_ERR:
         Return
 
 LABEL_ERR:
-        ErrorHint.ShowErrorHint("modDmrRxGroups->DmrRxGroups_ToggleDetail 260919_1700  261001_091247")
+        ShowErr("modDmrRxGroups->DmrRxGroups_ToggleDetail 260919_1700  261001_091247")
     End Sub
 
     '************************************************************************************
@@ -2494,7 +2494,7 @@ LABEL_ERR:
         Return
 
 LABEL_ERR:
-        ErrorHint.ShowErrorHint("modDmrRxGroups->DgvDmrRxGroups_DetailMouseDown 260919_2030  261001_091248")
+        ShowErr("modDmrRxGroups->DgvDmrRxGroups_DetailMouseDown 260919_2030  261001_091248")
     End Sub
 
     '************************************************************************************
@@ -2518,24 +2518,24 @@ LABEL_ERR:
         Return
 
 LABEL_ERR:
-        ErrorHint.ShowErrorHint("modDmrRxGroups->DgvDmrRxGroups_DetailMouseUp 260919_2030  261001_091249")
+        ShowErr("modDmrRxGroups->DgvDmrRxGroups_DetailMouseUp 260919_2030  261001_091249")
     End Sub
 
     '  @brief 详情表各列的提示文本
     Friend Function DetailHintText(iCol As Integer) As String
         Select Case iCol
             Case 0
-                Return StringTable.Texts(3170)     ' 名称
+                Return mstrSoftFace(3170)     ' 名称
             Case 1
-                Return StringTable.Texts(3171)     ' ID
+                Return mstrSoftFace(3171)     ' ID
             Case 2
-                Return StringTable.Texts(3210)     ' 提示
+                Return mstrSoftFace(3210)     ' 提示
             Case 3
-                Return StringTable.Texts(3211)     ' 呼号
+                Return mstrSoftFace(3211)     ' 呼号
             Case 4
-                Return StringTable.Texts(3212)     ' 备注
+                Return mstrSoftFace(3212)     ' 备注
             Case 5
-                Return StringTable.Texts(3369)     ' 展开/收起
+                Return mstrSoftFace(3369)     ' 展开/收起
             Case Else
                 Return ""
         End Select
@@ -2571,16 +2571,16 @@ LABEL_ERR:
         ' 不在列上: 显示表格区域提示
         If dgv Is frmDmrRxGroups.dgvDmrRxGroups_0001 Then
             memberHoverCol = -1
-            ShowHint(StringTable.Texts(3357), dgv.Left)
+            ShowHint(mstrSoftFace(3357), dgv.Left)
         Else
             poolHoverCol = -1
-            ShowHint(StringTable.Texts(3358), dgv.Left)
+            ShowHint(mstrSoftFace(3358), dgv.Left)
         End If
 
         Return
 
 LABEL_ERR:
-        ErrorHint.ShowErrorHint("modDmrRxGroups->DgvDmrRxGroups_DetailMouseMove 260919_2100  261001_091250")
+        ShowErr("modDmrRxGroups->DgvDmrRxGroups_DetailMouseMove 260919_2100  261001_091250")
     End Sub
 
     ' ====================================================================================
@@ -2602,7 +2602,7 @@ LABEL_ERR:
         Return iWidth
 
 LABEL_ERR:
-        ErrorHint.ShowErrorHint("modDmrRxGroups->DmrRxGroups_GridVisibleW 260919_1700  261001_091251")
+        ShowErr("modDmrRxGroups->DmrRxGroups_GridVisibleW 260919_1700  261001_091251")
         Return 0
     End Function
 
@@ -2674,7 +2674,7 @@ LABEL_ERR:
         Return iCntBad
 
 LABEL_ERR:
-        ErrorHint.ShowErrorHint("modDmrRxGroups->DmrRxGroups_CascadeRemoveRefs 260919_2300  261001_091252")
+        ShowErr("modDmrRxGroups->DmrRxGroups_CascadeRemoveRefs 260919_2300  261001_091252")
         Return 0
     End Function
 
@@ -2689,11 +2689,11 @@ LABEL_ERR:
         Dim iRms As Integer = CascadeRemoveRefs()
         RefreshGroupsGrid()
         If iRms <= 0 Then Return
-        ShowHint(StringTable.Texts(3371) & " " & CStr(iRms), frmDmrRxGroups.dgvDmrRxGroups_0000.Left)
+        ShowHint(mstrSoftFace(3371) & " " & CStr(iRms), frmDmrRxGroups.dgvDmrRxGroups_0000.Left)
         Return
 
 LABEL_ERR:
-        ErrorHint.ShowErrorHint("modDmrRxGroups->DmrRxGroups_OnContactsChanged 260919_2100  261001_091253")
+        ShowErr("modDmrRxGroups->DmrRxGroups_OnContactsChanged 260919_2100  261001_091253")
     End Sub
 
     '=========================================================================
@@ -2712,7 +2712,7 @@ LABEL_ERR:
         Return
 
 LABEL_ERR:
-        ErrorHint.ShowErrorHint("modDmrRxGroups->DmrRxGroups_OnFormActivated 260919_1940  261001_091254")
+        ShowErr("modDmrRxGroups->DmrRxGroups_OnFormActivated 260919_1940  261001_091254")
     End Sub
 
     ' ====================================================================================
@@ -2733,7 +2733,7 @@ LABEL_ERR:
         Return -1
 
 LABEL_ERR:
-        ErrorHint.ShowErrorHint("modDmrRxGroups->DmrRxGroups_ColIdxByCode 260919_1810  261001_091255")
+        ShowErr("modDmrRxGroups->DmrRxGroups_ColIdxByCode 260919_1810  261001_091255")
         Return -1
     End Function
 
@@ -2761,16 +2761,16 @@ LABEL_ERR:
         Dim iLeft As Integer = GetColumnLeft(iCol)
         Select Case iCol
             Case 0
-                ShowHint(StringTable.Texts(3359), iLeft)
+                ShowHint(mstrSoftFace(3359), iLeft)
             Case 1
-                ShowHint(StringTable.Texts(3360), iLeft)
+                ShowHint(mstrSoftFace(3360), iLeft)
             Case Else
-                ShowHint(StringTable.Texts(3341), frmDmrRxGroups.dgvDmrRxGroups_0000.Left)
+                ShowHint(mstrSoftFace(3341), frmDmrRxGroups.dgvDmrRxGroups_0000.Left)
         End Select
         Return True
 
 LABEL_ERR:
-        ErrorHint.ShowErrorHint("modDmrRxGroups->DmrRxGroups_ShowColPrompt  261001_091256")
+        ShowErr("modDmrRxGroups->DmrRxGroups_ShowColPrompt  261001_091256")
         Return False
     End Function
 
@@ -2841,7 +2841,7 @@ LABEL_ERR:
         Return True
 
 LABEL_ERR:
-        ErrorHint.ShowErrorHint("modDmrRxGroups->DmrRxGroups_HintText  261001_091257")
+        ShowErr("modDmrRxGroups->DmrRxGroups_HintText  261001_091257")
         Return False
     End Function
 
@@ -2851,21 +2851,21 @@ LABEL_ERR:
         ' clears the hint.
         Select Case iIndex
             Case 0      ' 添加群组
-                Return ShowHint(StringTable.Texts(3342), frmDmrRxGroups.btnDmrRxGroups_0000.Left)
+                Return ShowHint(mstrSoftFace(3342), frmDmrRxGroups.btnDmrRxGroups_0000.Left)
             Case 1      ' 插入群组
-                Return ShowHint(StringTable.Texts(3343), frmDmrRxGroups.btnDmrRxGroups_0001.Left)
+                Return ShowHint(mstrSoftFace(3343), frmDmrRxGroups.btnDmrRxGroups_0001.Left)
             Case 2      ' 删除群组
-                Return ShowHint(StringTable.Texts(3344), frmDmrRxGroups.btnDmrRxGroups_0002.Left)
+                Return ShowHint(mstrSoftFace(3344), frmDmrRxGroups.btnDmrRxGroups_0002.Left)
             Case 7      ' 加入成员
-                Return ShowHint(StringTable.Texts(3355), frmDmrRxGroups.btnDmrRxGroups_0007.Left)
+                Return ShowHint(mstrSoftFace(3355), frmDmrRxGroups.btnDmrRxGroups_0007.Left)
             Case 8      ' 移出成员
-                Return ShowHint(StringTable.Texts(3356), frmDmrRxGroups.btnDmrRxGroups_0008.Left)
+                Return ShowHint(mstrSoftFace(3356), frmDmrRxGroups.btnDmrRxGroups_0008.Left)
             Case 1002
-                Return ShowHint(StringTable.Texts(3341), frmDmrRxGroups.dgvDmrRxGroups_0000.Left)
+                Return ShowHint(mstrSoftFace(3341), frmDmrRxGroups.dgvDmrRxGroups_0000.Left)
             Case 1003
-                Return ShowHint(StringTable.Texts(3357), frmDmrRxGroups.dgvDmrRxGroups_0001.Left)
+                Return ShowHint(mstrSoftFace(3357), frmDmrRxGroups.dgvDmrRxGroups_0001.Left)
             Case 1004
-                Return ShowHint(StringTable.Texts(3358), frmDmrRxGroups.dgvDmrRxGroups_0002.Left)
+                Return ShowHint(mstrSoftFace(3358), frmDmrRxGroups.dgvDmrRxGroups_0002.Left)
             Case Else
                 Return ShowHint("", -1)
         End Select

@@ -218,7 +218,7 @@ Module DmrScanListModule
         Dim intValue As Integer
         On Error GoTo DMD_Err
 
-        Dim strAdr As String = IniFile.ReadIniValue("DMR_ExtSet", "DmrRxGroups_Dgv_0_FirAddr")
+        Dim strAdr As String = ReadIni("DMR_ExtSet", "DmrRxGroups_Dgv_0_FirAddr")
 
         If (strAdr <> "Error" AndAlso Len(strAdr) = 8 AndAlso ByteCodec.HexToNumber(strAdr, intValue, &HFFFFFF)) Then
             Return intValue
@@ -226,7 +226,7 @@ Module DmrScanListModule
         Return 0
 
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DmrScanList_RegionLastAddr  261001_091258")
+        ShowErr("modDmrScanList->DmrScanList_RegionLastAddr  261001_091258")
         Return 0
 
     End Function
@@ -268,7 +268,7 @@ DMD_Err:
 
         ' The same end must also lie inside the loaded image, whether or not an end address is
         ' configured.
-        If (g_intDmr_SL_GL_RegionFirAdr + g_intDmr_SL_GL_MaxCnt * DMR_SL_RECORD_CNT > SoftAdjModule.FlashImage.Length) Then
+        If (g_intDmr_SL_GL_RegionFirAdr + g_intDmr_SL_GL_MaxCnt * DMR_SL_RECORD_CNT > gbytMcuFlash.Length) Then
             MsgBox("Occour Error: 260920_120005")
             Return False
         End If
@@ -276,7 +276,7 @@ DMD_Err:
         Return True
 
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DmrScanList_RegionFit  261001_091259")
+        ShowErr("modDmrScanList->DmrScanList_RegionFit  261001_091259")
         Return False
 
     End Function
@@ -290,7 +290,7 @@ DMD_Err:
         Return Not DmrChannelModule.IsChannelEmpty(iCh)
 
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DmrScanList_ChIsUsed  261001_110851")
+        ShowErr("modDmrScanList->DmrScanList_ChIsUsed  261001_110851")
         Return False
 
     End Function
@@ -316,7 +316,7 @@ DMD_Err:
         End If
 
         '信道记录偏移 48 处为 16 字节的别名
-        Return RadioInfoScreen.ReadBufferString((iCh - 1) * DmrChannelModule.ActiveRecordLength + ChannelParameters.BaseOffset + 48, 16)
+        Return DatToShowInfo((iCh - 1) * DmrChannelModule.ActiveRecordLength + giCHINFO_ADDR_START + 48, 16)
 
 DMD_Err:
         Return ""
@@ -335,11 +335,11 @@ DMD_Err:
 
         ' Byte 64 of the channel record selects the type text: 0xFF gives text 404, any other
         ' value text 3392.
-        If (SoftAdjModule.FlashImage((iCh - 1) * DmrChannelModule.ActiveRecordLength + ChannelParameters.BaseOffset + 64) = &HFF) Then
-            Return StringTable.Texts(404)
+        If (gbytMcuFlash((iCh - 1) * DmrChannelModule.ActiveRecordLength + giCHINFO_ADDR_START + 64) = &HFF) Then
+            Return mstrSoftFace(404)
         End If
 
-        Return StringTable.Texts(3392)
+        Return mstrSoftFace(3392)
 
 DMD_Err:
         Return ""
@@ -396,8 +396,8 @@ DMD_Err:
             iAdr = g_intDmr_SL_GL_RegionFirAdr + iSlot * DMR_SL_RECORD_CNT
 
             ' Any flag byte other than 0x5A, including erased 0xFF, leaves the slot invalid.
-            If (SoftAdjModule.FlashImage(iAdr + DMR_SL_OFF_FLAG) = DMR_SL_FLAG_VALID) Then
-                iRow = SoftAdjModule.FlashImage(iAdr + DMR_SL_OFF_N)
+            If (gbytMcuFlash(iAdr + DMR_SL_OFF_FLAG) = DMR_SL_FLAG_VALID) Then
+                iRow = gbytMcuFlash(iAdr + DMR_SL_OFF_N)
 
                 ' The stored count is clipped to 32 and then to OneMemSlotMax, so the loop stays
                 ' inside the member area and inside the array's second dimension.
@@ -412,7 +412,7 @@ DMD_Err:
                 bIsErr = False
                 For i = 0 To iRow - 1
                     ' Members are little-endian words: bytes 0x05, 0x01 give channel 0x0105 = 261.
-                    iValue = CInt(SoftAdjModule.FlashImage(iAdr + DMR_SL_OFF_MEM + (i * 2))) Or (CInt(SoftAdjModule.FlashImage(iAdr + DMR_SL_OFF_MEM + (i * 2) + 1)) << 8)
+                    iValue = CInt(gbytMcuFlash(iAdr + DMR_SL_OFF_MEM + (i * 2))) Or (CInt(gbytMcuFlash(iAdr + DMR_SL_OFF_MEM + (i * 2) + 1)) << 8)
                     ' 0xFFFF ends the list before the stored count, so iChNo, not iRow, becomes
                     ' the member count.
                     If (iValue = &HFFFF) Then
@@ -431,10 +431,10 @@ DMD_Err:
                 If (Not bIsErr) Then
                     g_objSLBufValid(iSlot) = True
                     g_intSLBufChCnt(iSlot) = iChNo
-                    g_strSLBufAlias(iSlot) = RadioInfoScreen.ReadBufferString(iAdr, 16)
+                    g_strSLBufAlias(iSlot) = DatToShowInfo(iAdr, 16)
 
-                    iPaNo = CInt(SoftAdjModule.FlashImage(iAdr + DMR_SL_OFF_PA)) Or (CInt(SoftAdjModule.FlashImage(iAdr + DMR_SL_OFF_PA + 1)) << 8)
-                    iPbNo = CInt(SoftAdjModule.FlashImage(iAdr + DMR_SL_OFF_PB)) Or (CInt(SoftAdjModule.FlashImage(iAdr + DMR_SL_OFF_PB + 1)) << 8)
+                    iPaNo = CInt(gbytMcuFlash(iAdr + DMR_SL_OFF_PA)) Or (CInt(gbytMcuFlash(iAdr + DMR_SL_OFF_PA + 1)) << 8)
+                    iPbNo = CInt(gbytMcuFlash(iAdr + DMR_SL_OFF_PB)) Or (CInt(gbytMcuFlash(iAdr + DMR_SL_OFF_PB + 1)) << 8)
                     g_intSLBufPArr(iSlot) = DMR_SL_PRI_NONE
                     g_intSLBufPBrr(iSlot) = DMR_SL_PRI_NONE
 
@@ -449,7 +449,7 @@ DMD_Err:
                         g_intSLBufPBrr(iSlot) = iPbNo
                     End If
 
-                    g_intSLBufPriAllot(iSlot) = SoftAdjModule.FlashImage(iAdr + DMR_SL_OFF_TXDESIG)
+                    g_intSLBufPriAllot(iSlot) = gbytMcuFlash(iAdr + DMR_SL_OFF_TXDESIG)
 
                     ' Only the value 1 is kept; every other byte loads as 0.
                     If (g_intSLBufPriAllot(iSlot) <> 1) Then
@@ -464,7 +464,7 @@ DMD_Err:
         Return True
 
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DmrScanList_BufToCfg  261001_110852")
+        ShowErr("modDmrScanList->DmrScanList_BufToCfg  261001_110852")
         Return False
     End Function
 
@@ -489,11 +489,11 @@ DMD_Err:
                 ' 0xFFFF, the terminator LoadFromBuffer stops at. It also resets every byte this
                 ' routine does not write.
                 For j = 0 To DMR_SL_OFF_FLAG
-                    SoftAdjModule.FlashImage(iMemBase + j) = 255
+                    gbytMcuFlash(iMemBase + j) = 255
                 Next
 
                 '列表名
-                RadioInfoScreen.WriteEncodedString(DmrScanList_MixString(g_strSLBufAlias(i)), iMemBase, 16, DMR_SL_RECORD_CNT)
+                ShowInfoToDat(DmrScanList_MixString(g_strSLBufAlias(i)), iMemBase, 16, DMR_SL_RECORD_CNT)
                 For iMemNo = 0 To g_intSLBufChCnt(i) - 1
                     iMemChNo = g_intSL_Dmr_Mem(i, iMemNo)
                     ' A member outside 1..2048 is stored as 0. On the next load a 0 member is out
@@ -504,8 +504,8 @@ DMD_Err:
                     End If
                     ' Channel numbers are stored low byte first: channel 300 (0x012C) becomes
                     ' 0x2C, 0x01.
-                    SoftAdjModule.FlashImage(iMemBase + DMR_SL_OFF_MEM + (iMemNo * 2)) = CByte(iMemChNo And &HFF)
-                    SoftAdjModule.FlashImage(iMemBase + DMR_SL_OFF_MEM + (iMemNo * 2) + 1) = CByte((iMemChNo >> 8) And &HFF)
+                    gbytMcuFlash(iMemBase + DMR_SL_OFF_MEM + (iMemNo * 2)) = CByte(iMemChNo And &HFF)
+                    gbytMcuFlash(iMemBase + DMR_SL_OFF_MEM + (iMemNo * 2) + 1) = CByte((iMemChNo >> 8) And &HFF)
                 Next
 
                 '优先级
@@ -514,8 +514,8 @@ DMD_Err:
                 If (iMemChNo < 1 OrElse Not SlotContainsChannel(i, iMemChNo)) Then
                     iMemChNo = 0
                 End If
-                SoftAdjModule.FlashImage(iMemBase + DMR_SL_OFF_PA) = CByte(iMemChNo And &HFF)
-                SoftAdjModule.FlashImage(iMemBase + DMR_SL_OFF_PA + 1) = CByte((iMemChNo >> 8) And &HFF)
+                gbytMcuFlash(iMemBase + DMR_SL_OFF_PA) = CByte(iMemChNo And &HFF)
+                gbytMcuFlash(iMemBase + DMR_SL_OFF_PA + 1) = CByte((iMemChNo >> 8) And &HFF)
 
                 iPbChNo = g_intSLBufPBrr(i)
                 ' iMemChNo now holds the priority A actually stored, so a B equal to it is stored
@@ -523,26 +523,26 @@ DMD_Err:
                 If (iPbChNo < 1 OrElse Not SlotContainsChannel(i, iPbChNo) OrElse iPbChNo = iMemChNo) Then
                     iPbChNo = 0
                 End If
-                SoftAdjModule.FlashImage(iMemBase + DMR_SL_OFF_PB) = CByte(iPbChNo And &HFF)
-                SoftAdjModule.FlashImage(iMemBase + DMR_SL_OFF_PB + 1) = CByte((iPbChNo >> 8) And &HFF)
+                gbytMcuFlash(iMemBase + DMR_SL_OFF_PB) = CByte(iPbChNo And &HFF)
+                gbytMcuFlash(iMemBase + DMR_SL_OFF_PB + 1) = CByte((iPbChNo >> 8) And &HFF)
 
                 '优先发声标识
                 If (g_intSLBufPriAllot(i) = DMR_SL_PRI_A) Then
-                    SoftAdjModule.FlashImage(iMemBase + DMR_SL_OFF_TXDESIG) = DMR_SL_PRI_A
+                    gbytMcuFlash(iMemBase + DMR_SL_OFF_TXDESIG) = DMR_SL_PRI_A
                 Else
-                    SoftAdjModule.FlashImage(iMemBase + DMR_SL_OFF_TXDESIG) = DMR_SL_PRI_NONE
+                    gbytMcuFlash(iMemBase + DMR_SL_OFF_TXDESIG) = DMR_SL_PRI_NONE
                 End If
 
                 ' The count fits in one byte since OneMemSlotMax is at most 32, as checked by
                 ' RegionFit.
-                SoftAdjModule.FlashImage(iMemBase + DMR_SL_OFF_N) = CByte(g_intSLBufChCnt(i) And &HFF)
+                gbytMcuFlash(iMemBase + DMR_SL_OFF_N) = CByte(g_intSLBufChCnt(i) And &HFF)
                 ' The valid flag is the last byte written for the slot.
-                SoftAdjModule.FlashImage(iMemBase + DMR_SL_OFF_FLAG) = DMR_SL_FLAG_VALID
+                gbytMcuFlash(iMemBase + DMR_SL_OFF_FLAG) = DMR_SL_FLAG_VALID
 
             Else
 
                 For j = 0 To DMR_SL_OFF_FLAG
-                    SoftAdjModule.FlashImage(iMemBase + j) = 255
+                    gbytMcuFlash(iMemBase + j) = 255
                 Next
 
             End If
@@ -551,7 +551,7 @@ DMD_Err:
         Return True
 
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DmrScanList_CfgToBuf  261001_110853")
+        ShowErr("modDmrScanList->DmrScanList_CfgToBuf  261001_110853")
         Return False
     End Function
 
@@ -613,7 +613,7 @@ DMD_Err:
         Dim intMax As Integer = 0
         On Error GoTo DMD_Err
 
-        Dim strPrefix As String = String.Concat(StringTable.Texts(3379), " ")   '"单位"
+        Dim strPrefix As String = String.Concat(mstrSoftFace(3379), " ")   '"单位"
 
         For i As Integer = 0 To g_intDmr_SL_GL_MaxCnt - 1
             If (g_objSLBufValid(i)) Then
@@ -648,7 +648,7 @@ DMD_Err:
         Return intMax + 1
 
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DmrScanList_NextDefaultAliasNo  261001_110854")
+        ShowErr("modDmrScanList->DmrScanList_NextDefaultAliasNo  261001_110854")
         Return 1
 
     End Function
@@ -657,7 +657,7 @@ DMD_Err:
     ''' 判断默认编号的别名是否已存在
     ''' </summary>
     Private Function DmrScanList_AliasNoIsUsed(ByVal iNo As Integer) As Boolean
-        Dim strAlias As String = StringTable.Texts(3379) & " " & iNo
+        Dim strAlias As String = mstrSoftFace(3379) & " " & iNo
         For i As Integer = 0 To g_intDmr_SL_GL_MaxCnt - 1
             ' Under Option Compare Text this = ignores case.
             If (g_objSLBufValid(i) AndAlso g_strSLBufAlias(i) = strAlias) Then
@@ -672,7 +672,7 @@ DMD_Err:
     ''' 组装某个编号的默认别名："单位 N"
     ''' </summary>
     Private Function DmrScanList_BuildDefaultAlias(ByVal iNo As Integer) As String
-        Return StringTable.Texts(3379) & " " & iNo
+        Return mstrSoftFace(3379) & " " & iNo
 
     End Function
 
@@ -809,7 +809,7 @@ DMD_Err:
         Return -1
 
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DmrScanList_ColIdxByCode  261001_110855")
+        ShowErr("modDmrScanList->DmrScanList_ColIdxByCode  261001_110855")
         Return -1
 
     End Function
@@ -898,7 +898,7 @@ DMD_Err:
                     Return True
                 End If
                 If (g_intSLBufPArr(iSlot) = iCh) Then
-                    ShowHint(StringTable.Texts(3395), frmDmrScanList.dgvDmrScanList_0001.Left)
+                    ShowHint(mstrSoftFace(3395), frmDmrScanList.dgvDmrScanList_0001.Left)
                     Return False
                 End If
                 If (g_intSLBufPBrr(iSlot) <> 0) Then
@@ -922,13 +922,13 @@ DMD_Err:
         End If
 
         If (bPriReplaced) Then
-            ShowHint(StringTable.Texts(3391), frmDmrScanList.dgvDmrScanList_0001.Left)
+            ShowHint(mstrSoftFace(3391), frmDmrScanList.dgvDmrScanList_0001.Left)
         End If
 
         Return True
 
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DmrScanList_SetPriority  261001_110856")
+        ShowErr("modDmrScanList->DmrScanList_SetPriority  261001_110856")
         Return False
 
     End Function
@@ -943,21 +943,21 @@ DMD_Err:
         On Error GoTo DMD_Err
 
         If (iSlot < 0 OrElse Not g_objSLBufValid(iSlot)) Then
-            ShowHint(StringTable.Texts(3383), frmDmrScanList.dgvDmrScanList_0000.Left)
+            ShowHint(mstrSoftFace(3383), frmDmrScanList.dgvDmrScanList_0000.Left)
             Return False
         End If
         If Not IsChannelUsable(iCh) Then
             Return False
         End If
         If SlotContainsChannel(iSlot, iCh) Then
-            ShowHint(StringTable.Texts(3382), frmDmrScanList.dgvDmrScanList_0000.Left)
+            ShowHint(mstrSoftFace(3382), frmDmrScanList.dgvDmrScanList_0000.Left)
             Return False
         End If
 
         Dim iCount As Integer = g_intSLBufChCnt(iSlot)
 
         If iCount >= g_intDmr_SL_GL_OneMemSlotMax Then
-            MsgBox(StringTable.Texts(3380), MsgBoxStyle.Exclamation, StringTable.Texts(DMR_SL_CH_REF_NEED))
+            MsgBox(mstrSoftFace(3380), MsgBoxStyle.Exclamation, mstrSoftFace(DMR_SL_CH_REF_NEED))
             Return False
         End If
 
@@ -974,7 +974,7 @@ DMD_Err:
         Return True
 
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DmrScanList_MemberAdd  261001_110857")
+        ShowErr("modDmrScanList->DmrScanList_MemberAdd  261001_110857")
         Return False
 
     End Function
@@ -1028,13 +1028,13 @@ DMD_Err:
         End If
 
         If (bPriCleared) Then
-            ShowHint(StringTable.Texts(3396), frmDmrScanList.dgvDmrScanList_0001.Left)
+            ShowHint(mstrSoftFace(3396), frmDmrScanList.dgvDmrScanList_0001.Left)
         End If
 
         Return True
 
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DmrScanList_MemberRemove  261001_110858")
+        ShowErr("modDmrScanList->DmrScanList_MemberRemove  261001_110858")
         Return False
 
     End Function
@@ -1055,7 +1055,7 @@ DMD_Err:
         Return 0
 
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DmrScanList_DefMemberCh  261001_110859")
+        ShowErr("modDmrScanList->DmrScanList_DefMemberCh  261001_110859")
         Return 0
 
     End Function
@@ -1091,7 +1091,7 @@ DMD_Err:
         Return True
 
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DmrScanList_AddDefMember  261001_110900")
+        ShowErr("modDmrScanList->DmrScanList_AddDefMember  261001_110900")
         Return False
 
     End Function
@@ -1105,7 +1105,7 @@ DMD_Err:
 
         Dim iFreeSlot As Integer = DmrScanList_FindFreeSlot()
         If (iFreeSlot < 0) Then
-            MsgBox(StringTable.Texts(3380), MsgBoxStyle.Exclamation, StringTable.Texts(DMR_SL_CH_REF_NEED))
+            MsgBox(mstrSoftFace(3380), MsgBoxStyle.Exclamation, mstrSoftFace(DMR_SL_CH_REF_NEED))
             Return False
         End If
         Dim iNewNo As Integer = DmrScanList_NextDefaultAliasNo()
@@ -1138,7 +1138,7 @@ DMD_Err:
         Return True
 
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DmrScanList_AddScanList  261001_110901")
+        ShowErr("modDmrScanList->DmrScanList_AddScanList  261001_110901")
         Return False
     End Function
 
@@ -1159,13 +1159,13 @@ DMD_Err:
         ' This count check alone is not enough, because DmrScanList_ShiftSlotsRight also needs the
         ' last slot to be free.
         If (g_intSLCfgAliasCnt >= g_intDmr_SL_GL_MaxCnt) Then
-            MsgBox(StringTable.Texts(3380), MsgBoxStyle.Exclamation, StringTable.Texts(DMR_SL_CH_REF_NEED))
+            MsgBox(mstrSoftFace(3380), MsgBoxStyle.Exclamation, mstrSoftFace(DMR_SL_CH_REF_NEED))
             Return False
         End If
 
         If (Not DmrScanList_ShiftSlotsRight(iSel)) Then
             '腾位失败（最后一个槽位已被占用）
-            MsgBox(StringTable.Texts(3380), MsgBoxStyle.Exclamation, StringTable.Texts(DMR_SL_CH_REF_NEED))
+            MsgBox(mstrSoftFace(3380), MsgBoxStyle.Exclamation, mstrSoftFace(DMR_SL_CH_REF_NEED))
             Return False
         End If
 
@@ -1201,7 +1201,7 @@ DMD_Err:
         Return True
 
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DmrScanList_InsertScanList  261001_110902")
+        ShowErr("modDmrScanList->DmrScanList_InsertScanList  261001_110902")
         Return False
 
     End Function
@@ -1243,7 +1243,7 @@ DMD_Err:
             For o As Integer = 0 To DMR_SL_OFF_FLAG
                 ' The raw 128 bytes move as well, so FlashImage matches the arrays before the
                 ' caller's SaveToBuffer rewrites the region.
-                SoftAdjModule.FlashImage(iSlotAdr + o) = SoftAdjModule.FlashImage(iMoveSlotAdr + o)
+                gbytMcuFlash(iSlotAdr + o) = gbytMcuFlash(iMoveSlotAdr + o)
             Next
         Next
         ' ClearSlot resets only the arrays. The slot's bytes still hold the record just copied up
@@ -1254,13 +1254,13 @@ DMD_Err:
         If (Not RemapChRefsForShift(iFromSlot + 1) AndAlso IsChRefUsedFrom(iFromSlot + 1)) Then
             ' The warning appears only when the remap did not run and some channel still holds a
             ' ChRef at or above iFromSlot + 1.
-            ShowHint(StringTable.Texts(3372), frmDmrScanList.dgvDmrScanList_0000.Left)
+            ShowHint(mstrSoftFace(3372), frmDmrScanList.dgvDmrScanList_0000.Left)
         End If
 
         Return True
 
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DmrScanList_ShiftSlotsRight  261001_110903")
+        ShowErr("modDmrScanList->DmrScanList_ShiftSlotsRight  261001_110903")
         Return False
 
     End Function
@@ -1288,27 +1288,27 @@ DMD_Err:
         ' Record i starts at BaseOffset + i * ActiveRecordLength, and the ChRef byte sits 0x5C
         ' (92) bytes into it.
         For i As Integer = 0 To DmrChannelModule.ChannelCount - 1
-            Dim iAdr As Integer = ChannelParameters.BaseOffset + (i * DmrChannelModule.ActiveRecordLength) + DMR_SL_CH_REF_OFFSET
+            Dim iAdr As Integer = giCHINFO_ADDR_START + (i * DmrChannelModule.ActiveRecordLength) + DMR_SL_CH_REF_OFFSET
 
             ' Returns at the first record past the end of the image; channels before it have
             ' already been updated.
-            If (iAdr < 0 OrElse iAdr >= SoftAdjModule.FlashImage.Length) Then
+            If (iAdr < 0 OrElse iAdr >= gbytMcuFlash.Length) Then
                 Return False
             End If
 
-            Dim iChRef As Integer = SoftAdjModule.FlashImage(iAdr)
+            Dim iChRef As Integer = gbytMcuFlash(iAdr)
 
             ' iFromNo is at least 1 here, so a ChRef of 0 is never changed. A ChRef of 255 becomes
             ' 0 through the byte mask.
             If (iChRef >= iFromNo) Then
-                SoftAdjModule.FlashImage(iAdr) = CByte((iChRef + 1) And &HFF)
+                gbytMcuFlash(iAdr) = CByte((iChRef + 1) And &HFF)
             End If
         Next
 
         Return True
 
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DmrScanList_RemapChRefsForShift  261001_110904")
+        ShowErr("modDmrScanList->DmrScanList_RemapChRefsForShift  261001_110904")
         Return False
     End Function
 
@@ -1327,13 +1327,13 @@ DMD_Err:
 
         For iChNo As Integer = 0 To DmrChannelModule.ChannelCount - 1
 
-            Dim iAdr As Integer = ChannelParameters.BaseOffset + (iChNo * DmrChannelModule.ActiveRecordLength) + DMR_SL_CH_REF_OFFSET
+            Dim iAdr As Integer = giCHINFO_ADDR_START + (iChNo * DmrChannelModule.ActiveRecordLength) + DMR_SL_CH_REF_OFFSET
 
-            If (iAdr < 0 OrElse iAdr + 1 > SoftAdjModule.FlashImage.Length) Then      '越出边界
+            If (iAdr < 0 OrElse iAdr + 1 > gbytMcuFlash.Length) Then      '越出边界
                 Return False
             End If
 
-            If (SoftAdjModule.FlashImage(iAdr) >= iFromNo) Then
+            If (gbytMcuFlash(iAdr) >= iFromNo) Then
                 Return True
             End If
 
@@ -1342,7 +1342,7 @@ DMD_Err:
         Return False
 
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DmrScanList_IsChRefUsedFrom  261001_110905")
+        ShowErr("modDmrScanList->DmrScanList_IsChRefUsedFrom  261001_110905")
         Return False
 
     End Function
@@ -1360,12 +1360,12 @@ DMD_Err:
         Dim iSlot As Integer = DmrScanList_RowHeadToSlot(iDelRow)
 
         If (iSlot < 0 OrElse iSlot > g_intDmr_SL_GL_MaxCnt - 1) Then
-            ShowHint(StringTable.Texts(3383), frmDmrScanList.dgvDmrScanList_0000.Left)
+            ShowHint(mstrSoftFace(3383), frmDmrScanList.dgvDmrScanList_0000.Left)
             Return False
         End If
 
         If (Not g_objSLBufValid(iSlot)) Then
-            ShowHint(StringTable.Texts(3383), frmDmrScanList.dgvDmrScanList_0000.Left)
+            ShowHint(mstrSoftFace(3383), frmDmrScanList.dgvDmrScanList_0000.Left)
             Return False
         End If
 
@@ -1378,9 +1378,9 @@ DMD_Err:
         ' the same 0xFF.
         Dim iAdr As Integer = g_intDmr_SL_GL_RegionFirAdr + (iSlot * DMR_SL_RECORD_CNT)
 
-        If (iAdr >= 0 AndAlso iAdr + DMR_SL_RECORD_CNT <= SoftAdjModule.FlashImage.Length) Then
+        If (iAdr >= 0 AndAlso iAdr + DMR_SL_RECORD_CNT <= gbytMcuFlash.Length) Then
             For i = 0 To DMR_SL_OFF_FLAG
-                SoftAdjModule.FlashImage(iAdr + i) = 255
+                gbytMcuFlash(iAdr + i) = 255
             Next
         End If
 
@@ -1407,7 +1407,7 @@ DMD_Err:
         Return True
 
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DmrScanList_DeleteScanList  261001_110906")
+        ShowErr("modDmrScanList->DmrScanList_DeleteScanList  261001_110906")
         Return False
     End Function
 
@@ -1477,7 +1477,7 @@ DMD_Err:
         Return True
 
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DmrScanList_CommitAlias  261001_110907")
+        ShowErr("modDmrScanList->DmrScanList_CommitAlias  261001_110907")
         Return False
     End Function
 
@@ -1544,7 +1544,7 @@ DMD_Err:
         Return iRemoveCnt
 
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DmrScanList_CascadeRemoveMemberByCh  261001_110908")
+        ShowErr("modDmrScanList->DmrScanList_CascadeRemoveMemberByCh  261001_110908")
         Return 0
     End Function
 
@@ -1567,11 +1567,11 @@ DMD_Err:
             Exit Sub
         End If
         ' The hint ends with the number of members removed.
-        ShowHint(StringTable.Texts(3399) & " " & iRmv, frmDmrScanList.dgvDmrScanList_0000.Left)
+        ShowHint(mstrSoftFace(3399) & " " & iRmv, frmDmrScanList.dgvDmrScanList_0000.Left)
 
         Exit Sub
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DmrScanList_OnChannelsChanged  261001_110909")
+        ShowErr("modDmrScanList->DmrScanList_OnChannelsChanged  261001_110909")
     End Sub
 
     ''' <summary>
@@ -1591,7 +1591,7 @@ DMD_Err:
         Exit Sub
 
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DmrScanList_OnFormActivated  261001_110910")
+        ShowErr("modDmrScanList->DmrScanList_OnFormActivated  261001_110910")
     End Sub
 
     ''' <summary>
@@ -1612,7 +1612,7 @@ DMD_Err:
 
         Exit Sub
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DmrScanList_RefreshFromMirror  261001_110911")
+        ShowErr("modDmrScanList->DmrScanList_RefreshFromMirror  261001_110911")
     End Sub
 
     ''' <summary>
@@ -1627,13 +1627,13 @@ DMD_Err:
 
         ' Every exit after IncrementOptMask, including the error path, calls DecrementOptMask
         ' once.
-        Call MultiMain.IncrementOptMask()
+        Call ProgramOptMask_Inc()
         Call DmrScanList_CancelEditNoCommit()
 
         ' Config comes first, because the grid columns, slot counts and region address all come
         ' from it.
         If Not LoadExtConfig("DmrScanList_Dgv_0") Then
-            Call MultiMain.DecrementOptMask()
+            Call ProgramOptMask_Dec()
             Return False
         End If
 
@@ -1642,12 +1642,12 @@ DMD_Err:
         Call LoadFromBuffer()
         Call RefreshSlotGrid()
 
-        Call MultiMain.DecrementOptMask()
+        Call ProgramOptMask_Dec()
         Return True
 
 DMD_Err:
-        Call MultiMain.DecrementOptMask()
-        ErrorHint.ShowErrorHint("modDmrScanList->DmrScanList_InitOp  261001_110912")
+        Call ProgramOptMask_Dec()
+        ShowErr("modDmrScanList->DmrScanList_InitOp  261001_110912")
         Return False
 
     End Function
@@ -1665,7 +1665,7 @@ DMD_Err:
 
         Dim strValue As String
 
-        strValue = IniFile.ReadIniValue("DMR_ExtSet", String.Concat(strPrefixFlag, "_FirAddr"))
+        strValue = ReadIni("DMR_ExtSet", String.Concat(strPrefixFlag, "_FirAddr"))
         ' The address must be exactly 8 characters.
         If (strValue <> "Error" AndAlso Len(strValue) = 8) Then
             If (ByteCodec.HexToNumber(strValue, intValue, &HFFFFFF)) Then
@@ -1676,7 +1676,7 @@ DMD_Err:
             Return False
         End If
 
-        strValue = IniFile.ReadIniValue("DMR_ExtSet", String.Concat(strPrefixFlag, "_MaxCnt"))
+        strValue = ReadIni("DMR_ExtSet", String.Concat(strPrefixFlag, "_MaxCnt"))
         If (strValue <> "Error") Then
             If (IsNumeric(strValue)) Then
                 g_intDmr_SL_GL_MaxCnt = CInt(strValue)
@@ -1686,7 +1686,7 @@ DMD_Err:
             Return False
         End If
 
-        strValue = IniFile.ReadIniValue("DMR_ExtSet", String.Concat(strPrefixFlag, "_MemberMax"))
+        strValue = ReadIni("DMR_ExtSet", String.Concat(strPrefixFlag, "_MemberMax"))
         If (strValue <> "Error") Then
             If (IsNumeric(strValue)) Then
                 g_intDmr_SL_GL_OneMemSlotMax = CInt(strValue)
@@ -1696,7 +1696,7 @@ DMD_Err:
             Return False
         End If
 
-        strValue = IniFile.ReadIniValue("DMR_ExtSet", String.Concat(strPrefixFlag, "_ColCode"))
+        strValue = ReadIni("DMR_ExtSet", String.Concat(strPrefixFlag, "_ColCode"))
         If (strValue <> "Error") Then
             ' Lists are split on "_".
             ByteCodec.SplitToStringArray(g_strDmr_SL_GL_Cols_ColCode, strValue, "_"c)
@@ -1705,7 +1705,7 @@ DMD_Err:
             Return False
         End If
 
-        strValue = IniFile.ReadIniValue("DMR_ExtSet", String.Concat(strPrefixFlag, "_ColName"))
+        strValue = ReadIni("DMR_ExtSet", String.Concat(strPrefixFlag, "_ColName"))
         If (strValue <> "Error") Then
             ByteCodec.SplitToIntArray(g_intDmr_SL_GL_Cols_ColNames, strValue, "_"c)
         Else
@@ -1713,7 +1713,7 @@ DMD_Err:
             Return False
         End If
 
-        strValue = IniFile.ReadIniValue("DMR_ExtSet", String.Concat(strPrefixFlag, "_ColWidth"))
+        strValue = ReadIni("DMR_ExtSet", String.Concat(strPrefixFlag, "_ColWidth"))
         If (strValue <> "Error") Then
             ByteCodec.SplitToIntArray(g_intDmr_SL_GL_Cols_ColWidths, strValue, "_"c)
         Else
@@ -1753,7 +1753,7 @@ DMD_Err:
         Return True
 
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DmrScanList_Get_ExtCfg  261001_110913")
+        ShowErr("modDmrScanList->DmrScanList_Get_ExtCfg  261001_110913")
         Return False
     End Function
 
@@ -1799,7 +1799,7 @@ DMD_Err:
 
             '行头
             .RowHeadersWidth = g_intDmr_SL_GL_Cols_ColWidths(0)
-            .TopLeftHeaderCell.Value = StringTable.Texts(g_intDmr_SL_GL_Cols_ColNames(0))
+            .TopLeftHeaderCell.Value = mstrSoftFace(g_intDmr_SL_GL_Cols_ColNames(0))
 
             '除行首外各个列
             For iColNo = 0 To g_strDmr_SL_GL_Cols_ColCode.Count - 1
@@ -1808,7 +1808,7 @@ DMD_Err:
                 ' The code's 4-digit prefix, not its position, selects the name and width. A code
                 ' starting with "0002" uses entry 3 of each list, since entry 0 is the row header.
                 iNo = CInt(Val(Mid(strText, 1, 4)))
-                .Columns.Add(strText, StringTable.Texts(g_intDmr_SL_GL_Cols_ColNames(iNo + 1)))
+                .Columns.Add(strText, mstrSoftFace(g_intDmr_SL_GL_Cols_ColNames(iNo + 1)))
                 .Columns(iColNo).Width = g_intDmr_SL_GL_Cols_ColWidths(iNo + 1)
 
                 '禁止排序
@@ -1836,7 +1836,7 @@ DMD_Err:
         Return True
 
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DmrScanList_InitContacts  261001_110914")
+        ShowErr("modDmrScanList->DmrScanList_InitContacts  261001_110914")
         Return False
 
     End Function
@@ -1854,7 +1854,7 @@ DMD_Err:
         On Error GoTo DMD_Err
 
         For iPri = 0 To 2
-            iWidth = TextRenderer.MeasureText(StringTable.Texts(SL_STR_PRI_NONE_SHORT + iPri), dgv.Font).Width
+            iWidth = TextRenderer.MeasureText(mstrSoftFace(SL_STR_PRI_NONE_SHORT + iPri), dgv.Font).Width
             If (iWidth > intMaxWidth) Then
                 intMaxWidth = iWidth
             End If
@@ -1873,7 +1873,7 @@ DMD_Err:
         Return intMaxWidth
 
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DmrScanList_PriColWidth  261001_110915")
+        ShowErr("modDmrScanList->DmrScanList_PriColWidth  261001_110915")
 
         '默认值
         Return 160
@@ -1903,12 +1903,12 @@ DMD_Err:
             .RowTemplate.MinimumHeight = 28
 
             .RowHeadersWidth = 50
-            .TopLeftHeaderCell.Value = StringTable.Texts(3160)
+            .TopLeftHeaderCell.Value = mstrSoftFace(3160)
 
             '两列：成员、优先级
-            .Columns.Add("SLMemChName", StringTable.Texts(3374))      '成员
+            .Columns.Add("SLMemChName", mstrSoftFace(3374))      '成员
             .Columns(0).Width = 140
-            .Columns.Add("SLMemPri", StringTable.Texts(3375))         '优先
+            .Columns.Add("SLMemPri", mstrSoftFace(3375))         '优先
             .Columns(1).Width = DmrScanList_PriColWidth(dgv)
 
             .ColumnHeadersDefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter    '居中
@@ -1921,7 +1921,7 @@ DMD_Err:
         Return True
 
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DmrScanList_InitMidGrid  261001_110916")
+        ShowErr("modDmrScanList->DmrScanList_InitMidGrid  261001_110916")
         Return False
     End Function
 
@@ -1951,12 +1951,12 @@ DMD_Err:
             .RowTemplate.MinimumHeight = 28
 
             .RowHeadersWidth = 50
-            .TopLeftHeaderCell.Value = StringTable.Texts(3160)
+            .TopLeftHeaderCell.Value = mstrSoftFace(3160)
 
             '两列：信道、类型
-            .Columns.Add("SLPoolChName", StringTable.Texts(3374))
+            .Columns.Add("SLPoolChName", mstrSoftFace(3374))
             .Columns(0).Width = 126
-            .Columns.Add("SLPoolType", StringTable.Texts(3376))           '类型
+            .Columns.Add("SLPoolType", mstrSoftFace(3376))           '类型
             .Columns(1).Width = 80
 
             .ColumnHeadersDefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter    '居中
@@ -1968,7 +1968,7 @@ DMD_Err:
         Return True
 
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DmrScanList_InitRightGrid  261001_110917")
+        ShowErr("modDmrScanList->DmrScanList_InitRightGrid  261001_110917")
         Return False
 
     End Function
@@ -1989,7 +1989,7 @@ DMD_Err:
         Exit Sub
 
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DmrScanList_SetDoubleBuffered  261001_110918")
+        ShowErr("modDmrScanList->DmrScanList_SetDoubleBuffered  261001_110918")
     End Sub
 
     ''' <summary>
@@ -1999,18 +1999,18 @@ DMD_Err:
         On Error GoTo DMD_Err
 
         '窗体标题
-        frmDmrScanList.Text = StringTable.Texts(3379)
+        frmDmrScanList.Text = mstrSoftFace(3379)
         '按钮
-        frmDmrScanList.btnDmrScanList_0000.Text = StringTable.Texts(3316)   '新建
-        frmDmrScanList.btnDmrScanList_0001.Text = StringTable.Texts(3315)   '插入
-        frmDmrScanList.btnDmrScanList_0002.Text = StringTable.Texts(3165)   '删除
-        frmDmrScanList.btnDmrScanList_0003.Text = StringTable.Texts(3377)   '添加->
-        frmDmrScanList.btnDmrScanList_0004.Text = StringTable.Texts(3378)   '<-移除
+        frmDmrScanList.btnDmrScanList_0000.Text = mstrSoftFace(3316)   '新建
+        frmDmrScanList.btnDmrScanList_0001.Text = mstrSoftFace(3315)   '插入
+        frmDmrScanList.btnDmrScanList_0002.Text = mstrSoftFace(3165)   '删除
+        frmDmrScanList.btnDmrScanList_0003.Text = mstrSoftFace(3377)   '添加->
+        frmDmrScanList.btnDmrScanList_0004.Text = mstrSoftFace(3378)   '<-移除
 
         Return True
 
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DmrScanList_ShowFace  261001_110919")
+        ShowErr("modDmrScanList->DmrScanList_ShowFace  261001_110919")
         Return False
     End Function
 
@@ -2105,7 +2105,7 @@ DMD_Err:
 DMD_Err:
 
         g_isSL_Refreshing = False
-        ErrorHint.ShowErrorHint("modDmrScanList->DgvSL_0_DatToShow  261001_110920")
+        ShowErr("modDmrScanList->DgvSL_0_DatToShow  261001_110920")
         Return False
 
     End Function
@@ -2140,7 +2140,7 @@ DMD_Err:
         Return True
 
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DmrScanList_ShowLinkage  261001_110921")
+        ShowErr("modDmrScanList->DmrScanList_ShowLinkage  261001_110921")
         Return False
     End Function
 
@@ -2168,7 +2168,7 @@ DMD_Err:
             '没有成员时显示提示行
             frmDmrScanList.dgvDmrScanList_0001.Rows.Add()
             frmDmrScanList.dgvDmrScanList_0001.Rows(0).HeaderCell.Value = ""
-            frmDmrScanList.dgvDmrScanList_0001.Item(0, 0).Value = StringTable.Texts(3381)
+            frmDmrScanList.dgvDmrScanList_0001.Item(0, 0).Value = mstrSoftFace(3381)
             frmDmrScanList.dgvDmrScanList_0001.Rows(0).Cells(0).Style.ForeColor = Color.Gray    '浅灰字作为提示
         End If
 
@@ -2191,11 +2191,11 @@ DMD_Err:
             '优先级
             Select Case GetChannelPriority(iSlot, iChNo)
                 Case DMR_SL_PRI_A
-                    frmDmrScanList.dgvDmrScanList_0001.Item(1, s).Value = StringTable.Texts(3402)    '优先级 A
+                    frmDmrScanList.dgvDmrScanList_0001.Item(1, s).Value = mstrSoftFace(3402)    '优先级 A
                 Case DMR_SL_PRI_B
-                    frmDmrScanList.dgvDmrScanList_0001.Item(1, s).Value = StringTable.Texts(3403)    '优先级 B
+                    frmDmrScanList.dgvDmrScanList_0001.Item(1, s).Value = mstrSoftFace(3403)    '优先级 B
                 Case Else
-                    frmDmrScanList.dgvDmrScanList_0001.Item(1, s).Value = StringTable.Texts(SL_STR_PRI_NONE_SHORT)
+                    frmDmrScanList.dgvDmrScanList_0001.Item(1, s).Value = mstrSoftFace(SL_STR_PRI_NONE_SHORT)
             End Select
         Next
 
@@ -2205,7 +2205,7 @@ DMD_Err:
 
 DMD_Err:
         g_isSL_Refreshing = False
-        ErrorHint.ShowErrorHint("modDmrScanList->DmrScanList_ShowMembers  261001_110922")
+        ShowErr("modDmrScanList->DmrScanList_ShowMembers  261001_110922")
         Return False
 
     End Function
@@ -2249,7 +2249,7 @@ DMD_Err:
 
 DMD_Err:
         g_isSL_Refreshing = False
-        ErrorHint.ShowErrorHint("modDmrScanList->DmrScanList_ShowPool  261001_110923")
+        ShowErr("modDmrScanList->DmrScanList_ShowPool  261001_110923")
         Return False
 
     End Function
@@ -2421,7 +2421,7 @@ DMD_Err:
         Return True
 
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DgvSL_AdjustSize  261001_110924")
+        ShowErr("modDmrScanList->DgvSL_AdjustSize  261001_110924")
         Return False
     End Function
 
@@ -2449,7 +2449,7 @@ DMD_Err:
         Exit Sub
 
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DgvSL_FormResize  261001_110925")
+        ShowErr("modDmrScanList->DgvSL_FormResize  261001_110925")
         Exit Sub
     End Sub
 
@@ -2485,7 +2485,7 @@ DMD_Err:
         Exit Sub
 
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DmrScanList_UpdateBtnState  261001_110926")
+        ShowErr("modDmrScanList->DmrScanList_UpdateBtnState  261001_110926")
         Exit Sub
 
     End Sub
@@ -2508,7 +2508,7 @@ DMD_Err:
         Exit Sub
 
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DgvSL_0_SelectionChanged  261001_110927")
+        ShowErr("modDmrScanList->DgvSL_0_SelectionChanged  261001_110927")
         Exit Sub
 
     End Sub
@@ -2574,7 +2574,7 @@ DMD_Err:
         Exit Sub
 
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DgvSL_0_CellClick  261001_110928")
+        ShowErr("modDmrScanList->DgvSL_0_CellClick  261001_110928")
         Exit Sub
     End Sub
 
@@ -2612,7 +2612,7 @@ DMD_Err:
 
         If Not frmDmrScanList.dgvDmrScanList_0001.Columns(iColIdx).Name.EndsWith("SLMemPri") Then
             '成员列不可编辑
-            ShowHint(StringTable.Texts(3394), frmDmrScanList.dgvDmrScanList_0001.Left)
+            ShowHint(mstrSoftFace(3394), frmDmrScanList.dgvDmrScanList_0001.Left)
             CommitPendingEdit()
             Exit Sub
         End If
@@ -2637,7 +2637,7 @@ DMD_Err:
         frmDmrScanList.cboDmrScanList_1000.DroppedDown = True
         Exit Sub
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DgvSL_1_CellClick  261001_110929")
+        ShowErr("modDmrScanList->DgvSL_1_CellClick  261001_110929")
         Exit Sub
 
     End Sub
@@ -2653,9 +2653,9 @@ DMD_Err:
 
         g_isSL_DropDnIng = True
         frmDmrScanList.cboDmrScanList_1000.Items.Clear()
-        frmDmrScanList.cboDmrScanList_1000.Items.Add(StringTable.Texts(SL_STR_PRI_NONE_SHORT))  '无优先级
-        frmDmrScanList.cboDmrScanList_1000.Items.Add(StringTable.Texts(3402))  '优先级 A
-        frmDmrScanList.cboDmrScanList_1000.Items.Add(StringTable.Texts(3403))  '优先级 B
+        frmDmrScanList.cboDmrScanList_1000.Items.Add(mstrSoftFace(SL_STR_PRI_NONE_SHORT))  '无优先级
+        frmDmrScanList.cboDmrScanList_1000.Items.Add(mstrSoftFace(3402))  '优先级 A
+        frmDmrScanList.cboDmrScanList_1000.Items.Add(mstrSoftFace(3403))  '优先级 B
 
         Select Case iCur
             Case DMR_SL_PRI_A
@@ -2672,7 +2672,7 @@ DMD_Err:
 
 DMD_Err:
         g_isSL_DropDnIng = False
-        ErrorHint.ShowErrorHint("modDmrScanList->DmrScanList_FillPriCbo  261001_110930")
+        ShowErr("modDmrScanList->DmrScanList_FillPriCbo  261001_110930")
         Return False
     End Function
 
@@ -2686,7 +2686,7 @@ DMD_Err:
         AddChannelFromPool()
         Exit Sub
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DgvSL_2_CellDoubleClick  261001_091300")
+        ShowErr("modDmrScanList->DgvSL_2_CellDoubleClick  261001_091300")
     End Sub
 
     ''' <summary>
@@ -2701,13 +2701,13 @@ DMD_Err:
 
         iSlot = DmrScanList_RowHeadToSlot(DmrScanList_Dgv_0_GetRowHead())
         If (iSlot < 0) Then
-            ShowHint(StringTable.Texts(3383), frmDmrScanList.dgvDmrScanList_0000.Left)
+            ShowHint(mstrSoftFace(3383), frmDmrScanList.dgvDmrScanList_0000.Left)
             Return False
         End If
 
         iPoolRow = DmrScanList_DgvRowHead(frmDmrScanList.dgvDmrScanList_0002)
         If (iPoolRow < 0) Then
-            ShowHint(StringTable.Texts(3383), frmDmrScanList.dgvDmrScanList_0002.Left)
+            ShowHint(mstrSoftFace(3383), frmDmrScanList.dgvDmrScanList_0002.Left)
             Return False
         End If
 
@@ -2753,12 +2753,12 @@ DMD_Err:
             frmDmrScanList.dgvDmrScanList_0002.Rows(s).Selected = True
         End If
 
-        ShowHint(String.Format(StringTable.Texts(3723), GetChannelLabel(iChNo)), GetColumnScreenX(frmDmrScanList.dgvDmrScanList_0001, 0))
+        ShowHint(String.Format(mstrSoftFace(3723), GetChannelLabel(iChNo)), GetColumnScreenX(frmDmrScanList.dgvDmrScanList_0001, 0))
 
         Return True
 
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DmrScanList_BtnAddChannel  261001_091301")
+        ShowErr("modDmrScanList->DmrScanList_BtnAddChannel  261001_091301")
 
         Return False
 
@@ -2783,7 +2783,7 @@ DMD_Err:
         End With
 
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DmrScanList_SelPoolCh  261001_091302")
+        ShowErr("modDmrScanList->DmrScanList_SelPoolCh  261001_091302")
         Return -1
     End Function
 
@@ -2800,19 +2800,19 @@ DMD_Err:
 
         iSlot = DmrScanList_RowHeadToSlot(DmrScanList_Dgv_0_GetRowHead())
         If (iSlot < 0) Then
-            ShowHint(StringTable.Texts(3383), frmDmrScanList.dgvDmrScanList_0000.Left)
+            ShowHint(mstrSoftFace(3383), frmDmrScanList.dgvDmrScanList_0000.Left)
             Return False
         End If
 
         iDelRow = DmrScanList_DgvRowHead(frmDmrScanList.dgvDmrScanList_0001)
         If (iDelRow < 0) Then
-            ShowHint(StringTable.Texts(3383), frmDmrScanList.dgvDmrScanList_0001.Left)
+            ShowHint(mstrSoftFace(3383), frmDmrScanList.dgvDmrScanList_0001.Left)
             Return False
         End If
 
         If (g_intSLBufChCnt(iSlot) <= 1) Then
             '至少要保留一个成员
-            ShowHint(StringTable.Texts(3725), GetColumnScreenX(frmDmrScanList.dgvDmrScanList_0001, 0))
+            ShowHint(mstrSoftFace(3725), GetColumnScreenX(frmDmrScanList.dgvDmrScanList_0001, 0))
             Return False
         End If
 
@@ -2846,13 +2846,13 @@ DMD_Err:
         ' When a priority was cleared, RemoveMember has already shown hint 3396. Hint 3724 is
         ' shown only in the other case, so it does not replace that one.
         If Not bWasAssignedPriority Then
-            ShowHint(String.Format(StringTable.Texts(3724), GetChannelLabel(iDelChNo)), GetColumnScreenX(frmDmrScanList.dgvDmrScanList_0002, 0))
+            ShowHint(String.Format(mstrSoftFace(3724), GetChannelLabel(iDelChNo)), GetColumnScreenX(frmDmrScanList.dgvDmrScanList_0002, 0))
         End If
 
         Return True
 
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DmrScanList_BtnDelChannel  261001_091303")
+        ShowErr("modDmrScanList->DmrScanList_BtnDelChannel  261001_091303")
 
         Return False
     End Function
@@ -2885,7 +2885,7 @@ DMD_Err:
         Return -1
 
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DmrScanList_PoolRowToCh  261001_091304")
+        ShowErr("modDmrScanList->DmrScanList_PoolRowToCh  261001_091304")
         Return -1
 
     End Function
@@ -2902,7 +2902,7 @@ DMD_Err:
         Exit Sub
 
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DgvSL_0_MouseClick  261001_091305")
+        ShowErr("modDmrScanList->DgvSL_0_MouseClick  261001_091305")
         Exit Sub
     End Sub
 
@@ -2918,7 +2918,7 @@ DMD_Err:
         Exit Sub
 
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DgvSL_0_Scroll  261001_091306")
+        ShowErr("modDmrScanList->DgvSL_0_Scroll  261001_091306")
         Exit Sub
 
     End Sub
@@ -2953,14 +2953,14 @@ DMD_Err:
                 If (iColIdx >= 0 AndAlso iColIdx < dgv.Columns.Count) Then
                     Dim iDivider As Integer = GetColumnScreenX(dgv, iColIdx)
                     If (dgv.Columns(iColIdx).Name.EndsWith("SLAlias")) Then
-                        ShowHint(StringTable.Texts(3393), iDivider)
+                        ShowHint(mstrSoftFace(3393), iDivider)
                     Else
-                        ShowHint(StringTable.Texts(3387), dgv.Left)
+                        ShowHint(mstrSoftFace(3387), dgv.Left)
                     End If
                 End If
             Else
                 g_intSL_MouseMsg = 0
-                ShowHint(StringTable.Texts(3387), dgv.Left)
+                ShowHint(mstrSoftFace(3387), dgv.Left)
             End If
 
         End If
@@ -2982,7 +2982,7 @@ DMD_Err:
         Exit Sub
 
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DgvSL_0_MouseMove  261001_091307")
+        ShowErr("modDmrScanList->DgvSL_0_MouseMove  261001_091307")
         Exit Sub
 
     End Sub
@@ -3002,7 +3002,7 @@ DMD_Err:
         Exit Sub
 
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DgvSL_0_MouseLeave  261001_091308")
+        ShowErr("modDmrScanList->DgvSL_0_MouseLeave  261001_091308")
         Exit Sub
 
     End Sub
@@ -3026,23 +3026,23 @@ DMD_Err:
                     If (hti.Type = DataGridViewHitTestType.Cell) Then
                         ShowPriorityHint(hti.RowIndex, iDividerLeft)
                     Else
-                        ShowHint(StringTable.Texts(3394), iDividerLeft)
+                        ShowHint(mstrSoftFace(3394), iDividerLeft)
                     End If
                 Else
-                    ShowHint(StringTable.Texts(3387), dgv.Left)
+                    ShowHint(mstrSoftFace(3387), dgv.Left)
                 End If
             Else
-                ShowHint(StringTable.Texts(3387), dgv.Left)
+                ShowHint(mstrSoftFace(3387), dgv.Left)
             End If
 
         Else
-            ShowHint(StringTable.Texts(3387), dgv.Left)
+            ShowHint(mstrSoftFace(3387), dgv.Left)
         End If
 
         Exit Sub
 
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DgvSL_Detail_MouseMove  261001_091309")
+        ShowErr("modDmrScanList->DgvSL_Detail_MouseMove  261001_091309")
         Exit Sub
     End Sub
 
@@ -3138,7 +3138,7 @@ DMD_Err:
         Return True
 
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DgvSL_0_Ent_EditStatus  261001_091310")
+        ShowErr("modDmrScanList->DgvSL_0_Ent_EditStatus  261001_091310")
         Return False
     End Function
 
@@ -3281,7 +3281,7 @@ DMD_Err:
         Return True
 
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DgvSL_0_Exit_EditStatus  261001_091311")
+        ShowErr("modDmrScanList->DgvSL_0_Exit_EditStatus  261001_091311")
         g_bSL_EditApplying = False
         Return False
     End Function
@@ -3311,7 +3311,7 @@ DMD_Err:
         Exit Sub
 
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DmrScanList_CancelEditNoCommit  261001_091312")
+        ShowErr("modDmrScanList->DmrScanList_CancelEditNoCommit  261001_091312")
         Exit Sub
     End Sub
 
@@ -3352,7 +3352,7 @@ DMD_Err:
 
         Exit Sub
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->TxtSL_1000_LostFocus  261001_091313")
+        ShowErr("modDmrScanList->TxtSL_1000_LostFocus  261001_091313")
         Exit Sub
 
     End Sub
@@ -3366,7 +3366,7 @@ DMD_Err:
 
         Exit Sub
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->CboSL_1000_DropDownClosed  261001_091314")
+        ShowErr("modDmrScanList->CboSL_1000_DropDownClosed  261001_091314")
         Exit Sub
 
     End Sub
@@ -3380,7 +3380,7 @@ DMD_Err:
 
         Exit Sub
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->CboSL_1000_LostFocus  261001_091315")
+        ShowErr("modDmrScanList->CboSL_1000_LostFocus  261001_091315")
         Exit Sub
 
     End Sub
@@ -3424,15 +3424,15 @@ DMD_Err:
         Dim iDivider As Integer = GetColumnScreenX(frmDmrScanList.dgvDmrScanList_0000, iNo)
 
         If (strColCode.EndsWith("SLAlias")) Then
-            ShowHint(StringTable.Texts(3393), iDivider)
+            ShowHint(mstrSoftFace(3393), iDivider)
         Else
-            ShowHint(StringTable.Texts(3387), frmDmrScanList.dgvDmrScanList_0000.Left)
+            ShowHint(mstrSoftFace(3387), frmDmrScanList.dgvDmrScanList_0000.Left)
         End If
 
         Return True
 
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DmrScanList_ShowColPrompt  261001_091316")
+        ShowErr("modDmrScanList->DmrScanList_ShowColPrompt  261001_091316")
         Return False
     End Function
 
@@ -3495,7 +3495,7 @@ DMD_Err:
         Return True
 
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DmrScanList_HintText  261001_091317")
+        ShowErr("modDmrScanList->DmrScanList_HintText  261001_091317")
         Return False
     End Function
 
@@ -3506,28 +3506,28 @@ DMD_Err:
         Select Case iIndex
 
             Case 0
-                Return ShowHint(StringTable.Texts(3384), frmDmrScanList.btnDmrScanList_0000.Left) '新建
+                Return ShowHint(mstrSoftFace(3384), frmDmrScanList.btnDmrScanList_0000.Left) '新建
 
             Case 1
-                Return ShowHint(StringTable.Texts(3385), frmDmrScanList.btnDmrScanList_0001.Left) '插入
+                Return ShowHint(mstrSoftFace(3385), frmDmrScanList.btnDmrScanList_0001.Left) '插入
 
             Case 2
-                Return ShowHint(StringTable.Texts(3386), frmDmrScanList.btnDmrScanList_0002.Left) '删除
+                Return ShowHint(mstrSoftFace(3386), frmDmrScanList.btnDmrScanList_0002.Left) '删除
 
             Case 3
-                Return ShowHint(StringTable.Texts(3397), frmDmrScanList.btnDmrScanList_0003.Left) '添加成员
+                Return ShowHint(mstrSoftFace(3397), frmDmrScanList.btnDmrScanList_0003.Left) '添加成员
 
             Case 4
-                Return ShowHint(StringTable.Texts(3398), frmDmrScanList.btnDmrScanList_0004.Left) '移除成员
+                Return ShowHint(mstrSoftFace(3398), frmDmrScanList.btnDmrScanList_0004.Left) '移除成员
 
             Case 1002
-                Return ShowHint(StringTable.Texts(3387), frmDmrScanList.dgvDmrScanList_0000.Left)
+                Return ShowHint(mstrSoftFace(3387), frmDmrScanList.dgvDmrScanList_0000.Left)
 
             Case 1003
-                Return ShowHint(StringTable.Texts(3387), frmDmrScanList.dgvDmrScanList_0001.Left)
+                Return ShowHint(mstrSoftFace(3387), frmDmrScanList.dgvDmrScanList_0001.Left)
 
             Case 1004
-                Return ShowHint(StringTable.Texts(3387), frmDmrScanList.dgvDmrScanList_0002.Left)
+                Return ShowHint(mstrSoftFace(3387), frmDmrScanList.dgvDmrScanList_0002.Left)
             Case Else
                 Return ShowHint("", -1)
         End Select
@@ -3540,13 +3540,13 @@ DMD_Err:
     Friend Function GetPriorityText(ByVal iPri As Integer) As String
         Select Case iPri
             Case DMR_SL_PRI_A
-                Return StringTable.Texts(3389)
+                Return mstrSoftFace(3389)
 
             Case DMR_SL_PRI_B
-                Return StringTable.Texts(3390)
+                Return mstrSoftFace(3390)
 
             Case Else
-                Return StringTable.Texts(3388)
+                Return mstrSoftFace(3388)
         End Select
     End Function
 
@@ -3561,14 +3561,14 @@ DMD_Err:
         iSlot = DmrScanList_RowHeadToSlot(DmrScanList_Dgv_0_GetRowHead())
 
         If (iSlot < 0 OrElse iRow < 0 OrElse iRow >= g_intSLBufChCnt(iSlot)) Then
-            Return ShowHint(StringTable.Texts(3394), iLeft)
+            Return ShowHint(mstrSoftFace(3394), iLeft)
         End If
         iChNo = g_intSL_Dmr_Mem(iSlot, iRow)
 
         Return ShowHint(GetPriorityText(GetChannelPriority(iSlot, iChNo)), iLeft)
 
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DmrScanList_HintPriCell  261001_091318")
+        ShowErr("modDmrScanList->DmrScanList_HintPriCell  261001_091318")
         Return False
     End Function
 
@@ -3627,7 +3627,7 @@ DMD_Err:
         Exit Sub
 
 DMD_Err:
-        ErrorHint.ShowErrorHint("modDmrScanList->DmrScanList_DropItemHover  261001_091319")
+        ShowErr("modDmrScanList->DmrScanList_DropItemHover  261001_091319")
     End Sub
 
     ''' <summary>

@@ -26,7 +26,7 @@ Module DmrZoneGroup
     Friend Function LoadExtConfig() As Boolean
         On Error GoTo Errtrap
         Dim strV As String
-        strV = IniFile.ReadIniValue("DMR_ExtSet", "DmrZone_GrpCnt")
+        strV = ReadIni("DMR_ExtSet", "DmrZone_GrpCnt")
         ' A missing or non-numeric value leaves GroupCount as it was. A numeric value outside
         ' 1..DMRZG_GRP_MAX, such as 0 or 5, resets it to 1 rather than clamping it.
         If IsNumeric(strV) Then
@@ -38,7 +38,7 @@ Module DmrZoneGroup
         LoadExtConfig = True
         Exit Function
 Errtrap:
-        ErrorHint.ShowErrorHint("modDmrZoneGrp->DmrZG_Get_ExtCfg  _05  261001_091423")
+        ShowErr("modDmrZoneGrp->DmrZG_Get_ExtCfg  _05  261001_091423")
         LoadExtConfig = False
     End Function
     Const DMRZG_STEP As Integer = 3
@@ -55,7 +55,7 @@ Errtrap:
         MemberCount = DmrZoneList.ZoneMemberCounts(iZone)
         Exit Function
 Errtrap:
-        ErrorHint.ShowErrorHint("modDmrZoneGrp->DmrZG_MemberCnt  _07  261001_091424")
+        ShowErr("modDmrZoneGrp->DmrZG_MemberCnt  _07  261001_091424")
         MemberCount = 0
     End Function
     ''' <summary>
@@ -71,7 +71,7 @@ Errtrap:
         End If
         ZoneUsable = True : Exit Function
 Errtrap:
-        ErrorHint.ShowErrorHint("modDmrZoneGrp->DmrZG_ZoneUsable  _09  261001_091425")
+        ShowErr("modDmrZoneGrp->DmrZG_ZoneUsable  _09  261001_091425")
         ZoneUsable = False
     End Function
     '-- 从 iFrom 开始往后，找第一个可用的区序号；
@@ -88,7 +88,7 @@ Errtrap:
         NextUsableZone = -1
         Exit Function
 Errtrap:
-        ErrorHint.ShowErrorHint("modDmrZoneGrp->DmrZG_NextUsableZone  _11  261001_091426")
+        ShowErr("modDmrZoneGrp->DmrZG_NextUsableZone  _11  261001_091426")
         NextUsableZone = -1
     End Function
     ''' <summary>
@@ -109,7 +109,7 @@ Errtrap:
         MemberChannelNo = DmrZoneList.GetMemberChannelNo(iZone, iMem)
         Exit Function
 Errtrap:
-        ErrorHint.ShowErrorHint("modDmrZoneGrp->DmrZG_MemChNo  _13  261001_091427")
+        ShowErr("modDmrZoneGrp->DmrZG_MemChNo  _13  261001_091427")
         MemberChannelNo = 0
     End Function
     Friend Function FirstChannelNo(ByVal iZone As Integer) As Integer
@@ -134,7 +134,7 @@ Errtrap:
         ZoneHasChannel = False
         Exit Function
 Errtrap:
-        ErrorHint.ShowErrorHint("modDmrZoneGrp->DmrZG_ZoneHasChNo  _16  261001_091428")
+        ShowErr("modDmrZoneGrp->DmrZG_ZoneHasChNo  _16  261001_091428")
         ZoneHasChannel = False
     End Function
     '-- === 缓冲区(文件内容)与配置(模块全局变量)互相转换 ===
@@ -172,7 +172,7 @@ Errtrap:
         ChannelNoOf = FirstChannelNo(ZoneByGroup(iGrp))
         Exit Function
 Errtrap:
-        ErrorHint.ShowErrorHint("modDmrZoneGrp->DmrZG_ChNoOf  _20  261001_091429")
+        ShowErr("modDmrZoneGrp->DmrZG_ChNoOf  _20  261001_091429")
         ChannelNoOf = 0
     End Function
     ''' <summary>
@@ -197,7 +197,7 @@ Errtrap:
         End If
         SetZone = True : Exit Function
 Errtrap:
-        ErrorHint.ShowErrorHint("modDmrZoneGrp->DmrZG_SetZone  _22  261001_091430")
+        ShowErr("modDmrZoneGrp->DmrZG_SetZone  _22  261001_091430")
         SetZone = False
     End Function
     ''' <summary>
@@ -215,7 +215,7 @@ Errtrap:
         ChannelIndexByGroup(iGrp) = iChNo - 1
         SetChannelNo = True : Exit Function
 Errtrap:
-        ErrorHint.ShowErrorHint("modDmrZoneGrp->DmrZG_SetChNo  _24  261001_091431")
+        ShowErr("modDmrZoneGrp->DmrZG_SetChNo  _24  261001_091431")
         SetChannelNo = False
     End Function
     ''' <summary>
@@ -230,7 +230,7 @@ Errtrap:
         Dim iChNo As Integer
         Dim iV As Integer
         For iGrp = 0 To DMRZG_GRP_MAX - 1
-            iZone = SoftAdjModule.FlashImage(BufferBase + ZoneOffset(iGrp))
+            iZone = gbytMcuFlash(BufferBase + ZoneOffset(iGrp))
             If ZoneUsable(iZone) = False Then
                 iZone = NextUsableZone(0)
             End If
@@ -240,10 +240,10 @@ Errtrap:
                 GoTo next_grp
             Else
                 ZoneByGroup(iGrp) = iZone
-                iV = SoftAdjModule.FlashImage(BufferBase + ChannelOffset(iGrp))
+                iV = gbytMcuFlash(BufferBase + ChannelOffset(iGrp))
                 ' Little-endian index: bytes 44 and 1 give 44 + 1*256 = 300, which is channel
                 ' number 301.
-                iV = iV + SoftAdjModule.FlashImage(BufferBase + ChannelOffset(iGrp) + 1) * 256
+                iV = iV + gbytMcuFlash(BufferBase + ChannelOffset(iGrp) + 1) * 256
                 iChNo = iV + 1
                 If ZoneHasChannel(iZone, iChNo) = False Then
                     iChNo = FirstChannelNo(iZone)
@@ -261,7 +261,7 @@ next_grp:
         BufToConfig = True
         Exit Function
 Errtrap:
-        ErrorHint.ShowErrorHint("modDmrZoneGrp->DmrZG_BufToCfg  _26  261001_091432")
+        ShowErr("modDmrZoneGrp->DmrZG_BufToCfg  _26  261001_091432")
         BufToConfig = False
     End Function
     ''' <summary>
@@ -304,20 +304,20 @@ Errtrap:
                     ChannelIndexByGroup(iGrp) = iChNo - 1
                 End If
             End If
-            SoftAdjModule.FlashImage(BufferBase + ZoneOffset(iGrp)) = iZone And &HFF
+            gbytMcuFlash(BufferBase + ZoneOffset(iGrp)) = iZone And &HFF
             If iChNo < 1 Then
                 iIdxCh = 0
             Else
                 iIdxCh = iChNo - 1
             End If
             ' Index split as low byte then high byte: 300 is written as 44 and 1.
-            SoftAdjModule.FlashImage(BufferBase + ChannelOffset(iGrp)) = iIdxCh Mod 256
-            SoftAdjModule.FlashImage(BufferBase + ChannelOffset(iGrp) + 1) = iIdxCh \ 256
+            gbytMcuFlash(BufferBase + ChannelOffset(iGrp)) = iIdxCh Mod 256
+            gbytMcuFlash(BufferBase + ChannelOffset(iGrp) + 1) = iIdxCh \ 256
         Next iGrp
         ConfigToBuf = True
         Exit Function
 Errtrap:
-        ErrorHint.ShowErrorHint("modDmrZoneGrp->DmrZG_CfgToBuf  _28  261001_091433")
+        ShowErr("modDmrZoneGrp->DmrZG_CfgToBuf  _28  261001_091433")
         ConfigToBuf = False
     End Function
     ''' <summary>
@@ -346,7 +346,7 @@ Errtrap:
         ConfigToBuf()
         Revalidate = True : Exit Function
 Errtrap:
-        ErrorHint.ShowErrorHint("modDmrZoneGrp->DmrZG_Revalidate  261001_091434")
+        ShowErr("modDmrZoneGrp->DmrZG_Revalidate  261001_091434")
         Revalidate = False
     End Function
 End Module

@@ -42,7 +42,7 @@ Module DmrZoneGroupFace
         IndexOfTag = (idx - 100) \ 2
         Exit Function
 Errtrap:
-        ErrorHint.ShowErrorHint("modDmrZoneGrpFace->DmrZoneGrpFace_IdxOfTag  _42  261001_091435")
+        ShowErr("modDmrZoneGrpFace->DmrZoneGrpFace_IdxOfTag  _42  261001_091435")
         IndexOfTag = -1
     End Function
     ''' <summary>
@@ -106,7 +106,7 @@ Errtrap:
         ShowFace()
         InitFace = True : Exit Function
 Errtrap:
-        ErrorHint.ShowErrorHint("modDmrZoneGrpFace->DmrZoneGrpFace_InitOp  _45  261001_091436")
+        ShowErr("modDmrZoneGrpFace->DmrZoneGrpFace_InitOp  _45  261001_091436")
         InitFace = False
     End Function
     '-- 配置是否有多个分组，从而确定显示的控件数量和标题文字。
@@ -114,13 +114,13 @@ Errtrap:
         On Error GoTo Errtrap
         Dim i As Integer
         Dim bVisible As Boolean
-        frmDmrZoneList.gbDmrZoneList_0000.Text = StringTable.Texts(3711)
+        frmDmrZoneList.gbDmrZoneList_0000.Text = mstrSoftFace(3711)
         For i = 0 To DMRZG_GRP_MAX - 1
             bVisible = (i <= DmrZoneGroup.GroupCount - 1)
             ' Caption text ids are 3695 + 2i for the zone and 3696 + 2i for the channel; group 1
             ' uses 3697 and 3698.
-            CapOfGrp(i, True).Text = StringTable.Texts(3695 + i * 2)
-            CapOfGrp(i, False).Text = StringTable.Texts(3696 + i * 2)
+            CapOfGrp(i, True).Text = mstrSoftFace(3695 + i * 2)
+            CapOfGrp(i, False).Text = mstrSoftFace(3696 + i * 2)
             ' Hidden groups still exist in the data; ConfigToBuf fills them from group 0.
             CapOfGrp(i, True).Visible = bVisible
             CapOfGrp(i, False).Visible = bVisible
@@ -134,7 +134,7 @@ Errtrap:
         frmDmrZoneList.gbDmrZoneList_0000.Height = DMRZGF_H_BASE + (DmrZoneGroup.GroupCount - 1) * DMRZGF_H_STEP
         ShowFace = True : Exit Function
 Errtrap:
-        ErrorHint.ShowErrorHint("modDmrZoneGrpFace->DmrZoneGrpFace_ShowFace  _47  261001_091437")
+        ShowErr("modDmrZoneGrpFace->DmrZoneGrpFace_ShowFace  _47  261001_091437")
         ShowFace = False
     End Function
     ''' <summary>
@@ -159,7 +159,7 @@ Errtrap:
         gDmrZGF_bHookedTips = True
         DmrZoneGrpFace_HookTips = True : Exit Function
 Errtrap:
-        ErrorHint.ShowErrorHint("modDmrZoneGrpFace->DmrZoneGrpFace_HookTips  _49  261001_091438")
+        ShowErr("modDmrZoneGrpFace->DmrZoneGrpFace_HookTips  _49  261001_091438")
         DmrZoneGrpFace_HookTips = False
     End Function
     Private Sub DmrZoneGrpFace_CtlMouseEnter(ByVal sender As Object, ByVal e As EventArgs)
@@ -177,9 +177,9 @@ Errtrap:
         End If
         If bZone Then
             ' Tip text ids are 3703 + 2*idx for zones and 3704 + 2*idx for channels.
-            strTip = StringTable.Texts(3703 + idx * 2)
+            strTip = mstrSoftFace(3703 + idx * 2)
         Else
-            strTip = StringTable.Texts(3704 + idx * 2)
+            strTip = mstrSoftFace(3704 + idx * 2)
         End If
         ' The hint's x is the control's left edge in the form's client coordinates, converted
         ' through screen coordinates.
@@ -188,14 +188,14 @@ Errtrap:
         DmrZoneListFace.ShowHint(strTip, XScreen)
         Exit Sub
 Errtrap:
-        ErrorHint.ShowErrorHint("modDmrZoneGrpFace->DmrZoneGrpFace_CtlMouseEnter  _51  261001_091439")
+        ShowErr("modDmrZoneGrpFace->DmrZoneGrpFace_CtlMouseEnter  _51  261001_091439")
     End Sub
     Private Sub DmrZoneGrpFace_CtlMouseLeave(ByVal sender As Object, ByVal e As EventArgs)
         On Error GoTo Errtrap
         DmrZoneListFace.ShowHint("", -1)
         Exit Sub
 Errtrap:
-        ErrorHint.ShowErrorHint("modDmrZoneGrpFace->DmrZoneGrpFace_CtlMouseLeave  _53  261001_091440")
+        ShowErr("modDmrZoneGrpFace->DmrZoneGrpFace_CtlMouseLeave  _53  261001_091440")
     End Sub
     ''' <summary>
     ''' Lists usable zones in zone order and sets mZoneItemCnt, which bounds every later lookup in
@@ -216,7 +216,7 @@ Errtrap:
         mZoneItemCnt = iCnt
         DmrZoneGrpFace_FillZone = iCnt : Exit Function
 Errtrap:
-        ErrorHint.ShowErrorHint("modDmrZoneGrpFace->DmrZoneGrpFace_FillZone  _55  261001_091441")
+        ShowErr("modDmrZoneGrpFace->DmrZoneGrpFace_FillZone  _55  261001_091441")
         DmrZoneGrpFace_FillZone = 0
     End Function
     Private Function DmrZoneGrpFace_ZoneItemOf(ByVal iZone As Integer) As Integer
@@ -230,7 +230,7 @@ Errtrap:
         DmrZoneGrpFace_ZoneItemOf = -1
         Exit Function
 Errtrap:
-        ErrorHint.ShowErrorHint("modDmrZoneGrpFace->DmrZoneGrpFace_ZoneItemOf  _57  261001_091442")
+        ShowErr("modDmrZoneGrpFace->DmrZoneGrpFace_ZoneItemOf  _57  261001_091442")
         DmrZoneGrpFace_ZoneItemOf = -1
     End Function
     ''' <summary>
@@ -261,7 +261,7 @@ Errtrap:
         rCh_Cnt(iGrp) = iCnt
         DmrZoneGrpFace_FillCh = iCnt : Exit Function
 Errtrap:
-        ErrorHint.ShowErrorHint("modDmrZoneGrpFace->DmrZoneGrpFace_FillCh  _59  261001_091443")
+        ShowErr("modDmrZoneGrpFace->DmrZoneGrpFace_FillCh  _59  261001_091443")
         DmrZoneGrpFace_FillCh = 0
     End Function
     Private Function DmrZoneGrpFace_ChItemOf(ByVal iGrp As Integer, ByVal iChNo As Integer) As Integer
@@ -275,7 +275,7 @@ Errtrap:
         DmrZoneGrpFace_ChItemOf = -1
         Exit Function
 Errtrap:
-        ErrorHint.ShowErrorHint("modDmrZoneGrpFace->DmrZoneGrpFace_ChItemOf  _61  261001_091444")
+        ShowErr("modDmrZoneGrpFace->DmrZoneGrpFace_ChItemOf  _61  261001_091444")
         DmrZoneGrpFace_ChItemOf = -1
     End Function
     ''' <summary>
@@ -343,7 +343,7 @@ Errtrap:
         DatToShow = True : Exit Function
 Errtrap:
         gDmrZGF_bAtShow = False
-        ErrorHint.ShowErrorHint("modDmrZoneGrpFace->DmrZoneGrpFace_DatToShow  _63  261001_091445")
+        ShowErr("modDmrZoneGrpFace->DmrZoneGrpFace_DatToShow  _63  261001_091445")
         DatToShow = False
     End Function
     ''' <summary>
@@ -356,7 +356,7 @@ Errtrap:
         frmDmrZoneList.gbDmrZoneList_0000.Top = frmDmrZoneList.dgvDmrZoneList_0002.Top
         PlaceFace = True : Exit Function
 Errtrap:
-        ErrorHint.ShowErrorHint("modDmrZoneGrpFace->DmrZoneGrpFace_Place  _65  261001_091446")
+        ShowErr("modDmrZoneGrpFace->DmrZoneGrpFace_Place  _65  261001_091446")
         PlaceFace = False
     End Function
     ''' <summary>
@@ -405,7 +405,7 @@ Errtrap:
         ZoneChanged = True : Exit Function
 Errtrap:
         gDmrZGF_bAtShow = False
-        ErrorHint.ShowErrorHint("modDmrZoneGrpFace->DmrZoneGrpFace_ZoneChanged  _67  261001_091447")
+        ShowErr("modDmrZoneGrpFace->DmrZoneGrpFace_ZoneChanged  _67  261001_091447")
         ZoneChanged = False
     End Function
     ''' <summary>
@@ -437,7 +437,7 @@ Errtrap:
         DmrZoneGroup.ConfigToBuf() '-- 把模块全局变量内容，保存在文件 buffer 里。
         ChChanged = True : Exit Function
 Errtrap:
-        ErrorHint.ShowErrorHint("modDmrZoneGrpFace->DmrZoneGrpFace_ChChanged  _69  261001_091448")
+        ShowErr("modDmrZoneGrpFace->DmrZoneGrpFace_ChChanged  _69  261001_091448")
         ChChanged = False
     End Function
 End Module

@@ -33,14 +33,14 @@ Module DmrZoneListFace
         ' Every exit after this increment must call DecrementOptMask exactly once, the error path
         ' included. The ExtensionEnabled check above returns before the increment and so needs
         ' none.
-        MultiMain.IncrementOptMask()
-        If Not DmrChannelModule.LoadExtConfig() Then MultiMain.DecrementOptMask() : Return False
+        ProgramOptMask_Inc()
+        If Not DmrChannelModule.LoadExtConfig() Then ProgramOptMask_Dec() : Return False
         DmrChannelModule.RefreshConfig()
-        If Not DmrZoneList.LoadExtConfig() Then MultiMain.DecrementOptMask() : Return False
-        If Not PopulateGrids() Then MultiMain.DecrementOptMask() : Return False
+        If Not DmrZoneList.LoadExtConfig() Then ProgramOptMask_Dec() : Return False
+        If Not PopulateGrids() Then ProgramOptMask_Dec() : Return False
         DmrZoneList.LoadZonesFromMemory()
         If DmrZoneList.HeaderStale Then
-            ShowHint(StringTable.Texts(3721), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0000, 0))
+            ShowHint(mstrSoftFace(3721), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0000, 0))
         End If
         DmrZoneGroupFace.InitFace()
         ApplyCaptions()
@@ -56,11 +56,11 @@ Module DmrZoneListFace
             BrataLio.frmDmrZoneList.WindowState = FormWindowState.Maximized             '//首开进来默认铺满屏幕
         End If
         LayoutGrids()
-        MultiMain.DecrementOptMask()
+        ProgramOptMask_Dec()
         Return True
 L0:
-        MultiMain.DecrementOptMask()
-        ErrorHint.ShowErrorHint("modDmrZoneListFace->DmrZoneListFace_InitOp  261001_111031")
+        ProgramOptMask_Dec()
+        ShowErr("modDmrZoneListFace->DmrZoneListFace_InitOp  261001_111031")
         Return False
     End Function
 
@@ -83,7 +83,7 @@ L0:
         RefreshView()
         Return True
 L0:
-        ErrorHint.ShowErrorHint("modDmrZoneListFace->DmrZoneListFace_OnFormActivated  261001_111032")
+        ShowErr("modDmrZoneListFace->DmrZoneListFace_OnFormActivated  261001_111032")
         Return False
     End Function
 
@@ -153,7 +153,7 @@ L0:
         If g IsNot Nothing Then g.Dispose()
         Return True
 L0:
-        ErrorHint.ShowErrorHint("modDmrZoneListFace->DmrZoneListFace_FitColByHeader  261001_111033")
+        ShowErr("modDmrZoneListFace->DmrZoneListFace_FitColByHeader  261001_111033")
         If g IsNot Nothing Then g.Dispose()
         Return False
     End Function
@@ -194,7 +194,7 @@ L0:
         Next
         Return True
 L0:
-        ErrorHint.ShowErrorHint("modDmrZoneListFace->DmrZoneListFace_HdrRepaint  261001_111034")
+        ShowErr("modDmrZoneListFace->DmrZoneListFace_HdrRepaint  261001_111034")
         Return False
     End Function
 
@@ -204,20 +204,20 @@ L0:
         CancelEdit()
         ' Any open editor is closed first, since its cell is lost when the columns are rebuilt.
         BrataLio.frmDmrZoneList.dgvDmrZoneList_0000.Columns.Clear()
-        BrataLio.frmDmrZoneList.dgvDmrZoneList_0000.Columns.Add("c0", StringTable.Texts(3587))
+        BrataLio.frmDmrZoneList.dgvDmrZoneList_0000.Columns.Add("c0", mstrSoftFace(3587))
         BrataLio.frmDmrZoneList.dgvDmrZoneList_0000.Columns(0).Width = 180
         BrataLio.frmDmrZoneList.dgvDmrZoneList_0001.Columns.Clear()
-        BrataLio.frmDmrZoneList.dgvDmrZoneList_0001.Columns.Add("c0", StringTable.Texts(3440)) '//中表名
+        BrataLio.frmDmrZoneList.dgvDmrZoneList_0001.Columns.Add("c0", mstrSoftFace(3440)) '//中表名
         BrataLio.frmDmrZoneList.dgvDmrZoneList_0001.Columns(0).Width = 180
         BrataLio.frmDmrZoneList.dgvDmrZoneList_0002.Columns.Clear()
-        BrataLio.frmDmrZoneList.dgvDmrZoneList_0002.Columns.Add("c0", StringTable.Texts(3440)) '//右表名
+        BrataLio.frmDmrZoneList.dgvDmrZoneList_0002.Columns.Add("c0", mstrSoftFace(3440)) '//右表名
         BrataLio.frmDmrZoneList.dgvDmrZoneList_0002.Columns(0).Width = 180
         StyleGrid(BrataLio.frmDmrZoneList.dgvDmrZoneList_0000)
         StyleGrid(BrataLio.frmDmrZoneList.dgvDmrZoneList_0001)
         StyleGrid(BrataLio.frmDmrZoneList.dgvDmrZoneList_0002)
-        BrataLio.frmDmrZoneList.dgvDmrZoneList_0000.TopLeftHeaderCell.Value = StringTable.Texts(3447)
-        BrataLio.frmDmrZoneList.dgvDmrZoneList_0001.TopLeftHeaderCell.Value = StringTable.Texts(3447)
-        BrataLio.frmDmrZoneList.dgvDmrZoneList_0002.TopLeftHeaderCell.Value = StringTable.Texts(3588)
+        BrataLio.frmDmrZoneList.dgvDmrZoneList_0000.TopLeftHeaderCell.Value = mstrSoftFace(3447)
+        BrataLio.frmDmrZoneList.dgvDmrZoneList_0001.TopLeftHeaderCell.Value = mstrSoftFace(3447)
+        BrataLio.frmDmrZoneList.dgvDmrZoneList_0002.TopLeftHeaderCell.Value = mstrSoftFace(3588)
         FitColumnsToHeaders(BrataLio.frmDmrZoneList.dgvDmrZoneList_0000)
         FitColumnsToHeaders(BrataLio.frmDmrZoneList.dgvDmrZoneList_0001)
         FitColumnsToHeaders(BrataLio.frmDmrZoneList.dgvDmrZoneList_0002)
@@ -227,21 +227,21 @@ L0:
         AbsorbLastColumn(BrataLio.frmDmrZoneList.dgvDmrZoneList_0001)
         Return True
 L0:
-        ErrorHint.ShowErrorHint("modDmrZoneListFace->DmrZoneListFace_InitContacts  261001_111035")
+        ShowErr("modDmrZoneListFace->DmrZoneListFace_InitContacts  261001_111035")
         Return False
     End Function
 
     Friend Function ApplyCaptions() As Boolean
         On Error GoTo L0
         '//
-        BrataLio.frmDmrZoneList.btnDmrZoneList_0000.Text = StringTable.Texts(3629)
-        BrataLio.frmDmrZoneList.btnDmrZoneList_0001.Text = StringTable.Texts(3630)
-        BrataLio.frmDmrZoneList.btnDmrZoneList_0002.Text = StringTable.Texts(3631)
-        BrataLio.frmDmrZoneList.btnDmrZoneList_0003.Text = StringTable.Texts(3632)
-        BrataLio.frmDmrZoneList.btnDmrZoneList_0004.Text = StringTable.Texts(3633)
-        BrataLio.frmDmrZoneList.btnDmrZoneList_0005.Text = StringTable.Texts(3634)
-        BrataLio.frmDmrZoneList.btnDmrZoneList_0006.Text = StringTable.Texts(3635)
-        BrataLio.frmDmrZoneList.btnDmrZoneList_0007.Text = StringTable.Texts(3636)
+        BrataLio.frmDmrZoneList.btnDmrZoneList_0000.Text = mstrSoftFace(3629)
+        BrataLio.frmDmrZoneList.btnDmrZoneList_0001.Text = mstrSoftFace(3630)
+        BrataLio.frmDmrZoneList.btnDmrZoneList_0002.Text = mstrSoftFace(3631)
+        BrataLio.frmDmrZoneList.btnDmrZoneList_0003.Text = mstrSoftFace(3632)
+        BrataLio.frmDmrZoneList.btnDmrZoneList_0004.Text = mstrSoftFace(3633)
+        BrataLio.frmDmrZoneList.btnDmrZoneList_0005.Text = mstrSoftFace(3634)
+        BrataLio.frmDmrZoneList.btnDmrZoneList_0006.Text = mstrSoftFace(3635)
+        BrataLio.frmDmrZoneList.btnDmrZoneList_0007.Text = mstrSoftFace(3636)
         BrataLio.frmDmrZoneList.btnDmrZoneList_0000.BringToFront()
         BrataLio.frmDmrZoneList.btnDmrZoneList_0001.BringToFront()
         BrataLio.frmDmrZoneList.btnDmrZoneList_0002.BringToFront()  '//保险：让按钮在前
@@ -250,7 +250,7 @@ L0:
         BrataLio.frmDmrZoneList.btnDmrZoneList_0005.BringToFront()
         BrataLio.frmDmrZoneList.btnDmrZoneList_0006.BringToFront()
         BrataLio.frmDmrZoneList.btnDmrZoneList_0007.BringToFront()
-        BrataLio.frmDmrZoneList.Text = StringTable.Texts(3120)
+        BrataLio.frmDmrZoneList.Text = mstrSoftFace(3120)
         DmrZoneGroupFace.ShowFace()
         '//编辑框字体固定
         If BrataLio.frmDmrZoneList.txtDmrZoneList_1000.Font.Name <> "宋体" Then
@@ -261,7 +261,7 @@ L0:
         BrataLio.frmDmrZoneList.lblDmrZoneList_1000.Visible = False
         Return True
 L0:
-        ErrorHint.ShowErrorHint("modDmrZoneListFace->DmrZoneListFace_ShowFace  261001_111036")
+        ShowErr("modDmrZoneListFace->DmrZoneListFace_ShowFace  261001_111036")
         Return False
     End Function
 
@@ -272,11 +272,11 @@ L0:
         FillMemberGrid()
         FillPoolGrid()
         DmrZoneGroupFace.DatToShow()
-        BrataLio.frmDmrZoneList.lblDmrZoneList_0000.Text = String.Format(StringTable.Texts(3589), DmrZoneList.ZoneCount) & " / " & CStr(DmrZoneList.MaxZoneCount) & String.Format(StringTable.Texts(3591), DmrZoneList.MaxMemberCount)
+        BrataLio.frmDmrZoneList.lblDmrZoneList_0000.Text = String.Format(mstrSoftFace(3589), DmrZoneList.ZoneCount) & " / " & CStr(DmrZoneList.MaxZoneCount) & String.Format(mstrSoftFace(3591), DmrZoneList.MaxMemberCount)
         LayoutGrids()
         Return True
 L0:
-        ErrorHint.ShowErrorHint("modDmrZoneListFace->DmrZoneListFace_DatToShow  261001_111037")
+        ShowErr("modDmrZoneListFace->DmrZoneListFace_DatToShow  261001_111037")
         Return False
     End Function
 
@@ -300,7 +300,7 @@ L0:
         RepaintRowHeaders(BrataLio.frmDmrZoneList.dgvDmrZoneList_0000)
         Return True
 L0:
-        ErrorHint.ShowErrorHint("modDmrZoneListFace->DmrZoneListFace_ShowLeft  261001_111038")
+        ShowErr("modDmrZoneListFace->DmrZoneListFace_ShowLeft  261001_111038")
         Return False
     End Function
 
@@ -332,7 +332,7 @@ L0:
         RepaintRowHeaders(BrataLio.frmDmrZoneList.dgvDmrZoneList_0001)
         Return True
 L0:
-        ErrorHint.ShowErrorHint("modDmrZoneListFace->DmrZoneListFace_ShowMid  261001_111039")
+        ShowErr("modDmrZoneListFace->DmrZoneListFace_ShowMid  261001_111039")
         Return False
     End Function
 
@@ -373,7 +373,7 @@ L0:
         RepaintRowHeaders(BrataLio.frmDmrZoneList.dgvDmrZoneList_0002)
         Return True
 L0:
-        ErrorHint.ShowErrorHint("modDmrZoneListFace->DmrZoneListFace_ShowRight  261001_111040")
+        ShowErr("modDmrZoneListFace->DmrZoneListFace_ShowRight  261001_111040")
         Return False
     End Function
 
@@ -398,7 +398,7 @@ L0:
         AbsorbLastColumn(BrataLio.frmDmrZoneList.dgvDmrZoneList_0001)
         Return True
 L0:
-        ErrorHint.ShowErrorHint("modDmrZoneListFace->DmrZoneListFace_AdjustSize  261001_111041")
+        ShowErr("modDmrZoneListFace->DmrZoneListFace_AdjustSize  261001_111041")
         Return False
     End Function
 
@@ -423,7 +423,7 @@ L0:
         End If
         Return True
 L0:
-        ErrorHint.ShowErrorHint("modDmrZoneListFace->DmrZoneListFace_FitHeight  261001_111042")
+        ShowErr("modDmrZoneListFace->DmrZoneListFace_FitHeight  261001_111042")
         Return False
     End Function
 
@@ -436,7 +436,7 @@ L0:
         Next
         Return False
 L0:
-        ErrorHint.ShowErrorHint("modDmrZoneListFace->DmrZoneListFace_VScrollOn  261001_111043")
+        ShowErr("modDmrZoneListFace->DmrZoneListFace_VScrollOn  261001_111043")
         Return False
     End Function
 
@@ -454,7 +454,7 @@ L0:
         If dgv.Rows.Count > iFit Then Return True
         Return False
 L0:
-        ErrorHint.ShowErrorHint("modDmrZoneListFace->DmrZoneListFace_SbWillShow  261001_111044")
+        ShowErr("modDmrZoneListFace->DmrZoneListFace_SbWillShow  261001_111044")
         Return False
     End Function
 
@@ -481,7 +481,7 @@ L0:
         Next
         Return True
 L0:
-        ErrorHint.ShowErrorHint("modDmrZoneListFace->DmrZoneListFace_LastColAbsorb  261001_111045")
+        ShowErr("modDmrZoneListFace->DmrZoneListFace_LastColAbsorb  261001_111045")
         Return False
     End Function
 
@@ -515,7 +515,7 @@ L0:
         End If
         Return True
 L0:
-        ErrorHint.ShowErrorHint("modDmrZoneListFace->DmrZoneListFace_FitWidth  261001_111046")
+        ShowErr("modDmrZoneListFace->DmrZoneListFace_FitWidth  261001_111046")
         Return False
     End Function
 
@@ -532,7 +532,7 @@ L0:
         p = BrataLio.frmDmrZoneList.PointToClient(p)
         Return p.X
 L0:
-        ErrorHint.ShowErrorHint("modDmrZoneListFace->DmrZoneListFace_ColLeft  261001_111047")
+        ShowErr("modDmrZoneListFace->DmrZoneListFace_ColLeft  261001_111047")
         Return 36
     End Function
 
@@ -556,9 +556,9 @@ L0:
         If Trim(nm) = "" Then nm = "#" & ch
         Dim ch2 As String
         If DmrChannelModule.IsChannelEmpty(ch) Then
-            ch2 = StringTable.Texts(3687)
+            ch2 = mstrSoftFace(3687)
         Else
-            Dim ls As String = StringTable.Texts(3449)
+            Dim ls As String = mstrSoftFace(3449)
             ' Text 3449 holds two parts split by "|": part 0 for non-digital channels, part 1 for
             ' digital ones. Without a "|" the type is left blank.
             If InStr(ls, "|", CompareMethod.Text) > 0 Then
@@ -572,12 +572,12 @@ L0:
             End If
         End If
         If iIdx = 1 Then
-            Return String.Format(StringTable.Texts(3685), iRow + 1, ch, nm, ch2)   '//成员行号 信道 名称 类型
+            Return String.Format(mstrSoftFace(3685), iRow + 1, ch, nm, ch2)   '//成员行号 信道 名称 类型
         Else
-            Return String.Format(StringTable.Texts(3686), ch, nm, ch2)               '//信道 名称 类型
+            Return String.Format(mstrSoftFace(3686), ch, nm, ch2)               '//信道 名称 类型
         End If
 L0:
-        ErrorHint.ShowErrorHint("modDmrZoneListFace->DmrZoneListFace_RowTip  261001_111049")
+        ShowErr("modDmrZoneListFace->DmrZoneListFace_RowTip  261001_111049")
         Return ""
     End Function
 
@@ -616,7 +616,7 @@ L0:
         lastHintText = strText : lastHintLeft = L : hintShown = True
         Return True
 L0:
-        ErrorHint.ShowErrorHint("modDmrZoneListFace->DmrZoneListFace_HintText  261001_111050")
+        ShowErr("modDmrZoneListFace->DmrZoneListFace_HintText  261001_111050")
         Return False
     End Function
 
@@ -647,7 +647,7 @@ L0:
         If BrataLio.frmDmrZoneList.txtDmrZoneList_1000.Top + BrataLio.frmDmrZoneList.txtDmrZoneList_1000.Height > maxT Then BrataLio.frmDmrZoneList.txtDmrZoneList_1000.Top = maxT - BrataLio.frmDmrZoneList.txtDmrZoneList_1000.Height
         Return True
 L0:
-        ErrorHint.ShowErrorHint("modDmrZoneListFace->DmrZoneListFace_PlaceEditor  261001_091500")
+        ShowErr("modDmrZoneListFace->DmrZoneListFace_PlaceEditor  261001_091500")
         Return False
     End Function
 
@@ -681,7 +681,7 @@ L0:
         Return 0
 L0:
         suppressEditorEvents = False
-        ErrorHint.ShowErrorHint("modDmrZoneListFace->DmrZoneListFace_BeginEditName  261001_091501")
+        ShowErr("modDmrZoneListFace->DmrZoneListFace_BeginEditName  261001_091501")
         Return 9
     End Function
 
@@ -693,7 +693,7 @@ L0:
         ' Range entry belongs to no row. The editor goes under button 5 instead of over a cell.
         editMode = 2 : editRow = -1
         BrataLio.frmDmrZoneList.txtDmrZoneList_1000.Text = "1-"              '//缺省1-可改
-        ShowHint(StringTable.Texts(3612), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0001, 0))
+        ShowHint(mstrSoftFace(3612), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0001, 0))
         BrataLio.frmDmrZoneList.txtDmrZoneList_1000.AutoSize = False
         BrataLio.frmDmrZoneList.txtDmrZoneList_1000.Location = New Point(BrataLio.frmDmrZoneList.btnDmrZoneList_0005.Left, BrataLio.frmDmrZoneList.btnDmrZoneList_0005.Bottom + 4)
         BrataLio.frmDmrZoneList.txtDmrZoneList_1000.Width = 240
@@ -710,7 +710,7 @@ L0:
         Return True
 L0:
         suppressEditorEvents = False
-        ErrorHint.ShowErrorHint("modDmrZoneListFace->DmrZoneListFace_BeginRangeInput  261001_091502")
+        ShowErr("modDmrZoneListFace->DmrZoneListFace_BeginRangeInput  261001_091502")
         Return False
     End Function
 
@@ -734,7 +734,7 @@ L0:
             ' therefore still closes the editor, and the rejection shows only as a hint.
             BrataLio.frmDmrZoneList.txtDmrZoneList_1000.Visible = False
             If RenameZone(s) Then
-                ShowHint(String.Format(StringTable.Texts(3681), CStr(s)), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0000, 0))
+                ShowHint(String.Format(mstrSoftFace(3681), CStr(s)), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0000, 0))
             End If
             Return True
         End If
@@ -752,7 +752,7 @@ L0:
         End If
         Return True
 L0:
-        ErrorHint.ShowErrorHint("modDmrZoneListFace->DmrZoneListFace_CommitEdit  261001_091503")
+        ShowErr("modDmrZoneListFace->DmrZoneListFace_CommitEdit  261001_091503")
         Return False
     End Function
 
@@ -765,7 +765,7 @@ L0:
         BrataLio.frmDmrZoneList.txtDmrZoneList_1000.Text = ""
         Return True
 L0:
-        ErrorHint.ShowErrorHint("modDmrZoneListFace->DmrZoneListFace_CancelEdit  261001_091504")
+        ShowErr("modDmrZoneListFace->DmrZoneListFace_CancelEdit  261001_091504")
         Return False
     End Function
 
@@ -781,11 +781,11 @@ L0:
         ' -1 from AddZone gets its own hint, and any other value below 1 is taken as the zone
         ' limit reached. On success the new 1-based zone is selected.
         If ch = -1 Then
-            ShowHint(StringTable.Texts(3722), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0000, 0))
+            ShowHint(mstrSoftFace(3722), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0000, 0))
             Return False
         End If
         If ch < 1 Then
-            ShowHint(String.Format(StringTable.Texts(3592), DmrZoneList.MaxZoneCount), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0000, 0))
+            ShowHint(String.Format(mstrSoftFace(3592), DmrZoneList.MaxZoneCount), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0000, 0))
             Return False
         End If
         CurrentZone = ch                                                             '//选中新增的区域
@@ -793,7 +793,7 @@ L0:
         RefreshView()
         Return True
 L0:
-        ErrorHint.ShowErrorHint("modDmrZoneListFace->DmrZoneListFace_ZoneAdd  261001_091505")
+        ShowErr("modDmrZoneListFace->DmrZoneListFace_ZoneAdd  261001_091505")
         Return False
     End Function
 
@@ -802,9 +802,9 @@ L0:
         On Error GoTo L0
         '//
         Dim ch As Integer = CurrentZone
-        If ch < 1 OrElse ch > DmrZoneList.ZoneCount Then ShowHint(StringTable.Texts(3593), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0000, 0)) : Return False
+        If ch < 1 OrElse ch > DmrZoneList.ZoneCount Then ShowHint(mstrSoftFace(3593), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0000, 0)) : Return False
         ' At least one zone must remain, so deleting the only zone is refused.
-        If DmrZoneList.ZoneCount <= 1 Then ShowHint(StringTable.Texts(3688), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0000, 0)) : Return False   '//至少保留一个区域
+        If DmrZoneList.ZoneCount <= 1 Then ShowHint(mstrSoftFace(3688), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0000, 0)) : Return False   '//至少保留一个区域
         CancelEditSafe()
         DmrZoneList.DeleteZone(ch)
         If DmrZoneList.ZoneCount >= 1 Then
@@ -818,7 +818,7 @@ L0:
         RefreshView()
         Return True
 L0:
-        ErrorHint.ShowErrorHint("modDmrZoneListFace->DmrZoneListFace_ZoneDel  261001_091506")
+        ShowErr("modDmrZoneListFace->DmrZoneListFace_ZoneDel  261001_091506")
         Return False
     End Function
 
@@ -827,23 +827,23 @@ L0:
         On Error GoTo L0
         '//
         Dim iRng As Integer = DmrZoneList.ZoneCount
-        If iRng < 1 Then ShowHint(StringTable.Texts(3593), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0000, 0)) : Return False
-        If iRng <= 1 Then ShowHint(StringTable.Texts(3688), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0000, 0)) : Return False
+        If iRng < 1 Then ShowHint(mstrSoftFace(3593), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0000, 0)) : Return False
+        If iRng <= 1 Then ShowHint(mstrSoftFace(3688), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0000, 0)) : Return False
         ' DefaultButton2 makes No the default, so Enter alone does not clear all zones.
-        If MsgBox(String.Format(StringTable.Texts(3678), iRng) & vbCrLf & StringTable.Texts(3595), MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2, StringTable.Texts(3631)) <> MsgBoxResult.Yes Then Return False
+        If MsgBox(String.Format(mstrSoftFace(3678), iRng) & vbCrLf & mstrSoftFace(3595), MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2, mstrSoftFace(3631)) <> MsgBoxResult.Yes Then Return False
         CancelEditSafe()
         If Not DmrZoneList.ClearZones() Then
-            ShowHint(StringTable.Texts(3688), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0000, 0)) : Return False
+            ShowHint(mstrSoftFace(3688), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0000, 0)) : Return False
         End If
         ' Zone 1 becomes current and both cursors reset, since old row positions no longer apply.
         CurrentZone = 1
         MemberCursor = -1 : PoolCursor = -1
         DmrZoneList.SelectZone(0)
         RefreshView()
-        ShowHint(String.Format(StringTable.Texts(3679), iRng), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0000, 0))
+        ShowHint(String.Format(mstrSoftFace(3679), iRng), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0000, 0))
         Return True
 L0:
-        ErrorHint.ShowErrorHint("modDmrZoneListFace->DmrZoneListFace_ZoneDelAll  261001_091507")
+        ShowErr("modDmrZoneListFace->DmrZoneListFace_ZoneDelAll  261001_091507")
         Return False
     End Function
 
@@ -853,7 +853,7 @@ L0:
         CancelEdit()
         Return True
 L0:
-        ErrorHint.ShowErrorHint("modDmrZoneListFace->DmrZoneList_CancelEditSafe  261001_091508")
+        ShowErr("modDmrZoneListFace->DmrZoneList_CancelEditSafe  261001_091508")
         Return False
     End Function
 
@@ -861,15 +861,15 @@ L0:
     Friend Function RenameZone(strName As String) As Boolean
         On Error GoTo L0
         Dim ch As Integer = CurrentZone
-        If ch < 1 OrElse ch > DmrZoneList.ZoneCount Then ShowHint(StringTable.Texts(3597), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0000, 0)) : Return False
+        If ch < 1 OrElse ch > DmrZoneList.ZoneCount Then ShowHint(mstrSoftFace(3597), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0000, 0)) : Return False
         ' Names over 32 characters are refused with a hint and not stored. A blank name passes
         ' this check.
-        If Len(strName) > 32 Then ShowHint(String.Format(StringTable.Texts(3598), 16), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0000, 0)) : Return False
+        If Len(strName) > 32 Then ShowHint(String.Format(mstrSoftFace(3598), 16), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0000, 0)) : Return False
         DmrZoneList.SetZoneName(ch, strName)
         FillZoneGrid()
         Return True
 L0:
-        ErrorHint.ShowErrorHint("modDmrZoneListFace->DmrZoneListFace_ZoneRename  261001_091509")
+        ShowErr("modDmrZoneListFace->DmrZoneListFace_ZoneRename  261001_091509")
         Return False
     End Function
 
@@ -877,13 +877,13 @@ L0:
     Friend Function AddMember() As Boolean
         On Error GoTo L0
         '//
-        If CurrentZone < 1 Then ShowHint(StringTable.Texts(3599), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0000, 0)) : Return False
+        If CurrentZone < 1 Then ShowHint(mstrSoftFace(3599), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0000, 0)) : Return False
         Dim iRow As Integer = PoolCursor
         ' Falls back to the grid's current cell when PoolCursor is out of range.
         If iRow < 0 OrElse iRow > BrataLio.frmDmrZoneList.dgvDmrZoneList_0002.Rows.Count - 1 Then
             If BrataLio.frmDmrZoneList.dgvDmrZoneList_0002.CurrentCell IsNot Nothing Then iRow = BrataLio.frmDmrZoneList.dgvDmrZoneList_0002.CurrentCell.RowIndex
         End If
-        If iRow < 0 OrElse iRow > BrataLio.frmDmrZoneList.dgvDmrZoneList_0002.Rows.Count - 1 Then ShowHint(StringTable.Texts(3600), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0002, 0)) : Return False
+        If iRow < 0 OrElse iRow > BrataLio.frmDmrZoneList.dgvDmrZoneList_0002.Rows.Count - 1 Then ShowHint(mstrSoftFace(3600), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0002, 0)) : Return False
         Dim ch As Integer = Val(CStr(BrataLio.frmDmrZoneList.dgvDmrZoneList_0002.Rows(iRow).HeaderCell.Value)) '//行头里是信道号
         ' 0 means added, and 3, 4 and 5 have their own hints. The function returns True even when
         ' the add is refused, since the hint reports it.
@@ -895,22 +895,22 @@ L0:
                 If iRow > 0 Then PoolCursor = iRow - 1 Else PoolCursor = 0
                 Dim s As String = DmrZoneList.GetChannelName(ch)
                 If Trim(s) = "" Then s = "#" & ch
-                ShowHint(String.Format(StringTable.Texts(3723), s), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0001, 0))
+                ShowHint(String.Format(mstrSoftFace(3723), s), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0001, 0))
             Case 3
-                ShowHint(StringTable.Texts(3601), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0001, 0))
+                ShowHint(mstrSoftFace(3601), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0001, 0))
             Case 4
-                ShowHint(String.Format(StringTable.Texts(3602), DmrZoneList.MaxMemberCount), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0001, 0))
+                ShowHint(String.Format(mstrSoftFace(3602), DmrZoneList.MaxMemberCount), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0001, 0))
             Case 5
-                ShowHint(StringTable.Texts(3603), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0001, 0))
+                ShowHint(mstrSoftFace(3603), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0001, 0))
             Case Else
-                ShowHint(StringTable.Texts(3604), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0001, 0))
+                ShowHint(mstrSoftFace(3604), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0001, 0))
         End Select
         FillMemberGrid()
         FillPoolGrid()
         RefreshView()
         Return True
 L0:
-        ErrorHint.ShowErrorHint("modDmrZoneListFace->DmrZoneListFace_MemberAdd  261001_091510")
+        ShowErr("modDmrZoneListFace->DmrZoneListFace_MemberAdd  261001_091510")
         Return False
     End Function
 
@@ -930,7 +930,7 @@ L0:
         Next
         Return -1
 L0:
-        ErrorHint.ShowErrorHint("modDmrZoneListFace->DmrZoneListFace_SelPoolCh  261001_091511")
+        ShowErr("modDmrZoneListFace->DmrZoneListFace_SelPoolCh  261001_091511")
         Return -1
     End Function
 
@@ -938,12 +938,12 @@ L0:
     Friend Function DeleteMember() As Boolean
         On Error GoTo L0
         '//
-        If DmrZoneList.SelectedMemberCount <= 1 Then ShowHint(StringTable.Texts(3689), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0001, 0)) : Return False
+        If DmrZoneList.SelectedMemberCount <= 1 Then ShowHint(mstrSoftFace(3689), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0001, 0)) : Return False
         Dim iRow As Integer = MemberCursor
         If iRow < 0 OrElse iRow > BrataLio.frmDmrZoneList.dgvDmrZoneList_0001.Rows.Count - 1 Then
             If BrataLio.frmDmrZoneList.dgvDmrZoneList_0001.CurrentCell IsNot Nothing Then iRow = BrataLio.frmDmrZoneList.dgvDmrZoneList_0001.CurrentCell.RowIndex
         End If
-        If iRow < 0 OrElse iRow > BrataLio.frmDmrZoneList.dgvDmrZoneList_0001.Rows.Count - 1 Then ShowHint(StringTable.Texts(3605), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0001, 0)) : Return False
+        If iRow < 0 OrElse iRow > BrataLio.frmDmrZoneList.dgvDmrZoneList_0001.Rows.Count - 1 Then ShowHint(mstrSoftFace(3605), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0001, 0)) : Return False
         ' Channel and name are read before DeleteMember, since afterwards this row no longer maps
         ' to them.
         Dim ch As Integer = DmrZoneList.SelectedMembers(iRow)
@@ -958,11 +958,11 @@ L0:
         ' so the refill in RefreshView keeps that row selected.
         SelectPoolChannel(ch)                                                              '//右表定位到移回的信道
         If Trim(nm) = "" Then nm = "#" & ch
-        ShowHint(String.Format(StringTable.Texts(3724), nm), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0002, 0))
+        ShowHint(String.Format(mstrSoftFace(3724), nm), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0002, 0))
         RefreshView()
         Return True
 L0:
-        ErrorHint.ShowErrorHint("modDmrZoneListFace->DmrZoneListFace_MemberDel  261001_091512")
+        ShowErr("modDmrZoneListFace->DmrZoneListFace_MemberDel  261001_091512")
         Return False
     End Function
 
@@ -971,18 +971,18 @@ L0:
         Dim iFirst, iLast, iSkip As Integer
         On Error GoTo L0
         '//
-        If CurrentZone < 1 Then ShowHint(StringTable.Texts(3599), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0000, 0)) : Return -1
+        If CurrentZone < 1 Then ShowHint(mstrSoftFace(3599), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0000, 0)) : Return -1
         ' iFirst, iLast and iSkip feed the hint after the call. A negative count reports failure
         ' and returns -1.
         Dim iCnt As Integer = DmrZoneList.AddChannelRangeDetailed(iFrom, iTo, iFirst, iLast, iSkip)
-        If iCnt < 0 Then ShowHint(StringTable.Texts(3606), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0001, 0)) : Return -1
-        Dim s As String = String.Format(StringTable.Texts(3712), iCnt, iFirst, iLast)
-        If iSkip > 0 Then s = s & " " & String.Format(StringTable.Texts(3713), iSkip)
+        If iCnt < 0 Then ShowHint(mstrSoftFace(3606), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0001, 0)) : Return -1
+        Dim s As String = String.Format(mstrSoftFace(3712), iCnt, iFirst, iLast)
+        If iSkip > 0 Then s = s & " " & String.Format(mstrSoftFace(3713), iSkip)
         ShowHint(s, GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0001, 0))
         RefreshView()
         Return iCnt
 L0:
-        ErrorHint.ShowErrorHint("modDmrZoneListFace->DmrZoneListFace_AddRange  261001_091513")
+        ShowErr("modDmrZoneListFace->DmrZoneListFace_AddRange  261001_091513")
         Return -1
     End Function
 
@@ -990,13 +990,13 @@ L0:
     Friend Function CopyMembers(iMode As Integer) As Boolean
         On Error GoTo L0
         '//
-        If CurrentZone < 1 Then ShowHint(StringTable.Texts(3599), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0000, 0)) : Return False
+        If CurrentZone < 1 Then ShowHint(mstrSoftFace(3599), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0000, 0)) : Return False
         Dim iCnt As Integer
         Dim t As Integer = DmrZoneList.SelectedMemberCount
-        If t < 1 Then ShowHint(StringTable.Texts(3720), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0000, 0)) : Return False
+        If t < 1 Then ShowHint(mstrSoftFace(3720), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0000, 0)) : Return False
         If iMode = 0 Then
             ' Zone numbers are 1-based, so the last zone has no next one.
-            If CurrentZone >= DmrZoneList.ZoneCount Then ShowHint(StringTable.Texts(3714), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0000, 0)) : Return False   '//最后一个区域之后没有下一个区域
+            If CurrentZone >= DmrZoneList.ZoneCount Then ShowHint(mstrSoftFace(3714), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0000, 0)) : Return False   '//最后一个区域之后没有下一个区域
             ' Read before CopyToZone, so the hint reports the value from before the copy. A
             ' nonzero value picks the message with the extra figure.
             Dim p As Integer = DmrZoneList.ZoneMemberCounts(CurrentZone)
@@ -1005,33 +1005,33 @@ L0:
             If iCnt = 1 Then
                 Dim sN As String = DmrZoneList.GetZoneNameText(CurrentZone + 1)
                 If p > 0 Then
-                    ShowHint(String.Format(StringTable.Texts(3716), t, sN, p), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0001, 0))
+                    ShowHint(String.Format(mstrSoftFace(3716), t, sN, p), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0001, 0))
                 Else
-                    ShowHint(String.Format(StringTable.Texts(3715), t, sN), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0001, 0))
+                    ShowHint(String.Format(mstrSoftFace(3715), t, sN), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0001, 0))
                 End If
             ElseIf iCnt < 0 Then
-                ShowHint(StringTable.Texts(3609), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0001, 0)) : Return False
+                ShowHint(mstrSoftFace(3609), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0001, 0)) : Return False
             Else
-                ShowHint(StringTable.Texts(3610), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0001, 0)) : Return False
+                ShowHint(mstrSoftFace(3610), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0001, 0)) : Return False
             End If
         Else                                                                  '//复制到全部区域
             ' The count shown excludes the current zone.
-            iCnt = MsgBox(String.Format(StringTable.Texts(3717), t, DmrZoneList.ZoneCount - 1) _
-                & vbCrLf & StringTable.Texts(3718), MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2, StringTable.Texts(3636))
+            iCnt = MsgBox(String.Format(mstrSoftFace(3717), t, DmrZoneList.ZoneCount - 1) _
+                & vbCrLf & mstrSoftFace(3718), MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2, mstrSoftFace(3636))
             ' 6 is MsgBoxResult.Yes. iCnt holds the dialog result here before it is reused for the
             ' copy count.
             If iCnt <> 6 Then Return False                                          '//非"是"则放弃
             iCnt = DmrZoneList.CopyToAllZones()
             If iCnt >= 0 Then
-                ShowHint(String.Format(StringTable.Texts(3719), t, iCnt), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0001, 0))
+                ShowHint(String.Format(mstrSoftFace(3719), t, iCnt), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0001, 0))
             Else
-                ShowHint(StringTable.Texts(3609), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0001, 0)) : Return False
+                ShowHint(mstrSoftFace(3609), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0001, 0)) : Return False
             End If
         End If
         RefreshView()
         Return True
 L0:
-        ErrorHint.ShowErrorHint("modDmrZoneListFace->DmrZoneListFace_CopyTo  261001_091514")
+        ShowErr("modDmrZoneListFace->DmrZoneListFace_CopyTo  261001_091514")
         Return False
     End Function
 
@@ -1040,17 +1040,17 @@ L0:
         On Error GoTo L0
         '//
         Dim iH As Integer = InStr(strText, "-")
-        If iH < 1 Then ShowHint(StringTable.Texts(3612), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0001, 0)) : Return -1
+        If iH < 1 Then ShowHint(mstrSoftFace(3612), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0001, 0)) : Return -1
         ' The text splits at the first "-": "5-12" gives 5 and 12. A leading "-" leaves s1 empty,
         ' which IsNumeric rejects.
         Dim s1 As String = Trim(Left(strText, iH - 1))
         Dim s2 As String = Trim(Mid(strText, iH + 1))
-        If Not IsNumeric(s1) OrElse Not IsNumeric(s2) Then ShowHint(StringTable.Texts(3612), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0001, 0)) : Return -1
+        If Not IsNumeric(s1) OrElse Not IsNumeric(s2) Then ShowHint(mstrSoftFace(3612), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0001, 0)) : Return -1
         ' "12-5" is rejected here, while equal numbers go through as a one-channel range.
-        If IsNumeric(s2) AndAlso CInt(Val(s2)) < CInt(Val(s1)) Then ShowHint(StringTable.Texts(3612), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0001, 0)) : Return -1 '//止号不能小于起号
+        If IsNumeric(s2) AndAlso CInt(Val(s2)) < CInt(Val(s1)) Then ShowHint(mstrSoftFace(3612), GetColumnLeft(BrataLio.frmDmrZoneList.dgvDmrZoneList_0001, 0)) : Return -1 '//止号不能小于起号
         Return AddChannelRange(Val(s1), Val(s2))
 L0:
-        ErrorHint.ShowErrorHint("modDmrZoneListFace->DmrZoneListFace_AddRangeByText  261001_091515")
+        ShowErr("modDmrZoneListFace->DmrZoneListFace_AddRangeByText  261001_091515")
         Return -1
     End Function
 End Module

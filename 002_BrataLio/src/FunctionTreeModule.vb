@@ -21,7 +21,7 @@ Module FunctionTreeModule
     ' Name holds the tag as text, so a node can be looked up by its tag through the Nodes key.
     tnTmp.Tag = 30000
     tnTmp.Name = CStr(tnTmp.Tag)
-    tnTmp.Text = StringTable.Texts(1608)
+    tnTmp.Text = mstrSoftFace(1608)
     frmMultiMain.tvMultiMain.Nodes.Add(tnTmp)
 
     Dim tnBranchRoot As TreeNode = Nothing
@@ -29,7 +29,7 @@ Module FunctionTreeModule
 
     ' Keys FormTv_000 to FormTv_079 are read in order, and that order decides each entry's parent.
     For iCnt_f As Integer = 0 To 79
-        Tmp1 = IniFile.ReadIniValue("DMR_FormTreeView", "FormTv_" & SoftAdjModule.PadLeftString(CStr(iCnt_f), "0", 3))
+        Tmp1 = ReadIni("DMR_FormTreeView", "FormTv_" & FormatString_Left(CStr(iCnt_f), "0", 3))
         If Not String.IsNullOrEmpty(Tmp1) Then
             Dim lIndexLabel As Integer
             ' Anything after the first ";" is dropped, so a value can carry a trailing note.
@@ -54,7 +54,7 @@ Module FunctionTreeModule
                     Dim TvNode As New TreeNode
                     TvNode.Tag = sTreeNodeTag
                     TvNode.Name = CStr(sTreeNodeTag)
-                    TvNode.Text = StringTable.Texts(sTreeNodeText)
+                    TvNode.Text = mstrSoftFace(sTreeNodeText)
                     ' "NONE" leaves that image index unset.
                     If sImageIndex <> "NONE" Then
                         TvNode.ImageIndex = CInt(sImageIndex)
@@ -103,7 +103,7 @@ Module FunctionTreeModule
     Exit Function
 
 errHandle:
-    ErrorHint.ShowErrorHint("modDmrFunc->DmrFunc_Init_FrmTreeView  261001_110810")
+    ShowErr("modDmrFunc->DmrFunc_Init_FrmTreeView  261001_110810")
 End Function
 
 End Module

@@ -24,204 +24,224 @@ Partial Class frmDmrChannel
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
         Me.ToolTip = New System.Windows.Forms.ToolTip(Me.components)
-        Me.AddButton = New System.Windows.Forms.Button()
-        Me.DeleteButton = New System.Windows.Forms.Button()
-        Me.DeleteAllButton = New System.Windows.Forms.Button()
-        Me.ChannelCountUpDown = New System.Windows.Forms.NumericUpDown()
-        Me.AddCountLabel = New System.Windows.Forms.Label()
-        Me.SpacerLabel = New System.Windows.Forms.Label()
-        Me.ChannelStatusLabel = New System.Windows.Forms.Label()
-        Me.ChannelGrid = New System.Windows.Forms.DataGridView()
-        Me.ParameterGrid = New System.Windows.Forms.DataGridView()
-        Me.EditTextBox = New System.Windows.Forms.TextBox()
-        Me.EditComboBox = New System.Windows.Forms.ComboBox()
-        Me.HeaderLabel = New System.Windows.Forms.Label()
-        Me.ChannelSelectLabel = New System.Windows.Forms.Label()
-        Me.ChannelComboBox = New System.Windows.Forms.ComboBox()
-        Me.ZoneComboBox = New System.Windows.Forms.ComboBox()
-        Me.ObjectLabel = New System.Windows.Forms.Label()
-        Me.ObjectComboBox = New System.Windows.Forms.ComboBox()
-        CType(Me.ChannelCountUpDown, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.ChannelGrid, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.ParameterGrid, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.btnDmrChannel_0000 = New System.Windows.Forms.Button()
+        Me.btnDmrChannel_0001 = New System.Windows.Forms.Button()
+        Me.btnDmrChannel_0002 = New System.Windows.Forms.Button()
+        Me.btnDmrChannel_0003 = New System.Windows.Forms.Button()
+        Me.btnDmrChannel_0004 = New System.Windows.Forms.Button()
+        Me.nudDmrChannel_0000 = New System.Windows.Forms.NumericUpDown()
+        Me.lblDmrChannel_0002 = New System.Windows.Forms.Label()
+        Me.lblDmrChannel_0001 = New System.Windows.Forms.Label()
+        Me.lblDmrChannel_0000 = New System.Windows.Forms.Label()
+        Me.dgvDmrChannel_0000 = New System.Windows.Forms.DataGridView()
+        Me.dgvDmrChannel_0001 = New System.Windows.Forms.DataGridView()
+        Me.txtDmrChannel_1000 = New System.Windows.Forms.TextBox()
+        Me.cboDmrChannel_1000 = New System.Windows.Forms.ComboBox()
+        Me.lblDmrChannel_1000 = New System.Windows.Forms.Label()
+        Me.lblDmrChannel_0003 = New System.Windows.Forms.Label()
+        Me.cboDmrChannel_3000 = New System.Windows.Forms.ComboBox()
+        Me.cboDmrChannel_2000 = New System.Windows.Forms.ComboBox()
+        Me.lblDmrChannel_0004 = New System.Windows.Forms.Label()
+        Me.cboDmrChannel_4000 = New System.Windows.Forms.ComboBox()
+        CType(Me.nudDmrChannel_0000, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.dgvDmrChannel_0000, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.dgvDmrChannel_0001, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
-        'AddButton
+        'btnDmrChannel_0000
         '
-        Me.AddButton.Location = New System.Drawing.Point(679, 36)
-        Me.AddButton.Name = "AddButton"
-        Me.AddButton.Size = New System.Drawing.Size(70, 26)
-        Me.AddButton.TabIndex = 0
-        Me.AddButton.Tag = "0"
-        Me.AddButton.Text = "新增"
-        Me.AddButton.UseVisualStyleBackColor = True
+        Me.btnDmrChannel_0000.Location = New System.Drawing.Point(679, 36)
+        Me.btnDmrChannel_0000.Name = "btnDmrChannel_0000"
+        Me.btnDmrChannel_0000.Size = New System.Drawing.Size(70, 26)
+        Me.btnDmrChannel_0000.TabIndex = 0
+        Me.btnDmrChannel_0000.Tag = "0"
+        Me.btnDmrChannel_0000.Text = "新增"
+        Me.btnDmrChannel_0000.UseVisualStyleBackColor = True
         '
-        'DeleteButton
+        'btnDmrChannel_0001
         '
-        Me.DeleteButton.Location = New System.Drawing.Point(757, 36)
-        Me.DeleteButton.Name = "DeleteButton"
-        Me.DeleteButton.Size = New System.Drawing.Size(70, 26)
-        Me.DeleteButton.TabIndex = 1
-        Me.DeleteButton.Tag = "1"
-        Me.DeleteButton.Text = "删除"
-        Me.DeleteButton.UseVisualStyleBackColor = True
+        Me.btnDmrChannel_0001.Location = New System.Drawing.Point(757, 36)
+        Me.btnDmrChannel_0001.Name = "btnDmrChannel_0001"
+        Me.btnDmrChannel_0001.Size = New System.Drawing.Size(70, 26)
+        Me.btnDmrChannel_0001.TabIndex = 1
+        Me.btnDmrChannel_0001.Tag = "1"
+        Me.btnDmrChannel_0001.Text = "删除"
+        Me.btnDmrChannel_0001.UseVisualStyleBackColor = True
         '
-        'DeleteAllButton
+        'btnDmrChannel_0002
         '
-        Me.DeleteAllButton.Location = New System.Drawing.Point(835, 36)
-        Me.DeleteAllButton.Name = "DeleteAllButton"
-        Me.DeleteAllButton.Size = New System.Drawing.Size(80, 26)
-        Me.DeleteAllButton.TabIndex = 2
-        Me.DeleteAllButton.Tag = "2"
-        Me.DeleteAllButton.Text = "全部删除"
-        Me.DeleteAllButton.UseVisualStyleBackColor = True
+        Me.btnDmrChannel_0002.Location = New System.Drawing.Point(835, 36)
+        Me.btnDmrChannel_0002.Name = "btnDmrChannel_0002"
+        Me.btnDmrChannel_0002.Size = New System.Drawing.Size(80, 26)
+        Me.btnDmrChannel_0002.TabIndex = 2
+        Me.btnDmrChannel_0002.Tag = "2"
+        Me.btnDmrChannel_0002.Text = "全部删除"
+        Me.btnDmrChannel_0002.UseVisualStyleBackColor = True
         '
-        'ChannelCountUpDown
+        'btnDmrChannel_0003
         '
-        Me.ChannelCountUpDown.Location = New System.Drawing.Point(614, 38)
-        Me.ChannelCountUpDown.Maximum = New Decimal(New Integer() {2048, 0, 0, 0})
-        Me.ChannelCountUpDown.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
-        Me.ChannelCountUpDown.Name = "ChannelCountUpDown"
-        Me.ChannelCountUpDown.Size = New System.Drawing.Size(60, 20)
-        Me.ChannelCountUpDown.TabIndex = 8
-        Me.ChannelCountUpDown.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
-        Me.ChannelCountUpDown.Value = New Decimal(New Integer() {1, 0, 0, 0})
+        Me.btnDmrChannel_0003.Location = New System.Drawing.Point(1046, 36)
+        Me.btnDmrChannel_0003.Name = "btnDmrChannel_0003"
+        Me.btnDmrChannel_0003.Size = New System.Drawing.Size(80, 26)
+        Me.btnDmrChannel_0003.TabIndex = 22
+        Me.btnDmrChannel_0003.Tag = "3"
+        Me.btnDmrChannel_0003.UseVisualStyleBackColor = True
         '
-        'AddCountLabel
+        'btnDmrChannel_0004
         '
-        Me.AddCountLabel.AutoSize = True
-        Me.AddCountLabel.Location = New System.Drawing.Point(530, 41)
-        Me.AddCountLabel.Name = "AddCountLabel"
-        Me.AddCountLabel.Size = New System.Drawing.Size(79, 13)
-        Me.AddCountLabel.TabIndex = 7
-        Me.AddCountLabel.Text = "新增的信道数"
-        Me.AddCountLabel.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.btnDmrChannel_0004.Location = New System.Drawing.Point(1134, 36)
+        Me.btnDmrChannel_0004.Name = "btnDmrChannel_0004"
+        Me.btnDmrChannel_0004.Size = New System.Drawing.Size(80, 26)
+        Me.btnDmrChannel_0004.TabIndex = 23
+        Me.btnDmrChannel_0004.Tag = "4"
+        Me.btnDmrChannel_0004.UseVisualStyleBackColor = True
         '
-        'SpacerLabel
+        'nudDmrChannel_0000
         '
-        Me.SpacerLabel.AutoSize = True
-        Me.SpacerLabel.Location = New System.Drawing.Point(814, 38)
-        Me.SpacerLabel.Name = "SpacerLabel"
-        Me.SpacerLabel.Size = New System.Drawing.Size(0, 13)
-        Me.SpacerLabel.TabIndex = 5
+        Me.nudDmrChannel_0000.Location = New System.Drawing.Point(614, 38)
+        Me.nudDmrChannel_0000.Maximum = New Decimal(New Integer() {2048, 0, 0, 0})
+        Me.nudDmrChannel_0000.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
+        Me.nudDmrChannel_0000.Name = "nudDmrChannel_0000"
+        Me.nudDmrChannel_0000.Size = New System.Drawing.Size(60, 20)
+        Me.nudDmrChannel_0000.TabIndex = 8
+        Me.nudDmrChannel_0000.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.nudDmrChannel_0000.Value = New Decimal(New Integer() {1, 0, 0, 0})
         '
-        'ChannelStatusLabel
+        'lblDmrChannel_0002
         '
-        Me.ChannelStatusLabel.AutoSize = True
-        Me.ChannelStatusLabel.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!)
-        Me.ChannelStatusLabel.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.ChannelStatusLabel.Location = New System.Drawing.Point(411, 41)
-        Me.ChannelStatusLabel.Name = "ChannelStatusLabel"
-        Me.ChannelStatusLabel.Size = New System.Drawing.Size(63, 13)
-        Me.ChannelStatusLabel.TabIndex = 6
-        Me.ChannelStatusLabel.Text = "信道   0 / 0"
-        Me.ChannelStatusLabel.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.lblDmrChannel_0002.AutoSize = True
+        Me.lblDmrChannel_0002.Location = New System.Drawing.Point(530, 41)
+        Me.lblDmrChannel_0002.Name = "lblDmrChannel_0002"
+        Me.lblDmrChannel_0002.Size = New System.Drawing.Size(79, 13)
+        Me.lblDmrChannel_0002.TabIndex = 7
+        Me.lblDmrChannel_0002.Text = "新增的信道数"
+        Me.lblDmrChannel_0002.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'ChannelGrid
+        'lblDmrChannel_0001
         '
-        Me.ChannelGrid.AllowUserToAddRows = False
-        Me.ChannelGrid.AllowUserToDeleteRows = False
-        Me.ChannelGrid.AllowUserToResizeRows = False
-        Me.ChannelGrid.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.DisableResizing
-        Me.ChannelGrid.EditMode = System.Windows.Forms.DataGridViewEditMode.EditProgrammatically
-        Me.ChannelGrid.EnableHeadersVisualStyles = False
-        Me.ChannelGrid.Location = New System.Drawing.Point(481, 115)
-        Me.ChannelGrid.MultiSelect = False
-        Me.ChannelGrid.Name = "ChannelGrid"
-        Me.ChannelGrid.RowHeadersWidth = 64
-        Me.ChannelGrid.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.ChannelGrid.Size = New System.Drawing.Size(470, 520)
-        Me.ChannelGrid.TabIndex = 5
+        Me.lblDmrChannel_0001.AutoSize = True
+        Me.lblDmrChannel_0001.Location = New System.Drawing.Point(814, 38)
+        Me.lblDmrChannel_0001.Name = "lblDmrChannel_0001"
+        Me.lblDmrChannel_0001.Size = New System.Drawing.Size(0, 13)
+        Me.lblDmrChannel_0001.TabIndex = 5
         '
-        'ParameterGrid
+        'lblDmrChannel_0000
         '
-        Me.ParameterGrid.AllowUserToAddRows = False
-        Me.ParameterGrid.AllowUserToDeleteRows = False
-        Me.ParameterGrid.AllowUserToResizeRows = False
-        Me.ParameterGrid.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.DisableResizing
-        Me.ParameterGrid.EditMode = System.Windows.Forms.DataGridViewEditMode.EditProgrammatically
-        Me.ParameterGrid.EnableHeadersVisualStyles = False
-        Me.ParameterGrid.Location = New System.Drawing.Point(36, 115)
-        Me.ParameterGrid.MultiSelect = False
-        Me.ParameterGrid.Name = "ParameterGrid"
-        Me.ParameterGrid.RowHeadersWidth = 52
-        Me.ParameterGrid.RowTemplate.Height = 24
-        Me.ParameterGrid.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.ParameterGrid.Size = New System.Drawing.Size(420, 303)
-        Me.ParameterGrid.TabIndex = 6
+        Me.lblDmrChannel_0000.AutoSize = True
+        Me.lblDmrChannel_0000.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!)
+        Me.lblDmrChannel_0000.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblDmrChannel_0000.Location = New System.Drawing.Point(411, 41)
+        Me.lblDmrChannel_0000.Name = "lblDmrChannel_0000"
+        Me.lblDmrChannel_0000.Size = New System.Drawing.Size(63, 13)
+        Me.lblDmrChannel_0000.TabIndex = 6
+        Me.lblDmrChannel_0000.Text = "信道   0 / 0"
+        Me.lblDmrChannel_0000.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
-        'EditTextBox
+        'dgvDmrChannel_0000
         '
-        Me.EditTextBox.Font = New System.Drawing.Font("宋体", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
-        Me.EditTextBox.Location = New System.Drawing.Point(975, 161)
-        Me.EditTextBox.Name = "EditTextBox"
-        Me.EditTextBox.Size = New System.Drawing.Size(200, 26)
-        Me.EditTextBox.TabIndex = 8
-        Me.EditTextBox.Visible = False
+        Me.dgvDmrChannel_0000.AllowUserToAddRows = False
+        Me.dgvDmrChannel_0000.AllowUserToDeleteRows = False
+        Me.dgvDmrChannel_0000.AllowUserToResizeRows = False
+        Me.dgvDmrChannel_0000.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.DisableResizing
+        Me.dgvDmrChannel_0000.EditMode = System.Windows.Forms.DataGridViewEditMode.EditProgrammatically
+        Me.dgvDmrChannel_0000.EnableHeadersVisualStyles = False
+        Me.dgvDmrChannel_0000.Location = New System.Drawing.Point(481, 115)
+        Me.dgvDmrChannel_0000.MultiSelect = False
+        Me.dgvDmrChannel_0000.Name = "dgvDmrChannel_0000"
+        Me.dgvDmrChannel_0000.RowHeadersWidth = 64
+        Me.dgvDmrChannel_0000.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        Me.dgvDmrChannel_0000.Size = New System.Drawing.Size(470, 520)
+        Me.dgvDmrChannel_0000.TabIndex = 5
         '
-        'EditComboBox
+        'dgvDmrChannel_0001
         '
-        Me.EditComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.EditComboBox.Font = New System.Drawing.Font("宋体", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
-        Me.EditComboBox.Location = New System.Drawing.Point(975, 203)
-        Me.EditComboBox.Name = "EditComboBox"
-        Me.EditComboBox.Size = New System.Drawing.Size(200, 24)
-        Me.EditComboBox.TabIndex = 9
-        Me.EditComboBox.Visible = False
+        Me.dgvDmrChannel_0001.AllowUserToAddRows = False
+        Me.dgvDmrChannel_0001.AllowUserToDeleteRows = False
+        Me.dgvDmrChannel_0001.AllowUserToResizeRows = False
+        Me.dgvDmrChannel_0001.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.DisableResizing
+        Me.dgvDmrChannel_0001.EditMode = System.Windows.Forms.DataGridViewEditMode.EditProgrammatically
+        Me.dgvDmrChannel_0001.EnableHeadersVisualStyles = False
+        Me.dgvDmrChannel_0001.Location = New System.Drawing.Point(36, 115)
+        Me.dgvDmrChannel_0001.MultiSelect = False
+        Me.dgvDmrChannel_0001.Name = "dgvDmrChannel_0001"
+        Me.dgvDmrChannel_0001.RowHeadersWidth = 52
+        Me.dgvDmrChannel_0001.RowTemplate.Height = 24
+        Me.dgvDmrChannel_0001.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        Me.dgvDmrChannel_0001.Size = New System.Drawing.Size(420, 303)
+        Me.dgvDmrChannel_0001.TabIndex = 6
         '
-        'HeaderLabel
+        'txtDmrChannel_1000
         '
-        Me.HeaderLabel.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.HeaderLabel.Location = New System.Drawing.Point(36, 93)
-        Me.HeaderLabel.Name = "HeaderLabel"
-        Me.HeaderLabel.Size = New System.Drawing.Size(737, 13)
-        Me.HeaderLabel.TabIndex = 241
-        Me.HeaderLabel.Tag = "1000"
-        Me.HeaderLabel.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.txtDmrChannel_1000.Font = New System.Drawing.Font("宋体", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
+        Me.txtDmrChannel_1000.Location = New System.Drawing.Point(975, 161)
+        Me.txtDmrChannel_1000.Name = "txtDmrChannel_1000"
+        Me.txtDmrChannel_1000.Size = New System.Drawing.Size(200, 26)
+        Me.txtDmrChannel_1000.TabIndex = 8
+        Me.txtDmrChannel_1000.Visible = False
         '
-        'ChannelSelectLabel
+        'cboDmrChannel_1000
         '
-        Me.ChannelSelectLabel.AutoSize = True
-        Me.ChannelSelectLabel.Location = New System.Drawing.Point(218, 41)
-        Me.ChannelSelectLabel.Name = "ChannelSelectLabel"
-        Me.ChannelSelectLabel.Size = New System.Drawing.Size(55, 13)
-        Me.ChannelSelectLabel.TabIndex = 10
-        Me.ChannelSelectLabel.Text = "选择信道"
-        Me.ChannelSelectLabel.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.cboDmrChannel_1000.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboDmrChannel_1000.Font = New System.Drawing.Font("宋体", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
+        Me.cboDmrChannel_1000.Location = New System.Drawing.Point(975, 203)
+        Me.cboDmrChannel_1000.Name = "cboDmrChannel_1000"
+        Me.cboDmrChannel_1000.Size = New System.Drawing.Size(200, 24)
+        Me.cboDmrChannel_1000.TabIndex = 9
+        Me.cboDmrChannel_1000.Visible = False
         '
-        'ChannelComboBox
+        'lblDmrChannel_1000
         '
-        Me.ChannelComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.ChannelComboBox.Location = New System.Drawing.Point(277, 38)
-        Me.ChannelComboBox.Name = "ChannelComboBox"
-        Me.ChannelComboBox.Size = New System.Drawing.Size(128, 21)
-        Me.ChannelComboBox.TabIndex = 11
+        Me.lblDmrChannel_1000.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblDmrChannel_1000.Location = New System.Drawing.Point(36, 93)
+        Me.lblDmrChannel_1000.Name = "lblDmrChannel_1000"
+        Me.lblDmrChannel_1000.Size = New System.Drawing.Size(737, 13)
+        Me.lblDmrChannel_1000.TabIndex = 241
+        Me.lblDmrChannel_1000.Tag = "1000"
+        Me.lblDmrChannel_1000.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
-        'ZoneComboBox
+        'lblDmrChannel_0003
         '
-        Me.ZoneComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.ZoneComboBox.Location = New System.Drawing.Point(936, 40)
-        Me.ZoneComboBox.Name = "ZoneComboBox"
-        Me.ZoneComboBox.Size = New System.Drawing.Size(102, 21)
-        Me.ZoneComboBox.TabIndex = 4
+        Me.lblDmrChannel_0003.AutoSize = True
+        Me.lblDmrChannel_0003.Location = New System.Drawing.Point(218, 41)
+        Me.lblDmrChannel_0003.Name = "lblDmrChannel_0003"
+        Me.lblDmrChannel_0003.Size = New System.Drawing.Size(55, 13)
+        Me.lblDmrChannel_0003.TabIndex = 10
+        Me.lblDmrChannel_0003.Text = "选择信道"
+        Me.lblDmrChannel_0003.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'ObjectLabel
+        'cboDmrChannel_3000
         '
-        Me.ObjectLabel.AutoSize = True
-        Me.ObjectLabel.Location = New System.Drawing.Point(39, 40)
-        Me.ObjectLabel.Name = "ObjectLabel"
-        Me.ObjectLabel.Size = New System.Drawing.Size(55, 13)
-        Me.ObjectLabel.TabIndex = 20
-        Me.ObjectLabel.Text = "编辑对象"
-        Me.ObjectLabel.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.cboDmrChannel_3000.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboDmrChannel_3000.Location = New System.Drawing.Point(277, 38)
+        Me.cboDmrChannel_3000.Name = "cboDmrChannel_3000"
+        Me.cboDmrChannel_3000.Size = New System.Drawing.Size(128, 21)
+        Me.cboDmrChannel_3000.TabIndex = 11
         '
-        'ObjectComboBox
+        'cboDmrChannel_2000
         '
-        Me.ObjectComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.ObjectComboBox.Location = New System.Drawing.Point(100, 37)
-        Me.ObjectComboBox.Name = "ObjectComboBox"
-        Me.ObjectComboBox.Size = New System.Drawing.Size(96, 21)
-        Me.ObjectComboBox.TabIndex = 21
+        Me.cboDmrChannel_2000.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboDmrChannel_2000.Location = New System.Drawing.Point(936, 40)
+        Me.cboDmrChannel_2000.Name = "cboDmrChannel_2000"
+        Me.cboDmrChannel_2000.Size = New System.Drawing.Size(102, 21)
+        Me.cboDmrChannel_2000.TabIndex = 4
+        '
+        'lblDmrChannel_0004
+        '
+        Me.lblDmrChannel_0004.AutoSize = True
+        Me.lblDmrChannel_0004.Location = New System.Drawing.Point(39, 40)
+        Me.lblDmrChannel_0004.Name = "lblDmrChannel_0004"
+        Me.lblDmrChannel_0004.Size = New System.Drawing.Size(55, 13)
+        Me.lblDmrChannel_0004.TabIndex = 20
+        Me.lblDmrChannel_0004.Text = "编辑对象"
+        Me.lblDmrChannel_0004.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'cboDmrChannel_4000
+        '
+        Me.cboDmrChannel_4000.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboDmrChannel_4000.Location = New System.Drawing.Point(100, 37)
+        Me.cboDmrChannel_4000.Name = "cboDmrChannel_4000"
+        Me.cboDmrChannel_4000.Size = New System.Drawing.Size(96, 21)
+        Me.cboDmrChannel_4000.TabIndex = 21
         '
         'frmDmrChannel
         '
@@ -229,51 +249,55 @@ Partial Class frmDmrChannel
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.SystemColors.Window
         Me.ClientSize = New System.Drawing.Size(1660, 678)
-        Me.Controls.Add(Me.ObjectComboBox)
-        Me.Controls.Add(Me.ObjectLabel)
-        Me.Controls.Add(Me.ZoneComboBox)
-        Me.Controls.Add(Me.ChannelComboBox)
-        Me.Controls.Add(Me.ChannelSelectLabel)
-        Me.Controls.Add(Me.HeaderLabel)
-        Me.Controls.Add(Me.EditComboBox)
-        Me.Controls.Add(Me.EditTextBox)
-        Me.Controls.Add(Me.ParameterGrid)
-        Me.Controls.Add(Me.ChannelGrid)
-        Me.Controls.Add(Me.ChannelStatusLabel)
-        Me.Controls.Add(Me.SpacerLabel)
-        Me.Controls.Add(Me.ChannelCountUpDown)
-        Me.Controls.Add(Me.AddCountLabel)
-        Me.Controls.Add(Me.DeleteAllButton)
-        Me.Controls.Add(Me.DeleteButton)
-        Me.Controls.Add(Me.AddButton)
+        Me.Controls.Add(Me.cboDmrChannel_4000)
+        Me.Controls.Add(Me.lblDmrChannel_0004)
+        Me.Controls.Add(Me.cboDmrChannel_2000)
+        Me.Controls.Add(Me.cboDmrChannel_3000)
+        Me.Controls.Add(Me.lblDmrChannel_0003)
+        Me.Controls.Add(Me.lblDmrChannel_1000)
+        Me.Controls.Add(Me.cboDmrChannel_1000)
+        Me.Controls.Add(Me.txtDmrChannel_1000)
+        Me.Controls.Add(Me.dgvDmrChannel_0001)
+        Me.Controls.Add(Me.dgvDmrChannel_0000)
+        Me.Controls.Add(Me.lblDmrChannel_0000)
+        Me.Controls.Add(Me.lblDmrChannel_0001)
+        Me.Controls.Add(Me.nudDmrChannel_0000)
+        Me.Controls.Add(Me.lblDmrChannel_0002)
+        Me.Controls.Add(Me.btnDmrChannel_0002)
+        Me.Controls.Add(Me.btnDmrChannel_0001)
+        Me.Controls.Add(Me.btnDmrChannel_0000)
+        Me.Controls.Add(Me.btnDmrChannel_0003)
+        Me.Controls.Add(Me.btnDmrChannel_0004)
         Me.Name = "frmDmrChannel"
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "frmDmrChannel"
-        CType(Me.ChannelCountUpDown, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.ChannelGrid, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.ParameterGrid, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.nudDmrChannel_0000, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.dgvDmrChannel_0000, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.dgvDmrChannel_0001, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
     End Sub
     Friend WithEvents ToolTip As System.Windows.Forms.ToolTip
-    Friend WithEvents AddButton As System.Windows.Forms.Button
-    Friend WithEvents DeleteButton As System.Windows.Forms.Button
-    Friend WithEvents DeleteAllButton As System.Windows.Forms.Button
-    Friend WithEvents AddCountLabel As System.Windows.Forms.Label
-    Friend WithEvents ChannelCountUpDown As System.Windows.Forms.NumericUpDown
-    Friend WithEvents SpacerLabel As System.Windows.Forms.Label
-    Friend WithEvents ChannelStatusLabel As System.Windows.Forms.Label
-    Friend WithEvents ChannelGrid As System.Windows.Forms.DataGridView
-    Friend WithEvents ParameterGrid As System.Windows.Forms.DataGridView
-    Friend WithEvents EditTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents EditComboBox As System.Windows.Forms.ComboBox
-    Friend WithEvents HeaderLabel As System.Windows.Forms.Label
-    Friend WithEvents ChannelSelectLabel As System.Windows.Forms.Label
-    Friend WithEvents ChannelComboBox As System.Windows.Forms.ComboBox
-    Friend WithEvents ZoneComboBox As System.Windows.Forms.ComboBox
-    Friend WithEvents ObjectLabel As System.Windows.Forms.Label
-    Friend WithEvents ObjectComboBox As System.Windows.Forms.ComboBox
-    Friend WithEvents ChannelContextMenu As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents btnDmrChannel_0000 As System.Windows.Forms.Button
+    Friend WithEvents btnDmrChannel_0001 As System.Windows.Forms.Button
+    Friend WithEvents btnDmrChannel_0002 As System.Windows.Forms.Button
+    Friend WithEvents btnDmrChannel_0003 As System.Windows.Forms.Button
+    Friend WithEvents btnDmrChannel_0004 As System.Windows.Forms.Button
+    Friend WithEvents lblDmrChannel_0002 As System.Windows.Forms.Label
+    Friend WithEvents nudDmrChannel_0000 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblDmrChannel_0001 As System.Windows.Forms.Label
+    Friend WithEvents lblDmrChannel_0000 As System.Windows.Forms.Label
+    Friend WithEvents dgvDmrChannel_0000 As System.Windows.Forms.DataGridView
+    Friend WithEvents dgvDmrChannel_0001 As System.Windows.Forms.DataGridView
+    Friend WithEvents txtDmrChannel_1000 As System.Windows.Forms.TextBox
+    Friend WithEvents cboDmrChannel_1000 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblDmrChannel_1000 As System.Windows.Forms.Label
+    Friend WithEvents lblDmrChannel_0003 As System.Windows.Forms.Label
+    Friend WithEvents cboDmrChannel_3000 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboDmrChannel_2000 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblDmrChannel_0004 As System.Windows.Forms.Label
+    Friend WithEvents cboDmrChannel_4000 As System.Windows.Forms.ComboBox
+    Friend WithEvents cmsDmrCh As System.Windows.Forms.ContextMenuStrip
 End Class

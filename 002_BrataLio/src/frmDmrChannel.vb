@@ -3,22 +3,22 @@ Option Compare Text
 Public Class frmDmrChannel
 
     ''' <summary>
-    ''' IsFormReady is set before the Initialize calls, so handlers guarded only by that flag
-    ''' already run during initialization. When ModeGate is not initialized, the form stays not
+    ''' IsFaceEnabled is set before InitializeFace, so handlers guarded only by that flag
+    ''' already run during initialization. When ExtConfigModule.ExtensionEnabled is off, the form stays not
     ''' ready and every guarded handler does nothing.
     ''' </summary>
     Private Sub frmDmrChannel_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        If ModeGate.IsInitialized = True Then
-            ChannelPage.IsFormReady = True
-            ChannelPage.InitializeControls()
-            ChannelPage.InitializeTexts()
-            ChannelPage.InitializeForm()
+        If ExtConfigModule.ExtensionEnabled = True Then
+            DmrChannelFace.IsFaceEnabled = True
+            DmrChannelFace.EnsureHoverFilter()
+            DmrChannelFace.EnsureClickFilter()
+            DmrChannelFace.InitializeFace()
         End If
     End Sub
 
     Private Sub frmDmrChannel_Activated(sender As Object, e As EventArgs) Handles Me.Activated
-        If ChannelPage.IsFormReady = True Then
-            ChannelPage.OnFormActivated()
+        If DmrChannelFace.IsFaceEnabled = True Then
+            DmrChannelFace.OnFormActivated()
         End If
     End Sub
 
@@ -32,14 +32,14 @@ Public Class frmDmrChannel
     End Sub
 
     Private Sub frmDmrChannel_Resize(sender As Object, e As EventArgs) Handles Me.Resize
-        If ChannelPage.IsFormReady = True Then
-            ' IsResizePending is set only for resizes that happen while IsAutoSizing is False.
-            If ChannelPage.IsAutoSizing = False Then ChannelPage.IsResizePending = True
-            ChannelPage.ResizeForm()
+        If DmrChannelFace.IsFaceEnabled = True Then
+            ' SuppressResize is set only for resizes that happen while IsAdjusting is False.
+            If DmrChannelFace.IsAdjusting = False Then DmrChannelFace.SuppressResize = True
+            DmrChannelFace.AdjustLayout()
         End If
     End Sub
 
-    Private Sub btnDmrChannel_Click(sender As Object, e As EventArgs) Handles AddButton.Click, DeleteButton.Click, DeleteAllButton.Click
+    Private Sub btnDmrChannel_Click(sender As Object, e As EventArgs) Handles btnDmrChannel_0000.Click, btnDmrChannel_0001.Click, btnDmrChannel_0002.Click
         ' The Tag strings "0", "1" and "2" set in the designer pick the action. Val returns 0 for
         ' a missing or non-numeric Tag, which would run the add branch.
         Dim nTag As Integer = CInt(Val(CStr(CType(sender, Control).Tag)))
@@ -49,340 +49,334 @@ Public Class frmDmrChannel
         Dim nChNo1 As Integer
         Dim nChCount As Integer
         Dim nSNWD As Integer
-        If ChannelPage.IsFormReady = False Then Exit Sub
-        If ChannelPage.IsBusy = True Then Exit Sub
+        If DmrChannelFace.IsFaceEnabled = False Then Exit Sub
+        If DmrChannelFace.HasPendingChanges = True Then Exit Sub
 
         Select Case nTag
             Case 0  ' 新增
-                If ChannelPage.ChannelType = 1 Then  ' 信道类型 0 - 模拟，1 - 数字
-                    ' nSNWD becomes 1 only when the current digital channel holds data in a
-                    ' non-default mode. It is passed to WriteTemplateToGrid and picks tip 3664
+                If DmrChannelFace.ObjectMode = 1 Then  ' 编辑对象 0 - Channel，1 - Vfo
+                    ' nSNWD becomes 1 only when the current VFO is not digital (it holds analog
+                    ' data). It is passed to ApplyDefaults as the set and picks tip 3664
                     ' instead of 3663.
                     nSNWD = 0
-                    If ChannelPage.CurrentChannel >= 1 Then
-                        If ChannelStore.IsDigitalChannelEmpty(ChannelPage.CurrentChannel) = False Then
-                            If ChannelStore.IsDefaultMode(ChannelStore.GetChannelMode(ChannelPage.CurrentChannel)) = False Then
+                    If DmrChannelFace.CurrentChannel >= 1 Then
+                        If DmrChannelModule.IsVfoEmpty(DmrChannelFace.CurrentChannel) = False Then
+                            If DmrChannelFace.IsDigitalChannel(DmrChannelFace.CurrentChannel) = False Then
                                 nSNWD = 1
                             End If
                         End If
                     End If
                     ' The up-down is limited to 1..2048, and the check on the next line keeps at
                     ' least one channel if Value is ever below 1.
-                    nChCount = CInt(ChannelCountUpDown.Value)
+                    nChCount = CInt(nudDmrChannel_0000.Value)
                     If nChCount < 1 Then nChCount = 1
                     nChNo = 0
                     nChNo1 = 0
                     For nIdx = 1 To nChCount
-                        nNewChNo = ChannelStore.GetNextFreeDigitalChannel()
+                        nNewChNo = DmrChannelModule.FindFirstEmptyVfo()
                         ' The loop ends early when no free channel is left, so nChNo1 can be less
                         ' than nChCount. nChNo keeps the last channel created.
                         If nNewChNo < 1 Then Exit For
                         nChNo = nNewChNo
                         ' CurrentChannel is set before the template write because
-                        ' WriteTemplateToGrid takes no channel number.
-                        ChannelPage.CurrentChannel = nNewChNo
-                        ChannelPage.ChannelType = 1 ' 信道类型 0 - 模拟，1 - 数字
-                        Call ChannelPage.WriteTemplateToGrid(nSNWD)
-                        Call ChannelPage.UpdateChannelRow(nNewChNo, String.Format(ResourceStrings.Texts(3675), CStr(nNewChNo)))
+                        ' ApplyDefaults takes no channel number.
+                        DmrChannelFace.CurrentChannel = nNewChNo
+                        DmrChannelFace.ObjectMode = 1 ' 编辑对象 0 - Channel，1 - Vfo
+                        Call DmrChannelFace.ApplyDefaults(nSNWD)
+                        Call DmrChannelFace.SetChannelName(nNewChNo, String.Format(mstrSoftFace(3675), CStr(nNewChNo)))
                         nChNo1 = nChNo1 + 1
                     Next
                     If nChNo1 < 1 Then
-                        Call ChannelPage.ShowTip(ResourceStrings.Texts(3662), -1)
+                        Call DmrChannelFace.ShowHint(mstrSoftFace(3662), -1)
                         Exit Sub
                     End If
-                    ChannelPage.LastSelectedChannel = nChNo    ' 最近选定的 信道号
-                    Call ChannelPage.RefreshChannels()
-                    Call ChannelPage.UpdateBankSelection()
-                    Call ChannelPage.ShowActiveChannelRow(nChNo)
+                    DmrChannelFace.LastVfoChannel = nChNo    ' 最近选定的 信道号
+                    Call DmrChannelFace.RefreshChannelList()
+                    Call DmrChannelFace.RefreshParamGrid()
+                    Call DmrChannelFace.SelectChannelRow(nChNo)
                     If nSNWD = 0 Then
-                        Call ChannelPage.ShowTip(String.Format(ResourceStrings.Texts(3663), nChNo1, nChNo), -1)
+                        Call DmrChannelFace.ShowHint(String.Format(mstrSoftFace(3663), nChNo1, nChNo), -1)
                     Else
-                        Call ChannelPage.ShowTip(String.Format(ResourceStrings.Texts(3664), nChNo1, nChNo), -1)
+                        Call DmrChannelFace.ShowHint(String.Format(mstrSoftFace(3664), nChNo1, nChNo), -1)
                     End If
                 Else
                     nSNWD = 0
-                    If ChannelPage.CurrentChannel >= 1 Then
-                        If ChannelStore.IsAnalogChannelEmpty(ChannelPage.CurrentChannel) = False Then
+                    If DmrChannelFace.CurrentChannel >= 1 Then
+                        If DmrChannelFace.IsChannelAreaBlank(DmrChannelFace.CurrentChannel, 1) = False Then
                             nSNWD = 1
                         End If
                     End If
 
-                    nChCount = CInt(ChannelCountUpDown.Value)
+                    nChCount = CInt(nudDmrChannel_0000.Value)
                     If nChCount < 1 Then nChCount = 1
                     nChNo = 0
                     nChNo1 = 0
-                    ' IsBusy stays set until the loop ends, so clicks on any of the three buttons
+                    ' HasPendingChanges stays set until the loop ends, so clicks on any of the buttons
                     ' during the bulk add are ignored by the guard above.
-                    ChannelPage.IsBusy = True
+                    DmrChannelFace.HasPendingChanges = True
                     ' abBuf is shared by the whole loop. Only the first successful channel runs
-                    ' the template write and CreateAnalogChannel; every later channel is made by
-                    ' CopyAnalogChannel from abBuf. If creation fails, bXOk stays False and the
+                    ' ApplyDefaults and reads the record into abBuf; every later channel is
+                    ' written from abBuf. If the read fails, bXOk stays False and the
                     ' next channel tries the template again.
                     Dim abBuf(127) As Byte
                     Dim bXOk As Boolean = False
                     For nIdx = 1 To nChCount
-                        nNewChNo = ChannelStore.GetNextFreeAnalogChannel()
+                        nNewChNo = DmrChannelModule.AddChannel()
                         If nNewChNo < 1 Then Exit For
                         nChNo = nNewChNo
-                        ChannelPage.CurrentChannel = nNewChNo
+                        DmrChannelFace.CurrentChannel = nNewChNo
                         If bXOk = False Then
-                            Call ChannelPage.WriteTemplateToGrid(nSNWD)
-                            bXOk = ChannelStore.CreateAnalogChannel(nNewChNo, abBuf)  ' 创建新 信道
+                            Call DmrChannelFace.ApplyDefaults(nSNWD)
+                            bXOk = DmrChannelModule.GetChannelRecord(nNewChNo, abBuf)  ' 创建新 信道
                         Else
-                            ChannelStore.CopyAnalogChannel(nNewChNo, abBuf)
+                            DmrChannelModule.SetChannelRecord(nNewChNo, abBuf)
                         End If
-                        Call ChannelPage.ShowClonedChannelRow(nNewChNo)
+                        Call DmrChannelFace.SetDefaultChannelName(nNewChNo)
                         nChNo1 = nChNo1 + 1
                     Next
-                    ChannelPage.IsBusy = False
+                    DmrChannelFace.HasPendingChanges = False
                     If nChNo1 < 1 Then
-                        Call ChannelPage.ShowTip(ResourceStrings.Texts(3415), -1)
+                        Call DmrChannelFace.ShowHint(mstrSoftFace(3415), -1)
                         Exit Sub
                     End If
-                    Call ChannelPage.RefreshChannels()
-                    Call ChannelPage.UpdateBankSelection()
-                    Call ChannelPage.ShowActiveChannelRow(nChNo)
+                    Call DmrChannelFace.RefreshChannelList()
+                    Call DmrChannelFace.RefreshParamGrid()
+                    Call DmrChannelFace.SelectChannelRow(nChNo)
                     If nSNWD = 0 Then
-                        Call ChannelPage.ShowTip(String.Format(ResourceStrings.Texts(3416), nChNo1, nChNo), -1)
+                        Call DmrChannelFace.ShowHint(String.Format(mstrSoftFace(3416), nChNo1, nChNo), -1)
                     Else
-                        Call ChannelPage.ShowTip(String.Format(ResourceStrings.Texts(3417), nChNo1, nChNo), -1)
+                        Call DmrChannelFace.ShowHint(String.Format(mstrSoftFace(3417), nChNo1, nChNo), -1)
                     End If
 
                     ' These tips run after the success tip: one when a zone is selected, and one
                     ' when fewer channels were added than requested, for example 3 of 5.
-                    If ChannelPage.ZoneIndex > 0 Then
-                        Call ChannelPage.ShowTip(ResourceStrings.Texts(3657), -1)
+                    If DmrChannelFace.ZoneIndex > 0 Then
+                        Call DmrChannelFace.ShowHint(mstrSoftFace(3657), -1)
                     End If
                     If nChNo1 < nChCount Then
-                        Call ChannelPage.ShowTip(String.Format(ResourceStrings.Texts(3418), nChNo1, nChCount), -1)
+                        Call DmrChannelFace.ShowHint(String.Format(mstrSoftFace(3418), nChNo1, nChCount), -1)
                     End If
                 End If
 
             Case 1  ' 删除信道
-                If ChannelPage.ChannelType = 1 Then  ' 信道类型 0 - 模拟，1 - 数字
-                    nChNo = ChannelPage.CurrentChannel
-                    If nChNo < 1 OrElse ChannelStore.IsDigitalChannelEmpty(nChNo) Then
-                        Call ChannelPage.ShowTip(ResourceStrings.Texts(3666), -1) ' 当前未选定信道！
+                If DmrChannelFace.ObjectMode = 1 Then  ' 编辑对象 0 - Channel，1 - Vfo
+                    nChNo = DmrChannelFace.CurrentChannel
+                    If nChNo < 1 OrElse DmrChannelModule.IsVfoEmpty(nChNo) Then
+                        Call DmrChannelFace.ShowHint(mstrSoftFace(3666), -1) ' 当前未选定信道！
                         Exit Sub
                     End If
-                    ' The last remaining digital channel cannot be deleted; at least one must
+                    ' The last remaining VFO cannot be deleted; at least one must
                     ' stay.
-                    If ChannelStore.DigitalChannelCount() <= 1 Then
+                    If DmrChannelModule.CountUsedVfos() <= 1 Then
                         ' 至少应有一个信道
-                        Call ChannelPage.ShowTip(ResourceStrings.Texts(3727), -1)
+                        Call DmrChannelFace.ShowHint(mstrSoftFace(3727), -1)
                         Exit Sub
                     End If
-                    Call ChannelPage.PrepareDelete()
+                    Call DmrChannelFace.ExitEditMode()
                     ' The row index is read before the delete, so SelectRowNear can pick a
                     ' neighbouring row after the grid is rebuilt.
-                    nParamIndex = ChannelPage.GetRowIndex(nChNo)
-                    Call ChannelStore.DeleteDigitalChannel(nChNo)
-                    ChannelPage.LastSelectedChannel = 0 ' 最近选定的 信道号
-                    Call ChannelPage.RefreshChannels()
-                    Call ChannelPage.SelectRowNear(nParamIndex)
-                    Call ChannelPage.ShowTip(String.Format(ResourceStrings.Texts(3665), nChNo), -1)
+                    nParamIndex = DmrChannelFace.GetRowIndex(nChNo)
+                    Call DmrChannelModule.DeleteVfo(nChNo)
+                    DmrChannelFace.LastVfoChannel = 0 ' 最近选定的 信道号
+                    Call DmrChannelFace.RefreshChannelList()
+                    Call DmrChannelFace.SelectRowNear(nParamIndex)
+                    Call DmrChannelFace.ShowHint(String.Format(mstrSoftFace(3665), nChNo), -1)
                     Exit Sub
                 End If
-                nChNo = ChannelPage.CurrentChannel
-                ' Unlike the digital branch, only a missing selection is rejected here; an empty
-                ' analog channel can still be deleted.
+                nChNo = DmrChannelFace.CurrentChannel
+                ' Unlike the VFO branch, only a missing selection is rejected here; an empty
+                ' channel can still be deleted.
                 If nChNo < 1 Then
-                    Call ChannelPage.ShowTip(ResourceStrings.Texts(3419), -1) ' 当前未选定信道！
+                    Call DmrChannelFace.ShowHint(mstrSoftFace(3419), -1) ' 当前未选定信道！
                     Exit Sub
                 End If
-                If ChannelStore.AnalogChannelCount() <= 1 Then
+                If DmrChannelModule.CountUsedChannels() <= 1 Then
                     ' 至少应有一个信道
-                    Call ChannelPage.ShowTip(ResourceStrings.Texts(3725), -1)
+                    Call DmrChannelFace.ShowHint(mstrSoftFace(3725), -1)
                     Exit Sub
                 End If
-                nParamIndex = ChannelPage.GetRowIndex(nChNo)
-                Call ChannelStore.DeleteAnalogChannel(nChNo)
-                ' An analog delete also removes the channel from FooterReader and refreshes the
+                nParamIndex = DmrChannelFace.GetRowIndex(nChNo)
+                Call DmrChannelModule.DeleteChannel(nChNo)
+                ' A channel delete also removes the channel from the zones and refreshes the
                 ' scan list before the grid is redrawn.
-                Call FooterReader.RemoveChannel(nChNo)
-                Call ScanListPage.RefreshList()
-                Call ChannelPage.RefreshChannels()
-                Call ChannelPage.SelectRowNear(nParamIndex)
-                Call ChannelPage.ShowTip(String.Format(ResourceStrings.Texts(3420), nChNo), -1)
+                Call DmrZoneList.CascadeRemoveChannel(nChNo)
+                Call DmrScanListModule.OnChannelsChanged()
+                Call DmrChannelFace.RefreshChannelList()
+                Call DmrChannelFace.SelectRowNear(nParamIndex)
+                Call DmrChannelFace.ShowHint(String.Format(mstrSoftFace(3420), nChNo), -1)
                 Exit Sub
 
             Case 2  ' 删除全部信道
-                If ChannelPage.ChannelType = 1 Then  ' 信道类型 0 - 模拟，1 - 数字
-                    nChCount = ChannelStore.DigitalChannelCount()
+                If DmrChannelFace.ObjectMode = 1 Then  ' 编辑对象 0 - Channel，1 - Vfo
+                    nChCount = DmrChannelModule.CountUsedVfos()
                     If nChCount < 1 Then
-                        Call ChannelPage.ShowTip(ResourceStrings.Texts(3667), -1) ' 没有信道可以删除！
+                        Call DmrChannelFace.ShowHint(mstrSoftFace(3667), -1) ' 没有信道可以删除！
                         Exit Sub
                     End If
                     ' DefaultButton2 makes No the default button, so pressing Enter cancels. Any
                     ' answer other than Yes shows 3425 and deletes nothing.
-                    If MsgBox(String.Format(ResourceStrings.Texts(3676), nChCount) + vbCrLf + ResourceStrings.Texts(3423), MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2, ResourceStrings.Texts(3424)) <> MsgBoxResult.Yes Then
-                        Call ChannelPage.ShowTip(ResourceStrings.Texts(3425), -1)
+                    If MsgBox(String.Format(mstrSoftFace(3676), nChCount) + vbCrLf + mstrSoftFace(3423), MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2, mstrSoftFace(3424)) <> MsgBoxResult.Yes Then
+                        Call DmrChannelFace.ShowHint(mstrSoftFace(3425), -1)
                         Exit Sub
                     End If
-                    nChCount = ChannelStore.DeleteAllDigitalChannels()
-                    ' After a delete-all, the first digital channel left by the store becomes
+                    nChCount = DmrChannelModule.DeleteAllVfos()
+                    ' After a delete-all, the first VFO left becomes
                     ' current and selected. The tip names it, or uses "#n" when its name is blank.
-                    ChannelPage.CurrentChannel = ChannelStore.FirstDigitalChannel()
-                    ChannelPage.LastSelectedChannel = ChannelPage.CurrentChannel
-                    Call ChannelPage.RefreshChannels()
-                    Call ChannelPage.UpdateBankSelection()
-                    Call ChannelPage.ShowActiveChannelRow(ChannelPage.CurrentChannel)
+                    DmrChannelFace.CurrentChannel = DmrChannelModule.FirstUsedVfoNo()
+                    DmrChannelFace.LastVfoChannel = DmrChannelFace.CurrentChannel
+                    Call DmrChannelFace.RefreshChannelList()
+                    Call DmrChannelFace.RefreshParamGrid()
+                    Call DmrChannelFace.SelectChannelRow(DmrChannelFace.CurrentChannel)
                     Dim sName As String
-                    sName = ChannelPage.GetChannelName(ChannelPage.CurrentChannel)
-                    If Trim(sName) = "" Then sName = "#" & CStr(ChannelPage.CurrentChannel)
-                    Call ChannelPage.ShowTip(String.Format(ResourceStrings.Texts(3728), sName), -1)
+                    sName = DmrChannelFace.GetChannelName(DmrChannelFace.CurrentChannel)
+                    If Trim(sName) = "" Then sName = "#" & CStr(DmrChannelFace.CurrentChannel)
+                    Call DmrChannelFace.ShowHint(String.Format(mstrSoftFace(3728), sName), -1)
                     Exit Sub
                 End If
 
-                ' The count shown in the analog prompt is the number of grid rows, not a count
+                ' The count shown in the channel prompt is the number of grid rows, not a count
                 ' from the store.
-                nChCount = ChannelGrid.Rows.Count
+                nChCount = dgvDmrChannel_0000.Rows.Count
                 If nChCount < 1 Then
-                    Call ChannelPage.ShowTip(ResourceStrings.Texts(3421), -1)
+                    Call DmrChannelFace.ShowHint(mstrSoftFace(3421), -1)
                     Exit Sub
                 End If
-                If MsgBox(String.Format(ResourceStrings.Texts(3422), nChCount) + vbCrLf + ResourceStrings.Texts(3423), MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2, ResourceStrings.Texts(3424)) <> MsgBoxResult.Yes Then
-                    Call ChannelPage.ShowTip(ResourceStrings.Texts(3425), -1)
+                If MsgBox(String.Format(mstrSoftFace(3422), nChCount) + vbCrLf + mstrSoftFace(3423), MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2, mstrSoftFace(3424)) <> MsgBoxResult.Yes Then
+                    Call DmrChannelFace.ShowHint(mstrSoftFace(3425), -1)
                     Exit Sub
                 End If
-                nChCount = ChannelPage.DeleteAllAnalogChannels()
-                ChannelPage.CurrentChannel = ChannelPage.GetFirstAnalogChannel()
-                Call ChannelPage.RefreshChannels()
-                Call ChannelPage.UpdateBankSelection()
-                ' When at most one analog channel is left, the tip names it; otherwise it reports
-                ' the number DeleteAllAnalogChannels returned.
-                If ChannelStore.AnalogChannelCount() <= 1 Then
+                nChCount = DmrChannelFace.DeleteAllChannels()
+                DmrChannelFace.CurrentChannel = DmrChannelFace.FindFirstChannelNo()
+                Call DmrChannelFace.RefreshChannelList()
+                Call DmrChannelFace.RefreshParamGrid()
+                ' When at most one channel is left, the tip names it; otherwise it reports
+                ' the number DeleteAllChannels returned.
+                If DmrChannelModule.CountUsedChannels() <= 1 Then
                     Dim sAnaName As String
-                    sAnaName = ChannelStore.GetAnalogChannelName(ChannelPage.CurrentChannel)
-                    If Trim(sAnaName) = "" Then sAnaName = "#" & CStr(ChannelPage.CurrentChannel)
-                    Call ChannelPage.ShowTip(String.Format(ResourceStrings.Texts(3726), sAnaName), -1)
+                    sAnaName = DmrChannelModule.GetChannelName(DmrChannelFace.CurrentChannel)
+                    If Trim(sAnaName) = "" Then sAnaName = "#" & CStr(DmrChannelFace.CurrentChannel)
+                    Call DmrChannelFace.ShowHint(String.Format(mstrSoftFace(3726), sAnaName), -1)
                 Else
-                    Call ChannelPage.ShowTip(String.Format(ResourceStrings.Texts(3426), nChCount), -1)
+                    Call DmrChannelFace.ShowHint(String.Format(mstrSoftFace(3426), nChCount), -1)
                 End If
 
         End Select
 
     End Sub
 
-    Private Sub ChannelGrid_CellMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles ChannelGrid.CellMouseClick
+    Private Sub ChannelGrid_CellMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles dgvDmrChannel_0000.CellMouseClick
         ' A right-click first selects the channel under the pointer so the menu acts on it. A
         ' blank or non-numeric row header gives 0, which skips the selection but still opens the
         ' menu.
         If e.Button = Windows.Forms.MouseButtons.Right AndAlso e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 Then
-            Dim nChNo As Integer = CInt(Val(CStr(ChannelGrid.Rows(e.RowIndex).HeaderCell.Value)))
+            Dim nChNo As Integer = CInt(Val(CStr(dgvDmrChannel_0000.Rows(e.RowIndex).HeaderCell.Value)))
             If nChNo >= 1 Then
-                Call ChannelPage.SelectChannelRow(nChNo)
+                Call DmrChannelFace.PickChannel(nChNo)
             End If
             ' ======== 右键菜单 ================
-            Call ChannelPage.ShowContextMenu(ChannelGrid.PointToClient(MousePosition))
+            Call DmrChannelFace.ShowChannelMenu(dgvDmrChannel_0000.PointToClient(MousePosition))
         End If
     End Sub
 
-    Private Sub ChannelContextMenu_ItemClicked(sender As Object, e As ToolStripItemClickedEventArgs) Handles ChannelContextMenu.ItemClicked
+    Private Sub ChannelContextMenu_ItemClicked(sender As Object, e As ToolStripItemClickedEventArgs) Handles cmsDmrCh.ItemClicked
         ' Menu items are dispatched by Tag; an unknown or missing Tag gives 0 and nothing happens.
         Dim nTag As Integer = CInt(Val(CStr(e.ClickedItem.Tag)))
         Select Case nTag
             Case 1
-                If ChannelPage.CloneAsTemplate() Then
-                    Call ChannelPage.ShowTip(ResourceStrings.Texts(3319) & " OK", -1)
+                If DmrChannelFace.CopyCurrentChannel() Then
+                    Call DmrChannelFace.ShowHint(mstrSoftFace(3319) & " OK", -1)
                 End If
             Case 2
-                If ChannelPage.CloneAnalogAsTemplate() Then
-                    Call ChannelPage.RefreshChannels()
-                    Call ChannelPage.UpdateBankSelection()
-                    Call ChannelPage.ShowTip(ResourceStrings.Texts(3338) & " OK", -1)
+                If DmrChannelFace.PasteCurrentChannel() Then
+                    Call DmrChannelFace.RefreshChannelList()
+                    Call DmrChannelFace.RefreshParamGrid()
+                    Call DmrChannelFace.ShowHint(mstrSoftFace(3338) & " OK", -1)
                 End If
             Case 3
                 Dim nChNo As Integer
-                nChNo = ChannelPage.AddBlankChannel()
+                nChNo = DmrChannelFace.PasteAsNewChannel()
                 If nChNo >= 1 Then
-                    Call ChannelPage.RefreshChannels()
-                    Call ChannelPage.SelectChannelRow(nChNo)
-                    Call ChannelPage.UpdateBankSelection()
-                    Call ChannelPage.ShowTip(ResourceStrings.Texts(3345) & " #" & CStr(nChNo), -1)
+                    Call DmrChannelFace.RefreshChannelList()
+                    Call DmrChannelFace.PickChannel(nChNo)
+                    Call DmrChannelFace.RefreshParamGrid()
+                    Call DmrChannelFace.ShowHint(mstrSoftFace(3345) & " #" & CStr(nChNo), -1)
                 End If
             Case 4
-                If ChannelPage.AddAnalogChannels() Then
-                    Call ChannelPage.RefreshChannels()
-                    Call ChannelPage.UpdateBankSelection()
-                    Call ChannelPage.ShowTip(ResourceStrings.Texts(3346) & " OK", -1)
+                If DmrChannelFace.CrossCopyChannel() Then
+                    Call DmrChannelFace.RefreshChannelList()
+                    Call DmrChannelFace.RefreshParamGrid()
+                    Call DmrChannelFace.ShowHint(mstrSoftFace(3346) & " OK", -1)
                 End If
             Case 5
                 ' 删除选中行
                 Dim nChNo As Integer
                 Dim nPi As Integer
-                nChNo = ChannelPage.CurrentChannel
-                nPi = ChannelPage.GetRowIndex(nChNo)
-                ' Follow-up updates run only when DeleteAnalogChannel reports success. The row
+                nChNo = DmrChannelFace.CurrentChannel
+                nPi = DmrChannelFace.GetRowIndex(nChNo)
+                ' Follow-up updates run only when DeleteChannel reports success. The row
                 ' index is taken before the delete for SelectRowNear.
-                If ChannelStore.DeleteAnalogChannel(nChNo) = True Then
-                    Call FooterReader.RemoveChannel(nChNo)
-                    Call ScanListPage.RefreshList()
-                    Call ChannelPage.RefreshChannels()
-                    Call ChannelPage.SelectRowNear(nPi)
-                    Call ChannelPage.ShowTip(ResourceStrings.Texts(3347) & " OK", -1)
+                If DmrChannelModule.DeleteChannel(nChNo) = True Then
+                    Call DmrZoneList.CascadeRemoveChannel(nChNo)
+                    Call DmrScanListModule.OnChannelsChanged()
+                    Call DmrChannelFace.RefreshChannelList()
+                    Call DmrChannelFace.SelectRowNear(nPi)
+                    Call DmrChannelFace.ShowHint(mstrSoftFace(3347) & " OK", -1)
                 End If
-            Case 6 ' 选择高于100的信道
-                ChannelPage.SelectChannelsAbove100()
-                Exit Sub
-            Case 7 ' 选择低于100的信道
-                ChannelPage.SelectChannelsBelow100()
-                Exit Sub
         End Select
     End Sub
 
-    Private Sub cboDmrChannel_ObjChanged(sender As Object, e As EventArgs) Handles ObjectComboBox.SelectedIndexChanged
-        If ChannelPage.IsFormReady = False Then Exit Sub
-        If ChannelPage.IsSwitchingObject = True Then Exit Sub
-        Dim iObj As Integer = 0 ' 0 - AnaCh, 1 - DmrCh
-        ' Index 1 selects digital channels; any other index, including -1, selects analog.
-        If ObjectComboBox.SelectedIndex = 1 Then iObj = 1
-        Call ChannelPage.ChangeEditObject(iObj)
+    Private Sub cboDmrChannel_ObjChanged(sender As Object, e As EventArgs) Handles cboDmrChannel_4000.SelectedIndexChanged
+        If DmrChannelFace.IsFaceEnabled = False Then Exit Sub
+        If DmrChannelFace._suppressComboEvents = True Then Exit Sub
+        Dim iObj As Integer = 0 ' 0 - Channel, 1 - Vfo
+        ' Index 1 selects the VFOs; any other index, including -1, selects the channels.
+        If cboDmrChannel_4000.SelectedIndex = 1 Then iObj = 1
+        Call DmrChannelFace.ChangeObjectMode(iObj)
     End Sub
 
-    Private Sub cboDmrChannel_ZoneChanged(sender As Object, e As EventArgs) Handles ZoneComboBox.SelectedIndexChanged
-        If ChannelPage.IsFormReady = True Then
+    Private Sub cboDmrChannel_ZoneChanged(sender As Object, e As EventArgs) Handles cboDmrChannel_2000.SelectedIndexChanged
+        If DmrChannelFace.IsFaceEnabled = True Then
             ' Selection changes raised while zones are being filled are ignored. ZoneIndex takes
             ' SelectedIndex as is, which can be -1.
-            If ChannelPage.IsFillingZones = True Then Exit Sub
-            ChannelPage.ZoneIndex = ZoneComboBox.SelectedIndex
-            Call ChannelPage.RefreshChannels()
+            If DmrChannelFace._isFillingZones = True Then Exit Sub
+            DmrChannelFace.ZoneIndex = cboDmrChannel_2000.SelectedIndex
+            Call DmrChannelFace.RefreshChannelList()
         End If
     End Sub
 
-    Private Sub cboDmrChannel_ChSelChanged(sender As Object, e As EventArgs) Handles ChannelComboBox.SelectedIndexChanged
-        If ChannelPage.IsFormReady = True Then
-            ChannelPage.OnChannelSelectionChanged()
+    Private Sub cboDmrChannel_ChSelChanged(sender As Object, e As EventArgs) Handles cboDmrChannel_3000.SelectedIndexChanged
+        If DmrChannelFace.IsFaceEnabled = True Then
+            DmrChannelFace.OnChannelComboChanged()
         End If
     End Sub
 
-    Private Sub dgvDmrChannel_ChCellClick(sender As Object, e As DataGridViewCellEventArgs) Handles ChannelGrid.CellClick
-        If ChannelPage.IsFormReady = True Then
+    Private Sub dgvDmrChannel_ChCellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvDmrChannel_0000.CellClick
+        If DmrChannelFace.IsFaceEnabled = True Then
             Dim nParamIndex As Integer
             If e.RowIndex < 0 Then Exit Sub
-            Dim sNum As String = CStr(ChannelGrid.Rows(e.RowIndex).HeaderCell.Value)
+            Dim sNum As String = CStr(dgvDmrChannel_0000.Rows(e.RowIndex).HeaderCell.Value)
             If IsNumeric(sNum) Then
-                Call ChannelPage.SelectChannelRow(CInt(Val(sNum)))
+                Call DmrChannelFace.PickChannel(CInt(Val(sNum)))
                 Dim bXColIdx As Boolean = False
                 ' Column 0 copies the channel to the clipboard. Other columns are mapped to a
                 ' parameter index, and a negative index means no parameter.
                 If e.ColumnIndex = 0 Then
                     bXColIdx = True
                 Else
-                    nParamIndex = ChannelPage.GetParameterIndex(ChannelGrid, e.ColumnIndex)
+                    nParamIndex = DmrChannelFace.GetParamCodeForColumn(dgvDmrChannel_0000, e.ColumnIndex)
                     bXColIdx = (nParamIndex >= 0)
                 End If
                 Dim bReqToModify As Boolean
-                bReqToModify = ChannelPage.IsEditableColumn(ChannelGrid, e.ColumnIndex)
-                ' TryEditComboCell is only tried when the column is not plain-editable.
-                If bReqToModify = False Then bReqToModify = ChannelPage.TryEditComboCell(ChannelGrid, e.RowIndex, e.ColumnIndex)
+                bReqToModify = DmrChannelFace.IsColumnEditable(dgvDmrChannel_0000, e.ColumnIndex)
+                ' IsRepeatClick is only tried when the column is not plain-editable.
+                If bReqToModify = False Then bReqToModify = DmrChannelFace.IsRepeatClick(dgvDmrChannel_0000, e.RowIndex, e.ColumnIndex)
 
                 If bReqToModify Then
                     If bXColIdx Then
                         If e.ColumnIndex = 0 Then
-                            Call ChannelPage.CopyChannelToClipboard(e.RowIndex, CInt(Val(sNum)))
+                            Call DmrChannelFace.BeginEditChannelName(e.RowIndex, CInt(Val(sNum)))
                         Else
-                            Call ChannelPage.EditChannelParameter(CInt(Val(sNum)), nParamIndex, ChannelGrid, e.ColumnIndex, e.RowIndex)
+                            Call DmrChannelFace.BeginEditParam(CInt(Val(sNum)), nParamIndex, dgvDmrChannel_0000, e.ColumnIndex, e.RowIndex)
                         End If
                     End If
                 End If
@@ -391,26 +385,26 @@ Public Class frmDmrChannel
         End If
     End Sub
 
-    Private Sub dgvDmrChannel_ParamCellClick(sender As Object, e As DataGridViewCellEventArgs) Handles ParameterGrid.CellClick
-        If ChannelPage.IsFormReady = True Then
+    Private Sub dgvDmrChannel_ParamCellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvDmrChannel_0001.CellClick
+        If DmrChannelFace.IsFaceEnabled = True Then
             If e.RowIndex < 0 Then Exit Sub
             ' Column 2 is ignored for rows whose parameter kind is 1.
-            If e.ColumnIndex = 2 AndAlso ChannelPage.GetParameterKind(e.RowIndex) = 1 Then Exit Sub
-            If ChannelPage.CurrentChannel < 1 Then
-                Call ChannelPage.ShowTip(ResourceStrings.Texts(3434), -1) ' 没选定需要编辑的信道。
+            If e.ColumnIndex = 2 AndAlso DmrChannelFace.ToggleRowChecked(e.RowIndex) = 1 Then Exit Sub
+            If DmrChannelFace.CurrentChannel < 1 Then
+                Call DmrChannelFace.ShowHint(mstrSoftFace(3434), -1) ' 没选定需要编辑的信道。
                 Exit Sub
             End If
             ' Columns other than 1 only try the combo editor. Column 1 moves to the parameter, and
             ' a result of 9 shows tip 3435 at the grid's row header.
             If e.ColumnIndex <> 1 Then
-                Call ChannelPage.TryEditComboCell(ParameterGrid, e.RowIndex, e.ColumnIndex)
+                Call DmrChannelFace.IsRepeatClick(dgvDmrChannel_0001, e.RowIndex, e.ColumnIndex)
                 Exit Sub
             End If
             ' --------- 点击了 第一列（参数名列）-----------
-            If ChannelPage.IsParameterEditable(e.RowIndex) OrElse ChannelPage.TryEditComboCell(ParameterGrid, e.RowIndex, e.ColumnIndex) Then
-                Dim nSel As Integer = ChannelPage.SelectNextParameter(e.RowIndex, Nothing, 0, 0)
+            If DmrChannelFace.IsGridRowEditable(e.RowIndex) OrElse DmrChannelFace.IsRepeatClick(dgvDmrChannel_0001, e.RowIndex, e.ColumnIndex) Then
+                Dim nSel As Integer = DmrChannelFace.BeginEdit(e.RowIndex, Nothing, 0, 0)
                 If nSel = 9 Then
-                    Call ChannelPage.ShowTip(ResourceStrings.Texts(3435), ChannelPage.GetRowHeaderPosition(ParameterGrid, 1))
+                    Call DmrChannelFace.ShowHint(mstrSoftFace(3435), DmrChannelFace.GetColumnLeft(dgvDmrChannel_0001, 1))
                 End If
             End If
         End If
@@ -419,58 +413,58 @@ Public Class frmDmrChannel
     ''' <summary>
     ''' Both grids share this handler; -1 is passed when the grid has no current cell.
     ''' </summary>
-    Private Sub dgvDmrChannel_CurCellChanged(sender As Object, e As EventArgs) Handles ChannelGrid.CurrentCellChanged, ParameterGrid.CurrentCellChanged
-        If ChannelPage.IsFormReady = True Then
+    Private Sub dgvDmrChannel_CurCellChanged(sender As Object, e As EventArgs) Handles dgvDmrChannel_0000.CurrentCellChanged, dgvDmrChannel_0001.CurrentCellChanged
+        If DmrChannelFace.IsFaceEnabled = True Then
             Dim dgvPara51 As DataGridView = TryCast(sender, DataGridView)
             If dgvPara51 Is Nothing Then Exit Sub
             Dim nRowIdx As Integer = -1
             If dgvPara51.CurrentCell IsNot Nothing Then nRowIdx = dgvPara51.CurrentCell.RowIndex
-            Call ChannelPage.OnCurrentCellChanged(dgvPara51, nRowIdx)
+            Call DmrChannelFace.OnCurrentCellChanged(dgvPara51, nRowIdx)
         End If
     End Sub
 
-    Private Sub txtDmrChannel_KeyDown(sender As Object, e As KeyEventArgs) Handles EditTextBox.KeyDown
+    Private Sub txtDmrChannel_KeyDown(sender As Object, e As KeyEventArgs) Handles txtDmrChannel_1000.KeyDown
         If e.KeyCode = Keys.Enter Then
-            Call ChannelPage.CommitEdit()
+            Call DmrChannelFace.CommitEdit()
             ' SuppressKeyPress keeps Enter and Escape from reaching the text box after commit or
             ' cancel.
             e.SuppressKeyPress = True
         ElseIf e.KeyCode = Keys.Escape Then
-            Call ChannelPage.CancelEdit()
+            Call DmrChannelFace.CancelEdit()
             e.SuppressKeyPress = True
         End If
     End Sub
 
-    Private Sub txtDmrChannel_LostFocus(sender As Object, e As EventArgs) Handles EditTextBox.LostFocus
-        If ChannelPage.IsFormReady = True Then
-            Call ChannelPage.CommitEdit()
+    Private Sub txtDmrChannel_LostFocus(sender As Object, e As EventArgs) Handles txtDmrChannel_1000.LostFocus
+        If DmrChannelFace.IsFaceEnabled = True Then
+            Call DmrChannelFace.CommitEdit()
         End If
     End Sub
 
-    Private Sub cboDmrChannel_DropDownClosed(sender As Object, e As EventArgs) Handles EditComboBox.DropDownClosed
-        If ChannelPage.IsFormReady = True Then
-            Call ChannelPage.CommitEdit()
+    Private Sub cboDmrChannel_DropDownClosed(sender As Object, e As EventArgs) Handles cboDmrChannel_1000.DropDownClosed
+        If DmrChannelFace.IsFaceEnabled = True Then
+            Call DmrChannelFace.CommitEdit()
         End If
     End Sub
 
     ''' <summary>
-    ''' Losing focus from the combo editor goes through OnComboLostFocus(False) instead of
+    ''' Losing focus from the combo editor goes through ExitEditMode(False) instead of
     ''' committing directly.
     ''' </summary>
-    Private Sub cboDmrChannel_LostFocus(sender As Object, e As EventArgs) Handles EditComboBox.LostFocus
-        If ChannelPage.IsFormReady = True Then
-            Call ChannelPage.OnComboLostFocus(False)
+    Private Sub cboDmrChannel_LostFocus(sender As Object, e As EventArgs) Handles cboDmrChannel_1000.LostFocus
+        If DmrChannelFace.IsFaceEnabled = True Then
+            Call DmrChannelFace.ExitEditMode(False)
         End If
     End Sub
 
-    Private Sub dgvDmrChannel_ParamMouseClick(sender As Object, e As MouseEventArgs) Handles ParameterGrid.MouseClick
-        If ChannelPage.IsFormReady = True Then
-            Call ChannelPage.OnDetailGridClick(sender, e)
+    Private Sub dgvDmrChannel_ParamMouseClick(sender As Object, e As MouseEventArgs) Handles dgvDmrChannel_0001.MouseClick
+        If DmrChannelFace.IsFaceEnabled = True Then
+            Call DmrChannelFace.OnParamMouseClick(sender, e)
         End If
     End Sub
 
-    Private Sub dgvDmrChannel_ParamScroll(sender As Object, e As ScrollEventArgs) Handles ParameterGrid.Scroll
-        Call ChannelPage.OnDetailGridScroll()
+    Private Sub dgvDmrChannel_ParamScroll(sender As Object, e As ScrollEventArgs) Handles dgvDmrChannel_0001.Scroll
+        Call DmrChannelFace.OnParamScroll()
     End Sub
 
     ''' <summary>
@@ -478,63 +472,63 @@ Public Class frmDmrChannel
     ''' LostFocus; the edit is committed here instead.
     ''' </summary>
     Private Sub frmDmrChannel_MouseClick(sender As Object, e As MouseEventArgs) Handles Me.MouseClick
-        If ChannelPage.IsFormReady = True Then
-            Call ChannelPage.CommitEdit()
+        If DmrChannelFace.IsFaceEnabled = True Then
+            Call DmrChannelFace.CommitEdit()
         End If
     End Sub
 
-    Private Sub lblDmrChannel_Click(sender As Object, e As EventArgs) Handles HeaderLabel.Click
-        If ChannelPage.IsFormReady = True Then
-            Call ChannelPage.CommitEdit()
+    Private Sub lblDmrChannel_Click(sender As Object, e As EventArgs) Handles lblDmrChannel_1000.Click
+        If DmrChannelFace.IsFaceEnabled = True Then
+            Call DmrChannelFace.CommitEdit()
         End If
     End Sub
 
     ' ----  标签自定义 ----
-    Private Sub DmrChannelCtl_MouseEnter(sender As Object, e As EventArgs) Handles AddButton.MouseEnter, DeleteButton.MouseEnter, DeleteAllButton.MouseEnter, ChannelSelectLabel.MouseEnter, ChannelCountUpDown.MouseEnter, AddCountLabel.MouseEnter, ChannelStatusLabel.MouseEnter, ZoneComboBox.MouseEnter, ChannelComboBox.MouseEnter, ObjectComboBox.MouseEnter
-        ' The tip is placed at the control's left edge. ObjectComboBox and any control not listed
+    Private Sub DmrChannelCtl_MouseEnter(sender As Object, e As EventArgs) Handles btnDmrChannel_0000.MouseEnter, btnDmrChannel_0001.MouseEnter, btnDmrChannel_0002.MouseEnter, lblDmrChannel_0003.MouseEnter, nudDmrChannel_0000.MouseEnter, lblDmrChannel_0002.MouseEnter, lblDmrChannel_0000.MouseEnter, cboDmrChannel_2000.MouseEnter, cboDmrChannel_3000.MouseEnter, cboDmrChannel_4000.MouseEnter
+        ' The tip is placed at the control's left edge. cboDmrChannel_4000 and any control not listed
         ' get an empty tip.
         Dim Ctrl As Control = CType(sender, Control)
         Dim sTip As String = ""
-        If Ctrl Is AddButton Then
-            sTip = ResourceStrings.Texts(3405) ' 新增
-        ElseIf Ctrl Is DeleteButton Then
-            sTip = ResourceStrings.Texts(3406) ' 删除信道
-        ElseIf Ctrl Is DeleteAllButton Then
-            sTip = ResourceStrings.Texts(3407) ' 全部删除
-        ElseIf Ctrl Is ChannelCountUpDown Then
-            sTip = ResourceStrings.Texts(3411) ' 要新增的信道数。
-        ElseIf Ctrl Is AddCountLabel Then
-            sTip = ResourceStrings.Texts(3412) ' 新增的信道数
-        ElseIf Ctrl Is ChannelStatusLabel Then
-            sTip = ResourceStrings.Texts(3413) ' 列表中信道总数
-        ElseIf Ctrl Is ZoneComboBox Then
-            sTip = ResourceStrings.Texts(3410) ' 区序号
-        ElseIf Ctrl Is ChannelComboBox OrElse Ctrl Is ChannelSelectLabel Then
-            sTip = ResourceStrings.Texts(3653) ' 选择信道
+        If Ctrl Is btnDmrChannel_0000 Then
+            sTip = mstrSoftFace(3405) ' 新增
+        ElseIf Ctrl Is btnDmrChannel_0001 Then
+            sTip = mstrSoftFace(3406) ' 删除信道
+        ElseIf Ctrl Is btnDmrChannel_0002 Then
+            sTip = mstrSoftFace(3407) ' 全部删除
+        ElseIf Ctrl Is nudDmrChannel_0000 Then
+            sTip = mstrSoftFace(3411) ' 要新增的信道数。
+        ElseIf Ctrl Is lblDmrChannel_0002 Then
+            sTip = mstrSoftFace(3412) ' 新增的信道数
+        ElseIf Ctrl Is lblDmrChannel_0000 Then
+            sTip = mstrSoftFace(3413) ' 列表中信道总数
+        ElseIf Ctrl Is cboDmrChannel_2000 Then
+            sTip = mstrSoftFace(3410) ' 区序号
+        ElseIf Ctrl Is cboDmrChannel_3000 OrElse Ctrl Is lblDmrChannel_0003 Then
+            sTip = mstrSoftFace(3653) ' 选择信道
         End If
-        Call ChannelPage.ShowTip(sTip, Ctrl.Left)
+        Call DmrChannelFace.ShowHint(sTip, Ctrl.Left)
     End Sub
 
-    Private Sub DmrChannelCtl_MouseLeave(sender As Object, e As EventArgs) Handles AddButton.MouseLeave, DeleteButton.MouseLeave, DeleteAllButton.MouseLeave, ChannelSelectLabel.MouseLeave, ChannelCountUpDown.MouseLeave, AddCountLabel.MouseLeave, ChannelStatusLabel.MouseLeave, ZoneComboBox.MouseLeave, ChannelComboBox.MouseLeave, ObjectComboBox.MouseLeave
+    Private Sub DmrChannelCtl_MouseLeave(sender As Object, e As EventArgs) Handles btnDmrChannel_0000.MouseLeave, btnDmrChannel_0001.MouseLeave, btnDmrChannel_0002.MouseLeave, lblDmrChannel_0003.MouseLeave, nudDmrChannel_0000.MouseLeave, lblDmrChannel_0002.MouseLeave, lblDmrChannel_0000.MouseLeave, cboDmrChannel_2000.MouseLeave, cboDmrChannel_3000.MouseLeave, cboDmrChannel_4000.MouseLeave
         Dim Ctrl As Control = CType(sender, Control) ' ----- 气泡提示 -----
         ' NumericUpDown is built from child controls, so MouseLeave can fire while the pointer is
         ' still over it. The tip is kept while the cursor is inside its client area.
-        If Ctrl Is ChannelCountUpDown Then
+        If Ctrl Is nudDmrChannel_0000 Then
             Dim p As New Point
-            p = ChannelCountUpDown.PointToClient(System.Windows.Forms.Cursor.Position)
-            If ChannelCountUpDown.ClientRectangle.Contains(p) Then Exit Sub
+            p = nudDmrChannel_0000.PointToClient(System.Windows.Forms.Cursor.Position)
+            If nudDmrChannel_0000.ClientRectangle.Contains(p) Then Exit Sub
         End If
-        Call ChannelPage.ShowTip("", -1)
+        Call DmrChannelFace.ShowHint("", -1)
     End Sub
 
-    Private Sub dgvDmrChannel_GridMouseMove(sender As Object, e As MouseEventArgs) Handles ChannelGrid.MouseMove, ParameterGrid.MouseMove
-        If ChannelPage.IsFormReady = True Then
-            Call ChannelPage.OnGridMouseMove(sender, e)
+    Private Sub dgvDmrChannel_GridMouseMove(sender As Object, e As MouseEventArgs) Handles dgvDmrChannel_0000.MouseMove, dgvDmrChannel_0001.MouseMove
+        If DmrChannelFace.IsFaceEnabled = True Then
+            Call DmrChannelFace.OnGridMouseMove(sender, e)
         End If
     End Sub
 
-    Private Sub dgvDmrChannel_GridMouseLeave(sender As Object, e As EventArgs) Handles ChannelGrid.MouseLeave, ParameterGrid.MouseLeave
-        Call ChannelPage.OnGridMouseLeave()
+    Private Sub dgvDmrChannel_GridMouseLeave(sender As Object, e As EventArgs) Handles dgvDmrChannel_0000.MouseLeave, dgvDmrChannel_0001.MouseLeave
+        Call DmrChannelFace.OnGridMouseLeave()
     End Sub
 
 End Class

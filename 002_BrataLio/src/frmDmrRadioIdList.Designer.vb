@@ -26,74 +26,74 @@ Partial Class frmDmrRadioIdList
         Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Dim DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Dim DataGridViewCellStyle4 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
-        Me.InfoLabel = New System.Windows.Forms.Label()
-        Me.DeleteAllButton = New System.Windows.Forms.Button()
-        Me.InsertButton = New System.Windows.Forms.Button()
-        Me.DeleteButton = New System.Windows.Forms.Button()
-        Me.AddButton = New System.Windows.Forms.Button()
-        Me.RadioIdGrid = New System.Windows.Forms.DataGridView()
-        Me.InputTextBox = New System.Windows.Forms.TextBox()
-        CType(Me.RadioIdGrid, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.lblRadioIdList_1000 = New System.Windows.Forms.Label()
+        Me.btnRadioIdList_0003 = New System.Windows.Forms.Button()
+        Me.btnRadioIdList_0001 = New System.Windows.Forms.Button()
+        Me.btnRadioIdList_0002 = New System.Windows.Forms.Button()
+        Me.btnRadioIdList_0000 = New System.Windows.Forms.Button()
+        Me.dgvRadioIdList_0000 = New System.Windows.Forms.DataGridView()
+        Me.txtRadioIdList_1000 = New System.Windows.Forms.TextBox()
+        CType(Me.dgvRadioIdList_0000, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
-        'InfoLabel
+        'lblRadioIdList_1000
         '
-        Me.InfoLabel.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.InfoLabel.Location = New System.Drawing.Point(36, 93)
-        Me.InfoLabel.Name = "InfoLabel"
-        Me.InfoLabel.Size = New System.Drawing.Size(737, 13)
-        Me.InfoLabel.TabIndex = 240
-        Me.InfoLabel.Tag = "1000"
-        Me.InfoLabel.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.lblRadioIdList_1000.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblRadioIdList_1000.Location = New System.Drawing.Point(36, 93)
+        Me.lblRadioIdList_1000.Name = "lblRadioIdList_1000"
+        Me.lblRadioIdList_1000.Size = New System.Drawing.Size(737, 13)
+        Me.lblRadioIdList_1000.TabIndex = 240
+        Me.lblRadioIdList_1000.Tag = "1000"
+        Me.lblRadioIdList_1000.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
-        'DeleteAllButton
+        'btnRadioIdList_0003
         '
-        Me.DeleteAllButton.Location = New System.Drawing.Point(519, 36)
-        Me.DeleteAllButton.Name = "DeleteAllButton"
-        Me.DeleteAllButton.Size = New System.Drawing.Size(90, 30)
-        Me.DeleteAllButton.TabIndex = 238
-        Me.DeleteAllButton.Tag = "3"
-        Me.DeleteAllButton.Text = "全部删除"
-        Me.DeleteAllButton.UseVisualStyleBackColor = True
+        Me.btnRadioIdList_0003.Location = New System.Drawing.Point(519, 36)
+        Me.btnRadioIdList_0003.Name = "btnRadioIdList_0003"
+        Me.btnRadioIdList_0003.Size = New System.Drawing.Size(90, 30)
+        Me.btnRadioIdList_0003.TabIndex = 238
+        Me.btnRadioIdList_0003.Tag = "3"
+        Me.btnRadioIdList_0003.Text = "全部删除"
+        Me.btnRadioIdList_0003.UseVisualStyleBackColor = True
         '
-        'InsertButton
+        'btnRadioIdList_0001
         '
-        Me.InsertButton.Location = New System.Drawing.Point(197, 36)
-        Me.InsertButton.Name = "InsertButton"
-        Me.InsertButton.Size = New System.Drawing.Size(90, 30)
-        Me.InsertButton.TabIndex = 239
-        Me.InsertButton.Tag = "1"
-        Me.InsertButton.Text = "插入"
-        Me.InsertButton.UseVisualStyleBackColor = True
+        Me.btnRadioIdList_0001.Location = New System.Drawing.Point(197, 36)
+        Me.btnRadioIdList_0001.Name = "btnRadioIdList_0001"
+        Me.btnRadioIdList_0001.Size = New System.Drawing.Size(90, 30)
+        Me.btnRadioIdList_0001.TabIndex = 239
+        Me.btnRadioIdList_0001.Tag = "1"
+        Me.btnRadioIdList_0001.Text = "插入"
+        Me.btnRadioIdList_0001.UseVisualStyleBackColor = True
         '
-        'DeleteButton
+        'btnRadioIdList_0002
         '
-        Me.DeleteButton.Location = New System.Drawing.Point(358, 36)
-        Me.DeleteButton.Name = "DeleteButton"
-        Me.DeleteButton.Size = New System.Drawing.Size(90, 30)
-        Me.DeleteButton.TabIndex = 237
-        Me.DeleteButton.Tag = "2"
-        Me.DeleteButton.Text = "删除"
-        Me.DeleteButton.UseVisualStyleBackColor = True
+        Me.btnRadioIdList_0002.Location = New System.Drawing.Point(358, 36)
+        Me.btnRadioIdList_0002.Name = "btnRadioIdList_0002"
+        Me.btnRadioIdList_0002.Size = New System.Drawing.Size(90, 30)
+        Me.btnRadioIdList_0002.TabIndex = 237
+        Me.btnRadioIdList_0002.Tag = "2"
+        Me.btnRadioIdList_0002.Text = "删除"
+        Me.btnRadioIdList_0002.UseVisualStyleBackColor = True
         '
-        'AddButton
+        'btnRadioIdList_0000
         '
-        Me.AddButton.Location = New System.Drawing.Point(36, 36)
-        Me.AddButton.Name = "AddButton"
-        Me.AddButton.Size = New System.Drawing.Size(90, 30)
-        Me.AddButton.TabIndex = 236
-        Me.AddButton.Tag = "0"
-        Me.AddButton.Text = "增加"
-        Me.AddButton.UseVisualStyleBackColor = True
+        Me.btnRadioIdList_0000.Location = New System.Drawing.Point(36, 36)
+        Me.btnRadioIdList_0000.Name = "btnRadioIdList_0000"
+        Me.btnRadioIdList_0000.Size = New System.Drawing.Size(90, 30)
+        Me.btnRadioIdList_0000.TabIndex = 236
+        Me.btnRadioIdList_0000.Tag = "0"
+        Me.btnRadioIdList_0000.Text = "增加"
+        Me.btnRadioIdList_0000.UseVisualStyleBackColor = True
         '
-        'RadioIdGrid
+        'dgvRadioIdList_0000
         '
-        Me.RadioIdGrid.AllowDrop = True
-        Me.RadioIdGrid.AllowUserToResizeColumns = False
-        Me.RadioIdGrid.AllowUserToResizeRows = False
-        Me.RadioIdGrid.BorderStyle = System.Windows.Forms.BorderStyle.None
-        Me.RadioIdGrid.CellBorderStyle = System.Windows.Forms.DataGridViewCellBorderStyle.Sunken
-        Me.RadioIdGrid.ColumnHeadersBorderStyle = System.Windows.Forms.DataGridViewHeaderBorderStyle.[Sunken]
+        Me.dgvRadioIdList_0000.AllowDrop = True
+        Me.dgvRadioIdList_0000.AllowUserToResizeColumns = False
+        Me.dgvRadioIdList_0000.AllowUserToResizeRows = False
+        Me.dgvRadioIdList_0000.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.dgvRadioIdList_0000.CellBorderStyle = System.Windows.Forms.DataGridViewCellBorderStyle.Sunken
+        Me.dgvRadioIdList_0000.ColumnHeadersBorderStyle = System.Windows.Forms.DataGridViewHeaderBorderStyle.[Sunken]
         DataGridViewCellStyle1.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
         DataGridViewCellStyle1.BackColor = System.Drawing.SystemColors.Control
         DataGridViewCellStyle1.Font = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
@@ -101,8 +101,8 @@ Partial Class frmDmrRadioIdList
         DataGridViewCellStyle1.SelectionBackColor = System.Drawing.SystemColors.Highlight
         DataGridViewCellStyle1.SelectionForeColor = System.Drawing.SystemColors.HighlightText
         DataGridViewCellStyle1.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.RadioIdGrid.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle1
-        Me.RadioIdGrid.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.DisableResizing
+        Me.dgvRadioIdList_0000.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle1
+        Me.dgvRadioIdList_0000.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.DisableResizing
         DataGridViewCellStyle2.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
         DataGridViewCellStyle2.BackColor = System.Drawing.SystemColors.Window
         DataGridViewCellStyle2.Font = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
@@ -110,13 +110,13 @@ Partial Class frmDmrRadioIdList
         DataGridViewCellStyle2.SelectionBackColor = System.Drawing.SystemColors.Highlight
         DataGridViewCellStyle2.SelectionForeColor = System.Drawing.SystemColors.HighlightText
         DataGridViewCellStyle2.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.RadioIdGrid.DefaultCellStyle = DataGridViewCellStyle2
-        Me.RadioIdGrid.EditMode = System.Windows.Forms.DataGridViewEditMode.EditProgrammatically
-        Me.RadioIdGrid.EnableHeadersVisualStyles = False
-        Me.RadioIdGrid.Location = New System.Drawing.Point(36, 115)
-        Me.RadioIdGrid.MultiSelect = False
-        Me.RadioIdGrid.Name = "RadioIdGrid"
-        Me.RadioIdGrid.RowHeadersBorderStyle = System.Windows.Forms.DataGridViewHeaderBorderStyle.[Sunken]
+        Me.dgvRadioIdList_0000.DefaultCellStyle = DataGridViewCellStyle2
+        Me.dgvRadioIdList_0000.EditMode = System.Windows.Forms.DataGridViewEditMode.EditProgrammatically
+        Me.dgvRadioIdList_0000.EnableHeadersVisualStyles = False
+        Me.dgvRadioIdList_0000.Location = New System.Drawing.Point(36, 115)
+        Me.dgvRadioIdList_0000.MultiSelect = False
+        Me.dgvRadioIdList_0000.Name = "dgvRadioIdList_0000"
+        Me.dgvRadioIdList_0000.RowHeadersBorderStyle = System.Windows.Forms.DataGridViewHeaderBorderStyle.[Sunken]
         DataGridViewCellStyle3.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         DataGridViewCellStyle3.BackColor = System.Drawing.SystemColors.Control
         DataGridViewCellStyle3.Font = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
@@ -124,28 +124,28 @@ Partial Class frmDmrRadioIdList
         DataGridViewCellStyle3.SelectionBackColor = System.Drawing.SystemColors.Highlight
         DataGridViewCellStyle3.SelectionForeColor = System.Drawing.SystemColors.HighlightText
         DataGridViewCellStyle3.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.RadioIdGrid.RowHeadersDefaultCellStyle = DataGridViewCellStyle3
-        Me.RadioIdGrid.RowHeadersWidthSizeMode = System.Windows.Forms.DataGridViewRowHeadersWidthSizeMode.DisableResizing
+        Me.dgvRadioIdList_0000.RowHeadersDefaultCellStyle = DataGridViewCellStyle3
+        Me.dgvRadioIdList_0000.RowHeadersWidthSizeMode = System.Windows.Forms.DataGridViewRowHeadersWidthSizeMode.DisableResizing
         DataGridViewCellStyle4.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         DataGridViewCellStyle4.BackColor = System.Drawing.SystemColors.ButtonShadow
-        Me.RadioIdGrid.RowsDefaultCellStyle = DataGridViewCellStyle4
-        Me.RadioIdGrid.RowTemplate.DefaultCellStyle.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
-        Me.RadioIdGrid.RowTemplate.Height = 23
-        Me.RadioIdGrid.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
-        Me.RadioIdGrid.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.CellSelect
-        Me.RadioIdGrid.Size = New System.Drawing.Size(628, 428)
-        Me.RadioIdGrid.TabIndex = 235
-        Me.RadioIdGrid.Tag = "0"
+        Me.dgvRadioIdList_0000.RowsDefaultCellStyle = DataGridViewCellStyle4
+        Me.dgvRadioIdList_0000.RowTemplate.DefaultCellStyle.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        Me.dgvRadioIdList_0000.RowTemplate.Height = 23
+        Me.dgvRadioIdList_0000.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.dgvRadioIdList_0000.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.CellSelect
+        Me.dgvRadioIdList_0000.Size = New System.Drawing.Size(628, 428)
+        Me.dgvRadioIdList_0000.TabIndex = 235
+        Me.dgvRadioIdList_0000.Tag = "0"
         '
-        'InputTextBox
+        'txtRadioIdList_1000
         '
-        Me.InputTextBox.Font = New System.Drawing.Font("宋体", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
-        Me.InputTextBox.Location = New System.Drawing.Point(900, 200)
-        Me.InputTextBox.Name = "InputTextBox"
-        Me.InputTextBox.Size = New System.Drawing.Size(300, 26)
-        Me.InputTextBox.TabIndex = 250
-        Me.InputTextBox.Tag = "1000"
-        Me.InputTextBox.Visible = False
+        Me.txtRadioIdList_1000.Font = New System.Drawing.Font("宋体", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
+        Me.txtRadioIdList_1000.Location = New System.Drawing.Point(900, 200)
+        Me.txtRadioIdList_1000.Name = "txtRadioIdList_1000"
+        Me.txtRadioIdList_1000.Size = New System.Drawing.Size(300, 26)
+        Me.txtRadioIdList_1000.TabIndex = 250
+        Me.txtRadioIdList_1000.Tag = "1000"
+        Me.txtRadioIdList_1000.Visible = False
         '
         'frmDmrRadioIdList
         '
@@ -153,25 +153,25 @@ Partial Class frmDmrRadioIdList
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.SystemColors.Window
         Me.ClientSize = New System.Drawing.Size(1146, 634)
-        Me.Controls.Add(Me.InputTextBox)
-        Me.Controls.Add(Me.InfoLabel)
-        Me.Controls.Add(Me.DeleteAllButton)
-        Me.Controls.Add(Me.InsertButton)
-        Me.Controls.Add(Me.DeleteButton)
-        Me.Controls.Add(Me.AddButton)
-        Me.Controls.Add(Me.RadioIdGrid)
+        Me.Controls.Add(Me.txtRadioIdList_1000)
+        Me.Controls.Add(Me.lblRadioIdList_1000)
+        Me.Controls.Add(Me.btnRadioIdList_0003)
+        Me.Controls.Add(Me.btnRadioIdList_0001)
+        Me.Controls.Add(Me.btnRadioIdList_0002)
+        Me.Controls.Add(Me.btnRadioIdList_0000)
+        Me.Controls.Add(Me.dgvRadioIdList_0000)
         Me.Name = "frmDmrRadioIdList"
         Me.Text = "frmRadioIdList"
-        CType(Me.RadioIdGrid, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.dgvRadioIdList_0000, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents InfoLabel As System.Windows.Forms.Label
-    Friend WithEvents InputTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents DeleteAllButton As System.Windows.Forms.Button
-    Friend WithEvents InsertButton As System.Windows.Forms.Button
-    Friend WithEvents DeleteButton As System.Windows.Forms.Button
-    Friend WithEvents AddButton As System.Windows.Forms.Button
-    Friend WithEvents RadioIdGrid As System.Windows.Forms.DataGridView
+    Friend WithEvents lblRadioIdList_1000 As System.Windows.Forms.Label
+    Friend WithEvents txtRadioIdList_1000 As System.Windows.Forms.TextBox
+    Friend WithEvents btnRadioIdList_0003 As System.Windows.Forms.Button
+    Friend WithEvents btnRadioIdList_0001 As System.Windows.Forms.Button
+    Friend WithEvents btnRadioIdList_0002 As System.Windows.Forms.Button
+    Friend WithEvents btnRadioIdList_0000 As System.Windows.Forms.Button
+    Friend WithEvents dgvRadioIdList_0000 As System.Windows.Forms.DataGridView
 End Class

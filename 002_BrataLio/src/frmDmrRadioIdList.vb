@@ -8,34 +8,34 @@ Public Class frmDmrRadioIdList
         ' exits early; resizes raised while the designer code runs are skipped.
         mbRadioIdList_FormReady = True
 
-        If ModeGate.IsInitialized = False Then Exit Sub
+        If ExtConfigModule.ExtensionEnabled = False Then Exit Sub
 
-        Call AppState.BeginSession()
+        Call ProgramOptMask_Inc()
 
         ' A missing or unreadable icon file raises an error and lands in ErrorExit.
         Dim objIcon As New System.Drawing.Icon(Application.StartupPath & "\Icon.ico", 16, 16)
         Me.Icon = objIcon
 
-        RadioIdListPage.InitPage()
+        DmrRadioIdList.InitializeForm()
 
-        RadioIdListPage.ResetGridColor(False)
+        DmrRadioIdList.EndCellEdit(False)
 
-        Me.AddButton.Focus()
+        Me.btnRadioIdList_0000.Focus()
 
-        AppState.EndSession()
+        ProgramOptMask_Dec()
 
         Exit Sub
 
 ' Ends the session on failure as well, so an error between Begin and End does not leave it open.
 ErrorExit:
-        AppState.EndSession()
+        ProgramOptMask_Dec()
 
-        AppLogger.LogError("frmRadioIdList->frmRadioIdList_Load  261001_110608")
+        ShowErr("frmRadioIdList->frmRadioIdList_Load  261001_110608")
     End Sub
 
     Private Sub frmRadioIdList_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         ' Closing is blocked until the application allows it; the user must retry.
-        If DelayUtil.CanClose = False Then
+        If DmrConfigModule.CanClose = False Then
             e.Cancel = True
         End If
     End Sub
@@ -44,15 +44,15 @@ ErrorExit:
     End Sub
 
 #Region "   /////////////////////////////窗体中的控件挂到下面这个过程里////////////////////////////////////////"
-    Private Sub btnRadioIdList_Click(sender As System.Object, e As System.EventArgs) Handles AddButton.Click, InsertButton.Click, DeleteButton.Click, DeleteAllButton.Click
+    Private Sub btnRadioIdList_Click(sender As System.Object, e As System.EventArgs) Handles btnRadioIdList_0000.Click, btnRadioIdList_0001.Click, btnRadioIdList_0002.Click, btnRadioIdList_0003.Click
         Dim tmp As Integer
 
         On Error GoTo ErrorExit
 
         ' Clicks are ignored while the application reports a nonzero busy state.
-        If AppState.BusyState <> 0 Then Exit Sub
+        If giPcProgramOptMask <> 0 Then Exit Sub
 
-        Call RadioIdListPage.ResetGridColor(False)
+        Call DmrRadioIdList.EndCellEdit(False)
 
         ' The designer Tags map the buttons to commands: Add 0, Insert 1, Delete 2, Delete All 3.
         ' A Tag outside 0 to 3 does nothing, and a non-numeric Tag jumps to ErrorExit.
@@ -60,90 +60,90 @@ ErrorExit:
 
         Select Case tmp
             Case 0
-                Call RadioIdListPage.AddRadioId()
+                Call DmrRadioIdList.AddEntry()
             Case 1
-                Call RadioIdListPage.InsertRadioId()
+                Call DmrRadioIdList.InsertEntry()
             Case 2
-                Call RadioIdListPage.DeleteRadioId()
+                Call DmrRadioIdList.DeleteEntry()
             Case 3
-                Call RadioIdListPage.DeleteAllRadioIds()
+                Call DmrRadioIdList.DeleteAllEntries()
         End Select
         Exit Sub
 
 ErrorExit:
         ' If the Tag cast failed, tmp is still 0 here.
-        AppLogger.LogError("frmRadioIdList->btnRadioIdList_Click 260918_234000  Error: " & tmp & "  261001_110610")
+        ShowErr("frmRadioIdList->btnRadioIdList_Click 260918_234000  Error: " & tmp & "  261001_110610")
     End Sub
 
-    Private Sub RadioIdListCtl_MouseEnter(sender As System.Object, e As System.EventArgs) Handles AddButton.MouseEnter, InsertButton.MouseEnter, DeleteButton.MouseEnter, DeleteAllButton.MouseEnter, RadioIdGrid.MouseEnter, InfoLabel.MouseEnter
+    Private Sub RadioIdListCtl_MouseEnter(sender As System.Object, e As System.EventArgs) Handles btnRadioIdList_0000.MouseEnter, btnRadioIdList_0001.MouseEnter, btnRadioIdList_0002.MouseEnter, btnRadioIdList_0003.MouseEnter, dgvRadioIdList_0000.MouseEnter, lblRadioIdList_1000.MouseEnter
         Dim tmp As Integer
 
         ' The grid's Tag "0" would clash with the Add button, so the grid is given 1001 below.
         tmp = Val(CType(sender, Control).Tag.ToString)
 
-        If sender Is InfoLabel Then
+        If sender Is lblRadioIdList_1000 Then
             tmp = 1000
-        ElseIf sender Is RadioIdGrid Then
+        ElseIf sender Is dgvRadioIdList_0000 Then
             tmp = 1001
         End If
 
-        Call RadioIdListPage.ClearPrevMouseEnterControl(tmp)
+        Call DmrRadioIdList.ShowButtonHint(tmp)
     End Sub
 
-    Private Sub RadioIdListCtl_MouseLeave(sender As System.Object, e As System.EventArgs) Handles AddButton.MouseLeave, InsertButton.MouseLeave, DeleteButton.MouseLeave, DeleteAllButton.MouseLeave, InfoLabel.MouseLeave
+    Private Sub RadioIdListCtl_MouseLeave(sender As System.Object, e As System.EventArgs) Handles btnRadioIdList_0000.MouseLeave, btnRadioIdList_0001.MouseLeave, btnRadioIdList_0002.MouseLeave, btnRadioIdList_0003.MouseLeave, lblRadioIdList_1000.MouseLeave
         ' The grid is left out of this list; its MouseLeave goes through GridMouseLeave instead.
-        Call RadioIdListPage.ShowMouseEnter("", -1)
+        Call DmrRadioIdList.ShowHint("", -1)
     End Sub
 
-    Private Sub dgvRadioIdList_0_CellClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles RadioIdGrid.CellClick
-        Call RadioIdListPage.GridCellClick(sender, e)
+    Private Sub dgvRadioIdList_0_CellClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvRadioIdList_0000.CellClick
+        Call DmrRadioIdList.OnGridCellClick(sender, e)
     End Sub
 
-    Private Sub dgvRadioIdList_0_MouseEnter(sender As Object, e As System.EventArgs) Handles RadioIdGrid.MouseEnter
-        Call RadioIdListPage.GridMouseEnter(sender, e)
+    Private Sub dgvRadioIdList_0_MouseEnter(sender As Object, e As System.EventArgs) Handles dgvRadioIdList_0000.MouseEnter
+        Call DmrRadioIdList.OnGridEnter(sender, e)
     End Sub
 
-    Private Sub dgvRadioIdList_0_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles RadioIdGrid.MouseMove
-        Call RadioIdListPage.GridMouseMove(sender, e)
+    Private Sub dgvRadioIdList_0_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles dgvRadioIdList_0000.MouseMove
+        Call DmrRadioIdList.OnGridMouseMove(sender, e)
     End Sub
 
-    Private Sub dgvRadioIdList_0_MouseLeave(sender As Object, e As System.EventArgs) Handles RadioIdGrid.MouseLeave
-        Call RadioIdListPage.GridMouseLeave(sender, e)
+    Private Sub dgvRadioIdList_0_MouseLeave(sender As Object, e As System.EventArgs) Handles dgvRadioIdList_0000.MouseLeave
+        Call DmrRadioIdList.OnGridLeave(sender, e)
     End Sub
 
-    Private Sub dgvRadioIdList_0_MouseClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles RadioIdGrid.MouseClick
-        Call RadioIdListPage.GridMouseClick(sender, e)
+    Private Sub dgvRadioIdList_0_MouseClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles dgvRadioIdList_0000.MouseClick
+        Call DmrRadioIdList.OnGridMouseClick(sender, e)
     End Sub
 
-    Private Sub dgvRadioIdList_0_Scroll(sender As Object, e As System.Windows.Forms.ScrollEventArgs) Handles RadioIdGrid.Scroll
-        Call RadioIdListPage.GridScroll(sender, e)
+    Private Sub dgvRadioIdList_0_Scroll(sender As Object, e As System.Windows.Forms.ScrollEventArgs) Handles dgvRadioIdList_0000.Scroll
+        Call DmrRadioIdList.OnGridScroll(sender, e)
     End Sub
 
-    Private Sub txtRadioIdList_1000_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles InputTextBox.KeyDown
-        Call RadioIdListPage.InputKeyDown(sender, e)
+    Private Sub txtRadioIdList_1000_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles txtRadioIdList_1000.KeyDown
+        Call DmrRadioIdList.OnEditorKeyDown(sender, e)
     End Sub
 
-    Private Sub txtRadioIdList_1000_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles InputTextBox.LostFocus
-        Call RadioIdListPage.InputLostFocus(sender, e)
+    Private Sub txtRadioIdList_1000_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtRadioIdList_1000.LostFocus
+        Call DmrRadioIdList.OnEditorLeave(sender, e)
     End Sub
 
-    Private Sub txtRadioIdList_1000_MouseEnter(sender As Object, e As System.EventArgs) Handles InputTextBox.MouseEnter
-        Call RadioIdListPage.InputMouseEnter(sender, e)
+    Private Sub txtRadioIdList_1000_MouseEnter(sender As Object, e As System.EventArgs) Handles txtRadioIdList_1000.MouseEnter
+        Call DmrRadioIdList.OnEditorEnter(sender, e)
     End Sub
 
 #End Region
 
     Private Sub frmRadioIdList_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         If mbRadioIdList_FormReady = True Then
-            RadioIdListPage.ResizePage(sender, e)
+            DmrRadioIdList.OnGridFormResize(sender, e)
         End If
     End Sub
 
     Private Sub frmRadioIdList_MouseClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseClick
-        Call RadioIdListPage.TakeFocus()
+        Call DmrRadioIdList.CommitPendingEdit()
     End Sub
 
-    Private Sub lblRadioIdList_1000_Click(sender As System.Object, e As System.EventArgs) Handles InfoLabel.Click
-        Call RadioIdListPage.TakeFocus()
+    Private Sub lblRadioIdList_1000_Click(sender As System.Object, e As System.EventArgs) Handles lblRadioIdList_1000.Click
+        Call DmrRadioIdList.CommitPendingEdit()
     End Sub
 End Class

@@ -12,36 +12,36 @@ Public Class frmDmrRxGroups
         ' even when setup is skipped. Any Resize raised before Load skips layout.
         mbDmrRxGroups_FormReady = True
 
-        If Not FeatureFlags.IsInitialized Then
+        If Not ExtConfigModule.ExtensionEnabled Then
             Return
         End If
 
         ' Every path after this call must reach EndSession, on success below and in the error
         ' handler.
-        Call AppState.BeginSession()
+        Call ProgramOptMask_Inc()
         ' If the icon file is missing from the startup folder, the error goes to the handler,
         ' which ends the session and logs it.
         Dim icoTemp As Icon = New Icon(Application.StartupPath & "\Icon.ico", 16, 16)
         Me.Icon = icoTemp
 
-        Call RxGroupsController.ResolveCtlsFromTypeMp()
+        Call DmrRxGroups.Initialize()
 
         btnDmrRxGroups_0000.Focus()
 
-        Call AppState.EndSession()
+        Call ProgramOptMask_Dec()
         Return
 
 ErrorHandler:
-        Call AppState.EndSession()
+        Call ProgramOptMask_Dec()
 
-        Call ErrorLogger.LogError(cMe)
+        Call ShowErr(cMe)
 
     End Sub
 
 
     Private Sub frmDmrRxGroups_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         ' Closing is cancelled for as long as CanClose is False.
-        If ShutdownGuard.CanClose Then
+        If DmrConfigModule.CanClose Then
         Else
             e.Cancel = True
         End If
@@ -62,31 +62,31 @@ ErrorHandler:
         ElseIf sender Is dgvDmrRxGroups_0002 Then
             lngTypeIx = 1004
         End If
-        Call RxGroupsController.ResolveCtlTextToTypeMp(lngTypeIx)
+        Call DmrRxGroups.ShowControlHint(lngTypeIx)
     End Sub
 
     Private Sub RxGroupsCtl_MouseLeave(sender As Object, e As EventArgs) Handles btnDmrRxGroups_0000.MouseLeave, btnDmrRxGroups_0001.MouseLeave, btnDmrRxGroups_0002.MouseLeave, btnDmrRxGroups_0007.MouseLeave, btnDmrRxGroups_0008.MouseLeave, dgvDmrRxGroups_0001.MouseLeave, dgvDmrRxGroups_0002.MouseLeave
         ' Leaving any of these controls restores the help text. The first grid is not in this
         ' list; its MouseLeave goes to Cell_MouseLeave.
-        Call RxGroupsController.RestoreTypeMpToMessageSetupCtlText("", -1)
+        Call DmrRxGroups.ShowHint("", -1)
     End Sub
 
     Private Sub dgvDmrRxGroups_0_MouseEnter(sender As Object, e As EventArgs) Handles dgvDmrRxGroups_0000.MouseEnter
-        Call RxGroupsController.ResolveCtlTextToTypeMp(1002)
+        Call DmrRxGroups.ShowControlHint(1002)
     End Sub
     Private Sub dgvDmrRxGroups_0_MouseMove(sender As Object, e As MouseEventArgs) Handles dgvDmrRxGroups_0000.MouseMove
-        Call RxGroupsController.Cell_MouseMove(sender, e)
+        Call DmrRxGroups.OnHeaderMouseMove(sender, e)
     End Sub
     Private Sub dgvDmrRxGroups_0_MouseLeave(sender As Object, e As EventArgs) Handles dgvDmrRxGroups_0000.MouseLeave
-        Call RxGroupsController.Cell_MouseLeave(sender, e)
+        Call DmrRxGroups.OnGridMouseLeave(sender, e)
     End Sub
     Private Sub dgvDmrRxGroups_0_SelectionChanged(sender As Object, e As EventArgs) Handles dgvDmrRxGroups_0000.SelectionChanged
-        Call RxGroupsController.DmrRxGroups_SelectionChanged()
+        Call DmrRxGroups.OnSelectionChanged()
     End Sub
 
     Private Sub frmDmrRxGroups_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         ' This runs each time the form is activated, not only the first time.
-        Call RxGroupsController.DmrRxGroups_Visible()
+        Call DmrRxGroups.OnFormActivated()
 
     End Sub
     Private Sub btnDmrRxGroups_Click(sender As Object, e As EventArgs) Handles btnDmrRxGroups_0000.Click, btnDmrRxGroups_0001.Click, btnDmrRxGroups_0002.Click, btnDmrRxGroups_0007.Click, btnDmrRxGroups_0008.Click
@@ -97,85 +97,85 @@ ErrorHandler:
         On Error GoTo ErrorHandler
 
         ' Clicks are ignored while BusyState is non-zero.
-        If AppState.BusyState <> 0 Then
+        If giPcProgramOptMask <> 0 Then
             Return
         End If
 
         ' This runs for every button before the action is chosen.
-        Call RxGroupsController.RxGroupsCtl_Click(False)
+        Call DmrRxGroups.EndEdit(False)
 
         ' Tags 0, 1, 2, 7 and 8 come from the designer. Any other Tag only runs the shared call
         ' above.
         intTag = CInt(CType(sender, Button).Tag)
         Select Case intTag
             Case 0
-                Call RxGroupsController.DmrRxGroups_Add()
+                Call DmrRxGroups.AddEntry()
             Case 1
-                Call RxGroupsController.DmrRxGroups_Insert()
+                Call DmrRxGroups.InsertEntry()
             Case 2
-                Call RxGroupsController.DmrRxGroups_Delete()
+                Call DmrRxGroups.DeleteEntry()
 
             Case 7
-                Call RxGroupsController.DmrRxGroups_JoinTo()
+                Call DmrRxGroups.AddMemberFromPool()
             Case 8
-                Call RxGroupsController.DmrRxGroups_RemoveFrom()
+                Call DmrRxGroups.DeleteMember()
 
         End Select
         Return
 
 ErrorHandler:
         ' intTag is still 0 if the error happens before it is assigned.
-        Call ErrorLogger.LogError(cMe & "  Error: " & intTag & "  261001_090803")
+        Call ShowErr(cMe & "  Error: " & intTag & "  261001_090803")
 
     End Sub
     Private Sub dgvDmrRxGroups_0_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvDmrRxGroups_0000.CellClick
-        Call RxGroupsController.Cell_Click(sender, e)
+        Call DmrRxGroups.OnCellClick(sender, e)
     End Sub
     Private Sub dgvDmrRxGroups_0_MouseClick(sender As Object, e As MouseEventArgs) Handles dgvDmrRxGroups_0000.MouseClick
-        Call RxGroupsController.Cell_MouseClick(sender, e)
+        Call DmrRxGroups.OnGridMouseClick(sender, e)
     End Sub
     Private Sub dgvDmrRxGroups_0_Scroll(sender As Object, e As ScrollEventArgs) Handles dgvDmrRxGroups_0000.Scroll
-        Call RxGroupsController.DgvDmrRxGroups_Scroll(sender, e)
+        Call DmrRxGroups.OnGridScroll(sender, e)
     End Sub
 
     Private Sub txtDmrRxGroups_1000_KeyDown(sender As Object, e As KeyEventArgs) Handles txtDmrRxGroups_1000.KeyDown
-        Call RxGroupsController.CellTextBox_KeyDown(sender, e)
+        Call DmrRxGroups.OnEditKeyDown(sender, e)
     End Sub
     Private Sub txtDmrRxGroups_1000_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDmrRxGroups_1000.LostFocus
-        Call RxGroupsController.CellTextBox_LostFocus(sender, e)
+        Call DmrRxGroups.OnEditLostFocus(sender, e)
     End Sub
     Private Sub txtDmrRxGroups_1000_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDmrRxGroups_1000.MouseEnter
-        Call RxGroupsController.CellTextBox_MouseEnter(sender, e)
+        Call DmrRxGroups.OnEditEnter(sender, e)
     End Sub
 
     Private Sub frmDmrRxGroups_MouseClick(sender As Object, e As MouseEventArgs) Handles Me.MouseClick
-        Call RxGroupsController.DmRxGroups_MouseClick()
+        Call DmrRxGroups.CommitPendingEdit()
 
     End Sub
     Private Sub lblDmrRxGroups_1000_Click(sender As Object, e As EventArgs) Handles lblDmrRxGroups_1000.Click
-        Call RxGroupsController.DmRxGroups_MouseClick()
+        Call DmrRxGroups.CommitPendingEdit()
 
     End Sub
 
     Private Sub dgvDmrRxGroups_Detail_MouseDown(sender As Object, e As MouseEventArgs) Handles dgvDmrRxGroups_0001.MouseDown, dgvDmrRxGroups_0002.MouseDown
 
-        Call RxGroupsController.Cell_MouseDown(sender, e)
+        Call DmrRxGroups.OnDetailMouseDown(sender, e)
 
     End Sub
     Private Sub dgvDmrRxGroups_Detail_MouseUp(sender As Object, e As MouseEventArgs) Handles dgvDmrRxGroups_0001.MouseUp, dgvDmrRxGroups_0002.MouseUp
 
-        Call RxGroupsController.Cell_MouseUp(sender, e)
+        Call DmrRxGroups.OnDetailMouseUp(sender, e)
 
     End Sub
 
     Private Sub dgvDmrRxGroups_Detail_MouseMove(sender As Object, e As MouseEventArgs) Handles dgvDmrRxGroups_0001.MouseMove, dgvDmrRxGroups_0002.MouseMove
 
-        Call RxGroupsController.Cell_DetailMouseMove(sender, e)
+        Call DmrRxGroups.OnDetailMouseMove(sender, e)
 
     End Sub
     Private Sub frmDmrRxGroups_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         If mbDmrRxGroups_FormReady Then
-            Call RxGroupsController.MessageSetup_Layout(sender, e)
+            Call DmrRxGroups.OnFormResize(sender, e)
         End If
 
     End Sub

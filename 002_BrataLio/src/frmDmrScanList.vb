@@ -10,8 +10,8 @@ Public Class frmDmrScanList
 
         ' This exit comes before BeginSession, so no EndSession is owed. The icon and grid loading
         ' are skipped.
-        If ModeGate.IsInitialized = False Then Exit Sub
-        Call AppState.BeginSession()
+        If ExtConfigModule.ExtensionEnabled = False Then Exit Sub
+        Call ProgramOptMask_Inc()
 
         'Load form icon
         Dim myIcon As Icon = New Icon(Application.StartupPath & "\Icon.ico", 16, 16)
@@ -19,26 +19,26 @@ Public Class frmDmrScanList
         ' loads.
         Me.Icon = myIcon
 
-        Call ScanListPage.XPC_MF_Load()
+        Call DmrScanListModule.Initialize()
 
-        Call ScanListPage.XPC_SL_Load(False)
+        Call DmrScanListModule.CommitEdit(False)
 
         '在Load完所有控制項后, 有时focus 在 DataGridView上时, Enter Key会gen一个DoubleClick event 到 DataGridView, 因此在此指定focus
         'Focus of DMRScanList buttons
         btnDmrScanList_0000.Focus()
 
         ' EndSession runs on both the normal path and the error path, to pair with BeginSession.
-        Call AppState.EndSession()
+        Call ProgramOptMask_Dec()
         Exit Sub
 
 ErrHandler:
-        Call AppState.EndSession()
-        Call AppLogger.LogError("frmDmrScanList->frmDmrScanList_Load  261001_090804")
+        Call ProgramOptMask_Dec()
+        Call ShowErr("frmDmrScanList->frmDmrScanList_Load  261001_090804")
     End Sub
 
     Private Sub frmDmrScanList_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         ' Any close request is cancelled while CanClose is False.
-        If DelayUtil.CanClose = False Then e.Cancel = True
+        If DmrConfigModule.CanClose = False Then e.Cancel = True
 
     End Sub
 
@@ -49,7 +49,7 @@ ErrHandler:
     Private Sub frmDmrScanList_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
 
         ' Activated is raised each time the window regains focus, not only on first show.
-        Call ScanListPage.XPC_MF_MainTaskBar()
+        Call DmrScanListModule.OnFormActivated()
     End Sub
 
     Private Sub btnDmrScanList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _
@@ -72,27 +72,27 @@ ErrHandler:
 
         ' Clicks are dropped while BusyState is non-zero, so one action cannot start inside
         ' another.
-        If AppState.BusyState <> 0 Then Exit Sub
+        If giPcProgramOptMask <> 0 Then Exit Sub
 
         ' Every button action first runs the same XPC_SL_Load(False) call that Load makes.
-        Call ScanListPage.XPC_SL_Load(False)
+        Call DmrScanListModule.CommitEdit(False)
 
         ' The designer Tags "0" to "4" select the action below. A Tag outside that range does
         ' nothing.
         nID = CInt(CType(sender, Button).Tag)
 
         Select Case nID
-            Case 0 : Call ScanListPage.XPS_SL_New()
-            Case 1 : Call ScanListPage.XPS_SL_Insert()
-            Case 2 : Call ScanListPage.XPS_SL_Delete()
-            Case 3 : Call ScanListPage.XPS_SL_BTN_Add()
-            Case 4 : Call ScanListPage.XPS_SL_BTN_Remove()
+            Case 0 : Call DmrScanListModule.AddScanList()
+            Case 1 : Call DmrScanListModule.InsertScanList()
+            Case 2 : Call DmrScanListModule.DeleteScanList()
+            Case 3 : Call DmrScanListModule.AddChannelFromPool()
+            Case 4 : Call DmrScanListModule.DeleteMemberChannel()
         End Select
         Exit Sub
 
 ErrHandler:
         ' If the error happens before the Tag is read, nID is still 0 in this message.
-        Call AppLogger.LogError("frmDmrScanList->btnDmrScanList_Click 260920_120000  Error: " & nID & "  261001_090806")
+        Call ShowErr("frmDmrScanList->btnDmrScanList_Click 260920_120000  Error: " & nID & "  261001_090806")
     End Sub
 
     Private Sub ScanListCtl_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _
@@ -116,7 +116,7 @@ ErrHandler:
             nID = 1004
         End If
 
-        Call ScanListPage.XPS_SL_MouseEnter(nID)
+        Call DmrScanListModule.ShowButtonHint(nID)
     End Sub
 
     Private Sub ScanListCtl_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles _
@@ -129,7 +129,7 @@ ErrHandler:
         dgvDmrScanList_0002.MouseLeave
 
         ' Every leave handled here passes an empty text and -1, whichever control raised it.
-        Call ScanListPage.XPS_SL_MouseLeave("", -1)
+        Call DmrScanListModule.ShowHint("", -1)
     End Sub
 
     Private Sub dgvSL_0_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles _
@@ -137,101 +137,101 @@ ErrHandler:
 
         ' Grid 0000 has Tag "0", the same as the New button, so it uses its own handler and passes
         ' 1002.
-        Call ScanListPage.XPS_SL_MouseEnter(1002)
+        Call DmrScanListModule.ShowButtonHint(1002)
     End Sub
 
     Private Sub dgvSL_0_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles _
        dgvDmrScanList_0000.CellClick
 
-        Call ScanListPage.XPS_SL_CellClick(sender, e)
+        Call DmrScanListModule.OnSlotCellClick(sender, e)
     End Sub
 
     Private Sub dgvSL_0_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles _
        dgvDmrScanList_0000.MouseMove
 
-        Call ScanListPage.XPS_SL_MouseMove(sender, e)
+        Call DmrScanListModule.OnSlotGridMouseMove(sender, e)
     End Sub
 
     Private Sub dgvSL_0_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _
        dgvDmrScanList_0000.MouseLeave
 
-        Call ScanListPage.XPS_SL_Grid_MouseLeave(sender, e)
+        Call DmrScanListModule.OnSlotGridMouseLeave(sender, e)
     End Sub
 
     Private Sub dgvSL_0_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles _
        dgvDmrScanList_0000.MouseClick
 
-        Call ScanListPage.XPS_SL_MouseClick(sender, e)
+        Call DmrScanListModule.OnSlotGridMouseClick(sender, e)
     End Sub
 
     Private Sub dgvSL_0_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles _
        dgvDmrScanList_0000.Scroll
 
-        Call ScanListPage.XPS_SL_Scroll(sender, e)
+        Call DmrScanListModule.OnSlotGridScroll(sender, e)
     End Sub
 
     Private Sub dgvSL_0_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles _
        dgvDmrScanList_0000.SelectionChanged
 
-        Call ScanListPage.XPS_SL_SelectionChanged()
+        Call DmrScanListModule.OnSlotSelectionChanged()
     End Sub
 
     Private Sub dgvSL_1_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles _
        dgvDmrScanList_0001.CellClick
 
-        Call ScanListPage.XPS_SL_Detail_CellClick(sender, e)
+        Call DmrScanListModule.OnMemberCellClick(sender, e)
     End Sub
 
     Private Sub dgvSL_Detail_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles _
    dgvDmrScanList_0001.MouseMove, _
    dgvDmrScanList_0002.MouseMove
 
-        Call ScanListPage.XPS_SL_Detail_MouseMove(sender, e)
+        Call DmrScanListModule.OnDetailMouseMove(sender, e)
     End Sub
 
     Private Sub dgvSL_2_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles _
         dgvDmrScanList_0002.CellDoubleClick
 
-        Call ScanListPage.XPS_SL_Detail_CellDoubleClick(sender, e)
+        Call DmrScanListModule.OnPoolCellDoubleClick(sender, e)
     End Sub
 
 
     Private Sub txtSL_1000_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles _
         txtDmrScanList_1000.KeyDown
 
-        Call ScanListPage.XPS_SL_txtBox_KeyDown(sender, e)
+        Call DmrScanListModule.OnEditorKeyDown(sender, e)
     End Sub
 
     Private Sub txtSL_1000_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles _
     txtDmrScanList_1000.LostFocus
 
-        Call ScanListPage.XPS_SL_txtBox_LostFocus(sender, e)
+        Call DmrScanListModule.OnEditorLostFocus(sender, e)
     End Sub
 
     Private Sub txtSL_1000_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles _
         txtDmrScanList_1000.MouseEnter
 
-        Call ScanListPage.XPS_SL_txtBox_MouseEnter(sender, e)
+        Call DmrScanListModule.MarkHoverPending(sender, e)
     End Sub
 
     Private Sub cboSL_1000_DropDownClosed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _
         cboDmrScanList_1000.DropDownClosed
 
-        Call ScanListPage.XPS_SL_cboBox_DropDownClosed(sender, e)
+        Call DmrScanListModule.OnComboDropDownClosed(sender, e)
 
     End Sub
 
     Private Sub cboSL_1000_SelChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _
         cboDmrScanList_1000.SelectedIndexChanged
 
-        Call ScanListPage.XPS_SL_cboBox_SelChanged(sender, e)
+        Call DmrScanListModule.OnPriorityComboChanged(sender, e)
 
     End Sub
 
     Private Sub cboSL_1000_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _
         cboDmrScanList_1000.LostFocus
 
-        Call ScanListPage.XPS_SL_cboBox_LostFocus(sender, e)
+        Call DmrScanListModule.OnComboLostFocus(sender, e)
 
     End Sub
 
@@ -239,7 +239,7 @@ ErrHandler:
         MyBase.Resize
 
         If mbDmrScanList_FormReady = False Then Exit Sub
-        Call ScanListPage.XPS_SL_FormResize(sender, e)
+        Call DmrScanListModule.OnFormResize(sender, e)
     End Sub
 
 
@@ -247,13 +247,13 @@ ErrHandler:
         MyBase.MouseClick
 
         ' A click on the bare form resets the task bar flag, the same as a click on the label.
-        Call ScanListPage.XPS_MF_MainTaskBar_ResetFlag()
+        Call DmrScanListModule.CommitPendingEdit()
 
     End Sub
 
     Private Sub lblSL_1000_Click(sender As Object, e As EventArgs) Handles lblDmrScanList_1000.Click
 
-        Call ScanListPage.XPS_MF_MainTaskBar_ResetFlag()
+        Call DmrScanListModule.CommitPendingEdit()
 
     End Sub
 

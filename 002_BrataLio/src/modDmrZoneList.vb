@@ -112,22 +112,22 @@ Friend Module DmrZoneList
         Dim e_GetStr As String
         On Error GoTo ErrEnd
 
-        e_GetStr = IniFile.ReadIniValue("DMR_ExtSet", "DmrZone_MaxCnt")
+        e_GetStr = ReadIni("DMR_ExtSet", "DmrZone_MaxCnt")
         If IsNumeric(e_GetStr) Then MaxZoneCount = CInt(e_GetStr)
         ' Out-of-range values fall back to the hard limit of 128, not to the initial 8. A value
         ' that is not numeric keeps the current setting.
         If MaxZoneCount < 1 OrElse MaxZoneCount > DMRZL_ZONE_MAX Then MaxZoneCount = DMRZL_ZONE_MAX
 
-        e_GetStr = IniFile.ReadIniValue("DMR_ExtSet", "DmrZone_MemberMax")
+        e_GetStr = ReadIni("DMR_ExtSet", "DmrZone_MemberMax")
         If IsNumeric(e_GetStr) Then MaxMemberCount = CInt(e_GetStr)
         If MaxMemberCount < 1 OrElse MaxMemberCount > DMRZL_MEMBER_MAX Then MaxMemberCount = DMRZL_MEMBER_MAX
 
-        e_GetStr = IniFile.ReadIniValue("DMR_ExtSet", "DmrZone_ChNum")
+        e_GetStr = ReadIni("DMR_ExtSet", "DmrZone_ChNum")
         If IsNumeric(e_GetStr) Then ChannelCount = CInt(e_GetStr)
         ' There is no upper bound here; only values below 1 are replaced.
         If ChannelCount < 1 Then ChannelCount = DMRZL_MEMBER_MAX
 
-        e_GetStr = IniFile.ReadIniValue("DMR_ExtSet", "DmrZone_VfoNum")
+        e_GetStr = ReadIni("DMR_ExtSet", "DmrZone_VfoNum")
         If IsNumeric(e_GetStr) Then VfoCount = CInt(e_GetStr)
         If VfoCount < 0 Then VfoCount = 0
 
@@ -135,7 +135,7 @@ Friend Module DmrZoneList
         Exit Function
 
 ErrEnd:
-        ErrorHint.ShowErrorHint("modDmrZoneList->DmrZoneList_Get_ExtCfg  261001_091449")
+        ShowErr("modDmrZoneList->DmrZoneList_Get_ExtCfg  261001_091449")
         LoadExtConfig = False
 
     End Function
@@ -159,7 +159,7 @@ ErrEnd:
         Dim c_hit As Integer = &HFFFF
 
         For i = 0 To iLen - 1
-            k = SoftAdjModule.FlashImage(iAddr + i)
+            k = gbytMcuFlash(iAddr + i)
             c_hit = c_hit Xor (k << 8)
             For j = 1 To 8
                 If (c_hit And &H8000) <> 0 Then
@@ -174,7 +174,7 @@ ErrEnd:
         Exit Function
 
 ErrEnd:
-        ErrorHint.ShowErrorHint("modDmrZoneList->DmrZoneList_Crc16  261001_091450")
+        ShowErr("modDmrZoneList->DmrZoneList_Crc16  261001_091450")
         ' 0 is returned on error, so a header check made after a read error fails unless the
         ' stored CRC happens to be 0.
         ComputeCrc16 = 0
@@ -203,7 +203,7 @@ ErrEnd:
         ' The flag is set before the file is read, so a failed or invalid read is not retried. The
         ' address chosen here stays until the flag is cleared.
         PoolAddressLoaded = True
-        e_GetStr = IniFile.ReadIniValue("DMR_ExtSet", "DmrZone_FirAddr")
+        e_GetStr = ReadIni("DMR_ExtSet", "DmrZone_FirAddr")
         ' Option Compare Text makes this comparison ignore case.
         If e_GetStr <> "Error" Then
             ' Only an 8-character hex value up to 0xFFFFFF is accepted; anything else falls back
@@ -261,7 +261,7 @@ ErrEnd:
         Return True
 
 Err_End:
-        ErrorHint.ShowErrorHint("modDmrZoneList->DmrZoneList_CheckProduct  261001_091451")
+        ShowErr("modDmrZoneList->DmrZoneList_CheckProduct  261001_091451")
         IsPoolCapacityOk = False
     End Function
 
@@ -284,7 +284,7 @@ Err_End:
         Exit Function
 
 Err_End:
-        ErrorHint.ShowErrorHint("modDmrZoneList->DmrZoneList_UsedSlotCnt  261001_091452")
+        ShowErr("modDmrZoneList->DmrZoneList_UsedSlotCnt  261001_091452")
         GetUsedSlotCount = 0
     End Function
 
@@ -307,7 +307,7 @@ Err_End:
         Return True
 
 Err_End:
-        ErrorHint.ShowErrorHint("modDmrZoneList->DmrZoneList_GetMapping  261001_091453")
+        ShowErr("modDmrZoneList->DmrZoneList_GetMapping  261001_091453")
         Return False
     End Function
 
@@ -332,18 +332,18 @@ Err_End:
         For i = 0 To MaxZoneCount - 1
             ofsp = ZoneRecordAddress(i)
             '終端検出
-            If SoftAdjModule.FlashImage(ofsp + DMRZL_OFF_FLAG) <> DMRZL_FLAG Then
+            If gbytMcuFlash(ofsp + DMRZL_OFF_FLAG) <> DMRZL_FLAG Then
                 Exit For
             End If
             '区域名
-            ZoneNames(i) = RadioInfoScreen.ReadBufferString(ofsp + DMRZL_OFF_NAME, DMRZL_NAME_CHAR_CNT)
+            ZoneNames(i) = DatToShowInfo(ofsp + DMRZL_OFF_NAME, DMRZL_NAME_CHAR_CNT)
             'N
-            cntTmp = SoftAdjModule.FlashImage(ofsp + DMRZL_OFF_N) + (SoftAdjModule.FlashImage(ofsp + DMRZL_OFF_N + 1) * &H100)
+            cntTmp = gbytMcuFlash(ofsp + DMRZL_OFF_N) + (gbytMcuFlash(ofsp + DMRZL_OFF_N + 1) * &H100)
             If cntTmp < 0 Then cntTmp = 0
             If cntTmp > DMRZL_MEMBER_MAX Then cntTmp = DMRZL_MEMBER_MAX
             ZoneMemberCounts(i) = cntTmp
             'Control Channel ID(1Bytes)
-            ZoneVfos(i) = SoftAdjModule.FlashImage(ofsp + DMRZL_OFF_VFO)
+            ZoneVfos(i) = gbytMcuFlash(ofsp + DMRZL_OFF_VFO)
             '実態カウント
             ZoneCount = i + 1
         Next
@@ -366,7 +366,7 @@ Err_End:
         Return True
 
 Err_End:
-        ErrorHint.ShowErrorHint("modDmrZoneList->DmrZoneList_BufToCfg  261001_091454")
+        ShowErr("modDmrZoneList->DmrZoneList_BufToCfg  261001_091454")
         IsConfigLoaded = False
         Return False
     End Function
@@ -394,8 +394,8 @@ Err_End:
         ' overlap no slot is overwritten before it has been moved.
         For x As Integer = GetUsedSlotCount() - 1 To n Step -1
             lngPtr = PoolFirstAddress + (x * 2)
-            SoftAdjModule.FlashImage(lngPtr + iSlots * 2) = SoftAdjModule.FlashImage(lngPtr)
-            SoftAdjModule.FlashImage(lngPtr + iSlots * 2 + 1) = SoftAdjModule.FlashImage(lngPtr + 1)
+            gbytMcuFlash(lngPtr + iSlots * 2) = gbytMcuFlash(lngPtr)
+            gbytMcuFlash(lngPtr + iSlots * 2 + 1) = gbytMcuFlash(lngPtr + 1)
         Next
         'mapping更新
         For i = iFromZone + 1 To ZoneCount - 1
@@ -406,7 +406,7 @@ Err_End:
         Return True
 
 Err_End:
-        ErrorHint.ShowErrorHint("modDmrZoneList->DmrZoneList_ShiftTail  261001_091455")
+        ShowErr("modDmrZoneList->DmrZoneList_ShiftTail  261001_091455")
         Return False
     End Function
 
@@ -428,12 +428,12 @@ Err_End:
 
         'メンバー情報を保持しているスロットをローカルバッファにコピー
         For i = 0 To DMRZL_OFS_POOL_LAST
-            memAll(i) = SoftAdjModule.FlashImage(PoolFirstAddress + i)
+            memAll(i) = gbytMcuFlash(PoolFirstAddress + i)
         Next
         ' メンバー情報領域をクリア(一応) 0xffffでクリア
         For ptr = PoolFirstAddress To PoolFirstAddress + DMRZL_OFS_POOL_LAST Step 2
-            SoftAdjModule.FlashImage(ptr) = &HFF
-            SoftAdjModule.FlashImage(ptr + 1) = &HFF
+            gbytMcuFlash(ptr) = &HFF
+            gbytMcuFlash(ptr + 1) = &HFF
         Next
         'プール上に圧縮して書き戻し
         ptr = 0
@@ -451,8 +451,8 @@ Err_End:
                 ' stored as 2C 01.
                 wrk = memAll((((p_FromOfs + j) * 2)))
                 wrk += (memAll((p_FromOfs + j) * 2 + 1)) * &H100
-                SoftAdjModule.FlashImage(GetSlotAddress(ptr)) = CByte(wrk Mod &H100)
-                SoftAdjModule.FlashImage(GetSlotAddress(ptr) + 1) = CByte(wrk \ &H100)
+                gbytMcuFlash(GetSlotAddress(ptr)) = CByte(wrk Mod &H100)
+                gbytMcuFlash(GetSlotAddress(ptr) + 1) = CByte(wrk \ &H100)
                 ptr += 1
             Next
             ZoneSlotStarts(i) = ptr - ZoneMemberCounts(i)
@@ -461,7 +461,7 @@ Err_End:
         Return True
 
 Err_End:
-        ErrorHint.ShowErrorHint("modDmrZoneList->DmrZoneList_CompactPool  261001_091456")
+        ShowErr("modDmrZoneList->DmrZoneList_CompactPool  261001_091456")
         Return False
     End Function
 
@@ -479,26 +479,26 @@ Err_End:
             ' 区域レコードをクリア
             For j = 0 To DMRZL_OFF_FLAG
                 ' Clearing the whole record first leaves unused bytes 0x15 to 0x1E at 0xFF.
-                SoftAdjModule.FlashImage(ofsp + j) = &HFF
+                gbytMcuFlash(ofsp + j) = &HFF
             Next
-            RadioInfoScreen.WriteEncodedString(ZoneNames(i), ofsp + DMRZL_OFF_NAME, DMRZL_NAME_CHAR_CNT, DMRZL_ZONE_MAX)
+            ShowInfoToDat(ZoneNames(i), ofsp + DMRZL_OFF_NAME, DMRZL_NAME_CHAR_CNT, DMRZL_ZONE_MAX)
             '区域内成員数(N)
-            SoftAdjModule.FlashImage(ofsp + DMRZL_OFF_N) = CByte(ZoneMemberCounts(i) Mod &H100)
-            SoftAdjModule.FlashImage(ofsp + DMRZL_OFF_N + 1) = CByte(ZoneMemberCounts(i) \ &H100)
+            gbytMcuFlash(ofsp + DMRZL_OFF_N) = CByte(ZoneMemberCounts(i) Mod &H100)
+            gbytMcuFlash(ofsp + DMRZL_OFF_N + 1) = CByte(ZoneMemberCounts(i) \ &H100)
             '先頭slot番号
-            SoftAdjModule.FlashImage(ofsp + DMRZL_OFF_START) = CByte(ZoneSlotStarts(i) Mod &H100)
-            SoftAdjModule.FlashImage(ofsp + DMRZL_OFF_START + 1) = CByte(ZoneSlotStarts(i) \ &H100)
+            gbytMcuFlash(ofsp + DMRZL_OFF_START) = CByte(ZoneSlotStarts(i) Mod &H100)
+            gbytMcuFlash(ofsp + DMRZL_OFF_START + 1) = CByte(ZoneSlotStarts(i) \ &H100)
             'Control Channel ID(1Bytes)
-            SoftAdjModule.FlashImage(ofsp + DMRZL_OFF_VFO) = CByte(ZoneVfos(i) And &HFF)
+            gbytMcuFlash(ofsp + DMRZL_OFF_VFO) = CByte(ZoneVfos(i) And &HFF)
             '区域レコードフラグ
-            SoftAdjModule.FlashImage(ofsp + DMRZL_OFF_FLAG) = DMRZL_FLAG
+            gbytMcuFlash(ofsp + DMRZL_OFF_FLAG) = DMRZL_FLAG
         Next
 
         '未設定部分をクリア
         For i = ZoneCount To DMRZL_ZONE_MAX - 1
             ofsp = ZoneRecordAddress(i)
             For j = 0 To DMRZL_OFF_FLAG
-                SoftAdjModule.FlashImage(ofsp + j) = &HFF
+                gbytMcuFlash(ofsp + j) = &HFF
             Next
         Next
 
@@ -509,7 +509,7 @@ Err_End:
         Return True
 
 Err_End:
-        ErrorHint.ShowErrorHint("modDmrZoneList->DmrZoneList_SyncRecords  261001_091457")
+        ShowErr("modDmrZoneList->DmrZoneList_SyncRecords  261001_091457")
         Return False
     End Function
 
@@ -527,49 +527,49 @@ Err_End:
 
         '未設定部分をクリア
         For i = 0 To DMRZL_OFF_FLAG
-            SoftAdjModule.FlashImage(i_orgs + i) = &HFF
+            gbytMcuFlash(i_orgs + i) = &HFF
         Next
         'Flag
-        SoftAdjModule.FlashImage(i_orgs) = DMRZL_FLAG
+        gbytMcuFlash(i_orgs) = DMRZL_FLAG
         '管理情報(1)
-        SoftAdjModule.FlashImage(i_orgs + 1) = 1
+        gbytMcuFlash(i_orgs + 1) = 1
         '区域レコード数(N)
-        SoftAdjModule.FlashImage(i_orgs + 2) = CByte(ZoneCount Mod &H100)
-        SoftAdjModule.FlashImage(i_orgs + 3) = CByte(ZoneCount \ &H100)
+        gbytMcuFlash(i_orgs + 2) = CByte(ZoneCount Mod &H100)
+        gbytMcuFlash(i_orgs + 3) = CByte(ZoneCount \ &H100)
 
         '区域内最大成員数（M)
-        SoftAdjModule.FlashImage(i_orgs + 4) = CByte(MaxMemberCount Mod &H100)
-        SoftAdjModule.FlashImage(i_orgs + 5) = CByte(MaxMemberCount \ &H100)
+        gbytMcuFlash(i_orgs + 4) = CByte(MaxMemberCount Mod &H100)
+        gbytMcuFlash(i_orgs + 5) = CByte(MaxMemberCount \ &H100)
         '使用スロット数
-        SoftAdjModule.FlashImage(i_orgs + 6) = CByte(GetUsedSlotCount() Mod &H100)
-        SoftAdjModule.FlashImage(i_orgs + 7) = CByte(GetUsedSlotCount() \ &H100)
+        gbytMcuFlash(i_orgs + 6) = CByte(GetUsedSlotCount() Mod &H100)
+        gbytMcuFlash(i_orgs + 7) = CByte(GetUsedSlotCount() \ &H100)
         '成員数格納形式(X)
-        SoftAdjModule.FlashImage(i_orgs + 8) = 0
-        SoftAdjModule.FlashImage(i_orgs + 9) = &H18       '固定
+        gbytMcuFlash(i_orgs + 8) = 0
+        gbytMcuFlash(i_orgs + 9) = &H18       '固定
         '最大Ch番号
         i_crc = DmrChannelModule.FindMaxChannelNo()
-        SoftAdjModule.FlashImage(i_orgs + 10) = CByte(i_crc Mod &H100)
-        SoftAdjModule.FlashImage(i_orgs + 11) = CByte(i_crc \ &H100)
+        gbytMcuFlash(i_orgs + 10) = CByte(i_crc Mod &H100)
+        gbytMcuFlash(i_orgs + 11) = CByte(i_crc \ &H100)
 
         '同一ファイルフラグis 拡張設定定記述確認 4bytes
-        strTmp = IniFile.ReadIniValue("DMR_ExtSet", "DMR_SameFileFlag")
+        strTmp = ReadIni("DMR_ExtSet", "DMR_SameFileFlag")
         ' Characters 10 to 17 of the value are read as four pairs of hex digits and become header
         ' bytes 12 to 15, in that order. If the value has fewer than 17 characters, those bytes
         ' stay 0xFF.
         If Len(strTmp) >= 17 Then
             strTmp = Mid(strTmp, 10, 8)
             For i = 0 To 3
-                SoftAdjModule.FlashImage(i_orgs + 12 + i) = CByte(Val("&H" & Mid(strTmp, (i * 2) + 1, 2)))
+                gbytMcuFlash(i_orgs + 12 + i) = CByte(Val("&H" & Mid(strTmp, (i * 2) + 1, 2)))
             Next
         End If
         '区域設定データCRC16
         i_crc = ComputeCrc16(i_orgs, 30)
-        SoftAdjModule.FlashImage(i_orgs + 30) = CByte(i_crc Mod &H100)
-        SoftAdjModule.FlashImage(i_orgs + 31) = CByte(i_crc \ &H100)
+        gbytMcuFlash(i_orgs + 30) = CByte(i_crc Mod &H100)
+        gbytMcuFlash(i_orgs + 31) = CByte(i_crc \ &H100)
         Return True
 
 Err_End:
-        ErrorHint.ShowErrorHint("modDmrZoneList->DmrZoneList_SyncHeader  261001_091458")
+        ShowErr("modDmrZoneList->DmrZoneList_SyncHeader  261001_091458")
         Return False
     End Function
 
@@ -585,40 +585,40 @@ Err_End:
         Call LoadPoolAddress()
         i_orgs = PoolFirstAddress + DMRZL_OFS_HDR_FIR
         'Flag
-        If SoftAdjModule.FlashImage(i_orgs) <> DMRZL_FLAG Then
+        If gbytMcuFlash(i_orgs) <> DMRZL_FLAG Then
             IsHeaderValid = False
             Exit Function
         End If
         '管理情報(1)
-        If SoftAdjModule.FlashImage(i_orgs + 1) <> 1 Then
+        If gbytMcuFlash(i_orgs + 1) <> 1 Then
             IsHeaderValid = False
             Exit Function
         End If
         '区域設定データCRC16
-        If SoftAdjModule.FlashImage(i_orgs + 30) + SoftAdjModule.FlashImage(i_orgs + 31) * &H100 <> ComputeCrc16(i_orgs, 30) Then
+        If gbytMcuFlash(i_orgs + 30) + gbytMcuFlash(i_orgs + 31) * &H100 <> ComputeCrc16(i_orgs, 30) Then
             IsHeaderValid = False
             Exit Function
         End If
         '同一ファイルフラグis 拡張設定定記述確認
-        strTmp = IniFile.ReadIniValue("DMR_ExtSet", "DMR_SameFileFlag")
+        strTmp = ReadIni("DMR_ExtSet", "DMR_SameFileFlag")
         ' With a value shorter than 17 characters, bytes 12 to 15 are not compared at all.
         If Len(strTmp) >= 17 Then
             strTmp = Mid(strTmp, 10, 8)
             For i = 0 To 3
-                If SoftAdjModule.FlashImage(i_orgs + 12 + i) <> CInt(Val("&H" & Mid(strTmp, (i * 2) + 1, 2))) Then
+                If gbytMcuFlash(i_orgs + 12 + i) <> CInt(Val("&H" & Mid(strTmp, (i * 2) + 1, 2))) Then
                     IsHeaderValid = False
                     Exit Function
                 End If
             Next
         End If
-        If SoftAdjModule.FlashImage(i_orgs + 2) + SoftAdjModule.FlashImage(i_orgs + 3) * &H100 <> ZoneCount Then
+        If gbytMcuFlash(i_orgs + 2) + gbytMcuFlash(i_orgs + 3) * &H100 <> ZoneCount Then
             IsHeaderValid = False
             Exit Function
         End If
         Return True
 
 Err_End:
-        ErrorHint.ShowErrorHint("modDmrZoneList->DmrZoneList_ChkHeader  261001_091459")
+        ShowErr("modDmrZoneList->DmrZoneList_ChkHeader  261001_091459")
         Return False
     End Function
 
@@ -653,26 +653,26 @@ Err_End:
             ofsp = ZoneRecordAddress(i)
             ' 区域レコードをクリア
             For j As Integer = 0 To DMRZL_OFF_FLAG
-                SoftAdjModule.FlashImage(ofsp + j) = &HFF
+                gbytMcuFlash(ofsp + j) = &HFF
             Next
-            RadioInfoScreen.WriteEncodedString(ZoneNames(i), ofsp + DMRZL_OFF_NAME, DMRZL_NAME_CHAR_CNT, DMRZL_ZONE_MAX)
+            ShowInfoToDat(ZoneNames(i), ofsp + DMRZL_OFF_NAME, DMRZL_NAME_CHAR_CNT, DMRZL_ZONE_MAX)
             '区域内成員数(N)
-            SoftAdjModule.FlashImage(ofsp + DMRZL_OFF_N) = CByte(ZoneMemberCounts(i) Mod &H100)
-            SoftAdjModule.FlashImage(ofsp + DMRZL_OFF_N + 1) = CByte(ZoneMemberCounts(i) \ &H100)
+            gbytMcuFlash(ofsp + DMRZL_OFF_N) = CByte(ZoneMemberCounts(i) Mod &H100)
+            gbytMcuFlash(ofsp + DMRZL_OFF_N + 1) = CByte(ZoneMemberCounts(i) \ &H100)
             '先頭slot番号
-            SoftAdjModule.FlashImage(ofsp + DMRZL_OFF_START) = CByte(ZoneSlotStarts(i) Mod &H100)
-            SoftAdjModule.FlashImage(ofsp + DMRZL_OFF_START + 1) = CByte(ZoneSlotStarts(i) \ &H100)
+            gbytMcuFlash(ofsp + DMRZL_OFF_START) = CByte(ZoneSlotStarts(i) Mod &H100)
+            gbytMcuFlash(ofsp + DMRZL_OFF_START + 1) = CByte(ZoneSlotStarts(i) \ &H100)
             'Control Channel ID(1Bytes)
-            SoftAdjModule.FlashImage(ofsp + DMRZL_OFF_VFO) = CByte(ZoneVfos(i) And &HFF)
+            gbytMcuFlash(ofsp + DMRZL_OFF_VFO) = CByte(ZoneVfos(i) And &HFF)
             '区域レコードフラグ
-            SoftAdjModule.FlashImage(ofsp + DMRZL_OFF_FLAG) = DMRZL_FLAG
+            gbytMcuFlash(ofsp + DMRZL_OFF_FLAG) = DMRZL_FLAG
         Next
 
         '未設定部分をクリア
         For i = ZoneCount To DMRZL_ZONE_MAX - 1
             ofsp = ZoneRecordAddress(i)
             For j As Integer = 0 To DMRZL_OFF_FLAG
-                SoftAdjModule.FlashImage(ofsp + j) = &HFF
+                gbytMcuFlash(ofsp + j) = &HFF
             Next
         Next
 
@@ -681,7 +681,7 @@ Err_End:
         Return True
 
 Err_End:
-        ErrorHint.ShowErrorHint("modDmrZoneList->DmrZoneList_CfgToBuf  261001_111011")
+        ShowErr("modDmrZoneList->DmrZoneList_CfgToBuf  261001_111011")
         IsConfigLoaded = False
         Return False
     End Function
@@ -702,15 +702,15 @@ Err_End:
         'メモリに書かれているSlot領域に追加
         ofsp = GetSlotAddress(ZoneSlotStarts(SelectedZone))
         For i = 0 To SelectedMemberCount - 1
-            SoftAdjModule.FlashImage(ofsp + (i * 2)) = CByte(SelectedMembers(i) Mod &H100)
-            SoftAdjModule.FlashImage(ofsp + (i * 2) + 1) = CByte(SelectedMembers(i) \ &H100)
+            gbytMcuFlash(ofsp + (i * 2)) = CByte(SelectedMembers(i) Mod &H100)
+            gbytMcuFlash(ofsp + (i * 2) + 1) = CByte(SelectedMembers(i) \ &H100)
         Next
         ZoneMemberCounts(SelectedZone) = SelectedMemberCount
 
         Return True
 
 Err_End:
-        ErrorHint.ShowErrorHint("modDmrZoneList->DmrZoneList_Get_CurMem  261001_111012")
+        ShowErr("modDmrZoneList->DmrZoneList_Get_CurMem  261001_111012")
         Return False
     End Function
 
@@ -736,14 +736,14 @@ Err_End:
         SelectedMemberCount = ZoneMemberCounts((iZone))
         ofsp = GetSlotAddress(ZoneSlotStarts(iZone))
         For i = 0 To SelectedMemberCount - 1
-            v = SoftAdjModule.FlashImage(ofsp + (i * 2)) + (SoftAdjModule.FlashImage(ofsp + (i * 2) + 1) * &H100)
+            v = gbytMcuFlash(ofsp + (i * 2)) + (gbytMcuFlash(ofsp + (i * 2) + 1) * &H100)
             SelectedMembers(i) = v
         Next
 
         Return True
 
 Err_End:
-        ErrorHint.ShowErrorHint("modDmrZoneList->DmrZoneList_Select  261001_111013")
+        ShowErr("modDmrZoneList->DmrZoneList_Select  261001_111013")
         Return False
     End Function
 
@@ -782,7 +782,7 @@ Err_End:
         Return ptr + 1
 
 Err_End:
-        ErrorHint.ShowErrorHint("modDmrZoneList->DmrZoneList_Add  261001_111014")
+        ShowErr("modDmrZoneList->DmrZoneList_Add  261001_111014")
         Return 0
     End Function
 
@@ -803,7 +803,7 @@ Err_End:
         Return 0
 
 Errend:
-        ErrorHint.ShowErrorHint("modDmrZoneList->DmrZoneList_DefChNo  261001_111015")
+        ShowErr("modDmrZoneList->DmrZoneList_DefChNo  261001_111015")
         Return 0
     End Function
 
@@ -839,7 +839,7 @@ Errend:
         Return True
 
 Err_End:
-        ErrorHint.ShowErrorHint("modDmrZoneList->DmrZoneList_DefMember  261001_111016")
+        ShowErr("modDmrZoneList->DmrZoneList_DefMember  261001_111016")
         Return False
     End Function
 
@@ -876,7 +876,7 @@ Err_End:
         Return True
 
 ErrEnd:
-        ErrorHint.ShowErrorHint("modDmrZoneList->DmrZoneList_Del  261001_111017")
+        ShowErr("modDmrZoneList->DmrZoneList_Del  261001_111017")
         Return False
     End Function
 
@@ -907,7 +907,7 @@ ErrEnd:
         Return True
 
 ErrEnd:
-        ErrorHint.ShowErrorHint("modDmrZoneList->DmrZoneList_DelAll  261001_111018")
+        ShowErr("modDmrZoneList->DmrZoneList_DelAll  261001_111018")
         Return False
     End Function
 
@@ -923,7 +923,7 @@ ErrEnd:
         Return True
 
 ErrEnd:
-        ErrorHint.ShowErrorHint("modDmrZoneList->DmrZoneList_SetName  261001_111019")
+        ShowErr("modDmrZoneList->DmrZoneList_SetName  261001_111019")
         Return False
     End Function
 
@@ -936,12 +936,12 @@ ErrEnd:
         If iZoneNo < 1 OrElse iZoneNo > ZoneCount Then Return ""
         '区域名がない場合は 未命名（区域番号）
         If Trim(ZoneNames(iZoneNo - 1)) = "" Then
-            Return StringTable.Texts(3400) & " " & iZoneNo
+            Return mstrSoftFace(3400) & " " & iZoneNo
         End If
         Return ZoneNames(iZoneNo - 1)
 
 ErrEnd:
-        ErrorHint.ShowErrorHint("modDmrZoneList->DmrZoneList_GetNameText  261001_111020")
+        ShowErr("modDmrZoneList->DmrZoneList_GetNameText  261001_111020")
         Return ""
     End Function
 
@@ -973,14 +973,14 @@ ErrEnd:
         SelectedMemberCount += 1
         ZoneMemberCounts(SelectedZone) = SelectedMemberCount
         p = GetSlotAddress(ZoneSlotStarts(SelectedZone))
-        SoftAdjModule.FlashImage(p + (SelectedMemberCount - 1) * 2) = CByte(iChNo Mod &H100)
-        SoftAdjModule.FlashImage(p + (SelectedMemberCount - 1) * 2 + 1) = CByte(iChNo \ &H100)
+        gbytMcuFlash(p + (SelectedMemberCount - 1) * 2) = CByte(iChNo Mod &H100)
+        gbytMcuFlash(p + (SelectedMemberCount - 1) * 2 + 1) = CByte(iChNo \ &H100)
         UsedSlotCount += 1
         WriteZoneRecords()
         Return 0
 
 Err_End:
-        ErrorHint.ShowErrorHint("modDmrZoneList->DmrZoneList_MemberAdd  261001_111021")
+        ShowErr("modDmrZoneList->DmrZoneList_MemberAdd  261001_111021")
         Return 9
     End Function
 
@@ -1006,8 +1006,8 @@ Err_End:
         ZoneMemberCounts(SelectedZone) = SelectedMemberCount
         p = GetSlotAddress(ZoneSlotStarts(SelectedZone))
         For i = 0 To SelectedMemberCount - 1
-            SoftAdjModule.FlashImage(p + (i * 2)) = CByte(SelectedMembers(i) Mod &H100)
-            SoftAdjModule.FlashImage(p + (i * 2) + 1) = CByte(SelectedMembers(i) \ &H100)
+            gbytMcuFlash(p + (i * 2)) = CByte(SelectedMembers(i) Mod &H100)
+            gbytMcuFlash(p + (i * 2) + 1) = CByte(SelectedMembers(i) \ &H100)
         Next
         CompactPool()
         WriteZoneRecords()
@@ -1016,7 +1016,7 @@ Err_End:
         Return True
 
 Err_End:
-        ErrorHint.ShowErrorHint("modDmrZoneList->DmrZoneList_MemberDel  261001_111022")
+        ShowErr("modDmrZoneList->DmrZoneList_MemberDel  261001_111022")
         Return False
     End Function
 
@@ -1043,14 +1043,14 @@ Err_End:
         ' Member order is not stored in the records or the header, so neither needs rewriting
         ' here.
         For i = 0 To SelectedMemberCount - 1
-            SoftAdjModule.FlashImage(p + (i * 2)) = CByte(SelectedMembers(i) Mod &H100)
-            SoftAdjModule.FlashImage(p + (i * 2) + 1) = CByte(SelectedMembers(i) \ &H100)
+            gbytMcuFlash(p + (i * 2)) = CByte(SelectedMembers(i) Mod &H100)
+            gbytMcuFlash(p + (i * 2) + 1) = CByte(SelectedMembers(i) \ &H100)
         Next
         CompactPool()
         Return True
 
 Err_End:
-        ErrorHint.ShowErrorHint("modDmrZoneList->DmrZoneList_MemberMove  261001_111023")
+        ShowErr("modDmrZoneList->DmrZoneList_MemberMove  261001_111023")
         Return False
     End Function
 
@@ -1103,7 +1103,7 @@ Err_End:
         Return AddedCnt
 
 Err_End:
-        ErrorHint.ShowErrorHint("modDmrZoneList->DmrZoneList_AddRangeEx  261001_111024")
+        ShowErr("modDmrZoneList->DmrZoneList_AddRangeEx  261001_111024")
         Return -1
     End Function
 
@@ -1134,7 +1134,7 @@ Err_End:
         Return 1
 
 Err_End:
-        ErrorHint.ShowErrorHint("modDmrZoneList->DmrZoneList_CopyToZone  261001_111025")
+        ShowErr("modDmrZoneList->DmrZoneList_CopyToZone  261001_111025")
         Return 0
     End Function
 
@@ -1170,7 +1170,7 @@ Err_End:
         Return lCopy
 
 Err_End:
-        ErrorHint.ShowErrorHint("modDmrZoneList->DmrZoneList_CopyToAll  261001_111026")
+        ShowErr("modDmrZoneList->DmrZoneList_CopyToAll  261001_111026")
         Return -1
     End Function
 
@@ -1187,13 +1187,13 @@ Err_End:
         p = GetSlotAddress(ZoneSlotStarts(iZone))
         For i = 0 To ZoneMemberCounts(iZone) - 1
             ch = SelectedMembers(i)
-            SoftAdjModule.FlashImage(p + (i * 2)) = CByte(ch Mod &H100)
-            SoftAdjModule.FlashImage(p + (i * 2) + 1) = CByte(ch \ &H100)
+            gbytMcuFlash(p + (i * 2)) = CByte(ch Mod &H100)
+            gbytMcuFlash(p + (i * 2) + 1) = CByte(ch \ &H100)
         Next
         Return True
 
 Err_End:
-        ErrorHint.ShowErrorHint("modDmrZoneList->DmrZoneList_WriteZoneMemFromSel  261001_111027")
+        ShowErr("modDmrZoneList->DmrZoneList_WriteZoneMemFromSel  261001_111027")
         Return False
     End Function
 
@@ -1208,10 +1208,10 @@ Err_End:
         If iZone < 0 OrElse iZone > ZoneCount - 1 Then Exit Function
         If iMem < 0 OrElse iMem > ZoneMemberCounts(iZone) - 1 Then Exit Function
         ptr = GetSlotAddress(ZoneSlotStarts(iZone) + iMem)
-        Return SoftAdjModule.FlashImage(ptr) + (SoftAdjModule.FlashImage(ptr + 1) * &H100)
+        Return gbytMcuFlash(ptr) + (gbytMcuFlash(ptr + 1) * &H100)
 
 Err_End:
-        ErrorHint.ShowErrorHint("modDmrZoneList->DmrZoneList_MemberNo  261001_111028")
+        ShowErr("modDmrZoneList->DmrZoneList_MemberNo  261001_111028")
         Return 0
 
     End Function
@@ -1256,7 +1256,7 @@ Err_End:
         Return i_Cnt
 
 Err_End:
-        ErrorHint.ShowErrorHint("modDmrZoneList->DmrZoneList_CascadeRemoveCh  261001_111029")
+        ShowErr("modDmrZoneList->DmrZoneList_CascadeRemoveCh  261001_111029")
         Return i_Cnt
     End Function
 
@@ -1272,7 +1272,7 @@ Err_End:
         Return DmrChannelModule.GetChannelName(iChNo)
 
 Err_End:
-        ErrorHint.ShowErrorHint("modDmrZoneList->DmrZoneList_ChName  261001_111030")
+        ShowErr("modDmrZoneList->DmrZoneList_ChName  261001_111030")
         Return ""
     End Function
 
