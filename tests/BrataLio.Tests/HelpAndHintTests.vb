@@ -41,3 +41,26 @@ Public Class HelpAndHintTests
     End Sub
 
 End Class
+
+<Collection("Program")>
+Public Class SettingsScreenTests
+
+    <Fact>
+    Public Sub PortChosenOnTheSettingsScreenIsKeptAcrossARestartAndShownInTheStatusBar()
+        FetchRadioModel()
+        InitSoftSet()
+        Dim frmSet As frmSetting = Global.BrataLio.My.MyProject.Forms.frmSetting
+        frmSet.Show()
+        Assert.NotEmpty(frmSet.cboSetting_0.Items)
+        Dim strPort As String = CStr(frmSet.cboSetting_0.Items(frmSet.cboSetting_0.Items.Count - 1))
+        frmSet.cboSetting_0.SelectedIndex = -1
+
+        frmSet.cboSetting_0.SelectedIndex = frmSet.cboSetting_0.Items.Count - 1
+        frmSet.Close()
+        gbAlreReadExtCfg = False
+
+        Assert.Equal(strPort, ReadIni("Config", "Port"))
+        Assert.Equal(strPort, Global.BrataLio.My.MyProject.Forms.frmMultiMain.tstatusComPort.Text)
+    End Sub
+
+End Class
