@@ -12,8 +12,8 @@ Public Class frmMultiMain
 
     ''' <summary>
     ''' The screen a node of the function tree opens, by the node's Tag (see MultiMainInitTreeView).
-    ''' Channel cells (14830 up) all open the channel screen. Nothing for a group node without a
-    ''' screen of its own.
+    ''' The channel node and its cells (14830 to 15336, and 15000 + group * 1000 + cell) all open the
+    ''' channel screen. Nothing for a group node without a screen of its own.
     ''' </summary>
     Private Function NodeTagForm(ByVal iTag As Integer) As Form
         Select Case iTag
@@ -47,7 +47,7 @@ Public Class frmMultiMain
                 Return frmAutoTest
             Case 25400
                 Return frmAdpcm
-            Case Is >= 14829
+            Case 14829 To 16999
                 Return frmChannel
         End Select
         Return Nothing
