@@ -165,12 +165,12 @@ Module DmrConfigModule
         For iCtlNr = 0 To iCtlCnt
             ' The address is the base address plus field 4 read as hexadecimal. Example: base
             ' &H1000 and field "2A" give &H102A.
-            ShowByBit7 = SoftAdjModule.FlashImage(g_iDmrConfig_Chk_HadExtCfg_FirAddr _
+            ShowByBit7 = gbytMcuFlash(g_iDmrConfig_Chk_HadExtCfg_FirAddr _
                                   + CInt(Val("&H" & g_strDmrConfig_Chk_HadExtCfg(iCtlNr, 4))))
             ' Field 5 is a bit number used as an index into the bit mask table. A non-numeric
             ' value raises a conversion error that lands in the handler below.
             iBitNr = g_strDmrConfig_Chk_HadExtCfg(iCtlNr, 5)
-            If (ShowByBit7 And ByteCodec.m_bytBitMask(iBitNr)) <> 0 Then
+            If (ShowByBit7 And arrglBitSet(iBitNr)) <> 0 Then
                 CheckBoxes(iCtlNr).Checked = True
             Else
                 CheckBoxes(iCtlNr).Checked = False
@@ -181,7 +181,7 @@ Module DmrConfigModule
 
         Exit Function
 Err251216_133008:
-        ErrorHint.ShowErrorHint("modDmrConfig->DmrConfig_Chk_BufToCfg  261001_110717")
+        ShowErr("modDmrConfig->DmrConfig_Chk_BufToCfg  261001_110717")
         Return False
     End Function
 
@@ -201,13 +201,13 @@ Err251216_133008:
         ' Three bytes are read, so the last one at +2 must lie inside FlashImage. The function
         ' returns 0 when the table is not loaded or the address is out of range, which cannot be
         ' told apart from a stored 0.
-        If iCfgNAddr < 0 OrElse iCfgNAddr + 2 >= SoftAdjModule.FlashImage.Length Then
+        If iCfgNAddr < 0 OrElse iCfgNAddr + 2 >= gbytMcuFlash.Length Then
             Return 0
         End If
 
-        Return ByteCodec.LongFromUnsignedChar(SoftAdjModule.FlashImage(iCfgNAddr),
-                              SoftAdjModule.FlashImage(iCfgNAddr + 1),
-                              SoftAdjModule.FlashImage(iCfgNAddr + 2))
+        Return ByteCodec.LongFromUnsignedChar(gbytMcuFlash(iCfgNAddr),
+                              gbytMcuFlash(iCfgNAddr + 1),
+                              gbytMcuFlash(iCfgNAddr + 2))
     End Function
 
     ' 选项配置缓冲区数据更新到控件 ' 251216_123732
@@ -234,16 +234,16 @@ Err251216_133008:
             iDesLow = g_strDmrConfig_Opt_HadExtCfg(iCfgNr, 6)
             iDesHig = g_strDmrConfig_Opt_HadExtCfg(iCfgNr, 7)
             iDefVal = g_strDmrConfig_Opt_HadExtCfg(iCfgNr, 8)
-            iCfgN = ByteCodec.LongFromUnsignedChar(SoftAdjModule.FlashImage(iCfgNAddr),
-                                      SoftAdjModule.FlashImage(iCfgNAddr + 1),
-                                      SoftAdjModule.FlashImage(iCfgNAddr + 2))
+            iCfgN = ByteCodec.LongFromUnsignedChar(gbytMcuFlash(iCfgNAddr),
+                                      gbytMcuFlash(iCfgNAddr + 1),
+                                      gbytMcuFlash(iCfgNAddr + 2))
             ' A low bound of 0 switches off the lower check, so only values above high are
             ' replaced. An out-of-range value is replaced by the default and written back into
             ' FlashImage, so just showing the window can change the image.
             If (iDesLow <> 0 AndAlso iCfgN < iDesLow) Or iCfgN > iDesHig Then
                 iCfgN = iDefVal
                 ByteCodec.UnsignedCharFromLong(iCfgN,
-                                     SoftAdjModule.FlashImage,
+                                     gbytMcuFlash,
                                      iCfgNAddr)
             End If
             ctlNud.Value = iCfgN
@@ -261,14 +261,14 @@ Err251216_133008:
             iDefVal = g_strDmrConfig_Opt_HadExtCfg(iCfgNr, 8)
             ' The stored byte is checked directly, and with low 0 only the upper bound applies. An
             ' out-of-range byte is overwritten with the default in FlashImage itself.
-            If (iDesLow <> 0 AndAlso SoftAdjModule.FlashImage(iCfgNAddr) < iDesLow) Or
-                SoftAdjModule.FlashImage(iCfgNAddr) > iDesHig Then
-                SoftAdjModule.FlashImage(iCfgNAddr) = iDefVal
+            If (iDesLow <> 0 AndAlso gbytMcuFlash(iCfgNAddr) < iDesLow) Or
+                gbytMcuFlash(iCfgNAddr) > iDesHig Then
+                gbytMcuFlash(iCfgNAddr) = iDefVal
             End If
 
             ' The list holds one item per value from low to high, so the index is the stored byte
             ' minus low. Example: low 1, high 8 and a stored 3 give index 2, the item "3 ...".
-            ctlCbo.SelectedIndex = SoftAdjModule.FlashImage(iCfgNAddr) - iDesLow
+            ctlCbo.SelectedIndex = gbytMcuFlash(iCfgNAddr) - iDesLow
         End If
 
         iCfgNr = 2
@@ -281,12 +281,12 @@ Err251216_133008:
             iDesLow = g_strDmrConfig_Opt_HadExtCfg(iCfgNr, 6)
             iDesHig = g_strDmrConfig_Opt_HadExtCfg(iCfgNr, 7)
             iDefVal = g_strDmrConfig_Opt_HadExtCfg(iCfgNr, 8)
-            If (iDesLow <> 0 AndAlso SoftAdjModule.FlashImage(iCfgNAddr) < iDesLow) Or
-                SoftAdjModule.FlashImage(iCfgNAddr) > iDesHig Then
-                SoftAdjModule.FlashImage(iCfgNAddr) = iDefVal
+            If (iDesLow <> 0 AndAlso gbytMcuFlash(iCfgNAddr) < iDesLow) Or
+                gbytMcuFlash(iCfgNAddr) > iDesHig Then
+                gbytMcuFlash(iCfgNAddr) = iDefVal
             End If
 
-            ctlCbo.SelectedIndex = SoftAdjModule.FlashImage(iCfgNAddr) - iDesLow
+            ctlCbo.SelectedIndex = gbytMcuFlash(iCfgNAddr) - iDesLow
         End If
 
         iCfgNr = 3
@@ -299,12 +299,12 @@ Err251216_133008:
             iDesLow = g_strDmrConfig_Opt_HadExtCfg(iCfgNr, 6)
             iDesHig = g_strDmrConfig_Opt_HadExtCfg(iCfgNr, 7)
             iDefVal = g_strDmrConfig_Opt_HadExtCfg(iCfgNr, 8)
-            If (iDesLow <> 0 AndAlso SoftAdjModule.FlashImage(iCfgNAddr) < iDesLow) Or
-                SoftAdjModule.FlashImage(iCfgNAddr) > iDesHig Then
-                SoftAdjModule.FlashImage(iCfgNAddr) = iDefVal
+            If (iDesLow <> 0 AndAlso gbytMcuFlash(iCfgNAddr) < iDesLow) Or
+                gbytMcuFlash(iCfgNAddr) > iDesHig Then
+                gbytMcuFlash(iCfgNAddr) = iDefVal
             End If
 
-            ctlCbo.SelectedIndex = SoftAdjModule.FlashImage(iCfgNAddr) - iDesLow
+            ctlCbo.SelectedIndex = gbytMcuFlash(iCfgNAddr) - iDesLow
         End If
 
         iCfgNr = 4
@@ -317,13 +317,13 @@ Err251216_133008:
             iDesLow = g_strDmrConfig_Opt_HadExtCfg(iCfgNr, 6)
             iDesHig = g_strDmrConfig_Opt_HadExtCfg(iCfgNr, 7)
             iDefVal = g_strDmrConfig_Opt_HadExtCfg(iCfgNr, 8)
-            iCfgN = ByteCodec.LongFromUnsignedChar(SoftAdjModule.FlashImage(iCfgNAddr),
-                                      SoftAdjModule.FlashImage(iCfgNAddr + 1),
-                                      SoftAdjModule.FlashImage(iCfgNAddr + 2))
+            iCfgN = ByteCodec.LongFromUnsignedChar(gbytMcuFlash(iCfgNAddr),
+                                      gbytMcuFlash(iCfgNAddr + 1),
+                                      gbytMcuFlash(iCfgNAddr + 2))
             If (iDesLow <> 0 AndAlso iCfgN < iDesLow) Or iCfgN > iDesHig Then
                 iCfgN = iDefVal
                 ByteCodec.UnsignedCharFromLong(iCfgN,
-                                     SoftAdjModule.FlashImage,
+                                     gbytMcuFlash,
                                      iCfgNAddr)
             End If
             ctlNud.Value = iCfgN
@@ -339,12 +339,12 @@ Err251216_133008:
             iDesLow = g_strDmrConfig_Opt_HadExtCfg(iCfgNr, 6)
             iDesHig = g_strDmrConfig_Opt_HadExtCfg(iCfgNr, 7)
             iDefVal = g_strDmrConfig_Opt_HadExtCfg(iCfgNr, 8)
-            If (iDesLow <> 0 AndAlso SoftAdjModule.FlashImage(iCfgNAddr) < iDesLow) Or
-                SoftAdjModule.FlashImage(iCfgNAddr) > iDesHig Then
-                SoftAdjModule.FlashImage(iCfgNAddr) = iDefVal
+            If (iDesLow <> 0 AndAlso gbytMcuFlash(iCfgNAddr) < iDesLow) Or
+                gbytMcuFlash(iCfgNAddr) > iDesHig Then
+                gbytMcuFlash(iCfgNAddr) = iDefVal
             End If
 
-            ctlCbo.SelectedIndex = SoftAdjModule.FlashImage(iCfgNAddr) - iDesLow
+            ctlCbo.SelectedIndex = gbytMcuFlash(iCfgNAddr) - iDesLow
         End If
 
         Return True
@@ -368,14 +368,14 @@ Err251216_133008:
         ' This is a read-modify-write of one byte. Only the configured bit changes and the other
         ' seven bits are kept, so several check boxes can share one byte with different bit
         ' numbers.
-        ShowByBit7 = SoftAdjModule.FlashImage(iBufNr)
+        ShowByBit7 = gbytMcuFlash(iBufNr)
         iBitNr = g_strDmrConfig_Chk_HadExtCfg(iIndex, 5)
         If CheckBoxes(iIndex).Checked = True Then
-            ShowByBit7 = ShowByBit7 Or ByteCodec.m_bytBitMask(iBitNr)
+            ShowByBit7 = ShowByBit7 Or arrglBitSet(iBitNr)
         Else
-            ShowByBit7 = ShowByBit7 And ByteCodec.m_bytBitClrMask(iBitNr)
+            ShowByBit7 = ShowByBit7 And arrglBitClr(iBitNr)
         End If
-        SoftAdjModule.FlashImage(iBufNr) = ShowByBit7
+        gbytMcuFlash(iBufNr) = ShowByBit7
 
         Return True
     End Function
@@ -411,7 +411,7 @@ Err251216_133008:
                     End If
 
                     ByteCodec.UnsignedCharFromLong(iCol4,
-                                         SoftAdjModule.FlashImage,
+                                         gbytMcuFlash,
                                          iCfgNAddr)
                 End If
 
@@ -427,7 +427,7 @@ Err251216_133008:
 
                     ' This is the inverse of the load mapping: item index plus low is stored as
                     ' one byte. The high bound and the default are not rechecked here.
-                    SoftAdjModule.FlashImage(iCfgNAddr) = ctlCbo.SelectedIndex + iDesLow
+                    gbytMcuFlash(iCfgNAddr) = ctlCbo.SelectedIndex + iDesLow
                 End If
 
             Case 2
@@ -440,7 +440,7 @@ Err251216_133008:
 
                     iDesLow = g_strDmrConfig_Opt_HadExtCfg(iCfgNr, 6)
 
-                    SoftAdjModule.FlashImage(iCfgNAddr) = ctlCbo.SelectedIndex + iDesLow
+                    gbytMcuFlash(iCfgNAddr) = ctlCbo.SelectedIndex + iDesLow
                 End If
 
             Case 3
@@ -453,7 +453,7 @@ Err251216_133008:
 
                     iDesLow = g_strDmrConfig_Opt_HadExtCfg(iCfgNr, 6)
 
-                    SoftAdjModule.FlashImage(iCfgNAddr) = ctlCbo.SelectedIndex + iDesLow
+                    gbytMcuFlash(iCfgNAddr) = ctlCbo.SelectedIndex + iDesLow
                 End If
 
             Case 4
@@ -473,7 +473,7 @@ Err251216_133008:
                     End If
 
                     ByteCodec.UnsignedCharFromLong(iCol4,
-                                         SoftAdjModule.FlashImage,
+                                         gbytMcuFlash,
                                          iCfgNAddr)
                 End If
 
@@ -487,7 +487,7 @@ Err251216_133008:
 
                     iDesLow = g_strDmrConfig_Opt_HadExtCfg(iCfgNr, 6)
 
-                    SoftAdjModule.FlashImage(iCfgNAddr) = ctlCbo.SelectedIndex + iDesLow
+                    gbytMcuFlash(iCfgNAddr) = ctlCbo.SelectedIndex + iDesLow
                 End If
         End Select
 
@@ -501,12 +501,12 @@ Err251216_133008:
         If g_blDmrConfig_CtlArrayReady = False Then
             Return True
         End If
-        If ExtConfigModule.ExtensionEnabled = False Then
+        If ModeGate.ExtFuncEnabled = False Then
             Return False
         End If
 
         ' Increment and Decrement must stay paired; no return sits between them.
-        MultiMain.IncrementOptMask()
+        ProgramOptMask_Inc()
 
         ' Options must be read before check boxes. LoadCheckSettings divides the check-box start
         ' row by the option line count, so reversing these two calls would use a stale or zero
@@ -526,7 +526,10 @@ Err251216_133008:
 
         RefreshUpdateScope()
 
-        MultiMain.DecrementOptMask()
+        ProgramOptMask_Dec()
+
+        ' The screen's handlers act only from here on, so the loading above reaches no handler.
+        IsActive = True
 
         Return True
     End Function
@@ -539,19 +542,19 @@ Err251216_133008:
 
         Dim strConfig As String
 
-        strConfig = IniFile.ReadIniValue("DMR_ExtSet", strPrefixFlag & "_FirAddr")
+        strConfig = ReadIni("DMR_ExtSet", strPrefixFlag & "_FirAddr")
         ' Only an 8-character hex value is accepted. On a missing key a message is shown and the
-        ' previous address stays. A value rejected by isHexString is dropped without a message and
+        ' previous address stays. A value rejected by TryParseHex is dropped without a message and
         ' also leaves the previous address.
         If strConfig <> "Error" AndAlso Len(strConfig) = 8 Then
-            If ByteCodec.isHexString(strConfig, iTmp, &HFFFFFF) = True Then
+            If TryParseHex(strConfig, iTmp, &HFFFFFF) = True Then
                 g_iDmrConfig_Chk_HadExtCfg_FirAddr = iTmp
             End If
         Else
             MsgBox("Occour Error: 251225_143850")
         End If
 
-        strConfig = IniFile.ReadIniValue("DMR_ExtSet", strPrefixFlag & "_Chk_RowY_Fir")
+        strConfig = ReadIni("DMR_ExtSet", strPrefixFlag & "_Chk_RowY_Fir")
         If strConfig <> "Error" Then
             ' A non-numeric value is ignored without a message and keeps the earlier setting. Only
             ' a missing key falls back to the default below.
@@ -567,7 +570,7 @@ Err251216_133008:
         ' and the handler returns False with the remaining check-box settings unread.
         g_iDmrConfig_Chk_HadExtCfg_RowY_Fir = g_iDmrConfig_Chk_HadExtCfg_RowY_Fir \ g_iDmrConfig_Opt_HadExtCfg_LineCnt
 
-        strConfig = IniFile.ReadIniValue("DMR_ExtSet", strPrefixFlag & "_Chk_LineCnt")
+        strConfig = ReadIni("DMR_ExtSet", strPrefixFlag & "_Chk_LineCnt")
         If strConfig <> "Error" Then
             If IsNumeric(strConfig) = True Then
                 g_iDmrConfig_Chk_HadExtCfg_LineCnt = CInt(strConfig)
@@ -577,7 +580,7 @@ Err251216_133008:
             MsgBox("Occour Error: 251225_144001")
         End If
 
-        strConfig = IniFile.ReadIniValue("DMR_ExtSet", strPrefixFlag & "_Chk_ItemCnt")
+        strConfig = ReadIni("DMR_ExtSet", strPrefixFlag & "_Chk_ItemCnt")
         If strConfig <> "Error" Then
             If IsNumeric(strConfig) = True Then
                 g_iDmrConfig_Chk_HadExtCfg_ItemCnt = CInt(strConfig)
@@ -594,7 +597,7 @@ Err251216_133008:
 
         If g_iDmrConfig_Chk_HadExtCfg_ItemCnt > 0 Then
             For iItemIndex = 0 To g_iDmrConfig_Chk_HadExtCfg_ItemCnt - 1
-                strConfig = IniFile.ReadIniValue("DMR_ExtSet", strPrefixFlag & "_Chk_" & iItemIndex.ToString("0000"))
+                strConfig = ReadIni("DMR_ExtSet", strPrefixFlag & "_Chk_" & iItemIndex.ToString("0000"))
                 ' A missing or short record is reported and its row stays unset. Such a row
                 ' compares unequal to "1" in the layout and stays hidden.
                 If strConfig = "Error" Or Len(strConfig) < DMRCONFIG_CHK_EXT_CFG_STR_LEN Then
@@ -620,7 +623,7 @@ Err251216_133008:
 
         Exit Function
 Err251225_153208:
-        ErrorHint.ShowErrorHint("modDmrConfig->DmrConfig_Chk_Get_ExtCfg  261001_110722")
+        ShowErr("modDmrConfig->DmrConfig_Chk_Get_ExtCfg  261001_110722")
         Return False
     End Function
 
@@ -631,16 +634,16 @@ Err251225_153208:
 
         Dim strConfig As String
 
-        strConfig = IniFile.ReadIniValue("DMR_ExtSet", strPrefixFlag & "_FirAddr")
+        strConfig = ReadIni("DMR_ExtSet", strPrefixFlag & "_FirAddr")
         If strConfig <> "Error" AndAlso Len(strConfig) = 8 Then
-            If ByteCodec.isHexString(strConfig, iTmp, &HFFFFFF) = True Then
+            If TryParseHex(strConfig, iTmp, &HFFFFFF) = True Then
                 g_iDmrConfig_Opt_HadExtCfg_FirAddr = iTmp
             End If
         Else
             MsgBox("Occour Error: 251227_100820")
         End If
 
-        strConfig = IniFile.ReadIniValue("DMR_ExtSet", strPrefixFlag & "_Opt_RowY_Fir")
+        strConfig = ReadIni("DMR_ExtSet", strPrefixFlag & "_Opt_RowY_Fir")
         If strConfig <> "Error" Then
             If IsNumeric(strConfig) = True Then
                 g_iDmrConfig_Opt_HadExtCfg_RowY_Fir = CInt(strConfig)
@@ -650,7 +653,7 @@ Err251225_153208:
             MsgBox("Occour Error: 251227_100821")
         End If
 
-        strConfig = IniFile.ReadIniValue("DMR_ExtSet", strPrefixFlag & "_Opt_LineCnt")
+        strConfig = ReadIni("DMR_ExtSet", strPrefixFlag & "_Opt_LineCnt")
         If strConfig <> "Error" Then
             If IsNumeric(strConfig) = True Then
                 g_iDmrConfig_Opt_HadExtCfg_LineCnt = CInt(strConfig)
@@ -660,7 +663,7 @@ Err251225_153208:
             MsgBox("Occour Error: 251227_100823")
         End If
 
-        strConfig = IniFile.ReadIniValue("DMR_ExtSet", strPrefixFlag & "_Opt_ItemCnt")
+        strConfig = ReadIni("DMR_ExtSet", strPrefixFlag & "_Opt_ItemCnt")
         If strConfig <> "Error" Then
             If IsNumeric(strConfig) = True Then
                 g_iDmrConfig_Opt_HadExtCfg_ItemCnt = CInt(strConfig)
@@ -677,7 +680,7 @@ Err251225_153208:
 
         If g_iDmrConfig_Opt_HadExtCfg_ItemCnt > 0 Then
             For iItemIndex = 0 To g_iDmrConfig_Opt_HadExtCfg_ItemCnt - 1
-                strConfig = IniFile.ReadIniValue("DMR_ExtSet", strPrefixFlag & "_Opt_" & iItemIndex.ToString("0000"))
+                strConfig = ReadIni("DMR_ExtSet", strPrefixFlag & "_Opt_" & iItemIndex.ToString("0000"))
                 If strConfig = "Error" Or Len(strConfig) < DMRCONFIG_OPT_EXT_CFG_STR_LEN Then
                     MsgBox("Occour Error: 251227_100827")
                 Else
@@ -700,7 +703,7 @@ Err251225_153208:
         Return True
         Exit Function
 Err251225_134256:
-        ErrorHint.ShowErrorHint("modDmrConfig->DmrConfig_MultiOpt_Get_ExtCfg  261001_110723")
+        ShowErr("modDmrConfig->DmrConfig_MultiOpt_Get_ExtCfg  261001_110723")
         Return False
     End Function
 
@@ -712,9 +715,9 @@ Err251225_134256:
             Return True
         End If
 
-        MultiMain.IncrementOptMask()
+        ProgramOptMask_Inc()
 
-        MultiMain.DecrementOptMask()
+        ProgramOptMask_Dec()
 
         Return True
     End Function
@@ -727,7 +730,7 @@ Err251225_134256:
             Return True
         End If
 
-        frmDmrConfig.Text = StringTable.Texts(3125)
+        frmDmrConfig.Text = mstrSoftFace(3125)
 
         LayoutCheckBoxes()
         LayoutOptionRows()
@@ -753,7 +756,7 @@ Err251225_134256:
                               g_iDmrConfig_Chk_HadExtCfg_RowY_Fir + li * DMRCONFIG_CHK_EXT_CFG_Y_SPACE
                               )
                 CheckBoxes(iItemIndex).Visible = True
-                CheckBoxes(iItemIndex).Text = StringTable.Texts(g_strDmrConfig_Chk_HadExtCfg(iItemIndex, 2))
+                CheckBoxes(iItemIndex).Text = mstrSoftFace(g_strDmrConfig_Chk_HadExtCfg(iItemIndex, 2))
                 ' The index is kept in Tag as text so the control can be matched to its table row.
                 CheckBoxes(iItemIndex).Tag = CStr(iItemIndex)
                 lj += 1
@@ -773,7 +776,7 @@ Err251225_134256:
         Return True
         Exit Function
 Err251225_125601:
-        ErrorHint.ShowErrorHint("modDmrConfig->DmrConfig_Chk_ShowFace  261001_110726")
+        ShowErr("modDmrConfig->DmrConfig_Chk_ShowFace  261001_110726")
         Return False
     End Function
 
@@ -797,11 +800,11 @@ Err251225_125601:
                               g_iDmrConfig_Opt_HadExtCfg_RowY_Fir + li * DMRCONFIG_OPT_EXT_CFG_Y_SPACE
                               )
                 OptLabels(iItemIndex).Visible = True
-                OptLabels(iItemIndex).Text = StringTable.Texts(g_strDmrConfig_Opt_HadExtCfg(iItemIndex, 2))
+                OptLabels(iItemIndex).Text = mstrSoftFace(g_strDmrConfig_Opt_HadExtCfg(iItemIndex, 2))
                 '
                 ' 将Label靠右排列到控件 251216_123006
                 '
-                ByteCodec.TextBoxRightShow_by_TextBox(OptControls(iItemIndex).Left - 3,
+                TextBoxRightShow_by_TextBox(OptControls(iItemIndex).Left - 3,
                                             OptLabels(iItemIndex))
 
                 ' 251225_110829 增加Label的自动排列
@@ -838,7 +841,7 @@ Err251225_125601:
             ' One item is added per value, low to high inclusive: low 1 and high 4 give four
             ' items, "1 ..." to "4 ...". The load and save code rely on this exact order.
             For i = iDesLow To iDesHig
-                ctlCbo.Items.Add(CStr(i) & " " & StringTable.Texts(404))
+                ctlCbo.Items.Add(CStr(i) & " " & mstrSoftFace(404))
             Next
 
         End If
@@ -855,7 +858,7 @@ Err251225_125601:
             ctlCbo.Items.Clear()
             Dim i As Integer
             For i = iDesLow To iDesHig
-                ctlCbo.Items.Add(CStr(i) & " " & StringTable.Texts(404))
+                ctlCbo.Items.Add(CStr(i) & " " & mstrSoftFace(404))
             Next
 
         End If
@@ -872,7 +875,7 @@ Err251225_125601:
             ctlCbo.Items.Clear()
             Dim i As Integer
             For i = iDesLow To iDesHig
-                ctlCbo.Items.Add(CStr(i) & " " & StringTable.Texts(404))
+                ctlCbo.Items.Add(CStr(i) & " " & mstrSoftFace(404))
             Next
 
         End If
@@ -889,7 +892,7 @@ Err251225_125601:
             ctlCbo.Items.Clear()
             Dim i As Integer
             For i = iDesLow To iDesHig
-                ctlCbo.Items.Add(CStr(i) & " " & StringTable.Texts(3145))
+                ctlCbo.Items.Add(CStr(i) & " " & mstrSoftFace(3145))
             Next
 
         End If
@@ -897,7 +900,7 @@ Err251225_125601:
         Return True
         Exit Function
 Err251225_091430:
-        ErrorHint.ShowErrorHint("modDmrConfig->DmrConfig_MultiOpt_ShowFace  261001_110727")
+        ShowErr("modDmrConfig->DmrConfig_MultiOpt_ShowFace  261001_110727")
         Return False
     End Function
 
@@ -980,7 +983,7 @@ Err251225_091430:
 
         Exit Function
 Err251225_125630:
-        ErrorHint.ShowErrorHint("modDmrConfig->DmrConfig_HintText  261001_091001")
+        ShowErr("modDmrConfig->DmrConfig_HintText  261001_091001")
         Return False
     End Function
 
@@ -1012,15 +1015,15 @@ Err251225_125630:
         iHindID = CInt(Val(g_strDmrConfig_Chk_HadExtCfg(iIndex, 3)))
 
         If iHoverLeft >= 0 Then
-            ShowHint(StringTable.Texts(iHindID), iHoverLeft)
+            ShowHint(mstrSoftFace(iHindID), iHoverLeft)
         Else
-            ShowHint(StringTable.Texts(iHindID), ComputeLeftOffset(CheckBoxes(iIndex)))
+            ShowHint(mstrSoftFace(iHindID), ComputeLeftOffset(CheckBoxes(iIndex)))
         End If
 
         Return True
         Exit Function
 Err251228_093123:
-        ErrorHint.ShowErrorHint("modDmrConfig->DmrConfig_HintByChk  261001_091002")
+        ShowErr("modDmrConfig->DmrConfig_HintByChk  261001_091002")
         Return False
     End Function
 
@@ -1035,15 +1038,15 @@ Err251228_093123:
         iHindID = CInt(Val(g_strDmrConfig_Opt_HadExtCfg(iIndex, 3)))
 
         If iHoverLeft >= 0 Then
-            ShowHint(StringTable.Texts(iHindID), iHoverLeft)
+            ShowHint(mstrSoftFace(iHindID), iHoverLeft)
         Else
-            ShowHint(StringTable.Texts(iHindID), ComputeLeftOffset(OptControls(iIndex)))
+            ShowHint(mstrSoftFace(iHindID), ComputeLeftOffset(OptControls(iIndex)))
         End If
 
         Return True
         Exit Function
 Err251228_093601:
-        ErrorHint.ShowErrorHint("modDmrConfig->DmrConfig_HintByOpt  261001_091003")
+        ShowErr("modDmrConfig->DmrConfig_HintByOpt  261001_091003")
         Return False
     End Function
 
@@ -1068,13 +1071,13 @@ Err251228_093601:
         Dim iHindID As Integer
         iHindID = CInt(Val(g_strDmrConfig_Opt_HadExtCfg(iOptIndex, 3)))
         ' The hint reads "<option hint>: <item text>".
-        sTxt = StringTable.Texts(iHindID) & ": " & CStr(cbo.Items(iItemIndex))
+        sTxt = mstrSoftFace(iHindID) & ": " & CStr(cbo.Items(iItemIndex))
         ShowHint(sTxt, ComputeLeftOffset(OptControls(iOptIndex)))
 
         Return True
         Exit Function
 Err251228_101255:
-        ErrorHint.ShowErrorHint("modDmrConfig->DmrConfig_HintByItem  261001_091004")
+        ShowErr("modDmrConfig->DmrConfig_HintByItem  261001_091004")
         Return False
     End Function
 

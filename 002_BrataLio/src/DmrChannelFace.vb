@@ -125,7 +125,7 @@ Module DmrChannelFace
     Friend Function InitializeFace() As Boolean
         On Error GoTo EH
 
-        If ExtConfigModule.ExtensionEnabled = False Then
+        If ModeGate.ExtFuncEnabled = False Then
             Return False
         End If
 
@@ -190,7 +190,7 @@ EH:
     Friend Function OnFormActivated() As Boolean
         On Error GoTo EH
 
-        If ExtConfigModule.ExtensionEnabled = False Then
+        If ModeGate.ExtFuncEnabled = False Then
             Return False
         End If
 
@@ -396,7 +396,7 @@ EH:
 
 #Region "头 ver"
     Friend Function CanActivateFace() As Boolean
-        If ExtConfigModule.ExtensionEnabled = False Then
+        If ModeGate.ExtFuncEnabled = False Then
             Return False
         End If
 

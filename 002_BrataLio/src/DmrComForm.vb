@@ -434,7 +434,7 @@ Public Class DmrComForm
     Friend Function DmrCom_WireHint(f As Form) As Boolean
         On Error GoTo Err_DmrCom_WireHint
         ' When the gate is off, hints stay disabled but the call still reports success.
-        If ModeGate._515() = False Then Return True
+        If ModeGate.IsWidgetPromptEnabled() = False Then Return True
         If gbDmrCom_HintWired Then Return True
         ' The flag is set before wiring. Adding the handlers twice would run each hint handler
         ' twice, and an error here leaves the flag set so wiring is not retried.

@@ -154,7 +154,7 @@ Module DmrDigAlarmModule
         ' must not pass. The value must be exactly 8 hex characters and at most &HFFFFFF.
         ' Otherwise 0 is returned and DmrDigAlarm_RegionCheck skips this bound.
         strVal = ReadIni("DMR_ExtSet", "DmrVoiceEnc_Dgv_0_FirAddr")
-        If strVal <> "Error" AndAlso Len(strVal) = 8 AndAlso ByteCodec.TryParseHex(strVal, iTmpVal, &HFFFFFF) Then
+        If strVal <> "Error" AndAlso Len(strVal) = 8 AndAlso TryParseHex(strVal, iTmpVal, &HFFFFFF) Then
             DmrDigAlarm_RegionLastAddr = iTmpVal
             Exit Function
         End If
@@ -287,7 +287,7 @@ ErrorHandler:
                 ' out-of-range byte. Non-numeric text is written as 0.
                 gbytMcuFlash(iDaBuf + 16) = CByte(DmrDigAlarm_NumParse(m_iarrsDmrDigAlarm(iDaIdx, 2), DMR_DA_TYPE_MAX))                      '呼叫类型
                 ' The channel is held to 0..&HFFFF so it fits the 16-bit word at bytes 17-18.
-                ByteCodec.WriteWord(CUShort(DmrDigAlarm_NumParse(m_iarrsDmrDigAlarm(iDaIdx, 3), &HFFFF)), gbytMcuFlash, iDaBuf + 17)                     '跟随信道
+                WriteWord(CUShort(DmrDigAlarm_NumParse(m_iarrsDmrDigAlarm(iDaIdx, 3), &HFFFF)), gbytMcuFlash, iDaBuf + 17)                     '跟随信道
                 For iTmpIdx = 19 To 20
                     gbytMcuFlash(iDaBuf + iTmpIdx) = &HFF              '保留位
                 Next
@@ -1182,7 +1182,7 @@ ErrorHandler:
         On Error GoTo ErrorHandler
 
         ' This return comes before ProgramOptMask_Inc, so no decrement is due on this path.
-        If Not ExtConfigModule.ExtensionEnabled Then Return False
+        If Not ModeGate.ExtFuncEnabled Then Return False
 
         ' Every later exit must call ProgramOptMask_Dec to balance this call.
         ProgramOptMask_Inc()
@@ -1238,7 +1238,7 @@ ErrorHandler:
         If strVal <> "Error" AndAlso Len(strVal) = 8 Then
             ' A value that fails to parse leaves the previous start address in place, with no
             ' message.
-            If ByteCodec.TryParseHex(strVal, iTmpVal, &HFFFFFF) Then                             '最大到16M
+            If TryParseHex(strVal, iTmpVal, &HFFFFFF) Then                             '最大到16M
                 m_iDmrDigAlarm_FirAddr = iTmpVal
             End If
         Else
@@ -1264,7 +1264,7 @@ ErrorHandler:
         strVal = ReadIni("DMR_ExtSet", strPrefixFlag & "_ColCode")
         If strVal <> "Error" Then
             ' Column codes are separated by '_'.
-            ByteCodec.SplitToStrings(m_strarrCol, strVal, "_"c)
+            SplitToStrings(m_strarrCol, strVal, "_"c)
         Else
             MsgBox("Occour Error: 260918_123857")
             LoadExtConfig = False
@@ -1273,7 +1273,7 @@ ErrorHandler:
 
         strVal = ReadIni("DMR_ExtSet", strPrefixFlag & "_ColName")
         If strVal <> "Error" Then
-            ByteCodec.SplitToIntegers(m_iarrColName, strVal, "_"c)
+            SplitToIntegers(m_iarrColName, strVal, "_"c)
         Else
             MsgBox("Occour Error: 260918_123858")
             LoadExtConfig = False
@@ -1282,7 +1282,7 @@ ErrorHandler:
 
         strVal = ReadIni("DMR_ExtSet", strPrefixFlag & "_ColWidth")
         If strVal <> "Error" Then
-            ByteCodec.SplitToIntegers(m_iarrColWidth, strVal, "_"c)
+            SplitToIntegers(m_iarrColWidth, strVal, "_"c)
         Else
             MsgBox("Occour Error: 260918_123859")
             LoadExtConfig = False
@@ -1454,7 +1454,7 @@ ErrorHandler:
     ''' <remarks></remarks>
     Public Sub ReloadAlarms()
         ' There is nothing to show until LoadExtConfig has supplied a record count.
-        If Not ExtConfigModule.ExtensionEnabled OrElse m_iDmrDigAlarm_MaxCnt <= 0 Then Exit Sub
+        If Not ModeGate.ExtFuncEnabled OrElse m_iDmrDigAlarm_MaxCnt <= 0 Then Exit Sub
 
         Call DmrDigAlarm_EditClean()
         Call DmrDigAlarm_BuildChList()

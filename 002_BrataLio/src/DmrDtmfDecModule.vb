@@ -138,7 +138,7 @@ PROC_ERR:
     Friend Sub RefreshFromMirror()
         On Error GoTo PROC_ERR
 
-        If Not ExtConfigModule.ExtensionEnabled Then Exit Sub
+        If Not ModeGate.ExtFuncEnabled Then Exit Sub
         ' Controls have no items until Initialize has run, so loading earlier would fail on
         ' SelectedIndex.
         If Not DmrDtmfDecInitialized Then Exit Sub

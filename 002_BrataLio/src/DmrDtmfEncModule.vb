@@ -215,7 +215,7 @@ PROC_ERR:
     Friend Sub RefreshFromMirror()
         On Error GoTo PROC_ERR
 
-        If Not ExtConfigModule.ExtensionEnabled Then Exit Sub
+        If Not ModeGate.ExtFuncEnabled Then Exit Sub
         If Not DmrDtmfEncInitialized Then Exit Sub
 
         LoadSettingsToControls()

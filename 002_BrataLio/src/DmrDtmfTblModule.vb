@@ -132,7 +132,7 @@ PROC_ERR:
     Friend Sub RefreshFromMirror()
         On Error GoTo PROC_ERR
 
-        If Not ExtConfigModule.ExtensionEnabled Then Exit Sub
+        If Not ModeGate.ExtFuncEnabled Then Exit Sub
         If Not TableInitialized Then Exit Sub
 
         ' This rebuilds the whole grid, including columns and row headers, not just the values.

@@ -1092,7 +1092,7 @@ L0:
         ' columns.
         strVal = IniFile.ReadIniValue("DMR_ExtSet", "DmrKeyBoard_Ot_Dgv_0_ColWidth")
         If strVal <> "Error" Then
-            ByteCodec.SetIntArrByStr(_iDmrOtColWidth, strVal, "_"c)
+            SplitToIntegers(_iDmrOtColWidth, strVal, "_"c)
         End If
         ' Fewer than five widths falls back to 140, 80, 200, 90, 200, which is a 710 px total.
         ' InitGrid indexes up to entry 4, so this minimum length is required.
@@ -1120,7 +1120,7 @@ L0:
         Dim strVal As String = IniFile.ReadIniValue("DMR_ExtSet", "OneTouchCall_FirAddr")
         ' The address must be exactly 8 hex characters. It is parsed with 0xFFFFFF passed as the
         ' bound; otherwise the default start is used.
-        If strVal <> "Error" AndAlso Len(strVal) = 8 AndAlso ByteCodec.HexToInt(strVal, iAddr, &HFFFFFF) Then
+        If strVal <> "Error" AndAlso Len(strVal) = 8 AndAlso TryParseHex(strVal, iAddr, &HFFFFFF) Then
             OtFirstAddress = iAddr
             Return True
         End If
@@ -1359,7 +1359,7 @@ L0:
         ReDim _iDmrContactType(0)
 
         strVal = IniFile.ReadIniValue("DMR_ExtSet", "DmrDigContacts_Dgv_0_FirAddr")
-        If strVal <> "Error" AndAlso Len(strVal) = 8 AndAlso ByteCodec.HexToInt(strVal, iAddr, &HFFFFFF) Then
+        If strVal <> "Error" AndAlso Len(strVal) = 8 AndAlso TryParseHex(strVal, iAddr, &HFFFFFF) Then
             iAddrFirst = iAddr
         End If
         strVal = IniFile.ReadIniValue("DMR_ExtSet", "DmrDigContacts_Dgv_0_MaxCnt")
@@ -1453,7 +1453,7 @@ L0:
         _iDmrMsgCnt = 0
         ReDim _sDmrMsgContent(0)
         strVal = IniFile.ReadIniValue("DMR_ExtSet", "DmrMsg_Dgv_0_FirAddr")
-        If strVal <> "Error" AndAlso Len(strVal) = 8 AndAlso ByteCodec.HexToInt(strVal, iAddr, &HFFFFFF) Then
+        If strVal <> "Error" AndAlso Len(strVal) = 8 AndAlso TryParseHex(strVal, iAddr, &HFFFFFF) Then
             iAddrFirst = iAddr
         End If
         strVal = IniFile.ReadIniValue("DMR_ExtSet", "DmrMsg_Dgv_0_MaxCnt")
@@ -2035,7 +2035,7 @@ L0:
     ''' </summary>
     Public Sub OnFormActivated()
         On Error GoTo L0
-        If Not ExtConfigModule.ExtensionEnabled Then
+        If Not ModeGate.ExtFuncEnabled Then
             Exit Sub
         End If
         If Not _bDmrOtInited OrElse _iDmrOtCnt <= 0 Then
@@ -2088,7 +2088,7 @@ L0:
     ''' </summary>
     Public Sub RefreshFromMirror()
         On Error GoTo L0
-        If Not ExtConfigModule.ExtensionEnabled OrElse _bDmrOtLoad Is Nothing Then
+        If Not ModeGate.ExtFuncEnabled OrElse _bDmrOtLoad Is Nothing Then
             Exit Sub
         End If
         If _bDmrOtInited Then

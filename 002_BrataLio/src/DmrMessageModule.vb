@@ -114,7 +114,7 @@ Module DmrMessageModule
         If Len(strAddr) <> 8 Then
             Return 0
         End If
-        If ByteCodec.StrToLong(strAddr, lOpeAddr, &HFFFFFF) = False Then
+        If TryParseHex(strAddr, lOpeAddr, &HFFFFFF) = False Then
             Return 0
         End If
         Return lOpeAddr
@@ -647,7 +647,7 @@ CatchDo:
         On Error GoTo CatchDo
 
         ' 扩展功能未启用
-        If ExtConfigModule.ExtensionEnabled = False Then
+        If ModeGate.ExtFuncEnabled = False Then
             Return False
         End If
 
@@ -699,10 +699,10 @@ CatchDo:
 
         ' 获取起始地址
         strTmp = IniFile.ReadIniValue("DMR_ExtSet", strPrefixFlag & "_FirAddr")
-        ' The start address is taken only when the value is 8 characters long and StrToLong
+        ' The start address is taken only when the value is 8 characters long and TryParseHex
         ' accepts it within &HFFFFFF. Otherwise the previous start is kept.
         If strTmp <> "Error" AndAlso Len(strTmp) = 8 Then
-            If ByteCodec.StrToLong(strTmp, lOpeAddr, &HFFFFFF) = True Then
+            If TryParseHex(strTmp, lOpeAddr, &HFFFFFF) = True Then
                 ' 起始地址
                 DmrMsg_RegionBeginSect = lOpeAddr
             End If
@@ -730,7 +730,7 @@ CatchDo:
         ' 获取列标识
         strTmp = IniFile.ReadIniValue("DMR_ExtSet", strPrefixFlag & "_ColCode")
         If strTmp <> "Error" Then
-            ByteCodec.ConvStrToStrs(DmrMsg_Dgv_0_ColCode, strTmp, "_"c)
+            SplitToStrings(DmrMsg_Dgv_0_ColCode, strTmp, "_"c)
         Else
             MsgBox("Occour Error: 260916_223045")
         End If
@@ -738,7 +738,7 @@ CatchDo:
         ' 获取列表头名称
         strTmp = IniFile.ReadIniValue("DMR_ExtSet", strPrefixFlag & "_ColName")
         If strTmp <> "Error" Then
-            ByteCodec.ConvStrToInts(DmrMsg_Dgv_0_ColName, strTmp, "_"c)
+            SplitToIntegers(DmrMsg_Dgv_0_ColName, strTmp, "_"c)
         Else
             MsgBox("Occour Error: 260916_223046")
         End If
@@ -746,7 +746,7 @@ CatchDo:
         ' 获取列宽度
         strTmp = IniFile.ReadIniValue("DMR_ExtSet", strPrefixFlag & "_ColWidth")
         If strTmp <> "Error" Then
-            ByteCodec.ConvStrToInts(DmrMsg_Dgv_0_ColWidth, strTmp, "_"c)
+            SplitToIntegers(DmrMsg_Dgv_0_ColWidth, strTmp, "_"c)
         Else
             MsgBox("Occour Error: 260916_223047")
         End If
@@ -939,7 +939,7 @@ CatchDo:
     Public Sub Reload()
         ' DmrMsg_MaxInfoCNT > 0 only after a successful config load, so this does nothing before
         ' InitOperation.
-        If ExtConfigModule.ExtensionEnabled = True AndAlso DmrMsg_MaxInfoCNT > 0 Then
+        If ModeGate.ExtFuncEnabled = True AndAlso DmrMsg_MaxInfoCNT > 0 Then
 
             DmrMsg_Disp_Clear()
             LoadMessagesFromBuffer()

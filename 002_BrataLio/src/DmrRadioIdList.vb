@@ -100,7 +100,7 @@ Module DmrRadioIdList
         Dim strAddr As String = ReadIni("DMR_ExtSet", "DmrDigAlarm_Dgv_0_FirAddr")
         If strAddr <> "Error" AndAlso _
            Len(strAddr) = 8 AndAlso _
-           ByteCodec.TryParseHexAddr(strAddr, iInt, 16777215) Then
+           TryParseHex(strAddr, iInt, 16777215) Then
             Return iInt
         End If
         ' A missing, "Error" or malformed value gives 0, which CheckRegion reads as "no bound" and
@@ -646,7 +646,7 @@ ERR_RadioIdList_CommitCell_NG:                                                  
     Public Function InitializeForm() As Boolean
         On Error GoTo ERR_RadioIdList_InitOp_NG                                                            '(010-011) {150910}
 
-        If Not ExtConfigModule.ExtensionEnabled Then Return False
+        If Not ModeGate.ExtFuncEnabled Then Return False
 
         ' IncrementOptMask is paired with DecrementOptMask on every exit after it, the error path
         ' included.
@@ -696,7 +696,7 @@ ERR_RadioIdList_InitOp_NG:
         If strAddr <> "Error" AndAlso Len(strAddr) = 8 Then
             ' If the 8 characters do not parse, firstAddr keeps its previous value and no message
             ' is shown.
-            If ByteCodec.TryParseHexAddr(strAddr, iInt, 16777215) Then
+            If TryParseHex(strAddr, iInt, 16777215) Then
                 firstAddr = iInt                                                         '(260918_231261_02)
             End If
         Else
@@ -720,21 +720,21 @@ ERR_RadioIdList_InitOp_NG:
         End If
         strAddr = ReadIni("DMR_ExtSet", strPrefixFlag & "_ColCode")            '(260618_231262_11)
         If strAddr <> "Error" Then                                              '附加文字化列码配置(260618_231262_11)
-            ByteCodec.SplitToStrings(colCodes, strAddr, CChar("_"))
+            SplitToStrings(colCodes, strAddr, CChar("_"))
         Else
             MsgBox("Occour Error: 260918_234006")
             Return False
         End If
         strAddr = ReadIni("DMR_ExtSet", strPrefixFlag & "_ColName")            '附加文字化列头配置(260618_231262_12)
         If strAddr <> "Error" Then                              '120822
-            ByteCodec.SplitToIntegers(colNameCodes, strAddr, CChar("_"))  '120822
+            SplitToIntegers(colNameCodes, strAddr, CChar("_"))  '120822
         Else
             MsgBox("Occour Error: 260918_234007")
             Return False
         End If
         strAddr = ReadIni("DMR_ExtSet", strPrefixFlag & "_ColWidth")            '附加列宽度配置
         If strAddr <> "Error" Then                              '120822
-            ByteCodec.SplitToIntegers(colWidths, strAddr, CChar("_"))  '120822
+            SplitToIntegers(colWidths, strAddr, CChar("_"))  '120822
         Else
             MsgBox("Occour Error: 260918_234008")
             Return False
@@ -874,7 +874,7 @@ ERR_RadioIdList_ShowFace_NG:
 
         ' A maxCount above 0 means the configuration has been loaded. Otherwise there is nothing
         ' to reload.
-        If ExtConfigModule.ExtensionEnabled AndAlso maxCount > 0 Then
+        If ModeGate.ExtFuncEnabled AndAlso maxCount > 0 Then
             CancelCellEdit()
             LoadRowsFromBuffer()
             RefreshGridRows()

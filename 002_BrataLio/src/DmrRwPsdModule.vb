@@ -463,7 +463,7 @@ errExit:
         On Error GoTo errExit
 
         ' The reload is skipped until the extension is enabled and InitializeRwPsd has succeeded.
-        If ExtConfigModule.ExtensionEnabled = False Then Exit Sub
+        If ModeGate.ExtFuncEnabled = False Then Exit Sub
         If IsRwPsdInitialized = False Then Exit Sub
 
         'Update from mirror

@@ -187,7 +187,7 @@ Module DmrRxGroups
         strAddrHex = ReadIni("DMR_ExtSet", "DmrRadioIdList_Dgv_0_FirAddr")
         If strAddrHex <> "Error" Then
             If Len(strAddrHex) = 8 Then
-                If ByteCodec.HexToInteger(strAddrHex, curAddr, 16777215) = True Then
+                If TryParseHex(strAddrHex, curAddr, 16777215) = True Then
                     Return curAddr
                 End If
             End If
@@ -1150,7 +1150,7 @@ LABEL_ERR:
         strAddrHex = ReadIni("DMR_ExtSet", "DmrDigContacts_Dgv_0_FirAddr")
         If strAddrHex <> "Error" Then
             If Len(strAddrHex) = 8 Then
-                If ByteCodec.HexToInteger(strAddrHex, curAddr, 16777215) = True Then
+                If TryParseHex(strAddrHex, curAddr, 16777215) = True Then
                     contactsFirAddr = curAddr
                 End If
             End If
@@ -1164,7 +1164,7 @@ LABEL_ERR:
         strAddrHex = ReadIni("DMR_ExtSet", "DmrDigContacts_Remark_Addr_Offset")
         If strAddrHex <> "Error" Then
             If Len(strAddrHex) = 8 Then
-                If ByteCodec.HexToInteger(strAddrHex, curAddr, 16777215) = True Then
+                If TryParseHex(strAddrHex, curAddr, 16777215) = True Then
                     iRemarkAddr = curAddr
                 End If
             End If
@@ -1257,7 +1257,7 @@ LABEL_ERR:
         ' error path.
         On Error GoTo LABEL_ERR
 
-        If ExtConfigModule.ExtensionEnabled = False Then Return False
+        If ModeGate.ExtFuncEnabled = False Then Return False
         ProgramOptMask_Inc()
         ' Drops any editor left open, so it does not point at rows about to be rebuilt.
         CancelEdit()
@@ -1301,7 +1301,7 @@ LABEL_ERR:
 
         strAddrHex = ReadIni("DMR_ExtSet", strPrefixFlag & "_FirAddr")
         If strAddrHex <> "Error" AndAlso Len(strAddrHex) = 8 Then
-            If ByteCodec.HexToInteger(strAddrHex, curAddr, 16777215) = True Then
+            If TryParseHex(strAddrHex, curAddr, 16777215) = True Then
                 groupFirstAddr = curAddr
             End If
         Else
@@ -1328,21 +1328,21 @@ LABEL_ERR:
         End If
         strColCode = ReadIni("DMR_ExtSet", strPrefixFlag & "_ColCode")
         If strColCode <> "Error" Then
-            ByteCodec.SplitToStrings(colCodes, strColCode, "_"c)
+            SplitToStrings(colCodes, strColCode, "_"c)
         Else
             MsgBox("Occour Error: 260919_124653")
             Return False
         End If
         strColCode = ReadIni("DMR_ExtSet", strPrefixFlag & "_ColName")
         If strColCode <> "Error" Then
-            ByteCodec.SplitToIntegers(colNames, strColCode, "_"c)
+            SplitToIntegers(colNames, strColCode, "_"c)
         Else
             MsgBox("Occour Error: 260919_124654")
             Return False
         End If
         strColCode = ReadIni("DMR_ExtSet", strPrefixFlag & "_ColWidth")
         If strColCode <> "Error" Then
-            ByteCodec.SplitToIntegers(colWidths, strColCode, "_"c)
+            SplitToIntegers(colWidths, strColCode, "_"c)
         Else
             MsgBox("Occour Error: 260919_124655")
             Return False
@@ -1564,7 +1564,7 @@ LABEL_ERR:
     Public Sub ReloadAll()
         ' Does nothing until the configuration has been read (groupMaxCount > 0). An unfinished
         ' name edit is dropped, not committed.
-        If ExtConfigModule.ExtensionEnabled = True AndAlso groupMaxCount > 0 Then
+        If ModeGate.ExtFuncEnabled = True AndAlso groupMaxCount > 0 Then
             CancelEdit()        '  取消未完成的编辑
             LoadFromBuffer()
             LoadContacts()
@@ -2684,7 +2684,7 @@ LABEL_ERR:
         ' the editor.
         On Error GoTo LABEL_ERR
 
-        If ExtConfigModule.ExtensionEnabled = False OrElse groupMaxCount <= 0 OrElse isEditing = True Then Return
+        If ModeGate.ExtFuncEnabled = False OrElse groupMaxCount <= 0 OrElse isEditing = True Then Return
         LoadContacts()
         Dim iRms As Integer = CascadeRemoveRefs()
         RefreshGroupsGrid()
@@ -2704,7 +2704,7 @@ LABEL_ERR:
         ' longer in the pool show as grey "#ID".
         On Error GoTo LABEL_ERR
 
-        If ExtConfigModule.ExtensionEnabled = False OrElse groupMaxCount <= 0 Then Return
+        If ModeGate.ExtFuncEnabled = False OrElse groupMaxCount <= 0 Then Return
 
         CommitPendingEdit()
         LoadContacts()

@@ -213,14 +213,14 @@ Module DmrScanListModule
     Private Function DmrScanList_RegionLastAddr() As Integer
         ' Reads the start address configured for DmrRxGroups_Dgv_0 and uses it as the end of the
         ' scan-list region. Returns 0 when the key is missing, is not exactly 8 characters, or is
-        ' rejected by HexToNumber; RegionFit then skips the end-address check. Under Option
+        ' rejected by TryParseHex; RegionFit then skips the end-address check. Under Option
         ' Compare Text the "Error" comparison ignores case.
         Dim intValue As Integer
         On Error GoTo DMD_Err
 
         Dim strAdr As String = ReadIni("DMR_ExtSet", "DmrRxGroups_Dgv_0_FirAddr")
 
-        If (strAdr <> "Error" AndAlso Len(strAdr) = 8 AndAlso ByteCodec.HexToNumber(strAdr, intValue, &HFFFFFF)) Then
+        If (strAdr <> "Error" AndAlso Len(strAdr) = 8 AndAlso TryParseHex(strAdr, intValue, &HFFFFFF)) Then
             Return intValue
         End If
         Return 0
@@ -1556,7 +1556,7 @@ DMD_Err:
 
         ' Does nothing while an edit is open, when the extension is off, or while no slot count is
         ' loaded.
-        If (Not ExtConfigModule.ExtensionEnabled OrElse g_intDmr_SL_GL_MaxCnt <= 0 OrElse g_isSL_0_Editing) Then
+        If (Not ModeGate.ExtFuncEnabled OrElse g_intDmr_SL_GL_MaxCnt <= 0 OrElse g_isSL_0_Editing) Then
             Exit Sub
         End If
 
@@ -1580,7 +1580,7 @@ DMD_Err:
     Public Sub OnFormActivated()
         On Error GoTo DMD_Err
 
-        If (Not ExtConfigModule.ExtensionEnabled OrElse g_intDmr_SL_GL_MaxCnt <= 0) Then
+        If (Not ModeGate.ExtFuncEnabled OrElse g_intDmr_SL_GL_MaxCnt <= 0) Then
             Exit Sub
         End If
 
@@ -1600,7 +1600,7 @@ DMD_Err:
     Public Sub RefreshFromMirror()
         On Error GoTo DMD_Err
 
-        If (Not ExtConfigModule.ExtensionEnabled OrElse g_intDmr_SL_GL_MaxCnt <= 0) Then
+        If (Not ModeGate.ExtFuncEnabled OrElse g_intDmr_SL_GL_MaxCnt <= 0) Then
             Exit Sub
         End If
 
@@ -1621,7 +1621,7 @@ DMD_Err:
     Public Function Initialize() As Boolean
         On Error GoTo DMD_Err
 
-        If (Not ExtConfigModule.ExtensionEnabled) Then
+        If (Not ModeGate.ExtFuncEnabled) Then
             Return False
         End If
 
@@ -1668,7 +1668,7 @@ DMD_Err:
         strValue = ReadIni("DMR_ExtSet", String.Concat(strPrefixFlag, "_FirAddr"))
         ' The address must be exactly 8 characters.
         If (strValue <> "Error" AndAlso Len(strValue) = 8) Then
-            If (ByteCodec.HexToNumber(strValue, intValue, &HFFFFFF)) Then
+            If (TryParseHex(strValue, intValue, &HFFFFFF)) Then
                 g_intDmr_SL_GL_RegionFirAdr = intValue
             End If
         Else
@@ -1699,7 +1699,7 @@ DMD_Err:
         strValue = ReadIni("DMR_ExtSet", String.Concat(strPrefixFlag, "_ColCode"))
         If (strValue <> "Error") Then
             ' Lists are split on "_".
-            ByteCodec.SplitToStringArray(g_strDmr_SL_GL_Cols_ColCode, strValue, "_"c)
+            SplitToStrings(g_strDmr_SL_GL_Cols_ColCode, strValue, "_"c)
         Else
             MsgBox("Occour Error: 260920_120013")
             Return False
@@ -1707,7 +1707,7 @@ DMD_Err:
 
         strValue = ReadIni("DMR_ExtSet", String.Concat(strPrefixFlag, "_ColName"))
         If (strValue <> "Error") Then
-            ByteCodec.SplitToIntArray(g_intDmr_SL_GL_Cols_ColNames, strValue, "_"c)
+            SplitToIntegers(g_intDmr_SL_GL_Cols_ColNames, strValue, "_"c)
         Else
             MsgBox("Occour Error: 260920_120014")
             Return False
@@ -1715,7 +1715,7 @@ DMD_Err:
 
         strValue = ReadIni("DMR_ExtSet", String.Concat(strPrefixFlag, "_ColWidth"))
         If (strValue <> "Error") Then
-            ByteCodec.SplitToIntArray(g_intDmr_SL_GL_Cols_ColWidths, strValue, "_"c)
+            SplitToIntegers(g_intDmr_SL_GL_Cols_ColWidths, strValue, "_"c)
         Else
             MsgBox("Occour Error: 260920_120015")
             Return False

@@ -155,7 +155,7 @@ errExit:
 
         On Error GoTo errExit
 
-        If ExtConfigModule.ExtensionEnabled = False Then Exit Sub
+        If ModeGate.ExtFuncEnabled = False Then Exit Sub
         ' The reload is skipped until the extension is enabled and InitializeSelCallDec has
         ' succeeded.
         If IsSelCallInitialized = False Then Exit Sub

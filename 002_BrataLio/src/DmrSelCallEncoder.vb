@@ -287,7 +287,7 @@ HandleError:
 
         On Error GoTo HandleError
 
-        If ExtConfigModule.ExtensionEnabled = False Then Exit Sub
+        If ModeGate.ExtFuncEnabled = False Then Exit Sub
         If SelCallInitialized = False Then Exit Sub
 
         Call ApplyStoredSettings()

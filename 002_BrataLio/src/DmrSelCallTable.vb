@@ -418,7 +418,7 @@ DmrSelCallTblSetCellValue_Error:
         On Error GoTo DmrSelCallTblRefreshFromMirror_Error
 
         ' Skip unless the extension is enabled and the table has been initialized.
-        If Not ExtConfigModule.ExtensionEnabled OrElse Not IsInitialized Then Exit Sub
+        If Not ModeGate.ExtFuncEnabled OrElse Not IsInitialized Then Exit Sub
 
         Call PopulateGrid()
 

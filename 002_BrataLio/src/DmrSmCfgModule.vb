@@ -1806,7 +1806,7 @@ err1:
     ''' </summary>
     Public Sub OnFormActivated()
         On Error GoTo err1
-        If (ExtConfigModule.ExtensionEnabled = False) Then Exit Sub
+        If (ModeGate.ExtFuncEnabled = False) Then Exit Sub
         If (DmrSmIsLoaded = False) Then Exit Sub
         FetchDmrSmCfgConfig()
         Exit Sub
@@ -1820,7 +1820,7 @@ err1:
     ''' </summary>
     Public Sub RefreshFromMirror()
         On Error GoTo err1
-        If (ExtConfigModule.ExtensionEnabled = False) Then Exit Sub
+        If (ModeGate.ExtFuncEnabled = False) Then Exit Sub
         If (DmrSmIsLoaded = False) Then Exit Sub
         FetchDmrSmCfgConfig()
         Exit Sub

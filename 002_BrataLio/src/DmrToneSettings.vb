@@ -435,7 +435,7 @@ Label99:
         ' Cleared first, so an early return or a failure leaves the page non-operating and
         ' SetItem/SetOption do not redraw.
         _isOperating = False
-        If Not ExtConfigModule.ExtensionEnabled Then
+        If Not ModeGate.ExtFuncEnabled Then
             SetPageVisible(False)
             Return True
         End If
@@ -784,7 +784,7 @@ Label99:
     Friend Sub RefreshFromMirror()
         On Error GoTo Label99
         ' 镜像数据由外层统一加载，这里只同步当前界面
-        If Not ExtConfigModule.ExtensionEnabled OrElse _toneStates Is Nothing Then Return
+        If Not ModeGate.ExtFuncEnabled OrElse _toneStates Is Nothing Then Return
         LoadConfig()
         If Not _isOperating Then Return
         ShowForm()

@@ -67,7 +67,7 @@ Module DmrVoiceEncryption
         Dim strValue As String = ReadIni("DMR_ExtSet", "DmrMsg_Dgv_0_FirAddr")
         ' The text "Error" is treated as an absent key. Under Option Compare Text the comparison
         ' ignores case.
-        If strValue <> "Error" AndAlso Len(strValue) = 8 AndAlso ByteCodec.TryParseHex(strValue, iAddr, &HFFFFFF) Then
+        If strValue <> "Error" AndAlso Len(strValue) = 8 AndAlso TryParseHex(strValue, iAddr, &HFFFFFF) Then
             Return iAddr
         End If
         Return 0
@@ -957,7 +957,7 @@ ErrHand:
 
         On Error GoTo ErrHand
 
-        If ExtConfigModule.ExtensionEnabled = False Then       '没有进行初始化元件列表操作
+        If ModeGate.ExtFuncEnabled = False Then       '没有进行初始化元件列表操作
             Return False
         End If
 
@@ -1011,7 +1011,7 @@ ErrHand:
         Dim strValue As String = ReadIni("DMR_ExtSet", strPrefixFlag & "_FirAddr")  '起始地址
         If strValue <> "Error" AndAlso Len(strValue) = 8 Then
             ' If the conversion fails, m_StartAddr keeps its previous value and loading continues.
-            If ByteCodec.TryParseHex(strValue, iValue, &HFFFFFF) Then m_StartAddr = iValue
+            If TryParseHex(strValue, iValue, &HFFFFFF) Then m_StartAddr = iValue
         Else
             MsgBox("Occour Error: 260917_121819", , Nothing)
             Return False
@@ -1031,21 +1031,21 @@ ErrHand:
         '显示列的设定参数
         strValue = ReadIni("DMR_ExtSet", strPrefixFlag & "_ColCode")  '内部编码
         If strValue <> "Error" Then
-            ByteCodec.SplitToStrings(m_ColCodes, strValue, "_"c) '列内部编码
+            SplitToStrings(m_ColCodes, strValue, "_"c) '列内部编码
         Else
             MsgBox("Occour Error: 260917_121821", , Nothing)
             Return False
         End If
         strValue = ReadIni("DMR_ExtSet", strPrefixFlag & "_ColName")  '对应语句ID
         If strValue <> "Error" Then
-            ByteCodec.SplitToIntegers(m_ColNameIds, strValue, "_"c)   '列名称(语句ID,第1个为行头)
+            SplitToIntegers(m_ColNameIds, strValue, "_"c)   '列名称(语句ID,第1个为行头)
         Else
             MsgBox("Occour Error: 260917_121822", , Nothing)
             Return False
         End If
         strValue = ReadIni("DMR_ExtSet", strPrefixFlag & "_ColWidth")  '列宽度
         If strValue <> "Error" Then
-            ByteCodec.SplitToIntegers(m_ColWidths, strValue, "_"c)   '第1个为行头宽度
+            SplitToIntegers(m_ColWidths, strValue, "_"c)   '第1个为行头宽度
         Else
             MsgBox("Occour Error: 260917_121823", , Nothing)
             Return False
@@ -1204,7 +1204,7 @@ ErrHand:
         ' 重新加载数据到列表
         ' ----------------------------------------------------------------------
 
-        If ExtConfigModule.ExtensionEnabled AndAlso m_MaxCount > 0 Then
+        If ModeGate.ExtFuncEnabled AndAlso m_MaxCount > 0 Then
             ClearEditState()  '清空编辑状态
 
             LoadEntriesFromBuffer()  ' 建立记录数据(数据库:内存)与列表数据(二维数组)的关系

@@ -277,7 +277,7 @@ Module DmrWirelessCopyForm
         ' the caller.
         On Error GoTo RefreshFailure
 
-        If ExtConfigModule.ExtensionEnabled = False Then Exit Sub
+        If ModeGate.ExtFuncEnabled = False Then Exit Sub
         If IsLoaded = False Then Exit Sub
 
         PopulateControls()

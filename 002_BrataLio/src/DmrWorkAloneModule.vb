@@ -58,7 +58,7 @@ Module DmrWorkAloneModule
     '
     '-------------------------------------------------------------------
     Public Function InitializeWorkAlone() As Boolean
-        If ExtConfigModule.ExtensionEnabled = False Then Return False
+        If ModeGate.ExtFuncEnabled = False Then Return False
 
         ' Paired with ProgramOptMask_Dec below. RefreshFromMirror also decrements on its error path
         ' to keep the pair balanced.
@@ -248,7 +248,7 @@ ERR_HANDLE:
             If ((iMinValue <> 0 AndAlso iOptValue < iMinValue) Or (iOptValue > iMaxValue)) Then
                 iOptValue = iOptResetFlag
                 If bIsMultiByte = True Then
-                    Call ByteCodec.WriteWord(CUShort(iOptValue), gbytMcuFlash, iByteOffset)
+                    Call WriteWord(CUShort(iOptValue), gbytMcuFlash, iByteOffset)
                 Else
                     gbytMcuFlash(iByteOffset) = CByte(iOptValue)
                 End If
@@ -344,7 +344,7 @@ ERR_HANDLE:
         iCurOptValue = OptCombos(iIndex).SelectedIndex + iMinValue
 
         If bIsMultiByte = True Then
-            Call ByteCodec.WriteWord(CUShort(iCurOptValue), gbytMcuFlash, iByteOffset)
+            Call WriteWord(CUShort(iCurOptValue), gbytMcuFlash, iByteOffset)
         Else
             ' CByte raises an overflow above 255, which ERR_HANDLE reports as False.
             gbytMcuFlash(iByteOffset) = CByte(iCurOptValue)
@@ -381,7 +381,7 @@ ERR_HANDLE:
     Public Sub RefreshFromMirror()
         On Error GoTo ERR_HANDLE
 
-        If ExtConfigModule.ExtensionEnabled = False Then Return
+        If ModeGate.ExtFuncEnabled = False Then Return
         If WORKALONE_OPT_ITEM_CNT <= 0 Then Return
 
         Call ProgramOptMask_Inc()
@@ -405,10 +405,10 @@ ERR_HANDLE:
         Dim strCode As String
 
         strCode = ReadIni("DMR_ExtSet", strPrefixFlag & "_FirAddr")
-        ' The value must be exactly 8 characters. If MMK_Make_For_Str fails, the previous base
+        ' The value must be exactly 8 characters. If TryParseHex fails, the previous base
         ' address is kept and loading continues.
         If (strCode <> "Error") AndAlso (Len(strCode) = 8) Then
-            If ByteCodec.TryParseHex(strCode, lFirAddr, &HFFFFFF) Then
+            If TryParseHex(strCode, lFirAddr, &HFFFFFF) Then
                 WORKALONE_CHK_CFG_ADDR0 = lFirAddr
             End If
         Else
@@ -463,7 +463,7 @@ ERR_HANDLE:
 
         strCode = ReadIni("DMR_ExtSet", strPrefixFlag & "_FirAddr")
         If (strCode <> "Error") AndAlso (Len(strCode) = 8) Then
-            If ByteCodec.TryParseHex(strCode, lFirAddr, &HFFFFFF) Then
+            If TryParseHex(strCode, lFirAddr, &HFFFFFF) Then
                 WORKALONE_OPT_CFG_ADDR0 = lFirAddr
             End If
         Else

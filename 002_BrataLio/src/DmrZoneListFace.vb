@@ -29,9 +29,9 @@ Module DmrZoneListFace
     Friend Function OpenFace() As Boolean
         On Error GoTo L0
         '//
-        If Not ExtConfigModule.ExtensionEnabled Then Return False
+        If Not ModeGate.ExtFuncEnabled Then Return False
         ' Every exit after this increment must call DecrementOptMask exactly once, the error path
-        ' included. The ExtensionEnabled check above returns before the increment and so needs
+        ' included. The ExtFuncEnabled check above returns before the increment and so needs
         ' none.
         ProgramOptMask_Inc()
         If Not DmrChannelModule.LoadExtConfig() Then ProgramOptMask_Dec() : Return False
@@ -67,7 +67,7 @@ L0:
     Friend Function OnActivated() As Boolean
         On Error GoTo L0
         '//
-        If Not ExtConfigModule.ExtensionEnabled Then Return False
+        If Not ModeGate.ExtFuncEnabled Then Return False
         ' Activation does nothing until the config is loaded and FaceReady is set.
         If Not DmrZoneList.IsConfigLoaded OrElse Not FaceReady Then Return False
         DmrChannelModule.RefreshConfig()

@@ -1,4 +1,4 @@
-Class DropDownMessageFilter
+Class ComboBoxDropDownFilter
     Implements System.Windows.Forms.IMessageFilter
 
     Public Function PreFilterMessage(ByRef m As System.Windows.Forms.Message) As Boolean Implements System.Windows.Forms.IMessageFilter.PreFilterMessage
@@ -7,16 +7,16 @@ Class DropDownMessageFilter
 
         If m.Msg = WM_MOUSEMOVE Then
             Dim i As Integer
-            For i = 0 To ConfigPage.ctls.Length - 1
-                If TypeOf ConfigPage.ctls(i) Is ComboBox Then
-                    Dim cb As ComboBox = CType(ConfigPage.ctls(i), ComboBox)
+            For i = 0 To DmrConfigModule.OptControls.Length - 1
+                If TypeOf DmrConfigModule.OptControls(i) Is ComboBox Then
+                    Dim cb As ComboBox = CType(DmrConfigModule.OptControls(i), ComboBox)
                     ' Only an open list can own the window receiving the move.
                     If cb.DroppedDown Then
-                        Dim h As System.IntPtr = ConfigPage.GetDropDownHandle(cb)
+                        Dim h As System.IntPtr = DmrConfigModule.GetComboDropListHandle(cb)
                         If h <> IntPtr.Zero AndAlso m.HWnd = h Then
                             ' The high word of LParam holds the pointer's y position relative to
                             ' the list window; for example, LParam &H00500010 gives 80.
-                            ConfigPage.HandleDropDownMouseMove(m.HWnd, m.LParam.ToInt32 >> 16 And 65535, i)
+                            DmrConfigModule.HoverListItem(m.HWnd, m.LParam.ToInt32 >> 16 And 65535, i)
                         End If
                     End If
                 End If

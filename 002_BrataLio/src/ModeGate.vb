@@ -13,7 +13,7 @@ Module ModeGate
     Friend Function IsForceRwChkDialog() As Boolean
         If calledGetSettingsDefShowNameOrCallsign = False Then
             calledGetSettingsDefShowNameOrCallsign = True
-            getSettingsDefShowNameOrCallsign = (Trim(SettingsStore.Ini_GetString("DMR_ExtSet", "DMR_ForceRwChkDialog")) <> "0")
+            getSettingsDefShowNameOrCallsign = (Trim(ReadIni("DMR_ExtSet", "DMR_ForceRwChkDialog")) <> "0")
         End If
         Return getSettingsDefShowNameOrCallsign
     End Function
@@ -21,7 +21,7 @@ Module ModeGate
         If calledGetSettingsStatusBarWidget = False Then
             calledGetSettingsStatusBarWidget = True
             ' Only exactly "1" turns the prompt on; missing or other values leave it off.
-            getSettingsStatusBarWidget = (Trim(SettingsStore.Ini_GetString("DMR_ExtSet", "DMR_Widget_Prompt")) = "1")
+            getSettingsStatusBarWidget = (Trim(ReadIni("DMR_ExtSet", "DMR_Widget_Prompt")) = "1")
         End If
         Return getSettingsStatusBarWidget
     End Function
@@ -29,7 +29,7 @@ Module ModeGate
         On Error GoTo FatalError
 
         ' Option Compare Text makes this match "true" in any letter case.
-        If SettingsStore.Ini_GetString("DMR_ExtSet", "DMR_Func") = "True" Then
+        If ReadIni("DMR_ExtSet", "DMR_Func") = "True" Then
             ExtFuncEnabled = True
         Else
             ExtFuncEnabled = False
@@ -40,7 +40,7 @@ Module ModeGate
         ' only comes from an error.
         Return True
 FatalError:
-        AppLogger.LogError("modDmrExtCfg->DmrExtCfg_Fetch_Para  261001_110758")
+        ShowErr("modDmrExtCfg->DmrExtCfg_Fetch_Para  261001_110758")
         Return False
     End Function
 End Module

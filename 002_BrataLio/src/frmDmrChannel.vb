@@ -4,11 +4,11 @@ Public Class frmDmrChannel
 
     ''' <summary>
     ''' IsFaceEnabled is set before InitializeFace, so handlers guarded only by that flag
-    ''' already run during initialization. When ExtConfigModule.ExtensionEnabled is off, the form stays not
+    ''' already run during initialization. When ModeGate.ExtFuncEnabled is off, the form stays not
     ''' ready and every guarded handler does nothing.
     ''' </summary>
     Private Sub frmDmrChannel_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        If ExtConfigModule.ExtensionEnabled = True Then
+        If ModeGate.ExtFuncEnabled = True Then
             DmrChannelFace.IsFaceEnabled = True
             DmrChannelFace.EnsureHoverFilter()
             DmrChannelFace.EnsureClickFilter()

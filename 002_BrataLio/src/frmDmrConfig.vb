@@ -4,8 +4,8 @@ Public Class frmDmrConfig
 
 #Region "内部过程处理"
     Private Sub frmDmrConfig_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
-        If FeatureFlags.IsInitialized Then
-            Call AppState.BeginSession()
+        If ModeGate.ExtFuncEnabled Then
+            Call ProgramOptMask_Inc()
 
             Call DmrConfig_CfgTooltipStyle()
 
@@ -13,28 +13,28 @@ Public Class frmDmrConfig
             Dim Ic As Icon = New Icon(Application.StartupPath & "\" & "Icon.ico", 16, 16)
             Me.Icon = Ic
 
-            Call ConfigSession.dmf_DmrConfig_Init()
+            Call DmrConfigModule.LoadDmrConfig()
 
-            Call AppState.EndSession()
+            Call ProgramOptMask_Dec()
         End If
     End Sub
     Private Sub frmDmrConfig_FormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         ' Closing is cancelled whenever CanClose is False.
-        If ShutdownGuard.CanClose = False Then
+        If DmrConfigModule.CanClose = False Then
             e.Cancel = True
         End If
     End Sub
     Private Sub frmDmrConfig_FormClosed(sender As System.Object, e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
     End Sub
     Private Sub frmDmrConfig_Activated(sender As Object, e As System.EventArgs) Handles MyBase.Activated
-        If ConfigSession.g_bShowMainDone = False Then Exit Sub
+        If DmrConfigModule.IsActive = False Then Exit Sub
 
         ' The first activation only clears the flag; each later activation redraws the screen.
         If mbDmrConfig_FirstAct Then
             mbDmrConfig_FirstAct = False
 
         Else
-            Call ConfigSession.dmsScreen_Redraw()
+            Call DmrConfigModule.RefreshView()
 
         End If
     End Sub
@@ -60,37 +60,37 @@ Public Class frmDmrConfig
              chkDmrConfig_0000.CheckedChanged, chkDmrConfig_0001.CheckedChanged, chkDmrConfig_0002.CheckedChanged, chkDmrConfig_0003.CheckedChanged, _
              chkDmrConfig_0004.CheckedChanged
 
-        ' Events that fire before the main display is done, or while BusyState is nonzero, are
-        ' dropped, so values set then never reach ConfigSession.
-        If ConfigSession.g_bShowMainDone = False Then Exit Sub
-        If AppState.BusyState <> 0 Then Exit Sub
+        ' Events that fire before the main display is done, or while giPcProgramOptMask is nonzero,
+        ' are dropped, so values set then never reach DmrConfigModule.
+        If DmrConfigModule.IsActive = False Then Exit Sub
+        If giPcProgramOptMask <> 0 Then Exit Sub
 
         ' Tag holds the field index ("0" to "4") and is converted implicitly to Integer, so it
         ' must stay a numeric string or this line throws.
         Dim iCtrIdx As Integer = CType(sender, CheckBox).Tag
 
-        Call ConfigSession.dmb_DmrConfig_CheckButton(iCtrIdx)
+        Call DmrConfigModule.WriteCheckToBuffer(iCtrIdx)
     End Sub
     Private Sub cboDmrConfig_Click(sender As System.Object, e As System.EventArgs) Handles _
               cboDmrConfig_0001.SelectedIndexChanged, cboDmrConfig_0002.SelectedIndexChanged, cboDmrConfig_0003.SelectedIndexChanged, _
               cboDmrConfig_0005.SelectedIndexChanged
 
-        If ConfigSession.g_bShowMainDone = False Then Exit Sub
-        If AppState.BusyState <> 0 Then Exit Sub
+        If DmrConfigModule.IsActive = False Then Exit Sub
+        If giPcProgramOptMask <> 0 Then Exit Sub
 
         Dim iCtrIdx As Integer = CType(sender, ComboBox).Tag
 
-        Call ConfigSession.dmChange_DmrConfig(iCtrIdx)
+        Call DmrConfigModule.WriteOptionToBuffer(iCtrIdx)
     End Sub
     Private Sub nudDmrConfig_ValueChanged(sender As System.Object, e As System.EventArgs) Handles _
               nudDmrConfig_0000.ValueChanged, nudDmrConfig_0004.ValueChanged
 
-        If ConfigSession.g_bShowMainDone = False Then Exit Sub
-        If AppState.BusyState <> 0 Then Exit Sub
+        If DmrConfigModule.IsActive = False Then Exit Sub
+        If giPcProgramOptMask <> 0 Then Exit Sub
 
         Dim iCtrIdx As Integer = CType(sender, NumericUpDown).Tag
 
-        Call ConfigSession.dmChange_DmrConfig(iCtrIdx)
+        Call DmrConfigModule.WriteOptionToBuffer(iCtrIdx)
     End Sub
 
     Private Sub DmrConfigCtl_MouseEnter(sender As System.Object, e As System.EventArgs) Handles _
@@ -101,20 +101,20 @@ Public Class frmDmrConfig
          lblDmrConfig_0005.MouseEnter
 
         Dim oCtr As Control = sender
-        Dim iDmrIdx As Integer = ConfigSession.up_GetDmrIdx(oCtr)
+        Dim iDmrIdx As Integer = DmrConfigModule.ComputeLeftOffset(oCtr)
 
         If TypeOf oCtr Is CheckBox Then
             ' The index comes from the last four characters of the control name, so
             ' "chkDmrConfig_0003" gives 3; renamed controls must keep the four-digit suffix.
-            Call ConfigSession.dm_ShowCtlDmrInfo(CInt(Val(oCtr.Name.Substring(oCtr.Name.Length - 4))), iDmrIdx)
+            Call DmrConfigModule.ShowCheckHint(CInt(Val(oCtr.Name.Substring(oCtr.Name.Length - 4))), iDmrIdx)
 
         ElseIf TypeOf oCtr Is ComboBox OrElse TypeOf oCtr Is NumericUpDown Then
             ' Value editors and their labels share a suffix and route to the same call, so
             ' hovering a label shows the same help as its field.
-            Call ConfigSession.dmb_ShowChangeDmr(CInt(Val(oCtr.Name.Substring(oCtr.Name.Length - 4))), iDmrIdx)
+            Call DmrConfigModule.ShowOptionHint(CInt(Val(oCtr.Name.Substring(oCtr.Name.Length - 4))), iDmrIdx)
 
         ElseIf TypeOf oCtr Is Label Then
-            Call ConfigSession.dmb_ShowChangeDmr(CInt(Val(oCtr.Name.Substring(oCtr.Name.Length - 4))), iDmrIdx)
+            Call DmrConfigModule.ShowOptionHint(CInt(Val(oCtr.Name.Substring(oCtr.Name.Length - 4))), iDmrIdx)
 
             Exit Sub
         End If
@@ -127,7 +127,7 @@ Public Class frmDmrConfig
          lblDmrConfig_0005.MouseLeave
 
         ' Clears the help text; -1 marks no field as current.
-        Call ConfigSession.dm_UpdateStatusVarDMR("", -1)
+        Call DmrConfigModule.ShowHint("", -1)
     End Sub
 #End Region
 

@@ -11,7 +11,7 @@ Public Class frmDmrDigAlarm
 
         ' Returning here skips ProgramOptMask_Inc, so no ProgramOptMask_Dec is owed, and the icon, language and
         ' focus are never set.
-        If ExtConfigModule.ExtensionEnabled = False Then
+        If ModeGate.ExtFuncEnabled = False Then
             Exit Sub
         End If
 

@@ -16,7 +16,7 @@ Public Class frmDmrDtmfDec
         ' that block is skipped.
         mbDmrDtmfDec_FormReady = True
 
-        If ExtConfigModule.ExtensionEnabled Then
+        If ModeGate.ExtFuncEnabled Then
 
             Call ProgramOptMask_Inc()
 

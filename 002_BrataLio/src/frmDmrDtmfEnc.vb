@@ -14,7 +14,7 @@ Public Class frmDmrDtmfEnc
         ' ShowDtmfEncPage when Load exits early.
         mbDmrDtmfEnc_FormReady = True
 
-        If Not ExtConfigModule.ExtensionEnabled Then Exit Sub
+        If Not ModeGate.ExtFuncEnabled Then Exit Sub
         ProgramOptMask_Inc()
 
         ' Replaces the designer icon with Icon.ico from the startup folder, loaded at 16x16.

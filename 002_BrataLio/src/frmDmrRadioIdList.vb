@@ -8,7 +8,7 @@ Public Class frmDmrRadioIdList
         ' exits early; resizes raised while the designer code runs are skipped.
         mbRadioIdList_FormReady = True
 
-        If ExtConfigModule.ExtensionEnabled = False Then Exit Sub
+        If ModeGate.ExtFuncEnabled = False Then Exit Sub
 
         Call ProgramOptMask_Inc()
 

@@ -12,7 +12,7 @@ Public Class frmDmrRxGroups
         ' even when setup is skipped. Any Resize raised before Load skips layout.
         mbDmrRxGroups_FormReady = True
 
-        If Not ExtConfigModule.ExtensionEnabled Then
+        If Not ModeGate.ExtFuncEnabled Then
             Return
         End If
 

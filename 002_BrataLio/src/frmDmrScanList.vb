@@ -10,7 +10,7 @@ Public Class frmDmrScanList
 
         ' This exit comes before BeginSession, so no EndSession is owed. The icon and grid loading
         ' are skipped.
-        If ExtConfigModule.ExtensionEnabled = False Then Exit Sub
+        If ModeGate.ExtFuncEnabled = False Then Exit Sub
         Call ProgramOptMask_Inc()
 
         'Load form icon

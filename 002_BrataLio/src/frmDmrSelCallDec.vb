@@ -13,14 +13,14 @@ Public Class frmDmrSelCallDec
     ''' </summary>
     Dim gbDmrSelCallDec_HintWired As Boolean = False
     ''' <summary>
-    ''' Activated calls RefreshSelCallFromMirror only once this is set. Load sets it even when ExtConfigModule.ExtensionEnabled is not
+    ''' Activated calls RefreshSelCallFromMirror only once this is set. Load sets it even when ModeGate.ExtFuncEnabled is not
     ''' initialized.
     ''' </summary>
     Dim mbDmrSelCallDec_FormReady As Boolean = False
 
     Private Sub frmDmrSelCallDec_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         mbDmrSelCallDec_FormReady = True
-        If ExtConfigModule.ExtensionEnabled Then
+        If ModeGate.ExtFuncEnabled Then
             ProgramOptMask_Inc()
             Dim ic As Icon
             ic = New Icon(Application.StartupPath + "\Icon.ico", 16, 16)

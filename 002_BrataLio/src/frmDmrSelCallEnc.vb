@@ -10,7 +10,7 @@ Public Class frmDmrSelCallEnc
     Private giDmrSelCallEnc_HintLbl_Height As Integer = -1
     Private gbDmrSelCallEnc_HintWired As Boolean = False
     ''' <summary>
-    ''' Set at the start of Load, before the ExtensionEnabled early return, so Activated forwards to
+    ''' Set at the start of Load, before the ExtFuncEnabled early return, so Activated forwards to
     ''' DmrSelCallEncoder even when the rest of Load was skipped.
     ''' </summary>
     Private mbDmrSelCallEnc_FormReady As Boolean = False    '窗体是否加载完毕，加载完毕前尽量禁止客户用鼠标进行操作
@@ -21,7 +21,7 @@ Public Class frmDmrSelCallEnc
         '产品名称: Radio，DMR工作状态检测
         '模块名称: DmrSelCallEnc----窗体: "frmDmrSelCallEnc"----2音&5音编码
         '创建时间: 2010年5月27日15:19:01
-        If Not ExtConfigModule.ExtensionEnabled Then Return
+        If Not ModeGate.ExtFuncEnabled Then Return
         ProgramOptMask_Inc()
         '----载入DMR选呼编码窗体----260602_060409
         '调入图标

@@ -15,11 +15,11 @@ Public Class frmDmrSelCallTbl
 
     Private Sub frmDmrSelCallTbl_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
-        ' Set before the ExtensionEnabled check, so Activated still ends edits even when initialization
+        ' Set before the ExtFuncEnabled check, so Activated still ends edits even when initialization
         ' was skipped.
         Me.mbDmrSelCallTbl_FormReady = True
 
-        If ExtConfigModule.ExtensionEnabled Then
+        If ModeGate.ExtFuncEnabled Then
 
             Call ProgramOptMask_Inc()
 

@@ -9,7 +9,7 @@ Public Class frmDmrVoiceEnc
         ' early exit below is taken.
         mbDmrVoiceEnc_FormReady = True
 
-        If Not ExtConfigModule.ExtensionEnabled Then Exit Sub
+        If Not ModeGate.ExtFuncEnabled Then Exit Sub
 
         ProgramOptMask_Inc()
 

@@ -1,6 +1,6 @@
 Public Class frmDmrWorkAlone
     Private Sub frmDmrWorkAlone_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        If ExtConfigModule.ExtensionEnabled Then
+        If ModeGate.ExtFuncEnabled Then
             ProgramOptMask_Inc()
             Dim icon_2 As New Icon(Application.StartupPath + "\Icon.ico", 16, 16)
             Me.Icon = icon_2

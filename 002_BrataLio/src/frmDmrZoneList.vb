@@ -5,7 +5,7 @@ Public Class frmDmrZoneList
     Private Sub frmDmrZoneList_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' When FeatureFlags is not initialized, IsActive stays false and most handlers below
         ' return at once.
-        If ExtConfigModule.ExtensionEnabled Then
+        If ModeGate.ExtFuncEnabled Then
             ' IsActive is set before Initialize, so any Resize or Activated raised during
             ' Initialize is already forwarded to the controller.
             DmrZoneListFace.FaceReady = True

@@ -367,4 +367,62 @@ lblError:
         Return CInt(bytLow) + (CInt(bytHigh) << 8)
     End Function
 
+    ''' <summary>
+    ''' 16位数据写入两个字节: 低字节在 iOffset, 高字节在 iOffset + 1 (与 TwoU8DatToU16 读回的次序相同)
+    ''' </summary>
+    Public Sub WriteWord(ByVal u16Dat As UShort, ByVal arrbytBuf() As Byte, ByVal iOffset As Integer)
+        arrbytBuf(iOffset) = CByte(u16Dat And &HFF)
+        arrbytBuf(iOffset + 1) = CByte(u16Dat >> 8)
+    End Sub
+
+    ''' <summary>
+    ''' 十六进制字符串转数值 (如配置文件中 "_FirAddr" 的 8 位地址)
+    ''' </summary>
+    ''' <param name="strHex">每个字符都须是十六进制数字</param>
+    ''' <param name="iValue">转换成功时的数值; 失败时不变</param>
+    ''' <param name="iMax">数值的上限</param>
+    ''' <returns>空串、含非十六进制字符或数值大于 iMax 时返回 False</returns>
+    Public Function TryParseHex(ByVal strHex As String, ByRef iValue As Integer, ByVal iMax As Integer) As Boolean
+        Dim i As Integer
+        Dim iDigit As Integer
+        Dim lValue As Long = 0
+
+        If Len(strHex) = 0 Then Return False
+        For i = 1 To Len(strHex)
+            iDigit = InStr("0123456789ABCDEF", UCase(Mid(strHex, i, 1))) - 1
+            If iDigit < 0 Then Return False
+            lValue = lValue * 16 + iDigit
+            If lValue > iMax Then Return False
+        Next i
+        iValue = CInt(lValue)
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' 按分隔符拆分字符串 (如配置文件中 "_ColCode" 的列码), 每段一项
+    ''' </summary>
+    Public Sub SplitToStrings(ByRef arrstrOut() As String, ByVal strText As String, ByVal chSep As Char)
+        arrstrOut = Split(strText, chSep)
+    End Sub
+
+    ''' <summary>
+    ''' 按分隔符拆分字符串为整数 (如配置文件中 "_ColName"、"_ColWidth"), 每段一项
+    ''' </summary>
+    Public Sub SplitToIntegers(ByRef arriOut() As Integer, ByVal strText As String, ByVal chSep As Char)
+        Dim arrstrPart() As String = Split(strText, chSep)
+        Dim i As Integer
+
+        ReDim arriOut(arrstrPart.Length - 1)
+        For i = 0 To arrstrPart.Length - 1
+            arriOut(i) = CInt(Val(arrstrPart(i)))
+        Next i
+    End Sub
+
+    ''' <summary>
+    ''' 控件靠右排列: 右边缘对齐到 iRight (如 Label 排到其后控件的左边)
+    ''' </summary>
+    Public Sub TextBoxRightShow_by_TextBox(ByVal iRight As Integer, ByVal ctl As Control)
+        ctl.Left = iRight - ctl.Width
+    End Sub
+
 End Module

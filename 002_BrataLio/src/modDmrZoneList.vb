@@ -209,7 +209,7 @@ ErrEnd:
             ' Only an 8-character hex value up to 0xFFFFFF is accepted; anything else falls back
             ' to 0x570000.
             If Len(e_GetStr) = 8 Then
-                If ByteCodec.TryParseHex(e_GetStr, i_RtnValue, 16777215) Then
+                If TryParseHex(e_GetStr, i_RtnValue, 16777215) Then
                     PoolFirstAddress = i_RtnValue
                     LoadPoolAddress = True
                     Exit Function
