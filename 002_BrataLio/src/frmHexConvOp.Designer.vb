@@ -23,6 +23,8 @@ Partial Class frmHexConvOp
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.listboxHexConvOp_0 = New System.Windows.Forms.ListBox()
+        Me.btnHexConvOp_0 = New System.Windows.Forms.Button()
+        Me.btnHexConvOp_1 = New System.Windows.Forms.Button()
         Me.SuspendLayout()
         '
         'listboxHexConvOp_0
@@ -35,11 +37,33 @@ Partial Class frmHexConvOp
         Me.listboxHexConvOp_0.TabIndex = 0
         Me.listboxHexConvOp_0.Tag = "0"
         '
+        'btnHexConvOp_0
+        '
+        Me.btnHexConvOp_0.Location = New System.Drawing.Point(12, 180)
+        Me.btnHexConvOp_0.Name = "btnHexConvOp_0"
+        Me.btnHexConvOp_0.Size = New System.Drawing.Size(150, 28)
+        Me.btnHexConvOp_0.TabIndex = 1
+        Me.btnHexConvOp_0.Tag = "0"
+        Me.btnHexConvOp_0.Text = "HEX -> BIN"
+        Me.btnHexConvOp_0.UseVisualStyleBackColor = True
+        '
+        'btnHexConvOp_1
+        '
+        Me.btnHexConvOp_1.Location = New System.Drawing.Point(168, 180)
+        Me.btnHexConvOp_1.Name = "btnHexConvOp_1"
+        Me.btnHexConvOp_1.Size = New System.Drawing.Size(150, 28)
+        Me.btnHexConvOp_1.TabIndex = 2
+        Me.btnHexConvOp_1.Tag = "1"
+        Me.btnHexConvOp_1.Text = "HEX -> 93LCQ"
+        Me.btnHexConvOp_1.UseVisualStyleBackColor = True
+        '
         'frmHexConvOp
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(484, 186)
+        Me.ClientSize = New System.Drawing.Size(484, 220)
+        Me.Controls.Add(Me.btnHexConvOp_1)
+        Me.Controls.Add(Me.btnHexConvOp_0)
         Me.Controls.Add(Me.listboxHexConvOp_0)
         Me.Name = "frmHexConvOp"
         Me.Text = "frmHexConvOp"
@@ -48,4 +72,6 @@ Partial Class frmHexConvOp
 
     End Sub
     Friend WithEvents listboxHexConvOp_0 As System.Windows.Forms.ListBox
+    Friend WithEvents btnHexConvOp_0 As System.Windows.Forms.Button
+    Friend WithEvents btnHexConvOp_1 As System.Windows.Forms.Button
 End Class

@@ -22,7 +22,23 @@ Partial Class frmInputCode
     '不要使用代码编辑器修改它。
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.txtInputCode_0 = New System.Windows.Forms.TextBox()
+        Me.btnInputCode_0 = New System.Windows.Forms.Button()
         Me.SuspendLayout()
+        '
+        'txtInputCode_0
+        '
+        Me.txtInputCode_0.Location = New System.Drawing.Point(12, 20)
+        Me.txtInputCode_0.Name = "txtInputCode_0"
+        Me.txtInputCode_0.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
+        Me.txtInputCode_0.Size = New System.Drawing.Size(336, 21)
+        '
+        'btnInputCode_0
+        '
+        Me.btnInputCode_0.Location = New System.Drawing.Point(273, 60)
+        Me.btnInputCode_0.Name = "btnInputCode_0"
+        Me.btnInputCode_0.Size = New System.Drawing.Size(75, 25)
+        Me.btnInputCode_0.Text = "OK"
         '
         'frmInputCode
         '
@@ -31,8 +47,13 @@ Partial Class frmInputCode
         Me.ClientSize = New System.Drawing.Size(360, 120)
         Me.Name = "frmInputCode"
         Me.Text = "frmInputCode"
+        Me.AcceptButton = Me.btnInputCode_0
+        Me.Controls.Add(Me.txtInputCode_0)
+        Me.Controls.Add(Me.btnInputCode_0)
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
     End Sub
+    Friend WithEvents txtInputCode_0 As System.Windows.Forms.TextBox
+    Friend WithEvents btnInputCode_0 As System.Windows.Forms.Button
 End Class

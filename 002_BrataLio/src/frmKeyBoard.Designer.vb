@@ -58,6 +58,7 @@ Partial Class frmKeyBoard
         '
         Me.cboKeyBoard_4.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboKeyBoard_4.FormattingEnabled = True
+        Me.cboKeyBoard_4.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7", "8", "9", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21"})
         Me.cboKeyBoard_4.Location = New System.Drawing.Point(168, 12)
         Me.cboKeyBoard_4.Name = "cboKeyBoard_4"
         Me.cboKeyBoard_4.Size = New System.Drawing.Size(160, 20)
@@ -68,6 +69,7 @@ Partial Class frmKeyBoard
         '
         Me.cboKeyBoard_0.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboKeyBoard_0.FormattingEnabled = True
+        Me.cboKeyBoard_0.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7", "8", "9", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21"})
         Me.cboKeyBoard_0.Location = New System.Drawing.Point(12, 42)
         Me.cboKeyBoard_0.Name = "cboKeyBoard_0"
         Me.cboKeyBoard_0.Size = New System.Drawing.Size(160, 20)
@@ -78,6 +80,7 @@ Partial Class frmKeyBoard
         '
         Me.cboKeyBoard_1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboKeyBoard_1.FormattingEnabled = True
+        Me.cboKeyBoard_1.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7", "8", "9", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21"})
         Me.cboKeyBoard_1.Location = New System.Drawing.Point(342, 42)
         Me.cboKeyBoard_1.Name = "cboKeyBoard_1"
         Me.cboKeyBoard_1.Size = New System.Drawing.Size(160, 20)
@@ -88,6 +91,7 @@ Partial Class frmKeyBoard
         '
         Me.cboKeyBoard_2.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboKeyBoard_2.FormattingEnabled = True
+        Me.cboKeyBoard_2.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7", "8", "9", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21"})
         Me.cboKeyBoard_2.Location = New System.Drawing.Point(12, 72)
         Me.cboKeyBoard_2.Name = "cboKeyBoard_2"
         Me.cboKeyBoard_2.Size = New System.Drawing.Size(160, 20)
@@ -98,6 +102,7 @@ Partial Class frmKeyBoard
         '
         Me.cboKeyBoard_3.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboKeyBoard_3.FormattingEnabled = True
+        Me.cboKeyBoard_3.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7", "8", "9", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21"})
         Me.cboKeyBoard_3.Location = New System.Drawing.Point(342, 72)
         Me.cboKeyBoard_3.Name = "cboKeyBoard_3"
         Me.cboKeyBoard_3.Size = New System.Drawing.Size(160, 20)
@@ -108,6 +113,7 @@ Partial Class frmKeyBoard
         '
         Me.cboKeyBoard_5.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboKeyBoard_5.FormattingEnabled = True
+        Me.cboKeyBoard_5.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7", "8", "9", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21"})
         Me.cboKeyBoard_5.Location = New System.Drawing.Point(12, 102)
         Me.cboKeyBoard_5.Name = "cboKeyBoard_5"
         Me.cboKeyBoard_5.Size = New System.Drawing.Size(160, 20)
@@ -118,6 +124,7 @@ Partial Class frmKeyBoard
         '
         Me.cboKeyBoard_6.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboKeyBoard_6.FormattingEnabled = True
+        Me.cboKeyBoard_6.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7", "8", "9", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21"})
         Me.cboKeyBoard_6.Location = New System.Drawing.Point(342, 102)
         Me.cboKeyBoard_6.Name = "cboKeyBoard_6"
         Me.cboKeyBoard_6.Size = New System.Drawing.Size(160, 20)
@@ -128,6 +135,7 @@ Partial Class frmKeyBoard
         '
         Me.cboKeyBoard_7.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboKeyBoard_7.FormattingEnabled = True
+        Me.cboKeyBoard_7.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7", "8", "9", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21"})
         Me.cboKeyBoard_7.Location = New System.Drawing.Point(12, 132)
         Me.cboKeyBoard_7.Name = "cboKeyBoard_7"
         Me.cboKeyBoard_7.Size = New System.Drawing.Size(160, 20)
@@ -138,6 +146,7 @@ Partial Class frmKeyBoard
         '
         Me.cboKeyBoard_8.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboKeyBoard_8.FormattingEnabled = True
+        Me.cboKeyBoard_8.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7", "8", "9", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21"})
         Me.cboKeyBoard_8.Location = New System.Drawing.Point(342, 132)
         Me.cboKeyBoard_8.Name = "cboKeyBoard_8"
         Me.cboKeyBoard_8.Size = New System.Drawing.Size(160, 20)
@@ -148,6 +157,7 @@ Partial Class frmKeyBoard
         '
         Me.cboKeyBoard_9.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboKeyBoard_9.FormattingEnabled = True
+        Me.cboKeyBoard_9.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7", "8", "9", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21"})
         Me.cboKeyBoard_9.Location = New System.Drawing.Point(12, 162)
         Me.cboKeyBoard_9.Name = "cboKeyBoard_9"
         Me.cboKeyBoard_9.Size = New System.Drawing.Size(160, 20)
@@ -158,6 +168,7 @@ Partial Class frmKeyBoard
         '
         Me.cboKeyBoard_10.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboKeyBoard_10.FormattingEnabled = True
+        Me.cboKeyBoard_10.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7", "8", "9", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21"})
         Me.cboKeyBoard_10.Location = New System.Drawing.Point(342, 162)
         Me.cboKeyBoard_10.Name = "cboKeyBoard_10"
         Me.cboKeyBoard_10.Size = New System.Drawing.Size(160, 20)
@@ -168,6 +179,7 @@ Partial Class frmKeyBoard
         '
         Me.cboKeyBoard_11.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboKeyBoard_11.FormattingEnabled = True
+        Me.cboKeyBoard_11.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7", "8", "9", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21"})
         Me.cboKeyBoard_11.Location = New System.Drawing.Point(12, 192)
         Me.cboKeyBoard_11.Name = "cboKeyBoard_11"
         Me.cboKeyBoard_11.Size = New System.Drawing.Size(160, 20)
@@ -178,6 +190,7 @@ Partial Class frmKeyBoard
         '
         Me.cboKeyBoard_20.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboKeyBoard_20.FormattingEnabled = True
+        Me.cboKeyBoard_20.Items.AddRange(New Object() {"5", "6", "7", "8", "9", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "40", "41", "42", "43", "44", "45", "46", "47", "48", "49", "50", "51", "52", "53", "54", "55", "56", "57", "58", "59", "60", "61", "62", "63", "64", "65", "66", "67", "68", "69", "70", "71", "72", "73", "74", "75", "76", "77", "78", "79", "80", "81", "82", "83", "84", "85", "86", "87", "88", "89", "90", "91", "92", "93", "94", "95", "96", "97", "98", "99", "100", "101", "102", "103", "104", "105", "106", "107", "108", "109", "110", "111", "112", "113", "114", "115", "116", "117", "118", "119", "120", "121", "122", "123", "124", "125", "126", "127", "128", "129", "130", "131", "132", "133", "134", "135", "136", "137", "138", "139", "140", "141", "142", "143", "144", "145", "146", "147", "148", "149", "150", "151", "152", "153", "154", "155", "156", "157", "158", "159", "160", "161", "162", "163", "164", "165", "166", "167", "168", "169", "170", "171", "172", "173", "174", "175", "176", "177", "178", "179", "180", "181", "182", "183", "184", "185", "186", "187", "188", "189", "190", "191", "192", "193", "194", "195", "196", "197", "198", "199"})
         Me.cboKeyBoard_20.Location = New System.Drawing.Point(342, 192)
         Me.cboKeyBoard_20.Name = "cboKeyBoard_20"
         Me.cboKeyBoard_20.Size = New System.Drawing.Size(160, 20)

@@ -95,8 +95,44 @@ Public Class frmMultiMain
                 toolSet.PerformClick()
             Case 40020
                 toolAbout.PerformClick()
+            Case 30100 To 30210
+                ToolTagForm(CInt(CType(sender, MenuItem).Tag)).Show()
+                ToolTagForm(CInt(CType(sender, MenuItem).Tag)).BringToFront()
         End Select
     End Sub
+
+    ''' <summary>
+    ''' The tool screen an item of the Tools menu opens, by the item's Tag (see MultiMainInitMenu).
+    ''' </summary>
+    Public Function ToolTagForm(ByVal iTag As Integer) As Form
+        Select Case iTag
+            Case 30100
+                Return frmHexConvOp
+            Case 30110
+                Return frmSoftAppUpdate
+            Case 30120
+                Return frmJalnovexBurnerOp
+            Case 30130
+                Return frmAdpcm
+            Case 30140
+                Return frmJalnovexWaveAdpcm
+            Case 30150
+                Return frmUpdateAnVoice
+            Case 30160
+                Return frmAnChNameOp
+            Case 30170
+                Return frm01aSpeechSyn
+            Case 30180
+                Return frmRecord
+            Case 30190
+                Return frmServerMain
+            Case 30200
+                Return frmWriteHzZm
+            Case 30210
+                Return frmIconOp
+        End Select
+        Return Nothing
+    End Function
 
     Private Sub toolNew_Click(sender As System.Object, e As System.EventArgs) Handles toolNew.Click
         DpmrNewFile(True, False)

@@ -1668,6 +1668,16 @@ wErrorHandler:
 
         m_seg_MetuItem_Tools.MenuItems.Add(m_seg_MetuItem_ToolsItem)
 
+        ' The firmware, voice, font and image tool screens, one item each under the same menu,
+        ' Tags 30100 and up; menu_Main_Click opens the screen frmMultiMain.ToolTagForm gives.
+        For iToolTag As Integer = 30100 To 30210 Step 10
+            Dim m_seg_MetuItem_Tool As New System.Windows.Forms.MenuItem()
+            m_seg_MetuItem_Tool.Text = frmMultiMain.ToolTagForm(iToolTag).Text
+            m_seg_MetuItem_Tool.Tag = iToolTag
+            AddHandler m_seg_MetuItem_Tool.Click, AddressOf frmMultiMain.menu_Main_Click
+            m_seg_MetuItem_Tools.MenuItems.Add(m_seg_MetuItem_Tool)
+        Next
+
         m_seg_MetuItem_Help.Text = mstrSoftFace(157)
         m_seg_MetuItem_Help.Tag = 40000
 
@@ -1756,6 +1766,15 @@ wErrorHandler:
             giComBps = &H1C200
         Else
             giComBps = CInt(strThisCfgTxt)
+        End If
+
+        ' The channel total of the model (the external configuration's ChInfoExtCfg_Total_Cnt); 507
+        ' channels when the setting is absent.
+        strThisCfgTxt = ReadIni("Soft_Cfg", "ChInfoExtCfg_Total_Cnt")
+        If IsNumeric(strThisCfgTxt) Then
+            giExtChTotal = CInt(strThisCfgTxt)
+        Else
+            giExtChTotal = CHANNEL_TOTAL_CNT
         End If
 
 

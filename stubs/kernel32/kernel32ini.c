@@ -21,10 +21,20 @@ static char *trim(char *s)
     return s;
 }
 
-static char *read_all(const char *path, long *len)
+/* A Windows path's backslashes are folder separators: a copy with '/' in their place. */
+static char *unix_path(const char *path)
 {
+    char *p = strdup(path), *c;
+    for (c = p; *c; c++) if (*c == '\\') *c = '/';
+    return p;
+}
+
+static char *read_all(const char *winpath, long *len)
+{
+    char *path = unix_path(winpath);
     FILE *f = fopen(path, "rb");
     char *buf;
+    free(path);
     if (!f) return NULL;
     fseek(f, 0, SEEK_END);
     *len = ftell(f);
@@ -105,7 +115,11 @@ int WritePrivateProfileStringA(const char *sect, const char *key, const char *va
     if (!sect || !key || !path) return 0;
     buf = read_all(path, &len);
     if (!buf) { buf = calloc(1, 1); len = 0; }
-    f = fopen(path, "wb");
+    {
+        char *upath = unix_path(path);
+        f = fopen(upath, "wb");
+        free(upath);
+    }
     if (!f) { free(buf); return 0; }
     if (find_key(buf, sect, key, &vs, &ve, &secend)) {
         fwrite(buf, 1, vs - buf, f);

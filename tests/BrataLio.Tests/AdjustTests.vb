@@ -1,3 +1,5 @@
+Imports System.Drawing
+Imports System.Windows.Forms
 Imports BrataLio
 
 <Collection("Program")>
@@ -30,6 +32,122 @@ Public Class AdjustTests
 
         frmAdj.chkAdj4819_FreOffsetAdjEnable.Checked = False
         Assert.Equal(CByte(&HFF), gbytMcuFlash(iAddr))
+    End Sub
+
+    ''' <summary>
+    ''' The main window after the start sequence, behind the open-code gate (as in StartTests).
+    ''' </summary>
+    Private Shared Function MainWindowBehindTheGate() As frmMultiMain
+        Dim frm As frmMultiMain = Global.BrataLio.My.MyProject.Forms.frmMultiMain
+        SetProgramMode(PC_PROGRAM_MODE_PC)
+        FetchRadioModel()
+        InitSoftSet()
+        MultiMainFormInit()
+        Return frm
+    End Function
+
+    ''' <summary>
+    ''' The main window stays hidden behind the gate in the tests, so the screens inside it neither
+    ''' come up (Load) nor take PerformClick: the event is raised as the window or the mouse
+    ''' raises it.
+    ''' </summary>
+    Private Shared Sub Raise(ByVal ctl As Control, ByVal strOnEvent As String)
+        ctl.GetType().GetMethod(strOnEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {GetType(EventArgs)}, Nothing).Invoke(ctl, {EventArgs.Empty})
+    End Sub
+
+    Private Shared Sub ClickOn(ByVal btn As Button)
+        Raise(btn, "OnClick")
+    End Sub
+
+    ''' <summary>
+    ''' The adjust mode the settings turn on puts the adjust node into the tree and opens the adjust
+    ''' screen; its test button opens the production-test screen, whose check runs on the items the
+    ''' test data enables: low power, item 3 in range (passes, green), item 4 out of range (fails).
+    ''' </summary>
+    <Fact>
+    Public Sub AdjustModeOpensTheAdjustScreenAndTheProductionTestChecksTheItemsItIsGiven()
+        Dim frm As frmMultiMain = MainWindowBehindTheGate()
+        Dim iCfg As Integer = ADDR_FIR_Config_Para
+        Dim i As Integer
+        For i = 0 To 2303
+            gbytMcuFlash(iCfg + i) = 0
+        Next
+        gbytMcuFlash(iCfg + 2184) = &H1                   ' low power band on
+        gbytMcuFlash(iCfg + 2240) = &H18                  ' low power items 3 and 4
+        gbytMcuFlash(iCfg + 1024 + 3 * 4 + 2) = 255       ' item 3: 0.00 W .. 2.55 W
+        gbytMcuFlash(iCfg + 1024 + 4 * 4 + 0) = &H2C      ' item 4: 3.00 W ..
+        gbytMcuFlash(iCfg + 1024 + 4 * 4 + 1) = &H1
+        gbytMcuFlash(iCfg + 1024 + 4 * 4 + 2) = &H90      ' .. 4.00 W
+        gbytMcuFlash(iCfg + 1024 + 4 * 4 + 3) = &H1
+        WriteIni("Soft_Cfg", "AutoOpenAdjMode", "True")
+        Try
+            MultiMainInitTreeView()
+            Dim frmAdj As frmAdj4816 = Global.BrataLio.My.MyProject.Forms.frmAdj4816
+            Assert.Single(frm.tvMultiMain.Nodes.Find("25300", True))
+            Assert.Same(frm, frmAdj.MdiParent)
+
+            ClickOn(frmAdj.btnAdj4816_22)
+            Dim frmTest As frmAutoTest = Global.BrataLio.My.MyProject.Forms.frmAutoTest
+            Assert.Same(frm, frmTest.MdiParent)
+            Raise(frmTest, "OnLoad")
+            Assert.True(frmTest.chkAutoTest_2.Checked)
+            Assert.True(frmTest.chkAutoTest_Power_3.Checked)
+            Assert.Equal("2.55", frmTest.cboAutoTest_Power_Max_3.Text)
+            Assert.Single(frm.tvMultiMain.Nodes.Find("25350", True))
+
+            ClickOn(frmTest.btnAutoTest_0)
+
+            Assert.Equal(Color.Green, frmTest.dgvAutoTest_0.Rows(0).Cells(3).Style.BackColor)
+            Assert.InRange(CInt(frmTest.dgvAutoTest_0.Item(3, 0).Value), 0, 255)
+            Assert.Equal(Color.Red, frmTest.dgvAutoTest_0.Rows(0).Cells(4).Style.BackColor)
+            Assert.Null(frmTest.dgvAutoTest_0.Item(5, 0).Value)
+            Assert.Equal("1", frmTest.txtAutoTest_0.Text)
+        Finally
+            ' The adjust screen's close asks frmPcCom for its port, and frmPcCom can't be made
+            ' under Mono yet (SerialPort.ParityReplace): the screens leave the main window here
+            ' so that it can still be closed by the tests after this one.
+            Global.BrataLio.My.MyProject.Forms.frmAutoTest.MdiParent = Nothing
+            Global.BrataLio.My.MyProject.Forms.frmAdj4816.MdiParent = Nothing
+            WriteIni("Soft_Cfg", "AutoOpenAdjMode", "False")
+            gbAdj4816Enable = False
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The GPIB sequences run against the stand-in instrument: the scan reads its identity, the
+    ''' receive-frequency step leaves the frequency set on it, and the power step reads back the
+    ''' reading the instrument holds.
+    ''' </summary>
+    <Fact>
+    Public Sub GpibSequencesSetTheInstrumentAndReadItsPowerReading()
+        Dim devMeter As New NationalInstruments.NI4882.Device(0, 14, 0)
+        devMeter.Write("MEAS:RFR:POW 4.25")
+        Gpib_InitCtlDeviceCode()
+
+        Gpib_ScanDevice()
+        Gpib_SetRxFre("450.125")
+        Gpib_ReadPwrValue()
+
+        Assert.StartsWith("STAND-IN,GPIB INSTRUMENT,14", Global.BrataLio.My.MyProject.Forms.frmGpib.txtGpib_0.Text)
+        devMeter.Write("RFG:FREQ?")
+        Assert.Equal("450.125MHZ", devMeter.ReadString())
+        Assert.Equal("4.25", gstrRxDev(CODE_READ_PWR, 0))
+        Assert.Contains(Global.BrataLio.My.MyProject.Forms.frmGpib.lstGpib_0.Items.Cast(Of Object)(), Function(o) o.ToString().EndsWith("RFG:FREQ 450.125MHZ"))
+    End Sub
+
+    ''' <summary>
+    ''' The indicator-colour button of the adjust screen writes its marker into the adjust area.
+    ''' </summary>
+    <Fact>
+    Public Sub IndicatorColourButtonMarksTheAdjustArea()
+        Dim frmAdj As frmAdj4816 = Global.BrataLio.My.MyProject.Forms.frmAdj4816
+        Dim iAddr As Integer = giADJMOMDE_ADDR_START + giADJ_MODE_ADDR_FIR + 503
+        giPcProgramOptMask = 0
+        gbytMcuFlash(iAddr) = &HFF
+
+        ClickOn(frmAdj.btnAdj4819_RxSense_DefSet)
+
+        Assert.Equal(CByte(&HDE), gbytMcuFlash(iAddr))
     End Sub
 
 End Class
