@@ -205,7 +205,7 @@ Err251216_133008:
             Return 0
         End If
 
-        Return ByteCodec.LongFromUnsignedChar(gbytMcuFlash(iCfgNAddr),
+        Return LongFromUnsignedChar(gbytMcuFlash(iCfgNAddr),
                               gbytMcuFlash(iCfgNAddr + 1),
                               gbytMcuFlash(iCfgNAddr + 2))
     End Function
@@ -234,7 +234,7 @@ Err251216_133008:
             iDesLow = g_strDmrConfig_Opt_HadExtCfg(iCfgNr, 6)
             iDesHig = g_strDmrConfig_Opt_HadExtCfg(iCfgNr, 7)
             iDefVal = g_strDmrConfig_Opt_HadExtCfg(iCfgNr, 8)
-            iCfgN = ByteCodec.LongFromUnsignedChar(gbytMcuFlash(iCfgNAddr),
+            iCfgN = LongFromUnsignedChar(gbytMcuFlash(iCfgNAddr),
                                       gbytMcuFlash(iCfgNAddr + 1),
                                       gbytMcuFlash(iCfgNAddr + 2))
             ' A low bound of 0 switches off the lower check, so only values above high are
@@ -242,7 +242,7 @@ Err251216_133008:
             ' FlashImage, so just showing the window can change the image.
             If (iDesLow <> 0 AndAlso iCfgN < iDesLow) Or iCfgN > iDesHig Then
                 iCfgN = iDefVal
-                ByteCodec.UnsignedCharFromLong(iCfgN,
+                UnsignedCharFromLong(iCfgN,
                                      gbytMcuFlash,
                                      iCfgNAddr)
             End If
@@ -317,12 +317,12 @@ Err251216_133008:
             iDesLow = g_strDmrConfig_Opt_HadExtCfg(iCfgNr, 6)
             iDesHig = g_strDmrConfig_Opt_HadExtCfg(iCfgNr, 7)
             iDefVal = g_strDmrConfig_Opt_HadExtCfg(iCfgNr, 8)
-            iCfgN = ByteCodec.LongFromUnsignedChar(gbytMcuFlash(iCfgNAddr),
+            iCfgN = LongFromUnsignedChar(gbytMcuFlash(iCfgNAddr),
                                       gbytMcuFlash(iCfgNAddr + 1),
                                       gbytMcuFlash(iCfgNAddr + 2))
             If (iDesLow <> 0 AndAlso iCfgN < iDesLow) Or iCfgN > iDesHig Then
                 iCfgN = iDefVal
-                ByteCodec.UnsignedCharFromLong(iCfgN,
+                UnsignedCharFromLong(iCfgN,
                                      gbytMcuFlash,
                                      iCfgNAddr)
             End If
@@ -410,7 +410,7 @@ Err251216_133008:
                         ctlNud.Value = iCol4
                     End If
 
-                    ByteCodec.UnsignedCharFromLong(iCol4,
+                    UnsignedCharFromLong(iCol4,
                                          gbytMcuFlash,
                                          iCfgNAddr)
                 End If
@@ -472,7 +472,7 @@ Err251216_133008:
                         ctlNud.Value = iCol4
                     End If
 
-                    ByteCodec.UnsignedCharFromLong(iCol4,
+                    UnsignedCharFromLong(iCol4,
                                          gbytMcuFlash,
                                          iCfgNAddr)
                 End If

@@ -10,7 +10,7 @@ Friend Module DmrDtmfDecModule
     Public Function Initialize() As Boolean
         On Error GoTo PROC_ERR
 
-        ByteCodec.FrmDisableOnOpOtherForm(frmDmrDtmfDec)
+        FrmDisableOnOpOtherForm(frmDmrDtmfDec)
         frmDmrDtmfDec.SuspendLayout()
         ProgramOptMask_Inc()
         ' Combo items must exist before LoadSettingsToControls sets SelectedIndex; an index beyond
@@ -20,8 +20,8 @@ Friend Module DmrDtmfDecModule
         ProgramOptMask_Dec()
 
         frmDmrDtmfDec.ResumeLayout(True)
-        ByteCodec.ApplyFormScale(frmDmrDtmfDec, 3)
-        ByteCodec.FrmEnableOnOpOtherForm(frmDmrDtmfDec)
+        ApplyFormScale(frmDmrDtmfDec, 3)
+        FrmEnableOnOpOtherForm(frmDmrDtmfDec)
         DmrDtmfDecInitialized = True
 
         Return True
@@ -31,8 +31,8 @@ Friend Module DmrDtmfDecModule
 PROC_ERR:
         ProgramOptMask_Dec()
         frmDmrDtmfDec.ResumeLayout(True)
-        ByteCodec.ApplyFormScale(frmDmrDtmfDec, 3)
-        ByteCodec.FrmEnableOnOpOtherForm(frmDmrDtmfDec)
+        ApplyFormScale(frmDmrDtmfDec, 3)
+        FrmEnableOnOpOtherForm(frmDmrDtmfDec)
         ShowErr("modDmrDtmfDec->DmrDtmfDecInitOp  261001_110738")
         Return False
 

@@ -21,7 +21,7 @@ Friend Module DmrDtmfEncModule
     Public Function Initialize() As Boolean
         On Error GoTo PROC_ERR
 
-        ByteCodec.FrmDisableOnOpOtherForm(frmDmrDtmfEnc)
+        FrmDisableOnOpOtherForm(frmDmrDtmfEnc)
         frmDmrDtmfEnc.SuspendLayout()
         ProgramOptMask_Inc()
         InitializeControls()
@@ -29,8 +29,8 @@ Friend Module DmrDtmfEncModule
         ProgramOptMask_Dec()
 
         frmDmrDtmfEnc.ResumeLayout(True)
-        ByteCodec.ApplyFormScale(frmDmrDtmfEnc, 3)
-        ByteCodec.FrmEnableOnOpOtherForm(frmDmrDtmfEnc)
+        ApplyFormScale(frmDmrDtmfEnc, 3)
+        FrmEnableOnOpOtherForm(frmDmrDtmfEnc)
         DmrDtmfEncInitialized = True
 
         Return True
@@ -38,8 +38,8 @@ Friend Module DmrDtmfEncModule
 PROC_ERR:
         ProgramOptMask_Dec()
         frmDmrDtmfEnc.ResumeLayout(True)
-        ByteCodec.ApplyFormScale(frmDmrDtmfEnc, 3)
-        ByteCodec.FrmEnableOnOpOtherForm(frmDmrDtmfEnc)
+        ApplyFormScale(frmDmrDtmfEnc, 3)
+        FrmEnableOnOpOtherForm(frmDmrDtmfEnc)
         ShowErr("modDmrDtmfEnc->DmrDtmfEncInitOp  261001_110742")
         Return False
 

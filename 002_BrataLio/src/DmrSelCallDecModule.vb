@@ -14,7 +14,7 @@ Module DmrSelCallDecModule
         '
         On Error GoTo errExit
 
-        ByteCodec.FrmDisableOnOpOtherForm(My.Forms.frmDmrSelCallDec)
+        FrmDisableOnOpOtherForm(My.Forms.frmDmrSelCallDec)
         My.Forms.frmDmrSelCallDec.SuspendLayout()
 
         ProgramOptMask_Inc()
@@ -25,8 +25,8 @@ Module DmrSelCallDecModule
         ProgramOptMask_Dec()
 
         My.Forms.frmDmrSelCallDec.ResumeLayout(True)
-        ByteCodec.ApplyFormScale(My.Forms.frmDmrSelCallDec, 3)
-        ByteCodec.FrmEnableOnOpOtherForm(My.Forms.frmDmrSelCallDec)
+        ApplyFormScale(My.Forms.frmDmrSelCallDec, 3)
+        FrmEnableOnOpOtherForm(My.Forms.frmDmrSelCallDec)
 
         IsSelCallInitialized = True
         InitializeSelCallDec = True
@@ -35,8 +35,8 @@ Module DmrSelCallDecModule
 errExit:
         ProgramOptMask_Dec()
         My.Forms.frmDmrSelCallDec.ResumeLayout(True)
-        ByteCodec.ApplyFormScale(My.Forms.frmDmrSelCallDec, 3)
-        ByteCodec.FrmEnableOnOpOtherForm(My.Forms.frmDmrSelCallDec)
+        ApplyFormScale(My.Forms.frmDmrSelCallDec, 3)
+        FrmEnableOnOpOtherForm(My.Forms.frmDmrSelCallDec)
         ShowErr("modDmrSelCallDec->DmrSelCallDecInitOp  261001_091320")
         InitializeSelCallDec = False
 

@@ -18,7 +18,7 @@ Module DmrSelCallEncoder
 
         On Error GoTo HandleError
 
-        Call ByteCodec.FrmDisableOnOpOtherForm(frmDmrSelCallEnc)
+        Call FrmDisableOnOpOtherForm(frmDmrSelCallEnc)
         frmDmrSelCallEnc.SuspendLayout()
 
         ' Each ProgramOptMask_Inc here is paired with a ProgramOptMask_Dec, on the error path too.
@@ -32,8 +32,8 @@ Module DmrSelCallEncoder
         Call ProgramOptMask_Dec()
 
         frmDmrSelCallEnc.ResumeLayout(True)
-        Call ByteCodec.ApplyFormScale(frmDmrSelCallEnc, 3)
-        Call ByteCodec.FrmEnableOnOpOtherForm(frmDmrSelCallEnc)
+        Call ApplyFormScale(frmDmrSelCallEnc, 3)
+        Call FrmEnableOnOpOtherForm(frmDmrSelCallEnc)
 
         ' This is set only after a successful load, so RefreshFromMirror does nothing until the
         ' form has been filled.
@@ -44,8 +44,8 @@ HandleError:
         Call ProgramOptMask_Dec()
 
         frmDmrSelCallEnc.ResumeLayout(True)
-        Call ByteCodec.ApplyFormScale(frmDmrSelCallEnc, 3)
-        Call ByteCodec.FrmEnableOnOpOtherForm(frmDmrSelCallEnc)
+        Call ApplyFormScale(frmDmrSelCallEnc, 3)
+        Call FrmEnableOnOpOtherForm(frmDmrSelCallEnc)
         Call ShowErr("modDmrSelCallEnc->DmrSelCallEncInitOp  261001_091324")
         Return (False)
 

@@ -419,7 +419,7 @@ Label99:
 
         _isUpdatingUi = False
 
-        ByteCodec.ReLayoutFrm(frmDmrTone, 3)
+        ReLayoutFrm(frmDmrTone, 3)
 
         Return True
 

@@ -69,7 +69,7 @@ Module DmrWorkAloneModule
         Call LoadOptionConfig("DmrWorkAlone_")    ' Get Option Cfg.
         Call LoadCheckConfig("DmrWorkAlone_")     ' Get CHK Cfg.
 
-        Call ByteCodec.Common_PrepareForm(frmDmrWorkAlone)
+        Call Common_PrepareForm(frmDmrWorkAlone)
 
         Call SetupForm()
         ' Must follow SetupForm: it maps buffer values to SelectedIndex, which needs the combo
@@ -89,10 +89,10 @@ Module DmrWorkAloneModule
         Call UpdateCheckBoxes()
         Call UpdateOptionCombos()
 
-        Call ByteCodec.Common_ControlsAutoSize(frmDmrWorkAlone, 3)
+        Call Common_ControlsAutoSize(frmDmrWorkAlone, 3)
 
         ' call ControlsLineUp  after Common_ControlsAutoSize  !!!!, or add one ControlsLineUp on the end of Form_Load
-        Call ByteCodec.Common_ControlsLineUp(frmDmrWorkAlone)
+        Call Common_ControlsLineUp(frmDmrWorkAlone)
 
         SetupForm = True
     End Function

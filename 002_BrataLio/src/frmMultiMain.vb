@@ -8,12 +8,15 @@ Public Class frmMultiMain
         Call FetchRadioModel()
         Call InitSoftSet()
         Call MultiMainFormInit()
+        ' The network check the voice-name screen waits for (gbNetworkAvailable) runs in the background.
+        Call New NetworkChecker().CheckNetwork()
     End Sub
 
     ''' <summary>
     ''' The screen a node of the function tree opens, by the node's Tag (see MultiMainInitTreeView).
     ''' The channel node and its cells (14830 to 15336, and 15000 + group * 1000 + cell) all open the
-    ''' channel screen. Nothing for a group node without a screen of its own.
+    ''' channel screen. The DMR function tree's nodes (30010 up, tags from [DMR_FormTreeView] of the
+    ''' settings) open the DMR screens. Nothing for a group node without a screen of its own.
     ''' </summary>
     Private Function NodeTagForm(ByVal iTag As Integer) As Form
         Select Case iTag
@@ -49,6 +52,38 @@ Public Class frmMultiMain
                 Return frmAdpcm
             Case 14829 To 16999
                 Return frmChannel
+            Case 30010
+                Return frmDmrChannel
+            Case 30020
+                Return frmDmrZoneList
+            Case 30030
+                Return frmDmrScanList
+            Case 30040
+                Return frmDmrRxGroups
+            Case 30060
+                Return frmDmrRadioIdList
+            Case 30070
+                Return frmDmrDigAlarm
+            Case 30080
+                Return frmDmrDtmfEnc
+            Case 30090
+                Return frmDmrDtmfDec
+            Case 30100
+                Return frmDmrDtmfTbl
+            Case 30110
+                Return frmDmrSelCallEnc
+            Case 30120
+                Return frmDmrSelCallDec
+            Case 30130
+                Return frmDmrSelCallTbl
+            Case 30140
+                Return frmDmrTone
+            Case 30150
+                Return frmDmrVoiceEnc
+            Case 30160
+                Return frmDmrWorkAlone
+            Case 30190
+                Return frmDmrConfig
         End Select
         Return Nothing
     End Function

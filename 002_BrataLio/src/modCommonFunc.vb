@@ -376,6 +376,133 @@ lblError:
     End Sub
 
     ''' <summary>
+    ''' 三个字节合成24位数据: 第一个是低字节 (与 DmrSmCfgModule 中 +1/+2/+3 三字节的次序相同: 低 + 中 * &H100 + 高 * &H10000)
+    ''' </summary>
+    Public Function LongFromUnsignedChar(ByVal bytLow As Byte, ByVal bytMid As Byte, ByVal bytHigh As Byte) As Long
+        Return CLng(bytLow) + CLng(bytMid) * &H100L + CLng(bytHigh) * &H10000L
+    End Function
+
+    ''' <summary>
+    ''' 24位数据写入三个字节: 低字节在 iOffset (与 LongFromUnsignedChar 读回的次序相同)
+    ''' </summary>
+    Public Sub UnsignedCharFromLong(ByVal lDat As Long, ByVal arrbytBuf() As Byte, ByVal iOffset As Integer)
+        arrbytBuf(iOffset) = CByte(lDat And &HFF)
+        arrbytBuf(iOffset + 1) = CByte((lDat >> 8) And &HFF)
+        arrbytBuf(iOffset + 2) = CByte((lDat >> 16) And &HFF)
+    End Sub
+
+    ''' <summary>
+    ''' 三字节的 DMR ID (1..16776415) 读出/写入, 次序同 LongFromUnsignedChar / UnsignedCharFromLong
+    ''' </summary>
+    Public Function BytesToUInt24(ByVal bytLow As Byte, ByVal bytMid As Byte, ByVal bytHigh As Byte) As Long
+        Return LongFromUnsignedChar(bytLow, bytMid, bytHigh)
+    End Function
+
+    Public Sub UInt24ToBytes(ByVal uiDat As UInteger, ByVal arrbytBuf() As Byte, ByVal iOffset As Integer)
+        UnsignedCharFromLong(uiDat, arrbytBuf, iOffset)
+    End Sub
+
+    Public Function Bytes3ToId(ByVal bytLow As Byte, ByVal bytMid As Byte, ByVal bytHigh As Byte) As Long
+        Return LongFromUnsignedChar(bytLow, bytMid, bytHigh)
+    End Function
+
+    Public Sub IdToBytes3(ByVal uiDat As UInteger, ByVal arrbytBuf() As Byte, ByVal iOffset As Integer)
+        UnsignedCharFromLong(uiDat, arrbytBuf, iOffset)
+    End Sub
+
+    Public Function Byte3_To_Int(ByVal bytLow As Byte, ByVal bytMid As Byte, ByVal bytHigh As Byte) As Integer
+        Return CInt(LongFromUnsignedChar(bytLow, bytMid, bytHigh))
+    End Function
+
+    Public Function Byte2_To_Int(ByVal bytLow As Byte, ByVal bytHigh As Byte) As Integer
+        Return TwoU8DatToU16(bytLow, bytHigh)
+    End Function
+
+    ''' <summary>
+    ''' ID 写入三个字节 (记录中 ID 占 3 字节, 其后紧接 2 字节的信息号)
+    ''' </summary>
+    Public Sub Int_To_Byte(ByVal uiDat As UInteger, ByVal arrbytBuf() As Byte, ByVal iOffset As Integer)
+        UnsignedCharFromLong(uiDat, arrbytBuf, iOffset)
+    End Sub
+
+    Public Sub WORD_To_Byte(ByVal u16Dat As UShort, ByVal arrbytBuf() As Byte, ByVal iOffset As Integer)
+        WriteWord(u16Dat, arrbytBuf, iOffset)
+    End Sub
+
+    ''' <summary>
+    ''' 窗体初始化期间: 主窗口中其它打开的子窗体暂不可操作 (FrmEnableOnOpOtherForm 恢复)
+    ''' </summary>
+    Public Sub FrmDisableOnOpOtherForm(ByVal frm As Form)
+        Dim frmOther As Form
+        For Each frmOther In frmMultiMain.MdiChildren
+            If frmOther IsNot frm Then frmOther.Enabled = False
+        Next
+    End Sub
+
+    Public Sub FrmEnableOnOpOtherForm(ByVal frm As Form)
+        Dim frmOther As Form
+        For Each frmOther In frmMultiMain.MdiChildren
+            If frmOther IsNot frm Then frmOther.Enabled = True
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' 窗体准备: 控件超出窗口时可滚动查看
+    ''' </summary>
+    Public Sub Common_PrepareForm(ByVal frm As Form)
+        frm.AutoScroll = True
+    End Sub
+
+    ''' <summary>
+    ''' 界面语言为 iLangSel (如 3: 英文, 文字较长) 时, 标签、复选框、单选框按文字自动调整宽度
+    ''' </summary>
+    Public Sub Common_ControlsAutoSize(ByVal ctlParent As Control, ByVal iLangSel As Integer)
+        Dim ctl As Control
+        If gintLangSel <> iLangSel Then Exit Sub
+        For Each ctl In ctlParent.Controls
+            If TypeOf ctl Is Label OrElse TypeOf ctl Is CheckBox OrElse TypeOf ctl Is RadioButton Then
+                ctl.AutoSize = True
+            End If
+            If ctl.HasChildren Then Common_ControlsAutoSize(ctl, iLangSel)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' 标签变宽后, 同一行中被它盖住的右侧控件右移到标签之后 (在 Common_ControlsAutoSize 之后调用)
+    ''' </summary>
+    Public Sub Common_ControlsLineUp(ByVal ctlParent As Control)
+        Dim ctlA As Control
+        Dim ctlB As Control
+        For Each ctlA In ctlParent.Controls
+            If ctlA.HasChildren Then Common_ControlsLineUp(ctlA)
+            If TypeOf ctlA Is Label Then
+                For Each ctlB In ctlParent.Controls
+                    If ctlB IsNot ctlA AndAlso ctlB.Left > ctlA.Left AndAlso ctlB.Left < ctlA.Right + 3 _
+                        AndAlso ctlB.Top < ctlA.Bottom AndAlso ctlB.Bottom > ctlA.Top Then
+                        ctlB.Left = ctlA.Right + 3
+                    End If
+                Next
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' 按界面语言重排窗体: 文字自动调宽, 再把被盖住的控件右移
+    ''' </summary>
+    Public Sub ApplyFormScale(ByVal frm As Form, ByVal iLangSel As Integer)
+        Common_ControlsAutoSize(frm, iLangSel)
+        Common_ControlsLineUp(frm)
+    End Sub
+
+    Public Sub ReLayoutFrm(ByVal frm As Form, ByVal iLangSel As Integer)
+        ApplyFormScale(frm, iLangSel)
+    End Sub
+
+    Public Sub SetFaceFontSize(ByVal frm As Form, ByVal iLangSel As Integer)
+        ApplyFormScale(frm, iLangSel)
+    End Sub
+
+    ''' <summary>
     ''' 十六进制字符串转数值 (如配置文件中 "_FirAddr" 的 8 位地址)
     ''' </summary>
     ''' <param name="strHex">每个字符都须是十六进制数字</param>

@@ -235,6 +235,15 @@ wErrorHandler:
 
         On Error GoTo wErrorHandler
 
+        ' With the DMR extension on ([DMR_ExtSet] DMR_Func=True), the tree is the DMR function tree
+        ' from [DMR_FormTreeView]; this path returns before the counter is raised.
+        FetchExtCfgParams()
+        If ModeGate.ExtFuncEnabled Then
+            FunctionTreeModule.InitFunctionTreeView()
+            MultiMainInitTreeView = True
+            Exit Function
+        End If
+
         ProgramOptMask_Inc()
 
         frmMultiMain.tvMultiMain.BeginUpdate()
