@@ -10,6 +10,12 @@ Module DmrFskCfgModule
     Public UserNameOffset As Integer
     Public UserEntryLimit As Integer
     Public UserIndexOffset As Integer
+    ''' <summary>
+    ''' The 2048 names of the extended user list (16 bytes each) and, from the byte after the last,
+    ''' its index: [DMR_ExtSet] DmrFskCfg_UserName_FirAddr / _LastAddr.
+    ''' </summary>
+    Public UserNameExtFirAddr As Integer
+    Public UserNameExtLastAddr As Integer
 
     ''' <summary>
     ''' Sets the table offsets and the user entry limit from the model, and from bit &amp;H40 of
@@ -20,9 +26,9 @@ Module DmrFskCfgModule
         Dim layoutType As Integer
         ' Layout 1 applies only when the model is "LYCG003" and the startup text is not
         ' "LCMLCD". Option Compare Text makes both comparisons case-insensitive.
-        If ChannelParameters.ModelCode = "LYCG003" Then
+        If gstrMcuSort = "LYCG003" Then
             layoutType = 1
-            If ChannelParameters.StartupMessage = "LCMLCD" Then
+            If StartupMessage = "LCMLCD" Then
                 layoutType = 2
             End If
         Else
@@ -47,23 +53,34 @@ Module DmrFskCfgModule
             ' The forced value must be applied before bit &H40 is read, or the entry limit
             ' could disagree with the mode the loaders use.
             ApplyNoShowOption()
-            If SoftAdjModule.FlashImage(ConfigBaseOffset + 230) And &H40 Then
+            If gbytMcuFlash(ConfigBaseOffset + 230) And &H40 Then
                 UserEntryLimit = 2048
             Else
                 UserEntryLimit = 200
             End If
             UserIndexOffset = &H200
         End If
+
+        ' A missing or malformed key is reported and keeps the previous address.
+        Dim strAddr As String
+        strAddr = ReadIni("DMR_ExtSet", "DmrFskCfg_UserName_FirAddr")
+        If Len(strAddr) <> 8 OrElse TryParseHex(strAddr, UserNameExtFirAddr, MCU_FLASH_CNT - 1) = False Then
+            MsgBox("Occour Error: DMR_ExtSet DmrFskCfg_UserName_FirAddr")
+        End If
+        strAddr = ReadIni("DMR_ExtSet", "DmrFskCfg_UserName_LastAddr")
+        If Len(strAddr) <> 8 OrElse TryParseHex(strAddr, UserNameExtLastAddr, MCU_FLASH_CNT - 1) = False Then
+            MsgBox("Occour Error: DMR_ExtSet DmrFskCfg_UserName_LastAddr")
+        End If
         Return True
 ErrHandle:
-        ErrorHint.ShowErrorHint("modDmrFskCfg->DmrFskCfg_CfgPara  261001_110759")
+        ShowErr("modDmrFskCfg->DmrFskCfg_CfgPara  261001_110759")
         Return False
     End Function
 
     Public Function InitializeDialog() As Boolean
         On Error GoTo ErrHandle
-        MultiMain.IncrementOptMask()
-        ByteCodec.BeginFormSetup(frmDmrFskCfg)
+        ProgramOptMask_Inc()
+        FrmDisableOnOpOtherForm(frmDmrFskCfg)
         frmDmrFskCfg.SuspendLayout()
         ' This must run first. SetupUserNameGrid sizes its rows from UserEntryLimit, and the
         ' loaders use the offsets set here. A False result does not stop the sequence.
@@ -78,18 +95,18 @@ ErrHandle:
         LoadGroupNamesToGrid()
         LoadUserNamesToGrid()
         frmDmrFskCfg.ResumeLayout(True)
-        ByteCodec.ApplyFormStyle(frmDmrFskCfg, 3)
-        ByteCodec.EndFormSetup(frmDmrFskCfg)
-        MultiMain.DecrementOptMask()
+        ApplyFormScale(frmDmrFskCfg, 3)
+        FrmEnableOnOpOtherForm(frmDmrFskCfg)
+        ProgramOptMask_Dec()
         Return True
 ' The error path repeats the cleanup so layout is resumed and the option mask count stays
 ' balanced.
 ErrHandle:
         frmDmrFskCfg.ResumeLayout(True)
-        ByteCodec.ApplyFormStyle(frmDmrFskCfg, 3)
-        ByteCodec.EndFormSetup(frmDmrFskCfg)
-        MultiMain.DecrementOptMask()
-        ErrorHint.ShowErrorHint("modDmrFskCfg->DmrFskCfgInitOp  261001_110800")
+        ApplyFormScale(frmDmrFskCfg, 3)
+        FrmEnableOnOpOtherForm(frmDmrFskCfg)
+        ProgramOptMask_Dec()
+        ShowErr("modDmrFskCfg->DmrFskCfgInitOp  261001_110800")
         Return False
     End Function
 
@@ -99,136 +116,136 @@ ErrHandle:
     ''' </summary>
     Public Function LoadControlValues() As Boolean
         Dim value As Byte
-        MultiMain.IncrementOptMask()
+        ProgramOptMask_Inc()
         ApplyNoShowOption()
         ' Bit &H40 of byte 230 selects the 16-bit ID form. Byte 96 is the low byte and byte 97
         ' the high byte. The high byte is limited to 0..7, so the largest ID is 7 * 256 + 255
         ' = 2047, which matches the 2048 user entries.
-        If SoftAdjModule.FlashImage(ConfigBaseOffset + 230) And &H40 Then
-            If SoftAdjModule.FlashImage(ConfigBaseOffset + 97) > 7 Then
-                SoftAdjModule.FlashImage(ConfigBaseOffset + 97) = 0
+        If gbytMcuFlash(ConfigBaseOffset + 230) And &H40 Then
+            If gbytMcuFlash(ConfigBaseOffset + 97) > 7 Then
+                gbytMcuFlash(ConfigBaseOffset + 97) = 0
             End If
-            SoftAdjModule.FlashImage(ConfigBaseOffset + 98) = 0
+            gbytMcuFlash(ConfigBaseOffset + 98) = 0
             ' Shown as four zero-padded digits. For example, 44 and 1 give 1 * 256 + 44 = 300,
             ' shown as "0300". BuildUserList matches exactly these four characters.
-            frmDmrFskCfg.txtDmrFskCfg_0.Text = SoftAdjModule.PadLeftString(CStr(SoftAdjModule.FlashImage(ConfigBaseOffset + 96) + _
-                                                                           SoftAdjModule.FlashImage(ConfigBaseOffset + 97) * 256), _
+            frmDmrFskCfg.txtDmrFskCfg_0.Text = FormatString_Left(CStr(gbytMcuFlash(ConfigBaseOffset + 96) + _
+                                                                           gbytMcuFlash(ConfigBaseOffset + 97) * 256), _
                                                                            "0", 4)
         Else
-            If SoftAdjModule.FlashImage(ConfigBaseOffset + 96) > 9 Then
-                SoftAdjModule.FlashImage(ConfigBaseOffset + 96) = 0
+            If gbytMcuFlash(ConfigBaseOffset + 96) > 9 Then
+                gbytMcuFlash(ConfigBaseOffset + 96) = 0
             End If
-            If SoftAdjModule.FlashImage(ConfigBaseOffset + 97) > 9 Then
-                SoftAdjModule.FlashImage(ConfigBaseOffset + 97) = 0
+            If gbytMcuFlash(ConfigBaseOffset + 97) > 9 Then
+                gbytMcuFlash(ConfigBaseOffset + 97) = 0
             End If
-            If SoftAdjModule.FlashImage(ConfigBaseOffset + 98) > 9 Then
-                SoftAdjModule.FlashImage(ConfigBaseOffset + 98) = 0
+            If gbytMcuFlash(ConfigBaseOffset + 98) > 9 Then
+                gbytMcuFlash(ConfigBaseOffset + 98) = 0
             End If
             ' In the standard form, bytes 96..98 each hold one decimal digit. For example, 1,
             ' 2, 3 shows as "123". This three-digit text is what BuildUserList compares with
             ' the first 3 characters of each list item.
-            frmDmrFskCfg.txtDmrFskCfg_0.Text = CStr(SoftAdjModule.FlashImage(ConfigBaseOffset + 96)) & CStr(SoftAdjModule.FlashImage(ConfigBaseOffset + 97)) & CStr(SoftAdjModule.FlashImage(ConfigBaseOffset + 98))
+            frmDmrFskCfg.txtDmrFskCfg_0.Text = CStr(gbytMcuFlash(ConfigBaseOffset + 96)) & CStr(gbytMcuFlash(ConfigBaseOffset + 97)) & CStr(gbytMcuFlash(ConfigBaseOffset + 98))
         End If
 
         ' Bytes 92 and 93 are packed BCD. Each nibble must be 0..9, and an invalid nibble is
         ' cleared to 0 without touching the other one.
-        value = SoftAdjModule.FlashImage(ConfigBaseOffset + 92)
+        value = gbytMcuFlash(ConfigBaseOffset + 92)
         If (value And &HF) > 9 Then
             value = value And (Not &HF)
         End If
         If ((value >> 4) And &HF) > 9 Then
             value = value And (Not &HF0)
         End If
-        SoftAdjModule.FlashImage(ConfigBaseOffset + 92) = value
-        value = SoftAdjModule.FlashImage(ConfigBaseOffset + 93)
+        gbytMcuFlash(ConfigBaseOffset + 92) = value
+        value = gbytMcuFlash(ConfigBaseOffset + 93)
         If (value And &HF) > 9 Then
             value = value And (Not &HF)
         End If
         If ((value >> 4) And &HF) > 9 Then
             value = value And (Not &HF0)
         End If
-        SoftAdjModule.FlashImage(ConfigBaseOffset + 93) = value
+        gbytMcuFlash(ConfigBaseOffset + 93) = value
         ' Byte 93 is shown first. For example, 93 = &H12 and 92 = &H34 give "1234". Padding
         ' keeps &H05 as "05".
-        frmDmrFskCfg.txtDmrFskCfg_1.Text = SoftAdjModule.PadLeftString(Hex(SoftAdjModule.FlashImage(ConfigBaseOffset + 93)), "0", 2) & SoftAdjModule.PadLeftString(Hex(SoftAdjModule.FlashImage(ConfigBaseOffset + 92)), "0", 2)
+        frmDmrFskCfg.txtDmrFskCfg_1.Text = FormatString_Left(Hex(gbytMcuFlash(ConfigBaseOffset + 93)), "0", 2) & FormatString_Left(Hex(gbytMcuFlash(ConfigBaseOffset + 92)), "0", 2)
 
-        frmDmrFskCfg.txtDmrFskCfg_2.Text = RadioInfoScreen.ReadBufferString(ConfigBaseOffset + 768, 12)
-        If SoftAdjModule.FlashImage(ConfigBaseOffset + 99) > 10 Then
-            SoftAdjModule.FlashImage(ConfigBaseOffset + 99) = 0
+        frmDmrFskCfg.txtDmrFskCfg_2.Text = DatToShowInfo(ConfigBaseOffset + 768, 12)
+        If gbytMcuFlash(ConfigBaseOffset + 99) > 10 Then
+            gbytMcuFlash(ConfigBaseOffset + 99) = 0
         End If
-        frmDmrFskCfg.cboDmrFskCfg_0.SelectedIndex = SoftAdjModule.FlashImage(ConfigBaseOffset + 99)
+        frmDmrFskCfg.cboDmrFskCfg_0.SelectedIndex = gbytMcuFlash(ConfigBaseOffset + 99)
         ' Byte 104 is kept equal to byte 99 on every load.
-        SoftAdjModule.FlashImage(ConfigBaseOffset + 104) = SoftAdjModule.FlashImage(ConfigBaseOffset + 99)
+        gbytMcuFlash(ConfigBaseOffset + 104) = gbytMcuFlash(ConfigBaseOffset + 99)
         ' Stored values are 1..250 and are shown at index value - 1 as value / 10. For
         ' example, the default 50 shows as "5.0".
-        If SoftAdjModule.FlashImage(ConfigBaseOffset + 100) = 0 Or SoftAdjModule.FlashImage(ConfigBaseOffset + 100) > 250 Then
-            SoftAdjModule.FlashImage(ConfigBaseOffset + 100) = 50
+        If gbytMcuFlash(ConfigBaseOffset + 100) = 0 Or gbytMcuFlash(ConfigBaseOffset + 100) > 250 Then
+            gbytMcuFlash(ConfigBaseOffset + 100) = 50
         End If
-        frmDmrFskCfg.cboDmrFskCfg_1.SelectedIndex = SoftAdjModule.FlashImage(ConfigBaseOffset + 100) - 1
-        If SoftAdjModule.FlashImage(ConfigBaseOffset + 101) = 0 Or SoftAdjModule.FlashImage(ConfigBaseOffset + 101) > 250 Then
-            SoftAdjModule.FlashImage(ConfigBaseOffset + 101) = 50
+        frmDmrFskCfg.cboDmrFskCfg_1.SelectedIndex = gbytMcuFlash(ConfigBaseOffset + 100) - 1
+        If gbytMcuFlash(ConfigBaseOffset + 101) = 0 Or gbytMcuFlash(ConfigBaseOffset + 101) > 250 Then
+            gbytMcuFlash(ConfigBaseOffset + 101) = 50
         End If
-        frmDmrFskCfg.cboDmrFskCfg_2.SelectedIndex = SoftAdjModule.FlashImage(ConfigBaseOffset + 101) - 1
-        If SoftAdjModule.FlashImage(ConfigBaseOffset + 102) = 0 Or SoftAdjModule.FlashImage(ConfigBaseOffset + 102) > 250 Then
-            SoftAdjModule.FlashImage(ConfigBaseOffset + 102) = 50
+        frmDmrFskCfg.cboDmrFskCfg_2.SelectedIndex = gbytMcuFlash(ConfigBaseOffset + 101) - 1
+        If gbytMcuFlash(ConfigBaseOffset + 102) = 0 Or gbytMcuFlash(ConfigBaseOffset + 102) > 250 Then
+            gbytMcuFlash(ConfigBaseOffset + 102) = 50
         End If
-        frmDmrFskCfg.cboDmrFskCfg_3.SelectedIndex = SoftAdjModule.FlashImage(ConfigBaseOffset + 102) - 1
+        frmDmrFskCfg.cboDmrFskCfg_3.SelectedIndex = gbytMcuFlash(ConfigBaseOffset + 102) - 1
 
         ' Since this is a byte, only 255 is out of range. Values 0..254 match the 255 items of
         ' cboDmrFskCfg_4.
-        If SoftAdjModule.FlashImage(ConfigBaseOffset + 178) > 254 Then
-            SoftAdjModule.FlashImage(ConfigBaseOffset + 178) = 0
+        If gbytMcuFlash(ConfigBaseOffset + 178) > 254 Then
+            gbytMcuFlash(ConfigBaseOffset + 178) = 0
         End If
-        frmDmrFskCfg.cboDmrFskCfg_4.SelectedIndex = SoftAdjModule.FlashImage(ConfigBaseOffset + 178)
+        frmDmrFskCfg.cboDmrFskCfg_4.SelectedIndex = gbytMcuFlash(ConfigBaseOffset + 178)
         ' Any nonzero value is rewritten as 1.
-        If SoftAdjModule.FlashImage(ConfigBaseOffset + 94) = 0 Then
+        If gbytMcuFlash(ConfigBaseOffset + 94) = 0 Then
             frmDmrFskCfg.chkDmrFskCfg_0.Checked = False
         Else
-            SoftAdjModule.FlashImage(ConfigBaseOffset + 94) = 1
+            gbytMcuFlash(ConfigBaseOffset + 94) = 1
             frmDmrFskCfg.chkDmrFskCfg_0.Checked = True
         End If
-        If SoftAdjModule.FlashImage(ConfigBaseOffset + 154) = 0 Then
+        If gbytMcuFlash(ConfigBaseOffset + 154) = 0 Then
             frmDmrFskCfg.chkDmrFskCfg_1.Checked = False
         Else
-            SoftAdjModule.FlashImage(ConfigBaseOffset + 154) = 1
+            gbytMcuFlash(ConfigBaseOffset + 154) = 1
             frmDmrFskCfg.chkDmrFskCfg_1.Checked = True
         End If
 
         ' Called again so the box shows the forced bit, not the stored one.
         ApplyNoShowOption()
-        If SoftAdjModule.FlashImage(ConfigBaseOffset + 230) And &H40 Then
+        If gbytMcuFlash(ConfigBaseOffset + 230) And &H40 Then
             frmDmrFskCfg.chkDmrFskCfg_2.Checked = True
         Else
             frmDmrFskCfg.chkDmrFskCfg_2.Checked = False
         End If
-        MultiMain.DecrementOptMask()
+        ProgramOptMask_Dec()
         Return True
     End Function
 
     Public Function PopulateStaticControls() As Boolean
-        frmDmrFskCfg.Text = StringTable.Texts(1801)
-        frmDmrFskCfg.lblDmrFskCfg_0.Text = StringTable.Texts(1803)
-        frmDmrFskCfg.lblDmrFskCfg_1.Text = StringTable.Texts(1804)
-        frmDmrFskCfg.lblDmrFskCfg_2.Text = StringTable.Texts(1805)
-        frmDmrFskCfg.lblDmrFskCfg_3.Text = StringTable.Texts(1807)
-        frmDmrFskCfg.lblDmrFskCfg_4.Text = StringTable.Texts(1808)
-        frmDmrFskCfg.lblDmrFskCfg_5.Text = StringTable.Texts(1809)
-        frmDmrFskCfg.lblDmrFskCfg_6.Text = StringTable.Texts(1810)
-        frmDmrFskCfg.lblDmrFskCfg_7.Text = StringTable.Texts(1831)
+        frmDmrFskCfg.Text = mstrSoftFace(1801)
+        frmDmrFskCfg.lblDmrFskCfg_0.Text = mstrSoftFace(1803)
+        frmDmrFskCfg.lblDmrFskCfg_1.Text = mstrSoftFace(1804)
+        frmDmrFskCfg.lblDmrFskCfg_2.Text = mstrSoftFace(1805)
+        frmDmrFskCfg.lblDmrFskCfg_3.Text = mstrSoftFace(1807)
+        frmDmrFskCfg.lblDmrFskCfg_4.Text = mstrSoftFace(1808)
+        frmDmrFskCfg.lblDmrFskCfg_5.Text = mstrSoftFace(1809)
+        frmDmrFskCfg.lblDmrFskCfg_6.Text = mstrSoftFace(1810)
+        frmDmrFskCfg.lblDmrFskCfg_7.Text = mstrSoftFace(1831)
 
-        frmDmrFskCfg.chkDmrFskCfg_0.Text = StringTable.Texts(1802)
-        frmDmrFskCfg.chkDmrFskCfg_1.Text = StringTable.Texts(1813)
-        frmDmrFskCfg.chkDmrFskCfg_2.Text = StringTable.Texts(1896)
-        frmDmrFskCfg.grbDmrFskCfg_1.Text = StringTable.Texts(2731)
-        frmDmrFskCfg.grbDmrFskCfg_2.Text = StringTable.Texts(2732)
+        frmDmrFskCfg.chkDmrFskCfg_0.Text = mstrSoftFace(1802)
+        frmDmrFskCfg.chkDmrFskCfg_1.Text = mstrSoftFace(1813)
+        frmDmrFskCfg.chkDmrFskCfg_2.Text = mstrSoftFace(1896)
+        frmDmrFskCfg.grbDmrFskCfg_1.Text = mstrSoftFace(2731)
+        frmDmrFskCfg.grbDmrFskCfg_2.Text = mstrSoftFace(2732)
 
         frmDmrFskCfg.cboDmrFskCfg_0.Items.Clear()
         ' There are 11 items, matching the 0..10 range that LoadControlValues allows for byte
         ' 99. Item 10 uses the same text as the last group row.
         For i As Integer = 0 To 9
-            frmDmrFskCfg.cboDmrFskCfg_0.Items.Add(StringTable.Texts(1806) & " " & i)
+            frmDmrFskCfg.cboDmrFskCfg_0.Items.Add(mstrSoftFace(1806) & " " & i)
         Next
-        frmDmrFskCfg.cboDmrFskCfg_0.Items.Add(StringTable.Texts(1814))
+        frmDmrFskCfg.cboDmrFskCfg_0.Items.Add(mstrSoftFace(1814))
 
         frmDmrFskCfg.cboDmrFskCfg_1.Items.Clear()
         frmDmrFskCfg.cboDmrFskCfg_2.Items.Clear()
@@ -241,14 +258,14 @@ ErrHandle:
         Next
 
         frmDmrFskCfg.cboDmrFskCfg_4.Items.Clear()
-        frmDmrFskCfg.cboDmrFskCfg_4.Items.Add(StringTable.Texts(1721))
+        frmDmrFskCfg.cboDmrFskCfg_4.Items.Add(mstrSoftFace(1721))
         For i As Integer = 1 To 254
             frmDmrFskCfg.cboDmrFskCfg_4.Items.Add(CStr(i))
         Next
 
         ' Only "True" or "False" (case-insensitive under Option Compare Text) change
         ' visibility. Any other value leaves the designer setting.
-        Select Case IniFile.ReadIniValue("Soft_Cfg", "NoShowDigServeSpeechEnc")
+        Select Case ReadIni("Soft_Cfg", "NoShowDigServeSpeechEnc")
             Case "True"
                 frmDmrFskCfg.lblDmrFskCfg_2.Visible = False
                 frmDmrFskCfg.txtDmrFskCfg_1.Visible = False
@@ -269,8 +286,8 @@ ErrHandle:
         frmDmrFskCfg.dgvDmrFskCfg_0.ColumnHeadersHeight = 45
         frmDmrFskCfg.dgvDmrFskCfg_0.RowTemplate.Height = 50
         frmDmrFskCfg.dgvDmrFskCfg_0.RowHeadersWidth = 100
-        frmDmrFskCfg.dgvDmrFskCfg_0.TopLeftHeaderCell.Value = StringTable.Texts(2730)
-        frmDmrFskCfg.dgvDmrFskCfg_0.Columns.Add("GroupName", StringTable.Texts(2731))
+        frmDmrFskCfg.dgvDmrFskCfg_0.TopLeftHeaderCell.Value = mstrSoftFace(2730)
+        frmDmrFskCfg.dgvDmrFskCfg_0.Columns.Add("GroupName", mstrSoftFace(2731))
         frmDmrFskCfg.dgvDmrFskCfg_0.Columns(0).Width = 1000
         frmDmrFskCfg.dgvDmrFskCfg_0.Columns(0).AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
         frmDmrFskCfg.dgvDmrFskCfg_0.ColumnHeadersDefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
@@ -278,11 +295,11 @@ ErrHandle:
         For i As Integer = 0 To 10
             frmDmrFskCfg.dgvDmrFskCfg_0.Rows.Add()
             If i < 10 Then
-                frmDmrFskCfg.dgvDmrFskCfg_0.Rows(i).HeaderCell.Value = StringTable.Texts(1394) & " " & (i + 0)
+                frmDmrFskCfg.dgvDmrFskCfg_0.Rows(i).HeaderCell.Value = mstrSoftFace(1394) & " " & (i + 0)
             ElseIf i = 10 Then
-                frmDmrFskCfg.dgvDmrFskCfg_0.Rows(i).HeaderCell.Value = StringTable.Texts(1814)
+                frmDmrFskCfg.dgvDmrFskCfg_0.Rows(i).HeaderCell.Value = mstrSoftFace(1814)
             Else
-                frmDmrFskCfg.dgvDmrFskCfg_0.Rows(i).HeaderCell.Value = StringTable.Texts(1394) & " " & (i + 0)
+                frmDmrFskCfg.dgvDmrFskCfg_0.Rows(i).HeaderCell.Value = mstrSoftFace(1394) & " " & (i + 0)
             End If
 
             If i Mod 2 Then '奇数行时颜色
@@ -305,7 +322,7 @@ ErrHandle:
         frmDmrFskCfg.DmrFskCfg_ApplyRowHeight(frmDmrFskCfg.dgvDmrFskCfg_0)
         Return True
 ErrHandle:
-        ErrorHint.ShowErrorHint("modDmrFskCfg->DmrFskCfg_InitGroupNameGrid  261001_110803")
+        ShowErr("modDmrFskCfg->DmrFskCfg_InitGroupNameGrid  261001_110803")
         Return False
     End Function
 
@@ -322,44 +339,44 @@ ErrHandle:
         ' Group index: byte 0 counts the non-empty names, and bytes 1.. list their slot
         ' numbers in ascending order. It is rebuilt from the names on every load, so any
         ' stored index is overwritten.
-        SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldZ + 0) = 0
-        slot = ChannelParameters.ConfigFieldZ + 1
+        gbytMcuFlash(giADDR_FIR_GRP_USER_NAME + 0) = 0
+        slot = giADDR_FIR_GRP_USER_NAME + 1
         For i = 0 To 10
-            groupName = RadioInfoScreen.ReadBufferString(ChannelParameters.ConfigFieldZ + GroupNameOffset + i * 16, 12)
+            groupName = DatToShowInfo(giADDR_FIR_GRP_USER_NAME + GroupNameOffset + i * 16, 12)
             groupName = Trim(groupName)
             frmDmrFskCfg.dgvDmrFskCfg_0(0, i).Value = groupName
             If groupName <> "" Then
-                SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldZ + 0) += 1
-                SoftAdjModule.FlashImage(slot) = i
+                gbytMcuFlash(giADDR_FIR_GRP_USER_NAME + 0) += 1
+                gbytMcuFlash(slot) = i
                 slot += 1
             Else
                 ' An empty or blank-only name has its whole 16-byte slot set to &HFF, not just
                 ' the 12 name bytes.
                 For j As Integer = 0 To 16 - 1
-                    SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldZ + GroupNameOffset + i * 16 + j) = &HFF
+                    gbytMcuFlash(giADDR_FIR_GRP_USER_NAME + GroupNameOffset + i * 16 + j) = &HFF
                 Next
             End If
         Next
         ' Only when all 11 slots are empty are defaults written, and then the index is set to
         ' count 11 with slots 0..10.
-        If SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldZ + 0) = 0 Then
+        If gbytMcuFlash(giADDR_FIR_GRP_USER_NAME + 0) = 0 Then
             For i = 0 To 9
                 frmDmrFskCfg.dgvDmrFskCfg_0(0, i).Value = "Group" & " " & i
-                RadioInfoScreen.WriteEncodedString(frmDmrFskCfg.dgvDmrFskCfg_0(0, i).Value, ChannelParameters.ConfigFieldZ + GroupNameOffset + i * 16, 12, &H53)
+                ShowInfoToDat(frmDmrFskCfg.dgvDmrFskCfg_0(0, i).Value, giADDR_FIR_GRP_USER_NAME + GroupNameOffset + i * 16, 12, &H53)
             Next
             frmDmrFskCfg.dgvDmrFskCfg_0(0, 10).Value = "Priority G"
-            RadioInfoScreen.WriteEncodedString(frmDmrFskCfg.dgvDmrFskCfg_0(0, 10).Value, ChannelParameters.ConfigFieldZ + GroupNameOffset + 10 * 16, 12, &H53)
+            ShowInfoToDat(frmDmrFskCfg.dgvDmrFskCfg_0(0, 10).Value, giADDR_FIR_GRP_USER_NAME + GroupNameOffset + 10 * 16, 12, &H53)
 
-            SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldZ + 0) = 11
+            gbytMcuFlash(giADDR_FIR_GRP_USER_NAME + 0) = 11
             For i = 0 To 11 - 1
-                SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldZ + 1 + i) = i
+                gbytMcuFlash(giADDR_FIR_GRP_USER_NAME + 1 + i) = i
             Next
         End If
         BuildGroupList()
         Return True
 
 ErrHandle:
-        ErrorHint.ShowErrorHint("modDmrFskCfg->DmrFskCfg_DatToGroupNameGridShow  261001_110804")
+        ShowErr("modDmrFskCfg->DmrFskCfg_DatToGroupNameGridShow  261001_110804")
         Return False
     End Function
 
@@ -373,8 +390,8 @@ ErrHandle:
         frmDmrFskCfg.dgvDmrFskCfg_1.ColumnHeadersHeight = 45
         frmDmrFskCfg.dgvDmrFskCfg_1.RowTemplate.Height = 50
         frmDmrFskCfg.dgvDmrFskCfg_1.RowHeadersWidth = 100
-        frmDmrFskCfg.dgvDmrFskCfg_1.TopLeftHeaderCell.Value = StringTable.Texts(2730)
-        frmDmrFskCfg.dgvDmrFskCfg_1.Columns.Add("GroupName", StringTable.Texts(2732))
+        frmDmrFskCfg.dgvDmrFskCfg_1.TopLeftHeaderCell.Value = mstrSoftFace(2730)
+        frmDmrFskCfg.dgvDmrFskCfg_1.Columns.Add("GroupName", mstrSoftFace(2732))
         frmDmrFskCfg.dgvDmrFskCfg_1.Columns(0).Width = 1000
         frmDmrFskCfg.dgvDmrFskCfg_1.Columns(0).AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
         frmDmrFskCfg.dgvDmrFskCfg_1.ColumnHeadersDefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
@@ -383,9 +400,9 @@ ErrHandle:
         For i As Integer = 0 To UserEntryLimit - 1
             frmDmrFskCfg.dgvDmrFskCfg_1.Rows.Add()
             If i < 10 Then
-                frmDmrFskCfg.dgvDmrFskCfg_1.Rows(i).HeaderCell.Value = StringTable.Texts(2733) & " " & (i + 0)
+                frmDmrFskCfg.dgvDmrFskCfg_1.Rows(i).HeaderCell.Value = mstrSoftFace(2733) & " " & (i + 0)
             Else
-                frmDmrFskCfg.dgvDmrFskCfg_1.Rows(i).HeaderCell.Value = StringTable.Texts(2733) & " " & (i + 0)
+                frmDmrFskCfg.dgvDmrFskCfg_1.Rows(i).HeaderCell.Value = mstrSoftFace(2733) & " " & (i + 0)
             End If
 
             If i Mod 2 Then '奇数行时颜色
@@ -408,7 +425,7 @@ ErrHandle:
         Return True
 
 ErrHandle:
-        ErrorHint.ShowErrorHint("modDmrFskCfg->DmrFskCfg_InitUserNameGrid  261001_110805")
+        ShowErr("modDmrFskCfg->DmrFskCfg_InitUserNameGrid  261001_110805")
         Return False
     End Function
 
@@ -425,11 +442,11 @@ ErrHandle:
         On Error GoTo ErrHandle
         ApplyNoShowOption()
 
-        If SoftAdjModule.FlashImage(ConfigBaseOffset + 230) And &H40 Then
+        If gbytMcuFlash(ConfigBaseOffset + 230) And &H40 Then
             Dim nameCount As Integer
             nameCount = 0
             For entry = 0 To UserEntryLimit - 1
-                userName = RadioInfoScreen.ReadBufferString(ChannelParameters.ConfigFieldDb + entry * 16, 12)
+                userName = DatToShowInfo(UserNameExtFirAddr + entry * 16, 12)
                 userName = Trim(userName)
                 frmDmrFskCfg.dgvDmrFskCfg_1(0, entry).Value = userName
                 If userName <> "" Then
@@ -437,7 +454,7 @@ ErrHandle:
 
                 Else
                     For i = 0 To 16 - 1
-                        SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldDb + entry * 16 + i) = &HFF
+                        gbytMcuFlash(UserNameExtFirAddr + entry * 16 + i) = &HFF
                     Next
                 End If
             Next
@@ -448,7 +465,7 @@ ErrHandle:
             If nameCount = 0 Then
                 For i = 0 To 5
                     frmDmrFskCfg.dgvDmrFskCfg_1(0, i).Value = "User " & i
-                    RadioInfoScreen.WriteEncodedString(frmDmrFskCfg.dgvDmrFskCfg_1(0, i).Value, ChannelParameters.ConfigFieldDb + i * 16, 12, &H53)
+                    ShowInfoToDat(frmDmrFskCfg.dgvDmrFskCfg_1(0, i).Value, UserNameExtFirAddr + i * 16, 12, &H53)
                 Next
                 defaultsWritten = True
             End If
@@ -462,25 +479,25 @@ ErrHandle:
                 ' either case. For example, "0003-User 3" has length 11 and gives Mid(6, 6) =
                 ' "User 3".
                 frmDmrFskCfg.txtDmrFskCfg_2.Text = Mid(itemText, 6, Len(itemText) - 4 - 1)
-                RadioInfoScreen.WriteEncodedString(frmDmrFskCfg.txtDmrFskCfg_2.Text, ConfigBaseOffset + 768, 12, &H53)
+                ShowInfoToDat(frmDmrFskCfg.txtDmrFskCfg_2.Text, ConfigBaseOffset + 768, 12, &H53)
             End If
         Else
             ' The standard user index has the same shape as the group index: a count byte,
             ' then one entry number per byte. This works only because UserEntryLimit here is
             ' at most 200.
-            SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldZ + UserIndexOffset) = 0
-            i = ChannelParameters.ConfigFieldZ + (UserIndexOffset + 1)
+            gbytMcuFlash(giADDR_FIR_GRP_USER_NAME + UserIndexOffset) = 0
+            i = giADDR_FIR_GRP_USER_NAME + (UserIndexOffset + 1)
             For entry = 0 To UserEntryLimit - 1
-                userName = RadioInfoScreen.ReadBufferString(ChannelParameters.ConfigFieldZ + UserNameOffset + entry * 16, 12)
+                userName = DatToShowInfo(giADDR_FIR_GRP_USER_NAME + UserNameOffset + entry * 16, 12)
                 userName = Trim(userName)
                 frmDmrFskCfg.dgvDmrFskCfg_1(0, entry).Value = userName
                 If userName <> "" Then
-                    SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldZ + UserIndexOffset) += 1
-                    SoftAdjModule.FlashImage(i) = entry
+                    gbytMcuFlash(giADDR_FIR_GRP_USER_NAME + UserIndexOffset) += 1
+                    gbytMcuFlash(i) = entry
                     i += 1
                 Else
                     For j As Integer = 0 To 16 - 1
-                        SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldZ + UserNameOffset + entry * 16 + j) = &HFF
+                        gbytMcuFlash(giADDR_FIR_GRP_USER_NAME + UserNameOffset + entry * 16 + j) = &HFF
                     Next
                 End If
             Next
@@ -488,19 +505,19 @@ ErrHandle:
             defaultsWritten = False
             ' The first two defaults copy txtDmrFskCfg_2, which LoadControlValues filled from
             ' base + 768. That is why it must run first.
-            If SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldZ + UserIndexOffset) = 0 Then
+            If gbytMcuFlash(giADDR_FIR_GRP_USER_NAME + UserIndexOffset) = 0 Then
                 frmDmrFskCfg.dgvDmrFskCfg_1(0, 0).Value = frmDmrFskCfg.txtDmrFskCfg_2.Text
-                RadioInfoScreen.WriteEncodedString(frmDmrFskCfg.dgvDmrFskCfg_1(0, 0).Value, ChannelParameters.ConfigFieldZ + UserNameOffset + 0 * 16, 12, &H53)
+                ShowInfoToDat(frmDmrFskCfg.dgvDmrFskCfg_1(0, 0).Value, giADDR_FIR_GRP_USER_NAME + UserNameOffset + 0 * 16, 12, &H53)
                 frmDmrFskCfg.dgvDmrFskCfg_1(0, 1).Value = frmDmrFskCfg.txtDmrFskCfg_2.Text
-                RadioInfoScreen.WriteEncodedString(frmDmrFskCfg.dgvDmrFskCfg_1(0, 1).Value, ChannelParameters.ConfigFieldZ + UserNameOffset + 1 * 16, 12, &H53)
+                ShowInfoToDat(frmDmrFskCfg.dgvDmrFskCfg_1(0, 1).Value, giADDR_FIR_GRP_USER_NAME + UserNameOffset + 1 * 16, 12, &H53)
                 ' Seventeen defaults are written, so UserEntryLimit must be at least 17.
                 For i = 2 To 17 - 1
                     frmDmrFskCfg.dgvDmrFskCfg_1(0, i).Value = "User " & i
-                    RadioInfoScreen.WriteEncodedString(frmDmrFskCfg.dgvDmrFskCfg_1(0, i).Value, ChannelParameters.ConfigFieldZ + UserNameOffset + i * 16, 12, &H53)
+                    ShowInfoToDat(frmDmrFskCfg.dgvDmrFskCfg_1(0, i).Value, giADDR_FIR_GRP_USER_NAME + UserNameOffset + i * 16, 12, &H53)
                 Next
-                SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldZ + UserIndexOffset) = 17
+                gbytMcuFlash(giADDR_FIR_GRP_USER_NAME + UserIndexOffset) = 17
                 For i = 0 To 17 - 1
-                    SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldZ + (UserIndexOffset + 1) + i) = i
+                    gbytMcuFlash(giADDR_FIR_GRP_USER_NAME + (UserIndexOffset + 1) + i) = i
                 Next
                 defaultsWritten = True
             End If
@@ -510,13 +527,13 @@ ErrHandle:
                 itemText = frmDmrFskCfg.cboDmrFskCfg_5.Text
                 frmDmrFskCfg.txtDmrFskCfg_0.Text = Mid(itemText, 1, 3)
                 frmDmrFskCfg.txtDmrFskCfg_2.Text = Mid(itemText, 6, Len(itemText) - 4 - 1)
-                RadioInfoScreen.WriteEncodedString(frmDmrFskCfg.txtDmrFskCfg_2.Text, ConfigBaseOffset + 768, 12, &H53)
+                ShowInfoToDat(frmDmrFskCfg.txtDmrFskCfg_2.Text, ConfigBaseOffset + 768, 12, &H53)
             End If
         End If
         Return True
 
 ErrHandle:
-        ErrorHint.ShowErrorHint("modDmrFskCfg->DmrFskCfg_DatToUserNameGridShow  261001_110806")
+        ShowErr("modDmrFskCfg->DmrFskCfg_DatToUserNameGridShow  261001_110806")
         Return False
     End Function
 
@@ -533,23 +550,23 @@ ErrHandle:
         On Error GoTo ErrHandle
         ApplyNoShowOption()
 
-        If SoftAdjModule.FlashImage(ConfigBaseOffset + 230) And &H40 Then
+        If gbytMcuFlash(ConfigBaseOffset + 230) And &H40 Then
             For i = 0 To UserEntryLimit - 1
                 ' The extended index at ConfigFieldDc + 1 holds two bytes per entry. All 2 *
                 ' UserEntryLimit bytes are set to &HFF first, so no stale pairs survive past
                 ' the last used one.
-                SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldDc + 1 + i * 2 + 0) = &HFF
-                SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldDc + 1 + i * 2 + 1) = &HFF
+                gbytMcuFlash(UserNameExtLastAddr + 1 + i * 2 + 0) = &HFF
+                gbytMcuFlash(UserNameExtLastAddr + 1 + i * 2 + 1) = &HFF
             Next
             slotIndex = 0
             frmDmrFskCfg.cboDmrFskCfg_5.Items.Clear()
             For i = 0 To UserEntryLimit - 1
                 If CStr(frmDmrFskCfg.dgvDmrFskCfg_1(0, i).Value) <> "" Then
-                    frmDmrFskCfg.cboDmrFskCfg_5.Items.Add(SoftAdjModule.PadLeftString(CStr(i), "0", 4) & "-" & CStr(frmDmrFskCfg.dgvDmrFskCfg_1(0, i).Value))
+                    frmDmrFskCfg.cboDmrFskCfg_5.Items.Add(FormatString_Left(CStr(i), "0", 4) & "-" & CStr(frmDmrFskCfg.dgvDmrFskCfg_1(0, i).Value))
                     ' Each entry number is stored low byte first. For example, entry 300 is
                     ' stored as 44, 1.
-                    SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldDc + 1 + slotIndex * 2 + 0) = i Mod 256
-                    SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldDc + 1 + slotIndex * 2 + 1) = i \ 256
+                    gbytMcuFlash(UserNameExtLastAddr + 1 + slotIndex * 2 + 0) = i Mod 256
+                    gbytMcuFlash(UserNameExtLastAddr + 1 + slotIndex * 2 + 1) = i \ 256
                     slotIndex += 1
                 End If
             Next
@@ -580,26 +597,26 @@ ErrHandle:
             itemText = frmDmrFskCfg.cboDmrFskCfg_5.Text
             frmDmrFskCfg.txtDmrFskCfg_0.Text = Mid(itemText, 1, 4)
             frmDmrFskCfg.txtDmrFskCfg_2.Text = Mid(itemText, 6, Len(itemText) - 4 - 1)
-            RadioInfoScreen.WriteEncodedString(frmDmrFskCfg.txtDmrFskCfg_2.Text, ConfigBaseOffset + 768, 12, &H53)
+            ShowInfoToDat(frmDmrFskCfg.txtDmrFskCfg_2.Text, ConfigBaseOffset + 768, 12, &H53)
 
             frmDmrFskCfg.chkDmrFskCfg_0.Focus()
         Else
             hasItems = False
             frmDmrFskCfg.cboDmrFskCfg_5.Items.Clear()
-            If SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldZ + UserIndexOffset) >= 1 Then
+            If gbytMcuFlash(giADDR_FIR_GRP_USER_NAME + UserIndexOffset) >= 1 Then
                 hasItems = True
                 ' The standard list is built from the index table, not by scanning the grid.
                 ' It is only correct after LoadUserNamesToGrid has rebuilt that index.
-                For i = 0 To SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldZ + UserIndexOffset) - 1
-                    frmDmrFskCfg.cboDmrFskCfg_5.Items.Add(SoftAdjModule.PadLeftString(CStr(SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldZ + (UserIndexOffset + 1) + i)), "0", 3) & "--" & _
-                                             CStr(frmDmrFskCfg.dgvDmrFskCfg_1(0, SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldZ + (UserIndexOffset + 1) + i)).Value))
+                For i = 0 To gbytMcuFlash(giADDR_FIR_GRP_USER_NAME + UserIndexOffset) - 1
+                    frmDmrFskCfg.cboDmrFskCfg_5.Items.Add(FormatString_Left(CStr(gbytMcuFlash(giADDR_FIR_GRP_USER_NAME + (UserIndexOffset + 1) + i)), "0", 3) & "--" & _
+                                             CStr(frmDmrFskCfg.dgvDmrFskCfg_1(0, gbytMcuFlash(giADDR_FIR_GRP_USER_NAME + (UserIndexOffset + 1) + i)).Value))
                 Next
             End If
             If hasItems = False Then
-                itemText = StringTable.Texts(2733) & " 0"
+                itemText = mstrSoftFace(2733) & " 0"
                 frmDmrFskCfg.cboDmrFskCfg_5.Items.Add("000--" & CStr(itemText))
                 frmDmrFskCfg.dgvDmrFskCfg_1(0, 0).Value = itemText
-                RadioInfoScreen.WriteEncodedString(frmDmrFskCfg.dgvDmrFskCfg_1(0, 0).Value, ChannelParameters.ConfigFieldZ + UserNameOffset + 0 * 16, 12, &H53)
+                ShowInfoToDat(frmDmrFskCfg.dgvDmrFskCfg_1(0, 0).Value, giADDR_FIR_GRP_USER_NAME + UserNameOffset + 0 * 16, 12, &H53)
             End If
 
             currentId = frmDmrFskCfg.txtDmrFskCfg_0.Text
@@ -610,7 +627,7 @@ ErrHandle:
                         frmDmrFskCfg.cboDmrFskCfg_5.SelectedIndex = i
                         ' Byte 88 stores the list position, not the entry number. It is
                         ' written only on a match, not by the fallback.
-                        SoftAdjModule.FlashImage(ConfigBaseOffset + 88) = frmDmrFskCfg.cboDmrFskCfg_5.SelectedIndex
+                        gbytMcuFlash(ConfigBaseOffset + 88) = frmDmrFskCfg.cboDmrFskCfg_5.SelectedIndex
                         Exit For
                     End If
                 Next
@@ -630,13 +647,13 @@ ErrHandle:
             itemText = frmDmrFskCfg.cboDmrFskCfg_5.Text
             frmDmrFskCfg.txtDmrFskCfg_0.Text = Mid(itemText, 1, 3)
             frmDmrFskCfg.txtDmrFskCfg_2.Text = Mid(itemText, 6, Len(itemText) - 4 - 1)
-            RadioInfoScreen.WriteEncodedString(frmDmrFskCfg.txtDmrFskCfg_2.Text, ConfigBaseOffset + 768, 12, &H53)
+            ShowInfoToDat(frmDmrFskCfg.txtDmrFskCfg_2.Text, ConfigBaseOffset + 768, 12, &H53)
 
             frmDmrFskCfg.chkDmrFskCfg_0.Focus()
         End If
         Return True
 ErrHandle:
-        ErrorHint.ShowErrorHint("modDmrFskCfg->DmrFskCfg_GenUserList  261001_110807")
+        ShowErr("modDmrFskCfg->DmrFskCfg_GenUserList  261001_110807")
         Return False
     End Function
 
@@ -650,18 +667,18 @@ ErrHandle:
         On Error GoTo ErrHandle
         Dim hasItems As Boolean = False
         frmDmrFskCfg.cboDmrFskCfg_6.Items.Clear()
-        If SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldZ + 0) >= 1 Then
+        If gbytMcuFlash(giADDR_FIR_GRP_USER_NAME + 0) >= 1 Then
             hasItems = True
-            For i = 0 To SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldZ + 0) - 1
-                frmDmrFskCfg.cboDmrFskCfg_6.Items.Add(SoftAdjModule.PadLeftString(CStr(SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldZ + 1 + i)), "0", 2) & "--" & _
-                                      CStr(frmDmrFskCfg.dgvDmrFskCfg_0(0, SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldZ + 1 + i)).Value))
+            For i = 0 To gbytMcuFlash(giADDR_FIR_GRP_USER_NAME + 0) - 1
+                frmDmrFskCfg.cboDmrFskCfg_6.Items.Add(FormatString_Left(CStr(gbytMcuFlash(giADDR_FIR_GRP_USER_NAME + 1 + i)), "0", 2) & "--" & _
+                                      CStr(frmDmrFskCfg.dgvDmrFskCfg_0(0, gbytMcuFlash(giADDR_FIR_GRP_USER_NAME + 1 + i)).Value))
             Next
         End If
         If hasItems = False Then
-            groupText = StringTable.Texts(1394) & " 0"
+            groupText = mstrSoftFace(1394) & " 0"
             frmDmrFskCfg.cboDmrFskCfg_6.Items.Add("00--" & CStr(groupText))
             frmDmrFskCfg.dgvDmrFskCfg_0(0, 0).Value = groupText
-            RadioInfoScreen.WriteEncodedString(frmDmrFskCfg.dgvDmrFskCfg_0(0, 0).Value, ChannelParameters.ConfigFieldZ + GroupNameOffset + 0 * 16, 12, &H53)
+            ShowInfoToDat(frmDmrFskCfg.dgvDmrFskCfg_0(0, 0).Value, giADDR_FIR_GRP_USER_NAME + GroupNameOffset + 0 * 16, 12, &H53)
         End If
 
         If frmDmrFskCfg.cboDmrFskCfg_6.Items.Count >= 1 Then
@@ -673,7 +690,7 @@ ErrHandle:
                     frmDmrFskCfg.cboDmrFskCfg_6.SelectedIndex = i
                     ' Byte 215 stores the list position. It is not written when the first item
                     ' is chosen by default.
-                    SoftAdjModule.FlashImage(ConfigBaseOffset + 215) = frmDmrFskCfg.cboDmrFskCfg_6.SelectedIndex
+                    gbytMcuFlash(ConfigBaseOffset + 215) = frmDmrFskCfg.cboDmrFskCfg_6.SelectedIndex
                     Exit For
                 End If
             Next
@@ -685,7 +702,7 @@ ErrHandle:
         frmDmrFskCfg.chkDmrFskCfg_0.Focus()
         Return True
 ErrHandle:
-        ErrorHint.ShowErrorHint("modDmrFskCfg->DmrFskCfg_GenGroupList  261001_110808")
+        ShowErr("modDmrFskCfg->DmrFskCfg_GenGroupList  261001_110808")
         Return False
     End Function
 
@@ -693,11 +710,11 @@ ErrHandle:
         On Error GoTo ErrHandle
         ' These two settings override bit &H40 in the image itself and hide the box, so the
         ' user cannot change it. Any other text leaves the stored bit as it is.
-        If ChannelParameters.ChannelRestoreText = "NoShow_199" Then
-            SoftAdjModule.FlashImage(ConfigBaseOffset + 230) = SoftAdjModule.FlashImage(ConfigBaseOffset + 230) And (Not &H40)
+        If ChannelRestoreText = "NoShow_199" Then
+            gbytMcuFlash(ConfigBaseOffset + 230) = gbytMcuFlash(ConfigBaseOffset + 230) And (Not &H40)
             frmDmrFskCfg.chkDmrFskCfg_2.Visible = False
-        ElseIf ChannelParameters.ChannelRestoreText = "NoShow_2047" Then
-            SoftAdjModule.FlashImage(ConfigBaseOffset + 230) = SoftAdjModule.FlashImage(ConfigBaseOffset + 230) Or &H40
+        ElseIf ChannelRestoreText = "NoShow_2047" Then
+            gbytMcuFlash(ConfigBaseOffset + 230) = gbytMcuFlash(ConfigBaseOffset + 230) Or &H40
             frmDmrFskCfg.chkDmrFskCfg_2.Visible = False
         Else
             frmDmrFskCfg.chkDmrFskCfg_2.Visible = True
@@ -705,7 +722,7 @@ ErrHandle:
         Return True
 
 ErrHandle:
-        ErrorHint.ShowErrorHint("modDmrFskCfg->DmrFskCfg_BaseExtSet_CfgUserNameSort  261001_110809")
+        ShowErr("modDmrFskCfg->DmrFskCfg_BaseExtSet_CfgUserNameSort  261001_110809")
         Return False
     End Function
 End Module

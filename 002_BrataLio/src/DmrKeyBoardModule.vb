@@ -415,20 +415,20 @@ L0:
         ' The one-touch group is tested before the generic grbDmrKeyBoard_ prefix, so it gets its
         ' own text. Swapping these branches would give it the generic hint.
         If ctl.Name = "grbDmrKeyBoard_Ot" Then
-            strPrice = ctl.Text & ": " & StringTable.Texts(3692)
+            strPrice = ctl.Text & ": " & mstrSoftFace(3692)
         ElseIf ctl.Name.StartsWith("grbDmrKeyBoard_") Then
-            strPrice = ctl.Text & ": " & StringTable.Texts(3682)
+            strPrice = ctl.Text & ": " & mstrSoftFace(3682)
         ElseIf ctl.Name = "chkDmrKeyBoard_0" Then
-            strPrice = ctl.Text & ": " & StringTable.Texts(3691)
+            strPrice = ctl.Text & ": " & mstrSoftFace(3691)
         ElseIf ctl.Name = "cboDmrKeyBoard_20" OrElse ctl.Name = "lblDmrKeyBoard_20" Then
-            strPrice = StringTable.Texts(1398) & ": " & StringTable.Texts(3690)
+            strPrice = mstrSoftFace(1398) & ": " & mstrSoftFace(3690)
         ElseIf ctl.Name.Contains("DmrKeyBoard_") Then
             ' Tags 0..5 and 6..11 select the two key-kind hints. A missing, non-numeric or
             ' out-of-range tag gives no hint, and the method returns False.
             If iTagVal >= 0 AndAlso iTagVal <= 5 Then
-                strPrice = StringTable.Texts(1396) & ": " & StringTable.Texts(3683)
+                strPrice = mstrSoftFace(1396) & ": " & mstrSoftFace(3683)
             ElseIf iTagVal >= 6 AndAlso iTagVal <= 11 Then
-                strPrice = StringTable.Texts(1397) & ": " & StringTable.Texts(3684)
+                strPrice = mstrSoftFace(1397) & ": " & mstrSoftFace(3684)
             End If
         End If
         If strPrice = "" Then
@@ -458,7 +458,7 @@ L0:
     Public Function LoadKeyBoardForm() As Boolean
         frmDmrKeyBoard.SuspendLayout()
 
-        MultiMain.IncrementOptMask()
+        ProgramOptMask_Inc()
 
         FillKeyBoardControls()
 
@@ -466,7 +466,7 @@ L0:
 
         InitOtPanel()
 
-        MultiMain.DecrementOptMask()
+        ProgramOptMask_Dec()
         frmDmrKeyBoard.ResumeLayout(True)
 
         Return True
@@ -475,12 +475,12 @@ L0:
 
     Public Function LoadKeyAssignments() As Boolean
 
-        MultiMain.IncrementOptMask()
+        ProgramOptMask_Inc()
 
         ' Option Compare Text is on, so this prefix test ignores case. The lists, group layout and
         ' visibility driven by ChannelParameters apply only when ContactNameC starts with
         ' "KEY_SORT_".
-        If ChannelParameters.ContactNameC = "KEY_SORT_000" Or Mid(ChannelParameters.ContactNameC, 1, 9) = "KEY_SORT_" Then
+        If gstrKeySort = "KEY_SORT_000" Or Mid(gstrKeySort, 1, 9) = "KEY_SORT_" Then
             If ChannelParameters.ContactGroupIndex >= 1 Then
 
                 If ChannelParameters.GroupTitles(0) <> "" Then
@@ -515,27 +515,27 @@ L0:
         If ChannelParameters.EnableChannelPriority Then
             ' DMRPF_KEY_KEY_LOCK is used here as a byte offset into the key table, not as a
             ' function code. With the default base the byte sits at 0x84000 + 64 = 0x84040.
-            If SoftAdjModule.FlashImage(KeyTableBaseAddress + DMRPF_KEY_KEY_LOCK) < 5 Then
-                SoftAdjModule.FlashImage(KeyTableBaseAddress + DMRPF_KEY_KEY_LOCK) = 19
+            If gbytMcuFlash(KeyTableBaseAddress + DMRPF_KEY_KEY_LOCK) < 5 Then
+                gbytMcuFlash(KeyTableBaseAddress + DMRPF_KEY_KEY_LOCK) = 19
             End If
-            If SoftAdjModule.FlashImage(KeyTableBaseAddress + DMRPF_KEY_KEY_LOCK) >= 200 Then
-                SoftAdjModule.FlashImage(KeyTableBaseAddress + DMRPF_KEY_KEY_LOCK) = 19
+            If gbytMcuFlash(KeyTableBaseAddress + DMRPF_KEY_KEY_LOCK) >= 200 Then
+                gbytMcuFlash(KeyTableBaseAddress + DMRPF_KEY_KEY_LOCK) = 19
             End If
         Else
-            If SoftAdjModule.FlashImage(KeyTableBaseAddress + DMRPF_KEY_KEY_LOCK) < 5 Then
-                SoftAdjModule.FlashImage(KeyTableBaseAddress + DMRPF_KEY_KEY_LOCK) = 39
+            If gbytMcuFlash(KeyTableBaseAddress + DMRPF_KEY_KEY_LOCK) < 5 Then
+                gbytMcuFlash(KeyTableBaseAddress + DMRPF_KEY_KEY_LOCK) = 39
             End If
-            If SoftAdjModule.FlashImage(KeyTableBaseAddress + DMRPF_KEY_KEY_LOCK) >= 200 Then
-                SoftAdjModule.FlashImage(KeyTableBaseAddress + DMRPF_KEY_KEY_LOCK) = 39
+            If gbytMcuFlash(KeyTableBaseAddress + DMRPF_KEY_KEY_LOCK) >= 200 Then
+                gbytMcuFlash(KeyTableBaseAddress + DMRPF_KEY_KEY_LOCK) = 39
             End If
         End If
         ' The combo index is the stored byte minus 5, so byte 19 selects index 14. The range check
         ' above keeps this within the 0..194 items.
-        frmDmrKeyBoard.cboDmrKeyBoard_20.SelectedIndex = SoftAdjModule.FlashImage(KeyTableBaseAddress + DMRPF_KEY_KEY_LOCK) - 5
+        frmDmrKeyBoard.cboDmrKeyBoard_20.SelectedIndex = gbytMcuFlash(KeyTableBaseAddress + DMRPF_KEY_KEY_LOCK) - 5
 
         ' Option Compare Text makes the "True" comparisons below case-insensitive. A missing key
         ' yields whatever ReadIniValue returns, which is not "True".
-        Dim be_paychuang As String = IniFile.ReadIniValue("Soft_Cfg", "AutoOpenAdjMode")
+        Dim be_paychuang As String = ReadIni("Soft_Cfg", "AutoOpenAdjMode")
 
         Dim ikey_addr As Integer
         Dim ikeyoff As Integer
@@ -544,7 +544,7 @@ L0:
         ' the ROGER..ZONE constants as offsets) and 0xC2..0xC5. Even-numbered combos pass 0 as the
         ' first argument and odd-numbered ones pass 1.
         ikey_addr = KeyTableBaseAddress + &H38
-        ikeyoff = CountKeyFuncItems(0, SoftAdjModule.FlashImage(ikey_addr), ikey_addr, 0, 0)
+        ikeyoff = CountKeyFuncItems(0, gbytMcuFlash(ikey_addr), ikey_addr, 0, 0)
         ' This guards against a KeySetList that has more eligible rows than the combo holds items,
         ' so SelectedIndex is never set out of range.
         If ikeyoff >= frmDmrKeyBoard.cboDmrKeyBoard_0.Items.Count Then
@@ -553,121 +553,121 @@ L0:
         ' An index of 0 covers both "code not in the list" and "first list item". In either case
         ' the stored byte is rewritten to 0 unless AutoOpenAdjMode is "True".
         If ikeyoff = 0 AndAlso be_paychuang <> "True" Then
-            SoftAdjModule.FlashImage(ikey_addr) = 0
+            gbytMcuFlash(ikey_addr) = 0
         End If
         frmDmrKeyBoard.cboDmrKeyBoard_0.SelectedIndex = ikeyoff
 
         ikey_addr = KeyTableBaseAddress + &H39
-        ikeyoff = CountKeyFuncItems(1, SoftAdjModule.FlashImage(ikey_addr), ikey_addr, 4, 4)
+        ikeyoff = CountKeyFuncItems(1, gbytMcuFlash(ikey_addr), ikey_addr, 4, 4)
         If ikeyoff >= frmDmrKeyBoard.cboDmrKeyBoard_1.Items.Count Then
             ikeyoff = 0
         End If
         If ikeyoff = 0 AndAlso be_paychuang <> "True" Then
-            SoftAdjModule.FlashImage(ikey_addr) = 0
+            gbytMcuFlash(ikey_addr) = 0
         End If
         frmDmrKeyBoard.cboDmrKeyBoard_1.SelectedIndex = ikeyoff
 
         ikey_addr = KeyTableBaseAddress + &H3A
-        ikeyoff = CountKeyFuncItems(0, SoftAdjModule.FlashImage(ikey_addr), ikey_addr, 0, 0)
+        ikeyoff = CountKeyFuncItems(0, gbytMcuFlash(ikey_addr), ikey_addr, 0, 0)
         If ikeyoff >= frmDmrKeyBoard.cboDmrKeyBoard_2.Items.Count Then
             ikeyoff = 0
         End If
         If ikeyoff = 0 AndAlso be_paychuang <> "True" Then
-            SoftAdjModule.FlashImage(ikey_addr) = 0
+            gbytMcuFlash(ikey_addr) = 0
         End If
         frmDmrKeyBoard.cboDmrKeyBoard_2.SelectedIndex = ikeyoff
 
         ikey_addr = KeyTableBaseAddress + &H3B
-        ikeyoff = CountKeyFuncItems(1, SoftAdjModule.FlashImage(ikey_addr), ikey_addr, 5, 5)
+        ikeyoff = CountKeyFuncItems(1, gbytMcuFlash(ikey_addr), ikey_addr, 5, 5)
         If ikeyoff >= frmDmrKeyBoard.cboDmrKeyBoard_3.Items.Count Then
             ikeyoff = 0
         End If
         If ikeyoff = 0 AndAlso be_paychuang <> "True" Then
-            SoftAdjModule.FlashImage(ikey_addr) = 0
+            gbytMcuFlash(ikey_addr) = 0
         End If
         frmDmrKeyBoard.cboDmrKeyBoard_3.SelectedIndex = ikeyoff
 
         ikey_addr = KeyTableBaseAddress + DMRPF_KEY_ROGER
-        ikeyoff = CountKeyFuncItems(0, SoftAdjModule.FlashImage(ikey_addr), ikey_addr, 2, 2)
+        ikeyoff = CountKeyFuncItems(0, gbytMcuFlash(ikey_addr), ikey_addr, 2, 2)
         If ikeyoff >= frmDmrKeyBoard.cboDmrKeyBoard_4.Items.Count Then
             ikeyoff = 0
         End If
         If ikeyoff = 0 AndAlso be_paychuang <> "True" Then
-            SoftAdjModule.FlashImage(ikey_addr) = 0
+            gbytMcuFlash(ikey_addr) = 0
         End If
         frmDmrKeyBoard.cboDmrKeyBoard_4.SelectedIndex = ikeyoff
 
         ikey_addr = KeyTableBaseAddress + DMRPF_KEY_LCD_SHOW
-        ikeyoff = CountKeyFuncItems(1, SoftAdjModule.FlashImage(ikey_addr), ikey_addr, 3, 3)
+        ikeyoff = CountKeyFuncItems(1, gbytMcuFlash(ikey_addr), ikey_addr, 3, 3)
         If ikeyoff >= frmDmrKeyBoard.cboDmrKeyBoard_5.Items.Count Then
             ikeyoff = 0
         End If
         If ikeyoff = 0 AndAlso be_paychuang <> "True" Then
-            SoftAdjModule.FlashImage(ikey_addr) = 0
+            gbytMcuFlash(ikey_addr) = 0
         End If
         frmDmrKeyBoard.cboDmrKeyBoard_5.SelectedIndex = ikeyoff
 
         ikey_addr = KeyTableBaseAddress + DMRPF_KEY_BAT_SHOW
-        ikeyoff = CountKeyFuncItems(0, SoftAdjModule.FlashImage(ikey_addr), ikey_addr, 2, 2)
+        ikeyoff = CountKeyFuncItems(0, gbytMcuFlash(ikey_addr), ikey_addr, 2, 2)
         If ikeyoff >= frmDmrKeyBoard.cboDmrKeyBoard_6.Items.Count Then
             ikeyoff = 0
         End If
         If ikeyoff = 0 AndAlso be_paychuang <> "True" Then
-            SoftAdjModule.FlashImage(ikey_addr) = 0
+            gbytMcuFlash(ikey_addr) = 0
         End If
         frmDmrKeyBoard.cboDmrKeyBoard_6.SelectedIndex = ikeyoff
 
         ikey_addr = KeyTableBaseAddress + DMRPF_KEY_ZONE
-        ikeyoff = CountKeyFuncItems(1, SoftAdjModule.FlashImage(ikey_addr), ikey_addr, 3, 3)
+        ikeyoff = CountKeyFuncItems(1, gbytMcuFlash(ikey_addr), ikey_addr, 3, 3)
         If ikeyoff >= frmDmrKeyBoard.cboDmrKeyBoard_7.Items.Count Then
             ikeyoff = 0
         End If
         If ikeyoff = 0 AndAlso be_paychuang <> "True" Then
-            SoftAdjModule.FlashImage(ikey_addr) = 0
+            gbytMcuFlash(ikey_addr) = 0
         End If
         frmDmrKeyBoard.cboDmrKeyBoard_7.SelectedIndex = ikeyoff
 
         ikey_addr = KeyTableBaseAddress + &HC2
-        ikeyoff = CountKeyFuncItems(0, SoftAdjModule.FlashImage(ikey_addr), ikey_addr, 2, 2)
+        ikeyoff = CountKeyFuncItems(0, gbytMcuFlash(ikey_addr), ikey_addr, 2, 2)
         If ikeyoff >= frmDmrKeyBoard.cboDmrKeyBoard_8.Items.Count Then
             ikeyoff = 0
         End If
         If ikeyoff = 0 AndAlso be_paychuang <> "True" Then
-            SoftAdjModule.FlashImage(ikey_addr) = 0
+            gbytMcuFlash(ikey_addr) = 0
         End If
         frmDmrKeyBoard.cboDmrKeyBoard_8.SelectedIndex = ikeyoff
 
         ikey_addr = KeyTableBaseAddress + &HC3
-        ikeyoff = CountKeyFuncItems(1, SoftAdjModule.FlashImage(ikey_addr), ikey_addr, 3, 3)
+        ikeyoff = CountKeyFuncItems(1, gbytMcuFlash(ikey_addr), ikey_addr, 3, 3)
         If ikeyoff >= frmDmrKeyBoard.cboDmrKeyBoard_9.Items.Count Then
             ikeyoff = 0
         End If
         If ikeyoff = 0 AndAlso be_paychuang <> "True" Then
-            SoftAdjModule.FlashImage(ikey_addr) = 0
+            gbytMcuFlash(ikey_addr) = 0
         End If
         frmDmrKeyBoard.cboDmrKeyBoard_9.SelectedIndex = ikeyoff
 
         ikey_addr = KeyTableBaseAddress + &HC4
-        ikeyoff = CountKeyFuncItems(0, SoftAdjModule.FlashImage(ikey_addr), ikey_addr, 2, 2)
+        ikeyoff = CountKeyFuncItems(0, gbytMcuFlash(ikey_addr), ikey_addr, 2, 2)
         If ikeyoff >= frmDmrKeyBoard.cboDmrKeyBoard_10.Items.Count Then
             ikeyoff = 0
         End If
         If ikeyoff = 0 AndAlso be_paychuang <> "True" Then
-            SoftAdjModule.FlashImage(ikey_addr) = 0
+            gbytMcuFlash(ikey_addr) = 0
         End If
         frmDmrKeyBoard.cboDmrKeyBoard_10.SelectedIndex = ikeyoff
 
         ikey_addr = KeyTableBaseAddress + &HC5
-        ikeyoff = CountKeyFuncItems(1, SoftAdjModule.FlashImage(ikey_addr), ikey_addr, 3, 3)
+        ikeyoff = CountKeyFuncItems(1, gbytMcuFlash(ikey_addr), ikey_addr, 3, 3)
         If ikeyoff >= frmDmrKeyBoard.cboDmrKeyBoard_11.Items.Count Then
             ikeyoff = 0
         End If
         If ikeyoff = 0 AndAlso be_paychuang <> "True" Then
-            SoftAdjModule.FlashImage(ikey_addr) = 0
+            gbytMcuFlash(ikey_addr) = 0
         End If
         frmDmrKeyBoard.cboDmrKeyBoard_11.SelectedIndex = ikeyoff
 
-        MultiMain.DecrementOptMask()
+        ProgramOptMask_Dec()
         Return True
 
     End Function
@@ -681,7 +681,7 @@ L0:
     ''' </summary>
     Public Function CountKeyFuncItems(iShortLong As Integer, iKeyDat As Integer, iAddr As Integer, iDefDat As Integer, iDefIndex As Integer) As Integer
         Dim iKeyIndex As Integer = 0
-        If (ChannelParameters.ContactNameC = "KEY_SORT_000" Or Mid(ChannelParameters.ContactNameC, 1, 9) = "KEY_SORT_") Then
+        If (gstrKeySort = "KEY_SORT_000" Or Mid(gstrKeySort, 1, 9) = "KEY_SORT_") Then
             iKeyIndex = 0
             Dim i As Integer
             Dim find_ikeyindex As Boolean = False
@@ -728,7 +728,7 @@ L0:
     ''' </summary>
     Public Function GetKeyFuncCodeAt(iShortLong As Integer, iIndex As Integer) As Integer
         Dim iKeyIndex As Integer = 0
-        If (ChannelParameters.ContactNameC = "KEY_SORT_000" Or Mid(ChannelParameters.ContactNameC, 1, 9) = "KEY_SORT_") Then
+        If (gstrKeySort = "KEY_SORT_000" Or Mid(gstrKeySort, 1, 9) = "KEY_SORT_") Then
             Dim i As Integer
             iKeyIndex = 0
             Dim fifrmount As Integer = 0
@@ -768,7 +768,7 @@ L0:
         Dim i As Integer
         Dim aiYMargin(9) As Integer
 
-        MultiMain.IncrementOptMask()
+        ProgramOptMask_Inc()
 
         ' Only combos on the form and one level down are put into update mode. Each BeginUpdate
         ' here is paired with an EndUpdate in the loop at the end of this method.
@@ -785,14 +785,14 @@ L0:
             End If
         Next
 
-        frmDmrKeyBoard.Text = StringTable.Texts(1390)
-        frmDmrKeyBoard.grbDmrKeyBoard_0.Text = StringTable.Texts(1395) & "1"
-        frmDmrKeyBoard.grbDmrKeyBoard_1.Text = StringTable.Texts(1395) & "2"
-        frmDmrKeyBoard.grbDmrKeyBoard_2.Text = StringTable.Texts(1395) & "3"
-        frmDmrKeyBoard.grbDmrKeyBoard_3.Text = StringTable.Texts(1395) & "4"
-        frmDmrKeyBoard.grbDmrKeyBoard_4.Text = StringTable.Texts(1395) & "5"
-        frmDmrKeyBoard.grbDmrKeyBoard_5.Text = StringTable.Texts(1395) & "6"
-        If ChannelParameters.ContactNameC = "KEY_SORT_000" Or Mid(ChannelParameters.ContactNameC, 1, 9) = "KEY_SORT_" Then
+        frmDmrKeyBoard.Text = mstrSoftFace(1390)
+        frmDmrKeyBoard.grbDmrKeyBoard_0.Text = mstrSoftFace(1395) & "1"
+        frmDmrKeyBoard.grbDmrKeyBoard_1.Text = mstrSoftFace(1395) & "2"
+        frmDmrKeyBoard.grbDmrKeyBoard_2.Text = mstrSoftFace(1395) & "3"
+        frmDmrKeyBoard.grbDmrKeyBoard_3.Text = mstrSoftFace(1395) & "4"
+        frmDmrKeyBoard.grbDmrKeyBoard_4.Text = mstrSoftFace(1395) & "5"
+        frmDmrKeyBoard.grbDmrKeyBoard_5.Text = mstrSoftFace(1395) & "6"
+        If gstrKeySort = "KEY_SORT_000" Or Mid(gstrKeySort, 1, 9) = "KEY_SORT_" Then
             ' Default group tops are 100..1000 in steps of 100. Any GroupTops entry above 0
             ' replaces its default, and only the first six are applied to group boxes.
             aiYMargin(0) = 100
@@ -814,7 +814,7 @@ L0:
             If IsNumeric(ChannelParameters.GroupTitles(0)) Then
                 ' A numeric GroupTitles entry is a StringTable id for the group caption. A
                 ' non-numeric one leaves the caption, position and height unchanged.
-                frmDmrKeyBoard.grbDmrKeyBoard_0.Text = StringTable.Texts(CInt(ChannelParameters.GroupTitles(0)))
+                frmDmrKeyBoard.grbDmrKeyBoard_0.Text = mstrSoftFace(CInt(ChannelParameters.GroupTitles(0)))
                 frmDmrKeyBoard.grbDmrKeyBoard_0.Location = New Point(frmDmrKeyBoard.grbDmrKeyBoard_0.Location.X, aiYMargin(0))
                 If ChannelParameters.GroupHeights(0) > 0 Then
                     frmDmrKeyBoard.grbDmrKeyBoard_0.Height = ChannelParameters.GroupHeights(0)
@@ -823,7 +823,7 @@ L0:
             End If
             ''(1)
             If IsNumeric(ChannelParameters.GroupTitles(1)) Then
-                frmDmrKeyBoard.grbDmrKeyBoard_1.Text = StringTable.Texts(CInt(ChannelParameters.GroupTitles(1)))
+                frmDmrKeyBoard.grbDmrKeyBoard_1.Text = mstrSoftFace(CInt(ChannelParameters.GroupTitles(1)))
                 frmDmrKeyBoard.grbDmrKeyBoard_1.Location = New Point(frmDmrKeyBoard.grbDmrKeyBoard_1.Location.X, aiYMargin(1))
                 If ChannelParameters.GroupHeights(1) > 0 Then
                     frmDmrKeyBoard.grbDmrKeyBoard_1.Height = ChannelParameters.GroupHeights(1)
@@ -831,7 +831,7 @@ L0:
             End If
             ''(2)
             If IsNumeric(ChannelParameters.GroupTitles(2)) Then
-                frmDmrKeyBoard.grbDmrKeyBoard_2.Text = StringTable.Texts(CInt(ChannelParameters.GroupTitles(2)))
+                frmDmrKeyBoard.grbDmrKeyBoard_2.Text = mstrSoftFace(CInt(ChannelParameters.GroupTitles(2)))
                 frmDmrKeyBoard.grbDmrKeyBoard_2.Location = New Point(frmDmrKeyBoard.grbDmrKeyBoard_2.Location.X, aiYMargin(2))
                 If ChannelParameters.GroupHeights(2) > 0 Then
                     frmDmrKeyBoard.grbDmrKeyBoard_2.Height = ChannelParameters.GroupHeights(2)
@@ -839,7 +839,7 @@ L0:
             End If
             ''(3)
             If IsNumeric(ChannelParameters.GroupTitles(3)) Then
-                frmDmrKeyBoard.grbDmrKeyBoard_3.Text = StringTable.Texts(CInt(ChannelParameters.GroupTitles(3)))
+                frmDmrKeyBoard.grbDmrKeyBoard_3.Text = mstrSoftFace(CInt(ChannelParameters.GroupTitles(3)))
                 frmDmrKeyBoard.grbDmrKeyBoard_3.Location = New Point(frmDmrKeyBoard.grbDmrKeyBoard_3.Location.X, aiYMargin(3))
                 If ChannelParameters.GroupHeights(3) > 0 Then
                     frmDmrKeyBoard.grbDmrKeyBoard_3.Height = ChannelParameters.GroupHeights(3)
@@ -848,7 +848,7 @@ L0:
             End If
             ''(4)
             If IsNumeric(ChannelParameters.GroupTitles(4)) Then
-                frmDmrKeyBoard.grbDmrKeyBoard_4.Text = StringTable.Texts(CInt(ChannelParameters.GroupTitles(4)))
+                frmDmrKeyBoard.grbDmrKeyBoard_4.Text = mstrSoftFace(CInt(ChannelParameters.GroupTitles(4)))
                 frmDmrKeyBoard.grbDmrKeyBoard_4.Location = New Point(frmDmrKeyBoard.grbDmrKeyBoard_4.Location.X, aiYMargin(4))
                 If ChannelParameters.GroupHeights(4) > 0 Then
                     frmDmrKeyBoard.grbDmrKeyBoard_4.Height = ChannelParameters.GroupHeights(4)
@@ -857,7 +857,7 @@ L0:
             End If
             ''(5)
             If IsNumeric(ChannelParameters.GroupTitles(5)) Then
-                frmDmrKeyBoard.grbDmrKeyBoard_5.Text = StringTable.Texts(CInt(ChannelParameters.GroupTitles(5)))
+                frmDmrKeyBoard.grbDmrKeyBoard_5.Text = mstrSoftFace(CInt(ChannelParameters.GroupTitles(5)))
                 frmDmrKeyBoard.grbDmrKeyBoard_5.Location = New Point(frmDmrKeyBoard.grbDmrKeyBoard_5.Location.X, aiYMargin(5))
                 If ChannelParameters.GroupHeights(5) > 0 Then
                     frmDmrKeyBoard.grbDmrKeyBoard_5.Height = ChannelParameters.GroupHeights(5)
@@ -865,29 +865,29 @@ L0:
             End If
         End If
 
-        frmDmrKeyBoard.lblDmrKeyBoard_0.Text = StringTable.Texts(1396)
-        frmDmrKeyBoard.lblDmrKeyBoard_1.Text = StringTable.Texts(1397)
+        frmDmrKeyBoard.lblDmrKeyBoard_0.Text = mstrSoftFace(1396)
+        frmDmrKeyBoard.lblDmrKeyBoard_1.Text = mstrSoftFace(1397)
 
-        frmDmrKeyBoard.lblDmrKeyBoard_2.Text = StringTable.Texts(1396)
-        frmDmrKeyBoard.lblDmrKeyBoard_3.Text = StringTable.Texts(1397)
+        frmDmrKeyBoard.lblDmrKeyBoard_2.Text = mstrSoftFace(1396)
+        frmDmrKeyBoard.lblDmrKeyBoard_3.Text = mstrSoftFace(1397)
 
-        frmDmrKeyBoard.lblDmrKeyBoard_4.Text = StringTable.Texts(1396)
-        frmDmrKeyBoard.lblDmrKeyBoard_5.Text = StringTable.Texts(1397)
+        frmDmrKeyBoard.lblDmrKeyBoard_4.Text = mstrSoftFace(1396)
+        frmDmrKeyBoard.lblDmrKeyBoard_5.Text = mstrSoftFace(1397)
 
-        frmDmrKeyBoard.lblDmrKeyBoard_6.Text = StringTable.Texts(1396)
-        frmDmrKeyBoard.lblDmrKeyBoard_7.Text = StringTable.Texts(1397)
+        frmDmrKeyBoard.lblDmrKeyBoard_6.Text = mstrSoftFace(1396)
+        frmDmrKeyBoard.lblDmrKeyBoard_7.Text = mstrSoftFace(1397)
 
-        ByteCodec.ApplyFormStyle(frmDmrKeyBoard, 3)
+        ApplyFormScale(frmDmrKeyBoard, 3)
 
-        frmDmrKeyBoard.lblDmrKeyBoard_8.Text = StringTable.Texts(1396)
-        frmDmrKeyBoard.lblDmrKeyBoard_9.Text = StringTable.Texts(1397)
+        frmDmrKeyBoard.lblDmrKeyBoard_8.Text = mstrSoftFace(1396)
+        frmDmrKeyBoard.lblDmrKeyBoard_9.Text = mstrSoftFace(1397)
 
-        frmDmrKeyBoard.lblDmrKeyBoard_10.Text = StringTable.Texts(1396)
-        frmDmrKeyBoard.lblDmrKeyBoard_11.Text = StringTable.Texts(1397)
+        frmDmrKeyBoard.lblDmrKeyBoard_10.Text = mstrSoftFace(1396)
+        frmDmrKeyBoard.lblDmrKeyBoard_11.Text = mstrSoftFace(1397)
 
-        frmDmrKeyBoard.lblDmrKeyBoard_20.Text = StringTable.Texts(1398)
+        frmDmrKeyBoard.lblDmrKeyBoard_20.Text = mstrSoftFace(1398)
 
-        frmDmrKeyBoard.chkDmrKeyBoard_0.Text = StringTable.Texts(1488)
+        frmDmrKeyBoard.chkDmrKeyBoard_0.Text = mstrSoftFace(1488)
         frmDmrKeyBoard.cboDmrKeyBoard_20.BeginUpdate()
         frmDmrKeyBoard.cboDmrKeyBoard_20.Items.Clear()
         ' Item i-5 shows (i+1)/10 or (i+1)/20 depending on channel priority. This must mirror the
@@ -903,7 +903,7 @@ L0:
         End If
         frmDmrKeyBoard.cboDmrKeyBoard_20.EndUpdate()
 
-        If ChannelParameters.ContactNameC = "KEY_SORT_000" Or Mid(ChannelParameters.ContactNameC, 1, 9) = "KEY_SORT_" Then
+        If gstrKeySort = "KEY_SORT_000" Or Mid(gstrKeySort, 1, 9) = "KEY_SORT_" Then
             ' Key combos are rebuilt only for ContactGroupIndex 1..6. Otherwise they keep whatever
             ' items they already hold.
             If 0 < ChannelParameters.ContactGroupIndex And ChannelParameters.ContactGroupIndex <= 6 Then
@@ -958,7 +958,7 @@ L0:
                             ' The numeric prefix ikeyadd counts only the rows added to this combo.
                             ' It therefore equals the index CountKeyFuncItems returns for that
                             ' code.
-                            acboDmrKeyBoard(ikey).Items.Add(SoftAdjModule.PadLeftString(CStr(ikeyadd), " ", 2) & ": " & GetKeyFuncName(ChannelParameters.KeySetList(i, 0)))
+                            acboDmrKeyBoard(ikey).Items.Add(FormatString_Left(CStr(ikeyadd), " ", 2) & ": " & GetKeyFuncName(ChannelParameters.KeySetList(i, 0)))
                             ikeyadd += 1
                         End If
                     Next
@@ -986,7 +986,7 @@ L0:
             End If
         End If
 
-        MultiMain.DecrementOptMask()
+        ProgramOptMask_Dec()
 
         ' Matches the BeginUpdate calls at the top of this method so the combos repaint again.
         For Each ctl As Control In frmDmrKeyBoard.Controls
@@ -1016,13 +1016,13 @@ L0:
 
         For i = 0 To KeyFuncCodesMirror.Count - 1
             If KeyFuncCodesMirror(i) = iKeyFunc Then
-                GetKeyFuncName = ChannelParameters.KeyFuncNames(i)
+                GetKeyFuncName = arrgstrKeyFuncName(i)
                 Exit For
             End If
         Next
         Exit Function
 L0:
-        ErrorHint.ShowErrorHint("modDmrKeyBoard->   DmrKeyBoardFuncName  261001_091105")
+        ShowErr("modDmrKeyBoard->   DmrKeyBoardFuncName  261001_091105")
     End Function
 
     ''' <summary>
@@ -1061,7 +1061,7 @@ L0:
 
         Return True
 L0:
-        ErrorHint.ShowErrorHint("modDmrKeyBoard->   DmrKeyBoardShowEnable  261001_091106")
+        ShowErr("modDmrKeyBoard->   DmrKeyBoardShowEnable  261001_091106")
         Return False
     End Function
 
@@ -1074,7 +1074,7 @@ L0:
         Dim i As Integer
         _iDmrOtCnt = 0
         Dim strVal As String
-        strVal = IniFile.ReadIniValue("DMR_ExtSet", "OneTouchCall_MaxCnt")
+        strVal = ReadIni("DMR_ExtSet", "OneTouchCall_MaxCnt")
         If strVal <> "Error" Then
             If IsNumeric(strVal) Then
                 i = CInt(Val(strVal))
@@ -1090,7 +1090,7 @@ L0:
 
         ' Five widths separated by "_": entry 0 is the row header, and entries 1..4 are the four
         ' columns.
-        strVal = IniFile.ReadIniValue("DMR_ExtSet", "DmrKeyBoard_Ot_Dgv_0_ColWidth")
+        strVal = ReadIni("DMR_ExtSet", "DmrKeyBoard_Ot_Dgv_0_ColWidth")
         If strVal <> "Error" Then
             SplitToIntegers(_iDmrOtColWidth, strVal, "_"c)
         End If
@@ -1105,7 +1105,7 @@ L0:
 
         Return True
 L0:
-        ErrorHint.ShowErrorHint("modDmrKeyBoard->DmrOt_Get_ExtCfg  261001_091107")
+        ShowErr("modDmrKeyBoard->DmrOt_Get_ExtCfg  261001_091107")
         Return False
     End Function
 
@@ -1117,7 +1117,7 @@ L0:
         End If
         ' The flag is set before reading, so a bad INI value is not retried on every call.
         OtAddressLoaded = True
-        Dim strVal As String = IniFile.ReadIniValue("DMR_ExtSet", "OneTouchCall_FirAddr")
+        Dim strVal As String = ReadIni("DMR_ExtSet", "OneTouchCall_FirAddr")
         ' The address must be exactly 8 hex characters. It is parsed with 0xFFFFFF passed as the
         ' bound; otherwise the default start is used.
         If strVal <> "Error" AndAlso Len(strVal) = 8 AndAlso TryParseHex(strVal, iAddr, &HFFFFFF) Then
@@ -1146,13 +1146,13 @@ L0:
         Call EnsureOtAddress()
         ' The whole region must lie inside the image. For example, 16 rows from 0x56E000 end at
         ' 0x56E100, so the image must be at least that long.
-        If OtFirstAddress + _iDmrOtCnt * DMR_OT_RECORD_CNT > SoftAdjModule.FlashImage.Length Then
+        If OtFirstAddress + _iDmrOtCnt * DMR_OT_RECORD_CNT > gbytMcuFlash.Length Then
             MsgBox("Occour Error: 260927_011002")
             Return False
         End If
         Return True
 L0:
-        ErrorHint.ShowErrorHint("modDmrKeyBoard->DmrOt_RegionFit  261001_091108")
+        ShowErr("modDmrKeyBoard->DmrOt_RegionFit  261001_091108")
         Return False
     End Function
 
@@ -1171,7 +1171,7 @@ L0:
         ' True only when there are rows to check. Callers then index the row arrays.
         Return _iDmrOtCnt > 0
 L0:
-        ErrorHint.ShowErrorHint("modDmrKeyBoard->DmrOt_EnsureLoaded  261001_091109")
+        ShowErr("modDmrKeyBoard->DmrOt_EnsureLoaded  261001_091109")
         Return False
     End Function
 
@@ -1202,11 +1202,11 @@ L0:
             Call EnsureOtAddress()
             iBase = OtFirstAddress + i * DMR_OT_RECORD_CNT
 
-            If SoftAdjModule.FlashImage(iBase + DMR_OT_OFF_FLAG) = DMR_OT_FLAG_VALID Then
-                iMode = SoftAdjModule.FlashImage(iBase + DMR_OT_OFF_MODE)
-                iType = SoftAdjModule.FlashImage(iBase + DMR_OT_OFF_TYPE)
-                lId = CLng(Byte3_To_Int(SoftAdjModule.FlashImage(iBase + DMR_OT_OFF_ID), SoftAdjModule.FlashImage(iBase + DMR_OT_OFF_ID + 1), SoftAdjModule.FlashImage(iBase + DMR_OT_OFF_ID + 2)))
-                iMsg = Byte2_To_Int(SoftAdjModule.FlashImage(iBase + DMR_OT_OFF_MSG), SoftAdjModule.FlashImage(iBase + DMR_OT_OFF_MSG + 1))
+            If gbytMcuFlash(iBase + DMR_OT_OFF_FLAG) = DMR_OT_FLAG_VALID Then
+                iMode = gbytMcuFlash(iBase + DMR_OT_OFF_MODE)
+                iType = gbytMcuFlash(iBase + DMR_OT_OFF_TYPE)
+                lId = CLng(Byte3_To_Int(gbytMcuFlash(iBase + DMR_OT_OFF_ID), gbytMcuFlash(iBase + DMR_OT_OFF_ID + 1), gbytMcuFlash(iBase + DMR_OT_OFF_ID + 2)))
+                iMsg = Byte2_To_Int(gbytMcuFlash(iBase + DMR_OT_OFF_MSG), gbytMcuFlash(iBase + DMR_OT_OFF_MSG + 1))
 
                 bInvalid = False
                 ' Mode and type above 2 reject the record. Both are single bytes, so they are
@@ -1233,7 +1233,7 @@ L0:
         Next
         Return True
 L0:
-        ErrorHint.ShowErrorHint("modDmrKeyBoard->DmrOt_BufToCfg  261001_091110")
+        ShowErr("modDmrKeyBoard->DmrOt_BufToCfg  261001_091110")
         Return False
     End Function
 
@@ -1248,7 +1248,7 @@ L0:
         Next
         Return True
 L0:
-        ErrorHint.ShowErrorHint("modDmrKeyBoard->DmrOt_CfgToBuf  261001_091111")
+        ShowErr("modDmrKeyBoard->DmrOt_CfgToBuf  261001_091111")
         Return False
     End Function
 
@@ -1269,33 +1269,33 @@ L0:
         Dim iBase As Integer = OtFirstAddress + iRow * DMR_OT_RECORD_CNT
         If Not _bDmrOtLoad(iRow) Then
             For i As Integer = 0 To DMR_OT_RECORD_CNT - 1
-                SoftAdjModule.FlashImage(iBase + i) = &HFF
+                gbytMcuFlash(iBase + i) = &HFF
             Next
             Return True
         End If
 
         ' Mode and type are clamped to 0..2 so CByte cannot fail and a reload does not reject the
         ' record.
-        SoftAdjModule.FlashImage(iBase + DMR_OT_OFF_MODE) = CByte(DmrOt_Limit(_aDmrOtMode(iRow), DMR_OT_MODE_MAX))
-        SoftAdjModule.FlashImage(iBase + DMR_OT_OFF_TYPE) = CByte(DmrOt_Limit(_aDmrOtType(iRow), DMR_OT_TYPE_MAX))
+        gbytMcuFlash(iBase + DMR_OT_OFF_MODE) = CByte(DmrOt_Limit(_aDmrOtMode(iRow), DMR_OT_MODE_MAX))
+        gbytMcuFlash(iBase + DMR_OT_OFF_TYPE) = CByte(DmrOt_Limit(_aDmrOtType(iRow), DMR_OT_TYPE_MAX))
         ' The ID is clamped to 0..0xFFFFFF before being written at offset 2. The message word is
         ' written after it.
-        Int_To_Byte(CUInt(DmrOt_LimitLng(_aDmrOtId(iRow))), SoftAdjModule.FlashImage, (iBase + DMR_OT_OFF_ID))
+        Int_To_Byte(CUInt(DmrOt_LimitLng(_aDmrOtId(iRow))), gbytMcuFlash, (iBase + DMR_OT_OFF_ID))
         ' Clamping to 0xFFFF keeps CUShort in range. Values outside 1..96 other than 0xFFFF are
         ' still written and are rejected on the next load.
-        WORD_To_Byte(CUShort(DmrOt_Limit(_aDmrOtMsg(iRow), DMR_OT_MSG_NONE)), SoftAdjModule.FlashImage, (iBase + DMR_OT_OFF_MSG))
+        WORD_To_Byte(CUShort(DmrOt_Limit(_aDmrOtMsg(iRow), DMR_OT_MSG_NONE)), gbytMcuFlash, (iBase + DMR_OT_OFF_MSG))
 
         ' The reserved bytes 7..14 are reset to 0xFF on every write.
         For i1 As Integer = DMR_OT_OFF_RSV To DMR_OT_OFF_FLAG - 1
-            SoftAdjModule.FlashImage(iBase + i1) = &HFF
+            gbytMcuFlash(iBase + i1) = &HFF
         Next
 
         ' The flag is written after all fields of the record.
-        SoftAdjModule.FlashImage(iBase + DMR_OT_OFF_FLAG) = DMR_OT_FLAG_VALID
+        gbytMcuFlash(iBase + DMR_OT_OFF_FLAG) = DMR_OT_FLAG_VALID
 
         Return True
 L0:
-        ErrorHint.ShowErrorHint("modDmrKeyBoard->DmrOt_PackEntry  261001_091112")
+        ShowErr("modDmrKeyBoard->DmrOt_PackEntry  261001_091112")
         Return False
     End Function
 
@@ -1316,7 +1316,7 @@ L0:
         DmrOt_PackEntry(iRow)
         Return True
 L0:
-        ErrorHint.ShowErrorHint("modDmrKeyBoard->DmrOt_ClearEntry  261001_091113")
+        ShowErr("modDmrKeyBoard->DmrOt_ClearEntry  261001_091113")
         Return False
     End Function
 
@@ -1358,11 +1358,11 @@ L0:
         ReDim _sDmrContactName(0)
         ReDim _iDmrContactType(0)
 
-        strVal = IniFile.ReadIniValue("DMR_ExtSet", "DmrDigContacts_Dgv_0_FirAddr")
+        strVal = ReadIni("DMR_ExtSet", "DmrDigContacts_Dgv_0_FirAddr")
         If strVal <> "Error" AndAlso Len(strVal) = 8 AndAlso TryParseHex(strVal, iAddr, &HFFFFFF) Then
             iAddrFirst = iAddr
         End If
-        strVal = IniFile.ReadIniValue("DMR_ExtSet", "DmrDigContacts_Dgv_0_MaxCnt")
+        strVal = ReadIni("DMR_ExtSet", "DmrDigContacts_Dgv_0_MaxCnt")
         If strVal <> "Error" AndAlso IsNumeric(strVal) Then
             iCnt = CInt(strVal)
         End If
@@ -1378,7 +1378,7 @@ L0:
             iCnt = 100
         End If
         ' A region that does not fit in the image also leaves the list empty rather than failing.
-        If iAddrFirst + iCnt * OT_CT_RECORD_CNT > SoftAdjModule.FlashImage.Length Then
+        If iAddrFirst + iCnt * OT_CT_RECORD_CNT > gbytMcuFlash.Length Then
             Return True
         End If
 
@@ -1390,23 +1390,23 @@ L0:
         Dim lId As Long
         For i = 0 To iCnt - 1
             iBase = iAddrFirst + i * OT_CT_RECORD_CNT
-            If SoftAdjModule.FlashImage(iBase + OT_CT_FLAG_OFFSET) = OT_CT_FLAG_VALID Then
-                lId = CLng(Byte3_To_Int(SoftAdjModule.FlashImage(iBase + 16), SoftAdjModule.FlashImage(iBase + 17), SoftAdjModule.FlashImage(iBase + 18)))
+            If gbytMcuFlash(iBase + OT_CT_FLAG_OFFSET) = OT_CT_FLAG_VALID Then
+                lId = CLng(Byte3_To_Int(gbytMcuFlash(iBase + 16), gbytMcuFlash(iBase + 17), gbytMcuFlash(iBase + 18)))
                 ' Only IDs 1..0xFFFFFF are kept. Entries are packed with no gaps, so a list index
                 ' is not the record number in the image.
                 If lId >= 1 AndAlso lId <= DMR_OT_ID_MAX Then
                     _aDmrContactId(_iDmrContactCnt) = lId
-                    _sDmrContactName(_iDmrContactCnt) = RadioInfoScreen.ReadBufferString(iBase, OT_CT_ALIAS_CNT)
+                    _sDmrContactName(_iDmrContactCnt) = DatToShowInfo(iBase, OT_CT_ALIAS_CNT)
                     ' Only the low nibble is kept; the OT_CT_TYPE constants 1, 2 and 4 all fit in
                     ' it.
-                    _iDmrContactType(_iDmrContactCnt) = SoftAdjModule.FlashImage(iBase + OT_CT_TYPE_OFFSET) And 15
+                    _iDmrContactType(_iDmrContactCnt) = gbytMcuFlash(iBase + OT_CT_TYPE_OFFSET) And 15
                     _iDmrContactCnt += 1
                 End If
             End If
         Next
         Return True
 L0:
-        ErrorHint.ShowErrorHint("modDmrKeyBoard->DmrOt_LoadContacts  261001_091114")
+        ShowErr("modDmrKeyBoard->DmrOt_LoadContacts  261001_091114")
         Return False
     End Function
 
@@ -1452,11 +1452,11 @@ L0:
         ' Message 3 is _sDmrMsgContent(2).
         _iDmrMsgCnt = 0
         ReDim _sDmrMsgContent(0)
-        strVal = IniFile.ReadIniValue("DMR_ExtSet", "DmrMsg_Dgv_0_FirAddr")
+        strVal = ReadIni("DMR_ExtSet", "DmrMsg_Dgv_0_FirAddr")
         If strVal <> "Error" AndAlso Len(strVal) = 8 AndAlso TryParseHex(strVal, iAddr, &HFFFFFF) Then
             iAddrFirst = iAddr
         End If
-        strVal = IniFile.ReadIniValue("DMR_ExtSet", "DmrMsg_Dgv_0_MaxCnt")
+        strVal = ReadIni("DMR_ExtSet", "DmrMsg_Dgv_0_MaxCnt")
         If strVal <> "Error" AndAlso IsNumeric(strVal) Then
             iCnt = CInt(strVal)
         End If
@@ -1471,7 +1471,7 @@ L0:
         If iCnt > 96 Then
             iCnt = 96
         End If
-        If iAddrFirst + iCnt * OT_MSG_RECORD_CNT > SoftAdjModule.FlashImage.Length Then
+        If iAddrFirst + iCnt * OT_MSG_RECORD_CNT > gbytMcuFlash.Length Then
             Return True
         End If
         ReDim _sDmrMsgContent(iCnt - 1)
@@ -1480,15 +1480,15 @@ L0:
         Dim strItem As String
         For i = 0 To iCnt - 1
             iBase = iAddrFirst + i * OT_MSG_RECORD_CNT
-            If SoftAdjModule.FlashImage(iBase + OT_MSG_FLAG_OFFSET) = OT_MSG_FLAG_VALID Then
-                strItem = RadioInfoScreen.ReadBufferString(iBase, OT_MSG_CONTENT_CNT)
+            If gbytMcuFlash(iBase + OT_MSG_FLAG_OFFSET) = OT_MSG_FLAG_VALID Then
+                strItem = DatToShowInfo(iBase, OT_MSG_CONTENT_CNT)
                 If strItem Is Nothing Then
                     strItem = ""
                 End If
                 ' Blank texts get a placeholder so every drop-down item is non-empty and
                 ' selectable.
                 If Trim(strItem) = "" Then
-                    strItem = StringTable.Texts(3766)
+                    strItem = mstrSoftFace(3766)
                 End If
                 _sDmrMsgContent(_iDmrMsgCnt) = strItem
                 _iDmrMsgCnt += 1
@@ -1496,7 +1496,7 @@ L0:
         Next
         Return True
 L0:
-        ErrorHint.ShowErrorHint("modDmrKeyBoard->DmrOt_LoadMsgs  261001_091115")
+        ShowErr("modDmrKeyBoard->DmrOt_LoadMsgs  261001_091115")
         Return False
     End Function
 
@@ -1536,7 +1536,7 @@ L0:
         End If
         Return True
 L0:
-        ErrorHint.ShowErrorHint("modDmrKeyBoard->DmrOt_OnContactDeleted  261001_091116")
+        ShowErr("modDmrKeyBoard->DmrOt_OnContactDeleted  261001_091116")
         Return False
     End Function
 
@@ -1564,7 +1564,7 @@ L0:
         End If
         Return True
 L0:
-        ErrorHint.ShowErrorHint("modDmrKeyBoard->DmrOt_OnContactAllDeleted  261001_091117")
+        ShowErr("modDmrKeyBoard->DmrOt_OnContactAllDeleted  261001_091117")
         Return False
     End Function
 
@@ -1599,7 +1599,7 @@ L0:
         End If
         Return True
 L0:
-        ErrorHint.ShowErrorHint("modDmrKeyBoard->DmrOt_OnMsgDeleted  261001_091118")
+        ShowErr("modDmrKeyBoard->DmrOt_OnMsgDeleted  261001_091118")
         Return False
     End Function
 
@@ -1624,7 +1624,7 @@ L0:
         End If
         Return True
 L0:
-        ErrorHint.ShowErrorHint("modDmrKeyBoard->DmrOt_OnMsgAllDeleted  261001_091119")
+        ShowErr("modDmrKeyBoard->DmrOt_OnMsgAllDeleted  261001_091119")
         Return False
     End Function
 
@@ -1656,7 +1656,7 @@ L0:
         End If
         Return True
 L0:
-        ErrorHint.ShowErrorHint("modDmrKeyBoard->DmrOt_OnMsgInserted  261001_091120")
+        ShowErr("modDmrKeyBoard->DmrOt_OnMsgInserted  261001_091120")
         Return False
     End Function
 
@@ -1673,7 +1673,7 @@ L0:
         Call FillGridRows()
         Exit Sub
 L0:
-        ErrorHint.ShowErrorHint("modDmrKeyBoard->DmrOt_RefreshIfInited  261001_091121")
+        ShowErr("modDmrKeyBoard->DmrOt_RefreshIfInited  261001_091121")
     End Sub
 
     ' ======== Col textStrings ========
@@ -1683,18 +1683,18 @@ L0:
         ' the mode drop-down items so TextToMode maps them back.
         Select Case iMode
             Case DMR_OT_MODE_DIGITAL
-                Return StringTable.Texts(3750)
+                Return mstrSoftFace(3750)
             Case DMR_OT_MODE_ANALOG
-                Return StringTable.Texts(3751)
+                Return mstrSoftFace(3751)
             Case Else
-                Return StringTable.Texts(3753)
+                Return mstrSoftFace(3753)
         End Select
     End Function
 
     Friend Function TextToMode(strShow As String) As Integer
-        If strShow = StringTable.Texts(3750) Then
+        If strShow = mstrSoftFace(3750) Then
             Return DMR_OT_MODE_DIGITAL
-        ElseIf strShow = StringTable.Texts(3751) Then
+        ElseIf strShow = mstrSoftFace(3751) Then
             Return DMR_OT_MODE_ANALOG
         Else
             ' Any unknown text maps to none, which makes CommitCell clear the row.
@@ -1705,11 +1705,11 @@ L0:
     Friend Function TypeToText(iType As Integer) As String
         Select Case iType
             Case DMR_OT_TYPE_CALL
-                Return StringTable.Texts(3752)
+                Return mstrSoftFace(3752)
             Case DMR_OT_TYPE_MSG
-                Return StringTable.Texts(3749)
+                Return mstrSoftFace(3749)
             Case Else
-                Return StringTable.Texts(3753)
+                Return mstrSoftFace(3753)
         End Select
     End Function
 
@@ -1718,9 +1718,9 @@ L0:
     ''' through the list.
     ''' </summary>
     Friend Function TextToType(strShow As String) As Integer
-        If strShow = StringTable.Texts(3752) Then
+        If strShow = mstrSoftFace(3752) Then
             Return DMR_OT_TYPE_CALL
-        ElseIf strShow = StringTable.Texts(3749) Then
+        ElseIf strShow = mstrSoftFace(3749) Then
             Return DMR_OT_TYPE_MSG
         Else
             Return DMR_OT_TYPE_NONE
@@ -1744,12 +1744,12 @@ L0:
         End If
         ' An ID of 0 means no contact has been chosen yet.
         If _aDmrOtId(iRow) <= 0 Then
-            Return StringTable.Texts(3753)
+            Return mstrSoftFace(3753)
         End If
         ' An ID not in the loaded contact list is shown with the 3754 text and its number, so the
         ' stale link stays visible.
         If FindContactIndex(_aDmrOtId(iRow)) < 0 Then
-            Return StringTable.Texts(3754) & "(" & CStr(_aDmrOtId(iRow)) & ")"
+            Return mstrSoftFace(3754) & "(" & CStr(_aDmrOtId(iRow)) & ")"
         End If
         Return GetContactDisplayName(_aDmrOtId(iRow)) & "(" & CStr(_aDmrOtId(iRow)) & ")"
 L0:
@@ -1769,12 +1769,12 @@ L0:
         End If
         Dim iMsg As Integer = _aDmrOtMsg(iRow)
         If iMsg = DMR_OT_MSG_NONE Then
-            Return StringTable.Texts(3753)
+            Return mstrSoftFace(3753)
         End If
         ' A number above the loaded message count is shown as stale, with its number, instead of
         ' borrowing another message's text.
         If iMsg < DMR_OT_MSG_MIN OrElse iMsg > _iDmrMsgCnt Then
-            Return StringTable.Texts(3754) & "(" & CStr(iMsg) & ")"
+            Return mstrSoftFace(3754) & "(" & CStr(iMsg) & ")"
         End If
         ' The format "n: text" must match the message drop-down items.
         Return CStr(iMsg) & ": " & GetMessageText(iMsg)
@@ -1790,7 +1790,7 @@ L0:
         Select Case iCol
             Case DMR_OT_COL_MODE
                 If Not _bDmrOtLoad(iRow) Then
-                    Return StringTable.Texts(3753)
+                    Return mstrSoftFace(3753)
                 End If
                 Return ModeToText(_aDmrOtMode(iRow))
             Case DMR_OT_COL_CONTACT
@@ -1860,19 +1860,19 @@ L0:
             Return ""
         End If
         If Not _bDmrOtLoad(iRow) Then
-            Return StringTable.Texts(3760)
+            Return mstrSoftFace(3760)
         End If
         If _aDmrOtMode(iRow) = DMR_OT_MODE_NONE Then
-            Return StringTable.Texts(3760)
+            Return mstrSoftFace(3760)
         End If
         If iCol = DMR_OT_COL_TYPE Then
             Return ""
         End If
         If _aDmrOtType(iRow) = DMR_OT_TYPE_NONE Then
-            Return StringTable.Texts(3761)
+            Return mstrSoftFace(3761)
         End If
         If iCol = DMR_OT_COL_MSG AndAlso _aDmrOtType(iRow) = DMR_OT_TYPE_CALL Then
-            Return StringTable.Texts(3762)
+            Return mstrSoftFace(3762)
         End If
         Return ""
 L0:
@@ -1937,7 +1937,7 @@ L0:
         Call DmrOt_ShowRow(iRow)
         Return True
 L0:
-        ErrorHint.ShowErrorHint("modDmrKeyBoard->DmrOt_CommitCell  261001_091122")
+        ShowErr("modDmrKeyBoard->DmrOt_CommitCell  261001_091122")
         Return False
     End Function
 
@@ -1989,7 +1989,7 @@ L0:
         Next
         Exit Sub
 L0:
-        ErrorHint.ShowErrorHint("modDmrKeyBoard->DmrOt_ShowRow  261001_091123")
+        ShowErr("modDmrKeyBoard->DmrOt_ShowRow  261001_091123")
     End Sub
 
     ' ======== show ========
@@ -2012,7 +2012,7 @@ L0:
         End If
 
         frmDmrKeyBoard.grbDmrKeyBoard_Ot.Visible = True
-        frmDmrKeyBoard.grbDmrKeyBoard_Ot.Text = StringTable.Texts(3755)
+        frmDmrKeyBoard.grbDmrKeyBoard_Ot.Text = mstrSoftFace(3755)
         ' Contacts and messages are loaded before the rows are filled, because cell texts resolve
         ' names and message texts.
         LoadOtContacts()
@@ -2025,7 +2025,7 @@ L0:
 
         Return True
 L0:
-        ErrorHint.ShowErrorHint("modDmrKeyBoard->DmrOt_InitOp  261001_091124")
+        ShowErr("modDmrKeyBoard->DmrOt_InitOp  261001_091124")
         Return False
     End Function
 
@@ -2048,7 +2048,7 @@ L0:
         Call DmrOt_ShowRowContentOnly()
         Exit Sub
 L0:
-        ErrorHint.ShowErrorHint("modDmrKeyBoard->DmrKeyBoard_OnFormActivated  261001_091125")
+        ShowErr("modDmrKeyBoard->DmrKeyBoard_OnFormActivated  261001_091125")
     End Sub
 
     Private Sub DmrOt_ShowRowContentOnly()
@@ -2062,7 +2062,7 @@ L0:
         Next
         Exit Sub
 L0:
-        ErrorHint.ShowErrorHint("modDmrKeyBoard->DmrOt_ShowAllRows  261001_091126")
+        ShowErr("modDmrKeyBoard->DmrOt_ShowAllRows  261001_091126")
     End Sub
 
     Friend Function ShowHeaders() As Boolean
@@ -2073,12 +2073,12 @@ L0:
         Dim i As Integer
         For i = 0 To DMR_OT_COL_MSG
             If frmDmrKeyBoard.dgvDmrKeyBoard_0000.Columns.Count > i Then
-                frmDmrKeyBoard.dgvDmrKeyBoard_0000.Columns(i).HeaderText = StringTable.Texts(OT_STR_COL_MODE + i)
+                frmDmrKeyBoard.dgvDmrKeyBoard_0000.Columns(i).HeaderText = mstrSoftFace(OT_STR_COL_MODE + i)
             End If
         Next
         Return True
 L0:
-        ErrorHint.ShowErrorHint("modDmrKeyBoard->DmrOt_ShowFace  261001_091127")
+        ShowErr("modDmrKeyBoard->DmrOt_ShowFace  261001_091127")
         Return False
     End Function
 
@@ -2113,7 +2113,7 @@ L0:
         frmDmrKeyBoard.dgvDmrKeyBoard_0000.Rows(0).Selected = True
         Exit Sub
 L0:
-        ErrorHint.ShowErrorHint("modDmrKeyBoard->DmrKeyBoard_RefreshFromMirror  261001_091128")
+        ShowErr("modDmrKeyBoard->DmrKeyBoard_RefreshFromMirror  261001_091128")
     End Sub
 
     ''' <summary>
@@ -2170,7 +2170,7 @@ L0:
             ' Names start with a four-digit column index, such as "0002-OtCol2". ShowColumnPrompt
             ' reads those four digits back, so the prefix must stay.
             Dim columnName As String = Format(i, "0000") & "-OtCol" & CStr(i)
-            Call frmDmrKeyBoard.dgvDmrKeyBoard_0000.Columns.Add(columnName, StringTable.Texts(OT_STR_COL_MODE + i))
+            Call frmDmrKeyBoard.dgvDmrKeyBoard_0000.Columns.Add(columnName, mstrSoftFace(OT_STR_COL_MODE + i))
             frmDmrKeyBoard.dgvDmrKeyBoard_0000.Columns(i).Width = _iDmrOtColWidth(i + 1)
             frmDmrKeyBoard.dgvDmrKeyBoard_0000.Columns(i).SortMode = DataGridViewColumnSortMode.NotSortable
             iColSumWidth += _iDmrOtColWidth(i + 1)
@@ -2185,7 +2185,7 @@ L0:
         If Not prop Is Nothing Then prop.SetValue(frmDmrKeyBoard.dgvDmrKeyBoard_0000, True, Nothing)
         Return True
 L0:
-        ErrorHint.ShowErrorHint("modDmrKeyBoard->DgvDmrKeyBoard_Ot_InitGrid  261001_091129")
+        ShowErr("modDmrKeyBoard->DgvDmrKeyBoard_Ot_InitGrid  261001_091129")
         Return False
     End Function
 
@@ -2203,7 +2203,7 @@ L0:
         For iRow = 0 To _iDmrOtCnt - 1
             frmDmrKeyBoard.dgvDmrKeyBoard_0000.Rows.Add()
             ' Row headers use StringTable 3730 + row.
-            frmDmrKeyBoard.dgvDmrKeyBoard_0000.Rows(iRow).HeaderCell.Value = StringTable.Texts(OT_STR_ROW_HEAD + iRow)
+            frmDmrKeyBoard.dgvDmrKeyBoard_0000.Rows(iRow).HeaderCell.Value = mstrSoftFace(OT_STR_ROW_HEAD + iRow)
             ' Odd rows use RowBG0 and even rows use RowBG1. EndCellEdit and the cancel routine
             ' restore cell colours with the same rule.
             If iRow Mod 2 <> 0 Then
@@ -2222,7 +2222,7 @@ L0:
 
         Return True
 L0:
-        ErrorHint.ShowErrorHint("modDmrKeyBoard->DgvDmrKeyBoard_Ot_DatToShow  261001_091130")
+        ShowErr("modDmrKeyBoard->DgvDmrKeyBoard_Ot_DatToShow  261001_091130")
         Return False
     End Function
 
@@ -2284,7 +2284,7 @@ L0:
 
         Return True
 L0:
-        ErrorHint.ShowErrorHint("modDmrKeyBoard->DgvDmrKeyBoard_Ot_AdjustSize  261001_091131")
+        ShowErr("modDmrKeyBoard->DgvDmrKeyBoard_Ot_AdjustSize  261001_091131")
         Return False
     End Function
 
@@ -2303,7 +2303,7 @@ L0:
         Call DgvDmrKeyBoard_Ot_PosInEdit(frmDmrKeyBoard.cboDmrKeyBoard_1000, _iDmrOtEditCol, _iDmrOtEditRow)
         Exit Sub
 L0:
-        ErrorHint.ShowErrorHint("modDmrKeyBoard->DgvDmrKeyBoard_Ot_FormResize  261001_091132")
+        ShowErr("modDmrKeyBoard->DgvDmrKeyBoard_Ot_FormResize  261001_091132")
     End Sub
 
     ''' <summary>
@@ -2384,9 +2384,9 @@ L0:
 
         Select Case iCol
             Case DMR_OT_COL_MODE
-                frmDmrKeyBoard.cboDmrKeyBoard_1000.Items.Add(StringTable.Texts(3753))
-                frmDmrKeyBoard.cboDmrKeyBoard_1000.Items.Add(StringTable.Texts(3750))
-                frmDmrKeyBoard.cboDmrKeyBoard_1000.Items.Add(StringTable.Texts(3751))
+                frmDmrKeyBoard.cboDmrKeyBoard_1000.Items.Add(mstrSoftFace(3753))
+                frmDmrKeyBoard.cboDmrKeyBoard_1000.Items.Add(mstrSoftFace(3750))
+                frmDmrKeyBoard.cboDmrKeyBoard_1000.Items.Add(mstrSoftFace(3751))
                 ' Mode and type items are mapped back by text, so their parallel slots only hold
                 ' neutral values.
                 ReDim _aDmrOtContactListId(2)
@@ -2402,7 +2402,7 @@ L0:
                 ' possible stale ID. For example, 5 contacts give slots 0..6.
                 ReDim _aDmrOtContactListId(_iDmrContactCnt + 1)
                 ReDim _aDmrOtMsgListItemData(_iDmrContactCnt + 1)
-                frmDmrKeyBoard.cboDmrKeyBoard_1000.Items.Add(StringTable.Texts(3753))
+                frmDmrKeyBoard.cboDmrKeyBoard_1000.Items.Add(mstrSoftFace(3753))
                 _aDmrOtContactListId(0) = 0
                 _iDmrOtListItemCnt = 1
                 For i = 0 To _iDmrContactCnt - 1
@@ -2414,14 +2414,14 @@ L0:
                 ' A stale current ID is added as an extra item so it is still preselected and is
                 ' kept if the user reopens the cell without changing it.
                 If lVal > 0 AndAlso FindContactIndex(lVal) < 0 Then
-                    frmDmrKeyBoard.cboDmrKeyBoard_1000.Items.Add(StringTable.Texts(3754) & "(" & CStr(lVal) & ")")
+                    frmDmrKeyBoard.cboDmrKeyBoard_1000.Items.Add(mstrSoftFace(3754) & "(" & CStr(lVal) & ")")
                     _aDmrOtContactListId(_iDmrOtListItemCnt) = lVal
                     _iDmrOtListItemCnt += 1
                 End If
 
             Case DMR_OT_COL_TYPE
-                frmDmrKeyBoard.cboDmrKeyBoard_1000.Items.Add(StringTable.Texts(3752))
-                frmDmrKeyBoard.cboDmrKeyBoard_1000.Items.Add(StringTable.Texts(3749))
+                frmDmrKeyBoard.cboDmrKeyBoard_1000.Items.Add(mstrSoftFace(3752))
+                frmDmrKeyBoard.cboDmrKeyBoard_1000.Items.Add(mstrSoftFace(3749))
                 ReDim _aDmrOtContactListId(1)
                 ReDim _aDmrOtMsgListItemData(1)
                 For i = 0 To 1
@@ -2435,7 +2435,7 @@ L0:
                 ' 1..n, and the last slot is for a stale number.
                 ReDim _aDmrOtContactListId(_iDmrMsgCnt + 1)
                 ReDim _aDmrOtMsgListItemData(_iDmrMsgCnt + 1)
-                frmDmrKeyBoard.cboDmrKeyBoard_1000.Items.Add(StringTable.Texts(3753))
+                frmDmrKeyBoard.cboDmrKeyBoard_1000.Items.Add(mstrSoftFace(3753))
                 _aDmrOtMsgListItemData(0) = DMR_OT_MSG_NONE
                 _iDmrOtListItemCnt = 1
                 For i = 1 To _iDmrMsgCnt
@@ -2446,7 +2446,7 @@ L0:
                 iVal = _aDmrOtMsg(iRow)
                 If iVal <> DMR_OT_MSG_NONE Then
                     If iVal < 1 OrElse iVal > _iDmrMsgCnt Then
-                        frmDmrKeyBoard.cboDmrKeyBoard_1000.Items.Add(StringTable.Texts(3754) & "(" & CStr(iVal) & ")")
+                        frmDmrKeyBoard.cboDmrKeyBoard_1000.Items.Add(mstrSoftFace(3754) & "(" & CStr(iVal) & ")")
                         _aDmrOtMsgListItemData(_iDmrOtListItemCnt) = iVal
                         _iDmrOtListItemCnt += 1
                     End If
@@ -2457,7 +2457,7 @@ L0:
         Exit Sub
 L0:
         _bInFillDmrOtCb = False
-        ErrorHint.ShowErrorHint("modDmrKeyBoard->DmrOt_FillCboItems  261001_091133")
+        ShowErr("modDmrKeyBoard->DmrOt_FillCboItems  261001_091133")
     End Sub
 
     ''' <summary>
@@ -2504,9 +2504,9 @@ L0:
         End If
         ' An empty list still opens the editor, offering only none, after showing the hint.
         If iCol = DMR_OT_COL_CONTACT AndAlso _iDmrContactCnt <= 0 Then
-            ShowCellHint(iCol, StringTable.Texts(3764))
+            ShowCellHint(iCol, mstrSoftFace(3764))
         ElseIf iCol = DMR_OT_COL_MSG AndAlso _iDmrMsgCnt <= 0 Then
-            ShowCellHint(iCol, StringTable.Texts(3765))
+            ShowCellHint(iCol, mstrSoftFace(3765))
         End If
 
         BeginCellEdit(iRow, iCol)
@@ -2535,7 +2535,7 @@ L0:
         End With
         Exit Sub
 L0:
-        ErrorHint.ShowErrorHint("modDmrKeyBoard->DgvDmrKeyBoard_Ot_CellClick  261001_091134")
+        ShowErr("modDmrKeyBoard->DgvDmrKeyBoard_Ot_CellClick  261001_091134")
     End Sub
 
     ''' <summary>
@@ -2568,7 +2568,7 @@ L0:
             If iPointType = 1 OrElse iPointType = 2 Then
                 ShowColumnPrompt(dgv.Columns(iCol).Name, iRow)
             Else
-                ShowHint(StringTable.Texts(3693), DmrOt_Col_GetStatusTipLeft())
+                ShowHint(mstrSoftFace(3693), DmrOt_Col_GetStatusTipLeft())
             End If
         End If
 
@@ -2591,11 +2591,11 @@ L0:
         EndCellEdit(True)
         Exit Sub
 L0:
-        ErrorHint.ShowErrorHint("modDmrKeyBoard->DgvDmrKeyBoard_Ot_MouseMove  261001_091135")
+        ShowErr("modDmrKeyBoard->DgvDmrKeyBoard_Ot_MouseMove  261001_091135")
     End Sub
 
     Public Sub OnGridEnter(sender As Object, e As EventArgs)
-        ShowHint(StringTable.Texts(3693), DmrOt_Col_GetStatusTipLeft())
+        ShowHint(mstrSoftFace(3693), DmrOt_Col_GetStatusTipLeft())
     End Sub
 
     ''' <summary>
@@ -2609,7 +2609,7 @@ L0:
         ShowHint("")
         Exit Sub
 L0:
-        ErrorHint.ShowErrorHint("modDmrKeyBoard->DgvDmrKeyBoard_Ot_MouseLeave  261001_091136")
+        ShowErr("modDmrKeyBoard->DgvDmrKeyBoard_Ot_MouseLeave  261001_091136")
     End Sub
 
     Public Sub OnGridMouseClick(sender As Object, e As MouseEventArgs)
@@ -2624,7 +2624,7 @@ L0:
         CommitIfEditing()
         Exit Sub
 L0:
-        ErrorHint.ShowErrorHint("modDmrKeyBoard->DgvDmrKeyBoard_Ot_MouseClick  261001_091137")
+        ShowErr("modDmrKeyBoard->DgvDmrKeyBoard_Ot_MouseClick  261001_091137")
     End Sub
 
     Public Sub OnGridScroll(sender As Object, e As EventArgs)
@@ -2637,7 +2637,7 @@ L0:
         EndCellEdit(True)
         Exit Sub
 L0:
-        ErrorHint.ShowErrorHint("modDmrKeyBoard->DgvDmrKeyBoard_Ot_Scroll  261001_091138")
+        ShowErr("modDmrKeyBoard->DgvDmrKeyBoard_Ot_Scroll  261001_091138")
     End Sub
 
     ''' <summary>
@@ -2661,7 +2661,7 @@ L0:
         frmDmrKeyBoard.dgvDmrKeyBoard_0000.Focus()
         Exit Sub
 L0:
-        ErrorHint.ShowErrorHint("modDmrKeyBoard->CboDmrKeyBoard_1000_DropDownClosed  261001_091139")
+        ShowErr("modDmrKeyBoard->CboDmrKeyBoard_1000_DropDownClosed  261001_091139")
     End Sub
 
     ''' <summary>
@@ -2675,7 +2675,7 @@ L0:
         Call EndCellEdit(True)
         Exit Sub
 L0:
-        ErrorHint.ShowErrorHint("modDmrKeyBoard->CboDmrKeyBoard_1000_LostFocus  261001_091140")
+        ShowErr("modDmrKeyBoard->CboDmrKeyBoard_1000_LostFocus  261001_091140")
     End Sub
 
 
@@ -2690,33 +2690,33 @@ L0:
 
             Select Case iCol
                 Case DMR_OT_COL_MODE
-                    ShowHint(StringTable.Texts(3756), iLeft)
+                    ShowHint(mstrSoftFace(3756), iLeft)
                 Case DMR_OT_COL_CONTACT
                     If DmrOt_RowNotValid(iRow) Then
-                        ShowHint(StringTable.Texts(3763), iLeft)
+                        ShowHint(mstrSoftFace(3763), iLeft)
                     ElseIf _iDmrContactCnt <= 0 Then
-                        ShowHint(StringTable.Texts(3764), iLeft)
+                        ShowHint(mstrSoftFace(3764), iLeft)
                     Else
-                        ShowHint(StringTable.Texts(3757), iLeft)
+                        ShowHint(mstrSoftFace(3757), iLeft)
                     End If
                 Case DMR_OT_COL_TYPE
-                    ShowHint(StringTable.Texts(3758), iLeft)
+                    ShowHint(mstrSoftFace(3758), iLeft)
                 Case DMR_OT_COL_MSG
                     If DmrOt_RowNotValid(iRow) Then
-                        ShowHint(StringTable.Texts(3763), iLeft)
+                        ShowHint(mstrSoftFace(3763), iLeft)
                     ElseIf _iDmrMsgCnt <= 0 Then
-                        ShowHint(StringTable.Texts(3765), iLeft)
+                        ShowHint(mstrSoftFace(3765), iLeft)
                     Else
-                        ShowHint(StringTable.Texts(3759), iLeft)
+                        ShowHint(mstrSoftFace(3759), iLeft)
                     End If
                 Case Else
-                    ShowHint(StringTable.Texts(3693), DmrOt_Col_GetStatusTipLeft())
+                    ShowHint(mstrSoftFace(3693), DmrOt_Col_GetStatusTipLeft())
             End Select
         End If
 
         Return True
 L1:
-        ErrorHint.ShowErrorHint("modDmrKeyBoard->DgvDmrKeyBoard_Ot_ColPrompts  261001_091141")
+        ShowErr("modDmrKeyBoard->DgvDmrKeyBoard_Ot_ColPrompts  261001_091141")
         Return False
     End Function
 
@@ -2803,7 +2803,7 @@ L0:
         ShowHint(strHint, DmrOt_Col_GetHintLeft(iCol))
         Return True
 L0:
-        ErrorHint.ShowErrorHint("modDmrKeyBoard->DmrOt_HintByItem  261001_091142")
+        ShowErr("modDmrKeyBoard->DmrOt_HintByItem  261001_091142")
         Return False
     End Function
 
@@ -2847,7 +2847,7 @@ L0:
 
         Return True
 L0:
-        ErrorHint.ShowErrorHint("modDmrKeyBoard->DgvDmrKeyBoard_Ot_Ent_EditStatus  261001_091143")
+        ShowErr("modDmrKeyBoard->DgvDmrKeyBoard_Ot_Ent_EditStatus  261001_091143")
         Return False
     End Function
 
@@ -2928,7 +2928,7 @@ L0:
 
         Return True
 L0:
-        ErrorHint.ShowErrorHint("modDmrKeyBoard->DgvDmrKeyBoard_Ot_Exit_EditStatus  261001_091144")
+        ShowErr("modDmrKeyBoard->DgvDmrKeyBoard_Ot_Exit_EditStatus  261001_091144")
         _bDmrOtExitting = False
         Return False
     End Function
@@ -2962,7 +2962,7 @@ L0:
         Next
         Exit Sub
 L0:
-        ErrorHint.ShowErrorHint("modDmrKeyBoard->DgvDmrKeyBoard_Ot_CancelEditNoCommit  261001_091145")
+        ShowErr("modDmrKeyBoard->DgvDmrKeyBoard_Ot_CancelEditNoCommit  261001_091145")
     End Sub
 
     ''' <summary>
@@ -2976,7 +2976,7 @@ L0:
         Call EndCellEdit(True)
         Exit Sub
 L0:
-        ErrorHint.ShowErrorHint("modDmrKeyBoard->DmrOt_CommitIfEditing  261001_091146")
+        ShowErr("modDmrKeyBoard->DmrOt_CommitIfEditing  261001_091146")
     End Sub
 
 
@@ -3014,7 +3014,7 @@ L0:
         ShowItemHint(iItem)
         Exit Sub
 L0:
-        ErrorHint.ShowErrorHint("modDmrKeyBoard->DmrOt_DropItemHover  261001_091147")
+        ShowErr("modDmrKeyBoard->DmrOt_DropItemHover  261001_091147")
     End Sub
 
 
@@ -3027,7 +3027,7 @@ L0:
         End If
         Return True
 L0:
-        ErrorHint.ShowErrorHint("modDmrKeyBoard->DmrOt_EnsureDropFilter  261001_091148")
+        ShowErr("modDmrKeyBoard->DmrOt_EnsureDropFilter  261001_091148")
         Return False
     End Function
 

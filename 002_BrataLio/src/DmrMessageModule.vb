@@ -105,7 +105,7 @@ Module DmrMessageModule
         Dim lOpeAddr As Integer
 
         ' 获取最大地址
-        strAddr = IniFile.ReadIniValue("DMR_ExtSet", "DmrDigContacts_Dgv_0_FirAddr")
+        strAddr = ReadIni("DMR_ExtSet", "DmrDigContacts_Dgv_0_FirAddr")
         ' Returns 0 for a missing, wrongly sized or unparsable value. DmrMsg_VarifyRegion treats 0
         ' as "no upper bound".
         If strAddr = "Error" Then
@@ -120,7 +120,7 @@ Module DmrMessageModule
         Return lOpeAddr
 
 CatchDo:
-        ErrorHint.ShowErrorHint("modDmrMsg->DmrMsg_RegionLastAddr  261001_091149")
+        ShowErr("modDmrMsg->DmrMsg_RegionLastAddr  261001_091149")
         Return 0
     End Function
 
@@ -146,7 +146,7 @@ CatchDo:
 
         ' 所需空间
         ' 已有缓冲区
-        If DmrMsg_RegionBeginSect + DmrMsg_MaxInfoCNT * DMR_MSG_RECORD_CNT > SoftAdjModule.FlashImage.Length Then
+        If DmrMsg_RegionBeginSect + DmrMsg_MaxInfoCNT * DMR_MSG_RECORD_CNT > gbytMcuFlash.Length Then
             MsgBox("Occour Error: 260916_223042")
             Return False
         End If
@@ -178,8 +178,8 @@ CatchDo:
             iFrom = DmrMsg_RegionBeginSect + i * DMR_MSG_RECORD_CNT
 
             ' 块末字节为5A说明有效
-            If SoftAdjModule.FlashImage(iFrom + 127) = DMR_MSG_FLAG_VALID Then
-                ModifyDmrMsg(gDmrMsg_CfgCnt, 1) = RadioInfoScreen.ReadBufferString(iFrom, DMR_MSG_CONTENT_CNT)
+            If gbytMcuFlash(iFrom + 127) = DMR_MSG_FLAG_VALID Then
+                ModifyDmrMsg(gDmrMsg_CfgCnt, 1) = DatToShowInfo(iFrom, DMR_MSG_CONTENT_CNT)
 
                 gDmrMsg_CfgCnt += 1
             End If
@@ -187,7 +187,7 @@ CatchDo:
 
         Return True
 CatchDo:
-        ErrorHint.ShowErrorHint("modDmrMsg->DmrMsg_BufToCfg  261001_091150")
+        ShowErr("modDmrMsg->DmrMsg_BufToCfg  261001_091150")
         Return False
     End Function
     ' 消息数据: 配置消息列表->修改缓冲
@@ -215,17 +215,17 @@ CatchDo:
                 ' The text passes through CnvDmrMsgToBuf a second time here. This is harmless for
                 ' text CommitRow already stored, because "?" (code 63) falls in the kept range, so
                 ' converting twice gives the same string.
-                RadioInfoScreen.WriteEncodedString(CnvDmrMsgToBuf(ModifyDmrMsg(i, 1)), iEntOff, DMR_MSG_CONTENT_CNT, 1008)
+                ShowInfoToDat(CnvDmrMsgToBuf(ModifyDmrMsg(i, 1)), iEntOff, DMR_MSG_CONTENT_CNT, 1008)
 
                 ' 文本后结束字节置FF
-                SoftAdjModule.FlashImage(iEntOff + DMR_MSG_CONTENT_CNT) = &HFF
+                gbytMcuFlash(iEntOff + DMR_MSG_CONTENT_CNT) = &HFF
 
                 ' 头为有效头
-                SoftAdjModule.FlashImage(iEntOff + 127) = DMR_MSG_FLAG_VALID
+                gbytMcuFlash(iEntOff + 127) = DMR_MSG_FLAG_VALID
             Else
                 ' 置为无消息
                 For j = 0 To DMR_MSG_RECORD_CNT - 1
-                    SoftAdjModule.FlashImage(iEntOff + j) = &HFF
+                    gbytMcuFlash(iEntOff + j) = &HFF
                 Next
 
             End If
@@ -233,7 +233,7 @@ CatchDo:
 
         Return True
 CatchDo:
-        ErrorHint.ShowErrorHint("modDmrMsg->DmrMsg_CfgToBuf  261001_091151")
+        ShowErr("modDmrMsg->DmrMsg_CfgToBuf  261001_091151")
         Return False
     End Function
 
@@ -299,7 +299,7 @@ CatchDo:
 
         ' 容量检查
         If gDmrMsg_CfgCnt >= DmrMsg_MaxInfoCNT Then
-            MsgBox(StringTable.Texts(3223), MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, StringTable.Texts(70))
+            MsgBox(mstrSoftFace(3223), MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, mstrSoftFace(70))
             Return False
         End If
 
@@ -390,7 +390,7 @@ CatchDo:
 
         ' 撤除控件
         frmDmrMsg.txtDmrMsg_1000.Visible = False
-        ErrorHint.ShowErrorHint("modDmrMsg->DmrMsg_AddMsg  261001_091152")
+        ShowErr("modDmrMsg->DmrMsg_AddMsg  261001_091152")
         Return False
     End Function
 
@@ -403,7 +403,7 @@ CatchDo:
 
         ' 容量检查
         If gDmrMsg_CfgCnt >= DmrMsg_MaxInfoCNT Then
-            MsgBox(StringTable.Texts(3223), MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, StringTable.Texts(70))
+            MsgBox(mstrSoftFace(3223), MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, mstrSoftFace(70))
             Return False
         End If
 
@@ -454,7 +454,7 @@ CatchDo:
 
         Return True
 CatchDo:
-        ErrorHint.ShowErrorHint("modDmrMsg->DmrMsg_InsertMsg  261001_091153")
+        ShowErr("modDmrMsg->DmrMsg_InsertMsg  261001_091153")
         Return False
     End Function
 
@@ -479,7 +479,7 @@ CatchDo:
             ElseIf .SelectedRows.Count > 0 Then
                 i = .SelectedRows(0).Index
             Else
-                MsgBox(StringTable.Texts(3224), MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, StringTable.Texts(70))
+                MsgBox(mstrSoftFace(3224), MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, mstrSoftFace(70))
                 Return False
             End If
         End With
@@ -520,7 +520,7 @@ CatchDo:
 
         Return True
 CatchDo:
-        ErrorHint.ShowErrorHint("modDmrMsg->DmrMsg_DeleteMsg  261001_091154")
+        ShowErr("modDmrMsg->DmrMsg_DeleteMsg  261001_091154")
         Return False
     End Function
 
@@ -534,7 +534,7 @@ CatchDo:
             Return False
         End If
 
-        If MsgBox(StringTable.Texts(3227), MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2, StringTable.Texts(70)) <> MsgBoxResult.Yes Then
+        If MsgBox(mstrSoftFace(3227), MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2, mstrSoftFace(70)) <> MsgBoxResult.Yes Then
             Return False
         End If
 
@@ -551,7 +551,7 @@ CatchDo:
 
         Return True
 CatchDo:
-        ErrorHint.ShowErrorHint("modDmrMsg->DmrMsg_DeleteAllMsg  261001_091155")
+        ShowErr("modDmrMsg->DmrMsg_DeleteAllMsg  261001_091155")
         Return False
     End Function
 
@@ -588,7 +588,7 @@ CatchDo:
         If bInsFlag = False AndAlso
                 Len(Trim(strOldVal)) > 0 AndAlso
                 Len(Trim(strValue)) = 0 Then
-            MsgBox(StringTable.Texts(3222), MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, StringTable.Texts(70))
+            MsgBox(mstrSoftFace(3222), MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, mstrSoftFace(70))
             Return False
         End If
 
@@ -637,7 +637,7 @@ CatchDo:
 
         Return True
 CatchDo:
-        ErrorHint.ShowErrorHint("modDmrMsg->DmrMsg_CommitRow  261001_091156")
+        ShowErr("modDmrMsg->DmrMsg_CommitRow  261001_091156")
         Return False
     End Function
 
@@ -652,14 +652,14 @@ CatchDo:
         End If
 
         ' 锁定操作菜单
-        MultiMain.IncrementOptMask()
+        ProgramOptMask_Inc()
 
         ' 清除编辑状态
         DmrMsg_Disp_Clear()
 
         ' 获取扩展配置
         If LoadExtConfig("DmrMsg_Dgv_0") = False Then
-            MultiMain.DecrementOptMask()
+            ProgramOptMask_Dec()
             Return False
         End If
 
@@ -681,13 +681,13 @@ CatchDo:
         End If
 
         ' 释放操作菜单
-        MultiMain.DecrementOptMask()
+        ProgramOptMask_Dec()
 
         Return True
 CatchDo:
         ' 释放操作菜单
-        MultiMain.DecrementOptMask()
-        ErrorHint.ShowErrorHint("modDmrMsg->DmrMsg_InitOp  261001_091157")
+        ProgramOptMask_Dec()
+        ShowErr("modDmrMsg->DmrMsg_InitOp  261001_091157")
         Return False
     End Function
     ' 获取扩展配置项
@@ -698,7 +698,7 @@ CatchDo:
         On Error GoTo CatchDo
 
         ' 获取起始地址
-        strTmp = IniFile.ReadIniValue("DMR_ExtSet", strPrefixFlag & "_FirAddr")
+        strTmp = ReadIni("DMR_ExtSet", strPrefixFlag & "_FirAddr")
         ' The start address is taken only when the value is 8 characters long and TryParseHex
         ' accepts it within &HFFFFFF. Otherwise the previous start is kept.
         If strTmp <> "Error" AndAlso Len(strTmp) = 8 Then
@@ -711,7 +711,7 @@ CatchDo:
         End If
 
         ' 获取最大数量
-        strTmp = IniFile.ReadIniValue("DMR_ExtSet", strPrefixFlag & "_MaxCnt")
+        strTmp = ReadIni("DMR_ExtSet", strPrefixFlag & "_MaxCnt")
         ' A missing key only shows a message. The previous value is kept and reading goes on with
         ' the next key.
         If strTmp <> "Error" Then
@@ -728,7 +728,7 @@ CatchDo:
         End If
 
         ' 获取列标识
-        strTmp = IniFile.ReadIniValue("DMR_ExtSet", strPrefixFlag & "_ColCode")
+        strTmp = ReadIni("DMR_ExtSet", strPrefixFlag & "_ColCode")
         If strTmp <> "Error" Then
             SplitToStrings(DmrMsg_Dgv_0_ColCode, strTmp, "_"c)
         Else
@@ -736,7 +736,7 @@ CatchDo:
         End If
 
         ' 获取列表头名称
-        strTmp = IniFile.ReadIniValue("DMR_ExtSet", strPrefixFlag & "_ColName")
+        strTmp = ReadIni("DMR_ExtSet", strPrefixFlag & "_ColName")
         If strTmp <> "Error" Then
             SplitToIntegers(DmrMsg_Dgv_0_ColName, strTmp, "_"c)
         Else
@@ -744,7 +744,7 @@ CatchDo:
         End If
 
         ' 获取列宽度
-        strTmp = IniFile.ReadIniValue("DMR_ExtSet", strPrefixFlag & "_ColWidth")
+        strTmp = ReadIni("DMR_ExtSet", strPrefixFlag & "_ColWidth")
         If strTmp <> "Error" Then
             SplitToIntegers(DmrMsg_Dgv_0_ColWidth, strTmp, "_"c)
         Else
@@ -753,7 +753,7 @@ CatchDo:
 
         Return True
 CatchDo:
-        ErrorHint.ShowErrorHint("modDmrMsg->DmrMsg_Get_ExtCfg  261001_091158")
+        ShowErr("modDmrMsg->DmrMsg_Get_ExtCfg  261001_091158")
         Return False
 
     End Function
@@ -812,7 +812,7 @@ CatchDo:
         ' 左上标题
         Dim iColWidthActS As Integer = 0
         Dim strTmp As String
-        frmDmrMsg.dgvDmrMsg_0000.TopLeftHeaderCell.Value = StringTable.Texts(DmrMsg_Dgv_0_ColName(0))
+        frmDmrMsg.dgvDmrMsg_0000.TopLeftHeaderCell.Value = mstrSoftFace(DmrMsg_Dgv_0_ColName(0))
 
         ' 合法性检查
         If DmrMsg_Dgv_0_ColCode Is Nothing Then
@@ -849,7 +849,7 @@ CatchDo:
             j = Val(Mid(strTmp, 1, 4))
 
             ' 添加列
-            frmDmrMsg.dgvDmrMsg_0000.Columns.Add(strTmp, StringTable.Texts(DmrMsg_Dgv_0_ColName(j + 1)))
+            frmDmrMsg.dgvDmrMsg_0000.Columns.Add(strTmp, mstrSoftFace(DmrMsg_Dgv_0_ColName(j + 1)))
 
             ' 设置列宽度
             frmDmrMsg.dgvDmrMsg_0000.Columns(i).Width = DmrMsg_Dgv_0_ColWidth(j + 1)
@@ -891,7 +891,7 @@ CatchDo:
 
         Return True
 CatchDo:
-        ErrorHint.ShowErrorHint("modDmrMsg->DmrMsg_InitContacts  261001_091159")
+        ShowErr("modDmrMsg->DmrMsg_InitContacts  261001_091159")
         Return False
     End Function
 
@@ -903,17 +903,17 @@ CatchDo:
 
         On Error GoTo CatchDo
 
-        frmDmrMsg.Text = StringTable.Texts(3129)
+        frmDmrMsg.Text = mstrSoftFace(3129)
 
         ' 面板按钮
-        frmDmrMsg.btnDmrMsg_0000.Text = StringTable.Texts(3165)
-        frmDmrMsg.btnDmrMsg_0001.Text = StringTable.Texts(3164)
-        frmDmrMsg.btnDmrMsg_0003.Text = StringTable.Texts(3257)
-        frmDmrMsg.btnDmrMsg_0002.Text = StringTable.Texts(3166)
+        frmDmrMsg.btnDmrMsg_0000.Text = mstrSoftFace(3165)
+        frmDmrMsg.btnDmrMsg_0001.Text = mstrSoftFace(3164)
+        frmDmrMsg.btnDmrMsg_0003.Text = mstrSoftFace(3257)
+        frmDmrMsg.btnDmrMsg_0002.Text = mstrSoftFace(3166)
 
         Return True
 CatchDo:
-        ErrorHint.ShowErrorHint("modDmrMsg->DmrMsg_ShowFace  261001_110811")
+        ShowErr("modDmrMsg->DmrMsg_ShowFace  261001_110811")
         Return False
     End Function
 
@@ -931,7 +931,7 @@ CatchDo:
         End If
         Return ModifyDmrMsg(iNo - 1, 1)
 CatchDo:
-        ErrorHint.ShowErrorHint("modDmrMsg->DmrMsg_GetText  261001_110812")
+        ShowErr("modDmrMsg->DmrMsg_GetText  261001_110812")
         Return ""
     End Function
 
@@ -1011,7 +1011,7 @@ CatchDo:
 
         Return True
 CatchDo:
-        ErrorHint.ShowErrorHint("modDmrMsg->DgvDmrMsg_0_DatToMsgShow  261001_110813")
+        ShowErr("modDmrMsg->DgvDmrMsg_0_DatToMsgShow  261001_110813")
         Return False
     End Function
 
@@ -1091,7 +1091,7 @@ CatchDo:
 
         Return True
 CatchDo:
-        ErrorHint.ShowErrorHint("modDmrMsg->DgvDmrMsg_0_AdjustSize  261001_110814")
+        ShowErr("modDmrMsg->DgvDmrMsg_0_AdjustSize  261001_110814")
         Return False
     End Function
 
@@ -1112,7 +1112,7 @@ CatchDo:
 
         Exit Sub
 CatchDo:
-        ErrorHint.ShowErrorHint("modDmrMsg->DgvDmrMsg_0_FormResize  261001_110815")
+        ShowErr("modDmrMsg->DgvDmrMsg_0_FormResize  261001_110815")
     End Sub
 
     '------------------------- 编辑控件布局及鼠标事件处理
@@ -1236,7 +1236,7 @@ CatchDo:
 
         Exit Sub
 CatchDo:
-        ErrorHint.ShowErrorHint("modDmrMsg->DgvDmrMsg_0_CellClick  261001_110816")
+        ShowErr("modDmrMsg->DgvDmrMsg_0_CellClick  261001_110816")
     End Sub
 
     ' 数据表鼠标移动处理(显示列提示, 跟踪编辑行与鼠标位置关系)
@@ -1309,7 +1309,7 @@ CatchDo:
 
         Exit Sub
 CatchDo:
-        ErrorHint.ShowErrorHint("modDmrMsg->DgvDmrMsg_0_MouseMove  261001_110817")
+        ShowErr("modDmrMsg->DgvDmrMsg_0_MouseMove  261001_110817")
     End Sub
 
     ' 鼠标离开数据表时清除提示
@@ -1326,7 +1326,7 @@ CatchDo:
 
         Exit Sub
 CatchDo:
-        ErrorHint.ShowErrorHint("modDmrMsg->DgvDmrMsg_0_MouseLeave  261001_110818")
+        ShowErr("modDmrMsg->DgvDmrMsg_0_MouseLeave  261001_110818")
     End Sub
 
     ' 数据表单击处理
@@ -1350,7 +1350,7 @@ CatchDo:
 
         Exit Sub
 CatchDo:
-        ErrorHint.ShowErrorHint("modDmrMsg->DgvDmrMsg_0_MouseClick  261001_110819")
+        ShowErr("modDmrMsg->DgvDmrMsg_0_MouseClick  261001_110819")
     End Sub
 
     ' 数据表滚动处理
@@ -1365,7 +1365,7 @@ CatchDo:
 
         Exit Sub
 CatchDo:
-        ErrorHint.ShowErrorHint("modDmrMsg->DgvDmrMsg_0_Scroll  261001_110820")
+        ShowErr("modDmrMsg->DgvDmrMsg_0_Scroll  261001_110820")
     End Sub
 
     ' 按键处理
@@ -1415,7 +1415,7 @@ CatchDo:
 
         Exit Sub
 CatchDo:
-        ErrorHint.ShowErrorHint("modDmrMsg->TxtDmrMsg_1000_LostFocus  261001_110821")
+        ShowErr("modDmrMsg->TxtDmrMsg_1000_LostFocus  261001_110821")
     End Sub
 
     ' 取指定列表头的左位置(窗体客户区坐标)
@@ -1489,20 +1489,20 @@ CatchDone:
 
         Return True
 CatchDo:
-        ErrorHint.ShowErrorHint("modDmrMsg->DmrMsg_HintText  261001_110822")
+        ShowErr("modDmrMsg->DmrMsg_HintText  261001_110822")
         Return False
     End Function
     ' 按钮提示
     Friend Function ShowHintForButton(ByVal iIndex As Integer) As Boolean
         Select Case iIndex
             Case 0
-                Return ShowHintText(StringTable.Texts(3221), frmDmrMsg.btnDmrMsg_0000.Left)
+                Return ShowHintText(mstrSoftFace(3221), frmDmrMsg.btnDmrMsg_0000.Left)
             Case 1
-                Return ShowHintText(StringTable.Texts(3220), frmDmrMsg.btnDmrMsg_0001.Left)
+                Return ShowHintText(mstrSoftFace(3220), frmDmrMsg.btnDmrMsg_0001.Left)
             Case 2
-                Return ShowHintText(StringTable.Texts(3225), frmDmrMsg.btnDmrMsg_0002.Left)
+                Return ShowHintText(mstrSoftFace(3225), frmDmrMsg.btnDmrMsg_0002.Left)
             Case 3
-                Return ShowHintText(StringTable.Texts(3258), frmDmrMsg.btnDmrMsg_0003.Left)
+                Return ShowHintText(mstrSoftFace(3258), frmDmrMsg.btnDmrMsg_0003.Left)
             Case Else
                 Return ShowHintText("")
         End Select
@@ -1518,12 +1518,12 @@ CatchDo:
             ShowHintText("")
         Else
             ' 约定前4位为列标识索引
-            ShowHintText(StringTable.Texts(3219), DmrMsg_GetColPos(CInt(Val(Mid(strColCode, 1, 4)))))
+            ShowHintText(mstrSoftFace(3219), DmrMsg_GetColPos(CInt(Val(Mid(strColCode, 1, 4)))))
         End If
 
         Return True
 CatchDo:
-        ErrorHint.ShowErrorHint("modDmrMsg->DgvDmrMsg_0_ColPrompts  261001_110823")
+        ShowErr("modDmrMsg->DgvDmrMsg_0_ColPrompts  261001_110823")
         Return False
     End Function
 
@@ -1571,7 +1571,7 @@ CatchDo:
 
         Return True
 CatchDo:
-        ErrorHint.ShowErrorHint("modDmrMsg->DgvDmrMsg_0_Ent_EditStatus  261001_110824")
+        ShowErr("modDmrMsg->DgvDmrMsg_0_Ent_EditStatus  261001_110824")
         Return False
     End Function
 
@@ -1677,7 +1677,7 @@ CatchDo:
 
         Return True
 CatchDo:
-        ErrorHint.ShowErrorHint("modDmrMsg->DgvDmrMsg_0_Exit_EditStatus  261001_110825")
+        ShowErr("modDmrMsg->DgvDmrMsg_0_Exit_EditStatus  261001_110825")
         ' The guard flag must be cleared on the error path too, or every later EndEdit would
         ' return False.
         gbDmrMsg_EnteringEdit_Exiting = False

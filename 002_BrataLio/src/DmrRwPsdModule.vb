@@ -26,7 +26,7 @@ Module DmrRwPsdModule
         On Error GoTo errExit
 
         ' This call is paired with DecrementOptMask on both the success and error exits.
-        MultiMain.IncrementOptMask()
+        ProgramOptMask_Inc()
 
         CaptureCheckBoxCaptionEdges()
         ApplyRwPsdCaptions()
@@ -34,14 +34,14 @@ Module DmrRwPsdModule
 
         ' This is set only on success. RefreshRwPsdFromMirror does nothing until then.
         IsRwPsdInitialized = True
-        MultiMain.DecrementOptMask()
+        ProgramOptMask_Dec()
 
         InitializeRwPsd = True
         Exit Function
 
 errExit:
-        MultiMain.DecrementOptMask()
-        ErrorHint.ShowErrorHint("modDmrRwPsd->DmrRwPsdInitOp  261001_091200")
+        ProgramOptMask_Dec()
+        ShowErr("modDmrRwPsd->DmrRwPsdInitOp  261001_091200")
         InitializeRwPsd = False
 
     End Function
@@ -54,26 +54,26 @@ errExit:
         ' Purpose : Set frmDmrRwPsd controls to current radio mirror data
         Dim intBytesInRecord As Integer
 
-        MultiMain.IncrementOptMask()
+        ProgramOptMask_Inc()
 
         'If dealer password not valid, reset to 0
-        If SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldAp + 0) >= My.Forms.frmDmrRwPsd.cboDealerPsd.Items.Count Then
-            SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldAp + 0) = 0
+        If gbytMcuFlash(ChannelParameters.ConfigFieldAp + 0) >= My.Forms.frmDmrRwPsd.cboDealerPsd.Items.Count Then
+            gbytMcuFlash(ChannelParameters.ConfigFieldAp + 0) = 0
         End If
 
         'Dealer
-        My.Forms.frmDmrRwPsd.cboDealerPsd.SelectedIndex = SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldAp + 0)
+        My.Forms.frmDmrRwPsd.cboDealerPsd.SelectedIndex = gbytMcuFlash(ChannelParameters.ConfigFieldAp + 0)
 
         'Lock region
         Dim strLycCode As String
         Dim stremptyLyc As String
 
-        If ChannelParameters.ModelCode = "LYCG003" Then
-            stremptyLyc = IniFile.ReadIniValue("Soft_Cfg", "LycCode_Region")
+        If gstrMcuSort = "LYCG003" Then
+            stremptyLyc = ReadIni("Soft_Cfg", "LycCode_Region")
             If stremptyLyc = ("") Then 'Value not in encrypted file
                 My.Forms.frmDmrRwPsd.chkDmrRwPsd_2.Checked = False
             Else
-                strLycCode = AesCipher.Decrypt(stremptyLyc)
+                strLycCode = StringSeqDecrypt(stremptyLyc)
 
                 ' Option Compare Text makes this comparison case-insensitive. The box is checked
                 ' only when the decrypted INI value matches the code built from LycCode30. An
@@ -87,10 +87,10 @@ errExit:
 
         Else
             Dim iLockInitChannel As String
-            iLockInitChannel = IniFile.ReadIniValue("Config", "LcqQY")
+            iLockInitChannel = ReadIni("Config", "LcqQY")
 
             Dim strValue As String
-            strValue = IniFile.ReadIniValue("SoftAdj", "0")
+            strValue = ReadIni("SoftAdj", "0")
             strValue = Trim(strValue)
             ' A blank value counts as Nothing here. A blank value, or the literal "Error", keeps
             ' the current text.
@@ -98,25 +98,25 @@ errExit:
                 StringTable.SoftAdjTexts(0) = strValue
             End If
 
-            strValue = IniFile.ReadIniValue("SoftAdj", "1")
+            strValue = ReadIni("SoftAdj", "1")
             strValue = Trim(strValue)
             If strValue <> Nothing AndAlso strValue <> "Error" Then
                 StringTable.SoftAdjTexts(1) = strValue
             End If
 
-            strValue = IniFile.ReadIniValue("SoftAdj", "2")
+            strValue = ReadIni("SoftAdj", "2")
             strValue = Trim(strValue)
             If strValue <> Nothing AndAlso strValue <> "Error" Then
                 StringTable.SoftAdjTexts(2) = strValue
             End If
 
-            strValue = IniFile.ReadIniValue("SoftAdj", "3")
+            strValue = ReadIni("SoftAdj", "3")
             strValue = Trim(strValue)
             If strValue <> Nothing AndAlso strValue <> "Error" Then
                 StringTable.SoftAdjTexts(3) = strValue
             End If
 
-            strValue = IniFile.ReadIniValue("SoftAdj", "4")
+            strValue = ReadIni("SoftAdj", "4")
             strValue = Trim(strValue)
             If strValue <> Nothing AndAlso strValue <> "Error" Then
                 StringTable.SoftAdjTexts(4) = strValue
@@ -128,23 +128,23 @@ errExit:
 
         strLycCode = ""
         'Psd_3
-        If ChannelParameters.ModelCode <> "LYCG003" Then
+        If gstrMcuSort <> "LYCG003" Then
             ' Digits are stored one per byte, up to 8. The first byte of 10 or more ends the
             ' field, so bytes 1, 2, 3, 255 give "123".
             For intBytesInRecord = 0 To 7
-                If SoftAdjModule.FlashImage(ConfigBaseOffset + 136 + intBytesInRecord) >= 10 Then Exit For
-                strLycCode = strLycCode & SoftAdjModule.FlashImage(ConfigBaseOffset + 136 + intBytesInRecord)
+                If gbytMcuFlash(ConfigBaseOffset + 136 + intBytesInRecord) >= 10 Then Exit For
+                strLycCode = strLycCode & gbytMcuFlash(ConfigBaseOffset + 136 + intBytesInRecord)
             Next
             My.Forms.frmDmrRwPsd.txtDmrRwPsd_6.Text = strLycCode
         End If
 
         'Psd_2
-        If ChannelParameters.ModelCode <> "LYCG003" Then
+        If gstrMcuSort <> "LYCG003" Then
             strLycCode = ""
             ' This field has the same layout, starting at offset 128.
             For intBytesInRecord = 0 To 7
-                If SoftAdjModule.FlashImage(ConfigBaseOffset + 128 + intBytesInRecord) >= 10 Then Exit For
-                strLycCode = strLycCode & SoftAdjModule.FlashImage(ConfigBaseOffset + 128 + intBytesInRecord)
+                If gbytMcuFlash(ConfigBaseOffset + 128 + intBytesInRecord) >= 10 Then Exit For
+                strLycCode = strLycCode & gbytMcuFlash(ConfigBaseOffset + 128 + intBytesInRecord)
             Next
             My.Forms.frmDmrRwPsd.txtDmrRwPsd_7.Text = strLycCode
         End If
@@ -152,7 +152,7 @@ errExit:
         'Psd_0; Psd_1;
         LoadPasswordFields()
 
-        MultiMain.DecrementOptMask()
+        ProgramOptMask_Dec()
 
         Return True
 
@@ -166,7 +166,7 @@ errExit:
 
 
         'Mdt Id
-        My.Forms.frmDmrRwPsd.txtDmrRwPsd_8.Text = RadioInfoScreen.ReadBufferString(ChannelParameters.ConfigFieldAo,
+        My.Forms.frmDmrRwPsd.txtDmrRwPsd_8.Text = DatToShowInfo(giADDR_FIR_ONLY_COMPANY_MODIFY_REGION,
                                                    255)
 
         'Psd_0:Radio programming Private menu password.
@@ -177,9 +177,9 @@ errExit:
         Dim intIndex As Integer
 
         Do
-            intIndex = ChannelParameters.ConfigFieldAn + 0 + (i * 2)
+            intIndex = giADDR_FIR_READ_WRITE_CODE + 0 + (i * 2)
             ' Codes are little-endian, low byte first, so bytes &H34, &H12 give &H1234.
-            intTwoBytes = CInt(SoftAdjModule.FlashImage(intIndex)) + (CInt(SoftAdjModule.FlashImage(intIndex + 1)) << 8) 'Byte to code
+            intTwoBytes = CInt(gbytMcuFlash(intIndex)) + (CInt(gbytMcuFlash(intIndex + 1)) << 8) 'Byte to code
 
             ' Any code at or above &H558E ends the text, so a field of all &HFF bytes yields an
             ' empty password.
@@ -199,8 +199,8 @@ errExit:
         strPsd = ""
         i = 0
         Do
-            intIndex = ChannelParameters.ConfigFieldAn + 32 + (i * 2)
-            intTwoBytes = CInt(SoftAdjModule.FlashImage(intIndex)) + (CInt(SoftAdjModule.FlashImage(intIndex + 1)) << 8) 'Byte to code
+            intIndex = giADDR_FIR_READ_WRITE_CODE + 32 + (i * 2)
+            intTwoBytes = CInt(gbytMcuFlash(intIndex)) + (CInt(gbytMcuFlash(intIndex + 1)) << 8) 'Byte to code
 
             If ((intTwoBytes >= &H558E)) Then Exit Do 'empty
             strPsd = strPsd & CharTable.CodeChars(intTwoBytes)
@@ -219,48 +219,48 @@ errExit:
     Public Function ApplyRwPsdCaptions() As Boolean
         ' Purpose : Sets form title, labels and combo boxes
 
-        My.Forms.frmDmrRwPsd.Text = StringTable.Texts(960)
+        My.Forms.frmDmrRwPsd.Text = mstrSoftFace(960)
 
-        My.Forms.frmDmrRwPsd.grbSmConfig_0.Text = StringTable.Texts(1436)
-        My.Forms.frmDmrRwPsd.lblDmrRwPsd_8.Text = StringTable.Texts(1437)
-        My.Forms.frmDmrRwPsd.lblDmrRwPsd_9.Text = StringTable.Texts(1438)
-        My.Forms.frmDmrRwPsd.lblDmrRwPsd_10.Text = StringTable.Texts(1439)
-        My.Forms.frmDmrRwPsd.lblDmrRwPsd_11.Text = StringTable.Texts(1440)
-        My.Forms.frmDmrRwPsd.lblDmrRwPsd_12.Text = StringTable.Texts(1437)
-        My.Forms.frmDmrRwPsd.chkDmrRwPsd_2.Text = StringTable.Texts(1441)
+        My.Forms.frmDmrRwPsd.grbSmConfig_0.Text = mstrSoftFace(1436)
+        My.Forms.frmDmrRwPsd.lblDmrRwPsd_8.Text = mstrSoftFace(1437)
+        My.Forms.frmDmrRwPsd.lblDmrRwPsd_9.Text = mstrSoftFace(1438)
+        My.Forms.frmDmrRwPsd.lblDmrRwPsd_10.Text = mstrSoftFace(1439)
+        My.Forms.frmDmrRwPsd.lblDmrRwPsd_11.Text = mstrSoftFace(1440)
+        My.Forms.frmDmrRwPsd.lblDmrRwPsd_12.Text = mstrSoftFace(1437)
+        My.Forms.frmDmrRwPsd.chkDmrRwPsd_2.Text = mstrSoftFace(1441)
 
         ' When EnableGridHeader is set, grbSmConfig_2 uses the other caption set and grbSmConfig_3
         ' is hidden, though its captions are still set below.
         If ChannelParameters.EnableGridHeader Then
-            My.Forms.frmDmrRwPsd.grbSmConfig_2.Text = StringTable.Texts(955)
-            My.Forms.frmDmrRwPsd.lblDmrRwPsd_0.Text = StringTable.Texts(955)
-            My.Forms.frmDmrRwPsd.chkDmrRwPsd_0.Text = StringTable.Texts(956)
-            My.Forms.frmDmrRwPsd.lblDmrRwPsd_2.Text = StringTable.Texts(957)
+            My.Forms.frmDmrRwPsd.grbSmConfig_2.Text = mstrSoftFace(955)
+            My.Forms.frmDmrRwPsd.lblDmrRwPsd_0.Text = mstrSoftFace(955)
+            My.Forms.frmDmrRwPsd.chkDmrRwPsd_0.Text = mstrSoftFace(956)
+            My.Forms.frmDmrRwPsd.lblDmrRwPsd_2.Text = mstrSoftFace(957)
             My.Forms.frmDmrRwPsd.grbSmConfig_3.Visible = False
         Else
-            My.Forms.frmDmrRwPsd.grbSmConfig_2.Text = StringTable.Texts(961)
-            My.Forms.frmDmrRwPsd.lblDmrRwPsd_0.Text = StringTable.Texts(961)
-            My.Forms.frmDmrRwPsd.chkDmrRwPsd_0.Text = StringTable.Texts(962)
-            My.Forms.frmDmrRwPsd.lblDmrRwPsd_2.Text = StringTable.Texts(963)
+            My.Forms.frmDmrRwPsd.grbSmConfig_2.Text = mstrSoftFace(961)
+            My.Forms.frmDmrRwPsd.lblDmrRwPsd_0.Text = mstrSoftFace(961)
+            My.Forms.frmDmrRwPsd.chkDmrRwPsd_0.Text = mstrSoftFace(962)
+            My.Forms.frmDmrRwPsd.lblDmrRwPsd_2.Text = mstrSoftFace(963)
         End If
 
-        My.Forms.frmDmrRwPsd.grbSmConfig_3.Text = StringTable.Texts(964)
-        My.Forms.frmDmrRwPsd.lblDmrRwPsd_1.Text = StringTable.Texts(964)
-        My.Forms.frmDmrRwPsd.chkDmrRwPsd_1.Text = StringTable.Texts(965)
-        My.Forms.frmDmrRwPsd.lblDmrRwPsd_3.Text = StringTable.Texts(966)
+        My.Forms.frmDmrRwPsd.grbSmConfig_3.Text = mstrSoftFace(964)
+        My.Forms.frmDmrRwPsd.lblDmrRwPsd_1.Text = mstrSoftFace(964)
+        My.Forms.frmDmrRwPsd.chkDmrRwPsd_1.Text = mstrSoftFace(965)
+        My.Forms.frmDmrRwPsd.lblDmrRwPsd_3.Text = mstrSoftFace(966)
 
         'ITEM LABEL
-        My.Forms.frmDmrRwPsd.lblDmrRwPsd_4.Text = StringTable.Texts(961)
-        My.Forms.frmDmrRwPsd.lblDmrRwPsd_5.Text = StringTable.Texts(964)
-        My.Forms.frmDmrRwPsd.lblDmrRwPsd_6.Text = StringTable.Texts(968)
-        My.Forms.frmDmrRwPsd.lblDmrRwPsd_7.Text = StringTable.Texts(969)
+        My.Forms.frmDmrRwPsd.lblDmrRwPsd_4.Text = mstrSoftFace(961)
+        My.Forms.frmDmrRwPsd.lblDmrRwPsd_5.Text = mstrSoftFace(964)
+        My.Forms.frmDmrRwPsd.lblDmrRwPsd_6.Text = mstrSoftFace(968)
+        My.Forms.frmDmrRwPsd.lblDmrRwPsd_7.Text = mstrSoftFace(969)
 
-        My.Forms.frmDmrRwPsd.grbSmConfig_4.Text = StringTable.Texts(967)
+        My.Forms.frmDmrRwPsd.grbSmConfig_4.Text = mstrSoftFace(967)
 
-        My.Forms.frmDmrRwPsd.lblDmrRwPsd_900.Text = StringTable.Texts(1055)
+        My.Forms.frmDmrRwPsd.lblDmrRwPsd_900.Text = mstrSoftFace(1055)
 
         'Just set the color of the form element
-        ByteCodec.ApplyColorScheme(My.Forms.frmDmrRwPsd,
+        SetFaceFontSize(My.Forms.frmDmrRwPsd,
                            3)
 
         ' This must run after the captions change, because it realigns against edges captured
@@ -270,7 +270,7 @@ errExit:
         ' txtDmrRwPsd_6 is shown for model &HB4 with variant high nibble 1, or when
         ' BacklightTimeout is 1 to 8. In the second case BacklightTimeout also caps the text
         ' length. Otherwise its visibility is left unchanged.
-        If DeviceId.ModelType = &HB4 And (DeviceId.ModelVariant And &HF0) = 16 Then
+        If gi_RADIO_MODEL = &HB4 And (gbytRadioIdLow_Cfg And &HF0) = 16 Then
             My.Forms.frmDmrRwPsd.lblDmrRwPsd_6.Visible = True
             My.Forms.frmDmrRwPsd.txtDmrRwPsd_6.Visible = True
         ElseIf ChannelParameters.BacklightTimeout >= 1 AndAlso ChannelParameters.BacklightTimeout <= 8 Then
@@ -286,14 +286,14 @@ errExit:
         Dim i As Integer
         For i = 1900 To 2093
 
-            My.Forms.frmDmrRwPsd.cboDmrRwPsd_0.Items.Add(StringTable.Texts(i))
+            My.Forms.frmDmrRwPsd.cboDmrRwPsd_0.Items.Add(mstrSoftFace(i))
         Next
         ' Texts 1900 to 2093 give 194 items, so index 0 exists.
         My.Forms.frmDmrRwPsd.cboDmrRwPsd_0.SelectedIndex = 0
 
         ' Texts 2120 to 2153 give 34 items, one per slot in the tables in PopulateCityList.
         For i = 2120 To 2153
-            My.Forms.frmDmrRwPsd.cboDmrRwPsd_1.Items.Add(StringTable.Texts(i))
+            My.Forms.frmDmrRwPsd.cboDmrRwPsd_1.Items.Add(mstrSoftFace(i))
         Next
 
         If ChannelParameters.EnableGridEdit Then
@@ -304,9 +304,9 @@ errExit:
 
         ' For LYCG003 the group is shrunk, and it is hidden when channel loading is off,
         ' overriding the EnableGridEdit choice above.
-        If ChannelParameters.ModelCode = "LYCG003" Then
+        If gstrMcuSort = "LYCG003" Then
             My.Forms.frmDmrRwPsd.grbSmConfig_0.Height = 49
-            If ChannelParameters.EnableChannelLoad = False Then My.Forms.frmDmrRwPsd.grbSmConfig_0.Visible = False
+            If gbOnlyAdjMode = False Then My.Forms.frmDmrRwPsd.grbSmConfig_0.Visible = False
         End If
 
 
@@ -349,7 +349,7 @@ errExit:
         Return True
 
 errExit:
-        ErrorHint.ShowErrorHint("modDmrRwPsd->DmrRwPsd_ChkCaptionCapture  261001_175501")
+        ShowErr("modDmrRwPsd->DmrRwPsd_ChkCaptionCapture  261001_175501")
         CaptureCheckBoxCaptionEdges = False
 
     End Function
@@ -392,7 +392,7 @@ errExit:
         Return cnt > 0
 
 errExit:
-        ErrorHint.ShowErrorHint("modDmrRwPsd->DmrRwPsd_AlignChkCaptions  261001_175502")
+        ShowErr("modDmrRwPsd->DmrRwPsd_AlignChkCaptions  261001_175502")
         AlignCheckBoxCaptions = False
 
     End Function
@@ -442,7 +442,7 @@ errExit:
             My.Forms.frmDmrRwPsd.cboDmrRwPsd_2.Enabled = True
             For i = 0 To iCount - 1
 
-                My.Forms.frmDmrRwPsd.cboDmrRwPsd_2.Items.Add(StringTable.Texts(iStart + i))
+                My.Forms.frmDmrRwPsd.cboDmrRwPsd_2.Items.Add(mstrSoftFace(iStart + i))
             Next i
 
         End If
@@ -450,7 +450,7 @@ errExit:
         Return True
 
 errExit:
-        ErrorHint.ShowErrorHint("modDmrRwPsd->DmrSetCityTbl  261001_091204")
+        ShowErr("modDmrRwPsd->DmrSetCityTbl  261001_091204")
         PopulateCityList = False
 
     End Function
@@ -471,7 +471,7 @@ errExit:
         Exit Sub
 
 errExit:
-        ErrorHint.ShowErrorHint("modDmrRwPsd->DmrRwPsd_RefreshFromMirror  261001_091205")
+        ShowErr("modDmrRwPsd->DmrRwPsd_RefreshFromMirror  261001_091205")
 
     End Sub
 

@@ -14,9 +14,9 @@ Public Class frmDmrDigContacts
         mbDmrDigContacts_FormReady = True
 
         ' This exits before BeginSession, so there is no session to end.
-        If FeatureFlags.IsInitialized = False Then Exit Sub
+        If ModeGate.ExtFuncEnabled = False Then Exit Sub
 
-        Call AppState.BeginSession()
+        Call ProgramOptMask_Inc()
 
         Call DmrDigContacts_CfgTooltipStyle()
 
@@ -31,19 +31,19 @@ Public Class frmDmrDigContacts
 
         AddButton.Focus()
 
-        Call AppState.EndSession()
+        Call ProgramOptMask_Dec()
         Exit Sub
 ErrL_frmDmrDigContacts_Load:
         ' The session is ended on the error path too, so every BeginSession has a matching
         ' EndSession.
-        Call AppState.EndSession()
-        Call ErrorLogger.LogError("frmDmrDigContacts->frmDmrDigContacts_Load  261001_090724")
+        Call ProgramOptMask_Dec()
+        Call ShowErr("frmDmrDigContacts->frmDmrDigContacts_Load  261001_090724")
     End Sub
 
     Private Sub frmDmrDigContacts_FormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
 
         ' ----- Permit window close
-        If ShutdownGuard.CanClose = True Then Exit Sub
+        If DmrConfigModule.CanClose = True Then Exit Sub
 
         '-----Close not permited
         e.Cancel = True
@@ -77,7 +77,7 @@ ErrL_frmDmrDigContacts_Load:
         On Error GoTo ErrL_btnDmrDigContacts_Click
 
         ' Clicks are ignored while the application reports a nonzero busy state.
-        If AppState.BusyState <> 0 Then Exit Sub
+        If giPcProgramOptMask <> 0 Then Exit Sub
 
         ' ----- Disable List checking when buttons are used
         Call ContactManager.SetChecksEnabled(False)
@@ -108,7 +108,7 @@ ErrL_frmDmrDigContacts_Load:
 
         Exit Sub
 ErrL_btnDmrDigContacts_Click:
-        Call ErrorLogger.LogError("frmDmrDigContacts->btnDmrDigContacts_Click 260916_060423  Error: " & CStr(Index) & "  261001_090726")
+        Call ShowErr("frmDmrDigContacts->btnDmrDigContacts_Click 260916_060423  Error: " & CStr(Index) & "  261001_090726")
     End Sub
 
     Private Sub dgvDmrDigContacts_0_CellClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles ContactsGrid.CellClick

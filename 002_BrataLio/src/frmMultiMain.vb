@@ -84,6 +84,8 @@ Public Class frmMultiMain
                 Return frmDmrWorkAlone
             Case 30190
                 Return frmDmrConfig
+            Case 30200
+                Return frmDmrFskCfg
         End Select
         Return Nothing
     End Function

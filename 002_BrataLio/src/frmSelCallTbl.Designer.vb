@@ -66,7 +66,7 @@ Partial Class frmSelCallTbl
         '
         Me.lblSelCallTbl_0.Location = New System.Drawing.Point(12, 15)
         Me.lblSelCallTbl_0.Name = "lblSelCallTbl_0"
-        Me.lblSelCallTbl_0.Size = New System.Drawing.Size(150, 20)
+        Me.lblSelCallTbl_0.Size = New System.Drawing.Size(120, 20)
         Me.lblSelCallTbl_0.TabIndex = 0
         Me.lblSelCallTbl_0.Tag = "0"
         Me.lblSelCallTbl_0.Text = "lblSelCallTbl_0"
@@ -83,9 +83,10 @@ Partial Class frmSelCallTbl
         '
         'cboSelCallTbl_100
         '
+        Me.cboSelCallTbl_100.Enabled = False
         Me.cboSelCallTbl_100.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDown
         Me.cboSelCallTbl_100.FormattingEnabled = True
-        Me.cboSelCallTbl_100.Location = New System.Drawing.Point(12, 42)
+        Me.cboSelCallTbl_100.Location = New System.Drawing.Point(140, 12)
         Me.cboSelCallTbl_100.Name = "cboSelCallTbl_100"
         Me.cboSelCallTbl_100.Size = New System.Drawing.Size(160, 20)
         Me.cboSelCallTbl_100.TabIndex = 2
@@ -93,9 +94,10 @@ Partial Class frmSelCallTbl
         '
         'cboSelCallTbl_101
         '
+        Me.cboSelCallTbl_101.Enabled = False
         Me.cboSelCallTbl_101.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDown
         Me.cboSelCallTbl_101.FormattingEnabled = True
-        Me.cboSelCallTbl_101.Location = New System.Drawing.Point(342, 42)
+        Me.cboSelCallTbl_101.Location = New System.Drawing.Point(140, 42)
         Me.cboSelCallTbl_101.Name = "cboSelCallTbl_101"
         Me.cboSelCallTbl_101.Size = New System.Drawing.Size(160, 20)
         Me.cboSelCallTbl_101.TabIndex = 3
@@ -103,9 +105,10 @@ Partial Class frmSelCallTbl
         '
         'cboSelCallTbl_102
         '
+        Me.cboSelCallTbl_102.Enabled = False
         Me.cboSelCallTbl_102.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDown
         Me.cboSelCallTbl_102.FormattingEnabled = True
-        Me.cboSelCallTbl_102.Location = New System.Drawing.Point(12, 72)
+        Me.cboSelCallTbl_102.Location = New System.Drawing.Point(140, 72)
         Me.cboSelCallTbl_102.Name = "cboSelCallTbl_102"
         Me.cboSelCallTbl_102.Size = New System.Drawing.Size(160, 20)
         Me.cboSelCallTbl_102.TabIndex = 4
@@ -113,9 +116,10 @@ Partial Class frmSelCallTbl
         '
         'cboSelCallTbl_103
         '
+        Me.cboSelCallTbl_103.Enabled = False
         Me.cboSelCallTbl_103.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDown
         Me.cboSelCallTbl_103.FormattingEnabled = True
-        Me.cboSelCallTbl_103.Location = New System.Drawing.Point(342, 72)
+        Me.cboSelCallTbl_103.Location = New System.Drawing.Point(140, 102)
         Me.cboSelCallTbl_103.Name = "cboSelCallTbl_103"
         Me.cboSelCallTbl_103.Size = New System.Drawing.Size(160, 20)
         Me.cboSelCallTbl_103.TabIndex = 5
@@ -123,9 +127,10 @@ Partial Class frmSelCallTbl
         '
         'cboSelCallTbl_104
         '
+        Me.cboSelCallTbl_104.Enabled = False
         Me.cboSelCallTbl_104.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDown
         Me.cboSelCallTbl_104.FormattingEnabled = True
-        Me.cboSelCallTbl_104.Location = New System.Drawing.Point(12, 102)
+        Me.cboSelCallTbl_104.Location = New System.Drawing.Point(140, 132)
         Me.cboSelCallTbl_104.Name = "cboSelCallTbl_104"
         Me.cboSelCallTbl_104.Size = New System.Drawing.Size(160, 20)
         Me.cboSelCallTbl_104.TabIndex = 6
@@ -133,9 +138,10 @@ Partial Class frmSelCallTbl
         '
         'cboSelCallTbl_105
         '
+        Me.cboSelCallTbl_105.Enabled = False
         Me.cboSelCallTbl_105.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDown
         Me.cboSelCallTbl_105.FormattingEnabled = True
-        Me.cboSelCallTbl_105.Location = New System.Drawing.Point(342, 102)
+        Me.cboSelCallTbl_105.Location = New System.Drawing.Point(140, 162)
         Me.cboSelCallTbl_105.Name = "cboSelCallTbl_105"
         Me.cboSelCallTbl_105.Size = New System.Drawing.Size(160, 20)
         Me.cboSelCallTbl_105.TabIndex = 7
@@ -143,9 +149,10 @@ Partial Class frmSelCallTbl
         '
         'cboSelCallTbl_106
         '
+        Me.cboSelCallTbl_106.Enabled = False
         Me.cboSelCallTbl_106.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDown
         Me.cboSelCallTbl_106.FormattingEnabled = True
-        Me.cboSelCallTbl_106.Location = New System.Drawing.Point(12, 132)
+        Me.cboSelCallTbl_106.Location = New System.Drawing.Point(140, 192)
         Me.cboSelCallTbl_106.Name = "cboSelCallTbl_106"
         Me.cboSelCallTbl_106.Size = New System.Drawing.Size(160, 20)
         Me.cboSelCallTbl_106.TabIndex = 8
@@ -153,9 +160,10 @@ Partial Class frmSelCallTbl
         '
         'cboSelCallTbl_107
         '
+        Me.cboSelCallTbl_107.Enabled = False
         Me.cboSelCallTbl_107.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDown
         Me.cboSelCallTbl_107.FormattingEnabled = True
-        Me.cboSelCallTbl_107.Location = New System.Drawing.Point(342, 132)
+        Me.cboSelCallTbl_107.Location = New System.Drawing.Point(140, 222)
         Me.cboSelCallTbl_107.Name = "cboSelCallTbl_107"
         Me.cboSelCallTbl_107.Size = New System.Drawing.Size(160, 20)
         Me.cboSelCallTbl_107.TabIndex = 9
@@ -163,9 +171,10 @@ Partial Class frmSelCallTbl
         '
         'cboSelCallTbl_108
         '
+        Me.cboSelCallTbl_108.Enabled = False
         Me.cboSelCallTbl_108.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDown
         Me.cboSelCallTbl_108.FormattingEnabled = True
-        Me.cboSelCallTbl_108.Location = New System.Drawing.Point(12, 162)
+        Me.cboSelCallTbl_108.Location = New System.Drawing.Point(140, 252)
         Me.cboSelCallTbl_108.Name = "cboSelCallTbl_108"
         Me.cboSelCallTbl_108.Size = New System.Drawing.Size(160, 20)
         Me.cboSelCallTbl_108.TabIndex = 10
@@ -173,9 +182,10 @@ Partial Class frmSelCallTbl
         '
         'cboSelCallTbl_109
         '
+        Me.cboSelCallTbl_109.Enabled = False
         Me.cboSelCallTbl_109.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDown
         Me.cboSelCallTbl_109.FormattingEnabled = True
-        Me.cboSelCallTbl_109.Location = New System.Drawing.Point(342, 162)
+        Me.cboSelCallTbl_109.Location = New System.Drawing.Point(140, 282)
         Me.cboSelCallTbl_109.Name = "cboSelCallTbl_109"
         Me.cboSelCallTbl_109.Size = New System.Drawing.Size(160, 20)
         Me.cboSelCallTbl_109.TabIndex = 11
@@ -183,9 +193,10 @@ Partial Class frmSelCallTbl
         '
         'cboSelCallTbl_110
         '
+        Me.cboSelCallTbl_110.Enabled = False
         Me.cboSelCallTbl_110.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDown
         Me.cboSelCallTbl_110.FormattingEnabled = True
-        Me.cboSelCallTbl_110.Location = New System.Drawing.Point(12, 192)
+        Me.cboSelCallTbl_110.Location = New System.Drawing.Point(140, 312)
         Me.cboSelCallTbl_110.Name = "cboSelCallTbl_110"
         Me.cboSelCallTbl_110.Size = New System.Drawing.Size(160, 20)
         Me.cboSelCallTbl_110.TabIndex = 12
@@ -193,9 +204,10 @@ Partial Class frmSelCallTbl
         '
         'cboSelCallTbl_111
         '
+        Me.cboSelCallTbl_111.Enabled = False
         Me.cboSelCallTbl_111.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDown
         Me.cboSelCallTbl_111.FormattingEnabled = True
-        Me.cboSelCallTbl_111.Location = New System.Drawing.Point(342, 192)
+        Me.cboSelCallTbl_111.Location = New System.Drawing.Point(140, 342)
         Me.cboSelCallTbl_111.Name = "cboSelCallTbl_111"
         Me.cboSelCallTbl_111.Size = New System.Drawing.Size(160, 20)
         Me.cboSelCallTbl_111.TabIndex = 13
@@ -203,9 +215,10 @@ Partial Class frmSelCallTbl
         '
         'cboSelCallTbl_112
         '
+        Me.cboSelCallTbl_112.Enabled = False
         Me.cboSelCallTbl_112.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDown
         Me.cboSelCallTbl_112.FormattingEnabled = True
-        Me.cboSelCallTbl_112.Location = New System.Drawing.Point(12, 222)
+        Me.cboSelCallTbl_112.Location = New System.Drawing.Point(140, 372)
         Me.cboSelCallTbl_112.Name = "cboSelCallTbl_112"
         Me.cboSelCallTbl_112.Size = New System.Drawing.Size(160, 20)
         Me.cboSelCallTbl_112.TabIndex = 14
@@ -213,9 +226,10 @@ Partial Class frmSelCallTbl
         '
         'cboSelCallTbl_113
         '
+        Me.cboSelCallTbl_113.Enabled = False
         Me.cboSelCallTbl_113.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDown
         Me.cboSelCallTbl_113.FormattingEnabled = True
-        Me.cboSelCallTbl_113.Location = New System.Drawing.Point(342, 222)
+        Me.cboSelCallTbl_113.Location = New System.Drawing.Point(140, 402)
         Me.cboSelCallTbl_113.Name = "cboSelCallTbl_113"
         Me.cboSelCallTbl_113.Size = New System.Drawing.Size(160, 20)
         Me.cboSelCallTbl_113.TabIndex = 15
@@ -223,9 +237,10 @@ Partial Class frmSelCallTbl
         '
         'cboSelCallTbl_114
         '
+        Me.cboSelCallTbl_114.Enabled = False
         Me.cboSelCallTbl_114.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDown
         Me.cboSelCallTbl_114.FormattingEnabled = True
-        Me.cboSelCallTbl_114.Location = New System.Drawing.Point(12, 252)
+        Me.cboSelCallTbl_114.Location = New System.Drawing.Point(140, 432)
         Me.cboSelCallTbl_114.Name = "cboSelCallTbl_114"
         Me.cboSelCallTbl_114.Size = New System.Drawing.Size(160, 20)
         Me.cboSelCallTbl_114.TabIndex = 16
@@ -233,133 +248,133 @@ Partial Class frmSelCallTbl
         '
         'lblSelCallTbl_1
         '
-        Me.lblSelCallTbl_1.Location = New System.Drawing.Point(12, 285)
+        Me.lblSelCallTbl_1.Location = New System.Drawing.Point(12, 45)
         Me.lblSelCallTbl_1.Name = "lblSelCallTbl_1"
-        Me.lblSelCallTbl_1.Size = New System.Drawing.Size(310, 20)
+        Me.lblSelCallTbl_1.Size = New System.Drawing.Size(120, 20)
         Me.lblSelCallTbl_1.TabIndex = 17
         Me.lblSelCallTbl_1.Tag = "1"
         Me.lblSelCallTbl_1.Text = "lblSelCallTbl_1"
         '
         'lblSelCallTbl_2
         '
-        Me.lblSelCallTbl_2.Location = New System.Drawing.Point(342, 285)
+        Me.lblSelCallTbl_2.Location = New System.Drawing.Point(12, 75)
         Me.lblSelCallTbl_2.Name = "lblSelCallTbl_2"
-        Me.lblSelCallTbl_2.Size = New System.Drawing.Size(310, 20)
+        Me.lblSelCallTbl_2.Size = New System.Drawing.Size(120, 20)
         Me.lblSelCallTbl_2.TabIndex = 18
         Me.lblSelCallTbl_2.Tag = "2"
         Me.lblSelCallTbl_2.Text = "lblSelCallTbl_2"
         '
         'lblSelCallTbl_3
         '
-        Me.lblSelCallTbl_3.Location = New System.Drawing.Point(12, 315)
+        Me.lblSelCallTbl_3.Location = New System.Drawing.Point(12, 105)
         Me.lblSelCallTbl_3.Name = "lblSelCallTbl_3"
-        Me.lblSelCallTbl_3.Size = New System.Drawing.Size(310, 20)
+        Me.lblSelCallTbl_3.Size = New System.Drawing.Size(120, 20)
         Me.lblSelCallTbl_3.TabIndex = 19
         Me.lblSelCallTbl_3.Tag = "3"
         Me.lblSelCallTbl_3.Text = "lblSelCallTbl_3"
         '
         'lblSelCallTbl_4
         '
-        Me.lblSelCallTbl_4.Location = New System.Drawing.Point(342, 315)
+        Me.lblSelCallTbl_4.Location = New System.Drawing.Point(12, 135)
         Me.lblSelCallTbl_4.Name = "lblSelCallTbl_4"
-        Me.lblSelCallTbl_4.Size = New System.Drawing.Size(310, 20)
+        Me.lblSelCallTbl_4.Size = New System.Drawing.Size(120, 20)
         Me.lblSelCallTbl_4.TabIndex = 20
         Me.lblSelCallTbl_4.Tag = "4"
         Me.lblSelCallTbl_4.Text = "lblSelCallTbl_4"
         '
         'lblSelCallTbl_5
         '
-        Me.lblSelCallTbl_5.Location = New System.Drawing.Point(12, 345)
+        Me.lblSelCallTbl_5.Location = New System.Drawing.Point(12, 165)
         Me.lblSelCallTbl_5.Name = "lblSelCallTbl_5"
-        Me.lblSelCallTbl_5.Size = New System.Drawing.Size(310, 20)
+        Me.lblSelCallTbl_5.Size = New System.Drawing.Size(120, 20)
         Me.lblSelCallTbl_5.TabIndex = 21
         Me.lblSelCallTbl_5.Tag = "5"
         Me.lblSelCallTbl_5.Text = "lblSelCallTbl_5"
         '
         'lblSelCallTbl_6
         '
-        Me.lblSelCallTbl_6.Location = New System.Drawing.Point(342, 345)
+        Me.lblSelCallTbl_6.Location = New System.Drawing.Point(12, 195)
         Me.lblSelCallTbl_6.Name = "lblSelCallTbl_6"
-        Me.lblSelCallTbl_6.Size = New System.Drawing.Size(310, 20)
+        Me.lblSelCallTbl_6.Size = New System.Drawing.Size(120, 20)
         Me.lblSelCallTbl_6.TabIndex = 22
         Me.lblSelCallTbl_6.Tag = "6"
         Me.lblSelCallTbl_6.Text = "lblSelCallTbl_6"
         '
         'lblSelCallTbl_7
         '
-        Me.lblSelCallTbl_7.Location = New System.Drawing.Point(12, 375)
+        Me.lblSelCallTbl_7.Location = New System.Drawing.Point(12, 225)
         Me.lblSelCallTbl_7.Name = "lblSelCallTbl_7"
-        Me.lblSelCallTbl_7.Size = New System.Drawing.Size(310, 20)
+        Me.lblSelCallTbl_7.Size = New System.Drawing.Size(120, 20)
         Me.lblSelCallTbl_7.TabIndex = 23
         Me.lblSelCallTbl_7.Tag = "7"
         Me.lblSelCallTbl_7.Text = "lblSelCallTbl_7"
         '
         'lblSelCallTbl_8
         '
-        Me.lblSelCallTbl_8.Location = New System.Drawing.Point(342, 375)
+        Me.lblSelCallTbl_8.Location = New System.Drawing.Point(12, 255)
         Me.lblSelCallTbl_8.Name = "lblSelCallTbl_8"
-        Me.lblSelCallTbl_8.Size = New System.Drawing.Size(310, 20)
+        Me.lblSelCallTbl_8.Size = New System.Drawing.Size(120, 20)
         Me.lblSelCallTbl_8.TabIndex = 24
         Me.lblSelCallTbl_8.Tag = "8"
         Me.lblSelCallTbl_8.Text = "lblSelCallTbl_8"
         '
         'lblSelCallTbl_9
         '
-        Me.lblSelCallTbl_9.Location = New System.Drawing.Point(12, 405)
+        Me.lblSelCallTbl_9.Location = New System.Drawing.Point(12, 285)
         Me.lblSelCallTbl_9.Name = "lblSelCallTbl_9"
-        Me.lblSelCallTbl_9.Size = New System.Drawing.Size(310, 20)
+        Me.lblSelCallTbl_9.Size = New System.Drawing.Size(120, 20)
         Me.lblSelCallTbl_9.TabIndex = 25
         Me.lblSelCallTbl_9.Tag = "9"
         Me.lblSelCallTbl_9.Text = "lblSelCallTbl_9"
         '
         'lblSelCallTbl_10
         '
-        Me.lblSelCallTbl_10.Location = New System.Drawing.Point(342, 405)
+        Me.lblSelCallTbl_10.Location = New System.Drawing.Point(12, 315)
         Me.lblSelCallTbl_10.Name = "lblSelCallTbl_10"
-        Me.lblSelCallTbl_10.Size = New System.Drawing.Size(310, 20)
+        Me.lblSelCallTbl_10.Size = New System.Drawing.Size(120, 20)
         Me.lblSelCallTbl_10.TabIndex = 26
         Me.lblSelCallTbl_10.Tag = "10"
         Me.lblSelCallTbl_10.Text = "lblSelCallTbl_10"
         '
         'lblSelCallTbl_11
         '
-        Me.lblSelCallTbl_11.Location = New System.Drawing.Point(12, 435)
+        Me.lblSelCallTbl_11.Location = New System.Drawing.Point(12, 345)
         Me.lblSelCallTbl_11.Name = "lblSelCallTbl_11"
-        Me.lblSelCallTbl_11.Size = New System.Drawing.Size(310, 20)
+        Me.lblSelCallTbl_11.Size = New System.Drawing.Size(120, 20)
         Me.lblSelCallTbl_11.TabIndex = 27
         Me.lblSelCallTbl_11.Tag = "11"
         Me.lblSelCallTbl_11.Text = "lblSelCallTbl_11"
         '
         'lblSelCallTbl_12
         '
-        Me.lblSelCallTbl_12.Location = New System.Drawing.Point(342, 435)
+        Me.lblSelCallTbl_12.Location = New System.Drawing.Point(12, 375)
         Me.lblSelCallTbl_12.Name = "lblSelCallTbl_12"
-        Me.lblSelCallTbl_12.Size = New System.Drawing.Size(310, 20)
+        Me.lblSelCallTbl_12.Size = New System.Drawing.Size(120, 20)
         Me.lblSelCallTbl_12.TabIndex = 28
         Me.lblSelCallTbl_12.Tag = "12"
         Me.lblSelCallTbl_12.Text = "lblSelCallTbl_12"
         '
         'lblSelCallTbl_13
         '
-        Me.lblSelCallTbl_13.Location = New System.Drawing.Point(12, 465)
+        Me.lblSelCallTbl_13.Location = New System.Drawing.Point(12, 405)
         Me.lblSelCallTbl_13.Name = "lblSelCallTbl_13"
-        Me.lblSelCallTbl_13.Size = New System.Drawing.Size(310, 20)
+        Me.lblSelCallTbl_13.Size = New System.Drawing.Size(120, 20)
         Me.lblSelCallTbl_13.TabIndex = 29
         Me.lblSelCallTbl_13.Tag = "13"
         Me.lblSelCallTbl_13.Text = "lblSelCallTbl_13"
         '
         'lblSelCallTbl_14
         '
-        Me.lblSelCallTbl_14.Location = New System.Drawing.Point(342, 465)
+        Me.lblSelCallTbl_14.Location = New System.Drawing.Point(12, 435)
         Me.lblSelCallTbl_14.Name = "lblSelCallTbl_14"
-        Me.lblSelCallTbl_14.Size = New System.Drawing.Size(310, 20)
+        Me.lblSelCallTbl_14.Size = New System.Drawing.Size(120, 20)
         Me.lblSelCallTbl_14.TabIndex = 30
         Me.lblSelCallTbl_14.Tag = "14"
         Me.lblSelCallTbl_14.Text = "lblSelCallTbl_14"
         '
         'chkSelCallTbl_0
         '
-        Me.chkSelCallTbl_0.Location = New System.Drawing.Point(12, 495)
+        Me.chkSelCallTbl_0.Location = New System.Drawing.Point(12, 465)
         Me.chkSelCallTbl_0.Name = "chkSelCallTbl_0"
         Me.chkSelCallTbl_0.Size = New System.Drawing.Size(310, 20)
         Me.chkSelCallTbl_0.TabIndex = 31
@@ -369,7 +384,7 @@ Partial Class frmSelCallTbl
         '
         'btnSelCallTbl_0
         '
-        Me.btnSelCallTbl_0.Location = New System.Drawing.Point(12, 522)
+        Me.btnSelCallTbl_0.Location = New System.Drawing.Point(12, 495)
         Me.btnSelCallTbl_0.Name = "btnSelCallTbl_0"
         Me.btnSelCallTbl_0.Size = New System.Drawing.Size(150, 28)
         Me.btnSelCallTbl_0.TabIndex = 32
@@ -379,7 +394,7 @@ Partial Class frmSelCallTbl
         '
         'btnSelCallTbl_1
         '
-        Me.btnSelCallTbl_1.Location = New System.Drawing.Point(342, 522)
+        Me.btnSelCallTbl_1.Location = New System.Drawing.Point(170, 495)
         Me.btnSelCallTbl_1.Name = "btnSelCallTbl_1"
         Me.btnSelCallTbl_1.Size = New System.Drawing.Size(150, 28)
         Me.btnSelCallTbl_1.TabIndex = 33
@@ -389,7 +404,7 @@ Partial Class frmSelCallTbl
         '
         'btnSelCallTbl_2
         '
-        Me.btnSelCallTbl_2.Location = New System.Drawing.Point(12, 552)
+        Me.btnSelCallTbl_2.Location = New System.Drawing.Point(12, 531)
         Me.btnSelCallTbl_2.Name = "btnSelCallTbl_2"
         Me.btnSelCallTbl_2.Size = New System.Drawing.Size(150, 28)
         Me.btnSelCallTbl_2.TabIndex = 34
@@ -399,9 +414,9 @@ Partial Class frmSelCallTbl
         '
         'grbSelCallTbl_1
         '
-        Me.grbSelCallTbl_1.Location = New System.Drawing.Point(12, 588)
+        Me.grbSelCallTbl_1.Location = New System.Drawing.Point(330, 6)
         Me.grbSelCallTbl_1.Name = "grbSelCallTbl_1"
-        Me.grbSelCallTbl_1.Size = New System.Drawing.Size(320, 50)
+        Me.grbSelCallTbl_1.Size = New System.Drawing.Size(428, 522)
         Me.grbSelCallTbl_1.TabIndex = 35
         Me.grbSelCallTbl_1.TabStop = False
         Me.grbSelCallTbl_1.Tag = "1"
@@ -410,10 +425,12 @@ Partial Class frmSelCallTbl
         'dgvSelCallTbl_0
         '
         Me.dgvSelCallTbl_0.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.dgvSelCallTbl_0.Location = New System.Drawing.Point(344, 588)
+        Me.dgvSelCallTbl_0.EditMode = System.Windows.Forms.DataGridViewEditMode.EditProgrammatically
+        Me.dgvSelCallTbl_0.Location = New System.Drawing.Point(342, 28)
+        Me.dgvSelCallTbl_0.MultiSelect = False
         Me.dgvSelCallTbl_0.Name = "dgvSelCallTbl_0"
         Me.dgvSelCallTbl_0.RowTemplate.Height = 23
-        Me.dgvSelCallTbl_0.Size = New System.Drawing.Size(640, 240)
+        Me.dgvSelCallTbl_0.Size = New System.Drawing.Size(404, 490)
         Me.dgvSelCallTbl_0.TabIndex = 36
         Me.dgvSelCallTbl_0.Tag = "0"
         '
@@ -423,6 +440,7 @@ Partial Class frmSelCallTbl
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.AutoScroll = True
         Me.ClientSize = New System.Drawing.Size(996, 720)
+        Me.Controls.Add(Me.cboSelCallTbl_0)
         Me.Controls.Add(Me.dgvSelCallTbl_0)
         Me.Controls.Add(Me.grbSelCallTbl_1)
         Me.Controls.Add(Me.btnSelCallTbl_2)
@@ -458,7 +476,6 @@ Partial Class frmSelCallTbl
         Me.Controls.Add(Me.cboSelCallTbl_102)
         Me.Controls.Add(Me.cboSelCallTbl_101)
         Me.Controls.Add(Me.cboSelCallTbl_100)
-        Me.Controls.Add(Me.cboSelCallTbl_0)
         Me.Controls.Add(Me.lblSelCallTbl_0)
         Me.Name = "frmSelCallTbl"
         Me.Text = "frmSelCallTbl"

@@ -49,6 +49,8 @@ Partial Module modChannel
     Public gbNoDisplayVoiceChs As Boolean
     Public gstrMcuSort As String
     Public ContactNameB As String
+    Public StartupMessage As String
+    Public ChannelRestoreText As String
     Public gstrKeySort As String
     Public gstrChGrpNum As String
     Public giKeyCount As Integer

@@ -1,0 +1,67 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports BrataLio
+
+<Collection("Program")>
+Public Class DmrPart2Tests
+
+    Private Shared Function MainWindowWithDmr() As frmMultiMain
+        Dim frm As frmMultiMain = Global.BrataLio.My.MyProject.Forms.frmMultiMain
+        WriteIni("DMR_ExtSet", "DMR_Func", "True")
+        SetProgramMode(PC_PROGRAM_MODE_PC)
+        FetchRadioModel()
+        InitSoftSet()
+        MultiMainFormInit()
+        WriteIni("DMR_ExtSet", "DMR_Func", "False")
+        Return frm
+    End Function
+
+    Private Shared Sub ClickNode(ByVal frm As frmMultiMain, ByVal iTag As Integer)
+        Dim node As TreeNode = frm.tvMultiMain.Nodes.Find(CStr(iTag), True)(0)
+        Dim miClick As MethodInfo = GetType(frmMultiMain).GetMethod("tvMultiMain_NodeMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance)
+        miClick.Invoke(frm, {frm.tvMultiMain, New TreeNodeMouseClickEventArgs(node, MouseButtons.Left, 1, 0, 0)})
+    End Sub
+
+    ''' <summary>
+    ''' The main window stays hidden behind the open-code gate, so its screens get no Load of their own.
+    ''' </summary>
+    Private Shared Sub RaiseLoad(ByVal frmScreen As Form)
+        GetType(Form).GetMethod("OnLoad", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frmScreen, {EventArgs.Empty})
+    End Sub
+
+    <Fact>
+    Public Sub FskConfigurationOpensFromTheDmrTree()
+        Dim frm As frmMultiMain = MainWindowWithDmr()
+        ClickNode(frm, 30200)
+        Assert.Contains(Global.BrataLio.My.MyProject.Forms.frmDmrFskCfg, frm.MdiChildren)
+    End Sub
+
+    <Fact>
+    Public Sub FskHoldTimeIsSavedAndShownAfterReopening()
+        Dim frm As frmDmrFskCfg = Global.BrataLio.My.MyProject.Forms.frmDmrFskCfg
+        Dim iErr As Integer = giErrCntTotal
+        EditSaveAndReopen(Sub()
+                              RaiseLoad(frm)
+                              frm.cboDmrFskCfg_2.SelectedIndex = 99
+                          End Sub)
+        RaiseLoad(frm)
+        Assert.Equal(99, frm.cboDmrFskCfg_2.SelectedIndex)
+        Assert.Equal(100, CInt(gbytMcuFlash(DmrFskCfgModule.ConfigBaseOffset + 101)))
+        Assert.Equal(iErr, giErrCntTotal)
+    End Sub
+
+    <Fact>
+    Public Sub FskIdentityCodeIsPackedAsBcdHighPairFirst()
+        Dim frm As frmDmrFskCfg = Global.BrataLio.My.MyProject.Forms.frmDmrFskCfg
+        EditSaveAndReopen(Sub()
+                              RaiseLoad(frm)
+                              frm.txtDmrFskCfg_1.Text = "1234"
+                              GetType(frmDmrFskCfg).GetMethod("txtDmrFskCfg_LostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, {frm.txtDmrFskCfg_1, EventArgs.Empty})
+                          End Sub)
+        RaiseLoad(frm)
+        Assert.Equal(&H12, CInt(gbytMcuFlash(DmrFskCfgModule.ConfigBaseOffset + 93)))
+        Assert.Equal(&H34, CInt(gbytMcuFlash(DmrFskCfgModule.ConfigBaseOffset + 92)))
+        Assert.Equal("1234", frm.txtDmrFskCfg_1.Text)
+    End Sub
+
+End Class

@@ -1,0 +1,130 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports BrataLio
+
+''' <summary>
+''' The DMR list screens' jobs: an edit on a screen goes into the radio data, File Save writes
+''' it, and the screen shows it again after the file is reopened. The DMR extension is switched
+''' on in the settings ([DMR_ExtSet] DMR_Func) for each test and off again at its end.
+''' </summary>
+<Collection("Program")>
+Public Class DmrScreenTests
+
+    ''' <summary>
+    ''' The main window stays hidden behind the open-code gate, so its screens get no Load,
+    ''' Activated or button clicks of their own: the tests raise them.
+    ''' </summary>
+    Private Shared Sub Raise(ByVal frmScreen As Form, ByVal strEvent As String)
+        GetType(Form).GetMethod("On" & strEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frmScreen, {EventArgs.Empty})
+    End Sub
+
+    Private Shared Sub Click(ByVal ctl As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ctl, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>
+    ''' With DMR on: opens the blank file, runs the edit, saves, reopens the blank and the saved
+    ''' file (EditSaveAndReopen), then raises the screen's Activated or, where it has none, its Load.
+    ''' </summary>
+    Private Shared Sub DmrEditSaveAndReopen(ByVal frmScreen As Form, ByVal strShowAgain As String, ByVal edit As Action)
+        WriteIni("DMR_ExtSet", "DMR_Func", "True")
+        Try
+            EditSaveAndReopen(edit)
+            Raise(frmScreen, strShowAgain)
+        Finally
+            WriteIni("DMR_ExtSet", "DMR_Func", "False")
+        End Try
+    End Sub
+
+    Private Shared Function GridText(ByVal dgv As DataGridView) As String
+        Dim sb As New System.Text.StringBuilder
+        For Each row As DataGridViewRow In dgv.Rows
+            sb.Append(CStr(row.HeaderCell.Value)).Append("|")
+            For Each cell As DataGridViewCell In row.Cells
+                sb.Append(CStr(cell.Value)).Append("|")
+            Next
+            sb.AppendLine()
+        Next
+        Return sb.ToString()
+    End Function
+
+    ''' <summary>Adds one channel on the channel screen.</summary>
+    Private Shared Sub AddChannel()
+        Dim frm As frmDmrChannel = Global.BrataLio.My.MyProject.Forms.frmDmrChannel
+        Raise(frm, "Load")
+        frm.nudDmrChannel_0000.Value = 1
+        Click(frm.btnDmrChannel_0000)
+    End Sub
+
+    ''' <summary>Adds one contact on the contacts screen and makes it a group call (type 2).</summary>
+    Private Shared Sub AddGroupContact()
+        Dim frm As frmDmrDigContacts = Global.BrataLio.My.MyProject.Forms.frmDmrDigContacts
+        Raise(frm, "Load")
+        Click(frm.AddButton)
+        Dim iRow As Integer = frm.ContactsGrid.Rows.Count - 1
+        ContactManager.GridCellClick(frm.ContactsGrid, New DataGridViewCellEventArgs(2, iRow))
+        frm.ContactIdComboBox.SelectedIndex = 1
+        ContactManager.ComboDropDownClosed(frm.ContactIdComboBox, EventArgs.Empty)
+    End Sub
+
+    <Fact>
+    Public Sub ChannelAddedOnTheScreenShowsAfterReopening()
+        Dim frm As frmDmrChannel = Global.BrataLio.My.MyProject.Forms.frmDmrChannel
+        Dim iRows As Integer = -1
+        Dim strShown As String = ""
+        DmrEditSaveAndReopen(frm, "Activated", Sub()
+                                                   Raise(frm, "Load")
+                                                   iRows = frm.dgvDmrChannel_0000.Rows.Count
+                                                   AddChannel()
+                                                   strShown = GridText(frm.dgvDmrChannel_0000)
+                                               End Sub)
+        Assert.Equal(iRows + 1, frm.dgvDmrChannel_0000.Rows.Count)
+        Assert.Equal(strShown, GridText(frm.dgvDmrChannel_0000))
+    End Sub
+
+    <Fact>
+    Public Sub ChannelPutIntoANewZoneShowsAfterReopening()
+        Dim frm As frmDmrZoneList = Global.BrataLio.My.MyProject.Forms.frmDmrZoneList
+        Dim strShown As String = ""
+        DmrEditSaveAndReopen(frm, "Activated", Sub()
+                                                   AddChannel()
+                                                   Raise(frm, "Load")
+                                                   Click(frm.btnDmrZoneList_0000)
+                                                   DmrZoneListFace.PoolCursor = 0
+                                                   Click(frm.btnDmrZoneList_0003)
+                                                   Assert.Equal(1, DmrZoneList.SelectedMemberCount)
+                                                   strShown = GridText(frm.dgvDmrZoneList_0001)
+                                               End Sub)
+        Assert.Equal(1, DmrZoneList.SelectedMemberCount)
+        Assert.Equal(strShown, GridText(frm.dgvDmrZoneList_0001))
+    End Sub
+
+    <Fact>
+    Public Sub ContactAddedOnTheScreenShowsAfterReopening()
+        Dim frm As frmDmrDigContacts = Global.BrataLio.My.MyProject.Forms.frmDmrDigContacts
+        Dim strShown As String = ""
+        DmrEditSaveAndReopen(frm, "Load", Sub()
+                                              AddGroupContact()
+                                              strShown = GridText(frm.ContactsGrid)
+                                          End Sub)
+        Assert.Equal(1, frm.ContactsGrid.Rows.Count)
+        Assert.Equal("2", CStr(frm.ContactsGrid.Item(2, 0).Value))
+        Assert.Equal(strShown, GridText(frm.ContactsGrid))
+    End Sub
+
+    <Fact>
+    Public Sub RadioIdAddedOnTheListShowsAfterReopening()
+        Dim frm As frmDmrRadioIdList = Global.BrataLio.My.MyProject.Forms.frmDmrRadioIdList
+        Dim strEmpty As String = ""
+        Dim strShown As String = ""
+        DmrEditSaveAndReopen(frm, "Load", Sub()
+                                              Raise(frm, "Load")
+                                              strEmpty = GridText(frm.dgvRadioIdList_0000)
+                                              Click(frm.btnRadioIdList_0000)
+                                              strShown = GridText(frm.dgvRadioIdList_0000)
+                                          End Sub)
+        Assert.NotEqual(strEmpty, strShown)
+        Assert.Equal(strShown, GridText(frm.dgvRadioIdList_0000))
+    End Sub
+
+End Class
