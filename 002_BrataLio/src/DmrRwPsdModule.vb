@@ -57,12 +57,12 @@ errExit:
         ProgramOptMask_Inc()
 
         'If dealer password not valid, reset to 0
-        If gbytMcuFlash(ChannelParameters.ConfigFieldAp + 0) >= My.Forms.frmDmrRwPsd.cboDealerPsd.Items.Count Then
-            gbytMcuFlash(ChannelParameters.ConfigFieldAp + 0) = 0
+        If gbytMcuFlash(giADDR_FIR_ONLY_COMPANY_MODIFY_PARA + 0) >= My.Forms.frmDmrRwPsd.cboDealerPsd.Items.Count Then
+            gbytMcuFlash(giADDR_FIR_ONLY_COMPANY_MODIFY_PARA + 0) = 0
         End If
 
         'Dealer
-        My.Forms.frmDmrRwPsd.cboDealerPsd.SelectedIndex = gbytMcuFlash(ChannelParameters.ConfigFieldAp + 0)
+        My.Forms.frmDmrRwPsd.cboDealerPsd.SelectedIndex = gbytMcuFlash(giADDR_FIR_ONLY_COMPANY_MODIFY_PARA + 0)
 
         'Lock region
         Dim strLycCode As String
@@ -76,9 +76,9 @@ errExit:
                 strLycCode = StringSeqDecrypt(stremptyLyc)
 
                 ' Option Compare Text makes this comparison case-insensitive. The box is checked
-                ' only when the decrypted INI value matches the code built from LycCode30. An
+                ' only when the decrypted INI value matches the code built from gstrTordavikCode30. An
                 ' empty INI value leaves it unchecked.
-                If (strLycCode = ("LCQ" & FlashProgrammer.LycCode30 & "LYC")) Then
+                If (strLycCode = ("LCQ" & gstrTordavikCode30 & "LYC")) Then
                     My.Forms.frmDmrRwPsd.chkDmrRwPsd_2.Checked = True
                 Else
                     My.Forms.frmDmrRwPsd.chkDmrRwPsd_2.Checked = False
@@ -95,31 +95,31 @@ errExit:
             ' A blank value counts as Nothing here. A blank value, or the literal "Error", keeps
             ' the current text.
             If strValue <> Nothing AndAlso strValue <> "Error" Then
-                StringTable.SoftAdjTexts(0) = strValue
+                gstrSmRwCodeFuncName(0) = strValue
             End If
 
             strValue = ReadIni("SoftAdj", "1")
             strValue = Trim(strValue)
             If strValue <> Nothing AndAlso strValue <> "Error" Then
-                StringTable.SoftAdjTexts(1) = strValue
+                gstrSmRwCodeFuncName(1) = strValue
             End If
 
             strValue = ReadIni("SoftAdj", "2")
             strValue = Trim(strValue)
             If strValue <> Nothing AndAlso strValue <> "Error" Then
-                StringTable.SoftAdjTexts(2) = strValue
+                gstrSmRwCodeFuncName(2) = strValue
             End If
 
             strValue = ReadIni("SoftAdj", "3")
             strValue = Trim(strValue)
             If strValue <> Nothing AndAlso strValue <> "Error" Then
-                StringTable.SoftAdjTexts(3) = strValue
+                gstrSmRwCodeFuncName(3) = strValue
             End If
 
             strValue = ReadIni("SoftAdj", "4")
             strValue = Trim(strValue)
             If strValue <> Nothing AndAlso strValue <> "Error" Then
-                StringTable.SoftAdjTexts(4) = strValue
+                gstrSmRwCodeFuncName(4) = strValue
             End If
 
         End If
@@ -159,7 +159,7 @@ errExit:
     End Function
 
     ''' <summary>
-    ''' Each password holds up to 8 two-byte codes mapped through CharTable.CodeChars. The public
+    ''' Each password holds up to 8 two-byte codes mapped through gstrGbkHanZi. The public
     ''' one starts 32 bytes after the private one.
     ''' </summary>
     Public Function LoadPasswordFields() As Boolean
@@ -184,7 +184,7 @@ errExit:
             ' Any code at or above &H558E ends the text, so a field of all &HFF bytes yields an
             ' empty password.
             If ((intTwoBytes >= &H558E)) Then Exit Do 'empty
-            strPsd = strPsd & CharTable.CodeChars(intTwoBytes)
+            strPsd = strPsd & gstrGbkHanZi(intTwoBytes)
             i += 1
         Loop While (i <= 7) 'no more characters
 
@@ -203,7 +203,7 @@ errExit:
             intTwoBytes = CInt(gbytMcuFlash(intIndex)) + (CInt(gbytMcuFlash(intIndex + 1)) << 8) 'Byte to code
 
             If ((intTwoBytes >= &H558E)) Then Exit Do 'empty
-            strPsd = strPsd & CharTable.CodeChars(intTwoBytes)
+            strPsd = strPsd & gstrGbkHanZi(intTwoBytes)
             i += 1
         Loop While (i <= 7) 'no more characters
 
@@ -231,7 +231,7 @@ errExit:
 
         ' When EnableGridHeader is set, grbSmConfig_2 uses the other caption set and grbSmConfig_3
         ' is hidden, though its captions are still set below.
-        If ChannelParameters.EnableGridHeader Then
+        If EnableGridHeader Then
             My.Forms.frmDmrRwPsd.grbSmConfig_2.Text = mstrSoftFace(955)
             My.Forms.frmDmrRwPsd.lblDmrRwPsd_0.Text = mstrSoftFace(955)
             My.Forms.frmDmrRwPsd.chkDmrRwPsd_0.Text = mstrSoftFace(956)
@@ -273,10 +273,10 @@ errExit:
         If gi_RADIO_MODEL = &HB4 And (gbytRadioIdLow_Cfg And &HF0) = 16 Then
             My.Forms.frmDmrRwPsd.lblDmrRwPsd_6.Visible = True
             My.Forms.frmDmrRwPsd.txtDmrRwPsd_6.Visible = True
-        ElseIf ChannelParameters.BacklightTimeout >= 1 AndAlso ChannelParameters.BacklightTimeout <= 8 Then
+        ElseIf BacklightTimeout >= 1 AndAlso BacklightTimeout <= 8 Then
             My.Forms.frmDmrRwPsd.lblDmrRwPsd_6.Visible = True
             My.Forms.frmDmrRwPsd.txtDmrRwPsd_6.Visible = True
-            My.Forms.frmDmrRwPsd.txtDmrRwPsd_6.MaxLength = ChannelParameters.BacklightTimeout
+            My.Forms.frmDmrRwPsd.txtDmrRwPsd_6.MaxLength = BacklightTimeout
         End If
 
         My.Forms.frmDmrRwPsd.cboDmrRwPsd_0.Items.Clear()
@@ -296,7 +296,7 @@ errExit:
             My.Forms.frmDmrRwPsd.cboDmrRwPsd_1.Items.Add(mstrSoftFace(i))
         Next
 
-        If ChannelParameters.EnableGridEdit Then
+        If EnableGridEdit Then
             My.Forms.frmDmrRwPsd.grbSmConfig_0.Visible = False
         Else
             My.Forms.frmDmrRwPsd.grbSmConfig_0.Visible = True

@@ -147,10 +147,10 @@ err1:
         End If
         frmDmrSmCfg.cboDmrSmCfg_16.SelectedIndex = gbytMcuFlash(ConfigBase + 6)
 
-        ' With OwnerTextLine "True" the list has two items and the stored byte is offset by one. A
+        ' With gstrNoShowWorkMode_VfoMode "True" the list has two items and the stored byte is offset by one. A
         ' stored 1 selects index 0; anything else selects index 1 and is normalized to 2. In the
         ' other mode the byte is the index itself.
-        If (ChannelParameters.OwnerTextLine = "True") Then
+        If (gstrNoShowWorkMode_VfoMode = "True") Then
             If (gbytMcuFlash(ConfigBase + 9) = 1) Then
                 frmDmrSmCfg.cboDmrSmCfg_17.SelectedIndex = 0
             Else
@@ -166,7 +166,7 @@ err1:
         End If
 
         ' Byte 10 and cboDmrSmCfg_18 use the same offset-by-one mapping as byte 9 above.
-        If (ChannelParameters.OwnerTextLine = "True") Then
+        If (gstrNoShowWorkMode_VfoMode = "True") Then
             If (gbytMcuFlash(ConfigBase + 10) = 1) Then
                 frmDmrSmCfg.cboDmrSmCfg_18.SelectedIndex = 0
             Else
@@ -185,8 +185,8 @@ err1:
         End If
         frmDmrSmCfg.cboDmrSmCfg_19.SelectedIndex = gbytMcuFlash(ConfigBase + 31)
 
-        If (ChannelParameters.CurrentChannelIndex > 0 AndAlso giAnSortList_ExtCnt > 0) Then
-            ' The key is "AF" followed by bytes 169 and 170 passed through RadioMain.ToHexByte. An
+        If (CurrentChannelIndex > 0 AndAlso giAnSortList_ExtCnt > 0) Then
+            ' The key is "AF" followed by bytes 169 and 170 passed through HexFormat. An
             ' item matches when its last six characters equal the key, and items of six characters
             ' or fewer are skipped. If nothing matches, cboDmrSmCfg_53 keeps its previous
             ' selection.
@@ -238,9 +238,9 @@ err1:
             End If
             ' These read the combos after their indices are set above, so they must stay after the
             ' selection code.
-            VoiceChipManager.LanguageCode = frmDmrSmCfg.cboDmrSmCfg_3.Text
-            VoiceChipManager.NameFilterMode = frmDmrSmCfg.cboDmrSmCfg_53.SelectedIndex
-            VoiceChipManager.ProductCode = frmDmrSmCfg.cboDmrSmCfg_53.Text
+            LanguageCode = frmDmrSmCfg.cboDmrSmCfg_3.Text
+            NameFilterMode = frmDmrSmCfg.cboDmrSmCfg_53.SelectedIndex
+            ProductCode = frmDmrSmCfg.cboDmrSmCfg_53.Text
         Else
             ' Without the channel and region lists the default is index 1.
             If (gbytMcuFlash(ConfigBase + 4) >= frmDmrSmCfg.cboDmrSmCfg_3.Items.Count) Then
@@ -250,7 +250,7 @@ err1:
         End If
         ' This runs after every branch. SelectedIndex is -1 when cboDmrSmCfg_53 has nothing
         ' selected.
-        VoiceChipManager.ChipCount = frmDmrSmCfg.cboDmrSmCfg_53.SelectedIndex
+        giAnChNameOp_AnChipSel = frmDmrSmCfg.cboDmrSmCfg_53.SelectedIndex
         gstrAnChNameOp_AnChipTxt = frmDmrSmCfg.cboDmrSmCfg_53.Text
 
         If (gbytMcuFlash(ConfigBase + 29) >= frmDmrSmCfg.cboDmrSmCfg_6.Items.Count) Then
@@ -334,7 +334,7 @@ err1:
         End If
         frmDmrSmCfg.cboDmrSmCfg_58.SelectedIndex = gbytMcuFlash(ConfigBase + 231)
 
-        Call FskConfig.ApplyExtendedSetting()
+        Call DmrFskCfgModule.ApplyNoShowOption()
 
         If ((gbytMcuFlash(ConfigBase + 230) And &H40) <> 0) Then '四位数
             ' In four-digit mode (bit &H40 of byte 230) the number is little-endian, with byte 96
@@ -391,7 +391,7 @@ err1:
             frmDmrSmCfg.cboDmrSmCfg_65.SelectedIndex = 0
         End If
 
-        ' These lists are sized by RadioMain.TimeoutSeconds and can be empty. The count check
+        ' These lists are sized by giChannelNumTotal and can be empty. The count check
         ' keeps SelectedIndex from being set on an empty list.
         If (frmDmrSmCfg.cboDmrSmCfg_66.Items.Count > 0) Then
             If (gbytMcuFlash(ConfigBase + 11) >= frmDmrSmCfg.cboDmrSmCfg_66.Items.Count) Then
@@ -917,7 +917,7 @@ err1:
 
         ' There are 128 layout slots, and &HFFF marks an empty slot. A used slot holds an index
         ' into LblBoxes and ComboBoxes (tabAtt0) or into CkBoxes (tabAtt1). If neither
-        ' EnableChannelRestore nor EnableChannelNote is set, every slot stays empty and nothing is
+        ' gbExtOptHaveCfg nor gbExtChkHaveCfg is set, every slot stays empty and nothing is
         ' placed or made visible here.
         Dim tabAtt0() As Integer = {&HFFF, &HFFF, &HFFF, &HFFF, &HFFF, &HFFF, &HFFF, &HFFF, _
                      &HFFF, &HFFF, &HFFF, &HFFF, &HFFF, &HFFF, &HFFF, &HFFF, _
@@ -1006,7 +1006,7 @@ err1:
 
         frmDmrSmCfg.Text = mstrSoftFace(1160)
         Dim Labels() As Label
-        If (ChannelParameters.EnableChannelRestore = True) Then
+        If (gbExtOptHaveCfg = True) Then
             ' Position n in this list pairs with row n of LabelLayout and LabelTexts. The order
             ' differs from LblBoxes, so moving an entry changes which label gets which text.
             Labels = New Label() {frmDmrSmCfg.lblDmrSmCfg_0, frmDmrSmCfg.lblDmrSmCfg_19, frmDmrSmCfg.lblDmrSmCfg_2, frmDmrSmCfg.lblDmrSmCfg_3 _
@@ -1101,7 +1101,7 @@ err1:
         End If
         Dim CheckBoxes() As CheckBox
 
-        If (ChannelParameters.EnableChannelNote = True) Then
+        If (gbExtChkHaveCfg = True) Then
             CheckBoxes = New CheckBox() {frmDmrSmCfg.chkDmrSmCfg_20, frmDmrSmCfg.chkDmrSmCfg_18, frmDmrSmCfg.chkDmrSmCfg_23 _
                     , frmDmrSmCfg.chkDmrSmCfg_24, frmDmrSmCfg.chkDmrSmCfg_22 _
                     , frmDmrSmCfg.chkDmrSmCfg_25, frmDmrSmCfg.chkDmrSmCfg_9, frmDmrSmCfg.chkDmrSmCfg_27 _
@@ -1211,7 +1211,7 @@ err1:
 
         ' Either flag loads both tables, from LabelLayout and CheckLayout, even when only one of
         ' the text branches above ran.
-        If ((ChannelParameters.EnableChannelRestore = True) Or (ChannelParameters.EnableChannelNote = True)) Then
+        If ((gbExtOptHaveCfg = True) Or (gbExtChkHaveCfg = True)) Then
             For n = 0 To tabAtt0.Count - 1
                 If (arrgiOptCfg(n, 1) = 1) Then
                     tabAtt0(n) = arrgiOptCfg(n, 0)
@@ -1226,7 +1226,7 @@ err1:
 
         ' This must run after the tables are loaded, or slot 16 would be refilled from
         ' LabelLayout.
-        If (ChannelParameters.EnableMonitor = True) Then
+        If (gbNoDisplayLanguage = True) Then
             tabAtt0(16) = &HFFF '只能USB下载，不能通过CPS
         End If
 
@@ -1327,9 +1327,9 @@ err1:
 
         frmDmrSmCfg.cboDmrSmCfg_11.Items.Clear()
         ' RegionNameList is read from index 1, while the other text-id lists are read from 0.
-        If (ChannelParameters.RegionIndex >= 1) Then
-            For n = 1 To ChannelParameters.RegionIndex
-                frmDmrSmCfg.cboDmrSmCfg_11.Items.Add(mstrSoftFace(ChannelParameters.RegionNameList(n)))
+        If (RegionIndex >= 1) Then
+            For n = 1 To RegionIndex
+                frmDmrSmCfg.cboDmrSmCfg_11.Items.Add(mstrSoftFace(RegionNameList(n)))
             Next
         Else
             For n = 0 To 6
@@ -1343,9 +1343,9 @@ err1:
         Next
 
         frmDmrSmCfg.cboDmrSmCfg_13.Items.Clear()
-        If (ChannelParameters.DeviceModelCode > 0) Then
-            For n = 0 To ChannelParameters.DeviceModelCode - 1
-                frmDmrSmCfg.cboDmrSmCfg_13.Items.Add(mstrSoftFace(ChannelParameters.ModelTextIds(n)))
+        If (DeviceModelCode > 0) Then
+            For n = 0 To DeviceModelCode - 1
+                frmDmrSmCfg.cboDmrSmCfg_13.Items.Add(mstrSoftFace(ModelTextIds(n)))
             Next
         Else
             For n = 0 To 13
@@ -1385,7 +1385,7 @@ err1:
         If Len(ModuTxt) = 7 OrElse Len(ModuTxt) = 6 Then
             Dim tempfields(0) As String, startx, nouser As Integer
             tempfields(0) = ""
-            ByteCodec.ExtractField(tempfields, ModuTxt, "_"c)
+            SplitToStrings(tempfields, ModuTxt, "_"c)
             nouser = tempfields(0)
             startx = tempfields(1)
             For n = 0 To nouser - 1
@@ -1471,7 +1471,7 @@ err1:
             frmDmrSmCfg.cboDmrSmCfg_45.Items.Add(mstrSoftFace(458 + n))
         Next
         frmDmrSmCfg.cboDmrSmCfg_47.Items.Clear()
-        If (ChannelParameters.DeviceSerialText = "Sort_0") Then
+        If (DeviceSerialText = "Sort_0") Then
             frmDmrSmCfg.cboDmrSmCfg_47.Items.Add(mstrSoftFace(550))
             For n = 1 To 20
                 frmDmrSmCfg.cboDmrSmCfg_47.Items.Add(CStr(n))
@@ -1484,7 +1484,7 @@ err1:
         End If
         frmDmrSmCfg.cboDmrSmCfg_48.Items.Clear()
         ' The loop runs from 0 through GridColumnCount, giving GridColumnCount + 1 items.
-        For n = 0 To ChannelParameters.GridColumnCount
+        For n = 0 To GridColumnCount
             frmDmrSmCfg.cboDmrSmCfg_48.Items.Add(CStr(n + 1) + " " + mstrSoftFace(465))
         Next
         frmDmrSmCfg.cboDmrSmCfg_54.Items.Clear()
@@ -1539,9 +1539,9 @@ err1:
         frmDmrSmCfg.cboDmrSmCfg_58.Items.Clear()
 
 
-        If (ChannelParameters.ContactSlotIndex > 0) Then
-            For n = 0 To ChannelParameters.ContactSlotIndex - 1
-                frmDmrSmCfg.cboDmrSmCfg_58.Items.Add(mstrSoftFace(ChannelParameters.ContactTextIds(n)))
+        If (ContactSlotIndex > 0) Then
+            For n = 0 To ContactSlotIndex - 1
+                frmDmrSmCfg.cboDmrSmCfg_58.Items.Add(mstrSoftFace(ContactTextIds(n)))
             Next
         Else
             '模拟输出(25ms),模拟输出(传递模式),数字输出,2005模式,温度,GPS
@@ -1557,7 +1557,7 @@ err1:
 
         ' In both places this call comes right before byte 230 is read. Keep that order so the
         ' list size and the stored number follow the same flag.
-        Call FskConfig.ApplyExtendedSetting()
+        Call DmrFskCfgModule.ApplyNoShowOption()
         frmDmrSmCfg.cboDmrSmCfg_59.Items.Clear()
         ' The list size must follow the same bit the fetch uses to decode the number: 2048 entries
         ' in four-digit mode, 200 otherwise.
@@ -1603,12 +1603,12 @@ err1:
         frmDmrSmCfg.cboDmrSmCfg_65.Items.Add(mstrSoftFace(2950))
 
         frmDmrSmCfg.cboDmrSmCfg_66.Items.Clear()
-        For n = 1 To RadioMain.TimeoutSeconds
+        For n = 1 To giChannelNumTotal
             frmDmrSmCfg.cboDmrSmCfg_66.Items.Add(CStr(n))
         Next
 
         frmDmrSmCfg.cboDmrSmCfg_67.Items.Clear()
-        For n = 1 To RadioMain.TimeoutSeconds
+        For n = 1 To giChannelNumTotal
             frmDmrSmCfg.cboDmrSmCfg_67.Items.Add(CStr(n))
         Next
 
@@ -1624,7 +1624,7 @@ err1:
             frmDmrSmCfg.cboDmrSmCfg_69.Items.Add(CStr(100 * n) + " " + mstrSoftFace(373))
         Next
 
-        If ChannelParameters.OwnerTextLine = "True" Then
+        If gstrNoShowWorkMode_VfoMode = "True" Then
             frmDmrSmCfg.cboDmrSmCfg_17.Items.Clear()
             frmDmrSmCfg.cboDmrSmCfg_17.Items.Add(mstrSoftFace(1768))
             frmDmrSmCfg.cboDmrSmCfg_17.Items.Add(mstrSoftFace(1769))
@@ -1635,17 +1635,17 @@ err1:
             ' If only SmsGroupIndex is set, cboDmrSmCfg_17 is not cleared and keeps the items it
             ' already had. Likewise, cboDmrSmCfg_18 keeps its items when only SelCallGroupIndex is
             ' set.
-            If ((ChannelParameters.SelCallGroupIndex > 0) Or (ChannelParameters.SmsGroupIndex > 0)) Then
-                If (ChannelParameters.SelCallGroupIndex > 0) Then
+            If ((SelCallGroupIndex > 0) Or (SmsGroupIndex > 0)) Then
+                If (SelCallGroupIndex > 0) Then
                     frmDmrSmCfg.cboDmrSmCfg_17.Items.Clear()
-                    For n = 0 To ChannelParameters.SelCallGroupIndex - 1
-                        frmDmrSmCfg.cboDmrSmCfg_17.Items.Add(mstrSoftFace(ChannelParameters.SelCallTextIds(n)))
+                    For n = 0 To SelCallGroupIndex - 1
+                        frmDmrSmCfg.cboDmrSmCfg_17.Items.Add(mstrSoftFace(SelCallTextIds(n)))
                     Next
                 End If
-                If (ChannelParameters.SmsGroupIndex > 0) Then
+                If (SmsGroupIndex > 0) Then
                     frmDmrSmCfg.cboDmrSmCfg_18.Items.Clear()
-                    For n = 0 To ChannelParameters.SmsGroupIndex - 1
-                        frmDmrSmCfg.cboDmrSmCfg_18.Items.Add(mstrSoftFace(ChannelParameters.SmsTextIds(n)))
+                    For n = 0 To SmsGroupIndex - 1
+                        frmDmrSmCfg.cboDmrSmCfg_18.Items.Add(mstrSoftFace(SmsTextIds(n)))
                     Next
                 End If
             Else
@@ -1668,10 +1668,10 @@ err1:
         ' cboDmrSmCfg_53 is filled only in this branch: its first item is text 1183 and the rest
         ' come from ChannelTextIds. FetchDmrSmCfgConfig matches against it under the same two
         ' conditions.
-        If (ChannelParameters.CurrentChannelIndex > 0) AndAlso (giAnSortList_ExtCnt > 0) Then
+        If (CurrentChannelIndex > 0) AndAlso (giAnSortList_ExtCnt > 0) Then
             frmDmrSmCfg.cboDmrSmCfg_3.Items.Clear()
-            For n = 0 To ChannelParameters.CurrentChannelIndex - 1
-                frmDmrSmCfg.cboDmrSmCfg_3.Items.Add(mstrSoftFace(ChannelParameters.GroupTextIds(n)))
+            For n = 0 To CurrentChannelIndex - 1
+                frmDmrSmCfg.cboDmrSmCfg_3.Items.Add(mstrSoftFace(GroupTextIds(n)))
             Next
             frmDmrSmCfg.cboDmrSmCfg_53.Items.Clear()
             frmDmrSmCfg.cboDmrSmCfg_53.Items.Add(mstrSoftFace(1183))
@@ -1685,7 +1685,7 @@ err1:
             Next
         Else
             frmDmrSmCfg.cboDmrSmCfg_3.Items.Clear()
-            If (ChannelParameters.EnableLowPower) Then
+            If (gbNoDisplayVoiceChs) Then
                 frmDmrSmCfg.cboDmrSmCfg_3.Items.Add(mstrSoftFace(1183))
                 frmDmrSmCfg.cboDmrSmCfg_3.Items.Add(mstrSoftFace(1185))
             Else
@@ -1709,16 +1709,16 @@ err1:
             frmDmrSmCfg.cboDmrSmCfg_20.Items.Add(mstrSoftFace(1739 + n))
         Next
         frmDmrSmCfg.cboDmrSmCfg_21.Items.Clear()
-        If (ChannelParameters.EncryptGroupIndex > 0) Then
-            For n = 0 To ChannelParameters.EncryptGroupIndex - 1
-                frmDmrSmCfg.cboDmrSmCfg_21.Items.Add(mstrSoftFace(ChannelParameters.EncryptTextIds(n)))
+        If (EncryptGroupIndex > 0) Then
+            For n = 0 To EncryptGroupIndex - 1
+                frmDmrSmCfg.cboDmrSmCfg_21.Items.Add(mstrSoftFace(EncryptTextIds(n)))
             Next
         Else
             frmDmrSmCfg.cboDmrSmCfg_21.Items.Add(mstrSoftFace(402))
             frmDmrSmCfg.cboDmrSmCfg_21.Items.Add(mstrSoftFace(401))
         End If
 
-        If (Not ChannelParameters.EnableConfigLock) Then
+        If (Not EnableConfigLock) Then
             frmDmrSmCfg.ttDmrSmCfg_0.SetToolTip(frmDmrSmCfg.lblDmrSmCfg_53, mstrSoftFace(3037))
         End If
 
@@ -1761,7 +1761,7 @@ err1:
                 n = 2
         End Select
 
-        If (gbytMcuFlash(ConfigBase + 4) <> 0) AndAlso (ChannelParameters.IntroTextLine <> "False") Then
+        If (gbytMcuFlash(ConfigBase + 4) <> 0) AndAlso (IntroTextLine <> "False") Then
             gbytMcuFlash(ConfigBase + 4) = n
         End If
 

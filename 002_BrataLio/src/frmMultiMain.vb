@@ -86,6 +86,10 @@ Public Class frmMultiMain
                 Return frmDmrConfig
             Case 30200
                 Return frmDmrFskCfg
+            Case 30300
+                Return frmDmrSmCfg
+            Case 30310
+                Return frmDmrRwPsd
         End Select
         Return Nothing
     End Function

@@ -49,6 +49,9 @@ Module modAnChNameOp
     Public giAnChNameOp_ConsumerArr As Integer
     Public giAnChNameOp_AnChipSel As Integer
     Public gstrAnChNameOp_AnChipTxt As String
+    Public LanguageCode As String
+    Public NameFilterMode As Integer
+    Public ProductCode As String
     Public gbAnChNameOp_TtsDatFetching As Boolean
     Public gbAnChNameOp_AnFetchDatSoft_Running As Boolean
     Public arrbytAnChNameOp_FileBuf() As Byte

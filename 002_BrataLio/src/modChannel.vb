@@ -51,6 +51,28 @@ Partial Module modChannel
     Public ContactNameB As String
     Public StartupMessage As String
     Public ChannelRestoreText As String
+    Public IntroTextLine As String
+    Public BacklightTimeout As Integer
+    Public EnableGridEdit As Boolean
+    Public EnableGridHeader As Boolean
+    Public EnableConfigLock As Boolean
+    ' The DMR system settings' lists from the settings: a count and the text numbers of its items.
+    Public RegionIndex As Integer
+    Public RegionNameList() As String
+    Public CurrentChannelIndex As Integer
+    Public GroupTextIds(19) As Integer
+    Public DeviceSerialText As String
+    Public DeviceModelCode As Integer
+    Public ModelTextIds(49) As Integer
+    Public GridColumnCount As Integer
+    Public ContactSlotIndex As Integer
+    Public ContactTextIds(49) As Integer
+    Public SelCallGroupIndex As Integer
+    Public SelCallTextIds(6) As Integer
+    Public SmsGroupIndex As Integer
+    Public SmsTextIds(6) As Integer
+    Public EncryptGroupIndex As Integer
+    Public EncryptTextIds(19) As Integer
     Public gstrKeySort As String
     Public gstrChGrpNum As String
     Public giKeyCount As Integer
