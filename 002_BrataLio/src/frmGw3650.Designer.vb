@@ -802,7 +802,7 @@ Partial Class frmGw3650
         '
         Me.cboEQ_3192.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboEQ_3192.FormattingEnabled = True
-        Me.cboEQ_3192.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "1A", "1B", "1C", "1D", "1E", "1F", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "2A", "2B", "2C", "2D", "2E", "2F", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "3A", "3B", "3C", "3D", "3E", "3F"})
+        Me.cboEQ_3192.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18"})
         Me.cboEQ_3192.Location = New System.Drawing.Point(672, 222)
         Me.cboEQ_3192.Name = "cboEQ_3192"
         Me.cboEQ_3192.Size = New System.Drawing.Size(160, 20)
@@ -813,7 +813,7 @@ Partial Class frmGw3650
         '
         Me.cboEQ_3193.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboEQ_3193.FormattingEnabled = True
-        Me.cboEQ_3193.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "1A", "1B", "1C", "1D", "1E", "1F", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "2A", "2B", "2C", "2D", "2E", "2F", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "3A", "3B", "3C", "3D", "3E", "3F"})
+        Me.cboEQ_3193.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18"})
         Me.cboEQ_3193.Location = New System.Drawing.Point(12, 252)
         Me.cboEQ_3193.Name = "cboEQ_3193"
         Me.cboEQ_3193.Size = New System.Drawing.Size(160, 20)
@@ -824,7 +824,7 @@ Partial Class frmGw3650
         '
         Me.cboEQ_3194.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboEQ_3194.FormattingEnabled = True
-        Me.cboEQ_3194.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "1A", "1B", "1C", "1D", "1E", "1F", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "2A", "2B", "2C", "2D", "2E", "2F", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "3A", "3B", "3C", "3D", "3E", "3F"})
+        Me.cboEQ_3194.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18"})
         Me.cboEQ_3194.Location = New System.Drawing.Point(342, 252)
         Me.cboEQ_3194.Name = "cboEQ_3194"
         Me.cboEQ_3194.Size = New System.Drawing.Size(160, 20)
@@ -835,7 +835,7 @@ Partial Class frmGw3650
         '
         Me.cboEQ_3195.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboEQ_3195.FormattingEnabled = True
-        Me.cboEQ_3195.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "1A", "1B", "1C", "1D", "1E", "1F", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "2A", "2B", "2C", "2D", "2E", "2F", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "3A", "3B", "3C", "3D", "3E", "3F"})
+        Me.cboEQ_3195.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18"})
         Me.cboEQ_3195.Location = New System.Drawing.Point(672, 252)
         Me.cboEQ_3195.Name = "cboEQ_3195"
         Me.cboEQ_3195.Size = New System.Drawing.Size(160, 20)
@@ -846,7 +846,7 @@ Partial Class frmGw3650
         '
         Me.cboEQ_3196.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboEQ_3196.FormattingEnabled = True
-        Me.cboEQ_3196.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "1A", "1B", "1C", "1D", "1E", "1F", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "2A", "2B", "2C", "2D", "2E", "2F", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "3A", "3B", "3C", "3D", "3E", "3F"})
+        Me.cboEQ_3196.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18"})
         Me.cboEQ_3196.Location = New System.Drawing.Point(12, 282)
         Me.cboEQ_3196.Name = "cboEQ_3196"
         Me.cboEQ_3196.Size = New System.Drawing.Size(160, 20)
@@ -879,7 +879,7 @@ Partial Class frmGw3650
         '
         Me.cboEQ_3199.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboEQ_3199.FormattingEnabled = True
-        Me.cboEQ_3199.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "1A", "1B", "1C", "1D", "1E", "1F", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "2A", "2B", "2C", "2D", "2E", "2F", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "3A", "3B", "3C", "3D", "3E", "3F"})
+        Me.cboEQ_3199.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18"})
         Me.cboEQ_3199.Location = New System.Drawing.Point(12, 312)
         Me.cboEQ_3199.Name = "cboEQ_3199"
         Me.cboEQ_3199.Size = New System.Drawing.Size(160, 20)
@@ -890,7 +890,7 @@ Partial Class frmGw3650
         '
         Me.cboEQ_3200.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboEQ_3200.FormattingEnabled = True
-        Me.cboEQ_3200.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "1A", "1B", "1C", "1D", "1E", "1F", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "2A", "2B", "2C", "2D", "2E", "2F", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "3A", "3B", "3C", "3D", "3E", "3F"})
+        Me.cboEQ_3200.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18"})
         Me.cboEQ_3200.Location = New System.Drawing.Point(342, 312)
         Me.cboEQ_3200.Name = "cboEQ_3200"
         Me.cboEQ_3200.Size = New System.Drawing.Size(160, 20)
@@ -901,7 +901,7 @@ Partial Class frmGw3650
         '
         Me.cboEQ_3201.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboEQ_3201.FormattingEnabled = True
-        Me.cboEQ_3201.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "1A", "1B", "1C", "1D", "1E", "1F", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "2A", "2B", "2C", "2D", "2E", "2F", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "3A", "3B", "3C", "3D", "3E", "3F"})
+        Me.cboEQ_3201.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18"})
         Me.cboEQ_3201.Location = New System.Drawing.Point(672, 312)
         Me.cboEQ_3201.Name = "cboEQ_3201"
         Me.cboEQ_3201.Size = New System.Drawing.Size(160, 20)
@@ -912,7 +912,7 @@ Partial Class frmGw3650
         '
         Me.cboEQ_3202.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboEQ_3202.FormattingEnabled = True
-        Me.cboEQ_3202.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "1A", "1B", "1C", "1D", "1E", "1F", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "2A", "2B", "2C", "2D", "2E", "2F", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "3A", "3B", "3C", "3D", "3E", "3F"})
+        Me.cboEQ_3202.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18"})
         Me.cboEQ_3202.Location = New System.Drawing.Point(12, 342)
         Me.cboEQ_3202.Name = "cboEQ_3202"
         Me.cboEQ_3202.Size = New System.Drawing.Size(160, 20)
@@ -923,7 +923,7 @@ Partial Class frmGw3650
         '
         Me.cboEQ_3203.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboEQ_3203.FormattingEnabled = True
-        Me.cboEQ_3203.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "1A", "1B", "1C", "1D", "1E", "1F", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "2A", "2B", "2C", "2D", "2E", "2F", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "3A", "3B", "3C", "3D", "3E", "3F"})
+        Me.cboEQ_3203.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18"})
         Me.cboEQ_3203.Location = New System.Drawing.Point(342, 342)
         Me.cboEQ_3203.Name = "cboEQ_3203"
         Me.cboEQ_3203.Size = New System.Drawing.Size(160, 20)
@@ -956,7 +956,7 @@ Partial Class frmGw3650
         '
         Me.cboEQ_3206.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboEQ_3206.FormattingEnabled = True
-        Me.cboEQ_3206.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "1A", "1B", "1C", "1D", "1E", "1F", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "2A", "2B", "2C", "2D", "2E", "2F", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "3A", "3B", "3C", "3D", "3E", "3F"})
+        Me.cboEQ_3206.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18"})
         Me.cboEQ_3206.Location = New System.Drawing.Point(342, 372)
         Me.cboEQ_3206.Name = "cboEQ_3206"
         Me.cboEQ_3206.Size = New System.Drawing.Size(160, 20)
@@ -967,7 +967,7 @@ Partial Class frmGw3650
         '
         Me.cboEQ_3207.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboEQ_3207.FormattingEnabled = True
-        Me.cboEQ_3207.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "1A", "1B", "1C", "1D", "1E", "1F", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "2A", "2B", "2C", "2D", "2E", "2F", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "3A", "3B", "3C", "3D", "3E", "3F"})
+        Me.cboEQ_3207.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18"})
         Me.cboEQ_3207.Location = New System.Drawing.Point(672, 372)
         Me.cboEQ_3207.Name = "cboEQ_3207"
         Me.cboEQ_3207.Size = New System.Drawing.Size(160, 20)
@@ -978,7 +978,7 @@ Partial Class frmGw3650
         '
         Me.cboEQ_3208.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboEQ_3208.FormattingEnabled = True
-        Me.cboEQ_3208.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "1A", "1B", "1C", "1D", "1E", "1F", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "2A", "2B", "2C", "2D", "2E", "2F", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "3A", "3B", "3C", "3D", "3E", "3F"})
+        Me.cboEQ_3208.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18"})
         Me.cboEQ_3208.Location = New System.Drawing.Point(12, 402)
         Me.cboEQ_3208.Name = "cboEQ_3208"
         Me.cboEQ_3208.Size = New System.Drawing.Size(160, 20)
@@ -989,7 +989,7 @@ Partial Class frmGw3650
         '
         Me.cboEQ_3209.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboEQ_3209.FormattingEnabled = True
-        Me.cboEQ_3209.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "1A", "1B", "1C", "1D", "1E", "1F", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "2A", "2B", "2C", "2D", "2E", "2F", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "3A", "3B", "3C", "3D", "3E", "3F"})
+        Me.cboEQ_3209.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18"})
         Me.cboEQ_3209.Location = New System.Drawing.Point(342, 402)
         Me.cboEQ_3209.Name = "cboEQ_3209"
         Me.cboEQ_3209.Size = New System.Drawing.Size(160, 20)
@@ -1000,7 +1000,7 @@ Partial Class frmGw3650
         '
         Me.cboEQ_3210.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboEQ_3210.FormattingEnabled = True
-        Me.cboEQ_3210.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "1A", "1B", "1C", "1D", "1E", "1F", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "2A", "2B", "2C", "2D", "2E", "2F", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "3A", "3B", "3C", "3D", "3E", "3F"})
+        Me.cboEQ_3210.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18"})
         Me.cboEQ_3210.Location = New System.Drawing.Point(672, 402)
         Me.cboEQ_3210.Name = "cboEQ_3210"
         Me.cboEQ_3210.Size = New System.Drawing.Size(160, 20)
@@ -1033,7 +1033,7 @@ Partial Class frmGw3650
         '
         Me.cboEQ_3213.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboEQ_3213.FormattingEnabled = True
-        Me.cboEQ_3213.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "1A", "1B", "1C", "1D", "1E", "1F", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "2A", "2B", "2C", "2D", "2E", "2F", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "3A", "3B", "3C", "3D", "3E", "3F"})
+        Me.cboEQ_3213.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18"})
         Me.cboEQ_3213.Location = New System.Drawing.Point(672, 432)
         Me.cboEQ_3213.Name = "cboEQ_3213"
         Me.cboEQ_3213.Size = New System.Drawing.Size(160, 20)
@@ -1044,7 +1044,7 @@ Partial Class frmGw3650
         '
         Me.cboEQ_3214.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboEQ_3214.FormattingEnabled = True
-        Me.cboEQ_3214.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "1A", "1B", "1C", "1D", "1E", "1F", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "2A", "2B", "2C", "2D", "2E", "2F", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "3A", "3B", "3C", "3D", "3E", "3F"})
+        Me.cboEQ_3214.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18"})
         Me.cboEQ_3214.Location = New System.Drawing.Point(12, 462)
         Me.cboEQ_3214.Name = "cboEQ_3214"
         Me.cboEQ_3214.Size = New System.Drawing.Size(160, 20)
@@ -1055,7 +1055,7 @@ Partial Class frmGw3650
         '
         Me.cboEQ_3215.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboEQ_3215.FormattingEnabled = True
-        Me.cboEQ_3215.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "1A", "1B", "1C", "1D", "1E", "1F", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "2A", "2B", "2C", "2D", "2E", "2F", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "3A", "3B", "3C", "3D", "3E", "3F"})
+        Me.cboEQ_3215.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18"})
         Me.cboEQ_3215.Location = New System.Drawing.Point(342, 462)
         Me.cboEQ_3215.Name = "cboEQ_3215"
         Me.cboEQ_3215.Size = New System.Drawing.Size(160, 20)
@@ -1066,7 +1066,7 @@ Partial Class frmGw3650
         '
         Me.cboEQ_3216.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboEQ_3216.FormattingEnabled = True
-        Me.cboEQ_3216.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "1A", "1B", "1C", "1D", "1E", "1F", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "2A", "2B", "2C", "2D", "2E", "2F", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "3A", "3B", "3C", "3D", "3E", "3F"})
+        Me.cboEQ_3216.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18"})
         Me.cboEQ_3216.Location = New System.Drawing.Point(672, 462)
         Me.cboEQ_3216.Name = "cboEQ_3216"
         Me.cboEQ_3216.Size = New System.Drawing.Size(160, 20)
@@ -1077,7 +1077,7 @@ Partial Class frmGw3650
         '
         Me.cboEQ_3217.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboEQ_3217.FormattingEnabled = True
-        Me.cboEQ_3217.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "1A", "1B", "1C", "1D", "1E", "1F", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "2A", "2B", "2C", "2D", "2E", "2F", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "3A", "3B", "3C", "3D", "3E", "3F"})
+        Me.cboEQ_3217.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18"})
         Me.cboEQ_3217.Location = New System.Drawing.Point(12, 492)
         Me.cboEQ_3217.Name = "cboEQ_3217"
         Me.cboEQ_3217.Size = New System.Drawing.Size(160, 20)
@@ -1110,7 +1110,7 @@ Partial Class frmGw3650
         '
         Me.cboEQ_3220.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboEQ_3220.FormattingEnabled = True
-        Me.cboEQ_3220.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "1A", "1B", "1C", "1D", "1E", "1F", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "2A", "2B", "2C", "2D", "2E", "2F", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "3A", "3B", "3C", "3D", "3E", "3F"})
+        Me.cboEQ_3220.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18"})
         Me.cboEQ_3220.Location = New System.Drawing.Point(12, 522)
         Me.cboEQ_3220.Name = "cboEQ_3220"
         Me.cboEQ_3220.Size = New System.Drawing.Size(160, 20)
@@ -1121,7 +1121,7 @@ Partial Class frmGw3650
         '
         Me.cboEQ_3221.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboEQ_3221.FormattingEnabled = True
-        Me.cboEQ_3221.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "1A", "1B", "1C", "1D", "1E", "1F", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "2A", "2B", "2C", "2D", "2E", "2F", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "3A", "3B", "3C", "3D", "3E", "3F"})
+        Me.cboEQ_3221.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18"})
         Me.cboEQ_3221.Location = New System.Drawing.Point(342, 522)
         Me.cboEQ_3221.Name = "cboEQ_3221"
         Me.cboEQ_3221.Size = New System.Drawing.Size(160, 20)
@@ -1132,7 +1132,7 @@ Partial Class frmGw3650
         '
         Me.cboEQ_3222.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboEQ_3222.FormattingEnabled = True
-        Me.cboEQ_3222.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "1A", "1B", "1C", "1D", "1E", "1F", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "2A", "2B", "2C", "2D", "2E", "2F", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "3A", "3B", "3C", "3D", "3E", "3F"})
+        Me.cboEQ_3222.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18"})
         Me.cboEQ_3222.Location = New System.Drawing.Point(672, 522)
         Me.cboEQ_3222.Name = "cboEQ_3222"
         Me.cboEQ_3222.Size = New System.Drawing.Size(160, 20)
@@ -1143,7 +1143,7 @@ Partial Class frmGw3650
         '
         Me.cboEQ_3223.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboEQ_3223.FormattingEnabled = True
-        Me.cboEQ_3223.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "1A", "1B", "1C", "1D", "1E", "1F", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "2A", "2B", "2C", "2D", "2E", "2F", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "3A", "3B", "3C", "3D", "3E", "3F"})
+        Me.cboEQ_3223.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18"})
         Me.cboEQ_3223.Location = New System.Drawing.Point(12, 552)
         Me.cboEQ_3223.Name = "cboEQ_3223"
         Me.cboEQ_3223.Size = New System.Drawing.Size(160, 20)
@@ -1154,7 +1154,7 @@ Partial Class frmGw3650
         '
         Me.cboEQ_3224.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboEQ_3224.FormattingEnabled = True
-        Me.cboEQ_3224.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "1A", "1B", "1C", "1D", "1E", "1F", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "2A", "2B", "2C", "2D", "2E", "2F", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "3A", "3B", "3C", "3D", "3E", "3F"})
+        Me.cboEQ_3224.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18"})
         Me.cboEQ_3224.Location = New System.Drawing.Point(342, 552)
         Me.cboEQ_3224.Name = "cboEQ_3224"
         Me.cboEQ_3224.Size = New System.Drawing.Size(160, 20)
@@ -1187,7 +1187,7 @@ Partial Class frmGw3650
         '
         Me.cboEQ_3227.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboEQ_3227.FormattingEnabled = True
-        Me.cboEQ_3227.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "1A", "1B", "1C", "1D", "1E", "1F", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "2A", "2B", "2C", "2D", "2E", "2F", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "3A", "3B", "3C", "3D", "3E", "3F"})
+        Me.cboEQ_3227.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18"})
         Me.cboEQ_3227.Location = New System.Drawing.Point(342, 582)
         Me.cboEQ_3227.Name = "cboEQ_3227"
         Me.cboEQ_3227.Size = New System.Drawing.Size(160, 20)
@@ -1198,7 +1198,7 @@ Partial Class frmGw3650
         '
         Me.cboEQ_3228.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboEQ_3228.FormattingEnabled = True
-        Me.cboEQ_3228.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "1A", "1B", "1C", "1D", "1E", "1F", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "2A", "2B", "2C", "2D", "2E", "2F", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "3A", "3B", "3C", "3D", "3E", "3F"})
+        Me.cboEQ_3228.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18"})
         Me.cboEQ_3228.Location = New System.Drawing.Point(672, 582)
         Me.cboEQ_3228.Name = "cboEQ_3228"
         Me.cboEQ_3228.Size = New System.Drawing.Size(160, 20)
@@ -1209,7 +1209,7 @@ Partial Class frmGw3650
         '
         Me.cboEQ_3229.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboEQ_3229.FormattingEnabled = True
-        Me.cboEQ_3229.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "1A", "1B", "1C", "1D", "1E", "1F", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "2A", "2B", "2C", "2D", "2E", "2F", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "3A", "3B", "3C", "3D", "3E", "3F"})
+        Me.cboEQ_3229.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18"})
         Me.cboEQ_3229.Location = New System.Drawing.Point(12, 612)
         Me.cboEQ_3229.Name = "cboEQ_3229"
         Me.cboEQ_3229.Size = New System.Drawing.Size(160, 20)
@@ -1220,7 +1220,7 @@ Partial Class frmGw3650
         '
         Me.cboEQ_3230.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboEQ_3230.FormattingEnabled = True
-        Me.cboEQ_3230.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "1A", "1B", "1C", "1D", "1E", "1F", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "2A", "2B", "2C", "2D", "2E", "2F", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "3A", "3B", "3C", "3D", "3E", "3F"})
+        Me.cboEQ_3230.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18"})
         Me.cboEQ_3230.Location = New System.Drawing.Point(342, 612)
         Me.cboEQ_3230.Name = "cboEQ_3230"
         Me.cboEQ_3230.Size = New System.Drawing.Size(160, 20)
@@ -1231,7 +1231,7 @@ Partial Class frmGw3650
         '
         Me.cboEQ_3231.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboEQ_3231.FormattingEnabled = True
-        Me.cboEQ_3231.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "1A", "1B", "1C", "1D", "1E", "1F", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "2A", "2B", "2C", "2D", "2E", "2F", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "3A", "3B", "3C", "3D", "3E", "3F"})
+        Me.cboEQ_3231.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18"})
         Me.cboEQ_3231.Location = New System.Drawing.Point(672, 612)
         Me.cboEQ_3231.Name = "cboEQ_3231"
         Me.cboEQ_3231.Size = New System.Drawing.Size(160, 20)
@@ -1264,7 +1264,7 @@ Partial Class frmGw3650
         '
         Me.cboEQ_3234.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboEQ_3234.FormattingEnabled = True
-        Me.cboEQ_3234.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "1A", "1B", "1C", "1D", "1E", "1F", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "2A", "2B", "2C", "2D", "2E", "2F", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "3A", "3B", "3C", "3D", "3E", "3F"})
+        Me.cboEQ_3234.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18"})
         Me.cboEQ_3234.Location = New System.Drawing.Point(672, 642)
         Me.cboEQ_3234.Name = "cboEQ_3234"
         Me.cboEQ_3234.Size = New System.Drawing.Size(160, 20)
@@ -1275,7 +1275,7 @@ Partial Class frmGw3650
         '
         Me.cboEQ_3235.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboEQ_3235.FormattingEnabled = True
-        Me.cboEQ_3235.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "1A", "1B", "1C", "1D", "1E", "1F", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "2A", "2B", "2C", "2D", "2E", "2F", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "3A", "3B", "3C", "3D", "3E", "3F"})
+        Me.cboEQ_3235.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18"})
         Me.cboEQ_3235.Location = New System.Drawing.Point(12, 672)
         Me.cboEQ_3235.Name = "cboEQ_3235"
         Me.cboEQ_3235.Size = New System.Drawing.Size(160, 20)
@@ -1286,7 +1286,7 @@ Partial Class frmGw3650
         '
         Me.cboEQ_3236.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboEQ_3236.FormattingEnabled = True
-        Me.cboEQ_3236.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "1A", "1B", "1C", "1D", "1E", "1F", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "2A", "2B", "2C", "2D", "2E", "2F", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "3A", "3B", "3C", "3D", "3E", "3F"})
+        Me.cboEQ_3236.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18"})
         Me.cboEQ_3236.Location = New System.Drawing.Point(342, 672)
         Me.cboEQ_3236.Name = "cboEQ_3236"
         Me.cboEQ_3236.Size = New System.Drawing.Size(160, 20)
@@ -1297,7 +1297,7 @@ Partial Class frmGw3650
         '
         Me.cboEQ_3237.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboEQ_3237.FormattingEnabled = True
-        Me.cboEQ_3237.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "1A", "1B", "1C", "1D", "1E", "1F", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "2A", "2B", "2C", "2D", "2E", "2F", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "3A", "3B", "3C", "3D", "3E", "3F"})
+        Me.cboEQ_3237.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18"})
         Me.cboEQ_3237.Location = New System.Drawing.Point(672, 672)
         Me.cboEQ_3237.Name = "cboEQ_3237"
         Me.cboEQ_3237.Size = New System.Drawing.Size(160, 20)
@@ -1308,7 +1308,7 @@ Partial Class frmGw3650
         '
         Me.cboEQ_3238.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboEQ_3238.FormattingEnabled = True
-        Me.cboEQ_3238.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "1A", "1B", "1C", "1D", "1E", "1F", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "2A", "2B", "2C", "2D", "2E", "2F", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "3A", "3B", "3C", "3D", "3E", "3F"})
+        Me.cboEQ_3238.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18"})
         Me.cboEQ_3238.Location = New System.Drawing.Point(12, 702)
         Me.cboEQ_3238.Name = "cboEQ_3238"
         Me.cboEQ_3238.Size = New System.Drawing.Size(160, 20)
@@ -1341,7 +1341,7 @@ Partial Class frmGw3650
         '
         Me.cboEQ_3241.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboEQ_3241.FormattingEnabled = True
-        Me.cboEQ_3241.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "1A", "1B", "1C", "1D", "1E", "1F", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "2A", "2B", "2C", "2D", "2E", "2F", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "3A", "3B", "3C", "3D", "3E", "3F"})
+        Me.cboEQ_3241.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18"})
         Me.cboEQ_3241.Location = New System.Drawing.Point(12, 732)
         Me.cboEQ_3241.Name = "cboEQ_3241"
         Me.cboEQ_3241.Size = New System.Drawing.Size(160, 20)
@@ -1352,7 +1352,7 @@ Partial Class frmGw3650
         '
         Me.cboEQ_3242.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboEQ_3242.FormattingEnabled = True
-        Me.cboEQ_3242.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "1A", "1B", "1C", "1D", "1E", "1F", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "2A", "2B", "2C", "2D", "2E", "2F", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "3A", "3B", "3C", "3D", "3E", "3F"})
+        Me.cboEQ_3242.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18"})
         Me.cboEQ_3242.Location = New System.Drawing.Point(342, 732)
         Me.cboEQ_3242.Name = "cboEQ_3242"
         Me.cboEQ_3242.Size = New System.Drawing.Size(160, 20)
@@ -1363,7 +1363,7 @@ Partial Class frmGw3650
         '
         Me.cboEQ_3243.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboEQ_3243.FormattingEnabled = True
-        Me.cboEQ_3243.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "1A", "1B", "1C", "1D", "1E", "1F", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "2A", "2B", "2C", "2D", "2E", "2F", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "3A", "3B", "3C", "3D", "3E", "3F"})
+        Me.cboEQ_3243.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18"})
         Me.cboEQ_3243.Location = New System.Drawing.Point(672, 732)
         Me.cboEQ_3243.Name = "cboEQ_3243"
         Me.cboEQ_3243.Size = New System.Drawing.Size(160, 20)
@@ -1374,7 +1374,7 @@ Partial Class frmGw3650
         '
         Me.cboEQ_3244.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboEQ_3244.FormattingEnabled = True
-        Me.cboEQ_3244.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "1A", "1B", "1C", "1D", "1E", "1F", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "2A", "2B", "2C", "2D", "2E", "2F", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "3A", "3B", "3C", "3D", "3E", "3F"})
+        Me.cboEQ_3244.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18"})
         Me.cboEQ_3244.Location = New System.Drawing.Point(12, 762)
         Me.cboEQ_3244.Name = "cboEQ_3244"
         Me.cboEQ_3244.Size = New System.Drawing.Size(160, 20)
@@ -1385,7 +1385,7 @@ Partial Class frmGw3650
         '
         Me.cboEQ_3245.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboEQ_3245.FormattingEnabled = True
-        Me.cboEQ_3245.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18", "19", "1A", "1B", "1C", "1D", "1E", "1F", "20", "21", "22", "23", "24", "25", "26", "27", "28", "29", "2A", "2B", "2C", "2D", "2E", "2F", "30", "31", "32", "33", "34", "35", "36", "37", "38", "39", "3A", "3B", "3C", "3D", "3E", "3F"})
+        Me.cboEQ_3245.Items.AddRange(New Object() {"00", "01", "02", "03", "04", "05", "06", "07", "08", "09", "0A", "0B", "0C", "0D", "0E", "0F", "10", "11", "12", "13", "14", "15", "16", "17", "18"})
         Me.cboEQ_3245.Location = New System.Drawing.Point(342, 762)
         Me.cboEQ_3245.Name = "cboEQ_3245"
         Me.cboEQ_3245.Size = New System.Drawing.Size(160, 20)

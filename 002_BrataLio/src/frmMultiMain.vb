@@ -22,8 +22,10 @@ Public Class frmMultiMain
         Select Case iTag
             Case 10100
                 Return frmRadioInfo
-            Case 10200, 10250
+            Case 10200
                 Return frmFskCfg
+            Case 10250
+                Return frmGw3650
             Case 10500, 10505, 10512, 10515
                 Return frmKeyBoard
             Case 10520

@@ -12,7 +12,7 @@ Partial Public Class frmTrainConfig
     ''' Sets the window icon and runs the shared setup routine between the options mask increment
     ''' and decrement, so every step here sits inside the guarded section.
     ''' </summary>
-    Private Sub frmTrainConfig_Load(sender As System.Object, e As System.EventArgs)
+    Private Sub frmTrainConfig_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
         ' Every increment here must be matched by the decrement at the end; a new early exit
         ' between them would leave the mask raised.

@@ -11,8 +11,8 @@ Partial Module modChannel
 
 
     Public arrgiChGrpTotal_ExtGrp_ChNoList() As Integer
-    Public arrgiDgvChInfoBkColorRows() As Integer
-    Public arrgcolorDgvChInfoDefBkColor() As Color
+    Public arrgiDgvChInfoBkColorRows(100) As Integer
+    Public arrgcolorDgvChInfoDefBkColor(100) As Color
 
     ''' <summary>
     ''' Unlocks dealer-code editing when strPsd is six numeric characters equal to characters 4 to 9

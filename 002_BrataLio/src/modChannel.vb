@@ -81,7 +81,7 @@ Partial Module modChannel
     Public giRegionChListName_ExtCnt As Integer
     Public giChGrpTotal_ExtGrp_Cnt As Integer
     Public gbTreeList_Channel_HaveBranch As Boolean
-    Public arrgstrTreeList_Channel_Cfg() As String
+    Public arrgstrTreeList_Channel_Cfg(0) As String
     Public giDgvChInfoBkColorArr As Integer
     Public giDgvChInfoBkColorTmrCnt As Integer
     Public giDgvChInfoBkColorMaxTime As Integer

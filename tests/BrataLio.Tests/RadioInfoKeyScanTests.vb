@@ -1,0 +1,68 @@
+Imports BrataLio
+
+<Collection("Program")>
+Public Class RadioInfoKeyScanTests
+
+    <Fact>
+    Public Sub RadioInfoEditsAreSavedAndShownAfterReopening()
+        Dim frm As frmRadioInfo = Global.BrataLio.My.MyProject.Forms.frmRadioInfo
+        EditSaveAndReopen(Sub()
+                              frm.txtRadioInfo_13.Text = "HELLO 7"
+                              frm.cboRadioInfo_0.SelectedIndex = 13
+                          End Sub)
+        Assert.Equal("HELLO 7", frm.txtRadioInfo_13.Text)
+        Assert.Equal("400.00000 - 470.00000 MHz", frm.cboRadioInfo_0.Text)
+    End Sub
+
+    <Fact>
+    Public Sub ScanEditsAreSavedAndShownAfterReopening()
+        Dim frm As frmScan = Global.BrataLio.My.MyProject.Forms.frmScan
+        Dim bChecked As Boolean
+        EditSaveAndReopen(Sub()
+                              bChecked = Not frm.chkScan_2.Checked
+                              frm.cboScan_1.SelectedIndex = 2
+                              frm.cboScan_12.SelectedIndex = 3
+                              frm.chkScan_2.Checked = bChecked
+                          End Sub)
+        Assert.Equal(2, frm.cboScan_1.SelectedIndex)
+        Assert.Equal(3, frm.cboScan_12.SelectedIndex)
+        Assert.Equal(bChecked, frm.chkScan_2.Checked)
+        Assert.True(frm.cboScan_12.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub KeyLockEditIsSavedAndShownAfterReopening()
+        Dim frm As frmKeyBoard = Global.BrataLio.My.MyProject.Forms.frmKeyBoard
+        EditSaveAndReopen(Sub() frm.cboKeyBoard_20.SelectedIndex = 50)
+        Assert.Equal(50, frm.cboKeyBoard_20.SelectedIndex)
+        Assert.Equal(CByte(55), gbytMcuFlash(giSETMOMDE_ADDR_START + PF_KEY_KEY_LOCK))
+    End Sub
+
+    ''' <summary>
+    ''' Odd key slots read the long-press list, even ones the short list, which differ by code 9
+    ''' at position 2; a slot written with the other list reads back as another function.
+    ''' </summary>
+    <Fact>
+    Public Sub KeySlotsWriteTheCodeOfTheirOwnPressList()
+        Dim frm As frmKeyBoard = Global.BrataLio.My.MyProject.Forms.frmKeyBoard
+        Dim iModel As Integer = gi_RADIO_MODEL
+        Dim bytIdLow As Byte = gbytRadioIdLow_Cfg
+        Try
+            gi_RADIO_MODEL = 187
+            gbytRadioIdLow_Cfg = &H11
+            frm.cboKeyBoard_0.SelectedIndex = 0
+            frm.cboKeyBoard_1.SelectedIndex = 0
+            frm.cboKeyBoard_0.SelectedIndex = 2
+            frm.cboKeyBoard_1.SelectedIndex = 2
+            Assert.Equal(CByte(7), gbytMcuFlash(giSETMOMDE_ADDR_START + 56))
+            Assert.Equal(CByte(9), gbytMcuFlash(giSETMOMDE_ADDR_START + 57))
+            KeyBoardFetchConfig()
+            Assert.Equal(2, frm.cboKeyBoard_0.SelectedIndex)
+            Assert.Equal(2, frm.cboKeyBoard_1.SelectedIndex)
+        Finally
+            gi_RADIO_MODEL = iModel
+            gbytRadioIdLow_Cfg = bytIdLow
+        End Try
+    End Sub
+
+End Class
