@@ -218,7 +218,7 @@ Label_ErrSub:
         If My.Computer.FileSystem.FileExists(Application.StartupPath & "\" & strFontFileName) = False Then ShowUpdateStatus("字模文件不存在: " & strFontFileName) : Return False
         ' The session is reset and the device selected before the range count is checked.
         RdWrGrpAddrOp_ClrBuf()
-        DeviceInfo.SelectDevice(1)
+        SelectDevice(1)
 
         labLine = "Err:2"
         If RdWrGrpAddrOp_GetRdWrTotalAddr() = 0 Then ShowUpdateStatus("字模的写入地址未设置!") : Return False

@@ -48,6 +48,12 @@ Partial Class frmAdj4816
     Friend WithEvents GroupBox9 As System.Windows.Forms.GroupBox
     Friend WithEvents radSs_ChtFont As System.Windows.Forms.RadioButton
     Friend WithEvents radSs_ChsFont As System.Windows.Forms.RadioButton
+    Friend WithEvents radSs_ChsFont_16 As System.Windows.Forms.RadioButton
+    Friend WithEvents radSs_ChtFont_16 As System.Windows.Forms.RadioButton
+    Friend WithEvents radSs_ChsFont_14 As System.Windows.Forms.RadioButton
+    Friend WithEvents radSs_ChtFont_14 As System.Windows.Forms.RadioButton
+    Friend WithEvents radSs_ChsFont_24 As System.Windows.Forms.RadioButton
+    Friend WithEvents radSs_ChtFont_24 As System.Windows.Forms.RadioButton
     Friend WithEvents Label483 As System.Windows.Forms.Label
     Friend WithEvents cboAdj4819_RxVol_Narrow_Dac12_DeNoise As System.Windows.Forms.ComboBox
 End Class

@@ -1652,4 +1652,38 @@ ErrHandler:
         Return False
     End Function
 
+    ''' <summary>
+    ''' Picks what the next write to the radio carries. Device 1 is the Chinese font: the font file of
+    ''' the sort chosen on frmAdj4816 (GetSelectedFontSort, GetFontFileName) goes into the Unicode
+    ''' glyph area giADDR_FIR_ZM_UNICODE to giADDR_LAST_ZM_UNICODE, cut at its end as FetchChsZm1616
+    ''' does, and that area is queued for the write. Another device queues nothing. Returns False
+    ''' when the file can't be read.
+    ''' </summary>
+    Public Function SelectDevice(ByVal iDevice As Integer) As Boolean
+        Dim i As Integer
+        Dim bytZm() As Byte
+
+        On Error GoTo Err_
+
+        If iDevice = 1 Then
+            bytZm = My.Computer.FileSystem.ReadAllBytes(Application.StartupPath & "\" & GetFontFileName(GetSelectedFontSort()))
+            For i = 0 To bytZm.Count - 1
+                If (giADDR_FIR_ZM_UNICODE + i > giADDR_LAST_ZM_UNICODE) Then
+                    Exit For
+                End If
+                If (giADDR_FIR_ZM_UNICODE + i < MCU_FLASH_CNT) Then
+                    gbytMcuFlash(giADDR_FIR_ZM_UNICODE + i) = bytZm(i)
+                Else
+                    gbytMcuFlash_Extern(giADDR_FIR_ZM_UNICODE + i) = bytZm(i)
+                End If
+            Next i
+            RdWrGrpAddrOp_SetAddr(giADDR_FIR_ZM_UNICODE, giADDR_LAST_ZM_UNICODE)
+        End If
+
+        Return True
+Err_:
+        ShowErr("modRwCom->SelectDevice")
+        Return False
+    End Function
+
 End Module

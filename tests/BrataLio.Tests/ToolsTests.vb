@@ -183,4 +183,36 @@ Public Class ToolsTests
         Assert.Equal(Enumerable.Range(1, 16).Select(Function(i) CByte(i)).Concat({CByte(&HF0), CByte(&HE0)}), gbytMcuFlash.Skip(&H12000).Take(18))
     End Sub
 
+    ''' <summary>
+    ''' The font screen's upgrade puts the font file of the sort chosen in the settings (Chs_14: its
+    ''' .lll file) into the Unicode glyph area that the settings place, for the write to the radio.
+    ''' (The write itself needs frmPcCom's serial port, which Mono can't make yet: its designer sets
+    ''' ParityReplace, which Mono does not implement.)
+    ''' </summary>
+    <Fact>
+    Public Sub FontFileOfTheChosenSortGoesIntoTheGlyphArea()
+        Dim strStart As String = Application.StartupPath
+        Dim arrbytFont(1023) As Byte
+        For i As Integer = 0 To 1023
+            arrbytFont(i) = CByte((i * 7 + 3) Mod 256)
+        Next
+        File.WriteAllBytes(Path.Combine(strStart, "TORDAVIK_Chs_1414.lll"), arrbytFont)
+        WriteIni("Soft_Cfg", "DefChsChtFont", "Chs_14")
+        WriteIni("Soft_Cfg", "CHS_CHAR_UNICODE_ADDR_FIR", "00100000")
+        WriteIni("Soft_Cfg", "CHS_CHAR_UNICODE_ADDR_LAST", "001003FF")
+        Try
+            Dim frm As frmUpdateChsZimo = Global.BrataLio.My.MyProject.Forms.frmUpdateChsZimo
+            frm.Show()
+            Assert.True(Global.BrataLio.My.MyProject.Forms.frmAdj4816.radSs_ChsFont_14.Checked)
+
+            frm.UpgradeButton.PerformClick()
+            frm.Hide()
+
+            Assert.Equal(arrbytFont, gbytMcuFlash.Skip(&H100000).Take(1024))
+            Assert.Equal(1024, RdWrGrpAddrOp_GetRdWrTotalAddr())
+        Finally
+            File.Delete(Path.Combine(strStart, "TORDAVIK_Chs_1414.lll"))
+        End Try
+    End Sub
+
 End Class
