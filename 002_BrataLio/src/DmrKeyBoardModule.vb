@@ -8,6 +8,10 @@ Module DmrKeyBoardModule
     Public UnusedCounterA As Integer
     Public UnusedCounterB As Integer
     Public UnusedCounterC As Integer
+    ' Tops and heights of the key group boxes of an external key set (gstrKeySort "KEY_SORT_..."),
+    ' beside the group captions in arrgstrKeyName_ExtList; 0 keeps the default.
+    Public arrgiKeyGrbTop_ExtList(9) As Integer
+    Public arrgiKeyGrbHeight_ExtList(5) As Integer
 
     Public Const DMRPF_KEY_OFF As Integer = 0
     Public Const DMRPF_KEY_SCAN As Integer = 3
@@ -122,7 +126,7 @@ Module DmrKeyBoardModule
 
     ''' <summary>
     ''' GetKeyFuncName finds a code's position in this array and reads
-    ''' ChannelParameters.KeyFuncNames at the same position. Any reorder or insert here must be
+    ''' arrgstrKeyFuncName at the same position. Any reorder or insert here must be
     ''' matched in KeyFuncNames, or keys show the wrong names.
     ''' </summary>
     Public KeyFuncCodesMirror As Byte() = New Byte() {DMRPF_KEY_OFF, DMRPF_KEY_SCAN, DMRPF_KEY_VOX, DMRPF_KEY_SQUELCH_OFF, DMRPF_KEY_SQLOFF_MOM, DMRPF_KEY_PWR_LEVEL_ADJ, DMRPF_KEY_EMERGENCY_ALARM, DMRPF_KEY_CH_INC, DMRPF_KEY_CH_DEC, DMRPF_KEY_AN_CH, DMRPF_KEY_LAMP, DMRPF_KEY_ROGER, DMRPF_KEY_LCD_SHOW, DMRPF_KEY_BAT_SHOW, DMRPF_KEY_ZONE, DMRPF_KEY_KEY_LOCK, DMRPF_KEY_SCR, DMRPF_KEY_SIGLE_CALL,
@@ -478,32 +482,32 @@ L0:
         ProgramOptMask_Inc()
 
         ' Option Compare Text is on, so this prefix test ignores case. The lists, group layout and
-        ' visibility driven by ChannelParameters apply only when ContactNameC starts with
+        ' visibility driven by the external key set apply only when gstrKeySort starts with
         ' "KEY_SORT_".
         If gstrKeySort = "KEY_SORT_000" Or Mid(gstrKeySort, 1, 9) = "KEY_SORT_" Then
-            If ChannelParameters.ContactGroupIndex >= 1 Then
+            If giKeyCount >= 1 Then
 
-                If ChannelParameters.GroupTitles(0) <> "" Then
+                If arrgstrKeyName_ExtList(0) <> "" Then
                     frmDmrKeyBoard.grbDmrKeyBoard_0.Visible = True
                 End If
 
-                If ChannelParameters.GroupTitles(1) <> "" Then
+                If arrgstrKeyName_ExtList(1) <> "" Then
                     frmDmrKeyBoard.grbDmrKeyBoard_1.Visible = True
                 End If
 
-                If ChannelParameters.GroupTitles(2) <> "" Then
+                If arrgstrKeyName_ExtList(2) <> "" Then
                     frmDmrKeyBoard.grbDmrKeyBoard_2.Visible = True
                 End If
 
-                If ChannelParameters.GroupTitles(3) <> "" Then
+                If arrgstrKeyName_ExtList(3) <> "" Then
                     frmDmrKeyBoard.grbDmrKeyBoard_3.Visible = True
                 End If
 
-                If ChannelParameters.GroupTitles(4) <> "" Then
+                If arrgstrKeyName_ExtList(4) <> "" Then
                     frmDmrKeyBoard.grbDmrKeyBoard_4.Visible = True
                 End If
 
-                If ChannelParameters.GroupTitles(5) <> "" Then
+                If arrgstrKeyName_ExtList(5) <> "" Then
                     frmDmrKeyBoard.grbDmrKeyBoard_5.Visible = True
                 End If
 
@@ -512,7 +516,7 @@ L0:
         ' Valid stored values are 5..199, because the combo below lists exactly those 195 values.
         ' Anything outside is reset: to 19 when channel priority is on, and to 39 otherwise. Both
         ' defaults display as 2.00: (19+1)/10 and (39+1)/20.
-        If ChannelParameters.EnableChannelPriority Then
+        If EnableChannelPriority Then
             ' DMRPF_KEY_KEY_LOCK is used here as a byte offset into the key table, not as a
             ' function code. With the default base the byte sits at 0x84000 + 64 = 0x84040.
             If gbytMcuFlash(KeyTableBaseAddress + DMRPF_KEY_KEY_LOCK) < 5 Then
@@ -545,7 +549,7 @@ L0:
         ' first argument and odd-numbered ones pass 1.
         ikey_addr = KeyTableBaseAddress + &H38
         ikeyoff = CountKeyFuncItems(0, gbytMcuFlash(ikey_addr), ikey_addr, 0, 0)
-        ' This guards against a KeySetList that has more eligible rows than the combo holds items,
+        ' This guards against an arrgiKeyCfg that has more eligible rows than the combo holds items,
         ' so SelectedIndex is never set out of range.
         If ikeyoff >= frmDmrKeyBoard.cboDmrKeyBoard_0.Items.Count Then
             ikeyoff = 0
@@ -673,7 +677,7 @@ L0:
     End Function
 
     ''' <summary>
-    ''' Returns the position of iKeyDat among the KeySetList rows eligible for this press kind. A
+    ''' Returns the position of iKeyDat among the arrgiKeyCfg rows eligible for this press kind. A
     ''' row is eligible when column 1 is 1 or 3 for iShortLong 0, and 2 or 3 for iShortLong 1.
     ''' Example: masks [1,2,3,1] with codes [3,7,8,9] give code 9 index 2 for iShortLong 0, and code
     ''' 8 index 1 for iShortLong 1. The result is 0 when the code is not found or the layout is not
@@ -685,18 +689,18 @@ L0:
             iKeyIndex = 0
             Dim i As Integer
             Dim find_ikeyindex As Boolean = False
-            For i = 0 To ChannelParameters.KeySetList.GetLength(0) - 1
+            For i = 0 To arrgiKeyCfg.GetLength(0) - 1
 
                 ' The match test runs before the counter is bumped. That way iKeyIndex equals the
                 ' number of eligible rows before the match, which is the same numbering
                 ' FillKeyBoardControls gives the combo items.
                 If iShortLong = 0 Then
-                    If ChannelParameters.KeySetList(i, 0) = iKeyDat And (ChannelParameters.KeySetList(i, 1) = 1 Or ChannelParameters.KeySetList(i, 1) = 3) Then
+                    If arrgiKeyCfg(i, 0) = iKeyDat And (arrgiKeyCfg(i, 1) = 1 Or arrgiKeyCfg(i, 1) = 3) Then
                         find_ikeyindex = True
                         Exit For
                     End If
                 ElseIf iShortLong = 1 Then
-                    If ChannelParameters.KeySetList(i, 0) = iKeyDat And (ChannelParameters.KeySetList(i, 1) = 2 Or ChannelParameters.KeySetList(i, 1) = 3) Then
+                    If arrgiKeyCfg(i, 0) = iKeyDat And (arrgiKeyCfg(i, 1) = 2 Or arrgiKeyCfg(i, 1) = 3) Then
                         find_ikeyindex = True
                         Exit For
                     End If
@@ -704,11 +708,11 @@ L0:
 
                 ' Rows whose mask does not fit this press kind are skipped and not counted, even
                 ' if their code matches.
-                If iShortLong = 0 And ChannelParameters.KeySetList(i, 1) = 1 Then
+                If iShortLong = 0 And arrgiKeyCfg(i, 1) = 1 Then
                     iKeyIndex += 1
-                ElseIf iShortLong = 1 And ChannelParameters.KeySetList(i, 1) = 2 Then
+                ElseIf iShortLong = 1 And arrgiKeyCfg(i, 1) = 2 Then
                     iKeyIndex += 1
-                ElseIf ChannelParameters.KeySetList(i, 1) = 3 Then
+                ElseIf arrgiKeyCfg(i, 1) = 3 Then
                     iKeyIndex += 1
                 End If
             Next
@@ -732,24 +736,24 @@ L0:
             Dim i As Integer
             iKeyIndex = 0
             Dim fifrmount As Integer = 0
-            For i = 0 To ChannelParameters.KeySetList.GetLength(0) - 1
-                If iShortLong = 0 And ChannelParameters.KeySetList(i, 1) = 1 Then
+            For i = 0 To arrgiKeyCfg.GetLength(0) - 1
+                If iShortLong = 0 And arrgiKeyCfg(i, 1) = 1 Then
                     If iIndex = fifrmount Then
-                        iKeyIndex = ChannelParameters.KeySetList(i, 0)
+                        iKeyIndex = arrgiKeyCfg(i, 0)
                         Exit For
                     Else
                         fifrmount += 1
                     End If
-                ElseIf iShortLong = 1 And ChannelParameters.KeySetList(i, 1) = 2 Then
+                ElseIf iShortLong = 1 And arrgiKeyCfg(i, 1) = 2 Then
                     If iIndex = fifrmount Then
-                        iKeyIndex = ChannelParameters.KeySetList(i, 0)
+                        iKeyIndex = arrgiKeyCfg(i, 0)
                         Exit For
                     Else
                         fifrmount += 1
                     End If
-                ElseIf ChannelParameters.KeySetList(i, 1) = 3 Then
+                ElseIf arrgiKeyCfg(i, 1) = 3 Then
                     If iIndex = fifrmount Then
-                        iKeyIndex = ChannelParameters.KeySetList(i, 0)
+                        iKeyIndex = arrgiKeyCfg(i, 0)
                         Exit For
                     Else
                         fifrmount += 1
@@ -793,7 +797,7 @@ L0:
         frmDmrKeyBoard.grbDmrKeyBoard_4.Text = mstrSoftFace(1395) & "5"
         frmDmrKeyBoard.grbDmrKeyBoard_5.Text = mstrSoftFace(1395) & "6"
         If gstrKeySort = "KEY_SORT_000" Or Mid(gstrKeySort, 1, 9) = "KEY_SORT_" Then
-            ' Default group tops are 100..1000 in steps of 100. Any GroupTops entry above 0
+            ' Default group tops are 100..1000 in steps of 100. Any arrgiKeyGrbTop_ExtList entry above 0
             ' replaces its default, and only the first six are applied to group boxes.
             aiYMargin(0) = 100
             aiYMargin(1) = 200
@@ -806,61 +810,61 @@ L0:
             aiYMargin(8) = 900
             aiYMargin(9) = 1000
             For i = 0 To aiYMargin.Count - 1
-                If ChannelParameters.GroupTops(i) > 0 Then
-                    aiYMargin(i) = ChannelParameters.GroupTops(i)
+                If arrgiKeyGrbTop_ExtList(i) > 0 Then
+                    aiYMargin(i) = arrgiKeyGrbTop_ExtList(i)
                 End If
             Next
             ''(0)
-            If IsNumeric(ChannelParameters.GroupTitles(0)) Then
-                ' A numeric GroupTitles entry is a StringTable id for the group caption. A
+            If IsNumeric(arrgstrKeyName_ExtList(0)) Then
+                ' A numeric arrgstrKeyName_ExtList entry is a StringTable id for the group caption. A
                 ' non-numeric one leaves the caption, position and height unchanged.
-                frmDmrKeyBoard.grbDmrKeyBoard_0.Text = mstrSoftFace(CInt(ChannelParameters.GroupTitles(0)))
+                frmDmrKeyBoard.grbDmrKeyBoard_0.Text = mstrSoftFace(CInt(arrgstrKeyName_ExtList(0)))
                 frmDmrKeyBoard.grbDmrKeyBoard_0.Location = New Point(frmDmrKeyBoard.grbDmrKeyBoard_0.Location.X, aiYMargin(0))
-                If ChannelParameters.GroupHeights(0) > 0 Then
-                    frmDmrKeyBoard.grbDmrKeyBoard_0.Height = ChannelParameters.GroupHeights(0)
+                If arrgiKeyGrbHeight_ExtList(0) > 0 Then
+                    frmDmrKeyBoard.grbDmrKeyBoard_0.Height = arrgiKeyGrbHeight_ExtList(0)
                 End If
 
             End If
             ''(1)
-            If IsNumeric(ChannelParameters.GroupTitles(1)) Then
-                frmDmrKeyBoard.grbDmrKeyBoard_1.Text = mstrSoftFace(CInt(ChannelParameters.GroupTitles(1)))
+            If IsNumeric(arrgstrKeyName_ExtList(1)) Then
+                frmDmrKeyBoard.grbDmrKeyBoard_1.Text = mstrSoftFace(CInt(arrgstrKeyName_ExtList(1)))
                 frmDmrKeyBoard.grbDmrKeyBoard_1.Location = New Point(frmDmrKeyBoard.grbDmrKeyBoard_1.Location.X, aiYMargin(1))
-                If ChannelParameters.GroupHeights(1) > 0 Then
-                    frmDmrKeyBoard.grbDmrKeyBoard_1.Height = ChannelParameters.GroupHeights(1)
+                If arrgiKeyGrbHeight_ExtList(1) > 0 Then
+                    frmDmrKeyBoard.grbDmrKeyBoard_1.Height = arrgiKeyGrbHeight_ExtList(1)
                 End If
             End If
             ''(2)
-            If IsNumeric(ChannelParameters.GroupTitles(2)) Then
-                frmDmrKeyBoard.grbDmrKeyBoard_2.Text = mstrSoftFace(CInt(ChannelParameters.GroupTitles(2)))
+            If IsNumeric(arrgstrKeyName_ExtList(2)) Then
+                frmDmrKeyBoard.grbDmrKeyBoard_2.Text = mstrSoftFace(CInt(arrgstrKeyName_ExtList(2)))
                 frmDmrKeyBoard.grbDmrKeyBoard_2.Location = New Point(frmDmrKeyBoard.grbDmrKeyBoard_2.Location.X, aiYMargin(2))
-                If ChannelParameters.GroupHeights(2) > 0 Then
-                    frmDmrKeyBoard.grbDmrKeyBoard_2.Height = ChannelParameters.GroupHeights(2)
+                If arrgiKeyGrbHeight_ExtList(2) > 0 Then
+                    frmDmrKeyBoard.grbDmrKeyBoard_2.Height = arrgiKeyGrbHeight_ExtList(2)
                 End If
             End If
             ''(3)
-            If IsNumeric(ChannelParameters.GroupTitles(3)) Then
-                frmDmrKeyBoard.grbDmrKeyBoard_3.Text = mstrSoftFace(CInt(ChannelParameters.GroupTitles(3)))
+            If IsNumeric(arrgstrKeyName_ExtList(3)) Then
+                frmDmrKeyBoard.grbDmrKeyBoard_3.Text = mstrSoftFace(CInt(arrgstrKeyName_ExtList(3)))
                 frmDmrKeyBoard.grbDmrKeyBoard_3.Location = New Point(frmDmrKeyBoard.grbDmrKeyBoard_3.Location.X, aiYMargin(3))
-                If ChannelParameters.GroupHeights(3) > 0 Then
-                    frmDmrKeyBoard.grbDmrKeyBoard_3.Height = ChannelParameters.GroupHeights(3)
+                If arrgiKeyGrbHeight_ExtList(3) > 0 Then
+                    frmDmrKeyBoard.grbDmrKeyBoard_3.Height = arrgiKeyGrbHeight_ExtList(3)
                 End If
 
             End If
             ''(4)
-            If IsNumeric(ChannelParameters.GroupTitles(4)) Then
-                frmDmrKeyBoard.grbDmrKeyBoard_4.Text = mstrSoftFace(CInt(ChannelParameters.GroupTitles(4)))
+            If IsNumeric(arrgstrKeyName_ExtList(4)) Then
+                frmDmrKeyBoard.grbDmrKeyBoard_4.Text = mstrSoftFace(CInt(arrgstrKeyName_ExtList(4)))
                 frmDmrKeyBoard.grbDmrKeyBoard_4.Location = New Point(frmDmrKeyBoard.grbDmrKeyBoard_4.Location.X, aiYMargin(4))
-                If ChannelParameters.GroupHeights(4) > 0 Then
-                    frmDmrKeyBoard.grbDmrKeyBoard_4.Height = ChannelParameters.GroupHeights(4)
+                If arrgiKeyGrbHeight_ExtList(4) > 0 Then
+                    frmDmrKeyBoard.grbDmrKeyBoard_4.Height = arrgiKeyGrbHeight_ExtList(4)
                 End If
 
             End If
             ''(5)
-            If IsNumeric(ChannelParameters.GroupTitles(5)) Then
-                frmDmrKeyBoard.grbDmrKeyBoard_5.Text = mstrSoftFace(CInt(ChannelParameters.GroupTitles(5)))
+            If IsNumeric(arrgstrKeyName_ExtList(5)) Then
+                frmDmrKeyBoard.grbDmrKeyBoard_5.Text = mstrSoftFace(CInt(arrgstrKeyName_ExtList(5)))
                 frmDmrKeyBoard.grbDmrKeyBoard_5.Location = New Point(frmDmrKeyBoard.grbDmrKeyBoard_5.Location.X, aiYMargin(5))
-                If ChannelParameters.GroupHeights(5) > 0 Then
-                    frmDmrKeyBoard.grbDmrKeyBoard_5.Height = ChannelParameters.GroupHeights(5)
+                If arrgiKeyGrbHeight_ExtList(5) > 0 Then
+                    frmDmrKeyBoard.grbDmrKeyBoard_5.Height = arrgiKeyGrbHeight_ExtList(5)
                 End If
             End If
         End If
@@ -892,7 +896,7 @@ L0:
         frmDmrKeyBoard.cboDmrKeyBoard_20.Items.Clear()
         ' Item i-5 shows (i+1)/10 or (i+1)/20 depending on channel priority. This must mirror the
         ' minus-5 mapping in LoadKeyAssignments.
-        If ChannelParameters.EnableChannelPriority Then
+        If EnableChannelPriority Then
             For i = 5 To 199
                 frmDmrKeyBoard.cboDmrKeyBoard_20.Items.Add(Format((i + 1) / 10, "0.00"))
             Next
@@ -904,9 +908,9 @@ L0:
         frmDmrKeyBoard.cboDmrKeyBoard_20.EndUpdate()
 
         If gstrKeySort = "KEY_SORT_000" Or Mid(gstrKeySort, 1, 9) = "KEY_SORT_" Then
-            ' Key combos are rebuilt only for ContactGroupIndex 1..6. Otherwise they keep whatever
+            ' Key combos are rebuilt only for giKeyCount 1..6. Otherwise they keep whatever
             ' items they already hold.
-            If 0 < ChannelParameters.ContactGroupIndex And ChannelParameters.ContactGroupIndex <= 6 Then
+            If 0 < giKeyCount And giKeyCount <= 6 Then
                 Dim acboDmrKeyBoard(11) As ComboBox
                 acboDmrKeyBoard(0) = frmDmrKeyBoard.cboDmrKeyBoard_0
                 acboDmrKeyBoard(1) = frmDmrKeyBoard.cboDmrKeyBoard_1
@@ -945,27 +949,27 @@ L0:
                         churugzugz = True
                     End If
                     Dim ikeyadd As Integer = 0
-                    For i = 0 To ChannelParameters.KeySetList.GetLength(0) - 1
+                    For i = 0 To arrgiKeyCfg.GetLength(0) - 1
                         Dim bcommit As Boolean = False
-                        If churugzugz = False And ChannelParameters.KeySetList(i, 1) = 1 Then
+                        If churugzugz = False And arrgiKeyCfg(i, 1) = 1 Then
                             bcommit = True
-                        ElseIf churugzugz = True And ChannelParameters.KeySetList(i, 1) = 2 Then
+                        ElseIf churugzugz = True And arrgiKeyCfg(i, 1) = 2 Then
                             bcommit = True
-                        ElseIf ChannelParameters.KeySetList(i, 1) = 3 Then
+                        ElseIf arrgiKeyCfg(i, 1) = 3 Then
                             bcommit = True
                         End If
                         If bcommit = True Then
                             ' The numeric prefix ikeyadd counts only the rows added to this combo.
                             ' It therefore equals the index CountKeyFuncItems returns for that
                             ' code.
-                            acboDmrKeyBoard(ikey).Items.Add(FormatString_Left(CStr(ikeyadd), " ", 2) & ": " & GetKeyFuncName(ChannelParameters.KeySetList(i, 0)))
+                            acboDmrKeyBoard(ikey).Items.Add(FormatString_Left(CStr(ikeyadd), " ", 2) & ": " & GetKeyFuncName(arrgiKeyCfg(i, 0)))
                             ikeyadd += 1
                         End If
                     Next
                     ' Key ikey reads character 2 + ikey*3 of ContactNameE (1-based): key 0 reads
                     ' character 2, key 1 reads 5, and key 11 reads 35. "0" disables the combo, "1"
                     ' leaves it as is, and "2" hides it with its label.
-                    Select Case Mid(ChannelParameters.ContactNameE, 2 + ikey * 3, 1)
+                    Select Case Mid(ContactNameE, 2 + ikey * 3, 1)
                         Case "0"
                             acboDmrKeyBoard(ikey).Enabled = False
                         Case "1"

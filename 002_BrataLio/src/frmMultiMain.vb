@@ -62,6 +62,8 @@ Public Class frmMultiMain
                 Return frmDmrScanList
             Case 30040
                 Return frmDmrRxGroups
+            Case 30050
+                Return frmDmrDigContacts
             Case 30060
                 Return frmDmrRadioIdList
             Case 30070
@@ -88,6 +90,10 @@ Public Class frmMultiMain
                 Return frmDmrConfig
             Case 30200
                 Return frmDmrFskCfg
+            Case 30210
+                Return frmDmrKeyBoard
+            Case 30220
+                Return frmDmrMsg
             Case 30300
                 Return frmDmrSmCfg
             Case 30310

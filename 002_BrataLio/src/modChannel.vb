@@ -49,6 +49,8 @@ Partial Module modChannel
     Public gbNoDisplayVoiceChs As Boolean
     Public gstrMcuSort As String
     Public ContactNameB As String
+    Public ContactNameE As String
+    Public EnableChannelPriority As Boolean
     Public StartupMessage As String
     Public ChannelRestoreText As String
     Public IntroTextLine As String

@@ -64,4 +64,41 @@ Public Class DmrPart2Tests
         Assert.Equal("1234", frm.txtDmrFskCfg_1.Text)
     End Sub
 
+    ''' <summary>
+    ''' EditSaveAndReopen with the DMR extension switched on ([DMR_ExtSet] DMR_Func), then the screen's Load.
+    ''' </summary>
+    Private Shared Sub DmrEditSaveAndReopen(ByVal frmScreen As Form, ByVal edit As Action)
+        WriteIni("DMR_ExtSet", "DMR_Func", "True")
+        Try
+            EditSaveAndReopen(edit)
+            RaiseLoad(frmScreen)
+        Finally
+            WriteIni("DMR_ExtSet", "DMR_Func", "False")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ContactsKeysAndMessagesOpenFromTheDmrTree()
+        Dim frm As frmMultiMain = MainWindowWithDmr()
+        ClickNode(frm, 30050)
+        Assert.Contains(Global.BrataLio.My.MyProject.Forms.frmDmrDigContacts, frm.MdiChildren)
+        ClickNode(frm, 30210)
+        Assert.Contains(Global.BrataLio.My.MyProject.Forms.frmDmrKeyBoard, frm.MdiChildren)
+        ClickNode(frm, 30220)
+        Assert.Contains(Global.BrataLio.My.MyProject.Forms.frmDmrMsg, frm.MdiChildren)
+    End Sub
+
+    <Fact>
+    Public Sub MessageAddedOnTheScreenShowsAfterReopening()
+        Dim frm As frmDmrMsg = Global.BrataLio.My.MyProject.Forms.frmDmrMsg
+        DmrEditSaveAndReopen(frm, Sub()
+                                      RaiseLoad(frm)
+                                      GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.btnDmrMsg_0001, {EventArgs.Empty})
+                                      frm.txtDmrMsg_1000.Text = "CALL BASE"
+                                      DmrMessageModule.OnGridKeyDown(frm.txtDmrMsg_1000, New KeyEventArgs(Keys.Enter))
+                                  End Sub)
+        Assert.Equal(1, DmrMessageModule.GetMessageCount())
+        Assert.Equal("CALL BASE", CStr(frm.dgvDmrMsg_0000.Item(0, 0).Value))
+    End Sub
+
 End Class

@@ -127,4 +127,44 @@ Public Class DmrScreenTests
         Assert.Equal(strShown, GridText(frm.dgvRadioIdList_0000))
     End Sub
 
+    <Fact>
+    Public Sub ChannelPutIntoANewScanListShowsAfterReopening()
+        Dim frm As frmDmrScanList = Global.BrataLio.My.MyProject.Forms.frmDmrScanList
+        Dim strEmpty As String = ""
+        Dim strShown As String = ""
+        DmrEditSaveAndReopen(frm, "Activated", Sub()
+                                                   ' A new list takes the first channel as its member, so the second one stays in the pool.
+                                                   AddChannel()
+                                                   AddChannel()
+                                                   Raise(frm, "Load")
+                                                   Click(frm.btnDmrScanList_0000)
+                                                   strEmpty = GridText(frm.dgvDmrScanList_0001)
+                                                   frm.dgvDmrScanList_0002.CurrentCell = frm.dgvDmrScanList_0002.Item(0, 0)
+                                                   Click(frm.btnDmrScanList_0003)
+                                                   strShown = GridText(frm.dgvDmrScanList_0001)
+                                               End Sub)
+        Assert.NotEqual(strEmpty, strShown)
+        Assert.Equal(strShown, GridText(frm.dgvDmrScanList_0001))
+    End Sub
+
+    <Fact>
+    Public Sub ReceiveGroupWithAGroupContactShowsAfterReopening()
+        Dim frm As frmDmrRxGroups = Global.BrataLio.My.MyProject.Forms.frmDmrRxGroups
+        Dim strEmpty As String = ""
+        Dim strShown As String = ""
+        DmrEditSaveAndReopen(frm, "Activated", Sub()
+                                                   ' A new group takes the first group contact as its member, so the second one stays in the pool.
+                                                   AddGroupContact()
+                                                   AddGroupContact()
+                                                   Raise(frm, "Load")
+                                                   Click(frm.btnDmrRxGroups_0000)
+                                                   strEmpty = GridText(frm.dgvDmrRxGroups_0001)
+                                                   frm.dgvDmrRxGroups_0002.CurrentCell = frm.dgvDmrRxGroups_0002.Item(0, 0)
+                                                   Click(frm.btnDmrRxGroups_0007)
+                                                   strShown = GridText(frm.dgvDmrRxGroups_0000) & GridText(frm.dgvDmrRxGroups_0001)
+                                               End Sub)
+        Assert.NotEqual(strEmpty, GridText(frm.dgvDmrRxGroups_0001))
+        Assert.Equal(strShown, GridText(frm.dgvDmrRxGroups_0000) & GridText(frm.dgvDmrRxGroups_0001))
+    End Sub
+
 End Class
