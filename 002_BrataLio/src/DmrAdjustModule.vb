@@ -115,7 +115,7 @@ Module DmrAdjustModule
     End Sub
 
     Private Sub OnSelfTestClick(ByVal sender As Object, ByVal e As EventArgs)
-        AppendLog(ResourceStrings.Texts(3871) & ": " & RunSelfTest())
+        AppendLog(mstrSoftFace(3871) & ": " & RunSelfTest())
     End Sub
 
     Private Sub OnClearLogClick(ByVal sender As Object, ByVal e As EventArgs)
@@ -206,7 +206,7 @@ L0:
         ' During a download only 0x0403, the command EnterBootMode and ExitBootMode send, may go
         ' out, so other commands cannot interleave with the block transfer.
         If IsProgramming AndAlso iCmd <> &H403 Then
-            AppendDownloadLog(ResourceStrings.Texts(4061))
+            AppendDownloadLog(mstrSoftFace(4061))
             Return False
         End If
         If Not EnsurePortReady() Then
@@ -244,14 +244,14 @@ L0:
         Dim bytDat(1) As Byte
         ' bytDat is only a placeholder; a count of 0 sends no parameter bytes.
         If SendAa57(&H407, bytDat, 0) Then
-            AppendLog(ResourceStrings.Texts(3844) & " → 0x0407")
+            AppendLog(mstrSoftFace(3844) & " → 0x0407")
         End If
     End Sub
 
     Private Sub OnCmd0408Click(ByVal sender As Object, ByVal e As EventArgs)
         Dim bytDat(1) As Byte
         If SendAa57(&H408, bytDat, 0) Then
-            AppendLog(ResourceStrings.Texts(3845) & " → 0x0408(约250ms, 应答慢属正常)")
+            AppendLog(mstrSoftFace(3845) & " → 0x0408(约250ms, 应答慢属正常)")
         End If
     End Sub
 
@@ -296,15 +296,15 @@ L0:
         Dim iCnt As Integer
         Select Case BuildFrequencyFrame(My.Forms.frmDmrAdj.txtDmrAdj_0000.Text, Convert.ToInt32(My.Forms.frmDmrAdj.nudDmrAdj_0000.Value), My.Forms.frmDmrAdj.cboDmrAdj_0000.SelectedIndex, bytDat, iCnt)
             Case 1
-                ShowHint(ResourceStrings.Texts(4014), -1)
+                ShowHint(mstrSoftFace(4014), -1)
             Case 2
-                ShowHint(ResourceStrings.Texts(4015), -1)
+                ShowHint(mstrSoftFace(4015), -1)
             Case 3
-                ShowHint(ResourceStrings.Texts(4016), -1)
+                ShowHint(mstrSoftFace(4016), -1)
             Case Else
                 If SendAa57(&H405, bytDat, iCnt) Then
-                    ShowHint(ResourceStrings.Texts(3944), -1)
-                    AppendLog(ResourceStrings.Texts(3843) & " → 0x0405 " & ResourceStrings.Texts(3837) & "=" & ToHexString(bytDat, 4) & " " & ResourceStrings.Texts(3838) & "=" & CStr(bytDat(4)) & " " & ResourceStrings.Texts(3839) & "=" & CStr(bytDat(5)))
+                    ShowHint(mstrSoftFace(3944), -1)
+                    AppendLog(mstrSoftFace(3843) & " → 0x0405 " & mstrSoftFace(3837) & "=" & ToHexString(bytDat, 4) & " " & mstrSoftFace(3838) & "=" & CStr(bytDat(4)) & " " & mstrSoftFace(3839) & "=" & CStr(bytDat(5)))
                 End If
         End Select
     End Sub
@@ -312,7 +312,7 @@ L0:
     Private Sub OnReadParamClick(ByVal sender As Object, ByVal e As EventArgs)
         Dim bytDat(1) As Byte
         If SendAa57(&H105, bytDat, 0) Then
-            AppendLog(ResourceStrings.Texts(3886) & " → 0x0105")
+            AppendLog(mstrSoftFace(3886) & " → 0x0105")
         End If
     End Sub
 
@@ -347,7 +347,7 @@ L0:
                     Case "B"
                         Dim btn As New Button()
                         If iTxt > 0 Then
-                            btn.Text = ResourceStrings.Texts(iTxt)
+                            btn.Text = mstrSoftFace(iTxt)
                         End If
                         btn.UseVisualStyleBackColor = True
                         ctl = btn
@@ -363,7 +363,7 @@ L0:
                         Dim rdo As New RadioButton()
                         rdo.AutoSize = True
                         If iTxt > 0 Then
-                            rdo.Text = ResourceStrings.Texts(iTxt)
+                            rdo.Text = mstrSoftFace(iTxt)
                         End If
                         rdo.UseVisualStyleBackColor = True
                         ctl = rdo
@@ -371,7 +371,7 @@ L0:
                         Dim chk As New CheckBox()
                         chk.AutoSize = True
                         If iTxt > 0 Then
-                            chk.Text = ResourceStrings.Texts(iTxt)
+                            chk.Text = mstrSoftFace(iTxt)
                         End If
                         chk.UseVisualStyleBackColor = True
                         ctl = chk
@@ -382,7 +382,7 @@ L0:
                     Case "G"
                         Dim grb As New GroupBox()
                         If iTxt > 0 Then
-                            grb.Text = ResourceStrings.Texts(iTxt)
+                            grb.Text = mstrSoftFace(iTxt)
                         End If
                         ctl = grb
                     Case "PN"
@@ -391,7 +391,7 @@ L0:
                         Dim lbl As New Label()
                         lbl.AutoSize = False
                         If iTxt > 0 Then
-                            lbl.Text = ResourceStrings.Texts(iTxt)
+                            lbl.Text = mstrSoftFace(iTxt)
                         End If
                         lbl.TextAlign = ContentAlignment.MiddleLeft
                         ctl = lbl
@@ -442,56 +442,56 @@ L0:
     End Sub
 
     Private Sub ApplyFormText()
-        My.Forms.frmDmrAdj.Text = ResourceStrings.Texts(3830)
-        My.Forms.frmDmrAdj.btnDmrAdj_Nav00.Text = ResourceStrings.Texts(3831)
-        My.Forms.frmDmrAdj.btnDmrAdj_Nav01.Text = ResourceStrings.Texts(3832)
-        My.Forms.frmDmrAdj.btnDmrAdj_Nav02.Text = ResourceStrings.Texts(3833)
-        My.Forms.frmDmrAdj.btnDmrAdj_Nav03.Text = ResourceStrings.Texts(3834)
-        My.Forms.frmDmrAdj.btnDmrAdj_Nav04.Text = ResourceStrings.Texts(3835)
-        My.Forms.frmDmrAdj.btnDmrAdj_Nav05.Text = ResourceStrings.Texts(3836)
-        My.Forms.frmDmrAdj.grbDmrAdj_0.Text = ResourceStrings.Texts(3831)
-        My.Forms.frmDmrAdj.grbDmrAdj_1.Text = ResourceStrings.Texts(3847)
-        My.Forms.frmDmrAdj.grbDmrAdj_2.Text = ResourceStrings.Texts(3851)
-        My.Forms.frmDmrAdj.lblDmrAdj_0000.Text = ResourceStrings.Texts(3837)
+        My.Forms.frmDmrAdj.Text = mstrSoftFace(3830)
+        My.Forms.frmDmrAdj.btnDmrAdj_Nav00.Text = mstrSoftFace(3831)
+        My.Forms.frmDmrAdj.btnDmrAdj_Nav01.Text = mstrSoftFace(3832)
+        My.Forms.frmDmrAdj.btnDmrAdj_Nav02.Text = mstrSoftFace(3833)
+        My.Forms.frmDmrAdj.btnDmrAdj_Nav03.Text = mstrSoftFace(3834)
+        My.Forms.frmDmrAdj.btnDmrAdj_Nav04.Text = mstrSoftFace(3835)
+        My.Forms.frmDmrAdj.btnDmrAdj_Nav05.Text = mstrSoftFace(3836)
+        My.Forms.frmDmrAdj.grbDmrAdj_0.Text = mstrSoftFace(3831)
+        My.Forms.frmDmrAdj.grbDmrAdj_1.Text = mstrSoftFace(3847)
+        My.Forms.frmDmrAdj.grbDmrAdj_2.Text = mstrSoftFace(3851)
+        My.Forms.frmDmrAdj.lblDmrAdj_0000.Text = mstrSoftFace(3837)
         My.Forms.frmDmrAdj.lblDmrAdj_0001.Text = "MHz"
-        My.Forms.frmDmrAdj.lblDmrAdj_0002.Text = ResourceStrings.Texts(3838)
-        My.Forms.frmDmrAdj.lblDmrAdj_0003.Text = ResourceStrings.Texts(3839)
-        My.Forms.frmDmrAdj.btnDmrAdj_0002.Text = ResourceStrings.Texts(3843)
-        My.Forms.frmDmrAdj.btnDmrAdj_0003.Text = ResourceStrings.Texts(3844)
-        My.Forms.frmDmrAdj.btnDmrAdj_0004.Text = ResourceStrings.Texts(3845)
-        My.Forms.frmDmrAdj.btnDmrAdj_0005.Text = ResourceStrings.Texts(3846)
-        My.Forms.frmDmrAdj.lblDmrAdj_0006.Text = ResourceStrings.Texts(3902)
-        My.Forms.frmDmrAdj.lblDmrAdj_0005.Text = ResourceStrings.Texts(3944)
-        My.Forms.frmDmrAdj.lblDmrAdj_0008.Text = ResourceStrings.Texts(3947)
+        My.Forms.frmDmrAdj.lblDmrAdj_0002.Text = mstrSoftFace(3838)
+        My.Forms.frmDmrAdj.lblDmrAdj_0003.Text = mstrSoftFace(3839)
+        My.Forms.frmDmrAdj.btnDmrAdj_0002.Text = mstrSoftFace(3843)
+        My.Forms.frmDmrAdj.btnDmrAdj_0003.Text = mstrSoftFace(3844)
+        My.Forms.frmDmrAdj.btnDmrAdj_0004.Text = mstrSoftFace(3845)
+        My.Forms.frmDmrAdj.btnDmrAdj_0005.Text = mstrSoftFace(3846)
+        My.Forms.frmDmrAdj.lblDmrAdj_0006.Text = mstrSoftFace(3902)
+        My.Forms.frmDmrAdj.lblDmrAdj_0005.Text = mstrSoftFace(3944)
+        My.Forms.frmDmrAdj.lblDmrAdj_0008.Text = mstrSoftFace(3947)
         ' Rebuilding the items resets both level combos to their defaults on every relocalize.
         ' cboDmrAdj_0001 lists the same three texts in reverse order, with index 1 preselected.
         My.Forms.frmDmrAdj.cboDmrAdj_0000.Items.Clear()
-        My.Forms.frmDmrAdj.cboDmrAdj_0000.Items.Add(ResourceStrings.Texts(3840))
-        My.Forms.frmDmrAdj.cboDmrAdj_0000.Items.Add(ResourceStrings.Texts(3841))
-        My.Forms.frmDmrAdj.cboDmrAdj_0000.Items.Add(ResourceStrings.Texts(3842))
+        My.Forms.frmDmrAdj.cboDmrAdj_0000.Items.Add(mstrSoftFace(3840))
+        My.Forms.frmDmrAdj.cboDmrAdj_0000.Items.Add(mstrSoftFace(3841))
+        My.Forms.frmDmrAdj.cboDmrAdj_0000.Items.Add(mstrSoftFace(3842))
         My.Forms.frmDmrAdj.cboDmrAdj_0000.SelectedIndex = 0
-        My.Forms.frmDmrAdj.lblDmrAdj_0010.Text = ResourceStrings.Texts(3848)
-        My.Forms.frmDmrAdj.lblDmrAdj_0012.Text = ResourceStrings.Texts(3849)
-        My.Forms.frmDmrAdj.btnDmrAdj_0010.Text = ResourceStrings.Texts(3850)
-        My.Forms.frmDmrAdj.btnDmrAdj_0011.Text = ResourceStrings.Texts(3850)
-        My.Forms.frmDmrAdj.lblDmrAdj_0011.Text = ResourceStrings.Texts(3946)
-        My.Forms.frmDmrAdj.lblDmrAdj_0014.Text = ResourceStrings.Texts(3946)
+        My.Forms.frmDmrAdj.lblDmrAdj_0010.Text = mstrSoftFace(3848)
+        My.Forms.frmDmrAdj.lblDmrAdj_0012.Text = mstrSoftFace(3849)
+        My.Forms.frmDmrAdj.btnDmrAdj_0010.Text = mstrSoftFace(3850)
+        My.Forms.frmDmrAdj.btnDmrAdj_0011.Text = mstrSoftFace(3850)
+        My.Forms.frmDmrAdj.lblDmrAdj_0011.Text = mstrSoftFace(3946)
+        My.Forms.frmDmrAdj.lblDmrAdj_0014.Text = mstrSoftFace(3946)
         My.Forms.frmDmrAdj.cboDmrAdj_0001.Items.Clear()
-        My.Forms.frmDmrAdj.cboDmrAdj_0001.Items.Add(ResourceStrings.Texts(3842))
-        My.Forms.frmDmrAdj.cboDmrAdj_0001.Items.Add(ResourceStrings.Texts(3841))
-        My.Forms.frmDmrAdj.cboDmrAdj_0001.Items.Add(ResourceStrings.Texts(3840))
+        My.Forms.frmDmrAdj.cboDmrAdj_0001.Items.Add(mstrSoftFace(3842))
+        My.Forms.frmDmrAdj.cboDmrAdj_0001.Items.Add(mstrSoftFace(3841))
+        My.Forms.frmDmrAdj.cboDmrAdj_0001.Items.Add(mstrSoftFace(3840))
         My.Forms.frmDmrAdj.cboDmrAdj_0001.SelectedIndex = 1
-        My.Forms.frmDmrAdj.lblDmrAdj_0020.Text = ResourceStrings.Texts(3852)
-        My.Forms.frmDmrAdj.lblDmrAdj_0021.Text = ResourceStrings.Texts(3853)
-        My.Forms.frmDmrAdj.lblDmrAdj_0022.Text = ResourceStrings.Texts(3854)
-        My.Forms.frmDmrAdj.lblDmrAdj_0023.Text = ResourceStrings.Texts(3855)
-        My.Forms.frmDmrAdj.lblDmrAdj_0024.Text = ResourceStrings.Texts(3856)
-        My.Forms.frmDmrAdj.lblDmrAdj_0025.Text = ResourceStrings.Texts(3857)
-        My.Forms.frmDmrAdj.lblDmrAdj_0026.Text = ResourceStrings.Texts(3858)
-        My.Forms.frmDmrAdj.btnDmrAdj_0020.Text = ResourceStrings.Texts(3850)
-        My.Forms.frmDmrAdj.btnDmrAdj_0021.Text = ResourceStrings.Texts(3850)
-        My.Forms.frmDmrAdj.btnDmrAdj_0022.Text = ResourceStrings.Texts(3859)
-        My.Forms.frmDmrAdj.btnDmrAdj_0023.Text = ResourceStrings.Texts(3860)
+        My.Forms.frmDmrAdj.lblDmrAdj_0020.Text = mstrSoftFace(3852)
+        My.Forms.frmDmrAdj.lblDmrAdj_0021.Text = mstrSoftFace(3853)
+        My.Forms.frmDmrAdj.lblDmrAdj_0022.Text = mstrSoftFace(3854)
+        My.Forms.frmDmrAdj.lblDmrAdj_0023.Text = mstrSoftFace(3855)
+        My.Forms.frmDmrAdj.lblDmrAdj_0024.Text = mstrSoftFace(3856)
+        My.Forms.frmDmrAdj.lblDmrAdj_0025.Text = mstrSoftFace(3857)
+        My.Forms.frmDmrAdj.lblDmrAdj_0026.Text = mstrSoftFace(3858)
+        My.Forms.frmDmrAdj.btnDmrAdj_0020.Text = mstrSoftFace(3850)
+        My.Forms.frmDmrAdj.btnDmrAdj_0021.Text = mstrSoftFace(3850)
+        My.Forms.frmDmrAdj.btnDmrAdj_0022.Text = mstrSoftFace(3859)
+        My.Forms.frmDmrAdj.btnDmrAdj_0023.Text = mstrSoftFace(3860)
     End Sub
 
     Private Function FindControl(ByVal tabPg As Panel, ByVal strName As String) As Control
@@ -515,7 +515,7 @@ L0:
         If cbo IsNot Nothing Then
             cbo.Items.Clear()
             For i = 0 To m_iParamCodes.Length - 1
-                strItem = "0x" & m_iParamCodes(i).ToString("X2") & " " & ResourceStrings.Texts(m_iParamTextIds(i))
+                strItem = "0x" & m_iParamCodes(i).ToString("X2") & " " & mstrSoftFace(m_iParamTextIds(i))
                 If m_blnParamStar(i) Then
                     strItem &= " ★"
                 End If
@@ -537,15 +537,15 @@ L0:
             "btnDmrAdj_Nav04", "btnDmrAdj_Nav05", "btnDmrAdj_RptEn", "barDmrAdj_0500", "grbDmrAdj_0503", "btnDmrAdj_0001", "cboDmrAdj_0001", "cboDmrAdj_0002", "nudDmrAdj_0001", "nudDmrAdj_0002",
             "btnDmrAdj_0102", "btnDmrAdj_0103", "btnDmrAdj_0104", "btnDmrAdj_0300", "btnDmrAdj_0301", "btnDmrAdj_0302", "btnDmrAdj_0304", "btnDmrAdj_0305", "btnDmrAdj_0306", "btnDmrAdj_0307",
             "btnDmrAdj_0308", "txtDmrAdj_0300", "nudDmrAdj_0300", "btnDmrAdj_0400", "btnDmrAdj_0401", "btnDmrAdj_0402", "btnDmrAdj_0403", "lstDmrAdj_0400"}
-        m_strCtlTips = New String() {ResourceStrings.Texts(3979), ResourceStrings.Texts(3980), ResourceStrings.Texts(3981), ResourceStrings.Texts(4018), ResourceStrings.Texts(3982), ResourceStrings.Texts(3983), ResourceStrings.Texts(3984), ResourceStrings.Texts(3985), ResourceStrings.Texts(3986), ResourceStrings.Texts(3987),
-            ResourceStrings.Texts(3988), ResourceStrings.Texts(3989), ResourceStrings.Texts(3990), ResourceStrings.Texts(3991), ResourceStrings.Texts(3992), ResourceStrings.Texts(3993), ResourceStrings.Texts(3994), ResourceStrings.Texts(3995), ResourceStrings.Texts(3996), ResourceStrings.Texts(3997),
-            ResourceStrings.Texts(3998), ResourceStrings.Texts(3999), ResourceStrings.Texts(4000), ResourceStrings.Texts(4001), ResourceStrings.Texts(4002), ResourceStrings.Texts(4003), ResourceStrings.Texts(4004), ResourceStrings.Texts(4005), ResourceStrings.Texts(4019), ResourceStrings.Texts(4010),
-            ResourceStrings.Texts(4006), ResourceStrings.Texts(4007), ResourceStrings.Texts(4020), ResourceStrings.Texts(4021), ResourceStrings.Texts(4022), ResourceStrings.Texts(4009), ResourceStrings.Texts(4008), ResourceStrings.Texts(4010), ResourceStrings.Texts(4045), ResourceStrings.Texts(4045),
-            ResourceStrings.Texts(4046), ResourceStrings.Texts(4047), ResourceStrings.Texts(4048), ResourceStrings.Texts(4049), ResourceStrings.Texts(4050), ResourceStrings.Texts(4050), ResourceStrings.Texts(4051), ResourceStrings.Texts(4052), ResourceStrings.Texts(3935), ResourceStrings.Texts(4052),
-            ResourceStrings.Texts(4053), ResourceStrings.Texts(4055), ResourceStrings.Texts(4056), ResourceStrings.Texts(4057), ResourceStrings.Texts(4058), ResourceStrings.Texts(4059), ResourceStrings.Texts(4300), ResourceStrings.Texts(4301), ResourceStrings.Texts(4302), ResourceStrings.Texts(4303),
-            ResourceStrings.Texts(4304), ResourceStrings.Texts(4305), ResourceStrings.Texts(4306), ResourceStrings.Texts(4307), ResourceStrings.Texts(4308), ResourceStrings.Texts(4309), ResourceStrings.Texts(4310), ResourceStrings.Texts(4311), ResourceStrings.Texts(4312), ResourceStrings.Texts(4313),
-            ResourceStrings.Texts(4314), ResourceStrings.Texts(4315), ResourceStrings.Texts(4316), ResourceStrings.Texts(4317), ResourceStrings.Texts(4318), ResourceStrings.Texts(4319), ResourceStrings.Texts(4321), ResourceStrings.Texts(4320), ResourceStrings.Texts(4322), ResourceStrings.Texts(4323),
-            ResourceStrings.Texts(4324), ResourceStrings.Texts(4330), ResourceStrings.Texts(4331), ResourceStrings.Texts(4325), ResourceStrings.Texts(4326), ResourceStrings.Texts(4327), ResourceStrings.Texts(4328), ResourceStrings.Texts(4329)}
+        m_strCtlTips = New String() {mstrSoftFace(3979), mstrSoftFace(3980), mstrSoftFace(3981), mstrSoftFace(4018), mstrSoftFace(3982), mstrSoftFace(3983), mstrSoftFace(3984), mstrSoftFace(3985), mstrSoftFace(3986), mstrSoftFace(3987),
+            mstrSoftFace(3988), mstrSoftFace(3989), mstrSoftFace(3990), mstrSoftFace(3991), mstrSoftFace(3992), mstrSoftFace(3993), mstrSoftFace(3994), mstrSoftFace(3995), mstrSoftFace(3996), mstrSoftFace(3997),
+            mstrSoftFace(3998), mstrSoftFace(3999), mstrSoftFace(4000), mstrSoftFace(4001), mstrSoftFace(4002), mstrSoftFace(4003), mstrSoftFace(4004), mstrSoftFace(4005), mstrSoftFace(4019), mstrSoftFace(4010),
+            mstrSoftFace(4006), mstrSoftFace(4007), mstrSoftFace(4020), mstrSoftFace(4021), mstrSoftFace(4022), mstrSoftFace(4009), mstrSoftFace(4008), mstrSoftFace(4010), mstrSoftFace(4045), mstrSoftFace(4045),
+            mstrSoftFace(4046), mstrSoftFace(4047), mstrSoftFace(4048), mstrSoftFace(4049), mstrSoftFace(4050), mstrSoftFace(4050), mstrSoftFace(4051), mstrSoftFace(4052), mstrSoftFace(3935), mstrSoftFace(4052),
+            mstrSoftFace(4053), mstrSoftFace(4055), mstrSoftFace(4056), mstrSoftFace(4057), mstrSoftFace(4058), mstrSoftFace(4059), mstrSoftFace(4300), mstrSoftFace(4301), mstrSoftFace(4302), mstrSoftFace(4303),
+            mstrSoftFace(4304), mstrSoftFace(4305), mstrSoftFace(4306), mstrSoftFace(4307), mstrSoftFace(4308), mstrSoftFace(4309), mstrSoftFace(4310), mstrSoftFace(4311), mstrSoftFace(4312), mstrSoftFace(4313),
+            mstrSoftFace(4314), mstrSoftFace(4315), mstrSoftFace(4316), mstrSoftFace(4317), mstrSoftFace(4318), mstrSoftFace(4319), mstrSoftFace(4321), mstrSoftFace(4320), mstrSoftFace(4322), mstrSoftFace(4323),
+            mstrSoftFace(4324), mstrSoftFace(4330), mstrSoftFace(4331), mstrSoftFace(4325), mstrSoftFace(4326), mstrSoftFace(4327), mstrSoftFace(4328), mstrSoftFace(4329)}
     End Sub
 
     Private Sub HookGroupHover()
@@ -578,11 +578,11 @@ L0:
             ' Val turns a non-numeric Tag into 0, which falls through to the generic text.
             iTxt = CInt(Val(ctl.Tag.ToString()))
         End If
-        If iTxt > 0 AndAlso iTxt < ResourceStrings.Texts.Length AndAlso ResourceStrings.Texts(iTxt) IsNot Nothing AndAlso ResourceStrings.Texts(iTxt) <> "" Then
-            ShowHint(ResourceStrings.Texts(iTxt), GetFormLeft(ctl))
+        If iTxt > 0 AndAlso iTxt < mstrSoftFace.Length AndAlso mstrSoftFace(iTxt) IsNot Nothing AndAlso mstrSoftFace(iTxt) <> "" Then
+            ShowHint(mstrSoftFace(iTxt), GetFormLeft(ctl))
             Return
         End If
-        ShowHint(ResourceStrings.Texts(4332), GetFormLeft(ctl))
+        ShowHint(mstrSoftFace(4332), GetFormLeft(ctl))
     End Sub
 
     Private Sub OnCtlMouseLeave(ByVal sender As Object, ByVal e As EventArgs)
@@ -653,7 +653,7 @@ L0:
         For i As Integer = 0 To m_strLocNames.Length - 1
             ctl = FindPage5Control(m_strLocNames(i))
             If ctl IsNot Nothing Then
-                ctl.Text = ResourceStrings.Texts(m_iLocIds(i))
+                ctl.Text = mstrSoftFace(m_iLocIds(i))
             End If
         Next
     End Sub
@@ -675,7 +675,7 @@ L0:
         For Each ctl As Control In ctlParent.Controls
             ' Only the Integer tags set by BuildControls are re-translated, recursing into groups.
             If ctl.Tag IsNot Nothing AndAlso TypeOf ctl.Tag Is Integer AndAlso CInt(ctl.Tag) > 0 Then
-                ctl.Text = ResourceStrings.Texts(CInt(ctl.Tag))
+                ctl.Text = mstrSoftFace(CInt(ctl.Tag))
             End If
             If ctl.Controls.Count > 0 Then
                 ApplyTagText(ctl)
@@ -800,7 +800,7 @@ L0:
                     SetPage2Text("lblDmrAdj_0209", CStr(iPar))
                     UpdateFirmwareVersion(CStr(iPar))
                 Case 515
-                    SetPage2Text("lblDmrAdj_0205", ResourceStrings.Texts(3875))
+                    SetPage2Text("lblDmrAdj_0205", mstrSoftFace(3875))
             End Select
             ' The 9-byte minimum matches ParseV55Frame, which rejects anything shorter than an
             ' empty V5.5 frame (8 header bytes plus the 0x10 tail).
@@ -816,7 +816,7 @@ L0:
         ' The reply needs 10 bytes: 0 to 3 frequency, 4 power, 5 level, 6 and 7 voltage in mV
         ' little-endian, 8 RSSI, 9 SNR.
         If iCnt < 10 Then
-            AppendLog(ResourceStrings.Texts(3886) & " 数据段不足(" & CStr(iCnt) & "B, 应10B) → 不显示")
+            AppendLog(mstrSoftFace(3886) & " 数据段不足(" & CStr(iCnt) & "B, 应10B) → 不显示")
             Return
         End If
         Dim lngHz As Long = FreqCodec.DecodeFrequency(arrbyt, 0)
@@ -843,20 +843,20 @@ L0:
         Dim strMsg, strRssi As String
         ' 0xFF in RSSI or SNR means no value and shows text 4017.
         If iRssi = &HFF Then
-            strRssi = ResourceStrings.Texts(4017)
+            strRssi = mstrSoftFace(4017)
         Else
             strRssi = CStr(iRssi)
         End If
         SetPage2Text("lblDmrAdj_0207", CStr(iVolt) & " mV")
         SetPage2Text("lblDmrAdj_0201", strRssi)
         If iSnr = &HFF Then
-            SetPage2Text("lblDmrAdj_0203", ResourceStrings.Texts(4017))
+            SetPage2Text("lblDmrAdj_0203", mstrSoftFace(4017))
         Else
             SetPage2Text("lblDmrAdj_0203", CStr(iSnr))
         End If
-        strMsg = ResourceStrings.Texts(3837) & "=" & strFre & "MHz " & ResourceStrings.Texts(3838) & "=" & CStr(arrbyt(4)) & " " & ResourceStrings.Texts(3839) & "=" & CStr(iLvl) & " " & ResourceStrings.Texts(3878) & "=" & CStr(iVolt) & "mV " & ResourceStrings.Texts(3891) & "=" & strRssi & " " & ResourceStrings.Texts(3892) & "=" & If(iSnr = &HFF, ResourceStrings.Texts(4017), CStr(iSnr))
+        strMsg = mstrSoftFace(3837) & "=" & strFre & "MHz " & mstrSoftFace(3838) & "=" & CStr(arrbyt(4)) & " " & mstrSoftFace(3839) & "=" & CStr(iLvl) & " " & mstrSoftFace(3878) & "=" & CStr(iVolt) & "mV " & mstrSoftFace(3891) & "=" & strRssi & " " & mstrSoftFace(3892) & "=" & If(iSnr = &HFF, mstrSoftFace(4017), CStr(iSnr))
         My.Forms.frmDmrAdj.lblDmrAdj_0007.Text = strMsg
-        AppendLog(ResourceStrings.Texts(3886) & " ← 0x0105 " & strMsg)
+        AppendLog(mstrSoftFace(3886) & " ← 0x0105 " & strMsg)
     End Sub
 
     Private Sub ShowV55Reply(ByVal arrbyt As Byte(), ByVal iCnt As Integer)
@@ -959,7 +959,7 @@ L0:
         Dim iCmd As Integer = iEvt - DMRADJ_ACK_FLAG
         Dim strRes As String = ParamName(iPar)
         If strRes = "" Then
-            strRes = ResourceStrings.Texts(3929) & "?(par=" & CStr(iPar) & ")"
+            strRes = mstrSoftFace(3929) & "?(par=" & CStr(iPar) & ")"
         End If
         For i As Integer = 0 To m_iAckCmd.Length - 1
             ' Every slot holding this command is cleared. iCmd is the event code minus 0x8000.
@@ -1156,9 +1156,9 @@ L0:
         ' Events 513 to 521 map in order to texts 3919 to 3927. Any other event except 672 gets an
         ' empty name.
         If iEvt >= 513 And iEvt <= 521 Then
-            Return ResourceStrings.Texts(3919 + (iEvt - 513))
+            Return mstrSoftFace(3919 + (iEvt - 513))
         ElseIf iEvt = 672 Then
-            Return ResourceStrings.Texts(3928)
+            Return mstrSoftFace(3928)
         Else
             Return ""
         End If
@@ -1167,15 +1167,15 @@ L0:
     Friend Function ParamName(ByVal iPar As Integer) As String
         Select Case iPar
             Case 0
-                Return ResourceStrings.Texts(3929)
+                Return mstrSoftFace(3929)
             Case 1
-                Return ResourceStrings.Texts(3930)
+                Return mstrSoftFace(3930)
             Case 2
-                Return ResourceStrings.Texts(3931)
+                Return mstrSoftFace(3931)
             Case 3
-                Return ResourceStrings.Texts(3948)
+                Return mstrSoftFace(3948)
             Case 4
-                Return ResourceStrings.Texts(4073)
+                Return mstrSoftFace(4073)
             Case Else
                 Return ""
         End Select
@@ -1224,7 +1224,7 @@ L0:
         bytFrm(5) = 0
         bytFrm(6) = ComputeCrc8(bytFrm, 2, 4)
         ' The bytes 01 81, read little-endian, give event 0x8101.
-        If ParseFrameHeader(bytFrm, 7, iEvt, iPar, bytDat, iDatCnt) = 7 And iEvt = &H8101 And iPar = 0 And ParamName(iPar) = ResourceStrings.Texts(3929) Then
+        If ParseFrameHeader(bytFrm, 7, iEvt, iPar, bytDat, iDatCnt) = 7 And iEvt = &H8101 And iPar = 0 And ParamName(iPar) = mstrSoftFace(3929) Then
             strRes &= "T4 AA55解析+事件名=PASS; "
         Else
             strRes &= "T4 AA55解析+事件名=FAIL; "
@@ -1308,10 +1308,10 @@ L0:
             End If
             m_blnPortShown = False
             RefreshPortStatus()
-            SetPage5Text("lblDmrAdj_0509", ResourceStrings.Texts(4051))
+            SetPage5Text("lblDmrAdj_0509", mstrSoftFace(4051))
             SetPage5Text("lblDmrAdj_0510", "01 E0 FC 01 00  ->  04 0E 05 01 E0 FC 01 00")
-            SetPage5Text("lblDmrAdj_0511", ResourceStrings.Texts(4032) & " -> " & ResourceStrings.Texts(4063) & " -> " & ResourceStrings.Texts(4064) & " -> " & ResourceStrings.Texts(3941))
-            SetPage5Text("lblDmrAdj_0512", ResourceStrings.Texts(4060))
+            SetPage5Text("lblDmrAdj_0511", mstrSoftFace(4032) & " -> " & mstrSoftFace(4063) & " -> " & mstrSoftFace(4064) & " -> " & mstrSoftFace(3941))
+            SetPage5Text("lblDmrAdj_0512", mstrSoftFace(4060))
             ShowFirmwareVersion(m_strFwVer)
             ShowStepLabel(0)
             UpdateProgress()
@@ -1334,10 +1334,10 @@ L0:
         End If
         Dim blnOpen As Boolean = PortList.OpenPort()
         If blnOpen Then
-            AppendLog(ResourceStrings.Texts(4072) & ": " & GetPortName())
+            AppendLog(mstrSoftFace(4072) & ": " & GetPortName())
             RefreshPortStatus()
         Else
-            AppendLog(ResourceStrings.Texts(4069))
+            AppendLog(mstrSoftFace(4069))
         End If
         Return blnOpen
     End Function
@@ -1358,7 +1358,7 @@ L0:
                 End If
                 ctl = FindPage5Control("lblDmrAdj_0503")
                 If ctl IsNot Nothing Then
-                    ctl.Text = ResourceStrings.Texts(4029) & ": " & strPort
+                    ctl.Text = mstrSoftFace(4029) & ": " & strPort
                     If blnOpen Then
                         ctl.ForeColor = SystemColors.ControlText
                     Else
@@ -1433,11 +1433,11 @@ L0:
     End Function
 
     Private Function LoadBinPath() As String
-        Dim strFile As String = SettingsStore.ReadValue("DMR_ExtSet", "DmrAdj_BbFile")
+        Dim strFile As String = ReadIni("DMR_ExtSet", "DmrAdj_BbFile")
         ' "Error" from SettingsStore is treated like an empty value. DMR_ExtSet is read first,
         ' with Config as the fallback.
         If strFile = "Error" OrElse strFile = "" Then
-            strFile = SettingsStore.ReadValue("Config", "DmrAdj_BbFile")
+            strFile = ReadIni("Config", "DmrAdj_BbFile")
         End If
         If strFile = "Error" OrElse strFile = "" Then
             Return ""
@@ -1448,7 +1448,7 @@ L0:
     Private Sub SaveBinPath(ByVal strFile As String)
         ' The path is written to DMR_ExtSet only when it has changed.
         If strFile <> "" AndAlso strFile <> LoadBinPath() Then
-            SettingsStore.WriteValue("DMR_ExtSet", "DmrAdj_BbFile", strFile)
+            WriteIni("DMR_ExtSet", "DmrAdj_BbFile", strFile)
         End If
     End Sub
 
@@ -1468,21 +1468,21 @@ L0:
         Dim strStep As String
         Select Case iStep
             Case 0
-                strStep = ResourceStrings.Texts(4039)
+                strStep = mstrSoftFace(4039)
             Case 1
-                strStep = ResourceStrings.Texts(4065)
+                strStep = mstrSoftFace(4065)
             Case 2, 3
-                strStep = ResourceStrings.Texts(4032)
+                strStep = mstrSoftFace(4032)
             Case 4
-                strStep = ResourceStrings.Texts(4040)
+                strStep = mstrSoftFace(4040)
             Case 5
-                strStep = ResourceStrings.Texts(4041)
+                strStep = mstrSoftFace(4041)
             Case 6
-                strStep = ResourceStrings.Texts(4042)
+                strStep = mstrSoftFace(4042)
             Case 7
-                strStep = ResourceStrings.Texts(4043)
+                strStep = mstrSoftFace(4043)
             Case Else
-                strStep = ResourceStrings.Texts(4044)
+                strStep = mstrSoftFace(4044)
         End Select
         SetPage5Text("lblDmrAdj_0504", strStep)
     End Sub
@@ -1538,7 +1538,7 @@ L0:
         Dim strFile, strDir As String
         Using dlg As New OpenFileDialog()
             dlg.Filter = "bin(*.bin)|*.bin|所有文件(*.*)|*.*"
-            dlg.Title = ResourceStrings.Texts(4023)
+            dlg.Title = mstrSoftFace(4023)
             strDir = ""
             If m_strBbFile <> "" Then
                 strDir = System.IO.Path.GetDirectoryName(m_strBbFile)
@@ -1566,7 +1566,7 @@ L0:
         If strFile = "" OrElse Not System.IO.File.Exists(strFile) Then
             SetPage5Text("lblDmrAdj_0501", "")
             If bLog Then
-                AppendDownloadLog(ResourceStrings.Texts(4023) & ": " & strFile & " → " & ResourceStrings.Texts(3931))
+                AppendDownloadLog(mstrSoftFace(4023) & ": " & strFile & " → " & mstrSoftFace(3931))
             End If
             Return False
         End If
@@ -1575,14 +1575,14 @@ L0:
             m_bytBbFile = System.IO.File.ReadAllBytes(strFile)
         Catch ex As Exception
             SetPage5Text("lblDmrAdj_0501", "")
-            AppendDownloadLog(ResourceStrings.Texts(4023) & ": 读入失败 - " & ex.Message)
+            AppendDownloadLog(mstrSoftFace(4023) & ": 读入失败 - " & ex.Message)
             Return False
         End Try
         m_lngBbLen = m_bytBbFile.Length
         ' An empty file is rejected.
         If m_lngBbLen <= 0L Then
             SetPage5Text("lblDmrAdj_0501", "")
-            AppendDownloadLog(ResourceStrings.Texts(4023) & ": 空文件 → 不采用")
+            AppendDownloadLog(mstrSoftFace(4023) & ": 空文件 → 不采用")
             Return False
         End If
         ' The length is rounded up to whole 4 KB blocks. 10000 bytes give (10000 + 4095) \ 4096 =
@@ -1602,7 +1602,7 @@ L0:
         m_blnBbCrc = False
         UpdateProgress()
         If bLog Then
-            AppendDownloadLog(ResourceStrings.Texts(4066) & ": " & System.IO.Path.GetFileName(strFile) & " (" & CStr(m_lngBbLen) & " B / " & CStr(m_iBbBlocks) & " " & ResourceStrings.Texts(3939) & ")")
+            AppendDownloadLog(mstrSoftFace(4066) & ": " & System.IO.Path.GetFileName(strFile) & " (" & CStr(m_lngBbLen) & " B / " & CStr(m_iBbBlocks) & " " & mstrSoftFace(3939) & ")")
         End If
         Return True
     End Function
@@ -1635,20 +1635,20 @@ L0:
 
     Friend Sub ShowFirmwareVersion(ByVal strVer As String)
         If strVer = "" Then
-            SetPage5Text("lblDmrAdj_0505", ResourceStrings.Texts(4062) & ": -")
+            SetPage5Text("lblDmrAdj_0505", mstrSoftFace(4062) & ": -")
             Return
         End If
-        SetPage5Text("lblDmrAdj_0505", ResourceStrings.Texts(4062) & ": " & strVer)
+        SetPage5Text("lblDmrAdj_0505", mstrSoftFace(4062) & ": " & strVer)
     End Sub
 
     Friend Sub SendVersionQuery()
         Dim bytDat(1) As Byte
         If IsProgramming Then
-            AppendDownloadLog(ResourceStrings.Texts(4061))
+            AppendDownloadLog(mstrSoftFace(4061))
             Return
         End If
         If SendV55(&H25, 0, bytDat, 1) Then
-            AppendDownloadLog(ResourceStrings.Texts(4025) & " → V5.5 0x25")
+            AppendDownloadLog(mstrSoftFace(4025) & " → V5.5 0x25")
         End If
     End Sub
 
@@ -1685,11 +1685,11 @@ L0:
         Dim bytFrm(15) As Byte
         Dim iFrmCnt As Integer = 0
         If IsProgramming Then
-            AppendDownloadLog(ResourceStrings.Texts(4061))
+            AppendDownloadLog(mstrSoftFace(4061))
             Return
         End If
         If Not EnsurePortReady() Then
-            AppendDownloadLog(ResourceStrings.Texts(3935) & ": " & ResourceStrings.Texts(4069))
+            AppendDownloadLog(mstrSoftFace(3935) & ": " & mstrSoftFace(4069))
             Return
         End If
         bytPar(0) = 1
@@ -1704,7 +1704,7 @@ L0:
             AppendDownloadLog("TX 失败: " & ex.Message)
             Return
         End Try
-        AppendDownloadLog(ResourceStrings.Texts(3935) & " → 0x0403(1) OK")
+        AppendDownloadLog(mstrSoftFace(3935) & " → 0x0403(1) OK")
         RegisterPending(&H403)
         ' Entering boot mode alone only sets step 1. The 0x0403 ACK then starts the handshake
         ' through HandleCmdAck.
@@ -1720,7 +1720,7 @@ L0:
         Dim iFrmCnt As Integer = 0
         ' This also runs when only IsBaudPending is set.
         If Not IsProgramming AndAlso Not IsBaudPending Then
-            AppendDownloadLog(ResourceStrings.Texts(3936) & ": " & ResourceStrings.Texts(4039) & " — " & ResourceStrings.Texts(4070))
+            AppendDownloadLog(mstrSoftFace(3936) & ": " & mstrSoftFace(4039) & " — " & mstrSoftFace(4070))
             Return
         End If
         bytPar(0) = 0
@@ -1729,12 +1729,12 @@ L0:
             If My.Forms.frmPcCom.comCommun.IsOpen Then
                 Try
                     My.Forms.frmPcCom.comCommun.Write(bytFrm, 0, iFrmCnt)
-                    AppendDownloadLog(ResourceStrings.Texts(3936) & " → 0x0403(0)")
+                    AppendDownloadLog(mstrSoftFace(3936) & " → 0x0403(0)")
                 Catch ex As Exception
                     AppendDownloadLog("TX 失败: " & ex.Message)
                 End Try
             Else
-                AppendDownloadLog(ResourceStrings.Texts(3936) & ": " & ResourceStrings.Texts(4069))
+                AppendDownloadLog(mstrSoftFace(3936) & ": " & mstrSoftFace(4069))
             End If
         End If
         ' Local state is reset even if the 0x0403(0) frame could not be sent.
@@ -1759,15 +1759,15 @@ L0:
 
     Friend Sub StartDownload()
         If IsProgramming Then
-            AppendDownloadLog(ResourceStrings.Texts(4061))
+            AppendDownloadLog(mstrSoftFace(4061))
             Return
         End If
         If m_iBbBlocks <= 0 Then
-            AppendDownloadLog(ResourceStrings.Texts(4023) & ": " & ResourceStrings.Texts(4071))
+            AppendDownloadLog(mstrSoftFace(4023) & ": " & mstrSoftFace(4071))
             Return
         End If
         If Not EnsurePortReady() Then
-            AppendDownloadLog(ResourceStrings.Texts(4069))
+            AppendDownloadLog(mstrSoftFace(4069))
             Return
         End If
         Dim blnSwitch As Boolean = GetPage5Checked("rdoDmrAdj_0500")
@@ -1793,7 +1793,7 @@ L0:
             bytPar(0) = 1
             bytPar(1) = 0
             If Not BuildAa57Frame(&H403, bytPar, 2, bytFrm, iFrmCnt) Then
-                AppendDownloadLog(ResourceStrings.Texts(3935) & ": 下发失败")
+                AppendDownloadLog(mstrSoftFace(3935) & ": 下发失败")
                 AbortBbOnError()
                 Return
             End If
@@ -1805,7 +1805,7 @@ L0:
                 Return
             End Try
             RegisterPending(&H403)
-            AppendDownloadLog(ResourceStrings.Texts(3935) & " → 0x0403(1)")
+            AppendDownloadLog(mstrSoftFace(3935) & " → 0x0403(1)")
         Else
             IsBaudPending = False
             m_iBbStep = 2
@@ -1818,7 +1818,7 @@ L0:
     Friend Sub AbortDownload()
         ' This stops the download locally only; nothing is sent to the radio.
         If IsProgramming Then
-            AppendDownloadLog(ResourceStrings.Texts(4038) & " @ " & ResourceStrings.Texts(3940) & " " & CStr(m_iBbBlock) & "/" & CStr(m_iBbBlocks))
+            AppendDownloadLog(mstrSoftFace(4038) & " @ " & mstrSoftFace(3940) & " " & CStr(m_iBbBlock) & "/" & CStr(m_iBbBlocks))
             IsProgramming = False
             m_iBbStep = 8
             ShowStepLabel(m_iBbStep)
@@ -1937,7 +1937,7 @@ L0:
 
     Private Function WriteBbFrame(ByVal arrbyt As Byte(), ByVal iCnt As Integer) As Boolean
         If Not EnsurePortReady() Then
-            AppendDownloadLog(ResourceStrings.Texts(4069))
+            AppendDownloadLog(mstrSoftFace(4069))
             Return False
         End If
         Try
@@ -1954,12 +1954,12 @@ L0:
 
     Private Function SendAa57Checked(ByVal iCmd As Integer, ByVal arrbytDat As Byte(), ByVal iCnt As Integer) As Boolean
         If IsProgramming AndAlso iCmd <> &H403 Then
-            AppendDownloadLog(ResourceStrings.Texts(4061))
+            AppendDownloadLog(mstrSoftFace(4061))
             Return False
         End If
         Dim blnOk As Boolean = SendAa57(iCmd, arrbytDat, iCnt)
         If Not blnOk Then
-            AppendDownloadLog("0x" & iCmd.ToString("X4") & " " & ResourceStrings.Texts(4044) & ": " & ResourceStrings.Texts(4069))
+            AppendDownloadLog("0x" & iCmd.ToString("X4") & " " & mstrSoftFace(4044) & ": " & mstrSoftFace(4069))
         End If
         Return blnOk
     End Function
@@ -2023,7 +2023,7 @@ L0:
                 iTmt = DMRADJ_BB_TMT_HO
             End If
             If m_iBbStep <> 0 AndAlso m_iBbStep <> 7 AndAlso m_iBbStep <> 8 AndAlso lngNow - m_lngBbLastTx >= iTmt Then
-                AppendDownloadLog(ResourceStrings.Texts(3941) & " 超时(" & CStr(iTmt) & "ms) @ " & ResourceStrings.Texts(3940) & " " & CStr(m_iBbBlock) & " → " & ResourceStrings.Texts(4044))
+                AppendDownloadLog(mstrSoftFace(3941) & " 超时(" & CStr(iTmt) & "ms) @ " & mstrSoftFace(3940) & " " & CStr(m_iBbBlock) & " → " & mstrSoftFace(4044))
                 AbortBbOnError()
                 Return
             End If
@@ -2053,7 +2053,7 @@ L0:
         End If
         Select Case m_iBbStep
             Case 1
-                AppendDownloadLog(ResourceStrings.Texts(3935) & " OK")
+                AppendDownloadLog(mstrSoftFace(3935) & " OK")
             Case 2
                 ' From here on, all incoming bytes are routed raw into the download buffer. The
                 ' baud step follows only when rdoDmrAdj_0503 is checked; otherwise erase follows
@@ -2064,11 +2064,11 @@ L0:
                 Else
                     m_iBbStep = 4
                 End If
-                AppendDownloadLog(ResourceStrings.Texts(4032) & " OK")
+                AppendDownloadLog(mstrSoftFace(4032) & " OK")
                 SendBbStep()
             Case 3
                 m_iBbStep = 4
-                AppendDownloadLog(ResourceStrings.Texts(4030) & " 1000000 OK")
+                AppendDownloadLog(mstrSoftFace(4030) & " 1000000 OK")
                 SendBbStep()
             Case 4
                 ' Erase runs through all blocks first. The index then restarts at 0 for writing.
@@ -2076,7 +2076,7 @@ L0:
                 If m_iBbBlock >= m_iBbBlocks Then
                     m_iBbBlock = 0
                     m_iBbStep = 5
-                    AppendDownloadLog(ResourceStrings.Texts(4063) & " " & CStr(m_iBbBlocks) & " " & ResourceStrings.Texts(3939) & " OK")
+                    AppendDownloadLog(mstrSoftFace(4063) & " " & CStr(m_iBbBlocks) & " " & mstrSoftFace(3939) & " OK")
                 End If
                 ShowStepLabel(m_iBbStep)
                 SendBbStep()
@@ -2084,7 +2084,7 @@ L0:
                 m_iBbBlock = m_iBbBlock + 1
                 If m_iBbBlock >= m_iBbBlocks Then
                     m_iBbStep = 6
-                    AppendDownloadLog(ResourceStrings.Texts(4064) & " " & CStr(m_iBbBlocks) & " " & ResourceStrings.Texts(3939) & " OK")
+                    AppendDownloadLog(mstrSoftFace(4064) & " " & CStr(m_iBbBlocks) & " " & mstrSoftFace(3939) & " OK")
                     ShowStepLabel(m_iBbStep)
                 End If
                 SendBbStep()
@@ -2098,13 +2098,13 @@ L0:
                 m_iBbStep = 7
                 IsProgramming = False
                 IsBaudPending = False
-                AppendDownloadLog(ResourceStrings.Texts(3941) & ": CRC=0x" & m_iBbCrc.ToString("X8") & " · " & ResourceStrings.Texts(4043))
+                AppendDownloadLog(mstrSoftFace(3941) & ": CRC=0x" & m_iBbCrc.ToString("X8") & " · " & mstrSoftFace(4043))
                 SetDownloadControlsEnabled(True)
                 ShowStepLabel(7)
                 UpdateProgress()
                 ' The message box is shown only when chkDmrAdj_0500 is checked.
                 If GetPage5Checked("chkDmrAdj_0500") Then
-                    MsgBox(ResourceStrings.Texts(3941) & ": 0x" & m_iBbCrc.ToString("X8"), MsgBoxStyle.Information, ResourceStrings.Texts(3830))
+                    MsgBox(mstrSoftFace(3941) & ": 0x" & m_iBbCrc.ToString("X8"), MsgBoxStyle.Information, mstrSoftFace(3830))
                 End If
         End Select
     End Sub
@@ -2122,13 +2122,13 @@ L0:
         ' is a refusal and ends the download.
         If iCmd = &H403 AndAlso m_iBbStep = 1 Then
             If iPar <> 0 Then
-                AppendDownloadLog(ResourceStrings.Texts(3935) & ": " & ParamName(iPar) & " → " & ResourceStrings.Texts(4044))
+                AppendDownloadLog(mstrSoftFace(3935) & ": " & ParamName(iPar) & " → " & mstrSoftFace(4044))
                 AbortBbOnError()
                 Return
             End If
             IsBaudPending = True
             m_iBbStep = 2
-            AppendDownloadLog(ResourceStrings.Texts(3935) & " OK → " & ResourceStrings.Texts(4032))
+            AppendDownloadLog(mstrSoftFace(3935) & " OK → " & mstrSoftFace(4032))
             ShowStepLabel(m_iBbStep)
             SendBbStep()
         End If
@@ -2138,7 +2138,7 @@ L0:
         If strVer <> "" Then
             m_strFwVer = strVer
             ShowFirmwareVersion(strVer)
-            AppendDownloadLog(ResourceStrings.Texts(4062) & ": " & strVer)
+            AppendDownloadLog(mstrSoftFace(4062) & ": " & strVer)
         End If
     End Sub
 

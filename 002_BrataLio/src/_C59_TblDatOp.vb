@@ -367,21 +367,21 @@ ErrGo:
         System.IO.Directory.CreateDirectory(strTargetDir)
         strTargetFile = Path.Combine(strTargetDir, Mid(strH, 1, 11) & ".tordavik")
         My.Computer.FileSystem.WriteAllBytes(strTargetFile, arSpeex, False)
-        AppendStatus("数据末地址为: 0x" & Hex(RadioConfig.PermissionMask))
+        AppendStatus("数据末地址为: 0x" & Hex(ConfigFieldBn))
         AppendStatus("  已用地址为: 0x" & Hex(nSizeAllocated - 32768))
         AppendStatus("  文件个数为: " & nCount)
         If nArithType = 1 Then
             ' Counts whole 62-byte frames at 0.02 s each: 6200 data bytes make 100 frames, or 2.0
             ' seconds.
             AppendStatus("  已用时间为: " & Format(((nSizeAllocated - 32768) \ nBitsPS) * 0.02, "0.0") & " 秒")
-            AppendStatus("  还剩时间为: " & Format(((RadioConfig.PermissionMask - RadioConfig.AccessLevel - (nSizeAllocated - 32768)) \ nBitsPS) * 0.02, "0.0") & " 秒")
+            AppendStatus("  还剩时间为: " & Format(((ConfigFieldBn - ConfigFieldBm - (nSizeAllocated - 32768)) \ nBitsPS) * 0.02, "0.0") & " 秒")
         ElseIf nArithType >= 2 Then  ' G726 : 2-3
             AppendStatus("  已用时间为: " & Format(((nSizeAllocated - 32768) / nSizeBlockEnd), "0.0") & " 秒")
-            AppendStatus("  还剩时间为: " & Format((RadioConfig.PermissionMask - RadioConfig.AccessLevel - (nSizeAllocated - 32768)) / nSizeBlockEnd, "0.0") & " 秒")
+            AppendStatus("  还剩时间为: " & Format((ConfigFieldBn - ConfigFieldBm - (nSizeAllocated - 32768)) / nSizeBlockEnd, "0.0") & " 秒")
         Else       ' ADPCM : 0
             ' Uses 5 KiB a second, so 51200 data bytes show as 10 seconds.
             AppendStatus("  已用时间为: " & (nSizeAllocated - 32768) / 5 / 1024 & " 秒")
-            AppendStatus("  还剩时间为: " & (RadioConfig.PermissionMask - RadioConfig.AccessLevel - (nSizeAllocated - 32768)) / 5 / 1024 & " 秒")
+            AppendStatus("  还剩时间为: " & (ConfigFieldBn - ConfigFieldBm - (nSizeAllocated - 32768)) / 5 / 1024 & " 秒")
         End If
         AppendStatus("生成语音片的处理完成!")
 

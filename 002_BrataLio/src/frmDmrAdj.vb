@@ -46,17 +46,17 @@ Public Class frmDmrAdj
         ' ignored.
         mbDmrAdj_FormReady = True
         Call DmrAdj_TabStripHide()
-        AppState.BeginSession()
+        ProgramOptMask_Inc()
 
         Dim newicon As System.Drawing.Icon
         newicon = New System.Drawing.Icon(System.Windows.Forms.Application.StartupPath & "\Icon.ico", 16, 16)
         Me.Icon = newicon
         DmrAdjustModule.Activate()
 
-        AppState.EndSession()
+        ProgramOptMask_Dec()
         Exit Sub
 L0:
-        AppState.EndSession()
+        ProgramOptMask_Dec()
         ErrorLogger.LogError("frmDmrAdj->frmDmrAdj_Load  260928_0340  261001_090715")
     End Sub
 
