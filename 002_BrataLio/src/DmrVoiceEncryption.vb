@@ -916,6 +916,7 @@ ErrHand:
 
         If iRow < frmDmrVoiceEnc.GroupGrid.Rows.Count Then
             frmDmrVoiceEnc.GroupGrid(iCol, iRow).Value = GetCellText(iRow, iCol)
+            If iCol = 1 Then frmDmrVoiceEnc.GroupGrid(2, iRow).Value = GetCellText(iRow, 2) ' The key was cleared with the algorithm above.
         End If
 
         If bNewRow Then

@@ -1,4 +1,4 @@
-Option Compare Text
+﻿Option Compare Text
 
 ''' <summary>
 ''' Option Compare Text makes every string comparison in this module ignore case. That covers token
@@ -465,6 +465,13 @@ ERR_RET_COM:            '判断处理
         Else
             ''自动获取系统串口信息
             strPortname = System.IO.Ports.SerialPort.GetPortNames()
+            ' Mono lists device paths (/dev/ttyS0...), never a COM name, and opens a port name as a
+            ' path: the port the settings name is listed too where a device of that name is.
+            strTemp = ReadIni("Config", "Port")
+            If Array.IndexOf(strPortname, strTemp) < 0 AndAlso System.IO.File.Exists(strTemp) Then
+                ReDim Preserve strPortname(strPortname.Length)
+                strPortname(strPortname.Length - 1) = strTemp
+            End If
         End If
 
         ' Sorting is plain string order, so COM10 comes before COM2.

@@ -94,7 +94,6 @@ Partial Class frmPcCom
         '
         Me.comCommun.BaudRate = 38400
         Me.comCommun.DtrEnable = True
-        Me.comCommun.ParityReplace = CType(255, Byte)
         Me.comCommun.ReadBufferSize = 5000
         Me.comCommun.ReadTimeout = 100
         Me.comCommun.RtsEnable = True

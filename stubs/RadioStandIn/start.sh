@@ -1,22 +1,26 @@
 #!/bin/bash
 # Starts the stand-in for the radio, a device: makes a pseudo-terminal pair with socat, runs
 # RadioStandIn under Mono on one end and prints the other end, the path the program opens as its
-# port. Runs until stopped (Ctrl-C or SIGTERM), then ends socat and the stand-in.
+# port, and the library that the program's Mono must preload to open a pty as a serial port
+# (LD_PRELOAD, see ptymodemlines.c). Runs until stopped (Ctrl-C or SIGTERM), then ends socat and
+# the stand-in.
 #
 #   stubs/RadioStandIn/start.sh [MEMORY-FILE] [SETTINGS-FILE] [TABLES-FILE]
 #
 # MEMORY-FILE defaults to /tmp/RadioStandIn.mem; SETTINGS-FILE and TABLES-FILE are described at
-# the top of RadioStandIn.vb. RADIO_PC_LINK and RADIO_LINK name the two ends (defaults
-# /tmp/ttyRadioPc for the program and /tmp/ttyRadio for the stand-in).
+# the top of RadioStandIn.vb. RADIO_PC_LINK and RADIO_LINK name the two ends (defaults: COM1, the
+# port of the shipped settings, in the program's folder 002_BrataLio/src/bin/Debug/net48, for the
+# program; /tmp/ttyRadio for the stand-in). Mono opens a port name as a path, from the folder the
+# program runs in: the program end is named after the port setting, in that folder.
 set -e
 cd "$(dirname "$0")"
 
 MEM="${1:-/tmp/RadioStandIn.mem}"
-PC_LINK="${RADIO_PC_LINK:-/tmp/ttyRadioPc}"
+PC_LINK="${RADIO_PC_LINK:-$(cd ../.. && pwd)/002_BrataLio/src/bin/Debug/net48/COM1}"
 RADIO_LINK="${RADIO_LINK:-/tmp/ttyRadio}"
 EXE=bin/Debug/net48/RadioStandIn.exe
 
-if [ ! -f "$EXE" ]; then
+if [ ! -f "$EXE" ] || [ ! -f bin/Debug/net48/libptymodemlines.so ]; then
     dotnet build RadioStandIn.vbproj -v q -nologo >&2
 fi
 
@@ -39,4 +43,5 @@ mono "$EXE" "$RADIO_LINK" "$MEM" "${2:-}" "${3:-}" &
 STANDIN_PID=$!
 
 echo "$PC_LINK"
+echo "LD_PRELOAD=$(pwd)/bin/Debug/net48/libptymodemlines.so"
 wait $STANDIN_PID

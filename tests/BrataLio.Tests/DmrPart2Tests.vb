@@ -101,4 +101,171 @@ Public Class DmrPart2Tests
         Assert.Equal("CALL BASE", CStr(frm.dgvDmrMsg_0000.Item(0, 0).Value))
     End Sub
 
+    ''' <summary>The next item of a list after the one it shows, so the edit differs from the blank file.</summary>
+    Private Shared Function OtherIndex(ByVal cbo As ComboBox) As Integer
+        Return (cbo.SelectedIndex + 1) Mod cbo.Items.Count
+    End Function
+
+    <Fact>
+    Public Sub DtmfEncodeToneDurationIsSavedAndShownAfterReopening()
+        Dim frm As frmDmrDtmfEnc = Global.BrataLio.My.MyProject.Forms.frmDmrDtmfEnc
+        Dim iPick As Integer = -1
+        DmrEditSaveAndReopen(frm, Sub()
+                                      RaiseLoad(frm)
+                                      iPick = OtherIndex(frm.cboDmrDtmfEnc_1)
+                                      frm.cboDmrDtmfEnc_1.SelectedIndex = iPick
+                                  End Sub)
+        Assert.Equal(iPick, frm.cboDmrDtmfEnc_1.SelectedIndex)
+        Assert.Equal(iPick + 10, CInt(gbytMcuFlash(DmrDtmfEncModule.DmrDtmfEncBase + 80)))
+    End Sub
+
+    <Fact>
+    Public Sub DtmfDecodeSettingIsSavedAndShownAfterReopening()
+        Dim frm As frmDmrDtmfDec = Global.BrataLio.My.MyProject.Forms.frmDmrDtmfDec
+        Dim iPick As Integer = -1
+        DmrEditSaveAndReopen(frm, Sub()
+                                      RaiseLoad(frm)
+                                      iPick = OtherIndex(frm.cboDmrDtmfDec_0)
+                                      frm.cboDmrDtmfDec_0.SelectedIndex = iPick
+                                  End Sub)
+        Assert.Equal(iPick, frm.cboDmrDtmfDec_0.SelectedIndex)
+    End Sub
+
+    <Fact>
+    Public Sub DtmfTableCodeIsSavedAndShownAfterReopening()
+        Dim frm As frmDmrDtmfTbl = Global.BrataLio.My.MyProject.Forms.frmDmrDtmfTbl
+        DmrEditSaveAndReopen(frm, Sub()
+                                      RaiseLoad(frm)
+                                      frm.dgvDmrDtmfTbl_0.Item(0, 2).Value = "12a#"
+                                      GetType(frmDmrDtmfTbl).GetMethod("dgvDmrDtmfTbl_CellEndEdit", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, {frm.dgvDmrDtmfTbl_0, New DataGridViewCellEventArgs(0, 2)})
+                                  End Sub)
+        Assert.Equal("12A#", CStr(frm.dgvDmrDtmfTbl_0.Item(0, 2).Value))
+    End Sub
+
+    <Fact>
+    Public Sub SelectiveCallEncodeSettingIsSavedAndShownAfterReopening()
+        Dim frm As frmDmrSelCallEnc = Global.BrataLio.My.MyProject.Forms.frmDmrSelCallEnc
+        Dim iPick As Integer = -1
+        DmrEditSaveAndReopen(frm, Sub()
+                                      RaiseLoad(frm)
+                                      iPick = OtherIndex(frm.cboDmrSelCallEnc_1)
+                                      frm.cboDmrSelCallEnc_1.SelectedIndex = iPick
+                                  End Sub)
+        Assert.Equal(iPick, frm.cboDmrSelCallEnc_1.SelectedIndex)
+    End Sub
+
+    <Fact>
+    Public Sub SelectiveCallDecodeSettingIsSavedAndShownAfterReopening()
+        Dim frm As frmDmrSelCallDec = Global.BrataLio.My.MyProject.Forms.frmDmrSelCallDec
+        Dim iPick As Integer = -1
+        DmrEditSaveAndReopen(frm, Sub()
+                                      RaiseLoad(frm)
+                                      iPick = OtherIndex(frm.cboDmrSelCallDec_0)
+                                      frm.cboDmrSelCallDec_0.SelectedIndex = iPick
+                                  End Sub)
+        Assert.Equal(iPick, frm.cboDmrSelCallDec_0.SelectedIndex)
+    End Sub
+
+    <Fact>
+    Public Sub SelectiveCallTableCodeIsSavedAndShownAfterReopening()
+        Dim frm As frmDmrSelCallTbl = Global.BrataLio.My.MyProject.Forms.frmDmrSelCallTbl
+        Dim iCol As Integer = -1
+        DmrEditSaveAndReopen(frm, Sub()
+                                      RaiseLoad(frm)
+                                      iCol = frm.FrequencyGrid.Columns.Count - 1
+                                      frm.DmrSelCallTbl_EntEdit(frm.FrequencyGrid, 1, iCol)
+                                      frm.EditCombo.Text = "1234"
+                                      frm.DmrSelCallTbl_EndEdit()
+                                  End Sub)
+        Assert.Equal("1234", CStr(frm.FrequencyGrid.Item(iCol, 1).Value))
+    End Sub
+
+    Private Shared Sub Click(ByVal ctl As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ctl, {EventArgs.Empty})
+    End Sub
+
+    Private Shared Function GridText(ByVal dgv As DataGridView) As String
+        Dim sb As New System.Text.StringBuilder
+        For Each row As DataGridViewRow In dgv.Rows
+            For Each cell As DataGridViewCell In row.Cells
+                sb.Append(CStr(cell.Value)).Append("|")
+            Next
+            sb.AppendLine()
+        Next
+        Return sb.ToString()
+    End Function
+
+    <Fact>
+    Public Sub DigitalAlarmAddedWithItsCallTypeShowsAfterReopening()
+        Dim frm As frmDmrDigAlarm = Global.BrataLio.My.MyProject.Forms.frmDmrDigAlarm
+        Dim iRows As Integer = -1
+        Dim strShown As String = ""
+        DmrEditSaveAndReopen(frm, Sub()
+                                      RaiseLoad(frm)
+                                      Click(frm.btnDmrDigAlarm_0000)
+                                      iRows = frm.dgvDmrDigAlarm_0000.Rows.Count
+                                      DmrDigAlarmModule.OnGridCellClick(frm.dgvDmrDigAlarm_0000, New DataGridViewCellEventArgs(1, iRows - 1))
+                                      frm.cboDmrDigAlarm_1000.SelectedIndex = 0
+                                      DmrDigAlarmModule.OnComboDropDownClosed(frm.cboDmrDigAlarm_1000, EventArgs.Empty)
+                                      strShown = GridText(frm.dgvDmrDigAlarm_0000)
+                                  End Sub)
+        Assert.Equal(iRows, frm.dgvDmrDigAlarm_0000.Rows.Count)
+        Assert.Equal(strShown, GridText(frm.dgvDmrDigAlarm_0000))
+        Assert.Equal(frm.cboDmrDigAlarm_1000.Items(0).ToString(), CStr(frm.dgvDmrDigAlarm_0000.Item(1, iRows - 1).Value))
+    End Sub
+
+    <Fact>
+    Public Sub VoiceEncryptionKeyTypedOnTheScreenShowsAfterReopening()
+        Dim frm As frmDmrVoiceEnc = Global.BrataLio.My.MyProject.Forms.frmDmrVoiceEnc
+        Dim iRow As Integer = -1
+        Dim strShown As String = ""
+        DmrEditSaveAndReopen(frm, Sub()
+                                      RaiseLoad(frm)
+                                      Click(frm.AddButton)
+                                      iRow = frm.GroupGrid.Rows.Count - 1
+                                      DmrVoiceEncryption.OnCellClick(frm.GroupGrid, New DataGridViewCellEventArgs(2, iRow))
+                                      frm.KeyTextBox.Text = "0123456789abcdef"
+                                      DmrVoiceEncryption.OnGridKeyDown(frm.KeyTextBox, New KeyEventArgs(Keys.Enter))
+                                      strShown = GridText(frm.GroupGrid)
+                                  End Sub)
+        Assert.Equal("0123456789ABCDEF", CStr(frm.GroupGrid.Item(2, iRow).Value))
+        Assert.Equal(strShown, GridText(frm.GroupGrid))
+    End Sub
+
+    <Fact>
+    Public Sub ChangingTheEncryptionAlgorithmClearsTheKeyOnTheScreenToo()
+        Dim frm As frmDmrVoiceEnc = Global.BrataLio.My.MyProject.Forms.frmDmrVoiceEnc
+        Dim iRow As Integer = -1
+        Dim strShown As String = ""
+        DmrEditSaveAndReopen(frm, Sub()
+                                      RaiseLoad(frm)
+                                      Click(frm.AddButton)
+                                      iRow = frm.GroupGrid.Rows.Count - 1
+                                      Assert.NotEqual("", CStr(frm.GroupGrid.Item(2, iRow).Value))
+                                      DmrVoiceEncryption.OnCellClick(frm.GroupGrid, New DataGridViewCellEventArgs(1, iRow))
+                                      frm.KeyComboBox.SelectedIndex = 0
+                                      DmrVoiceEncryption.OnComboDropDownClosed(frm.KeyComboBox, EventArgs.Empty)
+                                      strShown = GridText(frm.GroupGrid)
+                                  End Sub)
+        Assert.Equal("", CStr(frm.GroupGrid.Item(2, iRow).Value))
+        Assert.Equal(strShown, GridText(frm.GroupGrid))
+    End Sub
+
+    <Fact>
+    Public Sub WorkAloneSettingsAreSavedAndShownAfterReopening()
+        Dim frm As frmDmrWorkAlone = Global.BrataLio.My.MyProject.Forms.frmDmrWorkAlone
+        Dim bCheck As Boolean
+        Dim iPick As Integer = -1
+        DmrEditSaveAndReopen(frm, Sub()
+                                      RaiseLoad(frm)
+                                      bCheck = Not frm.SoloWorkCheck.Checked
+                                      frm.SoloWorkCheck.Checked = bCheck
+                                      iPick = OtherIndex(frm.ReminderTimeCombo)
+                                      frm.ReminderTimeCombo.SelectedIndex = iPick
+                                  End Sub)
+        Assert.Equal(bCheck, frm.SoloWorkCheck.Checked)
+        Assert.Equal(iPick, frm.ReminderTimeCombo.SelectedIndex)
+        Assert.Equal(bCheck, frm.ReminderTimeCombo.Enabled)
+    End Sub
+
 End Class

@@ -1,0 +1,215 @@
+Imports System.Diagnostics
+Imports System.IO
+Imports System.Threading
+Imports System.Windows.Forms
+Imports BrataLio
+
+''' <summary>
+''' A socat pseudo-terminal pair: the program's end is made in the startup folder under the name
+''' of the program's port setting (Config Port, e.g. COM1), which Mono opens as a path; on the
+''' radio's end runs the stand-in radio (stubs/RadioStandIn), or nothing, or the test itself. The
+''' runner must have the stand-in's libptymodemlines.so preloaded (LD_PRELOAD), or Mono can't open
+''' a pty as a serial port.
+''' </summary>
+Public Class RadioLine
+    Implements IDisposable
+
+    Public ReadOnly strRadioLink As String = Path.Combine(Application.StartupPath, "ttyStandInRadio")
+    Public ReadOnly strMemFile As String = Path.Combine(Application.StartupPath, "standin-radio.mem")
+    Private ReadOnly mprcSocat As Process
+    Private ReadOnly mprcRadio As Process
+    Private ReadOnly mstrPcLink As String
+
+    Public Sub New(ByVal bStandIn As Boolean)
+        mstrPcLink = Path.Combine(Application.StartupPath, ReadIni("Config", "Port"))
+        DeleteLinks()
+        mprcSocat = Process.Start(New ProcessStartInfo("socat", "pty,raw,echo=0,link=" & mstrPcLink & " pty,raw,echo=0,link=" & strRadioLink) With {
+            .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
+        For i As Integer = 1 To 50
+            If File.Exists(mstrPcLink) AndAlso File.Exists(strRadioLink) Then Exit For
+            Thread.Sleep(100)
+        Next
+        If Not bStandIn Then Return
+
+        ' A fresh radio, all &HFF, with the model and ID of the shipped settings.
+        File.Delete(strMemFile)
+        mprcRadio = Process.Start(New ProcessStartInfo("mono", "RadioStandIn.exe " & strRadioLink & " " & strMemFile & " ShippedConfig.def") With {
+            .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True, .WorkingDirectory = Application.StartupPath})
+        ' The stand-in prints its first line once it listens.
+        If mprcRadio.StandardOutput.ReadLine() Is Nothing Then
+            Dispose()
+            Throw New InvalidOperationException("RadioStandIn: " & mprcRadio.StandardError.ReadToEnd())
+        End If
+    End Sub
+
+    ''' <summary>The stand-in's memory, once it has saved what was written to it.</summary>
+    Public Function Memory() As Byte()
+        Thread.Sleep(600)
+        Return File.ReadAllBytes(strMemFile)
+    End Function
+
+    ''' <summary>
+    ''' Ends the stand-in and socat with SIGTERM: Process.Kill sends SIGKILL, after which socat
+    ''' leaves its links behind, pointing at ptys that others may get next.
+    ''' </summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each prc As Process In {mprcRadio, mprcSocat}
+            If prc IsNot Nothing AndAlso Not prc.HasExited Then
+                Process.Start("kill", CStr(prc.Id)).WaitForExit()
+                prc.WaitForExit()
+            End If
+        Next
+        DeleteLinks()
+    End Sub
+
+    Private Sub DeleteLinks()
+        File.Delete(mstrPcLink)
+        File.Delete(strRadioLink)
+    End Sub
+End Class
+
+<Collection("Program")>
+Public Class CommTests
+
+    Private Shared Function MainWindowBehindTheGate() As frmMultiMain
+        Dim frm As frmMultiMain = Global.BrataLio.My.MyProject.Forms.frmMultiMain
+        giPcProgramOptMask = 0
+        SetProgramMode(PC_PROGRAM_MODE_PC)
+        FetchRadioModel()
+        InitSoftSet()
+        MultiMainFormInit()
+        For i As Integer = 0 To MCU_FLASH_CNT - 1
+            gbytMcuFlash(i) = &HEE
+        Next
+        Return frm
+    End Function
+
+    ''' <summary>Clicks a toolbar button of the main window, then the read/write dialog's start button.</summary>
+    Private Shared Sub ClickAndStart(ByVal btnTool As ToolStripButton)
+        Dim frmRw As frmRwCom = Global.BrataLio.My.MyProject.Forms.frmRwCom
+        Dim hShown As EventHandler = Sub()
+                                         If frmRw.Visible Then frmRw.BeginInvoke(New MethodInvoker(AddressOf frmRw.btnRwCom_0.PerformClick))
+                                     End Sub
+        AddHandler frmRw.VisibleChanged, hShown
+        Try
+            btnTool.PerformClick()
+        Finally
+            RemoveHandler frmRw.VisibleChanged, hShown
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The read copies what the radio sends into the read ranges of the image and leaves the rest.
+    ''' The data coding tables come from EncDecCore.dll, whose stand-in hands back zeros, so every
+    ''' data byte decodes to 0 whatever the radio's memory holds.
+    ''' </summary>
+    <Fact>
+    Public Sub ReadFromTheToolbarFillsTheImageFromTheStandInRadio()
+        Dim frm As frmMultiMain = MainWindowBehindTheGate()
+
+        Using objLine As New RadioLine(True)
+            ClickAndStart(frm.toolRead)
+        End Using
+
+        Assert.Equal(CByte(0), gbytMcuFlash(giAPP_ADDR_START))
+        Assert.Equal(CByte(0), gbytMcuFlash(giSETMOMDE_ADDR_END))
+        Assert.Equal(CByte(0), gbytMcuFlash(giCHINFO_ADDR_START))
+        Assert.Equal(CByte(&HEE), gbytMcuFlash(0))
+    End Sub
+
+    ''' <summary>
+    ''' The write frames reach the radio's memory, and the radio's answer carries the sum of the data
+    ''' it kept, which the program compares with the sum of what it sent. With the zero tables only
+    ''' zero data comes through; other data is kept as zeros too, and the sums then differ.
+    ''' </summary>
+    <Fact>
+    Public Sub WriteFlashPutsTheImageIntoTheStandInRadioAndChecksItsAnswer()
+        MainWindowBehindTheGate()
+        Dim iAddr As Integer = giCHINFO_ADDR_START
+        RdWrGrpAddrOp_ClrBuf()
+
+        Using objLine As New RadioLine(True)
+            ' As RwComWriteFlash does before it writes.
+            Assert.True(AutoSelPort())
+            Assert.Equal(CByte(&HFF), objLine.Memory()(iAddr))
+            For i As Integer = iAddr To iAddr + 1023
+                gbytMcuFlash(i) = 0
+            Next
+            Assert.True(WriteFlash(iAddr, iAddr + 1023))
+            Dim arrbytMem() As Byte = objLine.Memory()
+            Assert.Equal(CByte(0), arrbytMem(iAddr))
+            Assert.Equal(CByte(0), arrbytMem(iAddr + 1023))
+            Assert.Equal(CByte(&HFF), arrbytMem(iAddr + 1024))
+
+            gbytMcuFlash(iAddr) = &H12
+            Assert.False(WriteFlash(iAddr, iAddr + 1023))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ReadWithNoRadioOnTheLineLeavesTheImageAsItWas()
+        Dim frm As frmMultiMain = MainWindowBehindTheGate()
+
+        Using objLine As New RadioLine(False)
+            ClickAndStart(frm.toolRead)
+        End Using
+
+        Assert.Equal(CByte(&HEE), gbytMcuFlash(giAPP_ADDR_START))
+        Assert.Equal(CByte(&HEE), gbytMcuFlash(giCHINFO_ADDR_START))
+    End Sub
+
+    ''' <summary>
+    ''' The test answers on the radio's end itself: the connect frame as a radio does, every read
+    ''' with a checksum one too high. The zero tables leave the lead-code frames unscrambled: a key
+    ''' byte, then the plain frame.
+    ''' </summary>
+    <Fact>
+    Public Sub ReadAnswersWithABadChecksumLeaveTheImageAsItWas()
+        Dim frm As frmMultiMain = MainWindowBehindTheGate()
+        Dim iReads As Integer = 0
+
+        Using objLine As New RadioLine(False)
+            Dim fsRadio As New FileStream(objLine.strRadioLink, FileMode.Open, FileAccess.ReadWrite, FileShare.ReadWrite, 1)
+            Dim thrRadio As New Thread(Sub()
+                                           Dim arrbytRx(63) As Byte
+                                           Try
+                                               Do
+                                                   Dim iCnt As Integer = fsRadio.Read(arrbytRx, 0, 64)
+                                                   If iCnt <= 0 Then Exit Do
+                                                   If iCnt = 7 AndAlso arrbytRx(1) = &H5A AndAlso arrbytRx(2) = &H33 Then
+                                                       fsRadio.Write({&H21, &H5A, &H33, &H75, &H69, &HCA, &HBB}, 0, 7)
+                                                   ElseIf iCnt = 17 AndAlso arrbytRx(1) = &H5A AndAlso arrbytRx(2) = &H46 Then
+                                                       iReads += 1
+                                                       Dim iLen As Integer = arrbytRx(11) * 256 + arrbytRx(12)
+                                                       Dim arrbytTx(17 + iLen) As Byte
+                                                       Dim lngSum As Long = &H5AAD
+                                                       arrbytTx(0) = &H21
+                                                       Array.Copy(New Byte() {&H5A, &H64, &H99, &HA8, &HB6, &H7A}, 0, arrbytTx, 1, 6)
+                                                       Array.Copy(arrbytRx, 7, arrbytTx, 7, 6)
+                                                       For i As Integer = 7 To 13 + iLen
+                                                           lngSum += arrbytTx(i)
+                                                       Next
+                                                       lngSum += 1
+                                                       For i As Integer = 0 To 3
+                                                           arrbytTx(17 + iLen - i) = CByte((lngSum >> (8 * i)) And &HFF)
+                                                       Next
+                                                       fsRadio.Write(arrbytTx, 0, arrbytTx.Length)
+                                                   End If
+                                                   fsRadio.Flush()
+                                               Loop
+                                           Catch ex As IOException
+                                           End Try
+                                       End Sub)
+            thrRadio.IsBackground = True
+            thrRadio.Start()
+
+            ClickAndStart(frm.toolRead)
+            fsRadio.Dispose()
+        End Using
+
+        Assert.True(iReads >= 6)
+        Assert.Equal(CByte(&HEE), gbytMcuFlash(giAPP_ADDR_START))
+        Assert.Equal(CByte(&HEE), gbytMcuFlash(giCHINFO_ADDR_START))
+    End Sub
+
+End Class
