@@ -45,19 +45,19 @@ Module FirmwareUpgrader
         For i = 0 To arrRadioSort.Count - 1
             If arrRadioSort(i) = MCU_SORT_NONE_FLAG Then Exit For
 
-            PcComModule.BaudRate = 115200
+            giComBps = 115200
 
             If arrRadioSort(i) = "LYCG003" Then
-                PcComModule.BaudRate = 230400
+                giComBps = 230400
             End If
 
-            ChannelParameters.ModelCode = arrRadioSort(i)
+            gstrMcuSort = arrRadioSort(i)
 
-            ChannelParameters.LoadModelLayout()
-            frmSoftAppUpdate.lblSoftAppUpdate_0.Text = StringTable.Texts(1125) & "... " & i
-            bResult = DeviceInfo.ConnectRadio(3)
+            AddrInitOp()
+            frmSoftAppUpdate.lblSoftAppUpdate_0.Text = mstrSoftFace(1125) & "... " & i
+            bResult = RdIapAppIdShowVer(3)
             If bResult Then
-                LastUpgradeModel = ChannelParameters.ModelCode
+                LastUpgradeModel = gstrMcuSort
                 Exit For
             End If
         Next
@@ -67,19 +67,19 @@ Module FirmwareUpgrader
             frmSoftAppUpdate.txtSoftAppUpdate_0.Text = frmRadioInfo.txtRadioInfo_3.Text
             frmSoftAppUpdate.txtSoftAppUpdate_1.Text = frmRadioInfo.txtRadioInfo_4.Text
 
-            If ChannelParameters.ModelCode = "" Then
-                arrSoftAppMcu2(0) = SoftAdjModule.PrimaryInfoBlock(0)
-                arrSoftAppMcu2(1) = SoftAdjModule.PrimaryInfoBlock(1)
-            ElseIf ChannelParameters.ModelCode = "LYCG003" Then
-                arrSoftAppMcu2(0) = SoftAdjModule.ModelOneInfoBlock(7)
-                arrSoftAppMcu2(1) = SoftAdjModule.ModelOneInfoBlock(8)
+            If gstrMcuSort = "" Then
+                arrSoftAppMcu2(0) = gbytRdAppIdVer(0)
+                arrSoftAppMcu2(1) = gbytRdAppIdVer(1)
+            ElseIf gstrMcuSort = "LYCG003" Then
+                arrSoftAppMcu2(0) = gbytRdAppIdVer_LYC(7)
+                arrSoftAppMcu2(1) = gbytRdAppIdVer_LYC(8)
             Else
                 GoTo L0
             End If
 
-            If ChannelParameters.ModelCode = "LYCG003" Then
-                ProgramSession.ClearRanges()
-                bResult = FlashProgrammer.ReadDeviceIdentity(False, False)
+            If gstrMcuSort = "LYCG003" Then
+                RdWrGrpAddrOp_ClrBuf()
+                bResult = ModuJalnovexComOp_ReadDeviceIdentity(False, False)
                 If bResult = False Then
                     frmSoftAppUpdate.lblSoftAppUpdate_3.Text = ""
                     GoTo L0
@@ -91,44 +91,44 @@ Module FirmwareUpgrader
                 End If
                 frmSoftAppUpdate.lblSoftAppUpdate_3.Text = strSoftAppVer
 
-                RadioMain.DelayMilliseconds(10, 1)
+                DelayNms(10, 1)
             End If
 
             strSoftFilePath = ""
-            ProgramSession.ClearRanges()
+            RdWrGrpAddrOp_ClrBuf()
 
-            If ChannelParameters.ModelCode = "" Then
-                arrSoftAppMcu2(0) = SoftAdjModule.PrimaryInfoBlock(0)
-                arrSoftAppMcu2(1) = SoftAdjModule.PrimaryInfoBlock(1)
+            If gstrMcuSort = "" Then
+                arrSoftAppMcu2(0) = gbytRdAppIdVer(0)
+                arrSoftAppMcu2(1) = gbytRdAppIdVer(1)
 
                 strSoftFilePath = "P48_" &
-                    String.Format("{0:D3}", SoftAdjModule.PrimaryInfoBlock(6)) & "_" &
-                    RadioMain.ToHexByte(SoftAdjModule.PrimaryInfoBlock(1)) &
-                    RadioMain.ToHexByte(SoftAdjModule.PrimaryInfoBlock(0)) &
+                    String.Format("{0:D3}", gbytRdAppIdVer(6)) & "_" &
+                    HexFormat(gbytRdAppIdVer(1)) &
+                    HexFormat(gbytRdAppIdVer(0)) &
                     ".la" &
-                    String.Format("{0:D3}", SoftAdjModule.PrimaryInfoBlock(6))
+                    String.Format("{0:D3}", gbytRdAppIdVer(6))
 
-                ProgramSession.AddRange(ChannelParameters.DealerCodeAddress - 1023, ChannelParameters.DealerCodeAddress)
-                ProgramSession.AddRange(ChannelParameters.ConfigFieldC, ChannelParameters.DealerCodeAddress - 1024)
-            ElseIf ChannelParameters.ModelCode = "LYCG003" Then
-                arrSoftAppMcu2(0) = SoftAdjModule.ModelOneInfoBlock(7)
-                arrSoftAppMcu2(1) = SoftAdjModule.ModelOneInfoBlock(8)
+                RdWrGrpAddrOp_SetAddr(giAPP_ADDR_END - 1023, giAPP_ADDR_END)
+                RdWrGrpAddrOp_SetAddr(giAPP_ADDR_START, giAPP_ADDR_END - 1024)
+            ElseIf gstrMcuSort = "LYCG003" Then
+                arrSoftAppMcu2(0) = gbytRdAppIdVer_LYC(7)
+                arrSoftAppMcu2(1) = gbytRdAppIdVer_LYC(8)
 
                 strSoftFilePath = "L24_" &
-                    String.Format("{0:D3}", SoftAdjModule.ModelOneInfoBlock(13)) & "_" &
-                    RadioMain.ToHexByte(SoftAdjModule.ModelOneInfoBlock(8)) &
-                    RadioMain.ToHexByte(SoftAdjModule.ModelOneInfoBlock(7)) &
+                    String.Format("{0:D3}", gbytRdAppIdVer_LYC(13)) & "_" &
+                    HexFormat(gbytRdAppIdVer_LYC(8)) &
+                    HexFormat(gbytRdAppIdVer_LYC(7)) &
                     ".la" &
-                    String.Format("{0:D3}", SoftAdjModule.ModelOneInfoBlock(13))
+                    String.Format("{0:D3}", gbytRdAppIdVer_LYC(13))
 
-                ProgramSession.AddRange(ChannelParameters.ConfigFieldC, ChannelParameters.DealerCodeAddress)
+                RdWrGrpAddrOp_SetAddr(giAPP_ADDR_START, giAPP_ADDR_END)
             Else
                 GoTo L0
             End If
 
-            If ChannelParameters.ModelCode = "LYCG003" Then
-                If NetworkStatus.IsOnline Then
-                    strSoftAppMonthDay = RadioMain.ToHexByte(arrSoftAppMcu2(1)) & RadioMain.ToHexByte(arrSoftAppMcu2(0))
+            If gstrMcuSort = "LYCG003" Then
+                If gbNetworkAvailable Then
+                    strSoftAppMonthDay = HexFormat(arrSoftAppMcu2(1)) & HexFormat(arrSoftAppMcu2(0))
 
                     bFind = False
                     For i = 0 To ProcessedL48Names.Count - 1
@@ -147,7 +147,7 @@ Module FirmwareUpgrader
                             End If
                         Next
 
-                        bResult = JalnovexFirmware.DownloadLatestParams(False, strSoftAppMonthDay, False)
+                        bResult = DownloadLatestParams(False, strSoftAppMonthDay, False)
 
                         If bResult = True Then
                             Dim strSoftAppFiles As String
@@ -156,9 +156,9 @@ Module FirmwareUpgrader
 
                             strSoftAppFiles = "C:\RadioSoft\20230716\100\" & strSoftAppMonthDay & "\"
 
-                            FirmwareUpdater.FindMatchingFiles(strSoftAppFiles, ".la100")
-                            If FirmwareUpdater.MatchedFiles.Count = 1 Then
-                                strSoftAppFile1Name = strSoftAppFiles & FirmwareUpdater.MatchedFiles(0)
+                            GetDirSuffixFileName(strSoftAppFiles, ".la100")
+                            If gstrDirSuffixFileName.Count = 1 Then
+                                strSoftAppFile1Name = strSoftAppFiles & gstrDirSuffixFileName(0)
                                 strSoftAppFile2Name = System.Windows.Forms.Application.StartupPath & "\Data\L24_100_" & strSoftAppMonthDay & ".la100"
 
                                 strSoftAppStamp = "240831_103208"
@@ -182,11 +182,11 @@ Module FirmwareUpgrader
                 End If
             End If
 
-            If ChannelParameters.ModelCode = "" AndAlso NetworkStatus.IsOnline Then
-                strSoftAppMonthDay = RadioMain.ToHexByte(arrSoftAppMcu2(1)) & RadioMain.ToHexByte(arrSoftAppMcu2(0))
+            If gstrMcuSort = "" AndAlso gbNetworkAvailable Then
+                strSoftAppMonthDay = HexFormat(arrSoftAppMcu2(1)) & HexFormat(arrSoftAppMcu2(0))
 
                 Dim strSoftAppV As String
-                strSoftAppV = SoftAdjModule.PadLeftString(SoftAdjModule.PrimaryInfoBlock(6), "0", 3)
+                strSoftAppV = FormatString_Left(gbytRdAppIdVer(6), "0", 3)
                 Dim strSoftAppFile1Name As String
                 strSoftAppFile1Name = "SOFT_P48_" & strSoftAppV & "_" & strSoftAppMonthDay & ".la" & strSoftAppV
 
@@ -206,7 +206,7 @@ Module FirmwareUpgrader
                         End If
                     Next
 
-                    bResult = JalnovexFirmware.DownloadP48Params(strSoftAppFile1Name, 200)
+                    bResult = DownloadP48Params(strSoftAppFile1Name, 200)
                     If bResult = True Then
                         Dim strSoftAppFiles As String
                         Dim strSoftAppFile2Name As String
@@ -235,15 +235,15 @@ Module FirmwareUpgrader
             strSoftFilePath = System.Windows.Forms.Application.StartupPath & "\Data\" & strSoftFilePath
             If My.Computer.FileSystem.FileExists(strSoftFilePath) Then
 
-                If ChannelParameters.ModelCode = "LYCG003" Then
-                    bResult = SoftAdjModule.LoadImageFile(strSoftFilePath, False)
-                ElseIf ChannelParameters.ModelCode = "" Then
+                If gstrMcuSort = "LYCG003" Then
+                    bResult = DpmrReadFileOp(strSoftFilePath, False)
+                ElseIf gstrMcuSort = "" Then
 
                     Dim bSoftAppAllFileData() As Byte
                     bSoftAppAllFileData = NativeCrypto.DecryptWithPassword(My.Computer.FileSystem.ReadAllBytes(strSoftFilePath), NativeCrypto.EncStringP48)
-                    ByteCodec.Transform(False, bSoftAppAllFileData, 0, bSoftAppAllFileData.Count)
+                    SoftAppDecEncCode(False, bSoftAppAllFileData, 0, bSoftAppAllFileData.Count)
                     If bSoftAppAllFileData.Count = 131072 Then
-                        Array.Copy(bSoftAppAllFileData, 0, SoftAdjModule.FlashImage, 0, bSoftAppAllFileData.Count)
+                        Array.Copy(bSoftAppAllFileData, 0, gbytMcuFlash, 0, bSoftAppAllFileData.Count)
                         bResult = True
                     Else
                         bResult = False
@@ -254,8 +254,8 @@ Module FirmwareUpgrader
 
                 If bResult Then
 
-                    arrSoftFileMcu2(0) = SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldE)
-                    arrSoftFileMcu2(1) = SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldE + 1)
+                    arrSoftFileMcu2(0) = gbytMcuFlash(giAPP_ID_ADDR_START)
+                    arrSoftFileMcu2(1) = gbytMcuFlash(giAPP_ID_ADDR_START + 1)
 
                     If arrSoftFileMcu2(0) <> arrSoftAppMcu2(0) Or arrSoftFileMcu2(1) <> arrSoftAppMcu2(1) Then
                         bResult = False
@@ -267,35 +267,35 @@ Module FirmwareUpgrader
 
             If bResult Then
 
-                If ChannelParameters.ModelCode = "" Then
-                    frmSoftAppUpdate.lblSoftAppUpdate_3.Text = RadioInfoScreen.ReadAlternateModelName()
+                If gstrMcuSort = "" Then
+                    frmSoftAppUpdate.lblSoftAppUpdate_3.Text = RadioInfoReadAlternateModelName()
                 End If
 
-                If ChannelParameters.ModelCode = "LYCG003" Then
+                If gstrMcuSort = "LYCG003" Then
                     frmSoftAppUpdate.lblSoftAppUpdate_4.Text = ""
-                    If RadioMain.ToHexByte(SoftAdjModule.FlashImage(64909)) = ForceUpdateCode AndAlso SoftAdjModule.FlashImage(64909) = SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldE - 7) Then
+                    If HexFormat(gbytMcuFlash(64909)) = ForceUpdateCode AndAlso gbytMcuFlash(64909) = gbytMcuFlash(giAPP_ID_ADDR_START - 7) Then
                         Dim iReval As Integer
                         If Integer.TryParse(ForceUpdateHexValue, Globalization.NumberStyles.HexNumber, Nothing, iReval) Then
-                            SoftAdjModule.FlashImage(64910) = iReval And 255
+                            gbytMcuFlash(64910) = iReval And 255
                         Else
-                            SoftAdjModule.FlashImage(64910) = 0
+                            gbytMcuFlash(64910) = 0
                         End If
-                        SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldE - 6) = SoftAdjModule.FlashImage(64910)
+                        gbytMcuFlash(giAPP_ID_ADDR_START - 6) = gbytMcuFlash(64910)
                         frmSoftAppUpdate.lblSoftAppUpdate_4.Visible = True
-                        frmSoftAppUpdate.lblSoftAppUpdate_4.Text = "Force Update Model To: " & SoftAdjModule.FlashImage(64910)
-                    ElseIf (SoftAdjModule.FlashImage(64909) = SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldE - 7)) AndAlso (SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldE - 7) = SoftAdjModule.ModelOneInfoBlock(0)) Then
-                        SoftAdjModule.FlashImage(64910) = SoftAdjModule.ModelOneInfoBlock(1)
-                        SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldE - 6) = SoftAdjModule.FlashImage(64910)
+                        frmSoftAppUpdate.lblSoftAppUpdate_4.Text = "Force Update Model To: " & gbytMcuFlash(64910)
+                    ElseIf (gbytMcuFlash(64909) = gbytMcuFlash(giAPP_ID_ADDR_START - 7)) AndAlso (gbytMcuFlash(giAPP_ID_ADDR_START - 7) = gbytRdAppIdVer_LYC(0)) Then
+                        gbytMcuFlash(64910) = gbytRdAppIdVer_LYC(1)
+                        gbytMcuFlash(giAPP_ID_ADDR_START - 6) = gbytMcuFlash(64910)
                         frmSoftAppUpdate.lblSoftAppUpdate_4.Visible = True
-                        frmSoftAppUpdate.lblSoftAppUpdate_4.Text = "Model No: " & SoftAdjModule.FlashImage(64910)
+                        frmSoftAppUpdate.lblSoftAppUpdate_4.Text = "Model No: " & gbytMcuFlash(64910)
                     End If
                 End If
 
-                bResult = SoftAdjModule.WriteFlash(True, ChannelParameters.ConfigFieldR, ChannelParameters.ConfigFieldS)
+                bResult = WriteFlash(giDATTEMP_ADDR_START, giDATTEMP_ADDR_END)
 
                 If bResult Then
                     frmSoftAppUpdate.lblSoftAppUpdate_0.Text = "Upgrade Successful!"
-                    bResult = DeviceInfo.ConnectRadio(3)
+                    bResult = RdIapAppIdShowVer(3)
                     frmSoftAppUpdate.txtSoftAppUpdate_0.Text = frmRadioInfo.txtRadioInfo_3.Text
                     frmSoftAppUpdate.txtSoftAppUpdate_1.Text = frmRadioInfo.txtRadioInfo_4.Text
 
@@ -311,7 +311,7 @@ L0:
         frmSoftAppUpdate.lblSoftAppUpdate_0.Text = "Upgrade Fail!"
 
         frmSoftAppUpdate.TopMost = False
-        MsgBox("Upgrade Fail! 240808_091001", MsgBoxStyle.Critical, StringTable.Texts(70))
+        MsgBox("Upgrade Fail! 240808_091001", MsgBoxStyle.Critical, mstrSoftFace(70))
         frmSoftAppUpdate.TopMost = True
 
         frmSoftAppUpdate.btnSoftAppUpdate_0.Enabled = True
@@ -321,7 +321,7 @@ L0:
 
 L1:
         frmSoftAppUpdate.TopMost = False
-        MsgBox(strSoftAppStamp & " 出现错误! 升级失败!240808_085701", MsgBoxStyle.Critical, StringTable.Texts(70))
+        MsgBox(strSoftAppStamp & " 出现错误! 升级失败!240808_085701", MsgBoxStyle.Critical, mstrSoftFace(70))
         frmSoftAppUpdate.TopMost = True
         Return False
 
@@ -335,7 +335,7 @@ L1:
         Dim iMatchCount As Integer
 
         iMatchCount = 0
-        ChannelParameters.ModelCode = "Unknow"
+        gstrMcuSort = "Unknow"
 
         Dim strPath As String
         strPath = "D:\Item\BK4816\4816_调试软件\STM_显示机\BrataLio\bin\Release"
@@ -363,15 +363,15 @@ L1:
                     If fileInfo.Length = targetSize Then
                         If System.Text.RegularExpressions.Regex.Match(System.IO.Path.GetFileName(filePath), pattern).Success Then
 
-                            bResult = SoftAdjModule.LoadFileIntoBuffer(fileInfo.FullName)
+                            bResult = FetchFileDecChkDec(fileInfo.FullName)
                             If bResult = True Then
                                 Dim strAppVer As String
                                 Dim strAppDate As String
                                 Dim strAppVerDir As String
                                 Dim strAppVerFile As String
 
-                                strAppDate = RadioMain.ToHexByte(SoftAdjModule.FlashVerifyImage(ChannelParameters.ConfigFieldE + 0 + 1)) & RadioMain.ToHexByte(SoftAdjModule.FlashVerifyImage(ChannelParameters.ConfigFieldE + 0))
-                                strAppVer = SoftAdjModule.PadLeftString(SoftAdjModule.FlashVerifyImage(ChannelParameters.ConfigFieldE + 6), "0", 3)
+                                strAppDate = HexFormat(gbytMcuFlashTmp(giAPP_ID_ADDR_START + 0 + 1)) & HexFormat(gbytMcuFlashTmp(giAPP_ID_ADDR_START + 0))
+                                strAppVer = FormatString_Left(gbytMcuFlashTmp(giAPP_ID_ADDR_START + 6), "0", 3)
 
                                 'P48_006_0816.la006
                                 strAppVerFile = "P48_" & strAppVer & "_" & strAppDate & ".la" & strAppVer
@@ -386,16 +386,16 @@ L1:
                                 Else
                                     Dim bSoftAppDownData() As Byte
                                     ReDim bSoftAppDownData(0 To 01024 * 128 - 1)
-                                    Array.Copy(SoftAdjModule.FlashVerifyImage, 0, bSoftAppDownData, 0, bSoftAppDownData.Count)
+                                    Array.Copy(gbytMcuFlashTmp, 0, bSoftAppDownData, 0, bSoftAppDownData.Count)
 
                                     Dim bSoftAppAllFileData() As Byte
                                     bSoftAppAllFileData = NativeCrypto.DecryptWithPassword(My.Computer.FileSystem.ReadAllBytes(strAppVerDir), NativeCrypto.EncStringP48)
-                                    ByteCodec.Transform(False, bSoftAppAllFileData, 0, bSoftAppAllFileData.Count)
+                                    SoftAppDecEncCode(False, bSoftAppAllFileData, 0, bSoftAppAllFileData.Count)
                                     If bSoftAppAllFileData.Count <> 131072 Then
                                         bResult = False
                                     Else
-                                        Array.Copy(bSoftAppAllFileData, 0, SoftAdjModule.FlashVerifyImage, 0, bSoftAppAllFileData.Count)
-                                        If SoftAdjModule.FlashVerifyImage(ChannelParameters.ConfigFieldE + 5) = 226 Then
+                                        Array.Copy(bSoftAppAllFileData, 0, gbytMcuFlashTmp, 0, bSoftAppAllFileData.Count)
+                                        If gbytMcuFlashTmp(giAPP_ID_ADDR_START + 5) = 226 Then
                                             bResult = True
                                         Else
                                             bResult = False
@@ -403,8 +403,8 @@ L1:
                                     End If
 
                                     If bResult = True Then
-                                        If JalnovexFirmware.IsNewerVersion(bSoftAppDownData(ChannelParameters.ConfigFieldE + 3), bSoftAppDownData(ChannelParameters.ConfigFieldE + 4), bSoftAppDownData(ChannelParameters.ConfigFieldE - 1), SoftAdjModule.FlashVerifyImage(ChannelParameters.ConfigFieldE + 3), SoftAdjModule.FlashVerifyImage(ChannelParameters.ConfigFieldE + 4), SoftAdjModule.FlashVerifyImage(ChannelParameters.ConfigFieldE - 1)) = True Then
-                                            Array.Copy(bSoftAppDownData, 0, SoftAdjModule.FlashVerifyImage, 0, bSoftAppDownData.Count)
+                                        If IsNewerVersion(bSoftAppDownData(giAPP_ID_ADDR_START + 3), bSoftAppDownData(giAPP_ID_ADDR_START + 4), bSoftAppDownData(giAPP_ID_ADDR_START - 1), gbytMcuFlashTmp(giAPP_ID_ADDR_START + 3), gbytMcuFlashTmp(giAPP_ID_ADDR_START + 4), gbytMcuFlashTmp(giAPP_ID_ADDR_START - 1)) = True Then
+                                            Array.Copy(bSoftAppDownData, 0, gbytMcuFlashTmp, 0, bSoftAppDownData.Count)
                                             bResult = True
                                         Else
                                             bResult = False
@@ -420,7 +420,7 @@ L1:
                                     System.IO.File.Copy(strALName, strAppVerDir, True)
                                     iMatchCount = iMatchCount + 1
                                     frmSoftAppUpdate.lblSoftAppUpdate_3.Text = "L48文件数: " & iMatchCount
-                                    RadioMain.DelayMilliseconds(10, 1)
+                                    DelayNms(10, 1)
 
                                     'SOFT_P48_006_0816.la006
                                     Dim strSoftAppVerFile1 As String
@@ -429,9 +429,9 @@ L1:
 
                                     Dim bSoftAppDownData() As Byte
                                     ReDim bSoftAppDownData(0 To 01024 * 128 - 1)
-                                    Array.Copy(SoftAdjModule.FlashVerifyImage, 0, bSoftAppDownData, 0, bSoftAppDownData.Count)
+                                    Array.Copy(gbytMcuFlashTmp, 0, bSoftAppDownData, 0, bSoftAppDownData.Count)
 
-                                    ByteCodec.Transform(True, bSoftAppDownData, 0, bSoftAppDownData.Count)
+                                    SoftAppDecEncCode(True, bSoftAppDownData, 0, bSoftAppDownData.Count)
                                     Dim bSoftAppAllFileData() As Byte
                                     bSoftAppAllFileData = NativeCrypto.EncryptWithPassword(bSoftAppDownData, NativeCrypto.EncStringP48)
 
@@ -462,7 +462,7 @@ L1:
         Return True
 
 L0:
-        MsgBox("240831-215201", MsgBoxStyle.Critical, StringTable.Texts(70))
+        MsgBox("240831-215201", MsgBoxStyle.Critical, mstrSoftFace(70))
         Return False
     End Function
 
@@ -474,7 +474,7 @@ L0:
         Dim iMatchCount As Integer
 
         iMatchCount = 0
-        ChannelParameters.ModelCode = "LYCG003"
+        gstrMcuSort = "LYCG003"
 
         Dim strPath As String
         strPath = "D:\Item\生产文件\自动生成文件_JALNOVEX"
@@ -503,7 +503,7 @@ L0:
                     Dim fileInfo As New System.IO.FileInfo(filePath)
                     If fileInfo.Length = targetSize Then
                         If System.Text.RegularExpressions.Regex.Match(System.IO.Path.GetFileName(filePath), pattern).Success Then
-                            bResult = SoftAdjModule.LoadImageFile(fileInfo.FullName, False)
+                            bResult = DpmrReadFileOp(fileInfo.FullName, False)
                             If bResult = True Then
 
                                 Dim strAppVer As String
@@ -511,8 +511,8 @@ L0:
                                 Dim strAppVerDir As String
                                 Dim strAppVerFile As String
 
-                                strAppDate = RadioMain.ToHexByte(SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldE + 0 + 1)) & RadioMain.ToHexByte(SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldE + 0))
-                                strAppVer = SoftAdjModule.PadLeftString(SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldE + 6), "0", 3)
+                                strAppDate = HexFormat(gbytMcuFlash(giAPP_ID_ADDR_START + 0 + 1)) & HexFormat(gbytMcuFlash(giAPP_ID_ADDR_START + 0))
+                                strAppVer = FormatString_Left(gbytMcuFlash(giAPP_ID_ADDR_START + 6), "0", 3)
 
                                 'L24_006_0816.la006
                                 strAppVerFile = "L24_" & strAppVer & "_" & strAppDate & ".la" & strAppVer
@@ -526,12 +526,12 @@ L0:
                                     bResult = True
                                 Else
                                     Dim bSoftAppDownData() As Byte
-                                    ReDim bSoftAppDownData(0 To JalnovexFirmware.SaveBuffer.Count - 1)
-                                    Array.Copy(SoftAdjModule.FlashImage, 0, bSoftAppDownData, 0, bSoftAppDownData.Count)
+                                    ReDim bSoftAppDownData(0 To gbytJalnovexSaveBuf.Count - 1)
+                                    Array.Copy(gbytMcuFlash, 0, bSoftAppDownData, 0, bSoftAppDownData.Count)
 
-                                    bResult = SoftAdjModule.LoadImageFile(strAppVerDir, False)
+                                    bResult = DpmrReadFileOp(strAppVerDir, False)
                                     If bResult = True Then
-                                        If JalnovexFirmware.IsNewerVersion(bSoftAppDownData(ChannelParameters.ConfigFieldE + 3), bSoftAppDownData(ChannelParameters.ConfigFieldE + 4), bSoftAppDownData(ChannelParameters.ConfigFieldE - 4), SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldE + 3), SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldE + 4), SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldE - 4)) = True Then
+                                        If IsNewerVersion(bSoftAppDownData(giAPP_ID_ADDR_START + 3), bSoftAppDownData(giAPP_ID_ADDR_START + 4), bSoftAppDownData(giAPP_ID_ADDR_START - 4), gbytMcuFlash(giAPP_ID_ADDR_START + 3), gbytMcuFlash(giAPP_ID_ADDR_START + 4), gbytMcuFlash(giAPP_ID_ADDR_START - 4)) = True Then
 
                                             bResult = True
                                         Else
@@ -548,7 +548,7 @@ L0:
                                     System.IO.File.Copy(strALName, strAppVerDir, True)
                                     iMatchCount = iMatchCount + 1
                                     frmSoftAppUpdate.lblSoftAppUpdate_3.Text = "L24文件数: " & iMatchCount
-                                    RadioMain.DelayMilliseconds(10, 1)
+                                    DelayNms(10, 1)
                                 End If
 
                             End If
@@ -562,14 +562,14 @@ L0:
 
         Return True
 L0:
-        MsgBox("2024/10/9 11:54:33", MsgBoxStyle.Critical, StringTable.Texts(70))
+        MsgBox("2024/10/9 11:54:33", MsgBoxStyle.Critical, mstrSoftFace(70))
         Return False
 
     End Function
     Public Function ApplyStoredL48Image() As Boolean
         On Error GoTo L0
 
-        If ChannelParameters.ModelCode = "Unknow" Then
+        If gstrMcuSort = "Unknow" Then
 
             Dim strSoftAppFile As String
             strSoftAppFile = System.Windows.Forms.Application.StartupPath & "\Soft_Update_V10_SOLDEMEX_240909_48.exe"
@@ -578,10 +578,10 @@ L0:
             Dim strSoftAppV As String
             Dim strSoftAppFile1Name As String
 
-            strSoftAppV = SoftAdjModule.PadLeftString(DeviceId.SoftwareVersion, "0", 3)
-            strSoftAppFile1Name = "SOFT_P48_" & strSoftAppV & "_" & DeviceId.DateCode & ".la" & strSoftAppV
+            strSoftAppV = FormatString_Left(gbytRdAppIdVer(6), "0", 3)
+            strSoftAppFile1Name = "SOFT_P48_" & strSoftAppV & "_" & (HexFormat(gbytRdAppIdVer(1)) & HexFormat(gbytRdAppIdVer(0))) & ".la" & strSoftAppV
 
-            If JalnovexFirmware.DownloadP48Params(strSoftAppFile1Name, 2000) = False Then Return False
+            If DownloadP48Params(strSoftAppFile1Name, 2000) = False Then Return False
             strSoftAppFile = "C:\RadioSoft\20240909\48\" & strSoftAppFile1Name
 
             If My.Computer.FileSystem.FileExists(strSoftAppFile) = False Then Return False
@@ -589,27 +589,27 @@ L0:
             Dim bSoftAppData() As Byte
             bSoftAppData = NativeCrypto.DecryptWithPassword(My.Computer.FileSystem.ReadAllBytes(strSoftAppFile), NativeCrypto.EncStringP48)
 
-            ByteCodec.Transform(False, bSoftAppData, 0, bSoftAppData.Count)
+            SoftAppDecEncCode(False, bSoftAppData, 0, bSoftAppData.Count)
 
             If bSoftAppData.Count <> 131072 Then Return False
 
             Dim strSoftFileFileName As String
             Dim arrfilePaths() As String
 
-            strSoftFileFileName = "C:\RadioSoft\48164000\Model\" & strSoftAppV & "\" & DeviceId.DateCode & "\"
+            strSoftFileFileName = "C:\RadioSoft\48164000\Model\" & strSoftAppV & "\" & (HexFormat(gbytRdAppIdVer(1)) & HexFormat(gbytRdAppIdVer(0))) & "\"
             arrfilePaths = System.IO.Directory.GetFiles(strSoftFileFileName, "*.la" & strSoftAppV)
             If arrfilePaths.Count <> 1 Then Return False
-            If SoftAdjModule.LoadFileIntoBuffer(arrfilePaths(0)) = False Then Return False
+            If FetchFileDecChkDec(arrfilePaths(0)) = False Then Return False
 
-            If JalnovexFirmware.IsNewerVersion(bSoftAppData(ChannelParameters.ConfigFieldE + 3), bSoftAppData(ChannelParameters.ConfigFieldE + 4), bSoftAppData(ChannelParameters.ConfigFieldE - 1), SoftAdjModule.FlashVerifyImage(ChannelParameters.ConfigFieldE + 3), SoftAdjModule.FlashVerifyImage(ChannelParameters.ConfigFieldE + 4), SoftAdjModule.FlashVerifyImage(ChannelParameters.ConfigFieldE - 1)) = False Then Return False
+            If IsNewerVersion(bSoftAppData(giAPP_ID_ADDR_START + 3), bSoftAppData(giAPP_ID_ADDR_START + 4), bSoftAppData(giAPP_ID_ADDR_START - 1), gbytMcuFlashTmp(giAPP_ID_ADDR_START + 3), gbytMcuFlashTmp(giAPP_ID_ADDR_START + 4), gbytMcuFlashTmp(giAPP_ID_ADDR_START - 1)) = False Then Return False
 
-            Array.Copy(bSoftAppData, 0, SoftAdjModule.FlashVerifyImage, 0, bSoftAppData.Count)
-            Array.Copy(bSoftAppData, 0, SoftAdjModule.FlashImage, 0, bSoftAppData.Count)
-            SoftAdjModule.FetchExternModelVersion()
-            SoftAdjModule.SaveFlashDump()
+            Array.Copy(bSoftAppData, 0, gbytMcuFlashTmp, 0, bSoftAppData.Count)
+            Array.Copy(bSoftAppData, 0, gbytMcuFlash, 0, bSoftAppData.Count)
+            FetchModelVer_Extern()
+            NewSoftSave()
 
 
-            SoftAdjModule.BuildVersionInfo()
+            ShowSoftVer()
         End If
         Return True
 L0:
@@ -621,7 +621,7 @@ L0:
         On Error GoTo L0
 
         Dim i As Integer
-        If ChannelParameters.ModelCode = "LYCG003" Then
+        If gstrMcuSort = "LYCG003" Then
 
             Dim strSoftAppFile As String
             Dim strSoftAppV As String
@@ -629,7 +629,7 @@ L0:
             strSoftAppFile = System.Windows.Forms.Application.StartupPath & "\Soft_Update_V10_SOLDEMEX_111_222.exe"
 
             If My.Computer.FileSystem.FileExists(strSoftAppFile) = False Then Return False
-            strSoftAppV = RadioMain.ToHexByte(SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldE + 1)) & RadioMain.ToHexByte(SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldE + 0))
+            strSoftAppV = HexFormat(gbytMcuFlash(giAPP_ID_ADDR_START + 1)) & HexFormat(gbytMcuFlash(giAPP_ID_ADDR_START + 0))
             For i = 0 To ProcessedL24Names.Count - 1
                 If strSoftAppV = ProcessedL24Names(i) Then Return False
             Next
@@ -641,7 +641,7 @@ L0:
                 End If
             Next
 
-            If JalnovexFirmware.DownloadLatestParams(False, strSoftAppV, False) = False Then Return False
+            If DownloadLatestParams(False, strSoftAppV, False) = False Then Return False
         End If
         Return True
 L0:
@@ -649,5 +649,66 @@ L0:
 
     End Function
 
+
+    ''' <summary>
+    ''' True codes iCnt bytes of arrbytBuf from iStart before they are encrypted, False undoes it after
+    ''' decryption. The coding is ComDecEncCode's: the byte at iStart is the seed and is not changed,
+    ''' and the three keys advance with the position only, so the same count restores the bytes.
+    ''' </summary>
+    Public Function SoftAppDecEncCode(ByVal bDecEnc As Boolean, ByVal arrbytBuf() As Byte, ByVal iStart As Integer, ByVal iCnt As Integer) As Boolean
+
+        Dim byKey1 As Byte = 150
+        Dim byKey2 As Byte = 115
+        Dim byKey3 As Byte = 105
+        Dim bySeq As Byte
+        Dim i As Integer
+        Dim byt As Byte
+        Dim bCarry As Boolean
+
+        If iCnt < 1 Then Return True
+        bySeq = arrbytBuf(iStart)
+
+        For i = iStart + 1 To iStart + iCnt - 1
+            byt = arrbytBuf(i)
+            If Not bDecEnc Then
+                byt = byt Xor bySeq
+                byt = byt Xor byKey2
+                byt = byt Xor byKey3
+                arrbytBuf(i) = byt Xor byKey1
+            Else
+                byt = byt Xor byKey1
+                byt = byt Xor byKey3
+                byt = byt Xor byKey2
+                arrbytBuf(i) = byt Xor bySeq
+            End If
+
+            bySeq = (bySeq + 1) Mod 256
+
+            If (byKey2 And 1) <> 0 Then
+                bCarry = True
+            Else
+                bCarry = False
+            End If
+            byKey2 = byKey2 >> 1
+            If bCarry Then
+                byKey2 = byKey2 Or 128
+            End If
+            byKey2 = (CInt(byKey2) + bySeq) Mod 256
+            byKey3 = (CInt(byKey3) + byKey2) Mod 256
+
+            If (byKey1 And 128) <> 0 Then
+                bCarry = True
+            Else
+                bCarry = False
+            End If
+            byKey1 = byKey1 << 1
+            If bCarry Then
+                byKey1 = byKey1 Or 1
+            End If
+            byKey1 = (CInt(byKey1) + byKey3) Mod 256
+        Next i
+
+        Return True
+    End Function
 
 End Module

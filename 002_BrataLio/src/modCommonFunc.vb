@@ -1,6 +1,7 @@
 Module modCommonFunc
 
     Public Const JALNOVEX_SOFT_C_DIR As String = "C:\RadioSoft\20230716\100\"   ' LCM软件的存储路径
+    Public gbytJalnovexSaveBuf(&HFFFF) As Byte   ' 64 KiB, the size of each saved .bin
 
     '读入FLASH空间内部数据
 
@@ -551,5 +552,217 @@ lblError:
     Public Sub TextBoxRightShow_by_TextBox(ByVal iRight As Integer, ByVal ctl As Control)
         ctl.Left = iRight - ctl.Width
     End Sub
+
+    ''' <summary>
+    ''' 从指定的文件夹中读到第一个指定后缀的文件名
+    ''' </summary>
+    ''' <param name="strDir">指定的文件夹</param>
+    ''' <param name="strSuffix">后缀名</param>
+    ''' <returns></returns>
+    ''' <remarks></remarks>
+    Public Function GetFirstFileName(ByVal strDir As String _
+                                    , ByVal strSuffix As String) As String
+        Dim i As Integer
+        Dim strFile As String
+        Dim strAllFile() As String
+        strFile = ""
+
+        ' "First" is the order GetDirSuffixFileName reports, and "" is returned when nothing matches.
+        ' The archive folders hold a single file, so there the choice does not matter.
+        GetDirSuffixFileName(strDir, strSuffix)
+
+        If (gstrDirSuffixFileName.Count >= 1) Then
+            ReDim strAllFile(gstrDirSuffixFileName.Count - 1)
+
+            For i = 0 To strAllFile.Count - 1
+                strAllFile(i) = gstrDirSuffixFileName(i)
+            Next
+            strFile = strAllFile(0)
+        End If
+
+        Return strFile
+    End Function
+
+
+    Public Function DownloadLatestParams(ByVal bShowStatus As Boolean _
+                                   , ByVal strUid As String _
+                                   , ByVal bOpenFile As Boolean) As Boolean
+        Dim proPullCodePlug As New System.Diagnostics.Process  ' 更新代码插件进程
+        frmRadioInfo.btnDownloadNewVer.Enabled = False
+        Dim strResult As String
+        Dim bNeedDownload As Boolean
+        Dim iCnt As Integer
+        Dim strDownloadIniPath As String      ' 下载的信息
+        Dim strDefVoltCut100Path As String
+        Dim strSrcVoltCut100Path As String
+        Dim strDstVoltCut100Path As String
+        Dim strRadioDir As String
+
+        Dim bytTid_LocalRamOld As Byte
+        Dim bytVerId_LocalRamOld As Byte
+
+        strDownloadIniPath = "C:\RadioSoft\UpdateFile\TordavikFileUd.ini"
+        WritePathIni(strDownloadIniPath, "DownloadConfig", "UpdateUid", "True")
+        WritePathIni(strDownloadIniPath, "DownloadConfig", "UID", strUid)
+        ' Result is cleared before the updater starts, so an "OK" or "Fail" left by an earlier run
+        ' is not taken as this answer.
+        WritePathIni(strDownloadIniPath, "DownloadConfig", "Result", "")
+
+        ' Any running updater is ended first, so only the instance started here answers through
+        ' the INI file.
+        KillProcess("Soft_Update_V10_LCQ_111_222")
+
+        proPullCodePlug.StartInfo.FileName = (System.Windows.Forms.Application.StartupPath) _
+                                                       & "\" & "Soft_Update_V10_LCQ_111_222.exe"
+        proPullCodePlug.Start()
+        Call DelayNms(300, 1)
+        If (bShowStatus = True) Then
+            ' 显示下载的过程
+            frmRadioInfo.lblRadioInfo_23.Text = "正在处理,请稍候...  "
+        End If
+
+        bNeedDownload = True
+        ' There are eleven polls one second apart after the 300 ms start wait, about 11 seconds in
+        ' all. "OK" or "Fail" ends the wait early, and no answer counts as failure.
+        For iCnt = 0 To 10
+            Call DelayNms(1000, 1)
+            strResult = ReadPathIni(strDownloadIniPath, "DownloadConfig", "Result")
+            If (strResult = "OK") Then
+                bNeedDownload = False
+                If (bShowStatus = True) Then
+                    frmRadioInfo.lblRadioInfo_23.Text = "已取出最新调试参数!"
+                End If
+                Exit For
+            ElseIf (strResult = "Fail") Then
+                bNeedDownload = True
+                If (bShowStatus = True) Then
+                    frmRadioInfo.lblRadioInfo_23.Text = "没有取出最新调试参数!"
+                End If
+                Exit For
+            End If
+            If (bShowStatus = True) Then
+                ' One space is added in front each second as a progress mark.
+                frmRadioInfo.lblRadioInfo_23.Text = " " & frmRadioInfo.lblRadioInfo_23.Text
+            End If
+        Next
+        If (bNeedDownload = True) Then
+            If (bShowStatus = True) Then
+                frmRadioInfo.lblRadioInfo_23.Text = "未取出最新调试参数!"
+            End If
+            Call DelayNms(1000, 1)
+        End If
+
+        If (bNeedDownload = False) Then ' 有最新的调试参数的话
+            Dim arrbytAppLocalRamOld(15) As Byte
+
+            strSrcVoltCut100Path = JALNOVEX_SOFT_C_DIR & strUid & "\"
+            If (System.IO.Directory.Exists(strSrcVoltCut100Path) = False) Then
+                If (bShowStatus = True) Then
+                    frmRadioInfo.lblRadioInfo_23.Text = "未取出最新调试参数!"
+                End If
+            Else
+                strDefVoltCut100Path = GetFirstFileName(strSrcVoltCut100Path, ".la100")
+                If (strDefVoltCut100Path = "") Then
+                    If (bShowStatus = True) Then
+                        frmRadioInfo.lblRadioInfo_23.Text = "未取出最新调试参数!"
+                    End If
+                Else
+                    strSrcVoltCut100Path = strSrcVoltCut100Path & strDefVoltCut100Path
+                    strRadioDir = System.Windows.Forms.Application.StartupPath & "\Item\" & strUid & "\"
+
+                    If (System.IO.Directory.Exists(strRadioDir) = True) Then
+                        ' The whole per-UID folder is removed so it holds only the fresh copy.
+                        IO.Directory.Delete(strRadioDir, True)
+                    End If
+
+                    strDstVoltCut100Path = strRadioDir & strDefVoltCut100Path
+                    FileIO.FileSystem.CopyFile(strSrcVoltCut100Path, strDstVoltCut100Path, True)
+
+                    ' FF10, FF11 and FDB0 to FDBF of the image in memory are carried into the
+                    ' downloaded file.
+                    bytTid_LocalRamOld = gbytMcuFlash(&HFF10)
+                    bytVerId_LocalRamOld = gbytMcuFlash(&HFF11)
+                    For iCnt = 0 To arrbytAppLocalRamOld.Count - 1
+                        arrbytAppLocalRamOld(iCnt) = gbytMcuFlash(&HFDB0 + iCnt)
+                    Next
+
+                    If (FetchFileDecChkDec(strDstVoltCut100Path)) Then   ' 打开文件
+                        gbytMcuFlashTmp(&HFF10) = bytTid_LocalRamOld
+                        gbytMcuFlashTmp(&HFF11) = bytVerId_LocalRamOld
+                        For iCnt = 0 To arrbytAppLocalRamOld.Count - 1
+                            gbytMcuFlashTmp(&HFDB0 + iCnt) = arrbytAppLocalRamOld(iCnt)
+                        Next
+                        DpmrSaveFileOp(gbytMcuFlashTmp, strDstVoltCut100Path)
+                    End If
+                    If (bOpenFile = True) Then
+                        DpmrOpenFile(strDstVoltCut100Path)
+                    End If
+                End If
+            End If
+        End If
+
+        frmRadioInfo.btnDownloadNewVer.Enabled = True
+        ' The result reflects only the updater's answer. A missing archive folder or file after
+        ' "OK" still returns True.
+        If (bNeedDownload = False) Then
+            Return (True)
+        Else
+            Return (False)
+        End If
+    End Function
+
+    ''' <summary>
+    ''' 通过更新插件取出P48的最新参数
+    ''' </summary>
+    ''' <param name="strUid">查询的UID</param>
+    ''' <param name="iQueryTime">查询的间隔时间(毫秒)</param>
+    ''' <returns>True: 取出成功; False: 没有取出</returns>
+    Public Function DownloadP48Params(ByVal strUid As String _
+                                     , ByVal iQueryTime As Integer) As Boolean
+        Dim proPullCodePlug As New System.Diagnostics.Process  ' 更新代码插件进程
+        Dim bNeedDownload As Boolean
+        Dim strDownloadIniPath As String
+        Dim iCnt As Integer
+        Dim strResult As String
+
+        strDownloadIniPath = "C:\RadioSoft\UpdateFile\240909_P48.ini"
+        WritePathIni(strDownloadIniPath, "DownloadConfig", "UpdateUid", "True")
+        WritePathIni(strDownloadIniPath, "DownloadConfig", "UID", strUid)
+
+        ' Cleared before the start so a stale answer from an earlier run is not read.
+        WritePathIni(strDownloadIniPath, "DownloadConfig", "Result", "")
+
+        KillProcess("Soft_Update_V10_LCQ_240909_48")
+
+        proPullCodePlug.StartInfo.FileName = (System.Windows.Forms.Application.StartupPath) _
+                                                       & "\" & "Soft_Update_V10_LCQ_240909_48.exe"
+        proPullCodePlug.Start()  ' 启动更新代码方面的插件
+
+        ' 10秒之内没有得到结果, 则返回失败
+        Call DelayNms(100, 1)
+        bNeedDownload = True
+        ' iQueryTime must be above 0. The loop polls (10000 \ iQueryTime) + 1 times: 500 ms gives
+        ' 21 polls, about 10.5 seconds, and anything above 10000 gives a single poll.
+        For iCnt = 0 To ((1000 * 10) \ iQueryTime)
+            Call DelayNms(iQueryTime, 1)
+            strResult = ReadPathIni(strDownloadIniPath, "DownloadConfig", "Result")
+            If (strResult = "OK") Then
+                bNeedDownload = False
+                Exit For
+            ElseIf (strResult = "Fail") Then
+                bNeedDownload = True
+                Exit For
+            End If
+        Next
+        If (bNeedDownload = True) Then
+            Call DelayNms(iQueryTime, 1)
+        End If
+
+        If (bNeedDownload = False) Then
+            Return (True)
+        Else
+            Return (False)
+        End If
+    End Function
 
 End Module

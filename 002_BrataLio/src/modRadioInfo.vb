@@ -1885,4 +1885,30 @@ errHandle:
         JudegPathModelIdStatus = False
         Exit Function
     End Function
+
+    '=============================================================================================================
+    '    函数名称: String RadioInfoReadAlternateModelName(VoId)
+    '    功能说明:　函数获取机型字符串信息
+    '              RadioInfoReadAlternateModelName="" 表示操作失败, RadioInfoReadAlternateModelName<>"" 表示获取的机型名称
+    '    参数说明:
+    '    调用函数:
+    '    日期说明: 2011.09.25-日        星期日
+    '=============================================================================================================
+    Public Function RadioInfoReadAlternateModelName() As String
+
+        Dim strModelInfo As String
+        Dim i As Integer
+
+        strModelInfo = ""
+        i = giAPP_ADDR_END - &H27F
+
+        ' The name is read only when the two bytes before it are &H5A &H6B. Otherwise "" is
+        ' returned.
+        If (gbytMcuFlash(i + 0) = &H5A AndAlso gbytMcuFlash(i + 1) = &H6B) Then
+            strModelInfo = DatToShowInfo(i + 2, 128)
+        End If
+
+        RadioInfoReadAlternateModelName = strModelInfo
+    End Function
+
 End Module

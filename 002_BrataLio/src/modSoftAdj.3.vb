@@ -855,4 +855,25 @@ Err:
         Return False
     End Function
 
+    Public Function FetchModelVer_Extern() As Boolean
+        Dim i As Integer
+
+        On Error GoTo err_FetchModelVer_Extern
+
+        For i = 0 To gbytRdIapIdVer_Extern.Count - 1
+            ' And &HFFFFFFF0 rounds the address down to a 16-byte boundary; for example, 0x1237
+            ' becomes 0x1230.
+            gbytRdIapIdVer_Extern(i) = gbytMcuFlash(i + (giIAP_ID_ADDR_START And &HFFFFFFF0))
+        Next i
+
+        For i = 0 To gbytRdAppIdVer_Extern.Count - 1
+            gbytRdAppIdVer_Extern(i) = gbytMcuFlash(i + (giAPP_ID_ADDR_START And &HFFFFFFF0))
+        Next i
+
+        Return True
+
+err_FetchModelVer_Extern:
+        ShowErr("modSoftAdj->FetchModelVer_Extern   2024/9/10 16:51:57")
+        Return False
+    End Function
 End Module

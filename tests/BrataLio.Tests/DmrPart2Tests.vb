@@ -268,4 +268,18 @@ Public Class DmrPart2Tests
         Assert.Equal(bCheck, frm.ReminderTimeCombo.Enabled)
     End Sub
 
+    <Fact>
+    Public Sub ConfigurationNumberAndTickBoxAreSavedAndShownAfterReopening()
+        Dim frm As frmDmrConfig = Global.BrataLio.My.MyProject.Forms.frmDmrConfig
+        Dim bCheck As Boolean
+        DmrEditSaveAndReopen(frm, Sub()
+                                      RaiseLoad(frm)
+                                      frm.nudDmrConfig_0000.Value = 1234567
+                                      bCheck = Not frm.chkDmrConfig_0002.Checked
+                                      frm.chkDmrConfig_0002.Checked = bCheck
+                                  End Sub)
+        Assert.Equal(1234567D, frm.nudDmrConfig_0000.Value)
+        Assert.Equal(bCheck, frm.chkDmrConfig_0002.Checked)
+    End Sub
+
 End Class

@@ -215,4 +215,52 @@ Public Class ToolsTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The update screen finds the stand-in radio, reads its app ID, takes the update file of that
+    ''' ID from the Data folder (coded and encrypted as FirmwareUpgrader writes its P48 files) into
+    ''' the image and writes it to the radio. The ID comes through the zero data-coding tables of
+    ''' EncDecCore's stand-in as zeros (so the file is P48_000_0000.la000), and its key is empty.
+    ''' The write stamps the image's checksum, which the zero tables can't carry, so the radio's sum
+    ''' check fails and the run ends as "Upgrade Fail!".
+    ''' </summary>
+    <Fact>
+    Public Sub UpdateScreenTakesTheRadiosUpdateFileAndWritesItToTheStandInRadio()
+        Dim frmMain As frmMultiMain = Global.BrataLio.My.MyProject.Forms.frmMultiMain
+        giPcProgramOptMask = 0
+        SetProgramMode(PC_PROGRAM_MODE_PC)
+        FetchRadioModel()
+        InitSoftSet()
+        MultiMainFormInit()
+        LastUpgradeModel = ""
+        For i As Integer = 0 To MCU_FLASH_CNT - 1
+            gbytMcuFlash(i) = &HEE
+        Next
+        Dim arrbytImage(131071) As Byte
+        SoftAppDecEncCode(True, arrbytImage, 0, arrbytImage.Length)
+        Dim strFile As String = Path.Combine(Application.StartupPath, "Data", "P48_000_0000.la000")
+        File.WriteAllBytes(strFile, NativeCrypto.EncryptWithPassword(arrbytImage, NativeCrypto.EncStringP48))
+        Dim frm As frmSoftAppUpdate = CType(frmMain.ToolTagForm(30110), frmSoftAppUpdate)
+        Try
+            Using objLine As New RadioLine(True), tmrMsg As New Timer With {.Interval = 500}
+                ' A failed run ends in a message box: it is closed, so the test fails instead of waiting.
+                AddHandler tmrMsg.Tick, Sub()
+                                            For Each frmOpen As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                                If frmOpen.GetType().Name.Contains("MessageBox") Then frmOpen.Close()
+                                            Next
+                                        End Sub
+                tmrMsg.Start()
+                frm.Show()
+                frm.btnSoftAppUpdate_0.PerformClick()
+                Assert.Equal("", gstrMcuSort)
+                Assert.Equal(CByte(0), gbytMcuFlash(giAPP_ADDR_START))
+                Assert.Equal(CByte(0), gbytMcuFlash(131071))
+                Assert.Equal(CByte(&HEE), gbytMcuFlash(131072))
+                Assert.Equal("Upgrade Fail!", frm.lblSoftAppUpdate_0.Text)
+            End Using
+        Finally
+            frm.Hide()
+            File.Delete(strFile)
+        End Try
+    End Sub
+
 End Class
