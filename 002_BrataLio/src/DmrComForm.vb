@@ -17,28 +17,28 @@ Public Class DmrComForm
 
         ' 窗口文字 语言选择
         If ReadStatus._EFC = 0 Then
-            Me.Text = ResourceStrings._1119(1120)
-            OkButton.Text = ResourceStrings._1119(3197)
+            Me.Text = mstrSoftFace(1120)
+            OkButton.Text = mstrSoftFace(3197)
         Else
-            Me.Text = ResourceStrings._1119(1121)
-            OkButton.Text = ResourceStrings._1119(3198)
+            Me.Text = mstrSoftFace(1121)
+            OkButton.Text = mstrSoftFace(3198)
         End If
-        MessageLabel.Text = ResourceStrings._1119(1122)
-        EndNotifyCheck.Text = ResourceStrings._1119(3189)
-        CloseAfterEndCheck.Text = ResourceStrings._1119(3190)
-        AutoIncrementCheck.Text = ResourceStrings._1119(3191)
-        StopCommCheck.Text = ResourceStrings._1119(3192)
-        ForceFlashCheck.Text = ResourceStrings._1119(3193)
-        LocalIdLabel.Text = ResourceStrings._1119(3194)
+        MessageLabel.Text = mstrSoftFace(1122)
+        EndNotifyCheck.Text = mstrSoftFace(3189)
+        CloseAfterEndCheck.Text = mstrSoftFace(3190)
+        AutoIncrementCheck.Text = mstrSoftFace(3191)
+        StopCommCheck.Text = mstrSoftFace(3192)
+        ForceFlashCheck.Text = mstrSoftFace(3193)
+        LocalIdLabel.Text = mstrSoftFace(3194)
         LocalIdLabel.Visible = True
-        PortLabel.Text = ResourceStrings._1119(16)
+        PortLabel.Text = mstrSoftFace(16)
         PortLabel.Visible = True
 
         ' 端口
         gbDmrComUiLoading = True
         PortComboBox.Items.Clear()
         ' Index 0 is always the [Auto] entry. Real ports start at index 1.
-        PortComboBox.Items.Add(ResourceStrings._1119(3195))
+        PortComboBox.Items.Add(mstrSoftFace(3195))
         If PortList._1013() Then
             Dim ii As Integer
             For ii = 0 To PortList._102E.Length - 1
@@ -138,29 +138,29 @@ Public Class DmrComForm
         DmrCom.StopFlowTimer()
         If bResult Then
             If ReadStatus._EFC = 0 Then
-                strResult = ResourceStrings._1119(3183)
+                strResult = mstrSoftFace(3183)
             Else
-                strResult = ResourceStrings._1119(3185)
+                strResult = mstrSoftFace(3185)
             End If
         Else
             If DmrCom.PasswordChecked Then
                 If ReadStatus._EFC = 0 Then
-                    strResult = ResourceStrings._1119(1133)
+                    strResult = mstrSoftFace(1133)
                 Else
-                    strResult = ResourceStrings._1119(1134)
+                    strResult = mstrSoftFace(1134)
                 End If
-            ElseIf DmrCom.LastError = ResourceStrings._1119(3187) Then
-                strResult = ResourceStrings._1119(3187)
+            ElseIf DmrCom.LastError = mstrSoftFace(3187) Then
+                strResult = mstrSoftFace(3187)
             Else
                 If ReadStatus._EFC = 0 Then
-                    strResult = ResourceStrings._1119(3184)
+                    strResult = mstrSoftFace(3184)
                 Else
-                    strResult = ResourceStrings._1119(3186)
+                    strResult = mstrSoftFace(3186)
                 End If
             End If
             ' The raw error text is appended only for generic failures. Password failures and the
             ' message already equal to resource 3187 are shown without it.
-            If DmrCom.LastError <> "" And DmrCom.LastError <> ResourceStrings._1119(3187) And DmrCom.PasswordChecked = False Then strResult &= ": " & DmrCom.LastError
+            If DmrCom.LastError <> "" And DmrCom.LastError <> mstrSoftFace(3187) And DmrCom.PasswordChecked = False Then strResult &= ": " & DmrCom.LastError
         End If
         ' 自动+1
         strIdInc = ""
@@ -181,7 +181,7 @@ Public Class DmrComForm
                     ' 自动+1时同步到配置
                     frmDmrConfig.nudDmrConfig_0000.Value = LocalIdUpDown.Value
                 End If
-                strIdInc = ResourceStrings._1119(10225) & CStr(LocalIdUpDown.Value)
+                strIdInc = mstrSoftFace(10225) & CStr(LocalIdUpDown.Value)
             End If
         End If
         strResult &= strIdInc
@@ -209,7 +209,7 @@ Public Class DmrComForm
         ' Failures always raise a message box. Successes raise one only when end notification is
         ' checked.
         If bResult = False Or EndNotifyCheck.Checked Then
-            MessageBox.Show(strToast, ResourceStrings._1119(70), MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(strToast, mstrSoftFace(70), MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
         DmrCom.ShowStatusMessage(strToast)
         StopCommCheck.Checked = False
@@ -228,7 +228,7 @@ Public Class DmrComForm
         ' 通信期间禁止关闭
         If DmrCom.ProgramActive Then
             e.Cancel = True
-            MessageBox.Show(ResourceStrings._1119(4345), ResourceStrings._1119(70), MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(mstrSoftFace(4345), mstrSoftFace(70), MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
     End Sub
 
@@ -458,7 +458,7 @@ Public Class DmrComForm
         Next ii
         Return True
 Err_DmrCom_WireHint:
-        AppLogger._105B("DmrComForm->DmrCom_WireHint  261011_1016")
+        ShowErr("DmrComForm->DmrCom_WireHint  261011_1016")
         Return False
     End Function
 
@@ -520,31 +520,31 @@ Err_DmrCom_WireHint:
             Case "OkButton"
                 Return ""
             Case "EndNotifyCheck"
-                Return ResourceStrings._1119(10209)
+                Return mstrSoftFace(10209)
             Case "CloseAfterEndCheck"
-                Return ResourceStrings._1119(10210)
+                Return mstrSoftFace(10210)
             Case "AutoIncrementCheck"
-                Return ResourceStrings._1119(10211)
+                Return mstrSoftFace(10211)
             Case "StopCommCheck"
-                Return ResourceStrings._1119(10212)
+                Return mstrSoftFace(10212)
             Case "ForceFlashCheck"
-                Return ResourceStrings._1119(10213)
+                Return mstrSoftFace(10213)
             Case "HighSpeedCheck"
-                Return ResourceStrings._1119(10214)
+                Return mstrSoftFace(10214)
             Case "PortComboBox", "PortLabel"
-                Return ResourceStrings._1119(10215)
+                Return mstrSoftFace(10215)
             Case "LocalIdUpDown", "LocalIdLabel"
-                Return ResourceStrings._1119(10216)
+                Return mstrSoftFace(10216)
             Case "CommProgress"
-                Return ResourceStrings._1119(10217)
+                Return mstrSoftFace(10217)
             Case "MessageLabel"
-                Return ResourceStrings._1119(10218)
+                Return mstrSoftFace(10218)
             Case "LedPicture"
-                Return ResourceStrings._1119(10221)
+                Return mstrSoftFace(10221)
             Case "GroupBox1"
-                Return ResourceStrings._1119(10222)
+                Return mstrSoftFace(10222)
             Case "ElapsedLabel"
-                Return ResourceStrings._1119(10223)
+                Return mstrSoftFace(10223)
             Case Else
                 Return ""
         End Select
@@ -573,7 +573,7 @@ Err_DmrCom_WireHint:
         ' Only a real port is remembered. [Auto] or no selection falls back to index 0.
         If PortComboBox.SelectedIndex > 0 Then strSel = PortComboBox.Text
         PortComboBox.Items.Clear()
-        PortComboBox.Items.Add(ResourceStrings._1119(3195))
+        PortComboBox.Items.Add(mstrSoftFace(3195))
         If bReEnum Then PortList._1013()
         If PortList._102E IsNot Nothing Then
             For ii = 0 To PortList._102E.Length - 1

@@ -16,13 +16,13 @@ Module DmrWirelessCopyForm
 
         ' Increment and Decrement calls must stay paired. PopulateControls makes its own nested
         ' pair inside this one.
-        MultiMain.IncrementOptMask()
+        ProgramOptMask_Inc()
         ApplyCaptions()
         PopulateControls()
         ' IsLoaded is set only after the first fill, so RefreshFromMirror does nothing until the
         ' form has been populated once.
         IsLoaded = True
-        MultiMain.DecrementOptMask()
+        ProgramOptMask_Dec()
 
         'ResumeLayouts doesn't force the form to update to keep the UI responsive
         'As a result, we have to force it to update now, otherwise it will take
@@ -39,7 +39,7 @@ Module DmrWirelessCopyForm
 
     Public Function PopulateControls() As Boolean
 
-        MultiMain.IncrementOptMask()
+        ProgramOptMask_Inc()
 
         'Disable updating the comboboxes to prevent flickering
         For Each ControlGroup As Control In frmDmrWirelessCopy.Controls
@@ -65,61 +65,61 @@ Module DmrWirelessCopyForm
 
         ' An out-of-range index is reset to 0 in the image, so the selection and the stored byte
         ' agree.
-        If (SoftAdjModule.FlashImage(RegisterBase + &HA9) >= frmDmrWirelessCopy.cboDmrWirelessCopy_1.Items.Count) Then
-            SoftAdjModule.FlashImage(RegisterBase + &HA9) = 0
+        If (gbytMcuFlash(RegisterBase + &HA9) >= frmDmrWirelessCopy.cboDmrWirelessCopy_1.Items.Count) Then
+            gbytMcuFlash(RegisterBase + &HA9) = 0
         End If
 
-        SelectComboIndex(frmDmrWirelessCopy.cboDmrWirelessCopy_1, SoftAdjModule.FlashImage(RegisterBase + &HA9))
+        SelectComboIndex(frmDmrWirelessCopy.cboDmrWirelessCopy_1, gbytMcuFlash(RegisterBase + &HA9))
 
         frmDmrWirelessCopy.cboDmrWirelessCopy_2.Items.Clear() ' wireless channel
         For i As Int32 = 1 To RadioMain.TimeoutSeconds
             frmDmrWirelessCopy.cboDmrWirelessCopy_2.Items.Add(CStr(i))
         Next
 
-        If (SoftAdjModule.FlashImage(RegisterBase + &HAA) >= frmDmrWirelessCopy.cboDmrWirelessCopy_2.Items.Count) Then
+        If (gbytMcuFlash(RegisterBase + &HAA) >= frmDmrWirelessCopy.cboDmrWirelessCopy_2.Items.Count) Then
             ' An out-of-range wireless channel falls back to index 15 (item "16"), or to the last
             ' item when the list is shorter. With an empty list, 0 is stored but cannot be
             ' selected.
             If (RadioMain.TimeoutSeconds >= 16) Then
-                SoftAdjModule.FlashImage(RegisterBase + &HAA) = 15
+                gbytMcuFlash(RegisterBase + &HAA) = 15
             ElseIf (RadioMain.TimeoutSeconds >= 1) Then
-                SoftAdjModule.FlashImage(RegisterBase + &HAA) = RadioMain.TimeoutSeconds - 1
+                gbytMcuFlash(RegisterBase + &HAA) = RadioMain.TimeoutSeconds - 1
             Else
-                SoftAdjModule.FlashImage(RegisterBase + &HAA) = 0
+                gbytMcuFlash(RegisterBase + &HAA) = 0
             End If
 
         End If
 
-        SelectComboIndex(frmDmrWirelessCopy.cboDmrWirelessCopy_2, SoftAdjModule.FlashImage(RegisterBase + &HAA))
+        SelectComboIndex(frmDmrWirelessCopy.cboDmrWirelessCopy_2, gbytMcuFlash(RegisterBase + &HAA))
 
         frmDmrWirelessCopy.cboDmrWirelessCopy_3.Items.Clear() 'Channel Select A
         For i As Int32 = 1 To RadioMain.TimeoutSeconds
             frmDmrWirelessCopy.cboDmrWirelessCopy_3.Items.Add(CStr(i))
         Next
 
-        If (SoftAdjModule.FlashImage(RegisterBase + &HAB) >= frmDmrWirelessCopy.cboDmrWirelessCopy_3.Items.Count) Then
-            SoftAdjModule.FlashImage(RegisterBase + &HAB) = 0
+        If (gbytMcuFlash(RegisterBase + &HAB) >= frmDmrWirelessCopy.cboDmrWirelessCopy_3.Items.Count) Then
+            gbytMcuFlash(RegisterBase + &HAB) = 0
         End If
 
-        SelectComboIndex(frmDmrWirelessCopy.cboDmrWirelessCopy_3, SoftAdjModule.FlashImage(RegisterBase + &HAB))
+        SelectComboIndex(frmDmrWirelessCopy.cboDmrWirelessCopy_3, gbytMcuFlash(RegisterBase + &HAB))
 
         frmDmrWirelessCopy.cboDmrWirelessCopy_4.Items.Clear() ' wireless channel A
         For i As Int32 = 1 To RadioMain.TimeoutSeconds
             frmDmrWirelessCopy.cboDmrWirelessCopy_4.Items.Add(CStr(i))
         Next
 
-        If (SoftAdjModule.FlashImage(RegisterBase + &HAC) >= frmDmrWirelessCopy.cboDmrWirelessCopy_4.Items.Count) Then
+        If (gbytMcuFlash(RegisterBase + &HAC) >= frmDmrWirelessCopy.cboDmrWirelessCopy_4.Items.Count) Then
             If (RadioMain.TimeoutSeconds >= 16) Then
-                SoftAdjModule.FlashImage(RegisterBase + &HAC) = 15
+                gbytMcuFlash(RegisterBase + &HAC) = 15
             ElseIf (RadioMain.TimeoutSeconds >= 1) Then
-                SoftAdjModule.FlashImage(RegisterBase + &HAC) = RadioMain.TimeoutSeconds - 1
+                gbytMcuFlash(RegisterBase + &HAC) = RadioMain.TimeoutSeconds - 1
             Else
-                SoftAdjModule.FlashImage(RegisterBase + &HAC) = 0
+                gbytMcuFlash(RegisterBase + &HAC) = 0
             End If
 
         End If
 
-        SelectComboIndex(frmDmrWirelessCopy.cboDmrWirelessCopy_4, SoftAdjModule.FlashImage(RegisterBase + &HAC))
+        SelectComboIndex(frmDmrWirelessCopy.cboDmrWirelessCopy_4, gbytMcuFlash(RegisterBase + &HAC))
 
         frmDmrWirelessCopy.cboDmrWirelessCopy_5.Items.Clear()   'Tx Freq
         frmDmrWirelessCopy.cboDmrWirelessCopy_5.Items.Add("140.35000MHz")
@@ -129,47 +129,47 @@ Module DmrWirelessCopyForm
 
         ' Stored codes 20, 36, 52 and 68 select items 0 to 3. Any other code shows item 3 and is
         ' rewritten as 68.
-        If (SoftAdjModule.FlashImage(RegisterBase + &HB6) = 20) Then
+        If (gbytMcuFlash(RegisterBase + &HB6) = 20) Then
             frmDmrWirelessCopy.cboDmrWirelessCopy_5.SelectedIndex = 0
-        ElseIf (SoftAdjModule.FlashImage(RegisterBase + &HB6) = 36) Then
+        ElseIf (gbytMcuFlash(RegisterBase + &HB6) = 36) Then
             frmDmrWirelessCopy.cboDmrWirelessCopy_5.SelectedIndex = 1
-        ElseIf (SoftAdjModule.FlashImage(RegisterBase + &HB6) = 52) Then
+        ElseIf (gbytMcuFlash(RegisterBase + &HB6) = 52) Then
             frmDmrWirelessCopy.cboDmrWirelessCopy_5.SelectedIndex = 2
         Else
             frmDmrWirelessCopy.cboDmrWirelessCopy_5.SelectedIndex = 3
-            SoftAdjModule.FlashImage(RegisterBase + &HB6) = 68
+            gbytMcuFlash(RegisterBase + &HB6) = 68
         End If
 
         ' Only bits 0 to 4 of this byte are kept. They map, in order, to checkboxes 0, 1, 2, 4 and
         ' 5; checkbox 3 has its own byte at &HAD.
-        SoftAdjModule.FlashImage(RegisterBase + &HA8) = SoftAdjModule.FlashImage(RegisterBase + &HA8) And &H1F
-        If ((SoftAdjModule.FlashImage(RegisterBase + &HA8) And &H1) <> 0) Then
+        gbytMcuFlash(RegisterBase + &HA8) = gbytMcuFlash(RegisterBase + &HA8) And &H1F
+        If ((gbytMcuFlash(RegisterBase + &HA8) And &H1) <> 0) Then
             frmDmrWirelessCopy.chkDmrWirelessCopy_0.Checked = True
         Else
             frmDmrWirelessCopy.chkDmrWirelessCopy_0.Checked = False
         End If
 
-        If ((SoftAdjModule.FlashImage(RegisterBase + &HA8) And &H2) <> 0) Then
+        If ((gbytMcuFlash(RegisterBase + &HA8) And &H2) <> 0) Then
             frmDmrWirelessCopy.chkDmrWirelessCopy_1.Checked = True
         Else
             frmDmrWirelessCopy.chkDmrWirelessCopy_1.Checked = False
         End If
 
-        If ((SoftAdjModule.FlashImage(RegisterBase + &HA8) And &H4) <> 0) Then
+        If ((gbytMcuFlash(RegisterBase + &HA8) And &H4) <> 0) Then
             frmDmrWirelessCopy.chkDmrWirelessCopy_2.Checked = True
         Else
             frmDmrWirelessCopy.chkDmrWirelessCopy_2.Checked = False
         End If
 
         'VFO
-        If ((SoftAdjModule.FlashImage(RegisterBase + &HA8) And &H8) <> 0) Then
+        If ((gbytMcuFlash(RegisterBase + &HA8) And &H8) <> 0) Then
             frmDmrWirelessCopy.chkDmrWirelessCopy_4.Checked = True
         Else
             frmDmrWirelessCopy.chkDmrWirelessCopy_4.Checked = False
         End If
 
         'SMS AB
-        If ((SoftAdjModule.FlashImage(RegisterBase + &HA8) And &H10) <> 0) Then
+        If ((gbytMcuFlash(RegisterBase + &HA8) And &H10) <> 0) Then
             frmDmrWirelessCopy.chkDmrWirelessCopy_5.Checked = True
         Else
             frmDmrWirelessCopy.chkDmrWirelessCopy_5.Checked = False
@@ -183,25 +183,25 @@ Module DmrWirelessCopyForm
 
         ' Capping the high byte at 15 keeps the copy ID within 0 to 4095 (12 bits); the capped
         ' value is written back to the image.
-        If (SoftAdjModule.FlashImage(RegisterBase + &HA7) > 15) Then
-            SoftAdjModule.FlashImage(RegisterBase + &HA7) = 15
+        If (gbytMcuFlash(RegisterBase + &HA7) > 15) Then
+            gbytMcuFlash(RegisterBase + &HA7) = 15
         End If
 
         ' The copy ID is the high byte at &HA7 shifted left 8 plus the low byte at &HA6, so 0x0F
         ' and 0xFF give 4095.
-        frmDmrWirelessCopy.txtDmrWirelessCopy_0.Text = CStr(((CInt(SoftAdjModule.FlashImage(RegisterBase + &HA7)) << 8) + SoftAdjModule.FlashImage(RegisterBase + &HA6)))
+        frmDmrWirelessCopy.txtDmrWirelessCopy_0.Text = CStr(((CInt(gbytMcuFlash(RegisterBase + &HA7)) << 8) + gbytMcuFlash(RegisterBase + &HA6)))
 
         ' Only a stored 1 enables the group. Any other value is normalized to 0 and disables it.
-        If (SoftAdjModule.FlashImage(RegisterBase + &HAD) = 1) Then
+        If (gbytMcuFlash(RegisterBase + &HAD) = 1) Then
             frmDmrWirelessCopy.chkDmrWirelessCopy_3.Checked = True
             frmDmrWirelessCopy.grbDmrWirelessCopy_0.Enabled = True
         Else
             frmDmrWirelessCopy.chkDmrWirelessCopy_3.Checked = False
             frmDmrWirelessCopy.grbDmrWirelessCopy_0.Enabled = False
-            SoftAdjModule.FlashImage(RegisterBase + &HAD) = 0
+            gbytMcuFlash(RegisterBase + &HAD) = 0
         End If
 
-        MultiMain.DecrementOptMask()
+        ProgramOptMask_Dec()
 
         'Re-enable updating the combo boxes again
         For Each ControlGroup As Control In frmDmrWirelessCopy.Controls
@@ -237,26 +237,26 @@ Module DmrWirelessCopyForm
     End Function
 
     Public Function ApplyCaptions() As Boolean
-        frmDmrWirelessCopy.Text = CStr(StringTable.Texts(2570))
+        frmDmrWirelessCopy.Text = CStr(mstrSoftFace(2570))
 
-        frmDmrWirelessCopy.chkDmrWirelessCopy_3.Text = CStr(StringTable.Texts(2577))
-        frmDmrWirelessCopy.chkDmrWirelessCopy_4.Text = CStr(StringTable.Texts(2578))
-        frmDmrWirelessCopy.chkDmrWirelessCopy_5.Text = CStr(StringTable.Texts(2579))
-        frmDmrWirelessCopy.lblDmrWirelessCopy_0.Text = CStr(StringTable.Texts(2571))
-        frmDmrWirelessCopy.chkDmrWirelessCopy_0.Text = CStr(StringTable.Texts(2575))
-        frmDmrWirelessCopy.lblDmrWirelessCopy_5.Text = CStr(StringTable.Texts(2580))
+        frmDmrWirelessCopy.chkDmrWirelessCopy_3.Text = CStr(mstrSoftFace(2577))
+        frmDmrWirelessCopy.chkDmrWirelessCopy_4.Text = CStr(mstrSoftFace(2578))
+        frmDmrWirelessCopy.chkDmrWirelessCopy_5.Text = CStr(mstrSoftFace(2579))
+        frmDmrWirelessCopy.lblDmrWirelessCopy_0.Text = CStr(mstrSoftFace(2571))
+        frmDmrWirelessCopy.chkDmrWirelessCopy_0.Text = CStr(mstrSoftFace(2575))
+        frmDmrWirelessCopy.lblDmrWirelessCopy_5.Text = CStr(mstrSoftFace(2580))
 
         ' A value above 1 shows the A/B channel pairs and hides the ID box. Otherwise the second
         ' pair is hidden and the group is shortened.
-        If RadioMain.ScanStepIndex > 1 Then
+        If giChannelGrpCnt > 1 Then
             frmDmrWirelessCopy.lblDmrWirelessCopy_0.Visible = False
             frmDmrWirelessCopy.txtDmrWirelessCopy_0.Visible = False
-            frmDmrWirelessCopy.lblDmrWirelessCopy_1.Text = CStr(StringTable.Texts(2573))
-            frmDmrWirelessCopy.lblDmrWirelessCopy_2.Text = CStr(StringTable.Texts(2574))
-            frmDmrWirelessCopy.lblDmrWirelessCopy_3.Text = CStr(StringTable.Texts(2573))
-            frmDmrWirelessCopy.lblDmrWirelessCopy_4.Text = CStr(StringTable.Texts(2574))
-            frmDmrWirelessCopy.chkDmrWirelessCopy_1.Text = CStr(StringTable.Texts(2576)) + "A"
-            frmDmrWirelessCopy.chkDmrWirelessCopy_2.Text = CStr(StringTable.Texts(2576)) + "B"
+            frmDmrWirelessCopy.lblDmrWirelessCopy_1.Text = CStr(mstrSoftFace(2573))
+            frmDmrWirelessCopy.lblDmrWirelessCopy_2.Text = CStr(mstrSoftFace(2574))
+            frmDmrWirelessCopy.lblDmrWirelessCopy_3.Text = CStr(mstrSoftFace(2573))
+            frmDmrWirelessCopy.lblDmrWirelessCopy_4.Text = CStr(mstrSoftFace(2574))
+            frmDmrWirelessCopy.chkDmrWirelessCopy_1.Text = CStr(mstrSoftFace(2576)) + "A"
+            frmDmrWirelessCopy.chkDmrWirelessCopy_2.Text = CStr(mstrSoftFace(2576)) + "B"
             frmDmrWirelessCopy.grbDmrWirelessCopy_0.Height = 198
         Else
             frmDmrWirelessCopy.chkDmrWirelessCopy_2.Visible = False
@@ -264,9 +264,9 @@ Module DmrWirelessCopyForm
             frmDmrWirelessCopy.lblDmrWirelessCopy_4.Visible = False
             frmDmrWirelessCopy.cboDmrWirelessCopy_3.Visible = False
             frmDmrWirelessCopy.cboDmrWirelessCopy_4.Visible = False
-            frmDmrWirelessCopy.lblDmrWirelessCopy_1.Text = CStr(StringTable.Texts(2573))
-            frmDmrWirelessCopy.lblDmrWirelessCopy_2.Text = CStr(StringTable.Texts(2574))
-            frmDmrWirelessCopy.chkDmrWirelessCopy_1.Text = CStr(StringTable.Texts(2576))
+            frmDmrWirelessCopy.lblDmrWirelessCopy_1.Text = CStr(mstrSoftFace(2573))
+            frmDmrWirelessCopy.lblDmrWirelessCopy_2.Text = CStr(mstrSoftFace(2574))
+            frmDmrWirelessCopy.chkDmrWirelessCopy_1.Text = CStr(mstrSoftFace(2576))
             frmDmrWirelessCopy.grbDmrWirelessCopy_0.Height = 160
         End If
         Return True
@@ -284,7 +284,7 @@ Module DmrWirelessCopyForm
         Exit Sub
 
 RefreshFailure:
-        ErrorHint.ShowErrorHint("modDmrWirelessCopy->DmrWirelessCopy_RefreshFromMirror  261001_091404")
+        ShowErr("modDmrWirelessCopy->DmrWirelessCopy_RefreshFromMirror  261001_091404")
     End Sub
 
 End Module

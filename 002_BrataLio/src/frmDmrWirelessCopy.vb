@@ -27,13 +27,13 @@ Public Class frmDmrWirelessCopy
     Private Sub frmDmrWirelessCopy_Load(sender As Object, e As System.EventArgs) Handles Me.Load
         mbDmrWirelessCopy_FormReady = True
         If FeatureFlags.IsInitialized Then
-            AppState.BeginSession()
+            ProgramOptMask_Inc()
             Dim icon_Main As New Icon(Application.StartupPath & "\Icon.ico", 16, 16)
             Me.Icon = icon_Main
             WirelessCopyPage.InitPage()
 
             DmrWirelessCopy_WireHint(Me)
-            AppState.EndSession()
+            ProgramOptMask_Dec()
         End If
     End Sub
 
@@ -116,7 +116,7 @@ Public Class frmDmrWirelessCopy
 
         Select Case CInt(CType(sender, ComboBox).Tag)
             Case 1
-                If RadioConfig.ModelCode <> "LYCG003" AndAlso RadioConfig.ExtraModelFlag <= 0 Then
+                If gstrMcuSort <> "LYCG003" AndAlso RadioConfig.ExtraModelFlag <= 0 Then
                     ' Keeps start <= end. Setting the end index raises SelectedIndexChanged for
                     ' Tag 2, which writes the end byte as well. The start and end bytes are
                     ' written only for models other than "LYCG003" with ExtraModelFlag <= 0; for
@@ -125,18 +125,18 @@ Public Class frmDmrWirelessCopy
                     RadioMemory.RadioPara(WirelessCopyPage.BaseAddress + &HA9) = CByte(cboDmrWirelessCopy_1.SelectedIndex)
                 End If
             Case 2
-                If RadioConfig.ModelCode <> "LYCG003" AndAlso RadioConfig.ExtraModelFlag <= 0 Then
+                If gstrMcuSort <> "LYCG003" AndAlso RadioConfig.ExtraModelFlag <= 0 Then
                     If cboDmrWirelessCopy_1.SelectedIndex > cboDmrWirelessCopy_2.SelectedIndex Then cboDmrWirelessCopy_1.SelectedIndex = cboDmrWirelessCopy_2.SelectedIndex
                     RadioMemory.RadioPara(WirelessCopyPage.BaseAddress + &HAA) = CByte(cboDmrWirelessCopy_2.SelectedIndex)
                 End If
             Case 3
-                If RadioConfig.ModelCode <> "LYCG003" AndAlso RadioConfig.ExtraModelFlag <= 0 Then
+                If gstrMcuSort <> "LYCG003" AndAlso RadioConfig.ExtraModelFlag <= 0 Then
                     ' Same start <= end rule for the second range, stored at +&HAB and +&HAC.
                     If cboDmrWirelessCopy_3.SelectedIndex > cboDmrWirelessCopy_4.SelectedIndex Then cboDmrWirelessCopy_4.SelectedIndex = cboDmrWirelessCopy_3.SelectedIndex
                     RadioMemory.RadioPara(WirelessCopyPage.BaseAddress + &HAB) = CByte(cboDmrWirelessCopy_3.SelectedIndex)
                 End If
             Case 4
-                If RadioConfig.ModelCode <> "LYCG003" AndAlso RadioConfig.ExtraModelFlag <= 0 Then
+                If gstrMcuSort <> "LYCG003" AndAlso RadioConfig.ExtraModelFlag <= 0 Then
                     If cboDmrWirelessCopy_3.SelectedIndex > cboDmrWirelessCopy_4.SelectedIndex Then cboDmrWirelessCopy_3.SelectedIndex = cboDmrWirelessCopy_4.SelectedIndex
                     RadioMemory.RadioPara(WirelessCopyPage.BaseAddress + &HAC) = CByte(cboDmrWirelessCopy_4.SelectedIndex)
                 End If
@@ -144,7 +144,7 @@ Public Class frmDmrWirelessCopy
                 ' The frequency code at +&HB6 is one of 20, 36, 52 or 68 for list index 0..3, in
                 ' steps of 16. "LYCG003" uses each value plus one. Any index other than 0..2,
                 ' including -1, gets the last value.
-                If RadioConfig.ModelCode = "LYCG003" Then
+                If gstrMcuSort = "LYCG003" Then
                     If cboDmrWirelessCopy_5.SelectedIndex = 0 Then
                         RadioMemory.RadioPara(WirelessCopyPage.BaseAddress + &HB6) = 21
                     ElseIf cboDmrWirelessCopy_5.SelectedIndex = 1 Then
@@ -217,7 +217,7 @@ Do_It:
         On Error GoTo ErrHandler
 
         ' Hints are shown only for ModelCode "DMR0". Any error also turns hints off.
-        If RadioConfig.ModelCode = "DMR0" Then
+        If gstrMcuSort = "DMR0" Then
             Return True
         End If
         Return False
@@ -375,7 +375,7 @@ Do_It:
         Dim _gloss As String = ""
         Dim _name As String = ""
         Dim _value As String = ""
-        Dim _gatter As String = ResourceStrings.Texts(10200)
+        Dim _gatter As String = mstrSoftFace(10200)
 
         Dim chk As CheckBox = TryCast(ctl, CheckBox)
         Dim cbo As ComboBox = TryCast(ctl, ComboBox)
@@ -384,9 +384,9 @@ Do_It:
             _name = chk.Text
             _gloss = DmrWirelessCopy_GlossOfCtl(ctl)
             If chk.Checked = True Then
-                _value = ResourceStrings.Texts(10202)
+                _value = mstrSoftFace(10202)
             Else
-                _value = ResourceStrings.Texts(10203)
+                _value = mstrSoftFace(10203)
             End If
         ElseIf cbo IsNot Nothing Then
             _name = DmrWirelessCopy_NameOfCtl(cbo)
@@ -395,7 +395,7 @@ Do_It:
             ' current text is shown.
             If iItem >= 0 AndAlso iItem <= cbo.Items.Count - 1 Then
                 _value = CStr(cbo.Items(iItem))
-                _gatter = ResourceStrings.Texts(10204)
+                _gatter = mstrSoftFace(10204)
             Else
                 _value = cbo.Text
             End If
@@ -500,11 +500,11 @@ Do_It:
         If k < 0 OrElse k > 15 Then Return ""
 
         If TypeOf ctl Is CheckBox Then
-            Return ResourceStrings.Texts(4270 + k)
+            Return mstrSoftFace(4270 + k)
         ElseIf TypeOf ctl Is ComboBox Then
-            Return ResourceStrings.Texts(4280 + k)
+            Return mstrSoftFace(4280 + k)
         ElseIf TypeOf ctl Is TextBox Then
-            Return ResourceStrings.Texts(4290 + k)
+            Return mstrSoftFace(4290 + k)
         End If
         Return ""
 ErrHandler:

@@ -20,7 +20,7 @@ Public Class RadioLine
     Private ReadOnly mprcRadio As Process
     Private ReadOnly mstrPcLink As String
 
-    Public Sub New(ByVal bStandIn As Boolean)
+    Public Sub New(ByVal bStandIn As Boolean, Optional ByVal strSettings As String = "ShippedConfig.def")
         mstrPcLink = Path.Combine(Application.StartupPath, ReadIni("Config", "Port"))
         DeleteLinks()
         mprcSocat = Process.Start(New ProcessStartInfo("socat", "pty,raw,echo=0,link=" & mstrPcLink & " pty,raw,echo=0,link=" & strRadioLink) With {
@@ -33,7 +33,7 @@ Public Class RadioLine
 
         ' A fresh radio, all &HFF, with the model and ID of the shipped settings.
         File.Delete(strMemFile)
-        mprcRadio = Process.Start(New ProcessStartInfo("mono", "RadioStandIn.exe " & strRadioLink & " " & strMemFile & " ShippedConfig.def") With {
+        mprcRadio = Process.Start(New ProcessStartInfo("mono", "RadioStandIn.exe " & strRadioLink & " " & strMemFile & " " & strSettings) With {
             .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True, .WorkingDirectory = Application.StartupPath})
         ' The stand-in prints its first line once it listens.
         If mprcRadio.StandardOutput.ReadLine() Is Nothing Then
@@ -210,6 +210,47 @@ Public Class CommTests
         Assert.True(iReads >= 6)
         Assert.Equal(CByte(&HEE), gbytMcuFlash(giAPP_ADDR_START))
         Assert.Equal(CByte(&HEE), gbytMcuFlash(giCHINFO_ADDR_START))
+    End Sub
+
+    ''' <summary>
+    ''' MCU_SORT=MCU_LYC: the voice update screen's Load (FetchFileExtCfgSize, ApplyFileExtCfg) takes
+    ''' it into gstrMcuSort, and the main window's Write then speaks the LYC frames, whose coding
+    ''' needs no EncDecCore table: the radio's ID bytes come through. The model check then refuses
+    ''' the write, since nothing loads the model codes it compares them with (gstrTordavikCode10/11),
+    ''' and the radio keeps its memory.
+    ''' </summary>
+    <Fact>
+    Public Sub LycWriteFromTheToolbarReadsTheRadioIdThenTheModelCheckRefusesIt()
+        Dim frm As frmMultiMain = MainWindowBehindTheGate()
+        Dim strOldSort As String = ReadIni("Soft_Cfg", "MCU_SORT")
+        Dim strOldMcuSort As String = gstrMcuSort
+        Dim iOldAdjFir As Integer = giADJ_MODE_ADDR_FIR
+        Dim strSettings As String = Path.Combine(Application.StartupPath, "standin-lyc.def")
+        File.WriteAllText(strSettings, File.ReadAllText(Path.Combine(Application.StartupPath, "ShippedConfig.def")).Replace("[Soft_Cfg]", "[Soft_Cfg]" & vbCrLf & "MCU_SORT=MCU_LYC"))
+        Try
+            WriteIni("Soft_Cfg", "MCU_SORT", "MCU_LYC")
+            Assert.True(FetchFileExtCfgSize())
+            Assert.Equal("LYCG003", gstrMcuSort)
+
+            Using objLine As New RadioLine(True, strSettings)
+                Dim bytCompany As Byte = objLine.Memory()(giAPP_ID_ADDR_START - 7)
+                gbytTordavikRdCompany = Not bytCompany
+                For i As Integer = 0 To &H37
+                    gbytMcuFlash(giSETMOMDE_ADDR_START + i) = CByte(&H20 + i)
+                Next
+                ClickAndStart(frm.toolWrite)
+
+                Assert.Equal(bytCompany, gbytTordavikRdCompany)
+                Dim arrbytMem() As Byte = objLine.Memory()
+                Assert.Equal(CByte(&HFF), arrbytMem(giSETMOMDE_ADDR_START))
+                Assert.Equal(CByte(&HFF), arrbytMem(giSETMOMDE_ADDR_START + &H37))
+            End Using
+        Finally
+            WriteIni("Soft_Cfg", "MCU_SORT", IIf(strOldSort = "Error", "", strOldSort))
+            gstrMcuSort = strOldMcuSort
+            giADJ_MODE_ADDR_FIR = iOldAdjFir
+            File.Delete(strSettings)
+        End Try
     End Sub
 
 End Class
