@@ -9,7 +9,7 @@ Module DmrWirelessCopyForm
 
         ' Events stay suspended until after the pump below, so that setting values during the fill
         ' does not fire change handlers.
-        ByteCodec.SuspendEvents(frmDmrWirelessCopy)
+        SuspendEvents(frmDmrWirelessCopy)
 
         'SuspendLayouts: to save time.
         frmDmrWirelessCopy.SuspendLayout()
@@ -30,8 +30,8 @@ Module DmrWirelessCopyForm
         frmDmrWirelessCopy.ResumeLayout(True)
 
         'this calls DoEvent so that _Controls will be able to update before control events are turned back on
-        ByteCodec.PumpEvents(frmDmrWirelessCopy, 3)
-        ByteCodec.ResumeEvents(frmDmrWirelessCopy)
+        PumpEvents(frmDmrWirelessCopy, 3)
+        ResumeEvents(frmDmrWirelessCopy)
 
         Return True
 
@@ -59,7 +59,7 @@ Module DmrWirelessCopyForm
         frmDmrWirelessCopy.cboDmrWirelessCopy_1.Items.Clear() 'Channel Select
         ' Items read "1" to "N" while the stored byte is a zero-based index, so a stored 0 shows
         ' "1".
-        For i As Int32 = 1 To RadioMain.TimeoutSeconds
+        For i As Int32 = 1 To giChannelNumTotal
             frmDmrWirelessCopy.cboDmrWirelessCopy_1.Items.Add(CStr(i))
         Next
 
@@ -72,7 +72,7 @@ Module DmrWirelessCopyForm
         SelectComboIndex(frmDmrWirelessCopy.cboDmrWirelessCopy_1, gbytMcuFlash(RegisterBase + &HA9))
 
         frmDmrWirelessCopy.cboDmrWirelessCopy_2.Items.Clear() ' wireless channel
-        For i As Int32 = 1 To RadioMain.TimeoutSeconds
+        For i As Int32 = 1 To giChannelNumTotal
             frmDmrWirelessCopy.cboDmrWirelessCopy_2.Items.Add(CStr(i))
         Next
 
@@ -80,10 +80,10 @@ Module DmrWirelessCopyForm
             ' An out-of-range wireless channel falls back to index 15 (item "16"), or to the last
             ' item when the list is shorter. With an empty list, 0 is stored but cannot be
             ' selected.
-            If (RadioMain.TimeoutSeconds >= 16) Then
+            If (giChannelNumTotal >= 16) Then
                 gbytMcuFlash(RegisterBase + &HAA) = 15
-            ElseIf (RadioMain.TimeoutSeconds >= 1) Then
-                gbytMcuFlash(RegisterBase + &HAA) = RadioMain.TimeoutSeconds - 1
+            ElseIf (giChannelNumTotal >= 1) Then
+                gbytMcuFlash(RegisterBase + &HAA) = giChannelNumTotal - 1
             Else
                 gbytMcuFlash(RegisterBase + &HAA) = 0
             End If
@@ -93,7 +93,7 @@ Module DmrWirelessCopyForm
         SelectComboIndex(frmDmrWirelessCopy.cboDmrWirelessCopy_2, gbytMcuFlash(RegisterBase + &HAA))
 
         frmDmrWirelessCopy.cboDmrWirelessCopy_3.Items.Clear() 'Channel Select A
-        For i As Int32 = 1 To RadioMain.TimeoutSeconds
+        For i As Int32 = 1 To giChannelNumTotal
             frmDmrWirelessCopy.cboDmrWirelessCopy_3.Items.Add(CStr(i))
         Next
 
@@ -104,15 +104,15 @@ Module DmrWirelessCopyForm
         SelectComboIndex(frmDmrWirelessCopy.cboDmrWirelessCopy_3, gbytMcuFlash(RegisterBase + &HAB))
 
         frmDmrWirelessCopy.cboDmrWirelessCopy_4.Items.Clear() ' wireless channel A
-        For i As Int32 = 1 To RadioMain.TimeoutSeconds
+        For i As Int32 = 1 To giChannelNumTotal
             frmDmrWirelessCopy.cboDmrWirelessCopy_4.Items.Add(CStr(i))
         Next
 
         If (gbytMcuFlash(RegisterBase + &HAC) >= frmDmrWirelessCopy.cboDmrWirelessCopy_4.Items.Count) Then
-            If (RadioMain.TimeoutSeconds >= 16) Then
+            If (giChannelNumTotal >= 16) Then
                 gbytMcuFlash(RegisterBase + &HAC) = 15
-            ElseIf (RadioMain.TimeoutSeconds >= 1) Then
-                gbytMcuFlash(RegisterBase + &HAC) = RadioMain.TimeoutSeconds - 1
+            ElseIf (giChannelNumTotal >= 1) Then
+                gbytMcuFlash(RegisterBase + &HAC) = giChannelNumTotal - 1
             Else
                 gbytMcuFlash(RegisterBase + &HAC) = 0
             End If

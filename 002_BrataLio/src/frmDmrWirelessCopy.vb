@@ -26,11 +26,11 @@ Public Class frmDmrWirelessCopy
 
     Private Sub frmDmrWirelessCopy_Load(sender As Object, e As System.EventArgs) Handles Me.Load
         mbDmrWirelessCopy_FormReady = True
-        If FeatureFlags.IsInitialized Then
+        If ModeGate.ExtFuncEnabled Then
             ProgramOptMask_Inc()
             Dim icon_Main As New Icon(Application.StartupPath & "\Icon.ico", 16, 16)
             Me.Icon = icon_Main
-            WirelessCopyPage.InitPage()
+            DmrWirelessCopyForm.InitializeForm()
 
             DmrWirelessCopy_WireHint(Me)
             ProgramOptMask_Dec()
@@ -39,7 +39,7 @@ Public Class frmDmrWirelessCopy
 
     Private Sub frmDmrWirelessCopy_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Closing is cancelled while ShutdownGuard.CanClose is False.
-        If ShutdownGuard.CanClose = False Then
+        If DmrConfigModule.CanClose = False Then
             e.Cancel = True
         End If
     End Sub
@@ -48,13 +48,13 @@ Public Class frmDmrWirelessCopy
     End Sub
 
     Private Sub frmDmrWirelessCopy_Activated(sender As Object, e As System.EventArgs) Handles Me.Activated
-        If mbDmrWirelessCopy_FormReady Then WirelessCopyPage.DispActive()
+        If mbDmrWirelessCopy_FormReady Then DmrWirelessCopyForm.RefreshFromMirror()
     End Sub
 
     Private Sub chkDmrWirelessCopy_CheckedChanged(sender As Object, e As System.EventArgs) Handles chkDmrWirelessCopy_4.CheckedChanged, chkDmrWirelessCopy_3.CheckedChanged, chkDmrWirelessCopy_2.CheckedChanged, chkDmrWirelessCopy_1.CheckedChanged, chkDmrWirelessCopy_0.CheckedChanged, chkDmrWirelessCopy_5.CheckedChanged
         ' While BusyState is nonzero, changes to the checkboxes are not written to the memory
         ' image.
-        If AppState.BusyState <> 0 Then Exit Sub
+        If giPcProgramOptMask <> 0 Then Exit Sub
 
         Select Case CInt(CType(sender, CheckBox).Tag)
             Case 0
@@ -62,44 +62,44 @@ Public Class frmDmrWirelessCopy
                     ' The byte at +&HA8 is a bit set. Bit 0 is chk_0, bit 1 is chk_1, bit 2 is
                     ' chk_2, bit 3 is chk_4 and bit 4 is chk_5. Each case clears or sets only its
                     ' own bit, and the other bits keep their values.
-                    RadioMemory.RadioPara(WirelessCopyPage.BaseAddress + &HA8) = RadioMemory.RadioPara(WirelessCopyPage.BaseAddress + &HA8) And &HFE
+                    gbytMcuFlash(DmrWirelessCopyForm.RegisterBase + &HA8) = gbytMcuFlash(DmrWirelessCopyForm.RegisterBase + &HA8) And &HFE
                 Else
-                    RadioMemory.RadioPara(WirelessCopyPage.BaseAddress + &HA8) = RadioMemory.RadioPara(WirelessCopyPage.BaseAddress + &HA8) Or &H1
+                    gbytMcuFlash(DmrWirelessCopyForm.RegisterBase + &HA8) = gbytMcuFlash(DmrWirelessCopyForm.RegisterBase + &HA8) Or &H1
                 End If
             Case 1
                 If chkDmrWirelessCopy_1.Checked = False Then
-                    RadioMemory.RadioPara(WirelessCopyPage.BaseAddress + &HA8) = RadioMemory.RadioPara(WirelessCopyPage.BaseAddress + &HA8) And &HFD
+                    gbytMcuFlash(DmrWirelessCopyForm.RegisterBase + &HA8) = gbytMcuFlash(DmrWirelessCopyForm.RegisterBase + &HA8) And &HFD
                 Else
-                    RadioMemory.RadioPara(WirelessCopyPage.BaseAddress + &HA8) = RadioMemory.RadioPara(WirelessCopyPage.BaseAddress + &HA8) Or &H2
+                    gbytMcuFlash(DmrWirelessCopyForm.RegisterBase + &HA8) = gbytMcuFlash(DmrWirelessCopyForm.RegisterBase + &HA8) Or &H2
                 End If
             Case 2
                 If chkDmrWirelessCopy_2.Checked = False Then
-                    RadioMemory.RadioPara(WirelessCopyPage.BaseAddress + &HA8) = RadioMemory.RadioPara(WirelessCopyPage.BaseAddress + &HA8) And &HFB
+                    gbytMcuFlash(DmrWirelessCopyForm.RegisterBase + &HA8) = gbytMcuFlash(DmrWirelessCopyForm.RegisterBase + &HA8) And &HFB
                 Else
-                    RadioMemory.RadioPara(WirelessCopyPage.BaseAddress + &HA8) = RadioMemory.RadioPara(WirelessCopyPage.BaseAddress + &HA8) Or &H4
+                    gbytMcuFlash(DmrWirelessCopyForm.RegisterBase + &HA8) = gbytMcuFlash(DmrWirelessCopyForm.RegisterBase + &HA8) Or &H4
                 End If
             Case 3
                 If chkDmrWirelessCopy_3.Checked = False Then
                     ' The byte at +&HAD holds the master switch as a whole byte, 0 or 1. Disabling
                     ' the group box greys out every range, frequency and content control inside
                     ' it.
-                    RadioMemory.RadioPara(WirelessCopyPage.BaseAddress + &HAD) = &H0
+                    gbytMcuFlash(DmrWirelessCopyForm.RegisterBase + &HAD) = &H0
                     grbDmrWirelessCopy_0.Enabled = False
                 Else
-                    RadioMemory.RadioPara(WirelessCopyPage.BaseAddress + &HAD) = &H1
+                    gbytMcuFlash(DmrWirelessCopyForm.RegisterBase + &HAD) = &H1
                     grbDmrWirelessCopy_0.Enabled = True
                 End If
             Case 4
                 If chkDmrWirelessCopy_4.Checked = False Then
-                    RadioMemory.RadioPara(WirelessCopyPage.BaseAddress + &HA8) = RadioMemory.RadioPara(WirelessCopyPage.BaseAddress + &HA8) And &HF7
+                    gbytMcuFlash(DmrWirelessCopyForm.RegisterBase + &HA8) = gbytMcuFlash(DmrWirelessCopyForm.RegisterBase + &HA8) And &HF7
                 Else
-                    RadioMemory.RadioPara(WirelessCopyPage.BaseAddress + &HA8) = RadioMemory.RadioPara(WirelessCopyPage.BaseAddress + &HA8) Or &H8
+                    gbytMcuFlash(DmrWirelessCopyForm.RegisterBase + &HA8) = gbytMcuFlash(DmrWirelessCopyForm.RegisterBase + &HA8) Or &H8
                 End If
             Case 5
                 If chkDmrWirelessCopy_5.Checked = False Then
-                    RadioMemory.RadioPara(WirelessCopyPage.BaseAddress + &HA8) = RadioMemory.RadioPara(WirelessCopyPage.BaseAddress + &HA8) And &HEF
+                    gbytMcuFlash(DmrWirelessCopyForm.RegisterBase + &HA8) = gbytMcuFlash(DmrWirelessCopyForm.RegisterBase + &HA8) And &HEF
                 Else
-                    RadioMemory.RadioPara(WirelessCopyPage.BaseAddress + &HA8) = RadioMemory.RadioPara(WirelessCopyPage.BaseAddress + &HA8) Or &H10
+                    gbytMcuFlash(DmrWirelessCopyForm.RegisterBase + &HA8) = gbytMcuFlash(DmrWirelessCopyForm.RegisterBase + &HA8) Or &H10
                 End If
         End Select
 
@@ -112,33 +112,33 @@ Public Class frmDmrWirelessCopy
         End If
     End Sub
     Private Sub cboDmrWirelessCopy_Click(sender As Object, e As EventArgs) Handles cboDmrWirelessCopy_1.SelectedIndexChanged, cboDmrWirelessCopy_2.SelectedIndexChanged, cboDmrWirelessCopy_3.SelectedIndexChanged, cboDmrWirelessCopy_4.SelectedIndexChanged, cboDmrWirelessCopy_5.SelectedIndexChanged
-        If AppState.BusyState <> 0 Then Exit Sub
+        If giPcProgramOptMask <> 0 Then Exit Sub
 
         Select Case CInt(CType(sender, ComboBox).Tag)
             Case 1
-                If gstrMcuSort <> "LYCG003" AndAlso RadioConfig.ExtraModelFlag <= 0 Then
+                If gstrMcuSort <> "LYCG003" AndAlso ConfigFieldBk <= 0 Then
                     ' Keeps start <= end. Setting the end index raises SelectedIndexChanged for
                     ' Tag 2, which writes the end byte as well. The start and end bytes are
                     ' written only for models other than "LYCG003" with ExtraModelFlag <= 0; for
                     ' others a selection change leaves them untouched.
                     If cboDmrWirelessCopy_1.SelectedIndex > cboDmrWirelessCopy_2.SelectedIndex Then cboDmrWirelessCopy_2.SelectedIndex = cboDmrWirelessCopy_1.SelectedIndex
-                    RadioMemory.RadioPara(WirelessCopyPage.BaseAddress + &HA9) = CByte(cboDmrWirelessCopy_1.SelectedIndex)
+                    gbytMcuFlash(DmrWirelessCopyForm.RegisterBase + &HA9) = CByte(cboDmrWirelessCopy_1.SelectedIndex)
                 End If
             Case 2
-                If gstrMcuSort <> "LYCG003" AndAlso RadioConfig.ExtraModelFlag <= 0 Then
+                If gstrMcuSort <> "LYCG003" AndAlso ConfigFieldBk <= 0 Then
                     If cboDmrWirelessCopy_1.SelectedIndex > cboDmrWirelessCopy_2.SelectedIndex Then cboDmrWirelessCopy_1.SelectedIndex = cboDmrWirelessCopy_2.SelectedIndex
-                    RadioMemory.RadioPara(WirelessCopyPage.BaseAddress + &HAA) = CByte(cboDmrWirelessCopy_2.SelectedIndex)
+                    gbytMcuFlash(DmrWirelessCopyForm.RegisterBase + &HAA) = CByte(cboDmrWirelessCopy_2.SelectedIndex)
                 End If
             Case 3
-                If gstrMcuSort <> "LYCG003" AndAlso RadioConfig.ExtraModelFlag <= 0 Then
+                If gstrMcuSort <> "LYCG003" AndAlso ConfigFieldBk <= 0 Then
                     ' Same start <= end rule for the second range, stored at +&HAB and +&HAC.
                     If cboDmrWirelessCopy_3.SelectedIndex > cboDmrWirelessCopy_4.SelectedIndex Then cboDmrWirelessCopy_4.SelectedIndex = cboDmrWirelessCopy_3.SelectedIndex
-                    RadioMemory.RadioPara(WirelessCopyPage.BaseAddress + &HAB) = CByte(cboDmrWirelessCopy_3.SelectedIndex)
+                    gbytMcuFlash(DmrWirelessCopyForm.RegisterBase + &HAB) = CByte(cboDmrWirelessCopy_3.SelectedIndex)
                 End If
             Case 4
-                If gstrMcuSort <> "LYCG003" AndAlso RadioConfig.ExtraModelFlag <= 0 Then
+                If gstrMcuSort <> "LYCG003" AndAlso ConfigFieldBk <= 0 Then
                     If cboDmrWirelessCopy_3.SelectedIndex > cboDmrWirelessCopy_4.SelectedIndex Then cboDmrWirelessCopy_3.SelectedIndex = cboDmrWirelessCopy_4.SelectedIndex
-                    RadioMemory.RadioPara(WirelessCopyPage.BaseAddress + &HAC) = CByte(cboDmrWirelessCopy_4.SelectedIndex)
+                    gbytMcuFlash(DmrWirelessCopyForm.RegisterBase + &HAC) = CByte(cboDmrWirelessCopy_4.SelectedIndex)
                 End If
             Case 5
                 ' The frequency code at +&HB6 is one of 20, 36, 52 or 68 for list index 0..3, in
@@ -146,30 +146,30 @@ Public Class frmDmrWirelessCopy
                 ' including -1, gets the last value.
                 If gstrMcuSort = "LYCG003" Then
                     If cboDmrWirelessCopy_5.SelectedIndex = 0 Then
-                        RadioMemory.RadioPara(WirelessCopyPage.BaseAddress + &HB6) = 21
+                        gbytMcuFlash(DmrWirelessCopyForm.RegisterBase + &HB6) = 21
                     ElseIf cboDmrWirelessCopy_5.SelectedIndex = 1 Then
-                        RadioMemory.RadioPara(WirelessCopyPage.BaseAddress + &HB6) = 37
+                        gbytMcuFlash(DmrWirelessCopyForm.RegisterBase + &HB6) = 37
                     ElseIf cboDmrWirelessCopy_5.SelectedIndex = 2 Then
-                        RadioMemory.RadioPara(WirelessCopyPage.BaseAddress + &HB6) = 53
+                        gbytMcuFlash(DmrWirelessCopyForm.RegisterBase + &HB6) = 53
                     Else
-                        RadioMemory.RadioPara(WirelessCopyPage.BaseAddress + &HB6) = 69
+                        gbytMcuFlash(DmrWirelessCopyForm.RegisterBase + &HB6) = 69
                     End If
                 Else
                     If cboDmrWirelessCopy_5.SelectedIndex = 0 Then
-                        RadioMemory.RadioPara(WirelessCopyPage.BaseAddress + &HB6) = 20
+                        gbytMcuFlash(DmrWirelessCopyForm.RegisterBase + &HB6) = 20
                     ElseIf cboDmrWirelessCopy_5.SelectedIndex = 1 Then
-                        RadioMemory.RadioPara(WirelessCopyPage.BaseAddress + &HB6) = 36
+                        gbytMcuFlash(DmrWirelessCopyForm.RegisterBase + &HB6) = 36
                     ElseIf cboDmrWirelessCopy_5.SelectedIndex = 2 Then
-                        RadioMemory.RadioPara(WirelessCopyPage.BaseAddress + &HB6) = 52
+                        gbytMcuFlash(DmrWirelessCopyForm.RegisterBase + &HB6) = 52
                     Else
-                        RadioMemory.RadioPara(WirelessCopyPage.BaseAddress + &HB6) = 68
+                        gbytMcuFlash(DmrWirelessCopyForm.RegisterBase + &HB6) = 68
                     End If
                 End If
         End Select
     End Sub
 
     Private Sub txtDmrWirelessCopy_TextChanged(sender As Object, e As System.EventArgs) Handles txtDmrWirelessCopy_0.TextChanged
-        If AppState.BusyState <> 0 Then Exit Sub
+        If giPcProgramOptMask <> 0 Then Exit Sub
 
         Dim intNewCopyID As Integer
 
@@ -186,28 +186,28 @@ Public Class frmDmrWirelessCopy
                 Else
                     ' Empty or non-numeric text is replaced by LocalId with the digit "5" appended
                     ' as a string, so LocalId 12 becomes "125". This path skips the 4095 clamp.
-                    txtDmrWirelessCopy_0.Text = CStr(RadioIdentity.LocalId) & "5"
+                    txtDmrWirelessCopy_0.Text = CStr(gi_RADIO_MODEL) & "5"
                     intNewCopyID = CInt(txtDmrWirelessCopy_0.Text)
                 End If
                 ' A negative entry is stored as 0, but the box still shows what was typed until
                 ' focus is lost.
                 If intNewCopyID < 0 Then intNewCopyID = 0
-                RadioMemory.RadioPara(WirelessCopyPage.BaseAddress + &HA6) = CByte(intNewCopyID Mod 256)
-                RadioMemory.RadioPara(WirelessCopyPage.BaseAddress + &HA7) = CByte(intNewCopyID \ 256)
+                gbytMcuFlash(DmrWirelessCopyForm.RegisterBase + &HA6) = CByte(intNewCopyID Mod 256)
+                gbytMcuFlash(DmrWirelessCopyForm.RegisterBase + &HA7) = CByte(intNewCopyID \ 256)
                 ' Caps the high byte at 15 and keeps the low byte. A value of 5000 (136, 19) is
                 ' therefore stored as 15*256+136 = 3976.
-                If RadioMemory.RadioPara(WirelessCopyPage.BaseAddress + &HA7) > &HF Then RadioMemory.RadioPara(WirelessCopyPage.BaseAddress + &HA7) = &HF
+                If gbytMcuFlash(DmrWirelessCopyForm.RegisterBase + &HA7) > &HF Then gbytMcuFlash(DmrWirelessCopyForm.RegisterBase + &HA7) = &HF
         End Select
     End Sub
     Private Sub txtDmrWirelessCopy_LostFocus(sender As Object, e As System.EventArgs) Handles txtDmrWirelessCopy_0.LostFocus
-        If AppState.BusyState <> 0 Then Exit Sub
+        If giPcProgramOptMask <> 0 Then Exit Sub
 
         Select Case CInt(CType(sender, TextBox).Tag)
             Case 0
                 ' Rebuilds the text from the stored bytes, high*256+low, so after focus leaves the
                 ' box it shows exactly what was stored.
-                If RadioMemory.RadioPara(WirelessCopyPage.BaseAddress + &HA7) > &HF Then RadioMemory.RadioPara(WirelessCopyPage.BaseAddress + &HA7) = &HF
-                txtDmrWirelessCopy_0.Text = CStr((RadioMemory.RadioPara(WirelessCopyPage.BaseAddress + &HA7) * 256) + RadioMemory.RadioPara(WirelessCopyPage.BaseAddress + &HA6))
+                If gbytMcuFlash(DmrWirelessCopyForm.RegisterBase + &HA7) > &HF Then gbytMcuFlash(DmrWirelessCopyForm.RegisterBase + &HA7) = &HF
+                txtDmrWirelessCopy_0.Text = CStr((gbytMcuFlash(DmrWirelessCopyForm.RegisterBase + &HA7) * 256) + gbytMcuFlash(DmrWirelessCopyForm.RegisterBase + &HA6))
         End Select
     End Sub
 
@@ -272,7 +272,7 @@ Do_It:
         lblDmrWirelessCopy_1000.Visible = True
         Return True
 ErrHandler:
-        ErrorLogger.LogError("frmDmrWirelessCopy->DmrWirelessCopy_HintText  261001_110619")
+        ShowErr("frmDmrWirelessCopy->DmrWirelessCopy_HintText  261001_110619")
         Return False
     End Function
 
@@ -280,7 +280,7 @@ ErrHandler:
 Do_It:
         On Error GoTo ErrHandler
 
-        If Not FeatureFlags.HintsEnabled() Then Return True
+        If Not ModeGate.IsWidgetPromptEnabled() Then Return True
         If gbDmrWirelessCopy_HintWired Then Return True
         gbDmrWirelessCopy_HintWired = True
         '把指定窗体上所有指定类型的控件的 (MouseEnter, Mouse Leave) 事件统一到一个回调函数，用找到控件作事件函数的参数区分
@@ -316,7 +316,7 @@ Do_It:
         Next
         Return True
 ErrHandler:
-        ErrorLogger.LogError("frmDmrWirelessCopy->DmrWirelessCopy_WireHint  261001_110620")
+        ShowErr("frmDmrWirelessCopy->DmrWirelessCopy_WireHint  261001_110620")
         Return False
     End Function
 
@@ -428,7 +428,7 @@ Do_It:
         DmrWirelessCopy_HintText(s, pt.X)       '距离控件过远的提示不友好, 不设Y, 让提示总在Label旧位置的下方, 沿用最近一次的上下位置而不闪烁
         Return True
 ErrHandler:
-        ErrorLogger.LogError("frmDmrWirelessCopy->DmrWirelessCopy_HintByCtl  261001_110621")
+        ShowErr("frmDmrWirelessCopy->DmrWirelessCopy_HintByCtl  261001_110621")
         Return False
     End Function
 

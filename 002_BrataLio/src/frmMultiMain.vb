@@ -98,6 +98,8 @@ Public Class frmMultiMain
                 Return frmDmrSmCfg
             Case 30310
                 Return frmDmrRwPsd
+            Case 30400
+                Return frmDmrWirelessCopy
         End Select
         Return Nothing
     End Function

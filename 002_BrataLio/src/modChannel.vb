@@ -725,6 +725,7 @@ Partial Module modChannel
     Public giADDR_LAST_TTS_VOICE_DAT_64_512K As Integer
     Public giADJ_MODE_ADDR_FIR As Integer
     Public ConfigFieldBa As Integer
+    Public ConfigFieldBk As Integer
     Public ConfigFieldBm As Integer
     Public ConfigFieldBn As Integer
     Public ConfigTextA As String

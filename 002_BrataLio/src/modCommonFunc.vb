@@ -448,6 +448,28 @@ lblError:
     End Sub
 
     ''' <summary>
+    ''' 窗体填充期间: 控件的变化事件不写回数据 (事件函数见 giPcProgramOptMask <> 0 即退出), 与 ResumeEvents 成对
+    ''' </summary>
+    Public Sub SuspendEvents(ByVal frm As Form)
+        ProgramOptMask_Inc()
+    End Sub
+
+    Public Sub ResumeEvents(ByVal frm As Form)
+        ProgramOptMask_Dec()
+    End Sub
+
+    ''' <summary>
+    ''' 重绘窗体并处理 iCnt 次消息队列, 让填充后的控件在事件恢复前更新完毕
+    ''' </summary>
+    Public Sub PumpEvents(ByVal frm As Form, ByVal iCnt As Integer)
+        Dim i As Integer
+        frm.Update()
+        For i = 1 To iCnt
+            Application.DoEvents()
+        Next
+    End Sub
+
+    ''' <summary>
     ''' 窗体准备: 控件超出窗口时可滚动查看
     ''' </summary>
     Public Sub Common_PrepareForm(ByVal frm As Form)
