@@ -76,6 +76,26 @@ Module modPcProgram
 
         sErrPoint = "Error Point 16_0"
         Call Modu01AUpdate_InitOp()
+        ' The DMR screens take the loaded data too; each returns at once unless the DMR extension is on.
+        Call DmrConfigModule.LoadDmrConfig()
+        Call ContactManager.InitializeUi()
+        Call DmrMessageModule.InitOperation()
+        Call DmrVoiceEncryption.InitOperation()
+        Call DmrWorkAloneModule.InitializeWorkAlone()
+        Call DmrDigAlarmModule.InitOperation()
+        Call DmrRadioIdList.InitializeForm()
+        Call DmrKeyBoardModule.RefreshFromMirror()
+        Call DmrToneSettings.RefreshFromMirror()
+        Call DmrDtmfEncModule.RefreshFromMirror()
+        Call DmrDtmfDecModule.RefreshFromMirror()
+        Call DmrDtmfTblModule.RefreshFromMirror()
+        Call DmrSelCallEncoder.RefreshFromMirror()
+        Call DmrSelCallDecModule.RefreshSelCallFromMirror()
+        Call DmrSelCallTable.RefreshFromMirror()
+        Call DmrRwPsdModule.RefreshRwPsdFromMirror()
+        Call DmrWirelessCopyForm.RefreshFromMirror()
+        Call DmrChannelFace.OnFormActivated()
+        Call DmrZoneListFace.OnActivated()
 
         sErrPoint = "Error Point 17"
         ' Expanding and clearing the selection come after every area init, so they apply to the

@@ -95,6 +95,8 @@ Public Class DmrScreenTests
                                                    Assert.Equal(1, DmrZoneList.SelectedMemberCount)
                                                    strShown = GridText(frm.dgvDmrZoneList_0001)
                                                End Sub)
+        ' The reopened file shows its zone list; a click on the zone shows its members.
+        GetType(frmDmrZoneList).GetMethod("dgvDmrZoneList_ZoneCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, {frm.dgvDmrZoneList_0000, New DataGridViewCellEventArgs(1, 0)})
         Assert.Equal(1, DmrZoneList.SelectedMemberCount)
         Assert.Equal(strShown, GridText(frm.dgvDmrZoneList_0001))
     End Sub

@@ -60,8 +60,8 @@ Public Class DmrTests
         frmScreen.chkDmrTone_03.Checked = Not bWas
         DpmrSaveFileOp(gbytMcuFlash, strPath)
         frmScreen.chkDmrTone_03.Checked = bWas
-        Assert.True(DpmrReadFileOp(strPath, False))
-        Raise(frmScreen, "Activated")
+        ' Reading the file with its screens shown (as File Open does) refreshes the DMR screens too.
+        Assert.True(DpmrReadFileOp(strPath, True))
 
         Assert.Equal(Not bWas, frmScreen.chkDmrTone_03.Checked)
     End Sub
