@@ -1,5 +1,3 @@
-Option Compare Text
-
 ''' <summary>
 ''' DMR digital contacts (frmDmrDigContacts). Each record is 32 bytes at DmrDigContacts_Dgv_0_FirAddr:
 ''' name 0-15, ID 16-18 (low byte first), type (low 4 bits) and alert (high 4 bits) at &H13, call
@@ -80,7 +78,7 @@ ErrHnd:
         For i = 0 To maxCount - 1
             iAddr = firstAddr + i * DMR_CT_RECORD_CNT
             If gbytMcuFlash(iAddr + DMR_CT_FLAG_OFFSET) = DMR_CT_FLAG_VALID Then
-                lId = Bytes3ToId(gbytMcuFlash(iAddr + DMR_CT_ID_OFFSET), gbytMcuFlash(iAddr + DMR_CT_ID_OFFSET + 1), gbytMcuFlash(iAddr + DMR_CT_ID_OFFSET + 2))
+                lId = LongFromUnsignedChar(gbytMcuFlash(iAddr + DMR_CT_ID_OFFSET), gbytMcuFlash(iAddr + DMR_CT_ID_OFFSET + 1), gbytMcuFlash(iAddr + DMR_CT_ID_OFFSET + 2))
                 If lId >= 1 AndAlso lId <= DMR_CT_ID_MAX Then
                     names(entryCount) = DatToShowInfo(iAddr, DMR_CT_ALIAS_CNT)
                     ids(entryCount) = lId
@@ -114,7 +112,7 @@ ErrHnd:
             Next j
             If i < entryCount Then
                 ShowInfoToDat(names(i), iAddr, DMR_CT_ALIAS_CNT, &H80)
-                IdToBytes3(CUInt(ids(i)), gbytMcuFlash, iAddr + DMR_CT_ID_OFFSET)
+                UnsignedCharFromLong(CUInt(ids(i)), gbytMcuFlash, iAddr + DMR_CT_ID_OFFSET)
                 gbytMcuFlash(iAddr + DMR_CT_TYPE_OFFSET) = CByte((alerts(i) << 4) Or types(i))
                 ShowInfoToDat(callSigns(i), iAddr + DMR_CT_CALLSIGN_OFFSET, DMR_CT_CALLSIGN_CNT, &H40)
                 ShowInfoToDat(remarks(i), remarkAddr + i * DMR_CT_REMARK_CNT, DMR_CT_REMARK_CNT, &H80)

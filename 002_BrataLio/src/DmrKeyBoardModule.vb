@@ -1209,8 +1209,8 @@ L0:
             If gbytMcuFlash(iBase + DMR_OT_OFF_FLAG) = DMR_OT_FLAG_VALID Then
                 iMode = gbytMcuFlash(iBase + DMR_OT_OFF_MODE)
                 iType = gbytMcuFlash(iBase + DMR_OT_OFF_TYPE)
-                lId = CLng(Byte3_To_Int(gbytMcuFlash(iBase + DMR_OT_OFF_ID), gbytMcuFlash(iBase + DMR_OT_OFF_ID + 1), gbytMcuFlash(iBase + DMR_OT_OFF_ID + 2)))
-                iMsg = Byte2_To_Int(gbytMcuFlash(iBase + DMR_OT_OFF_MSG), gbytMcuFlash(iBase + DMR_OT_OFF_MSG + 1))
+                lId = CLng(LongFromUnsignedChar(gbytMcuFlash(iBase + DMR_OT_OFF_ID), gbytMcuFlash(iBase + DMR_OT_OFF_ID + 1), gbytMcuFlash(iBase + DMR_OT_OFF_ID + 2)))
+                iMsg = TwoU8DatToU16(gbytMcuFlash(iBase + DMR_OT_OFF_MSG), gbytMcuFlash(iBase + DMR_OT_OFF_MSG + 1))
 
                 bInvalid = False
                 ' Mode and type above 2 reject the record. Both are single bytes, so they are
@@ -1284,10 +1284,10 @@ L0:
         gbytMcuFlash(iBase + DMR_OT_OFF_TYPE) = CByte(DmrOt_Limit(_aDmrOtType(iRow), DMR_OT_TYPE_MAX))
         ' The ID is clamped to 0..0xFFFFFF before being written at offset 2. The message word is
         ' written after it.
-        Int_To_Byte(CUInt(DmrOt_LimitLng(_aDmrOtId(iRow))), gbytMcuFlash, (iBase + DMR_OT_OFF_ID))
+        UnsignedCharFromLong(CUInt(DmrOt_LimitLng(_aDmrOtId(iRow))), gbytMcuFlash, (iBase + DMR_OT_OFF_ID))
         ' Clamping to 0xFFFF keeps CUShort in range. Values outside 1..96 other than 0xFFFF are
         ' still written and are rejected on the next load.
-        WORD_To_Byte(CUShort(DmrOt_Limit(_aDmrOtMsg(iRow), DMR_OT_MSG_NONE)), gbytMcuFlash, (iBase + DMR_OT_OFF_MSG))
+        WriteWord(CUShort(DmrOt_Limit(_aDmrOtMsg(iRow), DMR_OT_MSG_NONE)), gbytMcuFlash, (iBase + DMR_OT_OFF_MSG))
 
         ' The reserved bytes 7..14 are reset to 0xFF on every write.
         For i1 As Integer = DMR_OT_OFF_RSV To DMR_OT_OFF_FLAG - 1
@@ -1395,7 +1395,7 @@ L0:
         For i = 0 To iCnt - 1
             iBase = iAddrFirst + i * OT_CT_RECORD_CNT
             If gbytMcuFlash(iBase + OT_CT_FLAG_OFFSET) = OT_CT_FLAG_VALID Then
-                lId = CLng(Byte3_To_Int(gbytMcuFlash(iBase + 16), gbytMcuFlash(iBase + 17), gbytMcuFlash(iBase + 18)))
+                lId = CLng(LongFromUnsignedChar(gbytMcuFlash(iBase + 16), gbytMcuFlash(iBase + 17), gbytMcuFlash(iBase + 18)))
                 ' Only IDs 1..0xFFFFFF are kept. Entries are packed with no gaps, so a list index
                 ' is not the record number in the image.
                 If lId >= 1 AndAlso lId <= DMR_OT_ID_MAX Then

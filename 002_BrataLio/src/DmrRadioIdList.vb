@@ -161,7 +161,7 @@ ERR_DMR_RL_RecordFirstAddr_CFG:                                                '
             ' takes offsets 0-15 and the ID offsets 16-18. Example: row 3 starts at firstAddr +
             ' 60, and its flag is at firstAddr + 79.
             If gbytMcuFlash(iBaseAddr + DMR_RL_RECORD_CNT - 1) = DMR_RL_FLAG_VALID Then
-                lId = BytesToUInt24(gbytMcuFlash(iBaseAddr + DMR_RL_ALIAS_CNT), gbytMcuFlash(iBaseAddr + DMR_RL_ALIAS_CNT + 1), gbytMcuFlash(iBaseAddr + DMR_RL_ALIAS_CNT + 2))
+                lId = LongFromUnsignedChar(gbytMcuFlash(iBaseAddr + DMR_RL_ALIAS_CNT), gbytMcuFlash(iBaseAddr + DMR_RL_ALIAS_CNT + 1), gbytMcuFlash(iBaseAddr + DMR_RL_ALIAS_CNT + 2))
                 ' Flagged slots with ID 0 or an ID above DMR_RL_ID_MAX are dropped. Entries are
                 ' packed from index 0, so gaps in the image close up and later slots move down on
                 ' the next save.
@@ -202,7 +202,7 @@ ERR_RadioIdList_BufToCfg:                                                       
                 ShowInfoToDat(SanitizeText(entries(iRow, 2)), iBaseAddr, DMR_RL_ALIAS_CNT, &H80)
                 ' ToRadioId keeps the value in 1..DMR_RL_ID_MAX, which is below 2^24, so CUInt and
                 ' the 3-byte store cannot overflow. Non-numeric text is stored as ID 1.
-                UInt24ToBytes(CUInt(ToRadioId(entries(iRow, 1))), gbytMcuFlash, iBaseAddr + DMR_RL_ALIAS_CNT)
+                UnsignedCharFromLong(CUInt(ToRadioId(entries(iRow, 1))), gbytMcuFlash, iBaseAddr + DMR_RL_ALIAS_CNT)
                 gbytMcuFlash(iBaseAddr + DMR_RL_RECORD_CNT - 1) = DMR_RL_FLAG_VALID
             Else
                 For iCnt = 0 To DMR_RL_RECORD_CNT - 1

@@ -260,7 +260,7 @@ errExit:
         My.Forms.frmDmrRwPsd.lblDmrRwPsd_900.Text = mstrSoftFace(1055)
 
         'Just set the color of the form element
-        SetFaceFontSize(My.Forms.frmDmrRwPsd,
+        ApplyFormScale(My.Forms.frmDmrRwPsd,
                            3)
 
         ' This must run after the captions change, because it realigns against edges captured

@@ -279,7 +279,7 @@ LABEL_ERR:
                 If cnt > memberMax Then cnt = memberMax
                 memberCounts(i) = cnt
                 For j = 0 To cnt - 1
-                    idVal = Bytes3ToId(gbytMcuFlash(recAddr + DMR_RXG_MEMBER_OFFSET + j * DMR_RXG_MEMBER_BYTES), gbytMcuFlash(recAddr + DMR_RXG_MEMBER_OFFSET + j * DMR_RXG_MEMBER_BYTES + 1), gbytMcuFlash(recAddr + DMR_RXG_MEMBER_OFFSET + j * DMR_RXG_MEMBER_BYTES + 2))
+                    idVal = LongFromUnsignedChar(gbytMcuFlash(recAddr + DMR_RXG_MEMBER_OFFSET + j * DMR_RXG_MEMBER_BYTES), gbytMcuFlash(recAddr + DMR_RXG_MEMBER_OFFSET + j * DMR_RXG_MEMBER_BYTES + 1), gbytMcuFlash(recAddr + DMR_RXG_MEMBER_OFFSET + j * DMR_RXG_MEMBER_BYTES + 2))
                     ' Out-of-range IDs are kept as 0 and still counted. ShowMembers stops listing
                     ' at the first 0, and CascadeRemoveRefs drops them.
                     If idVal >= 1 AndAlso idVal <= DMR_RXG_ID_MAX Then
@@ -326,7 +326,7 @@ LABEL_ERR:
                     idVal = memberIds(i, j)
                     ' IDs below 1 are written as 0.
                     If idVal < 1 Then idVal = 0
-                    IdToBytes3(CUInt(idVal), gbytMcuFlash, recAddr + DMR_RXG_MEMBER_OFFSET + j * DMR_RXG_MEMBER_BYTES)
+                    UnsignedCharFromLong(CUInt(idVal), gbytMcuFlash, recAddr + DMR_RXG_MEMBER_OFFSET + j * DMR_RXG_MEMBER_BYTES)
                 Next j
                 ' Only the low 8 bits are stored; with memberMax at most 36 nothing is lost.
                 gbytMcuFlash(recAddr + DMR_RXG_CNT_OFFSET) = CType(memberCounts(i) And 255, Byte)
@@ -1203,7 +1203,7 @@ LABEL_ERR:
         For idx = 0 To iTotalCnt - 1
             recAddr = contactsFirAddr + idx * DMR_RXG_CT_RECORD_CNT
             If gbytMcuFlash(recAddr + DMR_RXG_CT_FLAG_OFFSET) = DMR_RXG_CT_FLAG_VALID Then
-                idVal = Bytes3ToId(gbytMcuFlash(recAddr + 16), gbytMcuFlash(recAddr + 17), gbytMcuFlash(recAddr + 18))
+                idVal = LongFromUnsignedChar(gbytMcuFlash(recAddr + 16), gbytMcuFlash(recAddr + 17), gbytMcuFlash(recAddr + 18))
                 If idVal >= 1 AndAlso idVal <= DMR_RXG_ID_MAX Then
                     poolIds(poolCount) = idVal
                     poolNames(poolCount) = DatToShowInfo(recAddr, DMR_RXG_CT_ALIAS_CNT)

@@ -419,7 +419,7 @@ Label99:
 
         _isUpdatingUi = False
 
-        ReLayoutFrm(frmDmrTone, 3)
+        ApplyFormScale(frmDmrTone, 3)
 
         Return True
 

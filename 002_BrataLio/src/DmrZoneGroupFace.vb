@@ -127,7 +127,7 @@ Errtrap:
             ItemOfGrp(i, True).Visible = bVisible
             ItemOfGrp(i, False).Visible = bVisible
         Next i
-        SetFaceFontSize(frmDmrZoneList, 3)
+        ApplyFormScale(frmDmrZoneList, 3)
         '-- 悬停时的 Tips 支持
         DmrZoneGrpFace_HookTips()
         '-- 调整面板的高度: 使面板上面的控件恰好够用(如一行)

@@ -652,8 +652,9 @@ L0:
 
     ''' <summary>
     ''' True codes iCnt bytes of arrbytBuf from iStart before they are encrypted, False undoes it after
-    ''' decryption. The coding is ComDecEncCode's: the byte at iStart is the seed and is not changed,
-    ''' and the three keys advance with the position only, so the same count restores the bytes.
+    ''' decryption. The coding the callers name (ByteCodec.Transform) is declared nowhere; this takes
+    ''' the program's own byte coder ComDecEncCode for it, an assumption: the byte at iStart is the
+    ''' seed and is not changed, and the three keys advance with the position only.
     ''' </summary>
     Public Function SoftAppDecEncCode(ByVal bDecEnc As Boolean, ByVal arrbytBuf() As Byte, ByVal iStart As Integer, ByVal iCnt As Integer) As Boolean
 

@@ -1,4 +1,4 @@
-﻿Option Compare Text
+Option Compare Text
 
 ''' <summary>
 ''' Option Compare Text makes every string comparison in this module ignore case. That covers token

@@ -8,8 +8,6 @@ Public Class frmMultiMain
         Call FetchRadioModel()
         Call InitSoftSet()
         Call MultiMainFormInit()
-        ' The network check the voice-name screen waits for (gbNetworkAvailable) runs in the background.
-        Call New NetworkChecker().CheckNetwork()
     End Sub
 
     ''' <summary>

@@ -94,6 +94,7 @@ Partial Class frmPcCom
         '
         Me.comCommun.BaudRate = 38400
         Me.comCommun.DtrEnable = True
+        ' ParityReplace (255) is left out: Mono doesn't implement it, and with no parity set it has no effect.
         Me.comCommun.ReadBufferSize = 5000
         Me.comCommun.ReadTimeout = 100
         Me.comCommun.RtsEnable = True

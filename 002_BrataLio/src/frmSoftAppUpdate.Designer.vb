@@ -81,7 +81,7 @@ Partial Class frmSoftAppUpdate
         Me.btnSoftAppUpdate_0.Size = New System.Drawing.Size(150, 28)
         Me.btnSoftAppUpdate_0.TabIndex = 5
         Me.btnSoftAppUpdate_0.Tag = "0"
-        Me.btnSoftAppUpdate_0.Text = "Upgrade"
+        Me.btnSoftAppUpdate_0.Text = "btnSoftAppUpdate_0"
         Me.btnSoftAppUpdate_0.UseVisualStyleBackColor = True
         '
         'btnSoftAppUpdate_1
@@ -91,7 +91,7 @@ Partial Class frmSoftAppUpdate
         Me.btnSoftAppUpdate_1.Size = New System.Drawing.Size(150, 28)
         Me.btnSoftAppUpdate_1.TabIndex = 6
         Me.btnSoftAppUpdate_1.Tag = "1"
-        Me.btnSoftAppUpdate_1.Text = "Close"
+        Me.btnSoftAppUpdate_1.Text = "btnSoftAppUpdate_1"
         Me.btnSoftAppUpdate_1.UseVisualStyleBackColor = True
         '
         'frmSoftAppUpdate
@@ -107,7 +107,7 @@ Partial Class frmSoftAppUpdate
         Me.Controls.Add(Me.txtSoftAppUpdate_0)
         Me.Controls.Add(Me.lblSoftAppUpdate_0)
         Me.Name = "frmSoftAppUpdate"
-        Me.Text = "Software Update"
+        Me.Text = "frmSoftAppUpdate"
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

@@ -58,7 +58,8 @@ Partial Module modChannel
     Public EnableGridEdit As Boolean
     Public EnableGridHeader As Boolean
     Public EnableConfigLock As Boolean
-    ' The DMR system settings' lists from the settings: a count and the text numbers of its items.
+    ' The DMR system settings' lists: a count and the text numbers of its items. Nothing fills
+    ' them yet (the copies' settings loader has no caller), so those lists stay empty.
     Public RegionIndex As Integer
     Public RegionNameList() As String
     Public CurrentChannelIndex As Integer

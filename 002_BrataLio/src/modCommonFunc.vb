@@ -393,44 +393,6 @@ lblError:
     End Sub
 
     ''' <summary>
-    ''' 三字节的 DMR ID (1..16776415) 读出/写入, 次序同 LongFromUnsignedChar / UnsignedCharFromLong
-    ''' </summary>
-    Public Function BytesToUInt24(ByVal bytLow As Byte, ByVal bytMid As Byte, ByVal bytHigh As Byte) As Long
-        Return LongFromUnsignedChar(bytLow, bytMid, bytHigh)
-    End Function
-
-    Public Sub UInt24ToBytes(ByVal uiDat As UInteger, ByVal arrbytBuf() As Byte, ByVal iOffset As Integer)
-        UnsignedCharFromLong(uiDat, arrbytBuf, iOffset)
-    End Sub
-
-    Public Function Bytes3ToId(ByVal bytLow As Byte, ByVal bytMid As Byte, ByVal bytHigh As Byte) As Long
-        Return LongFromUnsignedChar(bytLow, bytMid, bytHigh)
-    End Function
-
-    Public Sub IdToBytes3(ByVal uiDat As UInteger, ByVal arrbytBuf() As Byte, ByVal iOffset As Integer)
-        UnsignedCharFromLong(uiDat, arrbytBuf, iOffset)
-    End Sub
-
-    Public Function Byte3_To_Int(ByVal bytLow As Byte, ByVal bytMid As Byte, ByVal bytHigh As Byte) As Integer
-        Return CInt(LongFromUnsignedChar(bytLow, bytMid, bytHigh))
-    End Function
-
-    Public Function Byte2_To_Int(ByVal bytLow As Byte, ByVal bytHigh As Byte) As Integer
-        Return TwoU8DatToU16(bytLow, bytHigh)
-    End Function
-
-    ''' <summary>
-    ''' ID 写入三个字节 (记录中 ID 占 3 字节, 其后紧接 2 字节的信息号)
-    ''' </summary>
-    Public Sub Int_To_Byte(ByVal uiDat As UInteger, ByVal arrbytBuf() As Byte, ByVal iOffset As Integer)
-        UnsignedCharFromLong(uiDat, arrbytBuf, iOffset)
-    End Sub
-
-    Public Sub WORD_To_Byte(ByVal u16Dat As UShort, ByVal arrbytBuf() As Byte, ByVal iOffset As Integer)
-        WriteWord(u16Dat, arrbytBuf, iOffset)
-    End Sub
-
-    ''' <summary>
     ''' 窗体初始化期间: 主窗口中其它打开的子窗体暂不可操作 (FrmEnableOnOpOtherForm 恢复)
     ''' </summary>
     Public Sub FrmDisableOnOpOtherForm(ByVal frm As Form)
@@ -515,14 +477,6 @@ lblError:
     Public Sub ApplyFormScale(ByVal frm As Form, ByVal iLangSel As Integer)
         Common_ControlsAutoSize(frm, iLangSel)
         Common_ControlsLineUp(frm)
-    End Sub
-
-    Public Sub ReLayoutFrm(ByVal frm As Form, ByVal iLangSel As Integer)
-        ApplyFormScale(frm, iLangSel)
-    End Sub
-
-    Public Sub SetFaceFontSize(ByVal frm As Form, ByVal iLangSel As Integer)
-        ApplyFormScale(frm, iLangSel)
     End Sub
 
     ''' <summary>

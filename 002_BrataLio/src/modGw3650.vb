@@ -19,12 +19,8 @@ Module modGw3650
         strErrorLine = "1"
 
         ''初始加载数据
-        ' The server table comes first: InitUrlList, run by the load, lists its names. So does
-        ' gstrAscII, the character of each byte value, which the storage readers decode through.
+        ' The server table comes first: InitUrlList, run by the load, lists its names.
         Gw3650InitUrlAddr()
-        For i As Integer = 0 To 255
-            gstrAscII(i) = ChrW(i)
-        Next i
         Gw3650ShowFace()
 
         strErrorLine = "2"

@@ -1,7 +1,3 @@
-Imports System.Reflection
-Imports System.Windows.Forms
-Imports BrataLio
-
 ''' <summary>
 ''' The analog settings screens: an edit made the way a user makes it reaches the radio data,
 ''' File Save writes it, and opening the saved file shows it again.

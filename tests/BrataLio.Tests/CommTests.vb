@@ -1,9 +1,3 @@
-Imports System.Diagnostics
-Imports System.IO
-Imports System.Threading
-Imports System.Windows.Forms
-Imports BrataLio
-
 ''' <summary>
 ''' A socat pseudo-terminal pair: the program's end is made in the startup folder under the name
 ''' of the program's port setting (Config Port, e.g. COM1), which Mono opens as a path; on the
@@ -27,7 +21,7 @@ Public Class RadioLine
             .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
         For i As Integer = 1 To 50
             If File.Exists(mstrPcLink) AndAlso File.Exists(strRadioLink) Then Exit For
-            Thread.Sleep(100)
+            Threading.Thread.Sleep(100)
         Next
         If Not bStandIn Then Return
 
@@ -44,7 +38,7 @@ Public Class RadioLine
 
     ''' <summary>The stand-in's memory, once it has saved what was written to it.</summary>
     Public Function Memory() As Byte()
-        Thread.Sleep(600)
+        Threading.Thread.Sleep(600)
         Return File.ReadAllBytes(strMemFile)
     End Function
 
@@ -170,7 +164,7 @@ Public Class CommTests
 
         Using objLine As New RadioLine(False)
             Dim fsRadio As New FileStream(objLine.strRadioLink, FileMode.Open, FileAccess.ReadWrite, FileShare.ReadWrite, 1)
-            Dim thrRadio As New Thread(Sub()
+            Dim thrRadio As New Threading.Thread(Sub()
                                            Dim arrbytRx(63) As Byte
                                            Try
                                                Do

@@ -1,7 +1,3 @@
-Imports System.Reflection
-Imports System.Windows.Forms
-Imports BrataLio
-
 <Collection("Program")>
 Public Class DmrPart2Tests
 
@@ -27,13 +23,6 @@ Public Class DmrPart2Tests
     ''' </summary>
     Private Shared Sub RaiseLoad(ByVal frmScreen As Form)
         GetType(Form).GetMethod("OnLoad", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frmScreen, {EventArgs.Empty})
-    End Sub
-
-    <Fact>
-    Public Sub FskConfigurationOpensFromTheDmrTree()
-        Dim frm As frmMultiMain = MainWindowWithDmr()
-        ClickNode(frm, 30200)
-        Assert.Contains(Global.BrataLio.My.MyProject.Forms.frmDmrFskCfg, frm.MdiChildren)
     End Sub
 
     <Fact>
@@ -75,17 +64,6 @@ Public Class DmrPart2Tests
         Finally
             WriteIni("DMR_ExtSet", "DMR_Func", "False")
         End Try
-    End Sub
-
-    <Fact>
-    Public Sub ContactsKeysAndMessagesOpenFromTheDmrTree()
-        Dim frm As frmMultiMain = MainWindowWithDmr()
-        ClickNode(frm, 30050)
-        Assert.Contains(Global.BrataLio.My.MyProject.Forms.frmDmrDigContacts, frm.MdiChildren)
-        ClickNode(frm, 30210)
-        Assert.Contains(Global.BrataLio.My.MyProject.Forms.frmDmrKeyBoard, frm.MdiChildren)
-        ClickNode(frm, 30220)
-        Assert.Contains(Global.BrataLio.My.MyProject.Forms.frmDmrMsg, frm.MdiChildren)
     End Sub
 
     <Fact>

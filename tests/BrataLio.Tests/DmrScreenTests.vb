@@ -1,7 +1,3 @@
-Imports System.Reflection
-Imports System.Windows.Forms
-Imports BrataLio
-
 ''' <summary>
 ''' The DMR list screens' jobs: an edit on a screen goes into the radio data, File Save writes
 ''' it, and the screen shows it again after the file is reopened. The DMR extension is switched

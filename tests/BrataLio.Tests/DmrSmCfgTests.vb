@@ -1,7 +1,3 @@
-Imports System.Reflection
-Imports System.Windows.Forms
-Imports BrataLio
-
 ''' <summary>
 ''' The DMR system settings and read/write password screens: they open from the DMR tree, an edit
 ''' goes into the radio data, File Save writes it, and the screen shows it again after reopening.

@@ -1,8 +1,3 @@
-Imports System.IO
-Imports System.Reflection
-Imports System.Windows.Forms
-Imports BrataLio
-
 <Collection("Program")>
 Public Class DmrTests
 

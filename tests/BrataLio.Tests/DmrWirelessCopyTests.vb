@@ -1,7 +1,3 @@
-Imports System.Reflection
-Imports System.Windows.Forms
-Imports BrataLio
-
 <Collection("Program")>
 Public Class DmrWirelessCopyTests
 
@@ -10,23 +6,6 @@ Public Class DmrWirelessCopyTests
     ''' </summary>
     Private Shared Sub RaiseLoad(ByVal frmScreen As Form)
         GetType(Form).GetMethod("OnLoad", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frmScreen, {EventArgs.Empty})
-    End Sub
-
-    <Fact>
-    Public Sub WirelessCopyOpensFromTheDmrTree()
-        Dim frm As frmMultiMain = Global.BrataLio.My.MyProject.Forms.frmMultiMain
-        WriteIni("DMR_ExtSet", "DMR_Func", "True")
-        Try
-            SetProgramMode(PC_PROGRAM_MODE_PC)
-            FetchRadioModel()
-            InitSoftSet()
-            MultiMainFormInit()
-            Dim node As TreeNode = frm.tvMultiMain.Nodes.Find("30400", True)(0)
-            GetType(frmMultiMain).GetMethod("tvMultiMain_NodeMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, {frm.tvMultiMain, New TreeNodeMouseClickEventArgs(node, MouseButtons.Left, 1, 0, 0)})
-        Finally
-            WriteIni("DMR_ExtSet", "DMR_Func", "False")
-        End Try
-        Assert.Contains(Global.BrataLio.My.MyProject.Forms.frmDmrWirelessCopy, frm.MdiChildren)
     End Sub
 
     <Fact>

@@ -1,5 +1,3 @@
-Imports SoftUpdate
-
 Public Class EncDecDatTests
 
     <Theory>

@@ -1,5 +1,3 @@
-Imports BrataLio
-
 <Collection("Program")>
 Public Class Gw3650Tests
 

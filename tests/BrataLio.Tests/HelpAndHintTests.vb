@@ -1,6 +1,3 @@
-Imports System.Windows.Forms
-Imports BrataLio
-
 <Collection("Program")>
 Public Class HelpAndHintTests
 

@@ -1,6 +1,3 @@
-Imports System.IO
-Imports BrataLio
-
 ''' <summary>
 ''' The settings screens' common job: an edit on a screen goes into the radio data, File Save
 ''' writes it, and opening the file again shows it on the screen.

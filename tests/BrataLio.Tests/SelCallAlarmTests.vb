@@ -1,5 +1,3 @@
-Imports BrataLio
-
 ''' <summary>
 ''' The selective-call screens: an edit goes into the radio data, is saved and shows again after
 ''' the file is opened once more.

@@ -1,7 +1,3 @@
-Imports System.IO
-Imports System.Windows.Forms
-Imports BrataLio
-
 <Collection("Program")>
 Public Class SettingsAndFileTests
 

@@ -1,8 +1,3 @@
-Imports System.IO
-Imports System.Reflection
-Imports System.Windows.Forms
-Imports BrataLio
-
 ''' <summary>
 ''' The program's modules and forms keep their state in shared globals and default instances, so
 ''' the tests that use them run one after another.

@@ -1,8 +1,3 @@
-Imports System.IO
-Imports System.Reflection
-Imports System.Windows.Forms
-Imports BrataLio
-
 ''' <summary>
 ''' The firmware, voice, speech and image tools, each on files made here.
 ''' </summary>
