@@ -8,7 +8,7 @@ Partial Public Class frmGwConfig
     ''' ProgramOptMask_Inc and ProgramOptMask_Dec so that change handling is held back while the
     ''' controls are being set.
     ''' </summary>
-    Private Sub frmGwConfig_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmGwConfig_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' This must come before GwConfigInitOp. Setting the check boxes and lists in code raises
         ' their change events, and those events are what this call holds back.

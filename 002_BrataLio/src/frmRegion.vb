@@ -3,7 +3,7 @@ Public Class frmRegion
 #Region "窗体事件"
 
 #Region "窗体加载"
-    Private Sub frmRegion_Load(sender As System.Object, e As System.EventArgs)
+    Private Sub frmRegion_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         ' Kept paired with the decrement below.
         ProgramOptMask_Inc()
         '窗体标题栏图标

@@ -31,18 +31,6 @@ Public Class AdjustTests
     End Sub
 
     ''' <summary>
-    ''' The main window after the start sequence, behind the open-code gate (as in StartTests).
-    ''' </summary>
-    Private Shared Function MainWindowBehindTheGate() As frmMultiMain
-        Dim frm As frmMultiMain = Global.BrataLio.My.MyProject.Forms.frmMultiMain
-        SetProgramMode(PC_PROGRAM_MODE_PC)
-        FetchRadioModel()
-        InitSoftSet()
-        MultiMainFormInit()
-        Return frm
-    End Function
-
-    ''' <summary>
     ''' The main window stays hidden behind the gate in the tests, so the screens inside it neither
     ''' come up (Load) nor take PerformClick: the event is raised as the window or the mouse
     ''' raises it.

@@ -65,19 +65,6 @@ End Class
 <Collection("Program")>
 Public Class CommTests
 
-    Private Shared Function MainWindowBehindTheGate() As frmMultiMain
-        Dim frm As frmMultiMain = Global.BrataLio.My.MyProject.Forms.frmMultiMain
-        giPcProgramOptMask = 0
-        SetProgramMode(PC_PROGRAM_MODE_PC)
-        FetchRadioModel()
-        InitSoftSet()
-        MultiMainFormInit()
-        For i As Integer = 0 To MCU_FLASH_CNT - 1
-            gbytMcuFlash(i) = &HEE
-        Next
-        Return frm
-    End Function
-
     ''' <summary>Clicks a toolbar button of the main window, then the read/write dialog's start button.</summary>
     Private Shared Sub ClickAndStart(ByVal btnTool As ToolStripButton)
         Dim frmRw As frmRwCom = Global.BrataLio.My.MyProject.Forms.frmRwCom

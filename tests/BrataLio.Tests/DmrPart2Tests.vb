@@ -1,39 +1,15 @@
 <Collection("Program")>
 Public Class DmrPart2Tests
 
-    Private Shared Function MainWindowWithDmr() As frmMultiMain
-        Dim frm As frmMultiMain = Global.BrataLio.My.MyProject.Forms.frmMultiMain
-        WriteIni("DMR_ExtSet", "DMR_Func", "True")
-        SetProgramMode(PC_PROGRAM_MODE_PC)
-        FetchRadioModel()
-        InitSoftSet()
-        MultiMainFormInit()
-        WriteIni("DMR_ExtSet", "DMR_Func", "False")
-        Return frm
-    End Function
-
-    Private Shared Sub ClickNode(ByVal frm As frmMultiMain, ByVal iTag As Integer)
-        Dim node As TreeNode = frm.tvMultiMain.Nodes.Find(CStr(iTag), True)(0)
-        Dim miClick As MethodInfo = GetType(frmMultiMain).GetMethod("tvMultiMain_NodeMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance)
-        miClick.Invoke(frm, {frm.tvMultiMain, New TreeNodeMouseClickEventArgs(node, MouseButtons.Left, 1, 0, 0)})
-    End Sub
-
-    ''' <summary>
-    ''' The main window stays hidden behind the open-code gate, so its screens get no Load of their own.
-    ''' </summary>
-    Private Shared Sub RaiseLoad(ByVal frmScreen As Form)
-        GetType(Form).GetMethod("OnLoad", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frmScreen, {EventArgs.Empty})
-    End Sub
-
     <Fact>
     Public Sub FskHoldTimeIsSavedAndShownAfterReopening()
         Dim frm As frmDmrFskCfg = Global.BrataLio.My.MyProject.Forms.frmDmrFskCfg
         Dim iErr As Integer = giErrCntTotal
         EditSaveAndReopen(Sub()
-                              RaiseLoad(frm)
+                              Raise(frm, "Load")
                               frm.cboDmrFskCfg_2.SelectedIndex = 99
                           End Sub)
-        RaiseLoad(frm)
+        Raise(frm, "Load")
         Assert.Equal(99, frm.cboDmrFskCfg_2.SelectedIndex)
         Assert.Equal(100, CInt(gbytMcuFlash(DmrFskCfgModule.ConfigBaseOffset + 101)))
         Assert.Equal(iErr, giErrCntTotal)
@@ -43,11 +19,11 @@ Public Class DmrPart2Tests
     Public Sub FskIdentityCodeIsPackedAsBcdHighPairFirst()
         Dim frm As frmDmrFskCfg = Global.BrataLio.My.MyProject.Forms.frmDmrFskCfg
         EditSaveAndReopen(Sub()
-                              RaiseLoad(frm)
+                              Raise(frm, "Load")
                               frm.txtDmrFskCfg_1.Text = "1234"
                               GetType(frmDmrFskCfg).GetMethod("txtDmrFskCfg_LostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, {frm.txtDmrFskCfg_1, EventArgs.Empty})
                           End Sub)
-        RaiseLoad(frm)
+        Raise(frm, "Load")
         Assert.Equal(&H12, CInt(gbytMcuFlash(DmrFskCfgModule.ConfigBaseOffset + 93)))
         Assert.Equal(&H34, CInt(gbytMcuFlash(DmrFskCfgModule.ConfigBaseOffset + 92)))
         Assert.Equal("1234", frm.txtDmrFskCfg_1.Text)
@@ -60,7 +36,7 @@ Public Class DmrPart2Tests
         WriteIni("DMR_ExtSet", "DMR_Func", "True")
         Try
             EditSaveAndReopen(edit)
-            RaiseLoad(frmScreen)
+            Raise(frmScreen, "Load")
         Finally
             WriteIni("DMR_ExtSet", "DMR_Func", "False")
         End Try
@@ -70,7 +46,7 @@ Public Class DmrPart2Tests
     Public Sub MessageAddedOnTheScreenShowsAfterReopening()
         Dim frm As frmDmrMsg = Global.BrataLio.My.MyProject.Forms.frmDmrMsg
         DmrEditSaveAndReopen(frm, Sub()
-                                      RaiseLoad(frm)
+                                      Raise(frm, "Load")
                                       GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.btnDmrMsg_0001, {EventArgs.Empty})
                                       frm.txtDmrMsg_1000.Text = "CALL BASE"
                                       DmrMessageModule.OnGridKeyDown(frm.txtDmrMsg_1000, New KeyEventArgs(Keys.Enter))
@@ -89,7 +65,7 @@ Public Class DmrPart2Tests
         Dim frm As frmDmrDtmfEnc = Global.BrataLio.My.MyProject.Forms.frmDmrDtmfEnc
         Dim iPick As Integer = -1
         DmrEditSaveAndReopen(frm, Sub()
-                                      RaiseLoad(frm)
+                                      Raise(frm, "Load")
                                       iPick = OtherIndex(frm.cboDmrDtmfEnc_1)
                                       frm.cboDmrDtmfEnc_1.SelectedIndex = iPick
                                   End Sub)
@@ -102,7 +78,7 @@ Public Class DmrPart2Tests
         Dim frm As frmDmrDtmfDec = Global.BrataLio.My.MyProject.Forms.frmDmrDtmfDec
         Dim iPick As Integer = -1
         DmrEditSaveAndReopen(frm, Sub()
-                                      RaiseLoad(frm)
+                                      Raise(frm, "Load")
                                       iPick = OtherIndex(frm.cboDmrDtmfDec_0)
                                       frm.cboDmrDtmfDec_0.SelectedIndex = iPick
                                   End Sub)
@@ -113,7 +89,7 @@ Public Class DmrPart2Tests
     Public Sub DtmfTableCodeIsSavedAndShownAfterReopening()
         Dim frm As frmDmrDtmfTbl = Global.BrataLio.My.MyProject.Forms.frmDmrDtmfTbl
         DmrEditSaveAndReopen(frm, Sub()
-                                      RaiseLoad(frm)
+                                      Raise(frm, "Load")
                                       frm.dgvDmrDtmfTbl_0.Item(0, 2).Value = "12a#"
                                       GetType(frmDmrDtmfTbl).GetMethod("dgvDmrDtmfTbl_CellEndEdit", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, {frm.dgvDmrDtmfTbl_0, New DataGridViewCellEventArgs(0, 2)})
                                   End Sub)
@@ -125,7 +101,7 @@ Public Class DmrPart2Tests
         Dim frm As frmDmrSelCallEnc = Global.BrataLio.My.MyProject.Forms.frmDmrSelCallEnc
         Dim iPick As Integer = -1
         DmrEditSaveAndReopen(frm, Sub()
-                                      RaiseLoad(frm)
+                                      Raise(frm, "Load")
                                       iPick = OtherIndex(frm.cboDmrSelCallEnc_1)
                                       frm.cboDmrSelCallEnc_1.SelectedIndex = iPick
                                   End Sub)
@@ -137,7 +113,7 @@ Public Class DmrPart2Tests
         Dim frm As frmDmrSelCallDec = Global.BrataLio.My.MyProject.Forms.frmDmrSelCallDec
         Dim iPick As Integer = -1
         DmrEditSaveAndReopen(frm, Sub()
-                                      RaiseLoad(frm)
+                                      Raise(frm, "Load")
                                       iPick = OtherIndex(frm.cboDmrSelCallDec_0)
                                       frm.cboDmrSelCallDec_0.SelectedIndex = iPick
                                   End Sub)
@@ -149,7 +125,7 @@ Public Class DmrPart2Tests
         Dim frm As frmDmrSelCallTbl = Global.BrataLio.My.MyProject.Forms.frmDmrSelCallTbl
         Dim iCol As Integer = -1
         DmrEditSaveAndReopen(frm, Sub()
-                                      RaiseLoad(frm)
+                                      Raise(frm, "Load")
                                       iCol = frm.FrequencyGrid.Columns.Count - 1
                                       frm.DmrSelCallTbl_EntEdit(frm.FrequencyGrid, 1, iCol)
                                       frm.EditCombo.Text = "1234"
@@ -158,28 +134,13 @@ Public Class DmrPart2Tests
         Assert.Equal("1234", CStr(frm.FrequencyGrid.Item(iCol, 1).Value))
     End Sub
 
-    Private Shared Sub Click(ByVal ctl As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ctl, {EventArgs.Empty})
-    End Sub
-
-    Private Shared Function GridText(ByVal dgv As DataGridView) As String
-        Dim sb As New System.Text.StringBuilder
-        For Each row As DataGridViewRow In dgv.Rows
-            For Each cell As DataGridViewCell In row.Cells
-                sb.Append(CStr(cell.Value)).Append("|")
-            Next
-            sb.AppendLine()
-        Next
-        Return sb.ToString()
-    End Function
-
     <Fact>
     Public Sub DigitalAlarmAddedWithItsCallTypeShowsAfterReopening()
         Dim frm As frmDmrDigAlarm = Global.BrataLio.My.MyProject.Forms.frmDmrDigAlarm
         Dim iRows As Integer = -1
         Dim strShown As String = ""
         DmrEditSaveAndReopen(frm, Sub()
-                                      RaiseLoad(frm)
+                                      Raise(frm, "Load")
                                       Click(frm.btnDmrDigAlarm_0000)
                                       iRows = frm.dgvDmrDigAlarm_0000.Rows.Count
                                       DmrDigAlarmModule.OnGridCellClick(frm.dgvDmrDigAlarm_0000, New DataGridViewCellEventArgs(1, iRows - 1))
@@ -198,7 +159,7 @@ Public Class DmrPart2Tests
         Dim iRow As Integer = -1
         Dim strShown As String = ""
         DmrEditSaveAndReopen(frm, Sub()
-                                      RaiseLoad(frm)
+                                      Raise(frm, "Load")
                                       Click(frm.AddButton)
                                       iRow = frm.GroupGrid.Rows.Count - 1
                                       DmrVoiceEncryption.OnCellClick(frm.GroupGrid, New DataGridViewCellEventArgs(2, iRow))
@@ -216,7 +177,7 @@ Public Class DmrPart2Tests
         Dim iRow As Integer = -1
         Dim strShown As String = ""
         DmrEditSaveAndReopen(frm, Sub()
-                                      RaiseLoad(frm)
+                                      Raise(frm, "Load")
                                       Click(frm.AddButton)
                                       iRow = frm.GroupGrid.Rows.Count - 1
                                       Assert.NotEqual("", CStr(frm.GroupGrid.Item(2, iRow).Value))
@@ -235,7 +196,7 @@ Public Class DmrPart2Tests
         Dim bCheck As Boolean
         Dim iPick As Integer = -1
         DmrEditSaveAndReopen(frm, Sub()
-                                      RaiseLoad(frm)
+                                      Raise(frm, "Load")
                                       bCheck = Not frm.SoloWorkCheck.Checked
                                       frm.SoloWorkCheck.Checked = bCheck
                                       iPick = OtherIndex(frm.ReminderTimeCombo)
@@ -251,7 +212,7 @@ Public Class DmrPart2Tests
         Dim frm As frmDmrConfig = Global.BrataLio.My.MyProject.Forms.frmDmrConfig
         Dim bCheck As Boolean
         DmrEditSaveAndReopen(frm, Sub()
-                                      RaiseLoad(frm)
+                                      Raise(frm, "Load")
                                       frm.nudDmrConfig_0000.Value = 1234567
                                       bCheck = Not frm.chkDmrConfig_0002.Checked
                                       frm.chkDmrConfig_0002.Checked = bCheck

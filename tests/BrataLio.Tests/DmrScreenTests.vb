@@ -7,18 +7,6 @@
 Public Class DmrScreenTests
 
     ''' <summary>
-    ''' The main window stays hidden behind the open-code gate, so its screens get no Load,
-    ''' Activated or button clicks of their own: the tests raise them.
-    ''' </summary>
-    Private Shared Sub Raise(ByVal frmScreen As Form, ByVal strEvent As String)
-        GetType(Form).GetMethod("On" & strEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frmScreen, {EventArgs.Empty})
-    End Sub
-
-    Private Shared Sub Click(ByVal ctl As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ctl, {EventArgs.Empty})
-    End Sub
-
-    ''' <summary>
     ''' With DMR on: opens the blank file, runs the edit, saves, reopens the blank and the saved
     ''' file (EditSaveAndReopen), then raises the screen's Activated or, where it has none, its Load.
     ''' </summary>
@@ -31,18 +19,6 @@ Public Class DmrScreenTests
             WriteIni("DMR_ExtSet", "DMR_Func", "False")
         End Try
     End Sub
-
-    Private Shared Function GridText(ByVal dgv As DataGridView) As String
-        Dim sb As New System.Text.StringBuilder
-        For Each row As DataGridViewRow In dgv.Rows
-            sb.Append(CStr(row.HeaderCell.Value)).Append("|")
-            For Each cell As DataGridViewCell In row.Cells
-                sb.Append(CStr(cell.Value)).Append("|")
-            Next
-            sb.AppendLine()
-        Next
-        Return sb.ToString()
-    End Function
 
     ''' <summary>Adds one channel on the channel screen.</summary>
     Private Shared Sub AddChannel()

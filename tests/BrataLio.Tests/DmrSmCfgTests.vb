@@ -5,22 +5,10 @@
 <Collection("Program")>
 Public Class DmrSmCfgTests
 
-    Private Shared Sub Raise(ByVal frmScreen As Form, ByVal strEvent As String)
-        GetType(Form).GetMethod("On" & strEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frmScreen, {EventArgs.Empty})
-    End Sub
-
     ''' <summary>Builds the main window with the DMR extension on and clicks the node with this tag.</summary>
     Private Shared Function OpenFromDmrTree(ByVal iTag As Integer) As frmMultiMain
-        Dim frm As frmMultiMain = Global.BrataLio.My.MyProject.Forms.frmMultiMain
-        WriteIni("DMR_ExtSet", "DMR_Func", "True")
-        SetProgramMode(PC_PROGRAM_MODE_PC)
-        FetchRadioModel()
-        InitSoftSet()
-        MultiMainFormInit()
-        WriteIni("DMR_ExtSet", "DMR_Func", "False")
-        Dim node As TreeNode = frm.tvMultiMain.Nodes.Find(CStr(iTag), True)(0)
-        Dim miClick As MethodInfo = GetType(frmMultiMain).GetMethod("tvMultiMain_NodeMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance)
-        miClick.Invoke(frm, {frm.tvMultiMain, New TreeNodeMouseClickEventArgs(node, MouseButtons.Left, 1, 0, 0)})
+        Dim frm As frmMultiMain = MainWindowWithDmr()
+        ClickNode(frm, iTag)
         Return frm
     End Function
 

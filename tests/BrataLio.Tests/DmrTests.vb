@@ -1,34 +1,6 @@
 <Collection("Program")>
 Public Class DmrTests
 
-    ''' <summary>
-    ''' The main window with the DMR extension switched on in the settings ([DMR_ExtSet] DMR_Func).
-    ''' </summary>
-    Private Shared Function MainWindowWithDmr() As frmMultiMain
-        Dim frm As frmMultiMain = Global.BrataLio.My.MyProject.Forms.frmMultiMain
-        WriteIni("DMR_ExtSet", "DMR_Func", "True")
-        SetProgramMode(PC_PROGRAM_MODE_PC)
-        FetchRadioModel()
-        InitSoftSet()
-        MultiMainFormInit()
-        WriteIni("DMR_ExtSet", "DMR_Func", "False")
-        Return frm
-    End Function
-
-    Private Shared Sub ClickNode(ByVal frm As frmMultiMain, ByVal iTag As Integer)
-        Dim node As TreeNode = frm.tvMultiMain.Nodes.Find(CStr(iTag), True)(0)
-        Dim miClick As MethodInfo = GetType(frmMultiMain).GetMethod("tvMultiMain_NodeMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance)
-        miClick.Invoke(frm, {frm.tvMultiMain, New TreeNodeMouseClickEventArgs(node, MouseButtons.Left, 1, 0, 0)})
-    End Sub
-
-    ''' <summary>
-    ''' The main window stays hidden behind the open-code gate, so its screens get no handle and no
-    ''' Load or Activated of their own: the tests raise them.
-    ''' </summary>
-    Private Shared Sub Raise(ByVal frmScreen As Form, ByVal strEvent As String)
-        GetType(Form).GetMethod("On" & strEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frmScreen, {EventArgs.Empty})
-    End Sub
-
     <Fact>
     Public Sub DmrSettingSwitchesTheMainTreeToTheDmrTreeWhoseNodesOpenTheScreens()
         Dim frm As frmMultiMain = MainWindowWithDmr()

@@ -1,13 +1,6 @@
 <Collection("Program")>
 Public Class DmrWirelessCopyTests
 
-    ''' <summary>
-    ''' The main window stays hidden behind the open-code gate, so its screens get no Load of their own.
-    ''' </summary>
-    Private Shared Sub RaiseLoad(ByVal frmScreen As Form)
-        GetType(Form).GetMethod("OnLoad", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frmScreen, {EventArgs.Empty})
-    End Sub
-
     <Fact>
     Public Sub WirelessCopySettingsAreSavedAndShownAfterReopening()
         Dim frm As frmDmrWirelessCopy = Global.BrataLio.My.MyProject.Forms.frmDmrWirelessCopy
@@ -15,12 +8,12 @@ Public Class DmrWirelessCopyTests
         WriteIni("DMR_ExtSet", "DMR_Func", "True")
         Try
             EditSaveAndReopen(Sub()
-                                  RaiseLoad(frm)
+                                  Raise(frm, "Load")
                                   bSwitch = Not frm.chkDmrWirelessCopy_3.Checked
                                   frm.chkDmrWirelessCopy_3.Checked = bSwitch
                                   frm.txtDmrWirelessCopy_0.Text = "300"
                               End Sub)
-            RaiseLoad(frm)
+            Raise(frm, "Load")
         Finally
             WriteIni("DMR_ExtSet", "DMR_Func", "False")
         End Try

@@ -23,19 +23,6 @@ End Class
 <Collection("Program")>
 Public Class StartTests
 
-    ''' <summary>
-    ''' The main window after the start sequence its Load runs behind the open-code gate (the tests
-    ''' begin behind the gate and don't pass it).
-    ''' </summary>
-    Private Shared Function MainWindowBehindTheGate() As frmMultiMain
-        Dim frm As frmMultiMain = Global.BrataLio.My.MyProject.Forms.frmMultiMain
-        SetProgramMode(PC_PROGRAM_MODE_PC)
-        FetchRadioModel()
-        InitSoftSet()
-        MultiMainFormInit()
-        Return frm
-    End Function
-
     <Fact>
     Public Sub StartBuildsTheTreeTheMenuAndTheStatusBarForTheModelInTheSettings()
         Dim frm As frmMultiMain = MainWindowBehindTheGate()
