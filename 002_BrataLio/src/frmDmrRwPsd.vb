@@ -53,31 +53,9 @@ err_:
         End If
 
         Select Case CInt(CType(sender, TextBox).Tag)
-            Case 6 : DmrRwPsdSetDigits(DmrRwPsdModule.ConfigBaseOffset + 136, txtDmrRwPsd_6.Text)
-            Case 7 : DmrRwPsdSetDigits(DmrRwPsdModule.ConfigBaseOffset + 128, txtDmrRwPsd_7.Text)
+            Case 6 : SmRwCodeSetDigits(DmrRwPsdModule.ConfigBaseOffset + 136, txtDmrRwPsd_6.Text)
+            Case 7 : SmRwCodeSetDigits(DmrRwPsdModule.ConfigBaseOffset + 128, txtDmrRwPsd_7.Text)
         End Select
-    End Sub
-
-    ''' <summary>
-    ''' Writes up to eight digits, one per byte, from iAddr on, as LoadRwPsdSettings reads them:
-    ''' the bytes after the last digit (or from the first character that is not a digit) are
-    ''' &amp;HFF, which ends the code.
-    ''' </summary>
-    Private Sub DmrRwPsdSetDigits(ByVal iAddr As Integer, ByVal strCode As String)
-        Dim iStep As Integer
-        Dim bEnd As Boolean = False
-
-        For iStep = 0 To 7
-            If iStep >= Len(strCode) Then bEnd = True
-            If Not bEnd Then
-                If Not (Mid(strCode, iStep + 1, 1) Like "[0-9]") Then bEnd = True
-            End If
-            If bEnd Then
-                gbytMcuFlash(iAddr + iStep) = &HFF
-            Else
-                gbytMcuFlash(iAddr + iStep) = CByte(Val(Mid(strCode, iStep + 1, 1)))
-            End If
-        Next
     End Sub
 
 End Class

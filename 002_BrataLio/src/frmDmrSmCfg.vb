@@ -18,15 +18,6 @@ err_:
         DmrSmCfgModule.OnFormActivated()
     End Sub
 
-    ' Sets or clears one bit of a flash byte, keeping the others.
-    Private Sub DmrSmCfgSetBit(ByVal iAddr As Integer, ByVal bytBit As Byte, ByVal bOn As Boolean)
-        If bOn Then
-            gbytMcuFlash(iAddr) = gbytMcuFlash(iAddr) Or bytBit
-        Else
-            gbytMcuFlash(iAddr) = gbytMcuFlash(iAddr) And (Not bytBit)
-        End If
-    End Sub
-
     Private Sub cboDmrSmCfg_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboDmrSmCfg_0.SelectedIndexChanged, cboDmrSmCfg_2.SelectedIndexChanged, cboDmrSmCfg_3.SelectedIndexChanged, cboDmrSmCfg_4.SelectedIndexChanged, cboDmrSmCfg_5.SelectedIndexChanged, cboDmrSmCfg_6.SelectedIndexChanged, cboDmrSmCfg_9.SelectedIndexChanged, cboDmrSmCfg_11.SelectedIndexChanged, cboDmrSmCfg_12.SelectedIndexChanged, cboDmrSmCfg_13.SelectedIndexChanged, cboDmrSmCfg_14.SelectedIndexChanged, cboDmrSmCfg_15.SelectedIndexChanged, cboDmrSmCfg_16.SelectedIndexChanged, cboDmrSmCfg_17.SelectedIndexChanged, cboDmrSmCfg_18.SelectedIndexChanged, cboDmrSmCfg_19.SelectedIndexChanged, cboDmrSmCfg_20.SelectedIndexChanged, cboDmrSmCfg_21.SelectedIndexChanged, cboDmrSmCfg_31.SelectedIndexChanged, cboDmrSmCfg_32.SelectedIndexChanged, cboDmrSmCfg_34.SelectedIndexChanged, cboDmrSmCfg_35.SelectedIndexChanged, cboDmrSmCfg_36.SelectedIndexChanged, cboDmrSmCfg_37.SelectedIndexChanged, cboDmrSmCfg_38.SelectedIndexChanged, cboDmrSmCfg_39.SelectedIndexChanged, cboDmrSmCfg_40.SelectedIndexChanged, cboDmrSmCfg_41.SelectedIndexChanged, cboDmrSmCfg_42.SelectedIndexChanged, cboDmrSmCfg_43.SelectedIndexChanged, cboDmrSmCfg_44.SelectedIndexChanged, cboDmrSmCfg_45.SelectedIndexChanged, cboDmrSmCfg_46.SelectedIndexChanged, cboDmrSmCfg_47.SelectedIndexChanged, cboDmrSmCfg_48.SelectedIndexChanged, cboDmrSmCfg_51.SelectedIndexChanged, cboDmrSmCfg_52.SelectedIndexChanged, cboDmrSmCfg_53.SelectedIndexChanged, cboDmrSmCfg_54.SelectedIndexChanged, cboDmrSmCfg_55.SelectedIndexChanged, cboDmrSmCfg_56.SelectedIndexChanged, cboDmrSmCfg_57.SelectedIndexChanged, cboDmrSmCfg_58.SelectedIndexChanged, cboDmrSmCfg_59.SelectedIndexChanged, cboDmrSmCfg_60.SelectedIndexChanged, cboDmrSmCfg_61.SelectedIndexChanged, cboDmrSmCfg_62.SelectedIndexChanged, cboDmrSmCfg_63.SelectedIndexChanged, cboDmrSmCfg_64.SelectedIndexChanged, cboDmrSmCfg_65.SelectedIndexChanged, cboDmrSmCfg_66.SelectedIndexChanged, cboDmrSmCfg_67.SelectedIndexChanged, cboDmrSmCfg_68.SelectedIndexChanged, cboDmrSmCfg_69.SelectedIndexChanged
         Dim iBase As Integer = DmrSmCfgModule.ConfigBase
         Dim iSel As Integer
@@ -126,8 +117,8 @@ err_:
             Case 62 : gbytMcuFlash(iBase + 236) = CByte(iSel)
             ' Byte 76 is also chkDmrSmCfg_39.
             Case 63 : gbytMcuFlash(iBase + 76) = CByte(iSel)
-            Case 64 : DmrSmCfgSetBit(iBase + 240, &H40, iSel = 1)
-            Case 65 : DmrSmCfgSetBit(iBase + 240, &H80, iSel = 1)
+            Case 64 : FlashBitSetClr(iBase + 240, &H40, iSel = 1)
+            Case 65 : FlashBitSetClr(iBase + 240, &H80, iSel = 1)
             Case 66 : gbytMcuFlash(iBase + 11) = CByte(iSel)
             Case 67 : gbytMcuFlash(iBase + 12) = CByte(iSel)
             ' Only the low two bits of byte 249 belong to this list.
@@ -238,40 +229,40 @@ err_:
             ' Byte 201 counts as on only when it is exactly 1.
             Case 47 : gbytMcuFlash(iBase + 201) = bytOn
             ' Byte 198 holds eight switches, one per bit; bit 6 is not a setting on LYCG003.
-            Case 45 : DmrSmCfgSetBit(iBase + 198, &H1, bOn)
-            Case 46 : DmrSmCfgSetBit(iBase + 198, &H2, bOn)
-            Case 48 : DmrSmCfgSetBit(iBase + 198, &H4, bOn)
-            Case 49 : DmrSmCfgSetBit(iBase + 198, &H8, bOn)
-            Case 50 : DmrSmCfgSetBit(iBase + 198, &H10, bOn)
-            Case 51 : DmrSmCfgSetBit(iBase + 198, &H20, bOn)
-            Case 52 : If gstrMcuSort <> "LYCG003" Then DmrSmCfgSetBit(iBase + 198, &H40, bOn)
-            Case 53 : DmrSmCfgSetBit(iBase + 198, &H80, bOn)
-            Case 54 : DmrSmCfgSetBit(iBase + 230, &H2, bOn)
-            Case 55 : DmrSmCfgSetBit(iBase + 230, &H4, bOn)
+            Case 45 : FlashBitSetClr(iBase + 198, &H1, bOn)
+            Case 46 : FlashBitSetClr(iBase + 198, &H2, bOn)
+            Case 48 : FlashBitSetClr(iBase + 198, &H4, bOn)
+            Case 49 : FlashBitSetClr(iBase + 198, &H8, bOn)
+            Case 50 : FlashBitSetClr(iBase + 198, &H10, bOn)
+            Case 51 : FlashBitSetClr(iBase + 198, &H20, bOn)
+            Case 52 : If gstrMcuSort <> "LYCG003" Then FlashBitSetClr(iBase + 198, &H40, bOn)
+            Case 53 : FlashBitSetClr(iBase + 198, &H80, bOn)
+            Case 54 : FlashBitSetClr(iBase + 230, &H2, bOn)
+            Case 55 : FlashBitSetClr(iBase + 230, &H4, bOn)
             ' Read as on only when &H08 is set and &H10 clear.
             Case 56
-                DmrSmCfgSetBit(iBase + 230, &H10, False)
-                DmrSmCfgSetBit(iBase + 230, &H8, bOn)
-            Case 59 : DmrSmCfgSetBit(iBase + 230, &H80, bOn)
-            Case 57 : DmrSmCfgSetBit(iBase + 238, &H1, bOn)
-            Case 58 : DmrSmCfgSetBit(iBase + 238, &H2, bOn)
-            Case 60 : DmrSmCfgSetBit(iBase + 238, &H4, bOn)
-            Case 61 : DmrSmCfgSetBit(iBase + 238, &H8, bOn)
-            Case 62 : DmrSmCfgSetBit(iBase + 238, &H10, bOn)
-            Case 63 : DmrSmCfgSetBit(iBase + 238, &H20, bOn)
-            Case 64 : DmrSmCfgSetBit(iBase + 238, &H40, bOn)
-            Case 65 : DmrSmCfgSetBit(iBase + 238, &H80, bOn)
-            Case 69 : DmrSmCfgSetBit(iBase + 240, &H1, bOn)
-            Case 66 : DmrSmCfgSetBit(iBase + 240, &H2, bOn)
-            Case 70 : DmrSmCfgSetBit(iBase + 240, &H4, bOn)
-            Case 76 : DmrSmCfgSetBit(iBase + 240, &H8, bOn)
-            Case 67 : DmrSmCfgSetBit(iBase + 240, &H10, bOn)
-            Case 68 : DmrSmCfgSetBit(iBase + 240, &H20, bOn)
-            Case 71 : DmrSmCfgSetBit(iBase + 242, &H80, bOn)
-            Case 72 : DmrSmCfgSetBit(iBase + 242, &H4, bOn)
-            Case 73 : DmrSmCfgSetBit(iBase + 242, &H8, bOn)
-            Case 74 : DmrSmCfgSetBit(iBase + 242, &H10, bOn)
-            Case 75 : DmrSmCfgSetBit(iBase + 242, &H20, bOn)
+                FlashBitSetClr(iBase + 230, &H10, False)
+                FlashBitSetClr(iBase + 230, &H8, bOn)
+            Case 59 : FlashBitSetClr(iBase + 230, &H80, bOn)
+            Case 57 : FlashBitSetClr(iBase + 238, &H1, bOn)
+            Case 58 : FlashBitSetClr(iBase + 238, &H2, bOn)
+            Case 60 : FlashBitSetClr(iBase + 238, &H4, bOn)
+            Case 61 : FlashBitSetClr(iBase + 238, &H8, bOn)
+            Case 62 : FlashBitSetClr(iBase + 238, &H10, bOn)
+            Case 63 : FlashBitSetClr(iBase + 238, &H20, bOn)
+            Case 64 : FlashBitSetClr(iBase + 238, &H40, bOn)
+            Case 65 : FlashBitSetClr(iBase + 238, &H80, bOn)
+            Case 69 : FlashBitSetClr(iBase + 240, &H1, bOn)
+            Case 66 : FlashBitSetClr(iBase + 240, &H2, bOn)
+            Case 70 : FlashBitSetClr(iBase + 240, &H4, bOn)
+            Case 76 : FlashBitSetClr(iBase + 240, &H8, bOn)
+            Case 67 : FlashBitSetClr(iBase + 240, &H10, bOn)
+            Case 68 : FlashBitSetClr(iBase + 240, &H20, bOn)
+            Case 71 : FlashBitSetClr(iBase + 242, &H80, bOn)
+            Case 72 : FlashBitSetClr(iBase + 242, &H4, bOn)
+            Case 73 : FlashBitSetClr(iBase + 242, &H8, bOn)
+            Case 74 : FlashBitSetClr(iBase + 242, &H10, bOn)
+            Case 75 : FlashBitSetClr(iBase + 242, &H20, bOn)
         End Select
     End Sub
 

@@ -62,9 +62,43 @@ Public Class frmSelCallDec
 
     End Sub
 
-    Private Sub txtSelCallDec_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSelCallDec_2.LostFocus, txtSelCallDec_1.LostFocus, txtSelCallDec_0.LostFocus
-
+    ''' <summary>
+    ''' Reloads the stun or active code box from its slot. Codes shorter than six characters, or
+    ''' made of one repeated character, are cleared in the box; a code equal to another box's is
+    ''' refused (hint iHint) and cleared in the box and in its slot.
+    ''' </summary>
+    Private Sub SelCallDecCheckCode(ByVal txt As TextBox, ByVal iSlot As Integer, ByVal iHint As Integer)
         Dim intI As Integer
+        Dim Out_Same As Boolean
+
+        txt.Text = SelCallCodeToStr(iSlot)
+        If Len(txt.Text) < 6 Then
+            txt.Text = ""
+        End If
+        If Len(txt.Text) >= 6 Then
+            Out_Same = True
+            For intI = 2 To Len(txt.Text)
+                If Mid(txt.Text, 1, 1) <> Mid(txt.Text, intI, 1) Then
+                    Out_Same = False
+                    Exit For
+                End If
+            Next
+            If Out_Same = True Then txt.Text = ""
+        End If
+        If txt.Text <> "" Then
+            For Each txtOther As TextBox In {txtSelCallDec_0, txtSelCallDec_1, txtSelCallDec_2}
+                If txtOther IsNot txt AndAlso txt.Text = txtOther.Text Then
+                    MsgBox(mstrSoftFace(iHint) & mstrSoftFace(288), MsgBoxStyle.OkOnly, mstrSoftFace(70))
+                    txt.Text = ""
+                    SelCallStrToCode(iSlot, txt.Text)
+                    txt.Focus()
+                    Exit For
+                End If
+            Next
+        End If
+    End Sub
+
+    Private Sub txtSelCallDec_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSelCallDec_2.LostFocus, txtSelCallDec_1.LostFocus, txtSelCallDec_0.LostFocus
 
         If giPcProgramOptMask = 0 Then
 
@@ -89,57 +123,11 @@ Public Class frmSelCallDec
                     End If
 
                 Case 1
-                    txtSelCallDec_1.Text = SelCallCodeToStr(SELCALL_STUN)
-                    ' Codes shorter than six characters, or made of one repeated character, are
-                    ' cleared in the box.
-                    If Len(txtSelCallDec_1.Text) < 6 Then
-                        txtSelCallDec_1.Text = ""
-                    End If
-                    If Len(txtSelCallDec_1.Text) >= 6 Then
-                        Dim Out_Same As Boolean
-                        Out_Same = True
-                        For intI = 2 To Len(txtSelCallDec_1.Text)
-                            If Mid(txtSelCallDec_1.Text, 1, 1) <> Mid(txtSelCallDec_1.Text, intI, 1) Then
-                                Out_Same = False
-                                Exit For
-                            End If
-                        Next
-                        If Out_Same = True Then txtSelCallDec_1.Text = ""
-                    End If
-                    If txtSelCallDec_1.Text <> "" Then
-                        If txtSelCallDec_1.Text = txtSelCallDec_0.Text Or txtSelCallDec_1.Text = txtSelCallDec_2.Text Then
-                            MsgBox(mstrSoftFace(1264) & mstrSoftFace(288), MsgBoxStyle.OkOnly, mstrSoftFace(70))
-                            txtSelCallDec_1.Text = ""
-                            SelCallStrToCode(SELCALL_STUN, txtSelCallDec_1.Text)
-                            txtSelCallDec_1.Focus()
-                        End If
-                    End If
+                    SelCallDecCheckCode(txtSelCallDec_1, SELCALL_STUN, 1264)
 
                 ' The active code follows the same rules as the stun code.
                 Case 2
-                    txtSelCallDec_2.Text = SelCallCodeToStr(SELCALL_ACTIVE)
-                    If Len(txtSelCallDec_2.Text) < 6 Then
-                        txtSelCallDec_2.Text = ""
-                    End If
-                    If Len(txtSelCallDec_2.Text) >= 6 Then
-                        Dim Out_Same As Boolean
-                        Out_Same = True
-                        For intI = 2 To Len(txtSelCallDec_2.Text)
-                            If Mid(txtSelCallDec_2.Text, 1, 1) <> Mid(txtSelCallDec_2.Text, intI, 1) Then
-                                Out_Same = False
-                                Exit For
-                            End If
-                        Next
-                        If Out_Same = True Then txtSelCallDec_2.Text = ""
-                    End If
-                    If txtSelCallDec_2.Text <> "" Then
-                        If txtSelCallDec_2.Text = txtSelCallDec_0.Text Or txtSelCallDec_2.Text = txtSelCallDec_1.Text Then
-                            MsgBox(mstrSoftFace(1265) & mstrSoftFace(288), MsgBoxStyle.OkOnly, mstrSoftFace(70))
-                            txtSelCallDec_2.Text = ""
-                            SelCallStrToCode(SELCALL_ACTIVE, txtSelCallDec_2.Text)
-                            txtSelCallDec_2.Focus()
-                        End If
-                    End If
+                    SelCallDecCheckCode(txtSelCallDec_2, SELCALL_ACTIVE, 1265)
             End Select
             ProgramOptMask_Dec()
         End If

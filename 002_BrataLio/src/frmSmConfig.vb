@@ -197,15 +197,6 @@ Public Class frmSmConfig
         End Select
     End Sub
 
-    ' Sets or clears one bit of a flash byte, keeping the others.
-    Private Sub SmConfigSetBit(ByVal iAddr As Integer, ByVal bytBit As Byte, ByVal bOn As Boolean)
-        If bOn Then
-            gbytMcuFlash(iAddr) = gbytMcuFlash(iAddr) Or bytBit
-        Else
-            gbytMcuFlash(iAddr) = gbytMcuFlash(iAddr) And (Not bytBit)
-        End If
-    End Sub
-
     Private Sub chkSmConfig_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkSmConfig_9.CheckedChanged, chkSmConfig_18.CheckedChanged, chkSmConfig_20.CheckedChanged, chkSmConfig_21.CheckedChanged, chkSmConfig_22.CheckedChanged, chkSmConfig_23.CheckedChanged, chkSmConfig_24.CheckedChanged, chkSmConfig_25.CheckedChanged, chkSmConfig_26.CheckedChanged, chkSmConfig_27.CheckedChanged, chkSmConfig_29.CheckedChanged, chkSmConfig_30.CheckedChanged, chkSmConfig_31.CheckedChanged, chkSmConfig_32.CheckedChanged, chkSmConfig_33.CheckedChanged, chkSmConfig_34.CheckedChanged, chkSmConfig_35.CheckedChanged, chkSmConfig_36.CheckedChanged, chkSmConfig_37.CheckedChanged, chkSmConfig_38.CheckedChanged, chkSmConfig_39.CheckedChanged, chkSmConfig_40.CheckedChanged, chkSmConfig_41.CheckedChanged, chkSmConfig_42.CheckedChanged, chkSmConfig_43.CheckedChanged, chkSmConfig_44.CheckedChanged, chkSmConfig_45.CheckedChanged, chkSmConfig_46.CheckedChanged, chkSmConfig_47.CheckedChanged, chkSmConfig_48.CheckedChanged, chkSmConfig_49.CheckedChanged, chkSmConfig_50.CheckedChanged, chkSmConfig_51.CheckedChanged, chkSmConfig_52.CheckedChanged, chkSmConfig_53.CheckedChanged, chkSmConfig_54.CheckedChanged, chkSmConfig_55.CheckedChanged
         Dim Index As Integer
         Dim bOn As Boolean
@@ -249,17 +240,17 @@ Public Class frmSmConfig
             ' Byte 201 counts as on only when it is exactly 1.
             Case 47 : gbytMcuFlash(giSETMOMDE_ADDR_START + 201) = bytOn
             ' Byte 198 holds eight switches, one per bit.
-            Case 45 : SmConfigSetBit(giSETMOMDE_ADDR_START + 198, 1, bOn)
-            Case 46 : SmConfigSetBit(giSETMOMDE_ADDR_START + 198, 2, bOn)
-            Case 48 : SmConfigSetBit(giSETMOMDE_ADDR_START + 198, 4, bOn)
-            Case 49 : SmConfigSetBit(giSETMOMDE_ADDR_START + 198, 8, bOn)
-            Case 50 : SmConfigSetBit(giSETMOMDE_ADDR_START + 198, 16, bOn)
-            Case 51 : SmConfigSetBit(giSETMOMDE_ADDR_START + 198, 32, bOn)
+            Case 45 : FlashBitSetClr(giSETMOMDE_ADDR_START + 198, 1, bOn)
+            Case 46 : FlashBitSetClr(giSETMOMDE_ADDR_START + 198, 2, bOn)
+            Case 48 : FlashBitSetClr(giSETMOMDE_ADDR_START + 198, 4, bOn)
+            Case 49 : FlashBitSetClr(giSETMOMDE_ADDR_START + 198, 8, bOn)
+            Case 50 : FlashBitSetClr(giSETMOMDE_ADDR_START + 198, 16, bOn)
+            Case 51 : FlashBitSetClr(giSETMOMDE_ADDR_START + 198, 32, bOn)
             ' Bit 6 is not a setting on LYCG003. Elsewhere it also greys the channel rows from 256
             ' on, as SmConfigFetchConfig does when it reads the bit.
             Case 52
                 If Not (StrComp(gstrMcuSort, "LYCG003") = 0) Then
-                    SmConfigSetBit(giSETMOMDE_ADDR_START + 198, 64, bOn)
+                    FlashBitSetClr(giSETMOMDE_ADDR_START + 198, 64, bOn)
                     If (frmChannel.dgvChInfo.Rows.Count > 256) Then
                         If bOn Then
                             Call ChannelSetHeaderCellBackColor(Color.LightGray, 256, frmChannel.dgvChInfo.Rows.Count - 1)
@@ -268,9 +259,9 @@ Public Class frmSmConfig
                         End If
                     End If
                 End If
-            Case 53 : SmConfigSetBit(giSETMOMDE_ADDR_START + 198, 128, bOn)
-            Case 54 : SmConfigSetBit(giSETMOMDE_ADDR_START + 230, 2, bOn)
-            Case 55 : SmConfigSetBit(giSETMOMDE_ADDR_START + 230, 4, bOn)
+            Case 53 : FlashBitSetClr(giSETMOMDE_ADDR_START + 198, 128, bOn)
+            Case 54 : FlashBitSetClr(giSETMOMDE_ADDR_START + 230, 2, bOn)
+            Case 55 : FlashBitSetClr(giSETMOMDE_ADDR_START + 230, 4, bOn)
         End Select
     End Sub
 

@@ -58,26 +58,4 @@ Public Class frmSmRwCode
         End Select
     End Sub
 
-    ''' <summary>
-    ''' Writes up to eight digits, one per byte, from iAddr on, as SmRwCodeFetchConfig reads them:
-    ''' the bytes after the last digit (or from the first character that is not a digit) are
-    ''' &HFF, which ends the code.
-    ''' </summary>
-    Private Sub SmRwCodeSetDigits(ByVal iAddr As Integer, ByVal strCode As String)
-        Dim iStep As Integer
-        Dim bEnd As Boolean = False
-
-        For iStep = 0 To 7
-            If iStep >= Len(strCode) Then bEnd = True
-            If Not bEnd Then
-                If Not (Mid(strCode, iStep + 1, 1) Like "[0-9]") Then bEnd = True
-            End If
-            If bEnd Then
-                gbytMcuFlash(iAddr + iStep) = &HFF
-            Else
-                gbytMcuFlash(iAddr + iStep) = CByte(Val(Mid(strCode, iStep + 1, 1)))
-            End If
-        Next
-    End Sub
-
 End Class

@@ -369,6 +369,17 @@ lblError:
     End Function
 
     ''' <summary>
+    ''' 设置或清除闪存数据中某字节的一位, 其余各位不变
+    ''' </summary>
+    Public Sub FlashBitSetClr(ByVal iAddr As Integer, ByVal bytBit As Byte, ByVal bOn As Boolean)
+        If bOn Then
+            gbytMcuFlash(iAddr) = gbytMcuFlash(iAddr) Or bytBit
+        Else
+            gbytMcuFlash(iAddr) = gbytMcuFlash(iAddr) And (Not bytBit)
+        End If
+    End Sub
+
+    ''' <summary>
     ''' 16位数据写入两个字节: 低字节在 iOffset, 高字节在 iOffset + 1 (与 TwoU8DatToU16 读回的次序相同)
     ''' </summary>
     Public Sub WriteWord(ByVal u16Dat As UShort, ByVal arrbytBuf() As Byte, ByVal iOffset As Integer)

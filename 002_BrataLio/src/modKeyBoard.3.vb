@@ -220,176 +220,46 @@ Err_KeyBoardShowEnable:
         ' Compared with "True" below.
         autoOpenAdjMode = ReadIni("Soft_Cfg", "AutoOpenAdjMode")
 
-        Dim address As Integer
-        Dim keyIndex As Integer
         ' Each key has one byte past giSETMOMDE_ADDR_START. Offsets 56-63 feed combos 0-7 and &HC2-&HC5
-        ' (194-197) feed combos 8-11.
-        address = giSETMOMDE_ADDR_START + 56
-        ' The first argument alternates 0 and 1 from combo to combo, and the last two differ per
-        ' slot. Keep the arguments with their slot when reordering.
-        keyIndex = KeyDatToIndex(0, gbytMcuFlash(address), address, 0, 0)
-        ' Only the upper bound is checked. Any index at or past the item count falls back to 0.
-        If keyIndex >= frmKeyBoard.cboKeyBoard_0.Items.Count Then
-            keyIndex = 0
-        End If
-        ' Index 0, whether returned or forced above, clears the stored byte to 0 unless
-        ' AutoOpenAdjMode reads True. With it set, the byte stays as it was while the combo shows
-        ' item 0.
-        If keyIndex = 0 Then
-            If autoOpenAdjMode <> "True" Then
-                gbytMcuFlash(address) = 0
-            End If
-        End If
-        frmKeyBoard.cboKeyBoard_0.SelectedIndex = keyIndex
-
-        ' Same steps as slot 56. Each block reads, clamps and selects against its own combo, so a
-        ' copied block must have its combo name changed in both places.
-        address = giSETMOMDE_ADDR_START + 57
-        keyIndex = KeyDatToIndex(1, gbytMcuFlash(address), address, 4, 4)
-        If keyIndex >= frmKeyBoard.cboKeyBoard_1.Items.Count Then
-            keyIndex = 0
-        End If
-        If keyIndex = 0 Then
-            If autoOpenAdjMode <> "True" Then
-                gbytMcuFlash(address) = 0
-            End If
-        End If
-        frmKeyBoard.cboKeyBoard_1.SelectedIndex = keyIndex
-
-
-        address = giSETMOMDE_ADDR_START + 58
-        keyIndex = KeyDatToIndex(0, gbytMcuFlash(address), address, 0, 0)
-        If keyIndex >= frmKeyBoard.cboKeyBoard_2.Items.Count Then
-            keyIndex = 0
-        End If
-        If keyIndex = 0 Then
-            If autoOpenAdjMode <> "True" Then
-                gbytMcuFlash(address) = 0
-            End If
-        End If
-        frmKeyBoard.cboKeyBoard_2.SelectedIndex = keyIndex
-
-
-        address = giSETMOMDE_ADDR_START + 59
-        keyIndex = KeyDatToIndex(1, gbytMcuFlash(address), address, 5, 5)
-        If keyIndex >= frmKeyBoard.cboKeyBoard_3.Items.Count Then
-            keyIndex = 0
-        End If
-        If keyIndex = 0 Then
-            If autoOpenAdjMode <> "True" Then
-                gbytMcuFlash(address) = 0
-            End If
-        End If
-        frmKeyBoard.cboKeyBoard_3.SelectedIndex = keyIndex
-
-
-        ' Offsets 60-63 come from the constants ROGER, LCD_SHOW, BAT_SHOW and ZONE. Renumbering
-        ' those constants moves these addresses.
-        address = giSETMOMDE_ADDR_START + PF_KEY_ROGER
-        keyIndex = KeyDatToIndex(0, gbytMcuFlash(address), address, 2, 2)
-        If keyIndex >= frmKeyBoard.cboKeyBoard_4.Items.Count Then
-            keyIndex = 0
-        End If
-        If keyIndex = 0 Then
-            If autoOpenAdjMode <> "True" Then
-                gbytMcuFlash(address) = 0
-            End If
-        End If
-        frmKeyBoard.cboKeyBoard_4.SelectedIndex = keyIndex
-
-
-        address = giSETMOMDE_ADDR_START + PF_KEY_LCD_SHOW
-        keyIndex = KeyDatToIndex(1, gbytMcuFlash(address), address, 3, 3)
-        If keyIndex >= frmKeyBoard.cboKeyBoard_5.Items.Count Then
-            keyIndex = 0
-        End If
-        If keyIndex = 0 Then
-            If autoOpenAdjMode <> "True" Then
-                gbytMcuFlash(address) = 0
-            End If
-        End If
-        frmKeyBoard.cboKeyBoard_5.SelectedIndex = keyIndex
-
-
-        address = giSETMOMDE_ADDR_START + PF_KEY_BAT_SHOW
-        keyIndex = KeyDatToIndex(0, gbytMcuFlash(address), address, 2, 2)
-        If keyIndex >= frmKeyBoard.cboKeyBoard_6.Items.Count Then
-            keyIndex = 0
-        End If
-        If keyIndex = 0 Then
-            If autoOpenAdjMode <> "True" Then
-                gbytMcuFlash(address) = 0
-            End If
-        End If
-        frmKeyBoard.cboKeyBoard_6.SelectedIndex = keyIndex
-
-        address = giSETMOMDE_ADDR_START + PF_KEY_ZONE
-        keyIndex = KeyDatToIndex(1, gbytMcuFlash(address), address, 3, 3)
-        If keyIndex >= frmKeyBoard.cboKeyBoard_7.Items.Count Then
-            keyIndex = 0
-        End If
-        If keyIndex = 0 Then
-            If autoOpenAdjMode <> "True" Then
-                gbytMcuFlash(address) = 0
-            End If
-        End If
-        frmKeyBoard.cboKeyBoard_7.SelectedIndex = keyIndex
-
-
-        ' &HC2-&HC5 are 194-197, well apart from the 56-63 block.
-        address = giSETMOMDE_ADDR_START + &HC2
-        keyIndex = KeyDatToIndex(0, gbytMcuFlash(address), address, 2, 2)
-        If keyIndex >= frmKeyBoard.cboKeyBoard_8.Items.Count Then
-            keyIndex = 0
-        End If
-        If keyIndex = 0 Then
-            If autoOpenAdjMode <> "True" Then
-                gbytMcuFlash(address) = 0
-            End If
-        End If
-        frmKeyBoard.cboKeyBoard_8.SelectedIndex = keyIndex
-
-        address = giSETMOMDE_ADDR_START + &HC3
-        keyIndex = KeyDatToIndex(1, gbytMcuFlash(address), address, 3, 3)
-        If keyIndex >= frmKeyBoard.cboKeyBoard_9.Items.Count Then
-            keyIndex = 0
-        End If
-        If keyIndex = 0 Then
-            If autoOpenAdjMode <> "True" Then
-                gbytMcuFlash(address) = 0
-            End If
-        End If
-        frmKeyBoard.cboKeyBoard_9.SelectedIndex = keyIndex
-
-        address = giSETMOMDE_ADDR_START + &HC4
-        keyIndex = KeyDatToIndex(0, gbytMcuFlash(address), address, 2, 2)
-        If keyIndex >= frmKeyBoard.cboKeyBoard_10.Items.Count Then
-            keyIndex = 0
-        End If
-        If keyIndex = 0 Then
-            If autoOpenAdjMode <> "True" Then
-                gbytMcuFlash(address) = 0
-            End If
-        End If
-        frmKeyBoard.cboKeyBoard_10.SelectedIndex = keyIndex
-
-        address = giSETMOMDE_ADDR_START + &HC5
-        keyIndex = KeyDatToIndex(1, gbytMcuFlash(address), address, 3, 3)
-        If keyIndex >= frmKeyBoard.cboKeyBoard_11.Items.Count Then
-            keyIndex = 0
-        End If
-        If keyIndex = 0 Then
-            If autoOpenAdjMode <> "True" Then
-                gbytMcuFlash(address) = 0
-            End If
-        End If
-        frmKeyBoard.cboKeyBoard_11.SelectedIndex = keyIndex
+        ' (194-197) feed combos 8-11. The press list alternates short (0) and long (1) from combo to
+        ' combo, and the defaults differ per slot: keep the arguments with their slot when reordering.
+        KeyBoardShowKey(frmKeyBoard.cboKeyBoard_0, giSETMOMDE_ADDR_START + 56, 0, 0, 0, autoOpenAdjMode)
+        KeyBoardShowKey(frmKeyBoard.cboKeyBoard_1, giSETMOMDE_ADDR_START + 57, 1, 4, 4, autoOpenAdjMode)
+        KeyBoardShowKey(frmKeyBoard.cboKeyBoard_2, giSETMOMDE_ADDR_START + 58, 0, 0, 0, autoOpenAdjMode)
+        KeyBoardShowKey(frmKeyBoard.cboKeyBoard_3, giSETMOMDE_ADDR_START + 59, 1, 5, 5, autoOpenAdjMode)
+        KeyBoardShowKey(frmKeyBoard.cboKeyBoard_4, giSETMOMDE_ADDR_START + PF_KEY_ROGER, 0, 2, 2, autoOpenAdjMode)
+        KeyBoardShowKey(frmKeyBoard.cboKeyBoard_5, giSETMOMDE_ADDR_START + PF_KEY_LCD_SHOW, 1, 3, 3, autoOpenAdjMode)
+        KeyBoardShowKey(frmKeyBoard.cboKeyBoard_6, giSETMOMDE_ADDR_START + PF_KEY_BAT_SHOW, 0, 2, 2, autoOpenAdjMode)
+        KeyBoardShowKey(frmKeyBoard.cboKeyBoard_7, giSETMOMDE_ADDR_START + PF_KEY_ZONE, 1, 3, 3, autoOpenAdjMode)
+        KeyBoardShowKey(frmKeyBoard.cboKeyBoard_8, giSETMOMDE_ADDR_START + &HC2, 0, 2, 2, autoOpenAdjMode)
+        KeyBoardShowKey(frmKeyBoard.cboKeyBoard_9, giSETMOMDE_ADDR_START + &HC3, 1, 3, 3, autoOpenAdjMode)
+        KeyBoardShowKey(frmKeyBoard.cboKeyBoard_10, giSETMOMDE_ADDR_START + &HC4, 0, 2, 2, autoOpenAdjMode)
+        KeyBoardShowKey(frmKeyBoard.cboKeyBoard_11, giSETMOMDE_ADDR_START + &HC5, 1, 3, 3, autoOpenAdjMode)
 
 
         ' This balances the ProgramOptMask_Inc at the top; this is the function's only return.
         ProgramOptMask_Dec()
         Return True
     End Function
+
+    ''' <summary>
+    ''' Shows one key's stored function in its combo. Only the upper bound is checked: an index at or
+    ''' past the item count falls back to 0. Index 0, whether returned or forced, clears the stored
+    ''' byte to 0 unless AutoOpenAdjMode reads True; with it set, the byte stays as it was while the
+    ''' combo shows item 0.
+    ''' </summary>
+    Private Sub KeyBoardShowKey(ByVal cbo As ComboBox, ByVal address As Integer, ByVal iShortLong As Integer, ByVal iDefDat As Integer, ByVal iDefIndex As Integer, ByVal autoOpenAdjMode As String)
+        Dim keyIndex As Integer = KeyDatToIndex(iShortLong, gbytMcuFlash(address), address, iDefDat, iDefIndex)
+        If keyIndex >= cbo.Items.Count Then
+            keyIndex = 0
+        End If
+        If keyIndex = 0 Then
+            If autoOpenAdjMode <> "True" Then
+                gbytMcuFlash(address) = 0
+            End If
+        End If
+        cbo.SelectedIndex = keyIndex
+    End Sub
 
     ''' <summary>
     ''' Hides the six key panels; KeyBoardFetchConfig then shows the ones the model has.
