@@ -8,6 +8,8 @@ Public Class frmAlarmWorkAlone
         '初始化窗体图标
         Me.Icon = New System.Drawing.Icon(Application.StartupPath + "\Icon.ico", 16, 16)
 
+        Call AlarmWorkAloneInitOp()
+
         Call ProgramOptMask_Dec()
     End Sub
 

@@ -25,6 +25,7 @@ Partial Class frmModifyFrePwrAdjust
         Me.lblModifyFrePwrAdjust_0 = New System.Windows.Forms.Label()
         Me.cboModifyFrePwrAdjust_0 = New System.Windows.Forms.ComboBox()
         Me.chkModifyFrePwrAdjust_0 = New System.Windows.Forms.CheckBox()
+        Me.btnModifyFrePwrAdjust_0 = New System.Windows.Forms.Button()
         Me.SuspendLayout()
         '
         'lblModifyFrePwrAdjust_0
@@ -56,11 +57,22 @@ Partial Class frmModifyFrePwrAdjust
         Me.chkModifyFrePwrAdjust_0.Text = "chkModifyFrePwrAdjust_0"
         Me.chkModifyFrePwrAdjust_0.UseVisualStyleBackColor = True
         '
+        'btnModifyFrePwrAdjust_0
+        '
+        Me.btnModifyFrePwrAdjust_0.Location = New System.Drawing.Point(12, 75)
+        Me.btnModifyFrePwrAdjust_0.Name = "btnModifyFrePwrAdjust_0"
+        Me.btnModifyFrePwrAdjust_0.Size = New System.Drawing.Size(150, 28)
+        Me.btnModifyFrePwrAdjust_0.TabIndex = 3
+        Me.btnModifyFrePwrAdjust_0.Tag = "0"
+        Me.btnModifyFrePwrAdjust_0.Text = "btnModifyFrePwrAdjust_0"
+        Me.btnModifyFrePwrAdjust_0.UseVisualStyleBackColor = True
+        '
         'frmModifyFrePwrAdjust
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(360, 120)
+        Me.Controls.Add(Me.btnModifyFrePwrAdjust_0)
         Me.Controls.Add(Me.chkModifyFrePwrAdjust_0)
         Me.Controls.Add(Me.cboModifyFrePwrAdjust_0)
         Me.Controls.Add(Me.lblModifyFrePwrAdjust_0)
@@ -73,4 +85,5 @@ Partial Class frmModifyFrePwrAdjust
     Friend WithEvents lblModifyFrePwrAdjust_0 As System.Windows.Forms.Label
     Friend WithEvents cboModifyFrePwrAdjust_0 As System.Windows.Forms.ComboBox
     Friend WithEvents chkModifyFrePwrAdjust_0 As System.Windows.Forms.CheckBox
+    Friend WithEvents btnModifyFrePwrAdjust_0 As System.Windows.Forms.Button
 End Class

@@ -144,14 +144,22 @@ Public Class frmMultiMain
                 toolSet.PerformClick()
             Case 40020
                 toolAbout.PerformClick()
-            Case 30100 To 30210
+            Case 30100 To 30220, 30310 To 30370
                 ToolTagForm(CInt(CType(sender, MenuItem).Tag)).Show()
                 ToolTagForm(CInt(CType(sender, MenuItem).Tag)).BringToFront()
+            Case 30230 To 30300
+                ' The settings screens open inside the main window, as the tree's screens do.
+                Dim frmSet As Form = ToolTagForm(CInt(CType(sender, MenuItem).Tag))
+                frmSet.MdiParent = Me
+                frmSet.WindowState = FormWindowState.Maximized
+                frmSet.Show()
+                frmSet.BringToFront()
         End Select
     End Sub
 
     ''' <summary>
-    ''' The tool screen an item of the Tools menu opens, by the item's Tag (see MultiMainInitMenu).
+    ''' The tool, settings or adjust screen an item of the Tools menu opens, by the item's Tag (see
+    ''' MultiMainInitMenu).
     ''' </summary>
     Public Function ToolTagForm(ByVal iTag As Integer) As Form
         Select Case iTag
@@ -179,6 +187,38 @@ Public Class frmMultiMain
                 Return frmWriteHzZm
             Case 30210
                 Return frmIconOp
+            Case 30220
+                Return frmUpdateChsZimo
+            Case 30230
+                Return frmScan
+            Case 30240
+                Return frmRegion
+            Case 30250
+                Return frmSmTot
+            Case 30260
+                Return frmAlarmAnalog
+            Case 30270
+                Return frmAlarmDigital
+            Case 30280
+                Return frmAlarmWorkAlone
+            Case 30290
+                Return frmFskSms
+            Case 30300
+                Return frmGwConfig
+            Case 30310
+                Return frmAdjPara
+            Case 30320
+                Return frmAdjMode
+            Case 30330
+                Return frmGpib
+            Case 30340
+                Return frmAutoInput
+            Case 30350
+                Return frmModifyFrePwrAdjust
+            Case 30360
+                Return frmDatVisual
+            Case 30370
+                Return frmMemDat
         End Select
         Return Nothing
     End Function

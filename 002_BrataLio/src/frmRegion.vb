@@ -9,6 +9,7 @@ Public Class frmRegion
         '窗体标题栏图标
         Dim icoRadio As New Icon(Application.StartupPath & "\" & "Icon.ico", 16, 16)
         Me.Icon = icoRadio
+        RegionInitOp()
         ProgramOptMask_Dec()
 
     End Sub

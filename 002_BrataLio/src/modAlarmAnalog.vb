@@ -4,7 +4,9 @@ Module modAlarmAnalog
         On Error GoTo errEndSub
 
         Call ProgramOptMask_Inc()
-
+        ' The lists are filled before the fetch sets their SelectedIndex.
+        Call AlarmAnalogShowFace()
+        Call AlarmAnalogFetchConfig()
         Call ProgramOptMask_Dec()
 
         AlarmAnalogInitOp = True

@@ -16,7 +16,9 @@ Module modAlarmDigital
         ' Each ProgramOptMask_Inc is paired with one ProgramOptMask_Dec on every exit path, so new
         ' steps go between them and keep the pair balanced.
         ProgramOptMask_Inc()
-
+        ' The lists are filled before the fetch sets their SelectedIndex.
+        AlarmDigitalShowFace()
+        AlarmDigitalFetchConfig()
         ProgramOptMask_Dec()
         AlarmDigitalInitOp = True
         Exit Function

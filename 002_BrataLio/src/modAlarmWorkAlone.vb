@@ -18,7 +18,9 @@ Module modAlarmWorkAlone
         On Error GoTo errOut
 
         ProgramOptMask_Inc()
-
+        ' The lists are filled before the fetch sets the controls.
+        AlarmWorkAloneShowFace()
+        AlarmWorkAloneFetchConfig()
         ProgramOptMask_Dec()
         AlarmWorkAloneInitOp = True
         Exit Function
@@ -35,7 +37,17 @@ errOut:
         ' ProgramOptMask_Inc and ProgramOptMask_Dec bracket the work, so new steps go between them
         ' and every exit needs the Dec.
         ProgramOptMask_Inc()
-
+        ' Byte 108 past giSETMOMDE_ADDR_START is the work-alone switch the check box writes: 1 on,
+        ' 0 off. The two lists are usable only while it is on.
+        If gbytMcuFlash(giSETMOMDE_ADDR_START + 108) = 1 Then
+            frmAlarmWorkAlone.chkAlarmWorkAlone_0.Checked = True
+            frmAlarmWorkAlone.cboAlarmWorkAlone_0.Enabled = True
+            frmAlarmWorkAlone.cboAlarmWorkAlone_1.Enabled = True
+        Else
+            frmAlarmWorkAlone.chkAlarmWorkAlone_0.Checked = False
+            frmAlarmWorkAlone.cboAlarmWorkAlone_0.Enabled = False
+            frmAlarmWorkAlone.cboAlarmWorkAlone_1.Enabled = False
+        End If
         ProgramOptMask_Dec()
         AlarmWorkAloneFetchConfig = True
     End Function

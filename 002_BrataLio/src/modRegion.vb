@@ -27,7 +27,11 @@ Module modRegion
         On Error GoTo InitOpErr
 
         ProgramOptMask_Inc()
-
+        ' Captions and the two grids first, then the edited list's data and its buttons.
+        RegionShowFace()
+        RegionInitGrid()
+        RegionFetchConfig(giRegionListEditArr)
+        RegionSwiListBtnOp()
         ProgramOptMask_Dec()
 
         RegionInitOp = True

@@ -21,7 +21,7 @@ Public Class ToolsTests
     End Function
 
     <Fact>
-    Public Sub ToolsMenuOfTheMainWindowOpensTheToolScreens()
+    Public Sub ToolsMenuOfTheMainWindowOpensTheToolAndSettingsScreens()
         Dim frm As frmMultiMain = Global.BrataLio.My.MyProject.Forms.frmMultiMain
         SetProgramMode(PC_PROGRAM_MODE_PC)
         FetchRadioModel()
@@ -30,11 +30,15 @@ Public Class ToolsTests
         Dim miTools As MenuItem = frm.Menu.MenuItems.Cast(Of MenuItem)().First(Function(m) CInt(m.Tag) = 30000)
         Dim miIcon As MenuItem = miTools.MenuItems.Cast(Of MenuItem)().First(Function(m) CInt(m.Tag) = 30210)
 
-        Assert.Equal(Enumerable.Range(0, 12).Select(Function(i) 30100 + i * 10), miTools.MenuItems.Cast(Of MenuItem)().Skip(1).Select(Function(m) CInt(m.Tag)))
+        Assert.Equal(Enumerable.Range(0, 21).Select(Function(i) 30100 + i * 10), miTools.MenuItems.Cast(Of MenuItem)().Skip(1).Select(Function(m) CInt(m.Tag)))
         miIcon.PerformClick()
+        miTools.MenuItems.Cast(Of MenuItem)().First(Function(m) CInt(m.Tag) = 30240).PerformClick()
 
         Assert.True(Global.BrataLio.My.MyProject.Forms.frmIconOp.Visible)
+        Assert.Same(frm, Global.BrataLio.My.MyProject.Forms.frmRegion.MdiParent)
+        Assert.Contains(Global.BrataLio.My.MyProject.Forms.frmRegion, frm.MdiChildren)
         Global.BrataLio.My.MyProject.Forms.frmIconOp.Hide()
+        Global.BrataLio.My.MyProject.Forms.frmRegion.Close()
     End Sub
 
     ''' <summary>
