@@ -144,10 +144,10 @@ Public Class frmMultiMain
                 toolSet.PerformClick()
             Case 40020
                 toolAbout.PerformClick()
-            Case 30100 To 30220, 30310 To 30370
+            Case 30100 To 30220, 30300 To 30360
                 ToolTagForm(CInt(CType(sender, MenuItem).Tag)).Show()
                 ToolTagForm(CInt(CType(sender, MenuItem).Tag)).BringToFront()
-            Case 30230 To 30300
+            Case 30230 To 30290
                 ' The settings screens open inside the main window, as the tree's screens do.
                 Dim frmSet As Form = ToolTagForm(CInt(CType(sender, MenuItem).Tag))
                 frmSet.MdiParent = Me
@@ -204,20 +204,18 @@ Public Class frmMultiMain
             Case 30290
                 Return frmFskSms
             Case 30300
-                Return frmGwConfig
-            Case 30310
                 Return frmAdjPara
-            Case 30320
+            Case 30310
                 Return frmAdjMode
-            Case 30330
+            Case 30320
                 Return frmGpib
-            Case 30340
+            Case 30330
                 Return frmAutoInput
-            Case 30350
+            Case 30340
                 Return frmModifyFrePwrAdjust
-            Case 30360
+            Case 30350
                 Return frmDatVisual
-            Case 30370
+            Case 30360
                 Return frmMemDat
         End Select
         Return Nothing

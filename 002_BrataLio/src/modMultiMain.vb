@@ -1681,7 +1681,7 @@ wErrorHandler:
         ' opens, and in adjust mode the adjust screens nothing else opens, one item each under the
         ' same menu, Tags 30100 and up; menu_Main_Click opens the screen frmMultiMain.ToolTagForm
         ' gives.
-        For iToolTag As Integer = 30100 To If(gbAdj4816Enable, 30370, 30300) Step 10
+        For iToolTag As Integer = 30100 To If(gbAdj4816Enable, 30360, 30290) Step 10
             Dim m_seg_MetuItem_Tool As New System.Windows.Forms.MenuItem()
             m_seg_MetuItem_Tool.Text = frmMultiMain.ToolTagForm(iToolTag).Text
             m_seg_MetuItem_Tool.Tag = iToolTag

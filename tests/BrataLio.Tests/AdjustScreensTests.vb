@@ -13,7 +13,7 @@ Public Class AdjustScreensTests
             MultiMainInitMenu()
             Dim iErrCnt As Integer = giErrCntTotal
             Dim miTools As MenuItem = frm.Menu.MenuItems.Cast(Of MenuItem)().First(Function(m) CInt(m.Tag) = 30000)
-            For iTag As Integer = 30310 To 30370 Step 10
+            For iTag As Integer = 30300 To 30360 Step 10
                 Dim iItemTag As Integer = iTag
                 miTools.MenuItems.Cast(Of MenuItem)().First(Function(m) CInt(m.Tag) = iItemTag).PerformClick()
                 Dim frmAdj As Form = frm.ToolTagForm(iTag)

@@ -30,7 +30,7 @@ Public Class ToolsTests
         Dim miTools As MenuItem = frm.Menu.MenuItems.Cast(Of MenuItem)().First(Function(m) CInt(m.Tag) = 30000)
         Dim miIcon As MenuItem = miTools.MenuItems.Cast(Of MenuItem)().First(Function(m) CInt(m.Tag) = 30210)
 
-        Assert.Equal(Enumerable.Range(0, 21).Select(Function(i) 30100 + i * 10), miTools.MenuItems.Cast(Of MenuItem)().Skip(1).Select(Function(m) CInt(m.Tag)))
+        Assert.Equal(Enumerable.Range(0, 20).Select(Function(i) 30100 + i * 10), miTools.MenuItems.Cast(Of MenuItem)().Skip(1).Select(Function(m) CInt(m.Tag)))
         miIcon.PerformClick()
         miTools.MenuItems.Cast(Of MenuItem)().First(Function(m) CInt(m.Tag) = 30240).PerformClick()
 
