@@ -39,15 +39,10 @@ errOut:
         ProgramOptMask_Inc()
         ' Byte 108 past giSETMOMDE_ADDR_START is the work-alone switch the check box writes: 1 on,
         ' 0 off. The two lists are usable only while it is on.
-        If gbytMcuFlash(giSETMOMDE_ADDR_START + 108) = 1 Then
-            frmAlarmWorkAlone.chkAlarmWorkAlone_0.Checked = True
-            frmAlarmWorkAlone.cboAlarmWorkAlone_0.Enabled = True
-            frmAlarmWorkAlone.cboAlarmWorkAlone_1.Enabled = True
-        Else
-            frmAlarmWorkAlone.chkAlarmWorkAlone_0.Checked = False
-            frmAlarmWorkAlone.cboAlarmWorkAlone_0.Enabled = False
-            frmAlarmWorkAlone.cboAlarmWorkAlone_1.Enabled = False
-        End If
+        Dim bWorkAlone As Boolean = (gbytMcuFlash(giSETMOMDE_ADDR_START + 108) = 1)
+        frmAlarmWorkAlone.chkAlarmWorkAlone_0.Checked = bWorkAlone
+        frmAlarmWorkAlone.cboAlarmWorkAlone_0.Enabled = bWorkAlone
+        frmAlarmWorkAlone.cboAlarmWorkAlone_1.Enabled = bWorkAlone
         ProgramOptMask_Dec()
         AlarmWorkAloneFetchConfig = True
     End Function
