@@ -651,10 +651,11 @@ L0:
 
 
     ''' <summary>
-    ''' True codes iCnt bytes of arrbytBuf from iStart before they are encrypted, False undoes it after
-    ''' decryption. The coding the callers name (ByteCodec.Transform) is declared nowhere; this takes
-    ''' the program's own byte coder ComDecEncCode for it, an assumption: the byte at iStart is the
-    ''' seed and is not changed, and the three keys advance with the position only.
+    ''' The program's byte coder, for the radio frames (ComDecEncCode) and the update file: True codes
+    ''' iCnt bytes of arrbytBuf from iStart, False undoes it. The byte at iStart is the seed and is not
+    ''' changed; the keys depend only on the seed and the position, never on the data, so the same
+    ''' count restores the bytes. The coding the update file's callers name (ByteCodec.Transform) is
+    ''' declared nowhere; taking this coder for it is an assumption.
     ''' </summary>
     Public Function SoftAppDecEncCode(ByVal bDecEnc As Boolean, ByVal arrbytBuf() As Byte, ByVal iStart As Integer, ByVal iCnt As Integer) As Boolean
 
@@ -685,6 +686,8 @@ L0:
 
             bySeq = (bySeq + 1) Mod 256
 
+            ' This and the later shift turn byKey2 right by one bit and byKey1 left by one bit,
+            ' wrapping the lost bit around.
             If (byKey2 And 1) <> 0 Then
                 bCarry = True
             Else

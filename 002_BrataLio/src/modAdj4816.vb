@@ -1092,60 +1092,10 @@ Err_:
         '************************************************
         '显示区段范围
 
-        '***** Pwr_H
-        Dim Pwr_H_Range_Low_0 As String = ReadIni("ShowRange", "Pwr_H_Range_Low_0")
-        Dim Pwr_H_Range_High_0 As String = ReadIni("ShowRange", "Pwr_H_Range_High_0")
-        Dim Pwr_H_Range_Low_1 As String = ReadIni("ShowRange", "Pwr_H_Range_Low_1")
-        Dim Pwr_H_Range_High_1 As String = ReadIni("ShowRange", "Pwr_H_Range_High_1")
-        ' All four INI values of a group must be numeric, otherwise the whole group is skipped and
-        ' its controls and range stay as they were. Adj_ShowRange is given the combos'
-        ' SelectedIndex rather than the INI strings.
-        If (IsNumeric(Pwr_H_Range_Low_0)) And (IsNumeric(Pwr_H_Range_High_0)) And (IsNumeric(Pwr_H_Range_Low_1)) And (IsNumeric(Pwr_H_Range_High_1)) Then
-            frmAdj4816.cboAdj4819_ShowRange_0.SelectedIndex = CInt(Pwr_H_Range_Low_0)
-            frmAdj4816.cboAdj4819_ShowRange_1.SelectedIndex = CInt(Pwr_H_Range_High_0)
-            frmAdj4816.cboAdj4819_ShowRange_10.SelectedIndex = CInt(Pwr_H_Range_Low_1)
-            frmAdj4816.cboAdj4819_ShowRange_11.SelectedIndex = CInt(Pwr_H_Range_High_1)
-            Adj_ShowRange(&HDA02, frmAdj4816.cboAdj4819_ShowRange_0.SelectedIndex, frmAdj4816.cboAdj4819_ShowRange_1.SelectedIndex, frmAdj4816.cboAdj4819_ShowRange_10.SelectedIndex, frmAdj4816.cboAdj4819_ShowRange_11.SelectedIndex)
-        End If
-        '***** Pwr_M
-        Dim Pwr_M_Range_Low_0 As String = ReadIni("ShowRange", "Pwr_M_Range_Low_0")
-        Dim Pwr_M_Range_High_0 As String = ReadIni("ShowRange", "Pwr_M_Range_High_0")
-        Dim Pwr_M_Range_Low_1 As String = ReadIni("ShowRange", "Pwr_M_Range_Low_1")
-        Dim Pwr_M_Range_High_1 As String = ReadIni("ShowRange", "Pwr_M_Range_High_1")
-        ' Same rule as the Pwr_H group, for the Pwr_M values and &HDA04.
-        If (IsNumeric(Pwr_M_Range_Low_0)) And (IsNumeric(Pwr_M_Range_High_0)) And (IsNumeric(Pwr_M_Range_Low_1)) And (IsNumeric(Pwr_M_Range_High_1)) Then
-            frmAdj4816.cboAdj4819_ShowRange_2.SelectedIndex = CInt(Pwr_M_Range_Low_0)
-            frmAdj4816.cboAdj4819_ShowRange_3.SelectedIndex = CInt(Pwr_M_Range_High_0)
-            frmAdj4816.cboAdj4819_ShowRange_12.SelectedIndex = CInt(Pwr_M_Range_Low_1)
-            frmAdj4816.cboAdj4819_ShowRange_13.SelectedIndex = CInt(Pwr_M_Range_High_1)
-            Adj_ShowRange(&HDA04, frmAdj4816.cboAdj4819_ShowRange_2.SelectedIndex, frmAdj4816.cboAdj4819_ShowRange_3.SelectedIndex, frmAdj4816.cboAdj4819_ShowRange_12.SelectedIndex, frmAdj4816.cboAdj4819_ShowRange_13.SelectedIndex)
-        End If
-        '***** Pwr_L
-        Dim Pwr_L_Range_Low_0 As String = ReadIni("ShowRange", "Pwr_L_Range_Low_0")
-        Dim Pwr_L_Range_High_0 As String = ReadIni("ShowRange", "Pwr_L_Range_High_0")
-        Dim Pwr_L_Range_Low_1 As String = ReadIni("ShowRange", "Pwr_L_Range_Low_1")
-        Dim Pwr_L_Range_High_1 As String = ReadIni("ShowRange", "Pwr_L_Range_High_1")
-        ' Same rule as the Pwr_H group, for the Pwr_L values and &HDA06.
-        If (IsNumeric(Pwr_L_Range_Low_0)) And (IsNumeric(Pwr_L_Range_High_0)) And (IsNumeric(Pwr_L_Range_Low_1)) And (IsNumeric(Pwr_L_Range_High_1)) Then
-            frmAdj4816.cboAdj4819_ShowRange_4.SelectedIndex = CInt(Pwr_L_Range_Low_0)
-            frmAdj4816.cboAdj4819_ShowRange_5.SelectedIndex = CInt(Pwr_L_Range_High_0)
-            frmAdj4816.cboAdj4819_ShowRange_14.SelectedIndex = CInt(Pwr_L_Range_Low_1)
-            frmAdj4816.cboAdj4819_ShowRange_15.SelectedIndex = CInt(Pwr_L_Range_High_1)
-            Adj_ShowRange(&HDA06, frmAdj4816.cboAdj4819_ShowRange_4.SelectedIndex, frmAdj4816.cboAdj4819_ShowRange_5.SelectedIndex, frmAdj4816.cboAdj4819_ShowRange_14.SelectedIndex, frmAdj4816.cboAdj4819_ShowRange_15.SelectedIndex)
-        End If
-        '***** Sql_Range
-        Dim Sql_Range_Low_0 As String = ReadIni("ShowRange", "Sql_Range_Low_0")
-        Dim Sql_Range_High_0 As String = ReadIni("ShowRange", "Sql_Range_High_0")
-        Dim Sql_Range_Low_1 As String = ReadIni("ShowRange", "Sql_Range_Low_1")
-        Dim Sql_Range_High_1 As String = ReadIni("ShowRange", "Sql_Range_High_1")
-        ' Same rule as the Pwr_H group, for the squelch values and &HDA08.
-        If (IsNumeric(Sql_Range_Low_0)) And (IsNumeric(Sql_Range_High_0)) And (IsNumeric(Sql_Range_Low_1)) And (IsNumeric(Sql_Range_High_1)) Then
-            frmAdj4816.cboAdj4819_ShowRange_6.SelectedIndex = CInt(Sql_Range_Low_0)
-            frmAdj4816.cboAdj4819_ShowRange_7.SelectedIndex = CInt(Sql_Range_High_0)
-            frmAdj4816.cboAdj4819_ShowRange_16.SelectedIndex = CInt(Sql_Range_Low_1)
-            frmAdj4816.cboAdj4819_ShowRange_17.SelectedIndex = CInt(Sql_Range_High_1)
-            Adj_ShowRange(&HDA08, frmAdj4816.cboAdj4819_ShowRange_6.SelectedIndex, frmAdj4816.cboAdj4819_ShowRange_7.SelectedIndex, frmAdj4816.cboAdj4819_ShowRange_16.SelectedIndex, frmAdj4816.cboAdj4819_ShowRange_17.SelectedIndex)
-        End If
+        Adj4816FetchShowRange("Pwr_H", &HDA02, frmAdj4816.cboAdj4819_ShowRange_0, frmAdj4816.cboAdj4819_ShowRange_1, frmAdj4816.cboAdj4819_ShowRange_10, frmAdj4816.cboAdj4819_ShowRange_11)
+        Adj4816FetchShowRange("Pwr_M", &HDA04, frmAdj4816.cboAdj4819_ShowRange_2, frmAdj4816.cboAdj4819_ShowRange_3, frmAdj4816.cboAdj4819_ShowRange_12, frmAdj4816.cboAdj4819_ShowRange_13)
+        Adj4816FetchShowRange("Pwr_L", &HDA06, frmAdj4816.cboAdj4819_ShowRange_4, frmAdj4816.cboAdj4819_ShowRange_5, frmAdj4816.cboAdj4819_ShowRange_14, frmAdj4816.cboAdj4819_ShowRange_15)
+        Adj4816FetchShowRange("Sql", &HDA08, frmAdj4816.cboAdj4819_ShowRange_6, frmAdj4816.cboAdj4819_ShowRange_7, frmAdj4816.cboAdj4819_ShowRange_16, frmAdj4816.cboAdj4819_ShowRange_17)
 
         '4819 输出发射功率 bit 7
         If (gbytMcuFlash(giADJMOMDE_ADDR_START + giADJ_MODE_ADDR_FIR + 504) And &H80) <> &H0 Then
@@ -2301,6 +2251,25 @@ Err_:
         frmAdj4816.cboAdj4816_OnLineAdj_NowAdj.Enabled = True
         Return False
     End Function
+
+    ''' <summary>
+    ''' One group of [ShowRange] (Pwr_H, Pwr_M, Pwr_L, Sql), as Adj_ShowRange writes it: all four INI
+    ''' values of the group must be numeric, otherwise the group is skipped and its lists and range
+    ''' stay as they were. Adj_ShowRange is given the lists' SelectedIndex rather than the INI strings.
+    ''' </summary>
+    Private Sub Adj4816FetchShowRange(ByVal strGrp As String, ByVal iIndex As Integer, ByVal cboLow0 As ComboBox, ByVal cboHigh0 As ComboBox, ByVal cboLow1 As ComboBox, ByVal cboHigh1 As ComboBox)
+        Dim strLow0 As String = ReadIni("ShowRange", strGrp & "_Range_Low_0")
+        Dim strHigh0 As String = ReadIni("ShowRange", strGrp & "_Range_High_0")
+        Dim strLow1 As String = ReadIni("ShowRange", strGrp & "_Range_Low_1")
+        Dim strHigh1 As String = ReadIni("ShowRange", strGrp & "_Range_High_1")
+        If (IsNumeric(strLow0)) And (IsNumeric(strHigh0)) And (IsNumeric(strLow1)) And (IsNumeric(strHigh1)) Then
+            cboLow0.SelectedIndex = CInt(strLow0)
+            cboHigh0.SelectedIndex = CInt(strHigh0)
+            cboLow1.SelectedIndex = CInt(strLow1)
+            cboHigh1.SelectedIndex = CInt(strHigh1)
+            Adj_ShowRange(iIndex, cboLow0.SelectedIndex, cboHigh0.SelectedIndex, cboLow1.SelectedIndex, cboHigh1.SelectedIndex)
+        End If
+    End Sub
 
     ''' <summary>
     ''' Shows the rows of one group (High, Mid or Low power, or squelch) whose index lies in

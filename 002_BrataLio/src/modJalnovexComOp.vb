@@ -167,28 +167,7 @@ LbJalnovexComOp_PcRead_Err:
     Public Function ModuJalnovexComOp_PcWrite() As Boolean
         On Error GoTo LbJalnovexComOp_PcWrite_Err
 
-        If gbAnChNameOp_AnFetchDatSoft_Running = True Then
-            Dim j As Integer
-            ' Polls up to 241 times (j = 0 to 240) at 500 ms, about two minutes, blinking
-            ' picRwCom_0 as a busy sign.
-            For j = 0 To 15 * 16
-                ShowComStatus(mstrSoftFace(65) + "    " + CStr(j + 1))
-                DelayNms(500, 1)
-
-                If frmRwCom.picRwCom_0.Visible = False Then
-                    frmRwCom.picRwCom_0.Visible = True
-                Else
-                    frmRwCom.picRwCom_0.Visible = False
-                End If
-
-                If gbAnChNameOp_AnFetchDatSoft_Running = False Then
-                    frmRwCom.picRwCom_0.Visible = False
-                    Exit For
-                End If
-            Next
-        End If
-
-        If gbAnChNameOp_AnFetchDatSoft_Running = True Then
+        If ModuJalnovexComOp_AnFetchStillRunning() Then
             Return False
         End If
 
@@ -460,26 +439,7 @@ LbJalnovexComOp_AdjRead_Err:
     Public Function ModuJalnovexComOp_AdjWrite() As Boolean
         On Error GoTo LbJalnovexComOp_AdjWrite_Err
 
-        If gbAnChNameOp_AnFetchDatSoft_Running = True Then
-            Dim j As Integer
-            For j = 0 To 15 * 16
-                ShowComStatus(mstrSoftFace(65) + "    " + CStr(j + 1))
-                DelayNms(500, 1)
-
-                If frmRwCom.picRwCom_0.Visible = False Then
-                    frmRwCom.picRwCom_0.Visible = True
-                Else
-                    frmRwCom.picRwCom_0.Visible = False
-                End If
-
-                If gbAnChNameOp_AnFetchDatSoft_Running = False Then
-                    frmRwCom.picRwCom_0.Visible = False
-                    Exit For
-                End If
-            Next
-        End If
-
-        If gbAnChNameOp_AnFetchDatSoft_Running = True Then
+        If ModuJalnovexComOp_AnFetchStillRunning() Then
             Return False
         End If
 
@@ -610,6 +570,35 @@ LbJalnovexComOp_AdjRead_Err:
 LbJalnovexComOp_AdjWrite_Err:
         ShowErr("modJalnovexComOp->ModuJalnovexComOp_AdjWrite")
         Return False
+    End Function
+
+    ''' <summary>
+    ''' While the voice-data fetch runs, waits for it to end, and tells whether it still runs. The
+    ''' writes return False then.
+    ''' </summary>
+    Private Function ModuJalnovexComOp_AnFetchStillRunning() As Boolean
+        If gbAnChNameOp_AnFetchDatSoft_Running = True Then
+            Dim j As Integer
+            ' Polls up to 241 times (j = 0 to 240) at 500 ms, about two minutes, blinking
+            ' picRwCom_0 as a busy sign.
+            For j = 0 To 15 * 16
+                ShowComStatus(mstrSoftFace(65) + "    " + CStr(j + 1))
+                DelayNms(500, 1)
+
+                If frmRwCom.picRwCom_0.Visible = False Then
+                    frmRwCom.picRwCom_0.Visible = True
+                Else
+                    frmRwCom.picRwCom_0.Visible = False
+                End If
+
+                If gbAnChNameOp_AnFetchDatSoft_Running = False Then
+                    frmRwCom.picRwCom_0.Visible = False
+                    Exit For
+                End If
+            Next
+        End If
+
+        Return gbAnChNameOp_AnFetchDatSoft_Running
     End Function
 
     ''' <summary>

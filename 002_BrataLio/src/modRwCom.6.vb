@@ -238,22 +238,6 @@ Partial Module modRwCom
     End Function
 
     ''' <summary>
-    ''' Only these radio models add the group and user name area to the write. For other models it
-    ''' returns True and changes nothing.
-    ''' </summary>
-    Public Function SetAddr_GroupNameUserName() As Boolean
-        On Error GoTo Err_
-        If gi_RADIO_MODEL = &HB1 Or gi_RADIO_MODEL = &HB2 Or gi_RADIO_MODEL = &HC7 Or gi_RADIO_MODEL = &HB5 Or gi_RADIO_MODEL = &HD1 Or gi_RADIO_MODEL = &HCC Or gi_RADIO_MODEL = &HCD Or gi_RADIO_MODEL = &HB3 Or gi_RADIO_MODEL = &HC6 Or gi_RADIO_MODEL = &HB7 Or gi_RADIO_MODEL = &HD5 Or gi_RADIO_MODEL = &HB8 Or gi_RADIO_MODEL = &HC8 Or gi_RADIO_MODEL = &HC9 Or gi_RADIO_MODEL = &HCE Or gi_RADIO_MODEL = &HCA Or (gi_RADIO_MODEL = &HC4 And (gbytRadioIdLow_Cfg And &H3F And &HF0) = 48) Or gi_RADIO_MODEL = &HB0 Or gi_RADIO_MODEL = &HD0 Or gi_RADIO_MODEL = &HC4 Or gi_RADIO_MODEL = &HBF Or gi_RADIO_MODEL = &HD2 Or gi_RADIO_MODEL = &HD3 Or gi_RADIO_MODEL = &HD4 Or gi_RADIO_MODEL = &HD7 Or gi_RADIO_MODEL = &HD8 Or gi_RADIO_MODEL = &HB6 Or gi_RADIO_MODEL = &HCB Then
-            RdWrGrpAddrOp_SetAddr(giADDR_FIR_GRP_USER_NAME, giADDR_LAST_GRP_USER_NAME)
-        End If
-        SetAddr_GroupNameUserName = True
-        Exit Function
-Err_:
-        ShowErr("modFskCfg->SetAddr_GroupNameUserName")
-        SetAddr_GroupNameUserName = False
-    End Function
-
-    ''' <summary>
     ''' Lowercase letters take codes from &amp;H80 (128) upward in table order. The 33 entries, ё
     ''' included, end at &amp;HA0 (160), so the capital range can start at &amp;HA1 with no gap or
     ''' overlap.

@@ -895,72 +895,13 @@ Partial Module modSoftAdj
 
     ''' <summary>
     ''' True scrambles gbytComTx before sending and False unscrambles gbytComRx. Byte 0 is the
-    ''' seed and is not changed. The keys depend only on the seed and the position, never on the
-    ''' data, so the same count restores the bytes.
+    ''' seed and is not changed (the coder itself is SoftAppDecEncCode).
     ''' </summary>
     Public Function ComDecEncCode(ByVal bDecEnc As Boolean, ByVal iDecodeCnt As Integer) As Boolean
-
-        Dim byKey1 As Byte = 150
-        Dim byKey2 As Byte = 115
-        Dim byKey3 As Byte = 105
-        Dim bySeq As Byte
-        Dim i As Integer
-        Dim byt As Byte
-        Dim bCarry As Boolean
-
         If Not bDecEnc Then
-            bySeq = gbytComRx(0)
-        Else
-            bySeq = gbytComTx(0)
+            Return SoftAppDecEncCode(False, gbytComRx, 0, iDecodeCnt)
         End If
-
-        For i = 1 To iDecodeCnt - 1
-            If Not bDecEnc Then
-                byt = gbytComRx(i)
-                byt = byt Xor bySeq
-                byt = byt Xor byKey2
-                byt = byt Xor byKey3
-                gbytComRx(i) = byt Xor byKey1
-            Else
-                byt = gbytComTx(i)
-                byt = byt Xor byKey1
-                byt = byt Xor byKey3
-                byt = byt Xor byKey2
-                gbytComTx(i) = byt Xor bySeq
-            End If
-
-            ' The three keys advance after every byte, so iDecodeCnt must match on both ends,
-            ' counting byte 0.
-            bySeq = (bySeq + 1) Mod 256
-
-            ' This and the later shift turn byKey2 right by one bit and byKey1 left by one bit,
-            ' wrapping the lost bit around.
-            If (byKey2 And 1) <> 0 Then
-                bCarry = True
-            Else
-                bCarry = False
-            End If
-            byKey2 = byKey2 >> 1
-            If bCarry Then
-                byKey2 = byKey2 Or 128
-            End If
-            byKey2 = (CInt(byKey2) + bySeq) Mod 256
-            byKey3 = (CInt(byKey3) + byKey2) Mod 256
-
-            If (byKey1 And 128) <> 0 Then
-                bCarry = True
-            Else
-                bCarry = False
-            End If
-            byKey1 = byKey1 << 1
-            If bCarry Then
-                byKey1 = byKey1 Or 1
-            End If
-            byKey1 = (CInt(byKey1) + byKey3) Mod 256
-        Next i
-
-        Return True
-
+        Return SoftAppDecEncCode(True, gbytComTx, 0, iDecodeCnt)
     End Function
 
     ''' <summary>
