@@ -144,82 +144,8 @@ Public Class frmMultiMain
                 toolSet.PerformClick()
             Case 40020
                 toolAbout.PerformClick()
-            Case 30100 To 30220, 30300 To 30360
-                ToolTagForm(CInt(CType(sender, MenuItem).Tag)).Show()
-                ToolTagForm(CInt(CType(sender, MenuItem).Tag)).BringToFront()
-            Case 30230 To 30290
-                ' The settings screens open inside the main window, as the tree's screens do.
-                Dim frmSet As Form = ToolTagForm(CInt(CType(sender, MenuItem).Tag))
-                frmSet.MdiParent = Me
-                frmSet.WindowState = FormWindowState.Maximized
-                frmSet.Show()
-                frmSet.BringToFront()
         End Select
     End Sub
-
-    ''' <summary>
-    ''' The tool, settings or adjust screen an item of the Tools menu opens, by the item's Tag (see
-    ''' MultiMainInitMenu).
-    ''' </summary>
-    Public Function ToolTagForm(ByVal iTag As Integer) As Form
-        Select Case iTag
-            Case 30100
-                Return frmHexConvOp
-            Case 30110
-                Return frmSoftAppUpdate
-            Case 30120
-                Return frmJalnovexBurnerOp
-            Case 30130
-                Return frmAdpcm
-            Case 30140
-                Return frmJalnovexWaveAdpcm
-            Case 30150
-                Return frmUpdateAnVoice
-            Case 30160
-                Return frmAnChNameOp
-            Case 30170
-                Return frm01aSpeechSyn
-            Case 30180
-                Return frmRecord
-            Case 30190
-                Return frmServerMain
-            Case 30200
-                Return frmWriteHzZm
-            Case 30210
-                Return frmIconOp
-            Case 30220
-                Return frmUpdateChsZimo
-            Case 30230
-                Return frmScan
-            Case 30240
-                Return frmRegion
-            Case 30250
-                Return frmSmTot
-            Case 30260
-                Return frmAlarmAnalog
-            Case 30270
-                Return frmAlarmDigital
-            Case 30280
-                Return frmAlarmWorkAlone
-            Case 30290
-                Return frmFskSms
-            Case 30300
-                Return frmAdjPara
-            Case 30310
-                Return frmAdjMode
-            Case 30320
-                Return frmGpib
-            Case 30330
-                Return frmAutoInput
-            Case 30340
-                Return frmModifyFrePwrAdjust
-            Case 30350
-                Return frmDatVisual
-            Case 30360
-                Return frmMemDat
-        End Select
-        Return Nothing
-    End Function
 
     Private Sub toolNew_Click(sender As System.Object, e As System.EventArgs) Handles toolNew.Click
         DpmrNewFile(True, False)

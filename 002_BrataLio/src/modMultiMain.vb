@@ -1677,18 +1677,6 @@ wErrorHandler:
 
         m_seg_MetuItem_Tools.MenuItems.Add(m_seg_MetuItem_ToolsItem)
 
-        ' The firmware, voice, font and image tool screens, then the settings screens no tree node
-        ' opens, and in adjust mode the adjust screens nothing else opens, one item each under the
-        ' same menu, Tags 30100 and up; menu_Main_Click opens the screen frmMultiMain.ToolTagForm
-        ' gives.
-        For iToolTag As Integer = 30100 To If(gbAdj4816Enable, 30360, 30290) Step 10
-            Dim m_seg_MetuItem_Tool As New System.Windows.Forms.MenuItem()
-            m_seg_MetuItem_Tool.Text = frmMultiMain.ToolTagForm(iToolTag).Text
-            m_seg_MetuItem_Tool.Tag = iToolTag
-            AddHandler m_seg_MetuItem_Tool.Click, AddressOf frmMultiMain.menu_Main_Click
-            m_seg_MetuItem_Tools.MenuItems.Add(m_seg_MetuItem_Tool)
-        Next
-
         m_seg_MetuItem_Help.Text = mstrSoftFace(157)
         m_seg_MetuItem_Help.Tag = 40000
 

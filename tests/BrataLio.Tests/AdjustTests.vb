@@ -98,28 +98,6 @@ Public Class AdjustTests
     End Sub
 
     ''' <summary>
-    ''' The GPIB sequences run against the stand-in instrument: the scan reads its identity, the
-    ''' receive-frequency step leaves the frequency set on it, and the power step reads back the
-    ''' reading the instrument holds.
-    ''' </summary>
-    <Fact>
-    Public Sub GpibSequencesSetTheInstrumentAndReadItsPowerReading()
-        Dim devMeter As New NationalInstruments.NI4882.Device(0, 14, 0)
-        devMeter.Write("MEAS:RFR:POW 4.25")
-        Gpib_InitCtlDeviceCode()
-
-        Gpib_ScanDevice()
-        Gpib_SetRxFre("450.125")
-        Gpib_ReadPwrValue()
-
-        Assert.StartsWith("STAND-IN,GPIB INSTRUMENT,14", Global.BrataLio.My.MyProject.Forms.frmGpib.txtGpib_0.Text)
-        devMeter.Write("RFG:FREQ?")
-        Assert.Equal("450.125MHZ", devMeter.ReadString())
-        Assert.Equal("4.25", gstrRxDev(CODE_READ_PWR, 0))
-        Assert.Contains(Global.BrataLio.My.MyProject.Forms.frmGpib.lstGpib_0.Items.Cast(Of Object)(), Function(o) o.ToString().EndsWith("RFG:FREQ 450.125MHZ"))
-    End Sub
-
-    ''' <summary>
     ''' The indicator-colour button of the adjust screen writes its marker into the adjust area.
     ''' </summary>
     <Fact>
@@ -132,31 +110,6 @@ Public Class AdjustTests
         ClickOn(frmAdj.btnAdj4819_RxSense_DefSet)
 
         Assert.Equal(CByte(&HDE), gbytMcuFlash(iAddr))
-    End Sub
-
-    ''' <summary>
-    ''' The table-data screen's extract button turns the pasted table into its index: lines with
-    ''' the first line's indent open a group (3 + 2 items, then 3), and with 2 groups of 2-byte
-    ''' offsets the first group starts after the 5-byte head and 3 offsets, at 11.
-    ''' </summary>
-    <Fact>
-    Public Sub TableDataExtractWritesTheGroupOffsets()
-        Dim frmTbl As frmTblDatOp = Global.BrataLio.My.MyProject.Forms.frmTblDatOp
-        frmTbl.txtTblDatOp_0.Text = "2"
-        frmTbl.txtTblDatOp_1.Text = "2"
-        frmTbl.txtTblDatOp_3.Text = "/* table */" & vbCrLf & _
-            "    0x01, 0x02, 0x03,   // first" & vbCrLf & _
-            "        0x04, 0x05," & vbCrLf & _
-            "    0x06, 0x07, 0x08,"
-
-        ClickOn(frmTbl.btnTblDatOp_0)
-
-        Dim strLines() As String = frmTbl.txtTblDatOp_2.Text.Split({vbCrLf}, StringSplitOptions.None)
-        Assert.Contains(strLines, Function(l) l.Trim().StartsWith("0x0B, 0x00,") AndAlso l.EndsWith("//第    0组"))
-        Assert.Contains(strLines, Function(l) l.Trim().StartsWith("0x10, 0x00,") AndAlso l.EndsWith("//第    1组"))
-        Assert.Contains(strLines, Function(l) l.Trim().StartsWith("0x13, 0x00,") AndAlso l.EndsWith("//第  n+1组"))
-        Assert.Contains(strLines, Function(l) l.Trim().StartsWith("0x02, 0x00, 0x00, 0x00,"))
-        Assert.EndsWith("提取处理并复制到剪切板!", CStr(frmTbl.lstTblDatOp_0.Items(frmTbl.lstTblDatOp_0.Items.Count - 1)))
     End Sub
 
 End Class

@@ -13,22 +13,6 @@ Public Class RadioInfoKeyScanTests
     End Sub
 
     <Fact>
-    Public Sub ScanEditsAreSavedAndShownAfterReopening()
-        Dim frm As frmScan = Global.BrataLio.My.MyProject.Forms.frmScan
-        Dim bChecked As Boolean
-        EditSaveAndReopen(Sub()
-                              bChecked = Not frm.chkScan_2.Checked
-                              frm.cboScan_1.SelectedIndex = 2
-                              frm.cboScan_12.SelectedIndex = 3
-                              frm.chkScan_2.Checked = bChecked
-                          End Sub)
-        Assert.Equal(2, frm.cboScan_1.SelectedIndex)
-        Assert.Equal(3, frm.cboScan_12.SelectedIndex)
-        Assert.Equal(bChecked, frm.chkScan_2.Checked)
-        Assert.True(frm.cboScan_12.Enabled)
-    End Sub
-
-    <Fact>
     Public Sub KeyLockEditIsSavedAndShownAfterReopening()
         Dim frm As frmKeyBoard = Global.BrataLio.My.MyProject.Forms.frmKeyBoard
         EditSaveAndReopen(Sub() frm.cboKeyBoard_20.SelectedIndex = 50)

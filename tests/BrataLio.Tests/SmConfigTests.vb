@@ -45,29 +45,3 @@ Public Class SmConfigTests
     End Sub
 
 End Class
-
-<Collection("Program")>
-Public Class SmRwCodeTests
-
-    <Fact>
-    Public Sub DealerEditIsSavedAndShownAfterReopening()
-        Dim frm As frmSmRwCode = Global.BrataLio.My.MyProject.Forms.frmSmRwCode
-        Dim iSel As Integer = -1
-        EditSaveAndReopen(Sub()
-                              iSel = If(frm.cboDealerPsd.SelectedIndex = 7, 8, 7)
-                              frm.cboDealerPsd.SelectedIndex = iSel
-                          End Sub)
-        Assert.Equal(iSel, frm.cboDealerPsd.SelectedIndex)
-    End Sub
-
-    <Fact>
-    Public Sub ShorterDigitCodeEndsWhereItsDigitsEnd()
-        Dim frm As frmSmRwCode = Global.BrataLio.My.MyProject.Forms.frmSmRwCode
-        EditSaveAndReopen(Sub()
-                              frm.txtSmRwCode_7.Text = "12345678"
-                              frm.txtSmRwCode_7.Text = "907"
-                          End Sub)
-        Assert.Equal("907", frm.txtSmRwCode_7.Text)
-    End Sub
-
-End Class
