@@ -35,6 +35,7 @@ Module ModeGate
             ExtFuncEnabled = False
             Return True
         End If
+        FetchKeySet()
 
         ' True means the settings were read, whether the extended functions are on or off. False
         ' only comes from an error.
@@ -43,4 +44,33 @@ FatalError:
         ShowErr("modDmrExtCfg->DmrExtCfg_Fetch_Para  261001_110758")
         Return False
     End Function
+
+    ''' <summary>
+    ''' The key set of the DMR key screen: its sort (a KEY_SORT_ name), the keys with their group
+    ''' titles, and one row per function, "code_kind_name" (kind 1 short press, 2 long press, 3 both).
+    ''' A function's name goes to its code's place in KeyFuncCodesMirror, where GetKeyFuncName reads
+    ''' it. Absent entries leave the key set empty; an error goes to FetchExtCfgParams' handler.
+    ''' </summary>
+    Private Sub FetchKeySet()
+        Dim i As Integer
+        Dim iFuncCnt As Integer
+        Dim arrstrRow() As String
+
+        gstrKeySort = ReadIni("DMR_ExtSet", "DmrKeyBoard_KeySort")
+        giKeyCount = CInt(Val(ReadIni("DMR_ExtSet", "DmrKeyBoard_KeyCnt")))
+        ReDim arrgstrKeyName_ExtList(5)
+        For i = 0 To giKeyCount - 1
+            arrgstrKeyName_ExtList(i) = ReadIni("DMR_ExtSet", "DmrKeyBoard_KeyName_" & i.ToString("0000"))
+        Next
+
+        iFuncCnt = CInt(Val(ReadIni("DMR_ExtSet", "DmrKeyBoard_FuncCnt")))
+        ReDim arrgiKeyCfg(iFuncCnt - 1, 1)
+        ReDim arrgstrKeyFuncName(KeyFuncCodesMirror.Length - 1)
+        For i = 0 To iFuncCnt - 1
+            arrstrRow = Split(ReadIni("DMR_ExtSet", "DmrKeyBoard_Func_" & i.ToString("0000")), "_", 3)
+            arrgiKeyCfg(i, 0) = CInt(arrstrRow(0))
+            arrgiKeyCfg(i, 1) = CInt(arrstrRow(1))
+            arrgstrKeyFuncName(Array.IndexOf(KeyFuncCodesMirror, CByte(arrgiKeyCfg(i, 0)))) = arrstrRow(2)
+        Next
+    End Sub
 End Module

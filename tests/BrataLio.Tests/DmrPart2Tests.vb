@@ -61,6 +61,22 @@ Public Class DmrPart2Tests
     End Function
 
     <Fact>
+    Public Sub KeyFunctionChosenOnTheKeyScreenIsSavedAndShownAfterReopening()
+        Dim frm As frmDmrKeyBoard = Global.BrataLio.My.MyProject.Forms.frmDmrKeyBoard
+        Dim frmMain As frmMultiMain = Global.BrataLio.My.MyProject.Forms.frmMultiMain
+        DmrEditSaveAndReopen(frm, Sub()
+                                      ClickNode(frmMain, 30210)
+                                      Assert.Contains(frm, frmMain.MdiChildren)
+                                      Raise(frm, "Load")
+                                      ' The long-press list holds the rows of kind 2 or 3 of the settings' key set.
+                                      Assert.Equal(8, frm.cboDmrKeyBoard_1.Items.Count)
+                                      frm.cboDmrKeyBoard_1.SelectedIndex = 5
+                                      Assert.Equal(DMRPF_KEY_EMERGENCY_ALARM, CInt(gbytMcuFlash(DmrKeyBoardModule.KeyTableBaseAddress + &H39)))
+                                  End Sub)
+        Assert.Equal(" 5: Emergency alarm", CStr(frm.cboDmrKeyBoard_1.SelectedItem))
+    End Sub
+
+    <Fact>
     Public Sub DtmfEncodeToneDurationIsSavedAndShownAfterReopening()
         Dim frm As frmDmrDtmfEnc = Global.BrataLio.My.MyProject.Forms.frmDmrDtmfEnc
         Dim iPick As Integer = -1
