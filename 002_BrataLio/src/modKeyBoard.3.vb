@@ -1,7 +1,7 @@
 Partial Module modKeyBoard
     Public arrgbytLongKeyAdVal() As Byte
     ' Names of the programmable keys of an external key set (gstrKeySort "KEY_SORT_..."), giKeyCount
-    ' of them; index i names the key of grbKeyBoard_i. No file in this repository fills it.
+    ' of them; index i names the key of grbKeyBoard_i. FetchKeySet fills it from the DMR settings.
     Public arrgstrKeyName_ExtList() As String
 
 
