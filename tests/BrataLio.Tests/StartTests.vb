@@ -31,6 +31,7 @@ Public Class StartTests
         Assert.Equal(10000, CInt(frm.tvMultiMain.Nodes(0).Tag))
         Assert.Contains(frm.tvMultiMain.Nodes(0).Nodes.Cast(Of TreeNode)(), Function(n) CInt(n.Tag) = 10100)
         Assert.Equal({10000, 20000, 30000, 40000}, frm.Menu.MenuItems.Cast(Of MenuItem)().Select(Function(m) CInt(m.Tag)).ToArray())
+        Assert.Equal({30010}, frm.Menu.MenuItems(2).MenuItems.Cast(Of MenuItem)().Select(Function(m) CInt(m.Tag)).ToArray())
     End Sub
 
     <Fact>
