@@ -238,12 +238,14 @@ Module RadioStandIn
                 Case Else
                     strChip = "64K"
             End Select
-            ' These model/ID pairs boot from 32K; a low ID with bit 7 set marks the DMR variant.
+            ' These model/ID pairs boot from 32K; the DMR variant, 64K, is told by bit 7 of the
+            ' flash byte at the 36K IAP ID (&HFF7), which AddrInitOp takes from the program's image
+            ' of the radio's flash: &HFF, as a fresh radio and the blank file hold, is DMR.
             If (giRadioModel = 102 And gbytRadioIdHigh = 60 And (gbytRadioIdLow = 17 Or gbytRadioIdLow = 22 Or gbytRadioIdLow = 24)) _
                 Or (giRadioModel = 103 And gbytRadioIdHigh = 101 And (gbytRadioIdLow = 17 Or gbytRadioIdLow = 18)) _
                 Or (giRadioModel = 110 And gbytRadioIdHigh = 108 And gbytRadioIdLow = 17) _
                 Or (giRadioModel = 116 And gbytRadioIdHigh = 116 And gbytRadioIdLow = 17) Then
-                strChip = IIf(gbytRadioIdLow >= &H80, "64K", "36K")
+                strChip = IIf(gbytMem(&HFF7) >= &H80, "64K", "36K")
             End If
             If giRadioModel = 102 And gbytRadioIdLow = 137 Then strChip = "64K"
             If giRadioModel = 102 And gbytRadioIdLow = 19 Then strChip = "36K"

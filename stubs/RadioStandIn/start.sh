@@ -1,9 +1,10 @@
 #!/bin/bash
 # Starts the stand-in for the radio, a device: makes a pseudo-terminal pair with socat, runs
 # RadioStandIn under Mono on one end and prints the other end, the path the program opens as its
-# port, and the library that the program's Mono must preload to open a pty as a serial port
-# (LD_PRELOAD, see ptymodemlines.c). Runs until stopped (Ctrl-C or SIGTERM), then ends socat and
-# the stand-in.
+# port, the library that the program's Mono must preload to open a pty as a serial port
+# (LD_PRELOAD, see ptymodemlines.c) and, given a TABLES-FILE, the setting that hands the same
+# file to the program's EncDecCore stand-in (ENCDECCORE_TABLES, see stubs/EncDecCore). Runs
+# until stopped (Ctrl-C or SIGTERM), then ends socat and the stand-in.
 #
 #   stubs/RadioStandIn/start.sh [MEMORY-FILE] [SETTINGS-FILE] [TABLES-FILE]
 #
@@ -13,6 +14,7 @@
 # program; /tmp/ttyRadio for the stand-in). Mono opens a port name as a path, from the folder the
 # program runs in: the program end is named after the port setting, in that folder.
 set -e
+TABLES="${3:+$(realpath "$3")}"
 cd "$(dirname "$0")"
 
 MEM="${1:-/tmp/RadioStandIn.mem}"
@@ -39,9 +41,10 @@ for i in $(seq 50); do
     sleep 0.1
 done
 
-mono "$EXE" "$RADIO_LINK" "$MEM" "${2:-}" "${3:-}" &
+mono "$EXE" "$RADIO_LINK" "$MEM" "${2:-}" "$TABLES" &
 STANDIN_PID=$!
 
 echo "$PC_LINK"
 echo "LD_PRELOAD=$(pwd)/bin/Debug/net48/libptymodemlines.so"
+[ -z "$TABLES" ] || echo "ENCDECCORE_TABLES=$TABLES"
 wait $STANDIN_PID

@@ -10,11 +10,12 @@ Public Class RadioLine
 
     Public ReadOnly strRadioLink As String = Path.Combine(Application.StartupPath, "ttyStandInRadio")
     Public ReadOnly strMemFile As String = Path.Combine(Application.StartupPath, "standin-radio.mem")
+    Public ReadOnly strTablesFile As String = Path.Combine(Application.StartupPath, "standin-radio.tables")
     Private ReadOnly mprcSocat As Process
     Private ReadOnly mprcRadio As Process
     Private ReadOnly mstrPcLink As String
 
-    Public Sub New(ByVal bStandIn As Boolean, Optional ByVal strSettings As String = "ShippedConfig.def")
+    Public Sub New(ByVal bStandIn As Boolean, Optional ByVal strSettings As String = "ShippedConfig.def", Optional ByVal arrbytMem() As Byte = Nothing)
         mstrPcLink = Path.Combine(Application.StartupPath, ReadIni("Config", "Port"))
         DeleteLinks()
         mprcSocat = Process.Start(New ProcessStartInfo("socat", "pty,raw,echo=0,link=" & mstrPcLink & " pty,raw,echo=0,link=" & strRadioLink) With {
@@ -25,9 +26,27 @@ Public Class RadioLine
         Next
         If Not bStandIn Then Return
 
-        ' A fresh radio, all &HFF, with the model and ID of the shipped settings.
+        ' Fresh coding tables for both ends: GetSeqList a shuffle of 0..255, GetCodeData its inverse,
+        ' GetRandomBytes random bytes. The program's EncDecCore stand-in reads them through
+        ' ENCDECCORE_TABLES, the stand-in radio from its fourth argument.
+        Dim objRnd As New Random()
+        Dim arrbytTables(767) As Byte
+        Dim arrbytSeq() As Byte = Enumerable.Range(0, 256).OrderBy(Function(i) objRnd.Next()).Select(Function(i) CByte(i)).ToArray()
+        For i As Integer = 0 To 255
+            arrbytTables(arrbytSeq(i)) = CByte(i)
+        Next
+        Array.Copy(arrbytSeq, 0, arrbytTables, 256, 256)
+        Dim arrbytKey(255) As Byte
+        objRnd.NextBytes(arrbytKey)
+        Array.Copy(arrbytKey, 0, arrbytTables, 512, 256)
+        File.WriteAllBytes(strTablesFile, arrbytTables)
+        Environment.SetEnvironmentVariable("ENCDECCORE_TABLES", strTablesFile)
+        InitCodeListRandom()
+
+        ' A fresh radio, all &HFF, or the memory given, with the model and ID of the settings.
         File.Delete(strMemFile)
-        mprcRadio = Process.Start(New ProcessStartInfo("mono", "RadioStandIn.exe " & strRadioLink & " " & strMemFile & " " & strSettings) With {
+        If arrbytMem IsNot Nothing Then File.WriteAllBytes(strMemFile, arrbytMem)
+        mprcRadio = Process.Start(New ProcessStartInfo("mono", "RadioStandIn.exe " & strRadioLink & " " & strMemFile & " " & strSettings & " " & strTablesFile) With {
             .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True, .WorkingDirectory = Application.StartupPath})
         ' The stand-in prints its first line once it listens.
         If mprcRadio.StandardOutput.ReadLine() Is Nothing Then
@@ -54,6 +73,9 @@ Public Class RadioLine
             End If
         Next
         DeleteLinks()
+        ' The program's tables back to zero, as without a tables file.
+        Environment.SetEnvironmentVariable("ENCDECCORE_TABLES", Nothing)
+        InitCodeListRandom()
     End Sub
 
     Private Sub DeleteLinks()
@@ -80,51 +102,81 @@ Public Class CommTests
     End Sub
 
     ''' <summary>
-    ''' The read copies what the radio sends into the read ranges of the image and leaves the rest.
-    ''' The data coding tables come from EncDecCore.dll, whose stand-in hands back zeros, so every
-    ''' data byte decodes to 0 whatever the radio's memory holds.
+    ''' The stand-in radio holds the blank file's data with a key setting and a channel's receive
+    ''' frequency of its own, and its version and ID: the read brings them onto the screens.
     ''' </summary>
     <Fact>
-    Public Sub ReadFromTheToolbarFillsTheImageFromTheStandInRadio()
+    Public Sub ReadFromTheToolbarShowsTheStandInRadiosMemoryOnTheScreens()
         Dim frm As frmMultiMain = MainWindowBehindTheGate()
+        Dim frmRadioInfo As frmRadioInfo = Global.BrataLio.My.MyProject.Forms.frmRadioInfo
+        Dim frmChannel As frmChannel = Global.BrataLio.My.MyProject.Forms.frmChannel
+        Dim frmKeyBoard As frmKeyBoard = Global.BrataLio.My.MyProject.Forms.frmKeyBoard
+        Assert.True(DpmrOpenFile(Path.Combine(Application.StartupPath, "Data", "Blank_102.la102")))
+        Dim arrbytMem() As Byte = CType(gbytMcuFlash.Clone(), Byte())
+        arrbytMem(giSETMOMDE_ADDR_START + PF_KEY_KEY_LOCK) = 55
+        ' Channel 2 receives on 150.125 MHz: packed BCD, the lowest digits first.
+        Array.Copy(New Byte() {&H0, &H25, &H1, &H15}, 0, arrbytMem, giCHINFO_ADDR_START + 32, 4)
 
-        Using objLine As New RadioLine(True)
+        Using objLine As New RadioLine(True, , arrbytMem)
             ClickAndStart(frm.toolRead)
         End Using
 
-        Assert.Equal(CByte(0), gbytMcuFlash(giAPP_ADDR_START))
-        Assert.Equal(CByte(0), gbytMcuFlash(giSETMOMDE_ADDR_END))
-        Assert.Equal(CByte(0), gbytMcuFlash(giCHINFO_ADDR_START))
-        Assert.Equal(CByte(&HEE), gbytMcuFlash(0))
+        Assert.Equal("V1.0  2011-1-1 -- UID:3C11", frmRadioInfo.txtRadioInfo_4.Text)
+        Assert.Equal("150.12500", CStr(frmChannel.dgvChInfo(giRxFreqColArr, 1).Value))
+        Assert.Equal(50, frmKeyBoard.cboKeyBoard_20.SelectedIndex)
     End Sub
 
     ''' <summary>
-    ''' The write frames reach the radio's memory, and the radio's answer carries the sum of the data
-    ''' it kept, which the program compares with the sum of what it sent. With the zero tables only
-    ''' zero data comes through; other data is kept as zeros too, and the sums then differ.
+    ''' Read, an edit on the key screen, Write: the radio keeps the new value in its memory file,
+    ''' and after both ends start again (new tables) a read into the blank file shows it again.
     ''' </summary>
     <Fact>
-    Public Sub WriteFlashPutsTheImageIntoTheStandInRadioAndChecksItsAnswer()
-        MainWindowBehindTheGate()
-        Dim iAddr As Integer = giCHINFO_ADDR_START
-        RdWrGrpAddrOp_ClrBuf()
+    Public Sub WriteFromTheToolbarPutsAnEditIntoTheStandInRadioAndReadBringsItBackAfterARestart()
+        Dim frm As frmMultiMain = MainWindowBehindTheGate()
+        Dim frmKeyBoard As frmKeyBoard = Global.BrataLio.My.MyProject.Forms.frmKeyBoard
+        Dim iAddr As Integer = giSETMOMDE_ADDR_START + PF_KEY_KEY_LOCK
+        Dim arrbytMem() As Byte
 
         Using objLine As New RadioLine(True)
-            ' As RwComWriteFlash does before it writes.
-            Assert.True(AutoSelPort())
-            Assert.Equal(CByte(&HFF), objLine.Memory()(iAddr))
-            For i As Integer = iAddr To iAddr + 1023
-                gbytMcuFlash(i) = 0
-            Next
-            Assert.True(WriteFlash(iAddr, iAddr + 1023))
-            Dim arrbytMem() As Byte = objLine.Memory()
-            Assert.Equal(CByte(0), arrbytMem(iAddr))
-            Assert.Equal(CByte(0), arrbytMem(iAddr + 1023))
-            Assert.Equal(CByte(&HFF), arrbytMem(iAddr + 1024))
-
-            gbytMcuFlash(iAddr) = &H12
-            Assert.False(WriteFlash(iAddr, iAddr + 1023))
+            ClickAndStart(frm.toolRead)
+            Assert.NotEqual(50, frmKeyBoard.cboKeyBoard_20.SelectedIndex)
+            frmKeyBoard.cboKeyBoard_20.SelectedIndex = 50
+            ClickAndStart(frm.toolWrite)
+            arrbytMem = objLine.Memory()
         End Using
+        Assert.Equal(CByte(55), arrbytMem(iAddr))
+
+        Assert.True(DpmrOpenFile(Path.Combine(Application.StartupPath, "Data", "Blank_102.la102")))
+        Using objLine As New RadioLine(True, , arrbytMem)
+            ClickAndStart(frm.toolRead)
+        End Using
+        Assert.Equal(50, frmKeyBoard.cboKeyBoard_20.SelectedIndex)
+    End Sub
+
+    ''' <summary>
+    ''' A stand-in radio started for another model answers with that model in its ID block; the
+    ''' write of an image valid for the settings' model stops at the model check, and the radio
+    ''' keeps its memory.
+    ''' </summary>
+    <Fact>
+    Public Sub WriteToAStandInRadioOfAnotherModelIsRefusedByTheModelCheck()
+        Dim frm As frmMultiMain = MainWindowBehindTheGate()
+        Dim strSettings As String = Path.Combine(Application.StartupPath, "standin-other-model.def")
+        File.WriteAllText(strSettings, File.ReadAllText(Path.Combine(Application.StartupPath, "ShippedConfig.def")).Replace("Radio_Model=102", "Radio_Model=170"))
+        Assert.True(DpmrOpenFile(Path.Combine(Application.StartupPath, "Data", "Blank_102.la102")))
+        Dim arrbytId() As Byte = {gbytRadioIdLow_Cfg, gbytRadioIdHigh_Cfg, &H10, &H11, &H1, &H10, CByte(gi_RADIO_MODEL)}
+        Array.Copy(arrbytId, 0, gbytMcuFlash, giAPP_ID_ADDR_START, arrbytId.Length)
+        Assert.Equal("", ChkMcuFlash())
+        Try
+            Using objLine As New RadioLine(True, strSettings)
+                Dim arrbytMem() As Byte = objLine.Memory()
+                ClickAndStart(frm.toolWrite)
+                Assert.Equal(CByte(170), gbytRdAppIdVer(6))
+                Assert.Equal(arrbytMem, objLine.Memory())
+            End Using
+        Finally
+            File.Delete(strSettings)
+        End Try
     End Sub
 
     <Fact>
@@ -141,8 +193,8 @@ Public Class CommTests
 
     ''' <summary>
     ''' The test answers on the radio's end itself: the connect frame as a radio does, every read
-    ''' with a checksum one too high. The zero tables leave the lead-code frames unscrambled: a key
-    ''' byte, then the plain frame.
+    ''' with a checksum one too high. Without a tables file the program's tables are zero, which
+    ''' leave the lead-code frames unscrambled: a key byte, then the plain frame.
     ''' </summary>
     <Fact>
     Public Sub ReadAnswersWithABadChecksumLeaveTheImageAsItWas()
