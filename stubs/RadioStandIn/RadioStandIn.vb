@@ -14,11 +14,11 @@
 '               (LeadCodeProtocol.vb); the plain frames of the PC-program path
 '               (PcProgramProtocol.vb) are answered either way. The model and ID are put into
 '               the radio's ID blocks at every start, where the program reads them.
-' TABLES-FILE   768 bytes, for the lead-code frames: the three tables that PcComModule.LoadTables
+' TABLES-FILE   768 bytes, for the lead-code frames: the three tables that InitCodeListRandom
 '               takes from EncDecCore.dll (GetCodeData, GetSeqList, GetRandomBytes), in that
 '               order; LeadCodeProtocol.vb calls them SubstituteTable, EncodeTable and KeyStream.
-'               Without it all three are zero, as they are in the program while the product's
-'               EncDecCore.dll has no working stand-in.
+'               Without it all three are zero. The program's EncDecCore stand-in reads the same
+'               file (ENCDECCORE_TABLES, which start.sh prints).
 Module RadioStandIn
 
     ' The largest flash address space the program addresses (SoftAdjModule.ExtraImage, 17039360).
