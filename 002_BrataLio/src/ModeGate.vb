@@ -28,6 +28,8 @@ Module ModeGate
     Public Function FetchExtCfgParams() As Boolean
         On Error GoTo FatalError
 
+        ' The key set serves the analog key screen and tree as well as the DMR one.
+        FetchKeySet()
         ' Option Compare Text makes this match "true" in any letter case.
         If ReadIni("DMR_ExtSet", "DMR_Func") = "True" Then
             ExtFuncEnabled = True
@@ -35,7 +37,6 @@ Module ModeGate
             ExtFuncEnabled = False
             Return True
         End If
-        FetchKeySet()
 
         ' True means the settings were read, whether the extended functions are on or off. False
         ' only comes from an error.
@@ -46,7 +47,7 @@ FatalError:
     End Function
 
     ''' <summary>
-    ''' The key set of the DMR key screen: its sort (a KEY_SORT_ name), the keys with their group
+    ''' The key set of the DMR key screen, and of the analog tree and key screen: its sort (a KEY_SORT_ name), the keys with their group
     ''' titles, and one row per function, "code_kind_name" (kind 1 short press, 2 long press, 3 both).
     ''' A function's name goes to its code's place in KeyFuncCodesMirror, where GetKeyFuncName reads
     ''' it. Absent entries leave the key set empty; an error goes to FetchExtCfgParams' handler.

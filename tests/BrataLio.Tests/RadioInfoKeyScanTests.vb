@@ -21,6 +21,23 @@ Public Class RadioInfoKeyScanTests
     End Sub
 
     ''' <summary>
+    ''' With DMR off, model 102 has no fixed key table: the tree's custom-key node opens the key
+    ''' screen, whose short-press list is the key set's rows of kind 1 or 3; the sixth is code 9.
+    ''' </summary>
+    <Fact>
+    Public Sub KeyFunctionFromTheKeySetIsSavedAsItsCodeAndShownAfterReopening()
+        Dim frm As frmKeyBoard = Global.BrataLio.My.MyProject.Forms.frmKeyBoard
+        Dim frmMain As frmMultiMain = Global.BrataLio.My.MyProject.Forms.frmMultiMain
+        EditSaveAndReopen(Sub()
+                              ClickNode(frmMain, 10512)
+                              Assert.Contains(frm, frmMain.MdiChildren)
+                              frm.cboKeyBoard_4.SelectedIndex = 5
+                              Assert.Equal(CByte(9), gbytMcuFlash(giSETMOMDE_ADDR_START + PF_KEY_ROGER))
+                          End Sub)
+        Assert.Equal(5, frm.cboKeyBoard_4.SelectedIndex)
+    End Sub
+
+    ''' <summary>
     ''' Odd key slots read the long-press list, even ones the short list, which differ by code 9
     ''' at position 2; a slot written with the other list reads back as another function.
     ''' </summary>
