@@ -47,8 +47,9 @@ FatalError:
     End Function
 
     ''' <summary>
-    ''' The key set of the DMR key screen, and of the analog tree and key screen: its sort (a KEY_SORT_ name), the keys with their group
-    ''' titles, and one row per function, "code_kind_name" (kind 1 short press, 2 long press, 3 both).
+    ''' The key set of the DMR key screen, and of the analog tree and key screen: its sort (a
+    ''' KEY_SORT_ name), the keys with their group titles, and one row per function,
+    ''' "code_kind_name" (kind 1 short press, 2 long press, 3 both).
     ''' A function's name goes to its code's place in KeyFuncCodesMirror, where GetKeyFuncName reads
     ''' it. Absent entries leave the key set empty; an error goes to FetchExtCfgParams' handler.
     ''' </summary>
