@@ -539,9 +539,10 @@ Partial Module Adj4816FormText
 
         '** 频偏
         Index = ChannelParameters.ConfigFieldL + ChannelParameters.ConfigFieldCh + 477
-        ' The byte goes to SelectedIndex with no range check, so a value not below the item count
-        ' throws and ends the load through ErrorHandler. The TxPowerTotal byte at +479 is assigned
-        ' the same way.
+        ' A byte not below the item count is set to the last item and stored back. The
+        ' TxPowerTotal byte at +479 goes to SelectedIndex with no range check, so such a value
+        ' there throws and ends the load through ErrorHandler.
+        If frmAdj4816.cboAdj4819_FreOffsetAdjDat.Items.Count > 0 AndAlso SoftAdjModule.FlashImage(Index) >= frmAdj4816.cboAdj4819_FreOffsetAdjDat.Items.Count Then SoftAdjModule.FlashImage(Index) = frmAdj4816.cboAdj4819_FreOffsetAdjDat.Items.Count - 1
         frmAdj4816.cboAdj4819_FreOffsetAdjDat.SelectedIndex = SoftAdjModule.FlashImage(Index)
 
         '** 信道总数
