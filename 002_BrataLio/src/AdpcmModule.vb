@@ -192,7 +192,7 @@ L0:
 
     Public Function DecodeAdpcmSamples() As Boolean
         Dim lNibbleCnt As Long = SampleCount * 2
-        Dim iSrcIndex As Integer = 0
+        Dim iSrcIndex As Integer = ADPCM_FILE_HEADER_CNT
         Dim iDstIndex As Integer = WAVE_FILE_HEADER_CNT
         Dim bLowNibble As Boolean
         Dim bCode As Byte
@@ -297,8 +297,9 @@ L0:
                 For i As Integer = 0 To LycFileFinder.FileNames.Count() - 1
                     If LycFileFinder.FileNames(i) <> Nothing Then
                         CandidateCount = CandidateCount + 1
-                        ConvertAdpcmFile(My.Forms.frmAdpcm.lblAdpcm_1.Text, LycFileFinder.FileNames(i))
-                        File.Delete(My.Forms.frmAdpcm.lblAdpcm_1.Text & LycFileFinder.FileNames(i))
+                        If ConvertAdpcmFile(My.Forms.frmAdpcm.lblAdpcm_1.Text, LycFileFinder.FileNames(i)) Then
+                            File.Delete(My.Forms.frmAdpcm.lblAdpcm_1.Text & LycFileFinder.FileNames(i))
+                        End If
                     End If
                 Next
             End If
