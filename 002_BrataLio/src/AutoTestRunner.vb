@@ -1158,6 +1158,7 @@ L0:
                 IsDebugRunning = True     ' 240811-103901 传ANT表时,直接退出函数通道
                 If WaitForHandshake() = False Then
                     AppendStatus(("通信出错! 未收到引导码! 2025/7/11 15:24:18"))
+                    CloseCommPort()
                     GoTo L0
                 End If
 
@@ -1284,6 +1285,7 @@ L0:
 L0:
         frmAutoTest.btnAutoTest_0.Enabled = True
         IsDebugRunning = False
+        AllItemsPassed = False
         If frmAutoTest.chkAutoTest_AutoAdj_9.Checked AndAlso AllItemsPassed Then      ' 失败不开机
             frmAutoTest.tmrAutoTest_2.Enabled = True        ' 240802-211205 开始关机 2024/8/4 8:14:12
         End If
@@ -1312,6 +1314,7 @@ L0:
                     ' A failed transmit entry returns at once. Later groups for this item are not
                     ' tried, and no grid cell is written for this one.
                     If EnterTransmitState() = False Then
+                        AllItemsPassed = False
                         Return False
                     End If
                 End If
@@ -1499,6 +1502,7 @@ L0:
 
             If bOK = False Then
                 AppendStatus("静噪自动调节处理->进入接收窄带/宽带: 失败   2024/9/8 11:25:27")
+                AllItemsPassed = False
                 Return False
             End If
 
