@@ -48,7 +48,10 @@ Module BitmapModule
             Dim bFileData() As Byte = File.ReadAllBytes(DelayUtil.PictureFilePaths(0))
             ' The image is decoded from a byte copy and then copied into a new Bitmap, so the file
             ' is not held open by the image.
-            Dim bmpSrc As New Bitmap(Image.FromStream(New MemoryStream(bFileData)))
+            Dim bmpSrc As Bitmap
+            Using msSrc As New MemoryStream(bFileData), imgSrc As Image = Image.FromStream(msSrc)
+                bmpSrc = New Bitmap(imgSrc)
+            End Using
             Dim bmpBw As New Bitmap(bmpSrc.Width, bmpSrc.Height)
             Dim bmpRev As Bitmap
             For x As Integer = 0 To bmpSrc.Width - 1
@@ -100,7 +103,10 @@ Module BitmapModule
 
     Public Function ConvertToMonoFrame(ByVal strFilePath As String, ByVal iRow As Integer, ByVal iCol As Integer) As Boolean
         Dim bFileData() As Byte = File.ReadAllBytes(strFilePath)
-        Dim bmpSrc As New Bitmap(Image.FromStream(New MemoryStream(bFileData)))
+        Dim bmpSrc As Bitmap
+        Using msSrc As New MemoryStream(bFileData), imgSrc As Image = Image.FromStream(msSrc)
+            bmpSrc = New Bitmap(imgSrc)
+        End Using
         ' The picture must match the configured size exactly, because nothing is scaled or
         ' cropped.
         If Not (bmpSrc.Width = iCol) Or Not (bmpSrc.Height = iRow) Then
@@ -192,7 +198,10 @@ Module BitmapModule
         Dim i As Integer
         Dim bTemp As Byte
         Dim bFileData() As Byte = File.ReadAllBytes(strFilePath)
-        Dim bmpSrc As New Bitmap(Image.FromStream(New MemoryStream(bFileData)))
+        Dim bmpSrc As Bitmap
+        Using msSrc As New MemoryStream(bFileData), imgSrc As Image = Image.FromStream(msSrc)
+            bmpSrc = New Bitmap(imgSrc)
+        End Using
         ' The clone fixes two bytes per pixel in RGB565, whatever the source format.
         Dim bmp565 As Bitmap = bmpSrc.Clone(New Rectangle(0, 0, bmpSrc.Width, bmpSrc.Height), PixelFormat.Format16bppRgb565)
         If Not (bmpSrc.Width = iCol) Or Not (bmpSrc.Height = iRow) Then
