@@ -143,7 +143,7 @@ _error:
         ' The decimal digits are written as hex pairs (BCD). For example, 43350000 becomes 43 35
         ' 00 00, and a seven-digit value gets one leading zero to fill four bytes.
         If (lngFre < 10000000) Then
-            strFre = "0" & strFre
+            strFre = Format(lngFre, "00000000")
         Else
             If Len(strFre) Mod 2 <> 0 Then
                 strFre = "0" & strFre
@@ -363,6 +363,7 @@ _error:
 
         'P25中心频点设置
         If (IsNumeric(strInFre) AndAlso CInt(strInFre) < CTCSS_FRE_MIN1) Then strInFre = "0" & strInFre
+        If (IsNumeric(strInFre) AndAlso CDbl(strInFre) < 10) Then strInFre = "0" & strInFre
 
         ' A numeric input below 100 first gets a leading zero, so "50" becomes "050.00000".
         strTmp = strInFre & "000000000"
