@@ -11,8 +11,8 @@ Module ConnectivityState
         End Sub
         Private Sub CheckConnectivity()
             Dim pingSender As System.Net.NetworkInformation.Ping = New System.Net.NetworkInformation.Ping()
-            ' If Send throws, for example when a host name cannot be resolved, the flag keeps its
-            ' previous value.
+            ' If Send throws, for example when a host name cannot be resolved, the second host is
+            ' tried, and if that also throws the flag is cleared.
             Try
                 Dim firstReachable As Boolean = False
                 Dim secondReachable As Boolean = False
@@ -28,6 +28,11 @@ Module ConnectivityState
                     IsOnline = True
                 End If
             Catch
+                Try
+                    IsOnline = (pingSender.Send("www.google.com").Status = Net.NetworkInformation.IPStatus.Success)
+                Catch
+                    IsOnline = False
+                End Try
             Finally
                 pingSender.Dispose()
             End Try
