@@ -781,13 +781,13 @@ L0:
         ' frames are not logged through FormatEvent.
         If IsAckEvent(iEvt) Then
             HandleAck(iEvt, iPar)
-            If iTyp = &H56 AndAlso iEvt = 389 Then
-                ShowReadParams(bytDat, iDatCnt)
-            End If
         Else
             Dim strMsg As String = FormatEvent(iTyp, iEvt, iPar, bytDat, iDatCnt)
             If strMsg <> "" Then
                 AppendLog(strMsg)
+            End If
+            If iTyp = &H56 AndAlso iEvt = 389 Then
+                ShowReadParams(bytDat, iDatCnt)
             End If
             Select Case iEvt
                 ' Event 17's parameter is shown in mV only when it is positive. Event 520's
