@@ -236,7 +236,7 @@ EH:
                 Return False
             End If
         Else
-            If DmrChannelModule.GetChannelRecord(iNo, _clipboard) = False Then
+            If DmrChannelModule.ReadRecordAt(DmrChannelModule.VfoAddress(iNo), _clipboard) = False Then
                 Return False
             End If
         End If
@@ -262,8 +262,14 @@ EH:
             Return False
         End If
 
-        If DmrChannelModule.SetChannelRecord(iNo, _clipboard) = False Then
-            Return False
+        If ObjectMode = 0 Then
+            If DmrChannelModule.SetChannelRecord(iNo, _clipboard) = False Then
+                Return False
+            End If
+        Else
+            If DmrChannelModule.WriteRecordAt(DmrChannelModule.VfoAddress(iNo), _clipboard) = False Then
+                Return False
+            End If
         End If
 
         Return True
@@ -295,7 +301,7 @@ EH:
             If iNewNo < 1 Then
                 Return 0
             End If
-            If DmrChannelModule.SetChannelRecord(iNewNo, _clipboard) = False Then
+            If DmrChannelModule.WriteRecordAt(DmrChannelModule.VfoAddress(iNewNo), _clipboard) = False Then
                 Return 0
             End If
         End If
@@ -3648,7 +3654,7 @@ EH:
         Next iNo
 
         Dim iRet As Integer = 0
-        For iNo = 1 To i - 1
+        For iNo = 0 To i - 1
 
             If (DmrChannelModule.DeleteChannel(iChNos(iNo)) = True) Then
                 ' Each deleted channel is also removed from the zones.
