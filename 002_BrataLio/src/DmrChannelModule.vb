@@ -110,6 +110,7 @@ Module DmrChannelModule
          ' Integer division drops a partial trailing record. A last address of 16895 from start
          ' 4096 gives 12800 \ 128 = 100 channels.
          ChannelCount = CInt((CLng(ChannelLastAddr) - CLng(ChannelStartAddr) + 1) \ RecordLength)
+         tmpLngAddr = CLng(ChannelStartAddr) + CLng(ChannelCount) * CLng(RecordLength) - 1
       End If
 
       ' fit FlashImage.Length
