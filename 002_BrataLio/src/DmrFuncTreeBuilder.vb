@@ -90,6 +90,7 @@ Module DmrFuncTreeBuilder
         My.Forms.frmMultiMain.tvMultiMain.EndUpdate()
         Return True
 FatalError:
+        My.Forms.frmMultiMain.tvMultiMain.EndUpdate()
         AppLogger.LogError("modDmrFunc->DmrFunc_Init_FrmTreeView  261001_110810")
         Return False
     End Function
