@@ -1591,7 +1591,7 @@ L0:
                 If _aDmrOtMsg(i) = iDelNo Then
                     Call ClearOtEntry(i)
                     bChanged = True
-                ElseIf _aDmrOtMsg(i) > iDelNo Then
+                ElseIf _aDmrOtMsg(i) <> DMR_OT_MSG_NONE AndAlso _aDmrOtMsg(i) > iDelNo Then
                     _aDmrOtMsg(i) -= 1
                     Call DmrOt_PackEntry(i)
                     bChanged = True
