@@ -86,11 +86,11 @@ Module DmrPsdCrypto
             strPsd = ""
         End If
         Dim arrPsd As Byte() = Encoding.UTF8.GetBytes(strPsd)
-        ' The length is stored in the single byte at offset 10, so the password is cut to 180
-        ' bytes.
-        If arrPsd.Length > 180 Then
-            Dim arrCut(179) As Byte
-            Array.Copy(arrPsd, arrCut, 180)
+        ' The 11-byte header plus the password must fit the 86 bytes OAEP allows for a 1024-bit
+        ' key, so the password is cut to 75 bytes.
+        If arrPsd.Length > 75 Then
+            Dim arrCut(74) As Byte
+            Array.Copy(arrPsd, arrCut, 75)
             arrPsd = arrCut
         End If
         ' Unix seconds, stored little-endian in bytes 6 to 9; only the low 32 bits are kept.
