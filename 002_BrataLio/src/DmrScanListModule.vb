@@ -1298,9 +1298,9 @@ DMD_Err:
 
             Dim iChRef As Integer = gbytMcuFlash(iAdr)
 
-            ' iFromNo is at least 1 here, so a ChRef of 0 is never changed. A ChRef of 255 becomes
-            ' 0 through the byte mask.
-            If (iChRef >= iFromNo) Then
+            ' iFromNo is at least 1 here, so a ChRef of 0 is never changed. A ChRef of 255 marks
+            ' an erased record and is left as it is.
+            If (iChRef >= iFromNo AndAlso iChRef <> &HFF) Then
                 gbytMcuFlash(iAdr) = CByte((iChRef + 1) And &HFF)
             End If
         Next
@@ -3104,11 +3104,11 @@ DMD_Err:
     ''' 编辑状态：进入
     ''' </summary>
     Public Function BeginCellEdit(ByVal iRow As Integer, ByVal iCol As Integer) As Boolean
-        ' Records which cell is being edited and highlights its column header. The row and column
-        ' are checked against grid 0's size.
+        ' Records which cell is being edited and highlights its column header. The header is
+        ' highlighted only when the row and column fit grid 0's size.
         On Error GoTo DMD_Err
 
-        If (iRow >= 0 AndAlso iRow < frmDmrScanList.dgvDmrScanList_0000.Rows.Count AndAlso iCol >= 0 AndAlso iCol < frmDmrScanList.dgvDmrScanList_0000.Columns.Count) Then
+        If (iRow >= 0 AndAlso iCol >= 0) Then
             g_isSL_0_Editing = True
             g_intSL_0_EditingRowHead = iRow
             g_intSL_0_EditingColIdx = iCol
@@ -3116,6 +3116,9 @@ DMD_Err:
             ' Cleared so that a hover commit needs the pointer to reach the new edit row first;
             ' see OnSlotGridMouseMove.
             g_isSL_0_HoverPending = False
+        End If
+
+        If (iRow >= 0 AndAlso iRow < frmDmrScanList.dgvDmrScanList_0000.Rows.Count AndAlso iCol >= 0 AndAlso iCol < frmDmrScanList.dgvDmrScanList_0000.Columns.Count) Then
 
             ' Original colors are saved only once per column. A second BeginCellEdit on the same
             ' column before a commit therefore does not save the highlight colors as the
@@ -3152,6 +3155,7 @@ DMD_Err:
         Dim bAliasChanged As Boolean = False
         Dim iPriSlot As Integer = -1
         Dim bDidUpdPriBuf As Boolean = False
+        Dim bPriEdit As Boolean = False
 
         On Error GoTo DMD_Err
 
@@ -3173,6 +3177,7 @@ DMD_Err:
         If (g_isSL_0_Editing AndAlso g_intSL_0_EditingRowHead >= 0) Then
             If (frmDmrScanList.cboDmrScanList_1000.Visible) Then
                 '提交优先级
+                bPriEdit = True
                 Dim iSlot As Integer = DmrScanList_RowHeadToSlot(DmrScanList_Dgv_0_GetRowHead())
                 Dim iChNo As Integer = -1
 
@@ -3260,7 +3265,7 @@ DMD_Err:
         If (g_isSL_0_Editing AndAlso g_intSL_0_EditingRowHead >= 0) Then
             ' After a priority commit the edit row is a member row of grid 1, so grid 0's
             ' selection and focus are left alone.
-            If (bSelectEditedRow AndAlso Not bDidUpdPriBuf) Then
+            If (bSelectEditedRow AndAlso Not bPriEdit AndAlso Not bDidUpdPriBuf) Then
                 If (g_intSL_0_EditingRowHead < frmDmrScanList.dgvDmrScanList_0000.Rows.Count) Then
                     frmDmrScanList.dgvDmrScanList_0000.CurrentCell = frmDmrScanList.dgvDmrScanList_0000.Item(0, g_intSL_0_EditingRowHead)
                 End If
