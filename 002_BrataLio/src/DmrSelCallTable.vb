@@ -237,7 +237,7 @@ O_DmrSelCallTblInitOp_Error:
 
         Else
 
-            If IsNumeric(s0) Then iTemp1 = CDbl(s0) * 10 Else iTemp1 = 15870
+            If IsNumeric(s0) Then iTemp1 = CInt(Math.Max(Integer.MinValue, Math.Min(Integer.MaxValue, CDbl(s0) * 10))) Else iTemp1 = 15870
 
             If 2880 > iTemp1 Or iTemp1 > 31060 Then iTemp1 = 15870
 
