@@ -752,7 +752,7 @@ ErrHand:
         '   默认行:
         '1  方案名:文本 1,(文本 2,......)
         '2  加密方式:AES-256(可选保留原有的有效算法)
-        '3  加密密码:64字符随机码
+        '3  加密密码:随机码(字符数为算法允许的上限)
         ' ----------------------------------------------------------------------
 
         On Error GoTo ErrHand
@@ -796,7 +796,7 @@ ErrHand:
                 m_Entries(iRow, 2) = CStr(5)    'AES-256
             End If
             '加密密码:随机码
-            m_Entries(iRow, 3) = GenerateRandomKey(DMR_VE_RECORD_CNT)
+            m_Entries(iRow, 3) = GenerateRandomKey(GetMaxKeyLength(CInt(Val(m_Entries(iRow, 2)))))
         Next
 
         m_EntryCount = iTargetCnt
