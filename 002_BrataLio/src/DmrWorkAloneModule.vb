@@ -100,7 +100,7 @@ Module DmrWorkAloneModule
     Public Function UpdateCheckBoxes() As Boolean
         Dim i As Integer
 
-        For i = 0 To WORKALONE_CHK_ITEM_CNT - 1
+        For i = 0 To Math.Min(WORKALONE_CHK_ITEM_CNT - 1, ChkBoxes.Length - 1)
             If WORKALONE_CHK_CFG_STR(i, 1) = WORKALONE_OPT_TYPE_ENUM Then
                 ChkBoxes(i).Text = mstrSoftFace(CInt(Val(WORKALONE_CHK_CFG_STR(i, 2))))
 
@@ -119,7 +119,7 @@ Module DmrWorkAloneModule
         Dim strOptType As String
         Dim strCode As String
 
-        For i = 0 To WORKALONE_OPT_ITEM_CNT - 1
+        For i = 0 To Math.Min(WORKALONE_OPT_ITEM_CNT - 1, OptCombos.Length - 1)
             If WORKALONE_OPT_CFG_STR(i, 1) = WORKALONE_OPT_TYPE_ENUM Then
                 OptLabels(i).Text = mstrSoftFace(CInt(Val(WORKALONE_OPT_CFG_STR(i, 2))))
                 OptLabels(i).Visible = True
