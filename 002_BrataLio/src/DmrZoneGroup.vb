@@ -285,12 +285,12 @@ Errtrap:
             iZone = GetZoneOfGroup(iGrpX) '-- 从哪个位置复制：超过分组数量的位置取第一个分组。
             If ZoneUsable(iZone) = False Then
                 ' Only the buffer gets the substitute zone. ZoneByGroup of a visible group keeps
-                ' its old value, and the channel still comes from that group's own stored zone.
+                ' its old value, and the channel is the substitute zone's first member.
                 iZone = NextUsableZone(0)
                 If iZone < 0 Then
                     iZone = 0 : iChNo = 0
                 Else
-                    iChNo = ChannelNoOf(iGrpX)
+                    iChNo = FirstChannelNo(iZone)
                 End If
             Else
                 iChNo = ChannelNoOf(iGrpX)
