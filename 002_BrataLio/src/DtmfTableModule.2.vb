@@ -67,6 +67,8 @@ ErrorHandler:
         ' Both are cleared so that calling this again rebuilds the grid instead of stacking extra
         ' rows.
         frmDtmfTbl.dgvDtmfTbl_0.Rows.Clear()
+        ' A freshly built grid has no highlighted row.
+        HighlightedRow = -1
 
         ' No placeholder new row, so the grid holds exactly the 16 rows that the loops over 0 to
         ' 15 address.
