@@ -50,10 +50,12 @@ _l_Err:
 
         AppState.BeginSession()
 
-        SetupGrid()
-        FillGridValues()
-
-        AppState.EndSession()
+        Try
+            SetupGrid()
+            FillGridValues()
+        Finally
+            AppState.EndSession()
+        End Try
         Return True
 
     End Function
@@ -143,15 +145,17 @@ _l_Err:
 
         AppState.BeginSession()
 
-        With frmDtmfTbl.dgvDtmfTbl_0
-            For i = 0 To 15
-                ' Row i shows field 8 + i, so row 0 is field 8 and row 15 is field 23.
-                ' BeginCellEdit uses the same offset.
-                .Item(0, i).Value = DtmfLabels.GetField(8 + i)
-            Next i
-        End With
-
-        AppState.EndSession()
+        Try
+            With frmDtmfTbl.dgvDtmfTbl_0
+                For i = 0 To 15
+                    ' Row i shows field 8 + i, so row 0 is field 8 and row 15 is field 23.
+                    ' BeginCellEdit uses the same offset.
+                    .Item(0, i).Value = DtmfLabels.GetField(8 + i)
+                Next i
+            End With
+        Finally
+            AppState.EndSession()
+        End Try
 
         Return True
 
@@ -175,8 +179,8 @@ _l_Err:
         LastColumn = iCol
         LastRow = iRow
 
+        frmDtmfTbl.dgvDtmfTbl_0.Rows(LastRow).DefaultCellStyle.BackColor = Color.FromArgb(255, 146, 192, 243)
         If HighlightedRow <> LastRow Then
-            frmDtmfTbl.dgvDtmfTbl_0.Rows(LastRow).DefaultCellStyle.BackColor = Color.FromArgb(255, 146, 192, 243)
             HighlightedRow = LastRow
         End If
 
