@@ -30,6 +30,7 @@ DmrDtmfTblInitOp_EXIT:
 
     Function LoadTable() As Boolean
         MultiMainModule.IncrementOptionMask()
+        Try
 
         ' Columns and rows are cleared and rebuilt on every load, including refreshes.
         ConfigureTableGrid()
@@ -37,7 +38,9 @@ DmrDtmfTblInitOp_EXIT:
         ' Sets the height on rows that already exist. RowTemplate only affects rows added later.
         ApplyRowHeight(frmDmrDtmfTbl.dgvDmrDtmfTbl_0)
 
+        Finally
         MultiMainModule.DecrementOptionMask()
+        End Try
         LoadTable = True
     End Function
 
@@ -104,6 +107,7 @@ DmrDtmfTblInitOp_EXIT:
 
     Function FillTableCodes() As Boolean
         MultiMainModule.IncrementOptionMask()
+        Try
 
         Dim i As Integer
         For i = 0 To (16 - 1)
@@ -111,7 +115,9 @@ DmrDtmfTblInitOp_EXIT:
             frmDmrDtmfTbl.dgvDmrDtmfTbl_0.Item(0, i).Value = DtmfEncPage.ReadDtmfEntry(DtmfEncPage.DMR_DTMF_LIST_FIR + i)
         Next i
 
+        Finally
         MultiMainModule.DecrementOptionMask()
+        End Try
         FillTableCodes = True
     End Function
 
