@@ -32,7 +32,7 @@ Module FirmwareUpdater
 
         ''获取目录下指定后缀名的文件
         FindMatchingFiles(FirmwareFolder, ".93LCQ")
-        If MatchedFiles.Count >= 1 Then
+        If MatchedFiles.Count >= 1 AndAlso MatchedFiles(0) <> "" Then
             fileExists = System.IO.File.Exists(DeviceId.UpgradeListFile)
             If fileExists = True Then
                 Dim tailLines As String()
@@ -74,7 +74,7 @@ Module FirmwareUpdater
                             If keepTail = True Then
                                 tailLines(tailCount) = lines(i)
                                 tailCount = tailCount + 1
-                            Else
+                            ElseIf clearOld = True Then
                                 ''删除附件
                                 clearOld = False
                                 ' The first end line after that starts the tail. It and every
@@ -104,6 +104,7 @@ Module FirmwareUpdater
                     End Select
                 Next
 
+                If insertIndex = 0 Then GoTo L0
                 ReDim Preserve lines(0 To insertIndex - 1)
                 ' The new layout is the lines up to the path line, then four lines per image, then
                 ' the tail.
