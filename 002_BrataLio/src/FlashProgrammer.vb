@@ -367,8 +367,9 @@ err_:
             ' Both modes are restored to 1 after the write, whatever WriteFlash returned.
             DeviceInfo.SetFlashWriteMode(1)
             DeviceInfo.SetSramWriteMode(1)
-            ' Success is reported from whether the radio answers a fresh connect after the write.
-            bResult = DeviceInfo.ConnectRadio(3)
+            ' Success is reported only when WriteFlash succeeded and the radio answers a fresh
+            ' connect after the write.
+            bResult = DeviceInfo.ConnectRadio(3) AndAlso bResult
             If bResult = True Then
                 SoftAdjModule.LogToListOne("写入FLASH:成功!")
                 SoftAdjModule.SetStatusText(StringTable.Texts(76))
@@ -674,7 +675,7 @@ err_:
 
             DeviceInfo.SetFlashWriteMode(1)
             DeviceInfo.SetSramWriteMode(1)
-            bResult = DeviceInfo.ConnectRadio(3)
+            bResult = DeviceInfo.ConnectRadio(3) AndAlso bResult
             If bResult = True Then
                 SoftAdjModule.LogToListOne("写入FLASH:成功!")
                 SoftAdjModule.SetStatusText(StringTable.Texts(76))
@@ -814,10 +815,10 @@ err_:
 
     ''' <summary>
     ''' Reads the radio's type bytes and points the combo boxes at the matching entries. Returns the
-    ''' result of the flash read. The write paths abort when it is False.
+    ''' result of the flash read, or True when no read applies. The write paths abort when it is False.
     ''' </summary>
     Public Function SyncSmConfigSelection() As Boolean
-        Dim bReadOEMFlag As Boolean
+        Dim bReadOEMFlag As Boolean = True
         Dim i As Integer
 
         If ChannelParameters.ModelCode = "LYCG003" And ChannelParameters.ConfigFieldBk = 0 Then
