@@ -116,6 +116,7 @@ tagError:
         ' The device uses board 0, the given primary address and secondary address 0. GpibDevice
         ' is replaced before the identity query, so after a failed query it still refers to the
         ' new address.
+        If GpibDevice IsNot Nothing Then GpibDevice.Dispose()
         GpibDevice = New NationalInstruments.NI4882.Device(0, bytMainAddr, 0)
         strCodeFlag = "Err No: 0 - 1"
 
@@ -711,7 +712,7 @@ tagError:
         CommandTable(CODE_ENT_TX, 1, 2) = SWI_STATUS_TIME
 
         '43-8
-        CommandTable(CODE_ENT_DUPLEX, 0, 0) = "1"
+        CommandTable(CODE_ENT_DUPLEX, 0, 0) = "2"
 
         CommandTable(CODE_ENT_DUPLEX, 1, 0) = "TX_DEV_CODE"
         CommandTable(CODE_ENT_DUPLEX, 1, 1) = "DISP DUPLEX"
@@ -826,6 +827,8 @@ tagError:
                     Call LogStatus("发送: " & My.Forms.frmGpib.txtGpib_2.Text)
                     bRet = WriteCommand()
                     If bRet = False Then
+                        ' The screen is unknown after a failed write, so the next switch is sent.
+                        DisplayMode = -1
                         Exit For
                     End If
 
@@ -833,6 +836,8 @@ tagError:
                     ' The delay always runs after a sent command, giving the instrument time to
                     ' act before the next step.
                     Call RadioMain.DelayMilliseconds(CInt(CommandTable(iComArr, i, 2)), 1)
+                Else
+                    bRet = True
                 End If
             ElseIf CommandTable(iComArr, i, 0) = "RX" Then '接收设备的数据
                 ' WriteAndRead first sends whatever txtGpib_3 holds, then reads. That box was
@@ -863,9 +868,9 @@ tagError:
                 End If
             End If
         Next
-        ' The result is that of the last write or read actually performed. A sequence with zero
-        ' steps, or whose only steps are skipped screen switches, returns False. For example,
-        ' RunRxEntryTest returns False when DisplayMode is already 0.
+        ' The result is that of the last write or read performed, or True for a skipped screen
+        ' switch. A sequence with zero steps returns False. For example, RunRxEntryTest returns
+        ' True when DisplayMode is already 0.
         Return bRet
 tagError:
         MsgBox("240801-113501", vbOKOnly Or vbCritical, StringTable.Texts(70))
