@@ -585,9 +585,9 @@ Label_Err:
         TmStr = TmStr & "5;"
         ' Offsets 12 to 15 hold the first and last byte of the account field and of the
         ' password field. They are computed relative to the record, then shifted by 17 to
-        ' block offsets below. 41 = 19 prefix bytes + 14 bytes of a 7-character IP field + 8
-        ' separator bytes.
-        SoftAdjModule.FlashImage(k + 12) = 41
+        ' block offsets below. The account starts after 19 prefix bytes, the IP field (2 bytes
+        ' per character, or 14 bytes for the placeholder) and 8 separator bytes.
+        SoftAdjModule.FlashImage(k + 12) = IIf(bOK, 27 + (Len(sourceText) \ 2), 41)
         If Len(strAccount) <> 0 Then
             ' The last byte is inclusive: 2 bytes per character, minus 1. An empty field gets
             ' an end equal to its start.
