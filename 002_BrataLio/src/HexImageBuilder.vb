@@ -103,7 +103,7 @@ Label_ErrSub:
         Dim bAppByte(16 - 1) As Byte
 
         ' Reread on every build so INI edits apply without a restart.
-        LoadConfig()
+        If Not LoadConfig() Then Return False
 
         For i4 = 0 To (ImageBuffer.Count - 1)
             ' Bytes no HEX record covers stay &HFF, the erased-flash value.
@@ -115,7 +115,7 @@ Label_ErrSub:
                 Exit For
             Else
                 ' Files load in list order; a later file overwrites bytes at the same addresses.
-                LoadHexFile(Application.StartupPath & "\" & HexFileNames(i4))
+                If Not LoadHexFile(Application.StartupPath & "\" & HexFileNames(i4)) Then Return False
 
             End If
         Next i4
@@ -142,10 +142,9 @@ Label_ErrSub:
             strVerInfoByBinName = SoftAdjModule.FormatCompileTime(ImageBuffer(131062))                                     ' APP-Date(8位)
             Dim strBinTmp As String = RadioMain.ToHexByte(ImageBuffer(5112)) & RadioMain.ToHexByte(ImageBuffer(5111))
             strAppNameByBinName = RadioMain.ToHexByte(ImageBuffer(131064)) & RadioMain.ToHexByte(ImageBuffer(131063))
-            ' Mid takes 4 characters starting at Len - 4: for "ABCDEFGH" it is "DEFG". A name
-            ' shorter than 5 characters makes Mid throw. A mismatch only warns and the build goes
-            ' on.
-            If strBinTmp <> strAppNameByBinName Or strAppNameByBinName <> Mid(XW16ProImageName, Len(XW16ProImageName) - 4, 4) Then
+            ' The last 4 characters of the name are compared: for "ABCDEFGH" it is "EFGH". A
+            ' mismatch only warns and the build goes on.
+            If strBinTmp <> strAppNameByBinName Or strAppNameByBinName <> Right(XW16ProImageName, 4) Then
                 MsgBox("IAP的UID与APP的UID不一样! 2024-12-20 16:33:53", vbCritical, StringTable.Texts(70))
             End If
             strIapNameByBinName = "-" & VersionDescription & "-"
@@ -194,9 +193,11 @@ Label_ErrSub:
             bByteCfg(i) = bNameByte(i4)
         Next i4
         ' Holds when the byte count equals Last - First + 1, e.g. First &H100, Last &H10B gives 12
-        ' bytes. A mismatch only warns and the file is still written.
+        ' bytes. A shorter name only warns; a longer one has overwritten the bytes after the
+        ' field, so no file is written.
         If i <> ImgNameAddrLast Then
             MsgBox("HexToBin镜像名称出现异常 2024-12-20 11:08:44", vbCritical, StringTable.Texts(70))
+            If i > ImgNameAddrLast Then Return False
         End If
 
         ' 写入固件编号
