@@ -92,7 +92,7 @@ AA:
 
         On Error GoTo AA
         '***
-        Call LoadConfig()
+        If Not LoadConfig() Then Return (False)
         '*
         For nL = 0 To ImageBuffer.Count - 1
             ' Bytes not covered by any HEX record stay &HFF.
@@ -163,6 +163,7 @@ AA:
         '***
         If Not (iCnt = ImageNameEndAddr) Then
             Call MsgBox("HexToBin镜像名称出现异常 2024-12-20 11:08:44", MsgBoxStyle.Critical, ResourceStrings._1119(70))
+            If iCnt > ImageNameEndAddr Then Return (False)
         End If
         '*
         iVal = Val(Mid(ImageName, 1, 3))
