@@ -278,6 +278,7 @@ EEE:
             Return False
         End If
 
+        LoadedConfigType = ""
         If (ChipType = "052") Then
             If (LoadedConfigType <> "052") Then
                 If My.Computer.FileSystem.FileExists(DefaultConfig052Path) Then
@@ -334,6 +335,7 @@ EEE:
 
         If YYY_Integer <> ImageNameEndAddr Then
             MsgBox("镜像名称出现异常 20240323_152605", MsgBoxStyle.Critical, StringTable.Texts(70))
+            If YYY_Integer > ImageNameEndAddr Then Return False
         End If
 
         strTempOldFolderPath = OutputDir & "旧版本\"
