@@ -216,7 +216,7 @@ lblError:
             ' be &HE3 or &HE5.
             If (arrbytSrc.Count > 60416) Then
                 MsgBox(strBinFilePath & " APP的Bin文件长度有误! 2024316_170108", MsgBoxStyle.Critical, StringTable.Texts(70))
-            ElseIf ((arrbytSrc(&HEB1C) <> &HE3) And (arrbytSrc(&HEB1C) <> &HE5)) Then
+            ElseIf (arrbytSrc.Count <= &HEB1C OrElse ((arrbytSrc(&HEB1C) <> &HE3) And (arrbytSrc(&HEB1C) <> &HE5))) Then
                 MsgBox(strBinFilePath & " APP的Bin文件的芯片型号不对! 20240318_065812", MsgBoxStyle.Critical, StringTable.Texts(70))
             Else
                 For i = 0 To arrbytSrc.Count - 1
@@ -238,7 +238,7 @@ lblError:
             ' 5120 bytes is &H1400, the largest accepted IAP image; its chip byte is at &H13AC.
             If (arrbytSrc.Count > 5120) Then
                 MsgBox(strBinIapFilePath & " IAP的Bin文件长度有误! 2024316_165637", MsgBoxStyle.Critical, StringTable.Texts(70))
-            ElseIf ((arrbytSrc(&H13AC) <> &HE3) And (arrbytSrc(&H13AC) <> &HE5)) Then
+            ElseIf (arrbytSrc.Count <= &H13AC OrElse ((arrbytSrc(&H13AC) <> &HE3) And (arrbytSrc(&H13AC) <> &HE5))) Then
                 MsgBox(strBinIapFilePath & " IAP的Bin文件的芯片型号不对! 20240318_075812", MsgBoxStyle.Critical, StringTable.Texts(70))
             Else
                 ' 将其中有效的程序放到IAP缓冲区中
@@ -372,6 +372,7 @@ lblError:
 
                         If (System.IO.File.Exists(strFilePath) = False) Then   ' 没有这个文件
                             bDefFileReady = False
+                            bNewFileReady = False
                         Else
                             bDefFileReady = True
                         End If
@@ -1236,40 +1237,40 @@ lblError:
                     ' Key codes sit from ConfigFieldN + 128: short then long for Sk4 to Sk8 at +0
                     ' to +9, then power-on short and long at +10 and +11. Only visible rows are
                     ' filled.
-                    frmAdj4816.cboAdj4819_AdKeySk4Short.SelectedIndex = FindKeyCodeIndex(False, SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + 128 + 0))
+                    frmAdj4816.cboAdj4819_AdKeySk4Short.SelectedIndex = ToComboIndex(FindKeyCodeIndex(False, SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + 128 + 0)))
                 End If
                 If (frmAdj4816.cboAdj4819_AdKeySk4Long.Visible = True) Then
-                    frmAdj4816.cboAdj4819_AdKeySk4Long.SelectedIndex = FindKeyCodeIndex(False, SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + 128 + 1))
+                    frmAdj4816.cboAdj4819_AdKeySk4Long.SelectedIndex = ToComboIndex(FindKeyCodeIndex(False, SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + 128 + 1)))
                 End If
                 If (frmAdj4816.lblAdj4819_AdKeySk5Short.Visible = True) Then
-                    frmAdj4816.cboAdj4819_AdKeySk5Short.SelectedIndex = FindKeyCodeIndex(False, SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + 128 + 2))
+                    frmAdj4816.cboAdj4819_AdKeySk5Short.SelectedIndex = ToComboIndex(FindKeyCodeIndex(False, SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + 128 + 2)))
                 End If
                 If (frmAdj4816.cboAdj4819_AdKeySk5Long.Visible = True) Then
-                    frmAdj4816.cboAdj4819_AdKeySk5Long.SelectedIndex = FindKeyCodeIndex(False, SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + 128 + 3))
+                    frmAdj4816.cboAdj4819_AdKeySk5Long.SelectedIndex = ToComboIndex(FindKeyCodeIndex(False, SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + 128 + 3)))
                 End If
                 If (frmAdj4816.lblAdj4819_AdKeySk6Short.Visible = True) Then
-                    frmAdj4816.cboAdj4819_AdKeySk6Short.SelectedIndex = FindKeyCodeIndex(False, SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + 128 + 4))
+                    frmAdj4816.cboAdj4819_AdKeySk6Short.SelectedIndex = ToComboIndex(FindKeyCodeIndex(False, SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + 128 + 4)))
                 End If
                 If (frmAdj4816.cboAdj4819_AdKeySk6Long.Visible = True) Then
-                    frmAdj4816.cboAdj4819_AdKeySk6Long.SelectedIndex = FindKeyCodeIndex(False, SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + 128 + 5))
+                    frmAdj4816.cboAdj4819_AdKeySk6Long.SelectedIndex = ToComboIndex(FindKeyCodeIndex(False, SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + 128 + 5)))
                 End If
                 If (frmAdj4816.lblAdj4819_AdKeySk7Short.Visible = True) Then
-                    frmAdj4816.cboAdj4819_AdKeySk7Short.SelectedIndex = FindKeyCodeIndex(False, SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + 128 + 6))
+                    frmAdj4816.cboAdj4819_AdKeySk7Short.SelectedIndex = ToComboIndex(FindKeyCodeIndex(False, SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + 128 + 6)))
                 End If
                 If (frmAdj4816.cboAdj4819_AdKeySk7Long.Visible = True) Then
-                    frmAdj4816.cboAdj4819_AdKeySk7Long.SelectedIndex = FindKeyCodeIndex(False, SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + 128 + 7))
+                    frmAdj4816.cboAdj4819_AdKeySk7Long.SelectedIndex = ToComboIndex(FindKeyCodeIndex(False, SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + 128 + 7)))
                 End If
                 If (frmAdj4816.lblAdj4819_AdKeySk8Short.Visible = True) Then
-                    frmAdj4816.cboAdj4819_AdKeySk8Short.SelectedIndex = FindKeyCodeIndex(False, SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + 128 + 8))
+                    frmAdj4816.cboAdj4819_AdKeySk8Short.SelectedIndex = ToComboIndex(FindKeyCodeIndex(False, SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + 128 + 8)))
                 End If
                 If (frmAdj4816.cboAdj4819_AdKeySk8Long.Visible = True) Then
-                    frmAdj4816.cboAdj4819_AdKeySk8Long.SelectedIndex = FindKeyCodeIndex(False, SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + 128 + 9))
+                    frmAdj4816.cboAdj4819_AdKeySk8Long.SelectedIndex = ToComboIndex(FindKeyCodeIndex(False, SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + 128 + 9)))
                 End If
                 If (frmAdj4816.cboAdj4819_AdKeyPwrOnShort.Visible = True) Then
-                    frmAdj4816.cboAdj4819_AdKeyPwrOnShort.SelectedIndex = FindKeyCodeIndex(False, SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + 128 + 10))
+                    frmAdj4816.cboAdj4819_AdKeyPwrOnShort.SelectedIndex = ToComboIndex(FindKeyCodeIndex(False, SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + 128 + 10)))
                 End If
                 If (frmAdj4816.cboAdj4819_AdKeyPwrOnLong.Visible = True) Then
-                    frmAdj4816.cboAdj4819_AdKeyPwrOnLong.SelectedIndex = FindKeyCodeIndex(False, SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + 128 + 11))
+                    frmAdj4816.cboAdj4819_AdKeyPwrOnLong.SelectedIndex = ToComboIndex(FindKeyCodeIndex(False, SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + 128 + 11)))
                 End If
 
 
@@ -1306,6 +1307,16 @@ lblError:
             Next
         End If
         Return (255)
+    End Function
+
+    ''' <summary>
+    ''' 将未找到的序号(255)转换为不选择(-1)
+    ''' </summary>
+    Private Function ToComboIndex(ByVal iIndex As Integer) As Integer
+        If (iIndex = 255) Then
+            Return (-1)
+        End If
+        Return (iIndex)
     End Function
 
 
@@ -1677,10 +1688,10 @@ lblError:
                         AndAlso SoftAdjModule.LoadFileIntoBuffer(strDir30 & strDefVoltCut100Path_30) _
                         AndAlso IsNewerVersion(SoftAdjModule.FlashVerifyImage(ChannelParameters.ConfigFieldE + 3) _
                                 , SoftAdjModule.FlashVerifyImage(ChannelParameters.ConfigFieldE + 4) _
-                                , SoftAdjModule.FlashVerifyImage(ChannelParameters.ConfigFieldE - 1) _
+                                , SoftAdjModule.FlashVerifyImage(ChannelParameters.ConfigFieldE - 4) _
                                 , arrbytVoltCut(ChannelParameters.ConfigFieldE + 3) _
                                 , arrbytVoltCut(ChannelParameters.ConfigFieldE + 4) _
-                                , arrbytVoltCut(ChannelParameters.ConfigFieldE - 1))) Then
+                                , arrbytVoltCut(ChannelParameters.ConfigFieldE - 4))) Then
 
                         ' Copies &H20000 bytes (128 KiB), so BufferLimit and FlashVerifyImage must
                         ' both be at least that long.
