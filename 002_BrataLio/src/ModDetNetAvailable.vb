@@ -23,9 +23,10 @@ Module modDetNetAvailable
             Dim dtChinaNet As Boolean
             Dim dtAvailable As Boolean
             Dim dtPing As New Ping()
+            Dim bSecondTried As Boolean
 
-            ' Ping.Send throws when a host cannot be resolved; the jump skips the update, leaving
-            ' gbNetworkAvailable unchanged.
+            ' Ping.Send throws when a host cannot be resolved; a throw on the first host goes on to
+            ' the second, and a throw on the second sets gbNetworkAvailable to False.
             On Error GoTo Network_Check_Branch
 
             dtChinaNet = False
@@ -35,8 +36,10 @@ Module modDetNetAvailable
                 dtChinaNet = True
             End If
 
+Second_Host_Branch:
             ' Second host is tried only after the first fails.
             If dtChinaNet = False Then
+                bSecondTried = True
                 If dtPing.Send("www.google.com").Status = IPStatus.Success Then
                     dtAvailable = True
                 End If
@@ -48,6 +51,11 @@ Module modDetNetAvailable
                 gbNetworkAvailable = True
             End If
 Network_Check_Branch:
+            If Err.Number <> 0 And bSecondTried = False Then Resume Second_Host_Branch
+            If Err.Number <> 0 Then
+                gbNetworkAvailable = False
+            End If
+            dtPing.Dispose()
         End Sub
 
 
