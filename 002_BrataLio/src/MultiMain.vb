@@ -1571,6 +1571,7 @@ ExitFunction:
 
 
 ExitFunction:
+        frmMultiMain.tvMultiMain.EndUpdate()
         DecrementOptMask()
         ErrorHint.ShowErrorHint("modMultiMain->MultiMainInitTreeView")
         Return False
@@ -1668,6 +1669,7 @@ ExitFunction:
         Return True
 
 ExitFunction:
+        frmMultiMain.tvMultiMain.EndUpdate()
         DecrementOptMask()
         ErrorHint.ShowErrorHint("modMultiMain->MultiMainTvShowCh")
         Return False
