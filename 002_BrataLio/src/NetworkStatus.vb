@@ -18,15 +18,21 @@ Module NetworkStatus
      Dim secondHostReached As Boolean
       firstHostReached = False
       secondHostReached = False
-      ' A ping that throws leaves IsOnline at its previous value.
+      ' A ping that throws counts as a failed attempt.
+      Try
       If pinger.Send("www.baidu.com").Status = IPStatus.Success Then
         firstHostReached = True
        End If
+      Catch ex As PingException
+      End Try
       If Not firstHostReached Then
        ' The second host is tried only when the first fails.
+       Try
        If pinger.Send("www.google.com").Status = IPStatus.Success Then
           secondHostReached = True
        End If
+       Catch ex As PingException
+       End Try
      End If
       If firstHostReached = False And secondHostReached = False Then
            IsOnline = False
