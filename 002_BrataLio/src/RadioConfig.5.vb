@@ -78,7 +78,7 @@ Partial Module RadioConfig
                     ' And &HF0 keeps the high nibble only, so &H10 matches every version from &H10
                     ' to &H1F.
                     If VersionCheck.ModelId = 113 And (VersionCheck.ReadCalvelinVersion And &HF0) = &H10 Then
-                        frmChannel.dgvChInfo.Columns(i).Width = 0
+                        frmChannel.dgvChInfo.Columns(i).Visible = False
                     Else
                         If DelayUtil.DataGridViewWidthSet <= 16 Then
                             frmChannel.dgvChInfo.Columns(i).Width = 115
