@@ -167,6 +167,9 @@ Partial Module RadioConfig
                     If DelayUtil.CellValues(iRow, iCol) = "10" Then frmChannel.dgvChInfo(iCol, iRow).Value = "10"
                     If DelayUtil.CellValues(iRow, iCol) = "11" Then frmChannel.dgvChInfo(iCol, iRow).Value = "11"
                     If DelayUtil.CellValues(iRow, iCol) = "12" Then frmChannel.dgvChInfo(iCol, iRow).Value = ResourceStrings.Items(1487)
+                    If DelayUtil.CellValues(iRow, iCol) = "13" Then frmChannel.dgvChInfo(iCol, iRow).Value = "13"
+                    If DelayUtil.CellValues(iRow, iCol) = "14" Then frmChannel.dgvChInfo(iCol, iRow).Value = "14"
+                    If DelayUtil.CellValues(iRow, iCol) = "15" Then frmChannel.dgvChInfo(iCol, iRow).Value = "15"
                 Else
                     btTmp = RadioMemory.Data(iRow * RecordStride + CHANNEL_GROUP_CH_CNT_14 + iTmp)
                     If (btTmp And &H2) = 0 Then
