@@ -229,7 +229,7 @@ Partial Module RadioConfigWriter
 
             frmSmConfig.lblSmConfig_49.Text = ResourceStrings.Texts(1836)
 
-            frmSmConfig.lblSmConfig_50.Text = ResourceStrings.Texts(1837) & "可去掉的,温度采用165"
+            frmSmConfig.lblSmConfig_50.Text = ResourceStrings.Texts(1837)
 
             frmSmConfig.lblSmConfig_51.Text = ResourceStrings.Texts(1838)
             frmSmConfig.lblSmConfig_52.Text = ResourceStrings.Texts(1839)
