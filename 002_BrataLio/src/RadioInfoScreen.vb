@@ -957,6 +957,9 @@ InitializeRadioInfo_Error:
                     ' is stored plus 80, then the low byte. U+4E2D is written as &H9E &H2D. Only
                     ' characters from U+4E00 to U+9FA5 read back unchanged through
                     ' ReadBufferString.
+                    If bytTmp(1) + 80 > &HFF Then
+                        Exit For
+                    End If
                     SoftAdjModule.FlashImage(iAddr) = bytTmp(1) + 80
                     SoftAdjModule.FlashImage(iAddr + 1) = bytTmp(0)
                     iAddr += 2
@@ -1720,9 +1723,9 @@ ClearChannelData_Error:
             ' digits of iOneTime.
             iOneTime = Val("&H" & strFre4 & strFre3 & strFre2 & strFre1)
             iProDat(0) = iOneTime And &HFF
-            iProDat(1) = (iOneTime / &H100) And &HFF
-            iProDat(2) = (iOneTime / &H10000) And &HFF
-            iProDat(3) = (iOneTime / &H1000000) And &HFF
+            iProDat(1) = (iOneTime >> 8) And &HFF
+            iProDat(2) = (iOneTime >> 16) And &HFF
+            iProDat(3) = (iOneTime >> 24) And &HFF
 
             ' The seed for TextCodec comes from a CRC of this channel's row bytes +0..+3. The
             ' stored special code therefore depends on what those four bytes hold at the time of
