@@ -372,11 +372,12 @@ Module RadioMain
             strFile = testDlg.FileNames
             ' Keeps only the first selected name.
             ReDim Preserve strFile(0)
-            CurrentFilePaths(0) = strFile(0)
-            Call LoadImageFile(CurrentFilePaths(0)) '打开文件
-            Call PrepareRadioSession()
-            StatusBarPathText = CurrentFilePaths(0) & "    "
-            frmMain.tstatusFilePath.Text = StringTable.Texts(43) & CurrentFilePaths(0) & "    "
+            If LoadImageFile(strFile(0)) Then '打开文件
+                CurrentFilePaths(0) = strFile(0)
+                Call PrepareRadioSession()
+                StatusBarPathText = CurrentFilePaths(0) & "    "
+                frmMain.tstatusFilePath.Text = StringTable.Texts(43) & CurrentFilePaths(0) & "    "
+            End If
         End If
         testDlg.Dispose()
         OpenImageFileDialog = True
