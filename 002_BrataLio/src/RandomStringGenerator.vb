@@ -1,4 +1,6 @@
 Module RandomStringGenerator
+    Private ReadOnly sharedRand As New Random()
+
     Public Function RandomString(iStringLen As Integer) As String
         Dim strSource As String
         Dim result As System.Text.StringBuilder
@@ -10,12 +12,14 @@ Module RandomStringGenerator
         strSource = "ABCDEFGHIJKLMNOPQRSTUVWXYZabcdefghijklmnopqrstuvwxyz0123456789!#$%&'()*+,-./:;<=>?@[\]^_`{|}~"
         result = New System.Text.StringBuilder()
         sa = iStringLen
-        rand = New Random()
+        rand = sharedRand
 
         For sb = 1 To sa
             ' Next's upper bound is exclusive, so each of the 93 characters can be picked; space
             ' and double quote are not in the set. A length of zero or less returns "".
-            iVal = rand.Next(0, strSource.Length)
+            SyncLock rand
+                iVal = rand.Next(0, strSource.Length)
+            End SyncLock
             result.Append(strSource(iVal))
         Next
 
