@@ -43,12 +43,14 @@ ScaninitOpErr:
             frmScan.cboScan_13.SelectedIndex = RadioMemory.MemoryImage(RadioConfig.AlertToneIndex + CtrIdx)
         Else
             CtrIdx = 184
-            ' MenuItemNames(0) is the item count here, so valid indices are 0 to count - 1. For
-            ' example, "4" allows 0..3. CInt throws if the entry is not numeric.
-            If (RadioMemory.MemoryImage(RadioConfig.AlertToneIndex + CtrIdx) >= CInt(RadioConfig.MenuItemNames(0))) Then
+            ' Valid indices are 0 to the number of items actually added - 1, which can be fewer
+            ' than the count in MenuItemNames(0). For example, 4 items allow 0..3.
+            If (RadioMemory.MemoryImage(RadioConfig.AlertToneIndex + CtrIdx) >= frmScan.cboScan_13.Items.Count) Then
                 RadioMemory.MemoryImage(RadioConfig.AlertToneIndex + CtrIdx) = 0
             End If
-            frmScan.cboScan_13.SelectedIndex = RadioMemory.MemoryImage(RadioConfig.AlertToneIndex + CtrIdx)
+            If (frmScan.cboScan_13.Items.Count > 0) Then
+                frmScan.cboScan_13.SelectedIndex = RadioMemory.MemoryImage(RadioConfig.AlertToneIndex + CtrIdx)
+            End If
         End If
         ' This combo has three items, so any value above 2 is reset to 0.
         CtrIdx = 67
