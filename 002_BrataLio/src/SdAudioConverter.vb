@@ -223,12 +223,12 @@ Friend Module SdAudioConverter
                     For nib As Integer = 0 To 1
                         Dim code As Integer = If(nib = 0, (buf(i) And &HF), ((buf(i) >> 4) And &HF))
                         Dim st = ImaStep(idx)
-                        ' The delta is step/8 plus step, step/2 and step/4 for code bits 0, 1 and
-                        ' 2. For example, with step 7 and code 5, d = 0 + 7 + 1 = 8.
+                        ' The delta is step/8 plus step/4, step/2 and step for code bits 0, 1 and
+                        ' 2. For example, with step 7 and code 5, d = 0 + 1 + 7 = 8.
                         Dim d As Integer = st \ 8
-                        If (code And 1) <> 0 Then d += st
+                        If (code And 1) <> 0 Then d += st \ 4
                         If (code And 2) <> 0 Then d += st \ 2
-                        If (code And 4) <> 0 Then d += st \ 4
+                        If (code And 4) <> 0 Then d += st
                         If (code And 8) <> 0 Then pred -= d Else pred += d
                         ' The prediction is clamped to the 16-bit range so that CShort cannot
                         ' overflow.
@@ -303,7 +303,7 @@ Friend Module SdAudioConverter
                 t += 50
                 If sp.BytesToRead > 0 Then
                     got += sp.Read(buf, got, Math.Min(sp.BytesToRead, buf.Length - got))
-                    If got >= 5 Then Exit Do
+                    If got >= If(cmd = PC_CMD_RDSTATUS, 12, 5) Then Exit Do
                 End If
             Loop
             If got < 5 Then Return False
