@@ -37,27 +37,30 @@ LblInitErr: ' Error Handler
     Function LoadDecodeSettings() As Boolean
 
         MultiMain.IncrementOptMask()
+        Try
 
         frmSelCallDec.txtSelCallDec_0.Text = SelCallHelpers.GetSelCallHex(SelCallHelpers.SELCALL_ID)
         frmSelCallDec.txtSelCallDec_1.Text = SelCallHelpers.GetSelCallHex(SelCallHelpers.SELCALL_STUN)
 
         frmSelCallDec.txtSelCallDec_2.Text = SelCallHelpers.GetSelCallHex(SelCallHelpers.SELCALL_ACTIVE)
-        ' Values above &H10 are reset to 0 and written back into FlashImage, so the image keeps
+        ' Values above &HF are reset to 0 and written back into FlashImage, so the image keeps
         ' the corrected value.
-        If SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &H1E5) > &H10 Then SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &H1E5) = &H0
+        If SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &H1E5) > &HF Then SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &H1E5) = &H0
         frmSelCallDec.cboSelCallDec_0.SelectedIndex = SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &H1E5)
         ' Values above 250 are clamped to 250, which is the last item ("250") of cboSelCallDec_1.
         If SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &H1E4) > &HFA Then SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &H1E4) = &HFA
         frmSelCallDec.cboSelCallDec_1.SelectedIndex = SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &H1E4)
 
-        If SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &H1E6) > &H10 Then SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &H1E6) = &H0
+        If SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &H1E6) > &HF Then SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &H1E6) = &H0
         frmSelCallDec.cboSelCallDec_3.SelectedIndex = SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &H1E6)
 
         ' Only 0 and 1 are kept, matching the two items of cboSelCallDec_4.
         If SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &H1E7) > &H1 Then SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &H1E7) = &H0
         frmSelCallDec.cboSelCallDec_4.SelectedIndex = SoftAdjModule.FlashImage(ChannelParameters.ConfigFieldN + &H1E7)
 
+        Finally
         MultiMain.DecrementOptMask()
+        End Try
 
         Return (True)
 
