@@ -74,6 +74,7 @@ ErrorHandler:
     Public Function SetupGrid() As Boolean
         frmSelCallTbl.dgvSelCallTbl_0.Columns.Clear()                                        ' Initialize select call table
         frmSelCallTbl.dgvSelCallTbl_0.Rows.Clear()
+        HighlightedRow = -1                                                            ' no row painted yet
         frmSelCallTbl.dgvSelCallTbl_0.AllowUserToAddRows = False                       ' disable the last blank row
         frmSelCallTbl.dgvSelCallTbl_0.AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.None
         frmSelCallTbl.dgvSelCallTbl_0.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None ' disable auto-sizing of columns
@@ -227,7 +228,8 @@ ErrorHandler:
             If IsNumeric(str) Then
                 ' The entry is converted to tenths of a hertz, and the Integer assignment rounds
                 ' away any further decimals. Example: "1000" becomes 10000.
-                iFre = str * 10
+                Dim dFre As Double = CDbl(str) * 10
+                If dFre > Integer.MaxValue Or dFre < Integer.MinValue Then iFre = 15870 Else iFre = dFre
             Else
                 iFre = 15870
             End If
