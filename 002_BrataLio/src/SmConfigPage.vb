@@ -410,8 +410,11 @@ L0:
         frmDmrSmCfg.cboDmrSmCfg_48.SelectedIndex = RadioMemory.Buffer(ConfigBaseOffset + 191)
 
         '语言切换
-        If RadioMemory.Buffer(ConfigBaseOffset + 35) >= frmDmrSmCfg.cboDmrSmCfg_54.Items.Count Then RadioMemory.Buffer(ConfigBaseOffset + 35) = 0
-        frmDmrSmCfg.cboDmrSmCfg_54.SelectedIndex = RadioMemory.Buffer(ConfigBaseOffset + 35)
+        If RadioMemory.Buffer(ConfigBaseOffset + 35) >= frmDmrSmCfg.cboDmrSmCfg_54.Items.Count Then
+            frmDmrSmCfg.cboDmrSmCfg_54.SelectedIndex = 0
+        Else
+            frmDmrSmCfg.cboDmrSmCfg_54.SelectedIndex = RadioMemory.Buffer(ConfigBaseOffset + 35)
+        End If
 
         '音量范围设置
         If RadioMemory.Buffer(ConfigBaseOffset + 225) >= frmDmrSmCfg.cboDmrSmCfg_55.Items.Count Then RadioMemory.Buffer(ConfigBaseOffset + 225) = 0
@@ -818,7 +821,7 @@ L0:
             frmDmrSmCfg.lblDmrSmCfg_47.Text = ResourceStrings.Entries(463)
             frmDmrSmCfg.lblDmrSmCfg_48.Text = ResourceStrings.Entries(464)
             frmDmrSmCfg.lblDmrSmCfg_49.Text = ResourceStrings.Entries(1836)
-            frmDmrSmCfg.lblDmrSmCfg_50.Text = ResourceStrings.Entries(1837) & "可去掉的,温度采用165"
+            frmDmrSmCfg.lblDmrSmCfg_50.Text = ResourceStrings.Entries(1837)
             frmDmrSmCfg.lblDmrSmCfg_51.Text = ResourceStrings.Entries(1838)
             frmDmrSmCfg.lblDmrSmCfg_52.Text = ResourceStrings.Entries(1839)
             frmDmrSmCfg.lblDmrSmCfg_53.Text = ResourceStrings.Entries(1170) 'AF
