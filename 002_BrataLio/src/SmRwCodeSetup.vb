@@ -47,8 +47,9 @@ errH:
         Dim PsdValue, Add As Integer
         Dim SoftAdjust As String
 
-        ' Paired with the decrement just before LoadCodeFields returns control.
+        ' Paired with the decrement in the Finally block below.
         MultiMainModule.IncrementOptionMask()
+        Try
 
         ' A stored index at or beyond the list length is reset to 0 in radio memory itself, not
         ' only on screen. This keeps the SelectedIndex assignment below in range.
@@ -408,7 +409,9 @@ errH:
         End If
 
         LoadCodeFields()
-        MultiMainModule.DecrementOptionMask()
+        Finally
+            MultiMainModule.DecrementOptionMask()
+        End Try
 
         LoadDealerConfig = True
     End Function
