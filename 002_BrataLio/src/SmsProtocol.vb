@@ -71,6 +71,7 @@ Module SmsProtocol
         CheckRowState = True
     End Function
     Public Function PrepareSecondary() As Boolean
+        Call MultiMain.IncrementOptMask()
         Call MultiMain.DecrementOptMask()
         PrepareSecondary = True
     End Function
