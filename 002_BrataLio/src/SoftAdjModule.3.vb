@@ -254,7 +254,7 @@ Partial Module SoftAdjModule
         Dim iStartAddr As Integer
 
         Dim sRows() As String
-        sRows = Split(My.Computer.FileSystem.ReadAllText(strFilePath), vbCrLf, -1, CompareMethod.Text)
+        sRows = Split(My.Computer.FileSystem.ReadAllText(strFilePath).Replace(vbCr, ""), vbLf, -1, CompareMethod.Text)
 
         ' When this is checked, bytes not covered by any data record hold random values instead of
         ' the previous image contents.
@@ -268,9 +268,10 @@ Partial Module SoftAdjModule
 
         i = 0
         iStartAddr = 0
-        ' Option Compare Text makes this match case-insensitive. The file must use CRLF line ends
-        ' and contain this end record; otherwise the loop runs past the last row and throws.
-        Do While sRows(i) <> ":00000001FF"
+        ' Option Compare Text makes this match case-insensitive. The loop ends at this end record or
+        ' after the last row; blank rows are skipped.
+        Do Until i >= sRows.Length OrElse sRows(i).Trim() = ":00000001FF"
+            If sRows(i).Trim() = "" Then i = i + 1 : Continue Do
             ' Mid is 1-based: characters 2-3 are the byte count, 4-7 the offset, 8-9 the record
             ' type, and data starts at 10. Record types other than 0 and 4 are ignored, and the
             ' record checksum is not read.
@@ -306,7 +307,7 @@ Partial Module SoftAdjModule
         saveFileDialog1.Filter = "bin(*.bin)|*.bin"
         saveFileDialog1.FilterIndex = 1
 
-        saveFileDialog1.InitialDirectory = System.IO.Path.GetDirectoryName(Environment.GetFolderPath(Environment.SpecialFolder.Desktop))
+        saveFileDialog1.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Desktop)
 
         If saveFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
             strFileNames = saveFileDialog1.FileNames
@@ -332,7 +333,10 @@ Partial Module SoftAdjModule
                 bytDat(i) = FlashImage(i)
             Next i
 
-            SaveDatToBin(bytDat, RadioMain.CurrentFilePaths(0))
+            If Not SaveDatToBin(bytDat, RadioMain.CurrentFilePaths(0)) Then
+                saveFileDialog1.Dispose()
+                Return False
+            End If
             RadioMain.StatusBarPathText = RadioMain.CurrentFilePaths(0) + "    "
 
             My.Forms.frmSoftAdj.lblSoftAdj_4.Text = StringTable.Texts(43) & RadioMain.CurrentFilePaths(0) + "    "
@@ -370,7 +374,10 @@ err_SaveDatToBin:
             ReDim Preserve strFileNames(0)
             RadioMain.CurrentFilePaths(0) = strFileNames(0)
 
-            SaveDatFile(FlashImage, RadioMain.CurrentFilePaths(0))
+            If Not SaveDatFile(FlashImage, RadioMain.CurrentFilePaths(0)) Then
+                sd1.Dispose()
+                Return False
+            End If
 
             RadioMain.StatusBarPathText = RadioMain.CurrentFilePaths(0) + "    "
             My.Forms.frmSoftAdj.lblSoftAdj_4.Text = StringTable.Texts(43) & RadioMain.CurrentFilePaths(0) + "    "
@@ -562,7 +569,7 @@ err_Handler:
             Dim iNumPos As Integer
             For i = 0 To byt文件数据.Length - 1
                 iNumPos = iStartAddr + i
-                If i < BufferLimit - ChannelParameters.ConfigFieldAh Then
+                If iNumPos < BufferLimit Then
                     FlashImage(iNumPos) = byt文件数据(i)
                 Else
                     ExtraImage(iNumPos) = byt文件数据(i)
