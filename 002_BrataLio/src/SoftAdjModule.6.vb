@@ -376,7 +376,7 @@ Partial Module SoftAdjModule
                             SetStatusText(StringTable.Texts(127) & PadLeftString(((iDoneBytes * 100) / iTotal), " ", 5) & " %")
                         End If
 
-                        If iNextAddr >= iEndAddr Then
+                        If iNextAddr > iEndAddr Then
                             iGroup = iGroup + 1
                             ' A row with both start and end equal to 0 ends the list.
                             ' AddressRanges therefore needs such a row after the last used range,
