@@ -244,7 +244,7 @@ Partial Module SoftAdjModule
                         sm = "Error: 007"
                         ' After the last page iStartAddr has passed iEndAddr, and the next row of
                         ' AddressRanges is taken.
-                        If iStartAddr >= iEndAddr Then
+                        If iStartAddr > iEndAddr Then
                             '
                             k = k + 1
 
@@ -446,7 +446,7 @@ Partial Module SoftAdjModule
 
                         '
                         sm = "Error: 007"
-                        If iStartAddr >= iEndAddr Then
+                        If iStartAddr > iEndAddr Then
                             '
                             k = k + 1
 
@@ -528,7 +528,7 @@ Partial Module SoftAdjModule
 
             sm = "Error: 012" '2021-04-12
 
-            If bShowComProgress Then
+            If bShowComProgress And bln Then
                 LogToListOne("写入FLASH:成功!")
                 SetStatusText(StringTable.Texts(76))
             End If
@@ -814,9 +814,9 @@ ErrHandle:
         Dim bln As Boolean
         Dim byt As Byte
 
+        Dim randObj As New Random(System.DateTime.UtcNow.Ticks Mod Integer.MaxValue)
         For i = iStartArr To iEndArr
             bln = True
-            Dim randObj As New Random(System.DateTime.UtcNow.Ticks Mod Integer.MaxValue)
 
             Do While bln
                 byt = randObj.Next(0, &H10000) Mod 256
