@@ -205,9 +205,16 @@ Partial Module SoftAdjModule
         ' gives (100000 + 65535) \ 65536 = 2 pages, and 524288 gives exactly 8. With a zero count
         ' no tabs are built and the selection step below is skipped.
         Dim FLASH_PAGE_CNT As Integer = (FLASH_MaxCnt + giFLASH_PAGE_BYTES - 1) \ giFLASH_PAGE_BYTES
-        ' Old pages are cleared first, so calling this again rebuilds the tabs instead of adding
-        ' to them.
+        ' Old pages are cleared and disposed first, so calling this again rebuilds the tabs instead
+        ' of adding to them.
+        Dim oldPages(frmSoftAdj.tblFlashDat_0.TabPages.Count - 1) As System.Windows.Forms.TabPage
+        For nOld As Integer = 0 To oldPages.Length - 1
+            oldPages(nOld) = frmSoftAdj.tblFlashDat_0.TabPages(nOld)
+        Next
         Call frmSoftAdj.tblFlashDat_0.TabPages.Clear()
+        For Each oldPage As System.Windows.Forms.TabPage In oldPages
+            oldPage.Dispose()
+        Next
 
         For nPageIdx = 0 To FLASH_PAGE_CNT - 1
             Dim dgvFlashDat = New System.Windows.Forms.DataGridView
