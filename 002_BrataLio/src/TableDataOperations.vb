@@ -71,10 +71,16 @@ TblDatOp_SetOpStatus_Error:
         '======================================================================
         '获取设置的各个参数值(总组数、组内字节数等等)
         Dim strDt_0 As Integer      '表<总组数> , 实际表的输入组数
-        ' CInt throws on non-numeric input, and nothing here catches it.
-        strDt_0 = CInt(frmTblDatOp.txtTblDatOp_0.Text)
+        ' Non-numeric input is reported and converting stops.
         Dim strDt_1 As Integer      '表<每组字节数> , 实际表的输入组数
-        strDt_1 = CInt(frmTblDatOp.txtTblDatOp_1.Text)
+        Try
+            strDt_0 = CInt(frmTblDatOp.txtTblDatOp_0.Text)
+            strDt_1 = CInt(frmTblDatOp.txtTblDatOp_1.Text)
+        Catch
+            MsgBox("组数或组内字节数输入不合法!")
+            ConvertTableText = False
+            Exit Function
+        End Try
         '======================================================================
         Dim dt_40(frmTblDatOp.txtTblDatOp_2.Lines.Length - 1) As Integer
 
