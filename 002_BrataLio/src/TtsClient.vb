@@ -254,11 +254,13 @@ Module TtsClient
             Exit Function
         End If
 
-        #Region "保存 ChipImage（失败忽略）"
+        #Region "保存 ChipImage（失败返回 False）"
         Try
-            ' Save errors are swallowed, so the call still returns True.
+            ' Save errors end the call with False.
             VoiceChipManager.SaveChipImage(Mid(strAnChip, 3, 4))
         Catch
+            RequestBatchTts = False
+            Exit Function
         End Try
         #End Region
 
