@@ -187,9 +187,9 @@ Err_Handle:
             Return False
         End Try
 
-        ' Example: 4097 bytes in 40 ms give 102425 B/s, 100.024 KB/s and 819400 bps. A 0 ms run
-        ' divides by zero and yields Infinity rather than an error.
-        Dim elapsedSeconds As Double = CDbl(elapsedMilliseconds) / CDbl(1000)
+        ' Example: 4097 bytes in 40 ms give 102425 B/s, 100.024 KB/s and 819400 bps. A run
+        ' shorter than one timer tick counts as one tick.
+        Dim elapsedSeconds As Double = Math.Max(watch.Elapsed.TotalSeconds, 1.0 / Stopwatch.Frequency)
         Dim bytesPerSecond As Double = CDbl(bytes) / elapsedSeconds
         Dim bytesPerSecondStr As String = String.Format("{0:F3}", bytesPerSecond)
 
@@ -241,10 +241,11 @@ Err_Handle:
 
         Try
             ' 创建一个ManagementObjectSearcher对象来查询所需信息
-            Dim searcher = New ManagementObjectSearcher("SELECT * FROM Win32_PnPEntity WHERE Description LIKE '%USB%'")
+            Using searcher = New ManagementObjectSearcher("SELECT * FROM Win32_PnPEntity WHERE Description LIKE '%USB%'")
 
             ' 遍历查询结果
-            For Each obj As ManagementObject In searcher.Get()
+            Using results As ManagementObjectCollection = searcher.Get()
+            For Each obj As ManagementObject In results
                 Dim deviceID As String
                 Dim description As String
                 deviceID = obj("DeviceID")?.ToString()
@@ -255,6 +256,8 @@ Err_Handle:
                     usbCdcDevices.Add(New Tuple(Of String, String, String)(deviceID, description, ""))
                 End If
             Next
+            End Using
+            End Using
         Catch ex As Exception
             ' 处理异常
             Console.WriteLine("An error occurred: 240810_105010" & ex.Message)
@@ -279,7 +282,7 @@ Err_Handle:
         ' WMI查询语句
         Dim query As String = "SELECT * FROM Win32_PnPEntity WHERE DeviceID LIKE '%" & strVid & "%" & strPid & "%'"
         ' The pattern requires the VID to appear before the PID in the DeviceID.
-        Dim searcher As New ManagementObjectSearcher(query)
+        Using searcher As New ManagementObjectSearcher(query)
 
         ' 正则表达式匹配COM端口号
         Dim comPortPattern As String = "COM(\d+)"
@@ -287,7 +290,8 @@ Err_Handle:
         Dim comPortList As New List(Of String)
 
         ' 循环查询结果并提取COM端口号
-        For Each obj As ManagementObject In searcher.Get()
+        Using results As ManagementObjectCollection = searcher.Get()
+        For Each obj As ManagementObject In results
             Dim deviceName As String = obj("Caption").ToString()
             Dim matches As MatchCollection = comPortRegex.Matches(deviceName)
 
@@ -297,7 +301,9 @@ Err_Handle:
                 comPortList.Add(portMatch.Groups(1).Value)
             Next
         Next
+        End Using
         Return comPortList
+        End Using
     End Function
 
 End Module
