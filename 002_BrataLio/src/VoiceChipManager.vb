@@ -757,11 +757,12 @@ HError:
                 Next
             End If
 
-            If ChipCount > 0 And iAnUpLoadCnt > 0 Then
-                StartTtsEngine(Mid(CurrentChipCode, Len(CurrentChipCode) - 6 + 1, 6))
+            Dim bStarted As Boolean = True
+            If ChipCount > 0 And iAnUpLoadCnt > 0 And Array.Exists(ActiveNames, Function(n) n <> "") Then
+                bStarted = StartTtsEngine(Mid(CurrentChipCode, Len(CurrentChipCode) - 6 + 1, 6))
             End If
 
-            QueueMark = iTmp0
+            If bStarted Then QueueMark = iTmp0
             SyncInProgress = False
         End If
 
@@ -996,7 +997,12 @@ HError:
 
         ttsProcess = New Process()
         ttsProcess.StartInfo = startInfo
-        ttsProcess.Start()
+        Try
+            ttsProcess.Start()
+        Catch ex As Exception
+            ttsProcess.Dispose()
+            Return False
+        End Try
         TtsRunning = True
 
         Try
@@ -1031,12 +1037,15 @@ HError:
 
         exitCheckTimer = New System.Timers.Timer()
         exitCheckTimer.Interval = 500
+        exitCheckTimer.SynchronizingObject = frmMultiMain
         AddHandler exitCheckTimer.Elapsed, Sub(sender As Object, e As System.Timers.ElapsedEventArgs)
-                                               If ttsProcess.HasExited Then
+                                               If exitCheckTimer.Enabled AndAlso ttsProcess.HasExited Then
                                                    exitCheckTimer.Stop()
                                                    DeleteTtsTempFiles()
                                                    ReadTtsOutput()
                                                    TtsRunning = False
+                                                   exitCheckTimer.Dispose()
+                                                   ttsProcess.Dispose()
                                                End If
                                            End Sub
         exitCheckTimer.Start()
