@@ -80,6 +80,14 @@ ErrorControl:
         Return False '错误返回
     End Function
 
+    Private Function IsHexCode(ByVal strText As String) As Boolean
+        If strText.Length <> 4 Then Return False
+        For Each c As Char In strText
+            If Not Uri.IsHexDigit(c) Then Return False
+        Next
+        Return True
+    End Function
+
     Function SplitWaveByName(ByVal strFilePath As String) As Boolean
         On Error GoTo ErrorControl
 
@@ -454,6 +462,7 @@ ErrorControl:
         Return True
 
 ErrorControl:
+        If frmPcCom.comCommun.IsOpen Then frmPcCom.comCommun.BaudRate = PcComModule.BaudRate : PcComModule.ClosePort()
         MsgBox("2023-07-12_09_45_4", MsgBoxStyle.Critical, StringTable.Texts(70))
         Return False
     End Function
@@ -718,7 +727,7 @@ ErrorControl:
     Function LoadLycVoicePack(ByVal strFilePath As String) As Boolean
         On Error GoTo ErrorControl
 
-        ReadVoicePackFile(strFilePath) '装载文件到10进制的Adpcm数据
+        If Not ReadVoicePackFile(strFilePath) Then Return False '装载文件到10进制的Adpcm数据
         Dim j, iAdpcms, iCanSavePosAddress As Integer
         Dim iAdpcmNum, iWeiZhiSize As Integer
         Dim strRemain1, strRemain2 As String
@@ -842,7 +851,7 @@ ErrorControl:
         On Error GoTo ErrorControl
         VoiceImage = My.Computer.FileSystem.ReadAllBytes(strFilePath)
 
-        CipherVoicePack(False)    '对adpcm数据进行加密或解密
+        If Not CipherVoicePack(False) Then Return False    '对adpcm数据进行加密或解密
 
         LogStatus("####打开语音片集成文件: " & strFilePath)
 
@@ -976,7 +985,7 @@ ErrorControl:
             For i = 0 To FirmwareUpdater.MatchedFiles.Count - 1
 
                 If FirmwareUpdater.MatchedFiles(i).Length >= 4 And
-                    (IsNumeric(Val("&H" & Mid(FirmwareUpdater.MatchedFiles(i), 1, 4))) Or IsNumeric(Val("&H" & Mid(FirmwareUpdater.MatchedFiles(i), 5, 4)))) Then
+                    (IsHexCode(Mid(FirmwareUpdater.MatchedFiles(i), 1, 4)) Or IsHexCode(Mid(FirmwareUpdater.MatchedFiles(i), 5, 4))) Then
 
                     AppendVoiceFileToPack(strDirPath & "\" & FirmwareUpdater.MatchedFiles(i))
                 End If
@@ -1087,7 +1096,7 @@ ErrorControl:
             strName = System.IO.Path.GetFileName(aDirStrings(i))
             ' Folder names need at least five characters with "_" as the fifth.
             If strName.Length > 4 And
-                IsNumeric(Val("&H" & Mid(strName, 1, 4))) And Mid(strName, 5, 1) = "_" Then
+                IsHexCode(Mid(strName, 1, 4)) And Mid(strName, 5, 1) = "_" Then
 
                 BuildVoicePackFromDir(aDirStrings(i), ".lyc", ".lya")
             End If
@@ -1107,7 +1116,7 @@ ErrorControl:
         For i = 0 To aDirStrings.Length - 1
             strName = System.IO.Path.GetFileName(aDirStrings(i))
             If strName.Length > 4 And
-                IsNumeric(Val("&H" & Mid(strName, 1, 4))) And Mid(strName, 5, 1) = "_" Then
+                IsHexCode(Mid(strName, 1, 4)) And Mid(strName, 5, 1) = "_" Then
 
                 ConvertVoiceFolderToAdpcm(aDirStrings(i) & "\")
             End If
@@ -1371,11 +1380,12 @@ ErrorControl:
         Dim i As Integer, l As Long, delta, k, valpred, stepsize As Integer
         Dim bytAdpcmCode, bytAdpcmByte, K2 As Byte, bufferstep As Boolean, index As Integer
         ' Two codes are read per byte, high nibble first, and each gives one 16-bit output sample
-        ' stored low byte first. That is 4 output bytes per input byte, so input beyond 16384
-        ' bytes would not fit DecodedPcmBytes.
-        l = iBufByteCnt * 2 : valpred = 256 : index = 0 : k = 0 : i = 0
+        ' stored low byte first. That is 4 output bytes per input byte, and DecodedPcmBytes is
+        ' sized to fit them.
+        l = (iBufByteCnt - 1) * 2 : valpred = CInt(AdpcmBuffer(0)) << 4 : index = 0 : k = 0 : i = 1
+        ReDim DecodedPcmBytes(CInt(Math.Max(l, 0) * 2) - 1)
         stepsize = AdpcmTables.ima_step_table2(index) : bufferstep = False
-        Do While l       '个数
+        Do While l > 0       '个数
             l = l - 1
             If bufferstep Then
                 bytAdpcmCode = bytAdpcmByte And &HF '取低4位
@@ -1432,7 +1442,7 @@ ErrorControl:
         For i = 0 To aDirStrings.Length - 1
             strName = System.IO.Path.GetFileName(aDirStrings(i))
             If strName.Length > 4 And
-                IsNumeric(Val("&H" & Mid(strName, 1, 4))) And Mid(strName, 5, 1) = "_" Then
+                IsHexCode(Mid(strName, 1, 4)) And Mid(strName, 5, 1) = "_" Then
 
                 ConvertVoiceFolderToAdpcm(aDirStrings(i) & "\")
             End If
@@ -1453,7 +1463,7 @@ ErrorControl:
         For i = 0 To aDirStrings.Length - 1
             strName = System.IO.Path.GetFileName(aDirStrings(i))
             If strName.Length > 4 And
-                IsNumeric(Val("&H" & Mid(strName, 1, 4))) And Mid(strName, 5, 1) = "_" Then
+                IsHexCode(Mid(strName, 1, 4)) And Mid(strName, 5, 1) = "_" Then
 
                 BuildVoicePackFromDir(aDirStrings(i), ".lfl", ".lfa")
             End If
@@ -1471,7 +1481,7 @@ ErrorControl:
         Dim iFenBuNeiRong, iDataPos As Integer
         Dim sngDataStar As Integer = ChannelParameters.ConfigFieldCq, sngFenBuEnd As Integer = ChannelParameters.ConfigFieldDa
 
-        ReadVoicePackFile(strFilePath)     '对adpcm数据进行加密或解密
+        If Not ReadVoicePackFile(strFilePath) Then Return False     '对adpcm数据进行加密或解密
 
         For i = sngDataStar To sngFenBuEnd
             SoftAdjModule.FlashImage(i) = &HFF
@@ -1728,7 +1738,7 @@ ErrorControl:
         For i = 0 To aDirStrings.Length - 1
             strName = System.IO.Path.GetFileName(aDirStrings(i))
             If strName.Length > 4 And
-                IsNumeric(Val("&H" & Mid(strName, 1, 4))) And Mid(strName, 5, 1) = "_" Then
+                IsHexCode(Mid(strName, 1, 4)) And Mid(strName, 5, 1) = "_" Then
 
                 ConvertVoiceFolderToAdpcmQuiet(aDirStrings(i) & "\")
             End If
@@ -1748,7 +1758,7 @@ ErrorControl:
         For i = 0 To aDirStrings.Length - 1
             strName = System.IO.Path.GetFileName(aDirStrings(i))
             If strName.Length > 4 And
-                IsNumeric(Val("&H" & Mid(strName, 1, 4))) And Mid(strName, 5, 1) = "_" Then
+                IsHexCode(Mid(strName, 1, 4)) And Mid(strName, 5, 1) = "_" Then
 
                 BuildVoicePackFromDirTwelveBit(aDirStrings(i), ".lfl", ".lfa")
             End If
@@ -1793,7 +1803,7 @@ ErrorControl:
         Dim iFenBuNeiRong, iDataPos As Integer
         Dim sngDataStar As Integer = ChannelParameters.ConfigFieldCq, sngFenBuEnd As Integer = ChannelParameters.ConfigFieldDa
 
-        ReadVoicePackFile(strFilePath)     '对adpcm数据进行加密或解密
+        If Not ReadVoicePackFile(strFilePath) Then Return False     '对adpcm数据进行加密或解密
 
         For i = sngDataStar To sngFenBuEnd
             SoftAdjModule.FlashImage(i) = &HFF
