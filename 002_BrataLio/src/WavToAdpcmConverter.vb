@@ -17,7 +17,15 @@ Module WavToAdpcmConverter
                     Exit Sub
                 End If
                 ReDim arrbytAdpcmData(nDataLen - 1)
-                conversionStream.Read(arrbytAdpcmData, 0, arrbytAdpcmData.Length)
+                Dim nRead As Integer = 0
+                Do While nRead < nDataLen
+                    Dim nChunk As Integer = conversionStream.Read(arrbytAdpcmData, nRead, nDataLen - nRead)
+                    If nChunk <= 0 Then Exit Do
+                    nRead += nChunk
+                Loop
+                If nRead < nDataLen Then
+                    ReDim Preserve arrbytAdpcmData(nRead - 1)
+                End If
                 Using writer = New FileStream(strOutputFilePath, FileMode.Create)
                     ' The Read above left the stream at its end; rewinding gives the file the full
                     ' data.
