@@ -92,14 +92,16 @@ Partial Public Class frmAdj4816
         If tc.SelectedIndex = e.Index Then
             f = New Font(f, FontStyle.Bold)
             If tc.SelectedIndex = 0 Then
-                drawBrush = New SolidBrush(Color.Fuchsia)
+                drawBrush.Color = Color.Fuchsia
             Else
-                drawBrush = New SolidBrush(Color.MediumBlue)
+                drawBrush.Color = Color.MediumBlue
             End If
         End If
 
 
         g.DrawString(tc.TabPages(e.Index).Text, f, drawBrush, rectF)
+        drawBrush.Dispose()
+        If f IsNot tc.Font Then f.Dispose()
 
     End Sub
 
@@ -115,11 +117,13 @@ Partial Public Class frmAdj4816
         ' On these tab controls the selected caption is bold fuchsia.
         If tc.SelectedIndex = e.Index Then
             f = New Font(f, FontStyle.Bold)
-            drawBrush = New SolidBrush(Color.Fuchsia)
+            drawBrush.Color = Color.Fuchsia
         End If
 
 
         g.DrawString(tc.TabPages(e.Index).Text, f, drawBrush, rectF)
+        drawBrush.Dispose()
+        If f IsNot tc.Font Then f.Dispose()
 
     End Sub
 
@@ -135,11 +139,13 @@ Partial Public Class frmAdj4816
         ' On these tab controls the selected caption is bold medium blue.
         If tc.SelectedIndex = e.Index Then
             f = New Font(f, FontStyle.Bold)
-            drawBrush = New SolidBrush(Color.MediumBlue)
+            drawBrush.Color = Color.MediumBlue
         End If
 
 
         g.DrawString(tc.TabPages(e.Index).Text, f, drawBrush, rectF)
+        drawBrush.Dispose()
+        If f IsNot tc.Font Then f.Dispose()
 
     End Sub
 
