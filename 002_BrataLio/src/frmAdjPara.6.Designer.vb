@@ -131,7 +131,7 @@ Partial Class frmAdjPara
         'Label296
         '
         Me.Label296.ForeColor = System.Drawing.Color.Black
-        Me.Label296.Location = New System.Drawing.Point(1, 200)
+        Me.Label296.Location = New System.Drawing.Point(1, 231)
         Me.Label296.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
         Me.Label296.Name = "Label296"
         Me.Label296.Size = New System.Drawing.Size(248, 24)
