@@ -528,7 +528,7 @@ ErrHandle:
             Case 4
                 If IsNumeric(cboChannel_4.Text) Then
                     ' Non-numeric text and values above 60000 both fall back to "25".
-                    If CType(cboChannel_4.Text, Integer) > 60000 Then
+                    If CType(cboChannel_4.Text, Double) > 60000 Then
                         cboChannel_4.Text = "25"
                     End If
                 Else
