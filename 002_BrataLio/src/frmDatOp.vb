@@ -74,7 +74,11 @@ Public Class frmDatOp
                 If (IsNumeric(txtDatOp_3.Text)) Then
                     ' IsNumeric accepts text that CInt converts differently than typed: "&H1000"
                     ' becomes 4096 and "1.5" is rounded to 2.
-                    giSpeechSyn_DatAddr = CInt(txtDatOp_3.Text)
+                    Try
+                        giSpeechSyn_DatAddr = CInt(txtDatOp_3.Text)
+                    Catch ex As OverflowException
+                        giSpeechSyn_DatAddr = giADDR_FIR_SP_FIXED_DAT_ADDR
+                    End Try
                 Else
                     ' Empty or non-numeric text falls back to the default address. The label below
                     ' then shows that fallback, not what was typed.
@@ -88,7 +92,11 @@ Public Class frmDatOp
                 'SPEECH_SYN FIXED CODE ADDR
                 '-----------------------------
                 If (IsNumeric(txtDatOp_4.Text)) Then
-                    giSpeechSyn_CodeAddr = CInt(txtDatOp_4.Text)
+                    Try
+                        giSpeechSyn_CodeAddr = CInt(txtDatOp_4.Text)
+                    Catch ex As OverflowException
+                        giSpeechSyn_CodeAddr = giADDR_FIR_SP_FIXED_CODE_ADDR
+                    End Try
                 Else
                     giSpeechSyn_CodeAddr = giADDR_FIR_SP_FIXED_CODE_ADDR
                 End If
@@ -98,7 +106,11 @@ Public Class frmDatOp
                 'SPEECH_SYN FIXED STARTEND ADDR
                 '-----------------------------
                 If (IsNumeric(txtDatOp_5.Text)) Then
-                    giSpeechSyn_StartEndAddr = CInt(txtDatOp_5.Text)
+                    Try
+                        giSpeechSyn_StartEndAddr = CInt(txtDatOp_5.Text)
+                    Catch ex As OverflowException
+                        giSpeechSyn_StartEndAddr = giADDR_FIR_SP_FIXED_STARTEND_ADDR
+                    End Try
                 Else
                     giSpeechSyn_StartEndAddr = giADDR_FIR_SP_FIXED_STARTEND_ADDR
                 End If
