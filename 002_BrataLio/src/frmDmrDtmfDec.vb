@@ -143,6 +143,7 @@ Public Class frmDmrDtmfDec
                     Next
                     If SameChar Then txtDmrDtmfDec_1.Text = ""
                 End If
+                If txtDmrDtmfDec_1.Text = "" Then Call DmrDtmfEncModule.WriteCodeString(3, txtDmrDtmfDec_1.Text)
 
                 ' The disable code must differ from both the ID code and the enable code. The
                 ' enable code is checked the same way against the other two.
@@ -169,6 +170,7 @@ Public Class frmDmrDtmfDec
                     Next
                     If SameChar Then txtDmrDtmfDec_2.Text = ""
                 End If
+                If txtDmrDtmfDec_2.Text = "" Then Call DmrDtmfEncModule.WriteCodeString(4, txtDmrDtmfDec_2.Text)
 
                 If (txtDmrDtmfDec_2.Text <> "") AndAlso (((txtDmrDtmfDec_2.Text = txtDmrDtmfDec_0.Text) Or (txtDmrDtmfDec_2.Text = txtDmrDtmfDec_1.Text))) Then
                     Call MsgBox(mstrSoftFace(1265) & mstrSoftFace(288), , mstrSoftFace(70))
