@@ -82,6 +82,7 @@ Public Class frmDmrSelCallDec
         Select Case e.KeyChar()
             Case "0" To "9"
             Case "A" To "D"
+                e.KeyChar = Char.ToUpper(e.KeyChar)
             Case "*"
             Case "#"
             Case "a"
