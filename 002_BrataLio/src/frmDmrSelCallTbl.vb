@@ -73,7 +73,9 @@ Public Class frmDmrSelCallTbl
         ' EndEdit runs first so the current text is committed before it is cleared.
         Me.DmrSelCallTbl_EndEdit()
 
+        Call ProgramOptMask_Inc()
         Me.EditCombo.Text = ""
+        Call ProgramOptMask_Dec()
     End Sub
 
 
