@@ -180,7 +180,7 @@ Public Class frmDmrWirelessCopy
                 ' Text here raises TextChanged again, and the second pass sees the value already
                 ' clamped.
                 If IsNumeric(txtDmrWirelessCopy_0.Text) Then
-                    intNewCopyID = CInt(txtDmrWirelessCopy_0.Text)
+                    intNewCopyID = CInt(Math.Max(Integer.MinValue, Math.Min(4095, CDbl(txtDmrWirelessCopy_0.Text))))
                     If intNewCopyID > 4095 Then intNewCopyID = 4095
                     txtDmrWirelessCopy_0.Text = CStr(intNewCopyID)
                 Else
