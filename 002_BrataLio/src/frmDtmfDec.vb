@@ -123,6 +123,7 @@ Public Class frmDtmfDec
                         Next
                         If Out_Same = True Then txtDtmfDec_1.Text = ""
                     End If
+                    If txtDtmfDec_1.Text = "" Then DtmfStrToCode(3, txtDtmfDec_1.Text)
                     ' An empty code is never treated as a duplicate, so several empty boxes don't
                     ' conflict.
                     If txtDtmfDec_1.Text <> "" Then
@@ -151,6 +152,7 @@ Public Class frmDtmfDec
                         Next
                         If Out_Same = True Then txtDtmfDec_2.Text = ""
                     End If
+                    If txtDtmfDec_2.Text = "" Then DtmfStrToCode(4, txtDtmfDec_2.Text)
                     If txtDtmfDec_2.Text <> "" Then
                         If txtDtmfDec_2.Text = txtDtmfDec_0.Text Or txtDtmfDec_2.Text = txtDtmfDec_1.Text Then
                             MsgBox(mstrSoftFace(1265) & mstrSoftFace(288), MsgBoxStyle.OkOnly, mstrSoftFace(70))
