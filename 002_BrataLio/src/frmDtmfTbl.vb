@@ -21,7 +21,9 @@ Public Class frmDtmfTbl
     Private Sub dgvDtmfTbl_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles dgvDtmfTbl_0.Scroll
 
         cboDtmfTbl_0.Visible = False
+        Call ProgramOptMask_Inc()
         cboDtmfTbl_0.Text = ""
+        Call ProgramOptMask_Dec()
     End Sub
 
     Private Sub cboDtmfTbl_0_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboDtmfTbl_0.LostFocus
