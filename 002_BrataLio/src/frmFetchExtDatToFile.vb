@@ -22,7 +22,7 @@ Public Class frmFetchExtDatToFile
             chkFetchExtDatToFile_1.Checked = True
         End If
 
-        LoadExtDatDirList("D:\Item\BK4816\4816_调试软件\STM_显示机\BrataLio\bin\Release\")
+        LoadExtDatDirList(Application.StartupPath & "\")
 
         ' Extraction runs on the first tick, after Load returns, so the form and its status text
         ' can show first.
@@ -38,7 +38,7 @@ l_exit:
             Case 0
                 ' Stop this timer before extracting so extraction runs only once.
                 tmrFetchExtDatToFile_0.Enabled = False
-                ExtDatCommon.FetchExtDatToFile("D:\Item\BK4816\4816_调试软件\STM_显示机\BrataLio\bin\Release\")
+                ExtDatCommon.FetchExtDatToFile(Application.StartupPath & "\")
             Case 1
                 If (chkFetchExtDatToFile_0.Checked) Then
                     ' At 1000 ms per tick the count is in seconds; unchecking the box pauses it,
