@@ -108,9 +108,9 @@ Public Class frmFskCfg
                         Else
                             If CInt(txtFskCfg_0.Text) > 199 Then txtFskCfg_0.Text = "199"
                         End If
-                        ' The entry is right-padded with zeros to three characters, one digit per
-                        ' byte. For example, "5" becomes "500" and stores 5, 0, 0.
-                        AddNumStr = Mid(txtFskCfg_0.Text & "000", 1, 3)
+                        ' The entry is left-padded with zeros to three characters, one digit per
+                        ' byte. For example, "5" becomes "005" and stores 0, 0, 5.
+                        AddNumStr = Microsoft.VisualBasic.Right("000" & CStr(CInt(txtFskCfg_0.Text)), 3)
                         gbytMcuFlash(giSETMOMDE_ADDR_START + 96 + 0) = CInt(Mid(AddNumStr, Len(AddNumStr) - 2, 1))
                         gbytMcuFlash(giSETMOMDE_ADDR_START + 96 + 1) = CInt(Mid(AddNumStr, Len(AddNumStr) - 1, 1))
                         gbytMcuFlash(giSETMOMDE_ADDR_START + 96 + 2) = CInt(Mid(AddNumStr, Len(AddNumStr) - 0, 1))
