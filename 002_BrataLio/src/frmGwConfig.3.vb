@@ -143,6 +143,7 @@ Partial Public Class frmGwConfig
                     If (gstrInputCode = "2900") Or (gstrInputCode = "renrorel") Or (gstrInputCode = "zalnetix") Or (gstrInputCode = "ZALNETIX") Then
                         grbGwCfg_90.Visible = True
                         grbGwCfg_91.Visible = True
+                        chkGwConfig_9000.Visible = True
 
                         chkGwConfig_9000.Text = mstrSoftFace(662)
                     End If
