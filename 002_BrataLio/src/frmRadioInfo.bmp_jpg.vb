@@ -72,7 +72,9 @@ Module BitmapConvert
         If My.Computer.FileSystem.FileExists(RadioMain.RecentFilePaths(0)) Then
             arrImage = File.ReadAllBytes(RadioMain.RecentFilePaths(0)) '缓冲
             ms = New MemoryStream(arrImage) '内存字节流
-            bmpOrg = New Bitmap(Image.FromStream(ms))
+            Using imgSrc As Image = Image.FromStream(ms)
+                bmpOrg = New Bitmap(imgSrc)
+            End Using
             bmpConvert = New Bitmap(bmpOrg.Width, bmpOrg.Height)
             For x = 0 To bmpOrg.Width - 1
                 For y = 0 To bmpOrg.Height - 1
@@ -139,7 +141,9 @@ Module BitmapConvert
         '转换为*.bin
         arrImage = File.ReadAllBytes(strFilePath) '缓冲
         ms = New MemoryStream(arrImage) '内存字节流
-        bmpOrg = New Bitmap(Image.FromStream(ms))
+        Using imgSrc As Image = Image.FromStream(ms)
+            bmpOrg = New Bitmap(imgSrc)
+        End Using
         ' The picture must match the screen size exactly; no scaling is done.
         If bmpOrg.Width <> iCol Or bmpOrg.Height <> iRow Then
             bmpOrg.Dispose()
@@ -255,7 +259,9 @@ Module BitmapConvert
         My.Forms.frmRadioInfo.picRadioInfo_0.Visible = False
         arrImage = File.ReadAllBytes(strFilePath) '缓冲
         ms = New MemoryStream(arrImage) '内存字节流
-        bmpOrg = New Bitmap(Image.FromStream(ms))
+        Using imgSrc As Image = Image.FromStream(ms)
+            bmpOrg = New Bitmap(imgSrc)
+        End Using
         bmpConvert = bmpOrg.Clone(New Rectangle(0, 0, bmpOrg.Width, bmpOrg.Height), Imaging.PixelFormat.Format16bppRgb565)
         If bmpOrg.Width <> iCol Or bmpOrg.Height <> iRow Then
             bmpOrg.Dispose()
