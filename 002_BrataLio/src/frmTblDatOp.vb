@@ -36,7 +36,7 @@ Public Class frmTblDatOp
             cboTblDatOp_0.SelectedIndex = 0
         End If
         ' Compression algorithm (0-ADPCM 1-Speex 2-G.726-24 3-G.726-32)
-        FlowN = " 04"
+        FlowN = " 05"
         Dim comp As Integer
         Tmp1 = ReadIni("Config", "AnChipOp_CompAlg")
         ' A missing or non-numeric value, or one outside the item range (0 to 3 for four items),
