@@ -21,7 +21,8 @@ Public Class frmTestMcCom
             Dim iDelay As Integer
             Dim iNo As Integer
 
-            ' CInt throws if either text box is empty or not numeric.
+            ' Nothing is sent if either text box is empty or not numeric.
+            If Not IsNumeric(txtTestMcCom_1.Text) OrElse Not IsNumeric(txtTestMcCom_0.Text) Then Exit Sub
             iDelay = CInt(txtTestMcCom_1.Text)
             iNo = CInt(CType(sender, CheckBox).Tag)
 
