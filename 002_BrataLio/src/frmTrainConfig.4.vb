@@ -302,7 +302,7 @@ Partial Public Class frmTrainConfig
                     If IsNumeric(txtTrainConfig_0.Text) Then
                         ' CInt rounds fractional input to the nearest even whole number, so "12.5"
                         ' is stored as 12. Values above 9999 are stored as 9999.
-                        iValue = CInt(txtTrainConfig_0.Text)
+                        iValue = CInt(Math.Max(0, Math.Min(9999, CDbl(txtTrainConfig_0.Text))))
                         If iValue > 9999 Then iValue = 9999
                         ' The word is stored low byte first. For example, 1234 becomes 210 (0xD2)
                         ' at the first offset and 4 at the next.
@@ -320,7 +320,7 @@ Partial Public Class frmTrainConfig
                 Case 1
                     iAddr_Start = giSETMOMDE_ADDR_START + 199 + 4
                     If IsNumeric(txtTrainConfig_1.Text) Then
-                        iValue = CInt(txtTrainConfig_1.Text)
+                        iValue = CInt(Math.Max(0, Math.Min(9999, CDbl(txtTrainConfig_1.Text))))
                         If iValue > 9999 Then iValue = 9999
                         gbytMcuFlash(iAddr_Start + 0) = iValue Mod 256
                         gbytMcuFlash(iAddr_Start + 1) = iValue \ 256
@@ -332,7 +332,7 @@ Partial Public Class frmTrainConfig
                 Case 2
                     iAddr_Start = giSETMOMDE_ADDR_START + 199 + 2
                     If IsNumeric(txtTrainConfig_2.Text) Then
-                        iValue = CInt(txtTrainConfig_2.Text)
+                        iValue = CInt(Math.Max(0, Math.Min(9999, CDbl(txtTrainConfig_2.Text))))
                         If iValue > 9999 Then iValue = 9999
                         gbytMcuFlash(iAddr_Start + 0) = iValue Mod 256
                         gbytMcuFlash(iAddr_Start + 1) = iValue \ 256
@@ -344,7 +344,7 @@ Partial Public Class frmTrainConfig
                 Case 3
                     iAddr_Start = giSETMOMDE_ADDR_START + 199 + 6
                     If IsNumeric(txtTrainConfig_3.Text) Then
-                        iValue = CInt(txtTrainConfig_3.Text)
+                        iValue = CInt(Math.Max(0, Math.Min(9999, CDbl(txtTrainConfig_3.Text))))
                         If iValue > 9999 Then iValue = 9999
                         gbytMcuFlash(iAddr_Start + 0) = iValue Mod 256
                         gbytMcuFlash(iAddr_Start + 1) = iValue \ 256
