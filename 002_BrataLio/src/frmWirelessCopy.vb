@@ -147,8 +147,10 @@ Public Class frmWirelessCopy
             Case 0
                 Dim iNum As Integer
                 If IsNumeric(txtWirelessCopy_0.Text) Then
-                    iNum = CInt(txtWirelessCopy_0.Text)
-                    If iNum > 4095 Then iNum = 4095
+                    Dim dNum As Double = CDbl(txtWirelessCopy_0.Text)
+                    If dNum > 4095 Then dNum = 4095
+                    If dNum < 0 Then dNum = 0
+                    iNum = CInt(dNum)
                     ' Setting Text raises TextChanged again, so the clamped value is written on
                     ' that second pass.
                     txtWirelessCopy_0.Text = iNum
