@@ -276,7 +276,7 @@ L0:
 		End If
 		Modu01aSpeechSyn_SetOpStatus("    2: 设置Wave的Bin文件的路径: " + strFileName)
 		
-		bytFile = My.Computer.FileSystem.ReadAllBytes(frm01aSpeechSyn.txt01aSpeechSyn_0.Text)
+		bytFile = My.Computer.FileSystem.ReadAllBytes(strFileName)
 		Modu01aSpeechSyn_SetOpStatus("    3: 取出文件:AF2011.lyc到缓冲区bytFile")
 		
 		dwFileCheck = &H12345678
