@@ -2061,14 +2061,16 @@ Err_:
                                    frmAdj4816.cboAdj4819_PwrLow_61, frmAdj4816.cboAdj4819_PwrLow_62, frmAdj4816.cboAdj4819_PwrLow_63, _
                                    frmAdj4816.cboAdj4819_PwrLow_64, frmAdj4816.cboAdj4819_PwrLow_65, frmAdj4816.cboAdj4819_PwrLow_66}
 
-        ' If gstrOnLineAdjPowerHml is none of "H", "M" or "L", i keeps its initial 0 and no combo
-        ' is read or written.
+        ' If gstrOnLineAdjPowerHml is none of "H", "M" or "L", no combo is read or written and
+        ' nothing is sent.
         If gstrOnLineAdjPowerHml = "H" Then
             i = combo_Column(giOnLineAdjPowerFreArr).SelectedIndex
         ElseIf gstrOnLineAdjPowerHml = "M" Then
             i = cboPwrMid_Column(giOnLineAdjPowerFreArr).SelectedIndex
         ElseIf gstrOnLineAdjPowerHml = "L" Then
             i = cboPwrLow_Column(giOnLineAdjPowerFreArr).SelectedIndex
+        Else
+            Return False
         End If
 
         If iUd = 0 Then
