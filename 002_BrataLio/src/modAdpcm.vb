@@ -224,7 +224,7 @@ Adpcm_RecToWave_sub_err:
         ' One nibble per output sample, high nibble first. Each sample is 2 bytes, which gives the
         ' 4 output bytes per input byte that the buffer was sized for.
         Dim len As Long = glRecFileAdpcmCnt * 2
-        Dim recfilePtr As Integer = 0
+        Dim recfilePtr As Integer = ADPCM_FILE_HEADER_CNT
         Dim wavfilePtr As Integer = WAVE_FILE_HEADER_CNT
         Dim bNibbleFlag As Boolean = False
         Dim code As Byte
@@ -368,10 +368,10 @@ Adpcm_RecToWave_sub_err:
                         giAdpcm_ConvFileTotalCnt = giAdpcm_ConvFileTotalCnt + 1
 
                         '.LYC ==> .WAV'
-                        Adpcm_RecToWave(frmAdpcm.lblAdpcm_1.Text, gstrDirSuffixFileName(iRecFileIdx))
-
-                        '删除录音文件'
-                        System.IO.File.Delete(frmAdpcm.lblAdpcm_1.Text & gstrDirSuffixFileName(iRecFileIdx))
+                        If Adpcm_RecToWave(frmAdpcm.lblAdpcm_1.Text, gstrDirSuffixFileName(iRecFileIdx)) Then
+                            '删除录音文件'
+                            System.IO.File.Delete(frmAdpcm.lblAdpcm_1.Text & gstrDirSuffixFileName(iRecFileIdx))
+                        End If
                     End If
                 Next
             End If
