@@ -654,11 +654,16 @@ Module modAnChNameOp
 
                 Next
             End If
+            Dim bWrOk As Boolean = True
             If (giAnChNameOp_AnChipSel <> 0) And (iInputTtsCnt > 0) Then
 
-                AnChNameOp_BatchTts_Wr_CharInputFile(Mid(gstrAnChNameOp_AnChipTxt, Len(gstrAnChNameOp_AnChipTxt) - 6 + 1, 6))
+                If Array.Exists(arrstrAnChNameOp_InputTts_CharStrBuf, Function(s) s <> "") Then
+                    bWrOk = AnChNameOp_BatchTts_Wr_CharInputFile(Mid(gstrAnChNameOp_AnChipTxt, Len(gstrAnChNameOp_AnChipTxt) - 6 + 1, 6))
+                End If
             End If
-            giAnChNameOp_ConsumerArr = iProducerArr
+            If bWrOk Then
+                giAnChNameOp_ConsumerArr = iProducerArr
+            End If
             '启动成功一个消费后再设为完成
 
             gbAnChNameOp_TtsDatFetching = False
@@ -875,7 +880,11 @@ Module modAnChNameOp
         exeProcess.Verb = "runas"
         Dim p As New Process
         p.StartInfo = exeProcess
-        p.Start()
+        Try
+            p.Start()
+        Catch ex As System.ComponentModel.Win32Exception
+            Return False
+        End Try
         gbAnChNameOp_AnFetchDatSoft_Running = True
 
         frmMultiMain.tmrMultiMain_6.Enabled = True
@@ -900,13 +909,16 @@ Module modAnChNameOp
 
         Dim countTimer As New Timers.Timer
         countTimer.Interval = 500
+        countTimer.SynchronizingObject = frmMultiMain
         AddHandler countTimer.Elapsed, Sub()
-                                           If p.HasExited Then
+                                           If countTimer.Enabled AndAlso p.HasExited Then
                                                countTimer.Stop()
                                                AnChNameOp_DelMiddleFile()
 
                                                AnChNameOp_BatchTts_Rd_VoiceOutputFile()
                                                gbAnChNameOp_AnFetchDatSoft_Running = False
+                                               countTimer.Dispose()
+                                               p.Dispose()
                                            End If
 
                                        End Sub
