@@ -351,33 +351,33 @@ ErrHandler:
         For i = 0 To (AUTO_TEST_ITEM_TOTAL) - 1
             AutoTest_SaveConvOpt_SqlFreSelStatus(i)
         Next
-        ' A level byte of 0, or above the combo's item count, is treated as unset. It is replaced
+        ' A level byte of 0, or at or above the combo's item count, is treated as unset. It is replaced
         ' with a default (20 for boxes 0 and 1, 9 for box 2) that is written back into the image
         ' before it becomes SelectedIndex. The default must be a valid index for the combo, or the
         ' assignment raises an error and the handler runs.
-        If gbytMcuFlash(giAutoTest_ADDR_FIR_Config + 8 * 279 + 2) = 00 Or gbytMcuFlash(giAutoTest_ADDR_FIR_Config + 8 * 279 + 2) > frmAutoTest.cboAutoTest_Sql_Narrow_0.Items.Count Then
+        If gbytMcuFlash(giAutoTest_ADDR_FIR_Config + 8 * 279 + 2) = 00 Or gbytMcuFlash(giAutoTest_ADDR_FIR_Config + 8 * 279 + 2) >= frmAutoTest.cboAutoTest_Sql_Narrow_0.Items.Count Then
             gbytMcuFlash(giAutoTest_ADDR_FIR_Config + 8 * 279 + 2) = 20
         End If
         frmAutoTest.cboAutoTest_Sql_Narrow_0.SelectedIndex = gbytMcuFlash(giAutoTest_ADDR_FIR_Config + 8 * 279 + 2)
-        If gbytMcuFlash(giAutoTest_ADDR_FIR_Config + 8 * 279 + 3) = 00 Or gbytMcuFlash(giAutoTest_ADDR_FIR_Config + 8 * 279 + 3) > frmAutoTest.cboAutoTest_Sql_Narrow_1.Items.Count Then
+        If gbytMcuFlash(giAutoTest_ADDR_FIR_Config + 8 * 279 + 3) = 00 Or gbytMcuFlash(giAutoTest_ADDR_FIR_Config + 8 * 279 + 3) >= frmAutoTest.cboAutoTest_Sql_Narrow_1.Items.Count Then
             gbytMcuFlash(giAutoTest_ADDR_FIR_Config + 8 * 279 + 3) = 20
         End If
         frmAutoTest.cboAutoTest_Sql_Narrow_1.SelectedIndex = gbytMcuFlash(giAutoTest_ADDR_FIR_Config + 8 * 279 + 3)
-        If gbytMcuFlash(giAutoTest_ADDR_FIR_Config + 8 * 279 + 4) = 00 Or gbytMcuFlash(giAutoTest_ADDR_FIR_Config + 8 * 279 + 4) > frmAutoTest.cboAutoTest_Sql_Narrow_2.Items.Count Then
+        If gbytMcuFlash(giAutoTest_ADDR_FIR_Config + 8 * 279 + 4) = 00 Or gbytMcuFlash(giAutoTest_ADDR_FIR_Config + 8 * 279 + 4) >= frmAutoTest.cboAutoTest_Sql_Narrow_2.Items.Count Then
             gbytMcuFlash(giAutoTest_ADDR_FIR_Config + 8 * 279 + 4) = 9
         End If
         frmAutoTest.cboAutoTest_Sql_Narrow_2.SelectedIndex = gbytMcuFlash(giAutoTest_ADDR_FIR_Config + 8 * 279 + 4)
         ' Wide squelch levels follow at +2237..+2239, with the same checks and defaults as the
         ' narrow ones.
-        If gbytMcuFlash(giAutoTest_ADDR_FIR_Config + 8 * 279 + 5) = 00 Or gbytMcuFlash(giAutoTest_ADDR_FIR_Config + 8 * 279 + 5) > frmAutoTest.cboAutoTest_Sql_Wide_0.Items.Count Then
+        If gbytMcuFlash(giAutoTest_ADDR_FIR_Config + 8 * 279 + 5) = 00 Or gbytMcuFlash(giAutoTest_ADDR_FIR_Config + 8 * 279 + 5) >= frmAutoTest.cboAutoTest_Sql_Wide_0.Items.Count Then
             gbytMcuFlash(giAutoTest_ADDR_FIR_Config + 8 * 279 + 5) = 20
         End If
         frmAutoTest.cboAutoTest_Sql_Wide_0.SelectedIndex = gbytMcuFlash(giAutoTest_ADDR_FIR_Config + 8 * 279 + 5)
-        If gbytMcuFlash(giAutoTest_ADDR_FIR_Config + 8 * 279 + 6) = 00 Or gbytMcuFlash(giAutoTest_ADDR_FIR_Config + 8 * 279 + 6) > frmAutoTest.cboAutoTest_Sql_Wide_1.Items.Count Then
+        If gbytMcuFlash(giAutoTest_ADDR_FIR_Config + 8 * 279 + 6) = 00 Or gbytMcuFlash(giAutoTest_ADDR_FIR_Config + 8 * 279 + 6) >= frmAutoTest.cboAutoTest_Sql_Wide_1.Items.Count Then
             gbytMcuFlash(giAutoTest_ADDR_FIR_Config + 8 * 279 + 6) = 20
         End If
         frmAutoTest.cboAutoTest_Sql_Wide_1.SelectedIndex = gbytMcuFlash(giAutoTest_ADDR_FIR_Config + 8 * 279 + 6)
-        If gbytMcuFlash(giAutoTest_ADDR_FIR_Config + 8 * 279 + 7) = 00 Or gbytMcuFlash(giAutoTest_ADDR_FIR_Config + 8 * 279 + 7) > frmAutoTest.cboAutoTest_Sql_Wide_2.Items.Count Then
+        If gbytMcuFlash(giAutoTest_ADDR_FIR_Config + 8 * 279 + 7) = 00 Or gbytMcuFlash(giAutoTest_ADDR_FIR_Config + 8 * 279 + 7) >= frmAutoTest.cboAutoTest_Sql_Wide_2.Items.Count Then
             gbytMcuFlash(giAutoTest_ADDR_FIR_Config + 8 * 279 + 7) = 9
         End If
         frmAutoTest.cboAutoTest_Sql_Wide_2.SelectedIndex = gbytMcuFlash(giAutoTest_ADDR_FIR_Config + 8 * 279 + 7)
@@ -821,7 +821,7 @@ ErrHandler:
                             ' The range is shown in watts: 420 and 430 log as "4.2瓦 -- 4.3瓦".
                             AutoTest_SetOpStatus("功率范围: " & arrgiAutoTest_AdjustRange(0) / 100 & "瓦 -- " & arrgiAutoTest_AdjustRange(1) / 100 & "瓦")
                         ElseIf iItemSort = 3 Or iItemSort = 4 Then
-                            AutoTest_SetOpStatus("静噪门限值: " & frmAutoTest.cboAutoTest_Sql_Narrow_1.Text & " uV")
+                            AutoTest_SetOpStatus("静噪门限值: " & If(iItemSort = 3, frmAutoTest.cboAutoTest_Sql_Narrow_1.Text, frmAutoTest.cboAutoTest_Sql_Wide_1.Text) & " uV")
                         Else
                             MsgBox("Error: 240731-175301", vbCritical, mstrSoftFace(AUTO_TEST_ITEM_TOTAL))
                         End If
