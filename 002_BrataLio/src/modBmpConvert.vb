@@ -47,7 +47,10 @@ Module modBmpConvert
     ''' </summary>
     Public Function BmpConvert_BmpShowOp(ByVal bRevOp As Boolean) As Boolean
         If My.Computer.FileSystem.FileExists(gstrOpenPwrOnFileAddr(0)) Then
-            Dim OriPic As New Bitmap(gstrOpenPwrOnFileAddr(0))
+            Dim OriPic As Bitmap
+            Using SrcPic As New Bitmap(gstrOpenPwrOnFileAddr(0))
+                OriPic = New Bitmap(SrcPic)
+            End Using
             Dim BlackWhitePic As New Bitmap(OriPic.Width, OriPic.Height)
             Dim grayInt As Integer
             For i As Integer = 0 To OriPic.Width - 1
@@ -74,13 +77,18 @@ Module modBmpConvert
                     End With
                 Next
             Next
+            BlackWhitePic.Dispose()
 
             frmRadioInfo.picRadioInfo_0.Width = giWrExtPicSizeCol : frmRadioInfo.picRadioInfo_0.Height = giWrExtPicSizeRow
+            Dim OldPic As Image = frmRadioInfo.picRadioInfo_0.Image
             If bRevOp Then
                 frmRadioInfo.picRadioInfo_0.Image = RevBlackWhitePic
+                OriPic.Dispose()
             Else
                 frmRadioInfo.picRadioInfo_0.Image = OriPic
+                RevBlackWhitePic.Dispose()
             End If
+            If OldPic IsNot Nothing Then OldPic.Dispose()
             frmRadioInfo.picRadioInfo_0.Visible = True
         Else
             frmRadioInfo.picRadioInfo_0.Visible = False
@@ -96,6 +104,7 @@ Module modBmpConvert
         If (OriPic.Width <> iCol) Or (OriPic.Height <> iRow) Then
             MsgBox(mstrSoftFace(1504) & iCol & " * " & iRow, MsgBoxStyle.Critical, mstrSoftFace(70))
 
+            OriPic.Dispose()
             Return False
         End If
 
@@ -117,6 +126,7 @@ Module modBmpConvert
             Next
         Next
 
+        OriPic.Dispose()
         BmpConvert_BmpShowOp(frmRadioInfo.chkRadioInfo_8.Checked)
 
         'CONVERT BLACK WHITE PIC TO BMP DATA '
@@ -132,6 +142,7 @@ Module modBmpConvert
                 iBufAddr = iBufAddr + 1
             Next
         Next
+        BlackWhitePic.Dispose()
 
         '转换成屏幕字节序'
         If (iRow = (64)) And (iCol = (128)) Then
@@ -201,8 +212,11 @@ Module modBmpConvert
         If (OriPic.Width <> iCol) Or (OriPic.Height <> iRow) Then
             MsgBox(mstrSoftFace(1504) & iCol & " * " & iRow, MsgBoxStyle.Critical, mstrSoftFace(70))
 
+            BlackWhitePic.Dispose()
+            OriPic.Dispose()
             Return False
         End If
+        OriPic.Dispose()
 
         frmRadioInfo.picRadioInfo_0.Width = iCol : frmRadioInfo.picRadioInfo_0.Height = (iRow)
         frmRadioInfo.picRadioInfo_0.Image = BlackWhitePic
