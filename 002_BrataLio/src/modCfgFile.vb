@@ -188,6 +188,7 @@ chk_Error:
             Next
         End If
         If iFlag = False Then
+            If Not arrstrGroupBuf Is Nothing AndAlso arrstrGroupBuf(0) = "" AndAlso (Not arrstrGroupBuf Is gstrExtCfgGroup_Soft_Cfg OrElse "[" & strGroup & "]" = EXT_CFG_GROUP_SOFT_CFG) Then arrstrGroupBuf(0) = "[" & strGroup & "]"
             Select Case "[" & strGroup & "]"
                 Case EXT_CFG_GROUP_SOFT_CFG
                     ' Growing by Length adds one slot; a group of 5 entries becomes indices 0 to 5
@@ -380,7 +381,7 @@ chk_Error:
             End Select
         Next
         For iExtCfgGroupSorts = 0 To iGroupVarCount.Count - 1
-            If iGroupVarCount(iExtCfgGroupSorts) = 0 Then Exit For
+            If iGroupVarCount(iExtCfgGroupSorts) = 0 Then Continue For
             If iExtCfgGroupSorts = 0 Then ReDim Preserve gstrExtCfgGroup_Soft_Cfg(0 To iGroupVarCount(iExtCfgGroupSorts) - 1)
             If iExtCfgGroupSorts = 1 Then ReDim Preserve gstrExtCfgGroup_TordavikCfg_Opt(0 To iGroupVarCount(iExtCfgGroupSorts) - 1)
             If iExtCfgGroupSorts = 2 Then ReDim Preserve gstrExtCfgGroup_TordavikCfg_Chk(0 To iGroupVarCount(iExtCfgGroupSorts) - 1)
@@ -640,7 +641,7 @@ chk_Error:
                 End If
             End While
             If KeyValSetFlag = False Then
-                list.Add("[" & strSection & "]")
+                If lGrpFlag = False Then list.Add("[" & strSection & "]")
                 list.Add(strKeyName & "=" & strTrimVal)
             End If
         End Using
