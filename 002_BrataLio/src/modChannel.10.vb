@@ -212,7 +212,7 @@ Partial Module modChannel
             Case "OnlyRx"
                 bytTmp = gbytMcuFlash(iRow * &H20 + &HC + iAddrOffset)
                 If gstrChInfo(iRow, iCol) = "0" Then
-                    bytTmp = bytTmp And &H3F
+                    bytTmp = bytTmp And &H7F
                 Else
                     bytTmp = bytTmp Or &H80
                 End If
