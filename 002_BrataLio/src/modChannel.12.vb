@@ -322,10 +322,11 @@ Partial Module modChannel
                                 modMain.gstrChInfo(iChFre, l) = frmChannel.cboChannel_18.Text
 
                                 ShowScrGrpToSaveDat(modMain.gstrChInfo(iChFre, l), iChFre)
-                                ' Setting the group also writes an empty ScrFre for this channel.
-                                ' If the ScrFre column comes before ScrGrp, its value is
-                                ' overwritten here, and its grid cell is not updated.
-                                ShowScrFreToSaveDat("", iChFre)
+                                ' Setting the group also writes an empty ScrFre for this channel,
+                                ' unless ScrFre is checked and so written in this same pass.
+                                If frmChannel.chkChannel_30.Checked = False Then
+                                    ShowScrFreToSaveDat("", iChFre)
+                                End If
                                 modMain.gstrChInfo(iChFre, l) = SaveDatToShowScrGrp(iChFre)
                                 frmChannel.dgvChInfo.Item(l, iChFre).Value = modMain.gstrChInfo(iChFre, l)
                             End If
