@@ -177,7 +177,7 @@ Partial Module modChannel
                     ClrChWaveCode(iRow)
 
                     For i = 0 To UBound(gstrGridChInfoCfgDef)
-                        If gstrGridChInfoCfgDef(iCol) = "#*#@" Then
+                        If gstrGridChInfoCfgDef(i) = "#*#@" Then
                             Exit For
                         End If
                         strAttrib = gstrGridChInfoCfgDef(i)
