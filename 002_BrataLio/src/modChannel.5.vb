@@ -77,10 +77,10 @@ Partial Module modChannel
 
                 Case "TxFreq"
                     frmChannel.dgvChInfo.Columns.Add("colTxFreq", mstrSoftFace(741))
-                    ' A width of 0 hides TxFreq for this model/ID while the column stays in place,
+                    ' TxFreq is hidden for this model/ID while the column stays in place,
                     ' so the column indexes do not shift.
                     If gi_RADIO_MODEL = 113 And (gbytRadioIdLow_Cfg And &HF0) = &H10 Then
-                        frmChannel.dgvChInfo.Columns(cc).Width = 0
+                        frmChannel.dgvChInfo.Columns(cc).Visible = False
                     Else
                         If giChTotal <= 16 Then
                             frmChannel.dgvChInfo.Columns(cc).Width = 110
