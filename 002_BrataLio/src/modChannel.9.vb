@@ -137,7 +137,7 @@ Partial Module modChannel
             Case "OnlyRx"
                 ibyt = gbytMcuFlash(iRow * 32 + 12 + iAddrStart)
                 If strOpt = "0" Then
-                    ibyt = ibyt And &H3F
+                    ibyt = ibyt And &H7F
                 Else
                     ibyt = ibyt Or &H80
                 End If
