@@ -103,6 +103,8 @@ err_Inf:
             frmDtmfTbl.dgvDtmfTbl_0(0, intRows).Selected = False
         Next
 
+        giDtmfListRowBkColor = -1
+
         '清除文本框
         frmDtmfTbl.cboDtmfTbl_0.Visible = False
 
