@@ -85,6 +85,7 @@ Module modFskSms
     End Function
 
     Public Function FskSmsInitGrid() As Boolean
+        ProgramOptMask_Inc()
         ProgramOptMask_Dec()
         Return True
     End Function
