@@ -57,6 +57,7 @@ SetOpStatus_err:
     Public Function Gpib_ScanDevice() As Boolean
         ' NI-488.2 board 0, primary address 14, secondary address 0. Every other device call in
         ' this module uses this object, so this must run before them.
+        If gGpibDevice IsNot Nothing Then gGpibDevice.Dispose()
         gGpibDevice = New NationalInstruments.NI4882.Device(0, 14, 0)
         Try
 
@@ -81,6 +82,8 @@ SetOpStatus_err:
             gGpibDevice.Write(frmGpib.txtGpib_2.Text)
         Catch ex As Exception
             MessageBox.Show("发送数据出错: " & ex.Message & "  240720_203101")
+            ' The screen is unknown after a failed write, so the next switch is sent.
+            giDeviceStatus = -1
         End Try
         ' Always True, even when the write failed.
         Gpib_SendDat = True
@@ -127,7 +130,7 @@ Read_Power_err:
     Public Function Gpib_CtlReset() As Boolean
         Try
             ' 0 is CODE_DEVICE_INIT, which sends *RST and then waits 1250 ms.
-            Gpib_CtlDeviceCommunication(0)
+            Return Gpib_CtlDeviceCommunication(0)
         Catch ex As Exception
             MessageBox.Show("接收数据出错: " & ex.Message & "  240801_100101")
         End Try
@@ -152,7 +155,7 @@ Read_Power_err:
     Public Function Gpib_EntCtlRxStatusEnt() As Boolean
         Try
             ' 12 is CODE_ENT_RX.
-            Gpib_CtlDeviceCommunication(12)
+            Return Gpib_CtlDeviceCommunication(12)
         Catch ex As Exception
             MessageBox.Show("接收数据出错: " & ex.Message & "  240801_100101")
         End Try
@@ -160,7 +163,7 @@ Read_Power_err:
     End Function
     Public Function Gpib_CtlTxStatusEnt() As Boolean
         Try
-            Gpib_CtlDeviceCommunication(CODE_ENT_TX)
+            Return Gpib_CtlDeviceCommunication(CODE_ENT_TX)
         Catch ex As Exception
             MessageBox.Show("接收数据出错: " & ex.Message & "  240801_100101")
         End Try
@@ -168,7 +171,7 @@ Read_Power_err:
     End Function
     Public Function Gpib_CtlDuplexStatusEnt() As Boolean
         Try
-            Gpib_CtlDeviceCommunication(CODE_ENT_DUPLEX)
+            Return Gpib_CtlDeviceCommunication(CODE_ENT_DUPLEX)
         Catch ex As Exception
             MessageBox.Show("接收数据出错: " & ex.Message & "  240801_100101")
         End Try
@@ -190,7 +193,7 @@ Read_Power_err:
             gstrTxDev(CODE_SET_RXTHRESHOLD, 0) = strThresHold
             gstrDevCtl(CODE_SET_RXTHRESHOLD, 9, 1) = "RFGenerator:AMPLitude " & _
                 gstrTxDev(CODE_SET_RXTHRESHOLD, 0) & "uv"
-            Gpib_CtlDeviceCommunication(CODE_SET_RXTHRESHOLD)
+            Return Gpib_CtlDeviceCommunication(CODE_SET_RXTHRESHOLD)
         Catch ex As Exception
             MessageBox.Show("接收数据出错: " & ex.Message & "  240801_100101")
         End Try
@@ -203,7 +206,7 @@ Read_Power_err:
             ' "RFG:FREQ 450.125MHZ". The text is sent as given, with no range check.
             gstrDevCtl(CODE_SET_RXFRE, 1, 1) = "RFG:FREQ " & _
                 gstrTxDev(CODE_SET_RXFRE, 0) & "MHZ"
-            Gpib_CtlDeviceCommunication(CODE_SET_RXFRE)
+            Return Gpib_CtlDeviceCommunication(CODE_SET_RXFRE)
         Catch ex As Exception
             MessageBox.Show("接收数据出错: " & ex.Message & "  240801_100101")
         End Try
@@ -215,7 +218,7 @@ Read_Power_err:
             gstrTxDev(CODE_SET_RXTHRESHOLD_NARROW, 0) = strThresHold
             gstrDevCtl(CODE_SET_RXTHRESHOLD_NARROW, 9, 1) = "RFGenerator:AMPLitude " & _
                 gstrTxDev(CODE_SET_RXTHRESHOLD_NARROW, 0) & "uv"
-            Gpib_CtlDeviceCommunication(CODE_SET_RXTHRESHOLD_NARROW)
+            Return Gpib_CtlDeviceCommunication(CODE_SET_RXTHRESHOLD_NARROW)
         Catch ex As Exception
             MessageBox.Show("接收数据出错: " & ex.Message & "  240801_100101")
         End Try
@@ -226,7 +229,7 @@ Read_Power_err:
         giGpib_TmrReadSort = CODE_SET_RXFRE
         Try
             ' 5 is CODE_READ_PWR, so the reply lands in gstrRxDev(CODE_READ_PWR, 0).
-            Gpib_CtlDeviceCommunication(5)
+            If Not Gpib_CtlDeviceCommunication(5) Then Return False
             ' CDbl raises on an empty or non-numeric reply. The Catch then shows the message box,
             ' and the function still returns True.
             Dim dblPwr As Double = CDbl(gstrRxDev(CODE_READ_PWR, 0))
@@ -500,7 +503,7 @@ Read_Power_err:
         gstrDevCtl(CODE_ENT_TX, 1, 2) = SWI_STATUS_TIME
 
         '"ENT_DUPLEX  "
-        gstrDevCtl(CODE_ENT_DUPLEX, 0, 0) = "1"
+        gstrDevCtl(CODE_ENT_DUPLEX, 0, 0) = "2"
         gstrDevCtl(CODE_ENT_DUPLEX, 1, 0) = "TX_DEV_CODE"
         gstrDevCtl(CODE_ENT_DUPLEX, 1, 1) = "DISP DUPLEX"
         gstrDevCtl(CODE_ENT_DUPLEX, 1, 2) = SWI_STATUS_TIME

@@ -2,7 +2,7 @@
 ' instrument on a GPIB bus through a Windows driver and a bus card, neither of which can be had
 ' here. This assembly carries the same name and only the members the program calls (modGpib,
 ' GpibTester): Device(board, primary address, secondary address), Device.IOTimeout,
-' Device.Write, Device.ReadString and TimeoutValue.T1s. The Device answers as a plain
+' Device.Write, Device.ReadString, Device.Dispose and TimeoutValue.T1s. The Device answers as a plain
 ' instrument on the bus would: it keeps what is written and answers queries from what it holds.
 
 Namespace Global.NationalInstruments.NI4882
@@ -49,6 +49,12 @@ Namespace Global.NationalInstruments.NI4882
         Public Function ReadString() As String
             Return mobjInstrument.Answer()
         End Function
+
+        ''' <summary>
+        ''' Closes this handle. The instrument keeps its state, as a real one does.
+        ''' </summary>
+        Public Sub Dispose()
+        End Sub
 
     End Class
 
