@@ -34,8 +34,10 @@ lblErrProc:
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Function GwConfigFetchConfig() As Boolean
-        ' This method has no error handler of its own. An error from a SelectedIndex assignment
-        ' leaves the method before the decrement at its end and passes to the caller.
+        ' An error from a SelectedIndex assignment jumps to lblErrProc, which decrements the mask
+        ' once and passes the error on to the caller.
+        On Error GoTo lblErrProc
+
         ProgramOptMask_Inc()
 
         ' The chip string is compared exactly. If it matches none of the three branches, every
@@ -71,9 +73,9 @@ lblErrProc:
             BrataLio.frmGwConfig.cboGwConfig_5.SelectedIndex = gbytMcuFlash(giCONFIG_FIR_ADDR + 96) '对比度
 
             ' GwConfigShowFace filled the interlace list with four or two entries, depending on
-            ' offset 11. A stored index at or past Items.Count is reset to 0 before it is used as
-            ' SelectedIndex.
-            If gbytMcuFlash(giCONFIG_FIR_ADDR + 144) >= BrataLio.frmGwConfig.cboGwConfig_8.Items.Count Then
+            ' offset 11. When offset 11 is nonzero, a stored index at or past Items.Count is reset
+            ' to 0 before it is used as SelectedIndex.
+            If gbytMcuFlash(giCONFIG_FIR_ADDR + 11) <> 0 AndAlso gbytMcuFlash(giCONFIG_FIR_ADDR + 144) >= BrataLio.frmGwConfig.cboGwConfig_8.Items.Count Then
                 gbytMcuFlash(giCONFIG_FIR_ADDR + 144) = 0 '防止配置的隔行列表与软件时实列表不符
             End If
             ' When offset 11 is nonzero, the stored byte is used directly as the list index, 0 to
@@ -513,6 +515,11 @@ lblErrProc:
 
         ProgramOptMask_Dec()
         Return True
+
+lblErrProc:
+        Dim exFetch As Exception = Err.GetException()
+        ProgramOptMask_Dec()
+        Throw exFetch
     End Function
 
     ''' <summary>
