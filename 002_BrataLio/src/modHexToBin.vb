@@ -97,7 +97,7 @@ HexToBin_FetchParaCfg_Error:
 
         On Error GoTo HexToBin_HexConvBinOp_Error
 
-        HexToBin_FetchParaCfg() '先获取配置的数据
+        If Not HexToBin_FetchParaCfg() Then Return False '先获取配置的数据
 
         '将缓冲全部赋值为0xff
         For Position As Integer = 0 To UBound(arrgbytHexToBin_BinFileBuf)
@@ -112,7 +112,7 @@ HexToBin_FetchParaCfg_Error:
             Else
                 ' Files are merged in list order, so a later file overwrites bytes where records
                 ' overlap.
-                HexToBin_ExtractHexFileDat(Application.StartupPath & "\" & arrgstrHexToBin_HexFileName(i))
+                If Not HexToBin_ExtractHexFileDat(Application.StartupPath & "\" & arrgstrHexToBin_HexFileName(i)) Then Return False
             End If
         Next
 
@@ -140,9 +140,9 @@ HexToBin_FetchParaCfg_Error:
             strIAP_UidStr = HexFormat(arrgbytHexToBin_BinFileBuf(5112)) & HexFormat(arrgbytHexToBin_BinFileBuf(5111))
             strAPP_UidStr = HexFormat(arrgbytHexToBin_BinFileBuf(131064)) & HexFormat(arrgbytHexToBin_BinFileBuf(131063))
 
-            ' Mid starts at Len - 4, so the last character is excluded. For a 10-character name it
-            ' compares characters 6 to 9. A mismatch only warns, and the build goes on.
-            If (strIAP_UidStr <> strAPP_UidStr) Or (strAPP_UidStr <> Mid(gstrHexToBin_XW16Pro_ImageName, Len(gstrHexToBin_XW16Pro_ImageName) - 4, 4)) Then
+            ' The last four characters of the name are compared. For a 10-character name it
+            ' compares characters 7 to 10. A mismatch only warns, and the build goes on.
+            If (strIAP_UidStr <> strAPP_UidStr) Or (strAPP_UidStr <> Right(gstrHexToBin_XW16Pro_ImageName, 4)) Then
                 MsgBox("IAP的UID与APP的UID不一样! 2024-12-20 16:33:53", vbCritical, mstrSoftFace(70))
             End If
 
@@ -187,10 +187,11 @@ HexToBin_FetchParaCfg_Error:
             btLocalBurnerDefCfg(i) = arrB(j)
         Next
         ' After the loop, i is the address of the last byte written. The UTF-8 name must fill Fir
-        ' to Last exactly, e.g. 0x100 to 0x10F is 16 bytes. A mismatch only warns, because the
-        ' bytes are already written.
+        ' to Last exactly, e.g. 0x100 to 0x10F is 16 bytes. A shorter name only warns; a longer
+        ' one has overwritten the bytes after the field, so no image is written.
         If i <> giHexToBin_ImgNameAddrLast Then
             MsgBox("HexToBin镜像名称出现异常 2024-12-20 11:08:44", vbCritical, mstrSoftFace(70))
+            If i > giHexToBin_ImgNameAddrLast Then Return False
         End If
 
         '小端模式 硬件地址是小的优先写入LSB, 大的后写入MSB
