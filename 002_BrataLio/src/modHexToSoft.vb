@@ -15,7 +15,7 @@ Module modHexToSoft
         Dim lngAnChipStart As Integer, lngAnChipLength As Integer
 
         GetDirSuffixFileName(gstrHex93AFileAddr, ".93LCQ")
-        If gstrDirSuffixFileName.Count >= 1 Then
+        If gstrDirSuffixFileName.Count >= 1 AndAlso gstrDirSuffixFileName(0) <> "" Then
             If System.IO.File.Exists(gstrUpdateConfigTxt) Then
                 Dim strUpdateConfig() As String, i As Integer, j As Integer, strNewString As String
                 Dim strAnChip() As String, strTemp() As String, blnAnChipAdd As Boolean, blnAnChipAll As Boolean
@@ -53,7 +53,7 @@ Module modHexToSoft
                                     strAnChip(j) = strUpdateConfig(i)
                                     j = j + 1
                                     Continue For
-                                Else
+                                ElseIf blnAnChipAdd Then
                                     blnAnChipAdd = False
                                     blnAnChipAll = True
                                     j = 0
@@ -77,6 +77,7 @@ Module modHexToSoft
                                 End If
                         End Select
                     Next
+                    If lngAnChipStart = 0 Then Return True
                     ReDim Preserve strUpdateConfig(lngAnChipStart - 1)
                     ' The new size is the start index, plus four lines per file, plus the saved
                     ' tail. For example, start 20 with 3 files and a 5-slot tail gives indices
