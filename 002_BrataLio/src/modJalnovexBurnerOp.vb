@@ -60,6 +60,7 @@ Label_Err:
         psi.UseShellExecute = False
         proc = Process.Start(psi)
         proc.WaitForExit()
+        proc.Dispose()
         frmJalnovexBurnerOp.WindowState = FormWindowState.Normal
 
         JalnovexBurner_SetOpStatus("下载新软件, 已完成")
@@ -167,6 +168,7 @@ Label_Err:
                     psi.UseShellExecute = False
                     proc = Process.Start(psi)
                     proc.WaitForExit() '等待程序执行完退出进程
+                    proc.Dispose()
                     JalnovexBurner_SetOpStatus("    已经执行: " & strExeFileName_0)
                 End If
 
@@ -179,6 +181,7 @@ Label_Err:
                     psi.UseShellExecute = False
                     proc = Process.Start(psi)
                     proc.WaitForExit() '等待程序执行完退出进程
+                    proc.Dispose()
                     JalnovexBurner_SetOpStatus("    已经执行: " & strExeFileName_1)
                 End If
             End If
@@ -251,15 +254,16 @@ Label_Err:
         strImageName = strImageVer & "-" & strImageNo & "-" & strArea & "-" & strProduceDate & strImageName
 
         If gbJalnovexBurner_AlreFetchDefCfgFile = False Then
-            gbJalnovexBurner_AlreFetchDefCfgFile = True
             If My.Computer.FileSystem.FileExists(gstrJalnovexBurner_DefCfgPath) = True Then
                 arrbytJalnovexBurner_DefCfgBuf = My.Computer.FileSystem.ReadAllBytes(gstrJalnovexBurner_DefCfgPath)
+                gbJalnovexBurner_AlreFetchDefCfgFile = True
             Else
                 MsgBox("没有烧写的默认配置文件! 20240323_215805", MsgBoxStyle.Critical, mstrSoftFace(70))
                 Return False '报错
             End If
         End If
 
+        gbJalnovexBurner_AlreFetchDefCfgFile = False
         arrbytJalnovexBurner_BinFileBuf = My.Computer.FileSystem.ReadAllBytes(strBinFilePath)
 
         For i = 0 To arrbytJalnovexBurner_BinFileBuf.Count - 1
@@ -277,6 +281,7 @@ Label_Err:
         Next
         If intAddr <> JALNOVEX_BURNER_IMAGE_NAME_ADDR_LAST Then
             MsgBox("镜像名称出现异常 20240323_152605", MsgBoxStyle.Critical, mstrSoftFace(70))
+            If intAddr > JALNOVEX_BURNER_IMAGE_NAME_ADDR_LAST Then Return False
         End If
 
         '---------------------------------------------------------------------------------
