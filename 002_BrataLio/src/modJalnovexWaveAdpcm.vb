@@ -535,6 +535,11 @@ modErr:
 
         Return (True)
 modErr:
+        gbRxVoiceDating = False
+        If frmPcCom.comCommun.IsOpen = True Then
+            frmPcCom.comCommun.BaudRate = giComBps
+            ClosePort()
+        End If
         MsgBox("2023-07-12_09_45_4", MsgBoxStyle.Critical, mstrSoftFace(70))
         Return False
     End Function
@@ -863,7 +868,7 @@ modErr:
         Dim iBufVoice As Integer
         Dim iBufVoiceSum As Integer
         '先打开语音集成文件
-        ModuHbmWaveAdpcm_OpenAnChipLibFile(strFilePath)
+        If ModuHbmWaveAdpcm_OpenAnChipLibFile(strFilePath) = False Then Return False
 
         iBufIndexDat = 240
         iBufVoice = 1024
@@ -1007,9 +1012,9 @@ modErr:
         On Error GoTo modErr
         '读取文件语音包的数据
         arrgbytHbmAdpcm_VoiceLibBuf = My.Computer.FileSystem.ReadAllBytes(strFilePath)
-        ' The result of the checksum test is not passed on. This function returns True even when
-        ' the checksum fails.
-        ModuHbmWaveAdpcm_AnChipDatEncDec(False)
+        ' The result of the checksum test is passed on. This function returns False when the
+        ' checksum fails.
+        If ModuHbmWaveAdpcm_AnChipDatEncDec(False) = False Then Return (False)
         ModuHbmWaveAdpcm_SetOpStatus("####打开语音片集成文件: " & strFilePath)
         Return (True)
 modErr:
@@ -1064,8 +1069,7 @@ modErr:
             Next
 
             m2 = CLng(arrgbytHbmAdpcm_VoiceLibBuf(3)) * 16777216 + CLng(arrgbytHbmAdpcm_VoiceLibBuf(2)) * 65536 + CLng(arrgbytHbmAdpcm_VoiceLibBuf(1)) * 256 + arrgbytHbmAdpcm_VoiceLibBuf(0)
-            ' On a mismatch the buffer is left scrambled and False is returned. Callers that
-            ' ignore the result go on reading scrambled bytes.
+            ' On a mismatch the buffer is left scrambled and False is returned.
             If m <> m2 Then
                 ModuHbmWaveAdpcm_SetOpStatus(mstrSoftFace(48))
                 Return (False)
@@ -1155,7 +1159,7 @@ modErr:
         GetDirSuffixFileName(strDirPath & "\", ".txt")
         If Count(gstrDirSuffixFileName) >= 1 Then
             For i = 0 To Count(gstrDirSuffixFileName) - 1
-                If gstrDirSuffixFileName(i).Length >= 4 And (IsNumeric(Val("&H" & Mid(gstrDirSuffixFileName(i), 1, 4))) = True Or IsNumeric(Val("&H" & Mid(gstrDirSuffixFileName(i), 5, 4))) = True) Then
+                If gstrDirSuffixFileName(i).Length >= 4 And (IsNumeric("&H" & Mid(gstrDirSuffixFileName(i), 1, 4)) = True Or IsNumeric("&H" & Mid(gstrDirSuffixFileName(i), 5, 4)) = True) Then
                     ModuHbmWaveAdpcm_RdAdpcmFileToBuf(strDirPath & "\" & gstrDirSuffixFileName(i))
                 End If
             Next
@@ -1292,7 +1296,7 @@ modErr:
             strOnlyFileName = Path.GetFileName(dirs(i)) '当前目录的文件名称-比如:1001_AF1000
             ' Only folders named like "1001_AF1000" are processed: more than 4 characters with "_"
             ' as the 5th.
-            If strOnlyFileName.Length > 4 And IsNumeric(Val("&H" & Mid(strOnlyFileName, 1, 4))) = True And Mid(strOnlyFileName, 5, 1) = "_" Then
+            If strOnlyFileName.Length > 4 And IsNumeric("&H" & Mid(strOnlyFileName, 1, 4)) = True And Mid(strOnlyFileName, 5, 1) = "_" Then
                 ModuHbmWaveAdpcm_ConvAdpcmToLib(dirs(i), ".lyc", ".lya")
             End If
         Next
@@ -1316,7 +1320,7 @@ modErr:
 
         For i = 0 To dirs.Length - 1
             strOnlyFileName = Path.GetFileName(dirs(i)) '当前目录的文件名称-比如:1001_AF1000
-            If strOnlyFileName.Length > 4 And IsNumeric(Val("&H" & Mid(strOnlyFileName, 1, 4))) = True And Mid(strOnlyFileName, 5, 1) = "_" Then
+            If strOnlyFileName.Length > 4 And IsNumeric("&H" & Mid(strOnlyFileName, 1, 4)) = True And Mid(strOnlyFileName, 5, 1) = "_" Then
                 ModuHbmWaveAdpcm_AllWavToAdpcmTxt(dirs(i) & "\")
             End If
         Next
@@ -1634,18 +1638,20 @@ modErr:
     '* 返回:      解码后的个数
     '*==========================================================================================
     Public Function ModuHbmWaveAdpcm_Decode(ByVal iBufByteCnt As Integer) As Integer
-        ' Each input byte holds two nibbles, and each decoded sample is written as 2 little-endian
-        ' bytes. For example, 100 input bytes give 200 samples and 400 output bytes.
-        Dim iLenSamples As Long = iBufByteCnt * 2 'Length参数单位为采样点数
+        ' Byte 0 holds the seed sample. Each later input byte holds two nibbles, and each decoded
+        ' sample is written as 2 little-endian bytes. For example, 100 input bytes give 198
+        ' samples and 396 output bytes.
+        Dim iLenSamples As Long = Math.Max(iBufByteCnt - 1, 0) * 2 'Length参数单位为采样点数
+        ReDim arrgbytHbmAdpcm_DecodeOutBuf(CInt(iLenSamples * 2) - 1)
         Dim lStep As Integer
         '开始解码
         Dim iNoOfDecoded As Integer '解码后的数据个数
-        Dim iCodeByteArr As Integer = 0
+        Dim iCodeByteArr As Integer = 1
         Dim iDecodeBufArr As Integer = 0
         Dim iIndex As Integer = 0
-        ' Decoding starts from a fixed sample value and index 0. It reads nibbles from byte 0
-        ' onward, high nibble first.
-        Dim iSamplValue As Integer = 256
+        ' Decoding starts from the seed sample stored in byte 0 and index 0. It reads nibbles
+        ' from byte 1 onward, high nibble first.
+        Dim iSamplValue As Integer = CInt(arrgbytHbmAdpcm_EncodeOutBuf(0)) << 4
         Dim bytAdpcm As Byte
         Dim bytSign As Byte
         Dim lDelta As Integer
@@ -1711,7 +1717,7 @@ modErr:
 
         For i = 0 To dirs.Length - 1
             strOnlyFileName = Path.GetFileName(dirs(i)) '当前目录的文件名称-比如:1001_AF1000
-            If strOnlyFileName.Length > 4 And IsNumeric(Val("&H" & Mid(strOnlyFileName, 1, 4))) = True And Mid(strOnlyFileName, 5, 1) = "_" Then
+            If strOnlyFileName.Length > 4 And IsNumeric("&H" & Mid(strOnlyFileName, 1, 4)) = True And Mid(strOnlyFileName, 5, 1) = "_" Then
                 ModuHbmWaveAdpcm_AllWavToAdpcmTxt(dirs(i) & "\")
             End If
         Next
@@ -1732,7 +1738,7 @@ modErr:
 
         For i = 0 To dirs.Length - 1
             strOnlyFileName = Path.GetFileName(dirs(i)) '当前目录的文件名称-比如:1001_AF1000
-            If strOnlyFileName.Length > 4 And IsNumeric(Val("&H" & Mid(strOnlyFileName, 1, 4))) = True And Mid(strOnlyFileName, 5, 1) = "_" Then
+            If strOnlyFileName.Length > 4 And IsNumeric("&H" & Mid(strOnlyFileName, 1, 4)) = True And Mid(strOnlyFileName, 5, 1) = "_" Then
                 ModuHbmWaveAdpcm_ConvAdpcmToLib(dirs(i), ".lfl", ".lfa")
             End If
         Next
@@ -1753,7 +1759,7 @@ modErr:
         Dim j As Integer
 
         '先打开语音集成文件
-        ModuHbmWaveAdpcm_OpenAnChipLibFile(strFilePath)
+        If ModuHbmWaveAdpcm_OpenAnChipLibFile(strFilePath) = False Then Return False
         ' This version clears the whole range 1228800..4456447. It uses fixed table addresses:
         ' info at 1228800, codes at 1229056, address table at 1238016, data from 1269760.
         For i = 1228800 To 4456447
