@@ -358,17 +358,6 @@ Module modMain
             Next
         End If
 
-        If gbytFlashData(440) <> &H50 Then
-            gbytFlashData(440) = &H50
-            gbytFlashData(441) = &H33
-            gbytFlashData(442) = &H32
-            gbytFlashData(443) = &H30
-            gbytFlashData(444) = &H37
-            gbytFlashData(445) = &H33
-            gbytFlashData(446) = &HF8
-            gbytFlashData(447) = &HFF
-        End If
-
         ' Copies file offsets 0..0x7FF back to 0x3800..0x3FFF, undoing the move in SaveFileOp.
         ' This can run before descrambling because that block is stored unscrambled.
         For i = 0 To &H3FF
@@ -408,6 +397,17 @@ Module modMain
         For i = 0 To gbytFlashData.Count - 1
             gbytFlashData(i) = bytFile(i)
         Next
+
+        If gbytFlashData(440) <> &H50 Then
+            gbytFlashData(440) = &H50
+            gbytFlashData(441) = &H33
+            gbytFlashData(442) = &H32
+            gbytFlashData(443) = &H30
+            gbytFlashData(444) = &H37
+            gbytFlashData(445) = &H33
+            gbytFlashData(446) = &HF8
+            gbytFlashData(447) = &HFF
+        End If
 
         Return True
 
@@ -525,8 +525,10 @@ Module modMain
         If FileDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
             FileName = FileDialog.FileNames
             ReDim Preserve FileName(0)
+            If Not ReadFileOp(FileName(0)) Then
+                Exit Function
+            End If
             gstrSaveFileAddr(0) = FileName(0)
-            ReadFileOp(gstrSaveFileAddr(0))
             DatToSoftDisplay()
             gstrStatusFilePath = gstrSaveFileAddr(0) + "    "
             frmMain.tstatusFilePath.Text = mstrSoftFace(43) + gstrSaveFileAddr(0) + "    "
