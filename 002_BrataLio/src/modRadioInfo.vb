@@ -402,8 +402,8 @@ errHandle:
             ' 400. A box is shown only when its string has at least 9 characters and that value
             ' lies between 120 and 600.
             Dim iFre_Low, iFre_High As Integer
-            iFre_Low = CInt(Mid$(gstrFreRange_0, 1, 3))
-            iFre_High = CInt(Mid$(gstrFreRange_1, 1, 3))
+            iFre_Low = CInt(Val(Mid$(gstrFreRange_0, 1, 3)))
+            iFre_High = CInt(Val(Mid$(gstrFreRange_1, 1, 3)))
 
             frmRadioInfo.lblRadioInfo_1.Visible = False
             frmRadioInfo.cboRadioInfo_0.Visible = False
@@ -805,6 +805,7 @@ errHandle:
                     iJ = iJ + 8
                 Else
                     If iJ + 16 > iMaxColCnt Then Exit For
+                    If byTmp(1) >= &HB0 Then Exit For
                     gbytMcuFlash(iAddr) = byTmp(1) + &H50
                     gbytMcuFlash(iAddr + 1) = byTmp(0)
                     iAddr = iAddr + 2
@@ -1351,9 +1352,9 @@ errHandle:
             strTmpDec = strTmpEnc & strTmpDec
             lngTmp = CLng(strTmpDec)
             arrbytDataSrc(0) = lngTmp And &HFF&
-            arrbytDataSrc(1) = (lngTmp / &H100) And &HFF&
-            arrbytDataSrc(2) = (lngTmp / &H10000) And &HFF&
-            arrbytDataSrc(3) = (lngTmp / &H1000000) And &HFF&
+            arrbytDataSrc(1) = (lngTmp >> 8) And &HFF&
+            arrbytDataSrc(2) = (lngTmp >> 16) And &HFF&
+            arrbytDataSrc(3) = (lngTmp >> 24) And &HFF&
 
             ' The key byte starts at the XOR of the two CRC bytes, so the same channel record
             ' always gives the same starting key.
