@@ -24,6 +24,7 @@ Partial Module modRwCom
             HintComProcess("FLASH:写入:打开串口失败!")
             ShowComStatus(mstrSoftFace(54))
             nRelt = False
+            Return nRelt
         End If
         '--------------------------------------------------------------------------------
         ShowComStatus("更新IAP时: 尝试连接...")
