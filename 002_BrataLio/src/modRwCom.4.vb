@@ -284,6 +284,7 @@ Partial Module modRwCom
                                 Call HintComProcess(mstrSoftFace(79) & iRdWrCnt) '过程时间  
                                 Call ShowComStatus(mstrSoftFace(79) & iRdWrCnt)
                             End If
+                            tmpTotalSum = tmpTotalSum - tmpUsedSum
                             Call DelayNms(50 * 1, 1) '因为要重启机器,所以需要时间2步延时
                         Else
                             If bShowPercent = True Then
@@ -293,7 +294,7 @@ Partial Module modRwCom
                                 frmRwCom.prgRwCom_0.Value = iPercent
                                 Call ShowComStatus(mstrSoftFace(127) & FormatString_Left(iPercent, " ", 5) & " %")
                             End If
-                            If iStartAddr >= iEndAddr Then
+                            If iStartAddr > iEndAddr Then
                                 iRdWrGrpAddr = iRdWrGrpAddr + 1
                                 ' A group whose start equals its end marks the end of the group
                                 ' list.
@@ -305,10 +306,11 @@ Partial Module modRwCom
                                 End If
                             End If
                         End If
-                        ' Cancelling clears the checkbox and stops the loop, but the return value
-                        ' stays True.
+                        ' Cancelling clears the checkbox and stops the loop, and the return value
+                        ' becomes False.
                         If frmRwCom.chkRwCom_2.Checked = True Then
                             frmRwCom.chkRwCom_2.Checked = False
+                            PcReadFlashAddrDat = False
                             ProcessDo = True '强行退出读写过程
                         End If
                     Loop Until (ProcessDo = True)
@@ -356,6 +358,7 @@ Partial Module modRwCom
                                 Call HintComProcess(mstrSoftFace(79) & iRdWrCnt) '过程时间  
                                 Call ShowComStatus(mstrSoftFace(79) & iRdWrCnt)
                             End If
+                            tmpTotalSum = tmpTotalSum - tmpUsedSum
                             ' This branch waits 150 between retries, where the other waits 50.
                             Call DelayNms(50 * 3, 1) '因为要重启机器,所以需要时间2步延时
                         Else
@@ -364,7 +367,7 @@ Partial Module modRwCom
                                 frmRwCom.prgRwCom_0.Value = iPercent
                                 Call ShowComStatus(mstrSoftFace(127) & FormatString_Left(iPercent, " ", 5) & " %")
                             End If
-                            If iStartAddr >= iEndAddr Then
+                            If iStartAddr > iEndAddr Then
                                 iRdWrGrpAddr = iRdWrGrpAddr + 1
                                 If giRdWrGrpAddr(iRdWrGrpAddr, 0) = giRdWrGrpAddr(iRdWrGrpAddr, 1) Then
                                     ProcessDo = True
@@ -376,6 +379,7 @@ Partial Module modRwCom
                         End If
                         If frmRwCom.chkRwCom_2.Checked = True Then
                             frmRwCom.chkRwCom_2.Checked = False
+                            PcReadFlashAddrDat = False
                             ProcessDo = True '强行退出读写过程
                         End If
                     Loop Until (ProcessDo = True)
