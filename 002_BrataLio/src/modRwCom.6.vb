@@ -50,7 +50,7 @@ Partial Module modRwCom
                         '----------------------------------------
                         strHexDataLine = "0x"
                         '----------------------------------------
-                        If (strMHexLine.Length > 20 * 4) Then
+                        If (strMHexLine.Length > 20 * 4 Or Mid$(strMHexLine, 1, 2) = "0x") Then
                             '---------------------------------------
                             For j = 0 To 16 - 1 Step 1
                                 ' Each byte is a 5-character group "0xHH,", so the two hex digits
