@@ -43,7 +43,7 @@ ErrorProcess:
         frmSelCallDec.txtSelCallDec_2.Text = SelCallCodeToStr(4)
 
         ' Out-of-range bytes are rewritten in the memory image itself, not only on the form.
-        If gbytMcuFlash(giSETMOMDE_ADDR_START + 485) > 16 Then
+        If gbytMcuFlash(giSETMOMDE_ADDR_START + 485) > 15 Then
             gbytMcuFlash(giSETMOMDE_ADDR_START + 485) = 0
         End If
 
@@ -59,7 +59,7 @@ ErrorProcess:
         frmSelCallDec.cboSelCallDec_1.SelectedIndex = gbytMcuFlash(giSETMOMDE_ADDR_START + 484)
 
 
-        If gbytMcuFlash(giSETMOMDE_ADDR_START + 486) > 16 Then
+        If gbytMcuFlash(giSETMOMDE_ADDR_START + 486) > 15 Then
             gbytMcuFlash(giSETMOMDE_ADDR_START + 486) = 0
         End If
 
