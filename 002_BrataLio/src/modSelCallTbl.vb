@@ -30,8 +30,6 @@ FUNC_EXIT:
 
 PROC_ERR:
 
-        Call ProgramOptMask_Dec()
-
         Call ShowErr("modSelCallTbl->SelCallTblInitOp")
 
         Resume FUNC_EXIT
@@ -205,6 +203,9 @@ FUNC_EXIT:
 
         ' The editor stays hidden until a cell is clicked.
         frmSelCallTbl.cboSelCallTbl_0.Visible = False
+
+        ' No row carries the highlight after the grid is rebuilt.
+        giSelCallListRowBkColor = -1
 
         SelCallTblInitGrid = True
 
@@ -481,7 +482,9 @@ FUNC_EXIT:
         Else
 
             ' Assigning to Integer rounds to the nearest tenth, so "1587.04" gives 15870.
-            iFre = CDbl(strTmp) * 10
+            dblFre = CDbl(strTmp) * 10
+            If (dblFre > Integer.MaxValue Or dblFre < Integer.MinValue) Then dblFre = 15870
+            iFre = dblFre
 
             ' Values are in tenths of a hertz. Only 288.0 to 3106.0 is accepted; anything else is
             ' stored as 1587.0.
