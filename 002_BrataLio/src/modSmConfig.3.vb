@@ -346,7 +346,7 @@ Partial Module modSmConfig
             frmSmConfig.lblSmConfig_47.Text = mstrSoftFace(463)
             frmSmConfig.lblSmConfig_48.Text = mstrSoftFace(464)
             frmSmConfig.lblSmConfig_49.Text = mstrSoftFace(1836)
-            frmSmConfig.lblSmConfig_50.Text = mstrSoftFace(1837) & "可去掉的,温度采用165"
+            frmSmConfig.lblSmConfig_50.Text = mstrSoftFace(1837)
             frmSmConfig.lblSmConfig_51.Text = mstrSoftFace(1838)
             frmSmConfig.lblSmConfig_52.Text = mstrSoftFace(1839)
             ' Label 53 reuses string 1170, the same text as label 3.
@@ -3957,6 +3957,7 @@ Partial Module modSmConfig
         ' On LYCG003, cboSmConfig_3 receives the same three strings as the generic case in the
         ' Else part, and cboSmConfig_53 is filled only on this MCU.
         If (gstrMcuSort = "LYCG003") Then
+            frmSmConfig.cboSmConfig_3.Items.Clear()
             For i = 0 To 2
                 frmSmConfig.cboSmConfig_3.Items.Add(mstrSoftFace(1183 + i))
             Next
