@@ -298,10 +298,14 @@ Partial Module modSoftAdj
                 My.Computer.FileSystem.WriteAllBytes(strFilePath, chN68, False)
             End If
             ' With this box checked the file is taken as raw bytes, with no unmasking, checksum or
-            ' decoding. DpmrReadFileOp then needs at least MCU_FLASH_CNT bytes, else its copy
-            ' fails and it returns False.
+            ' decoding. A file shorter than MCU_FLASH_CNT bytes is refused and False is returned.
             If frmSoftAdj.chkSoftAdj_22.Checked = True Then
-                gbytMcuFlashTmp = My.Computer.FileSystem.ReadAllBytes(strFilePath)
+                chN68 = My.Computer.FileSystem.ReadAllBytes(strFilePath)
+                If chN68.Length < MCU_FLASH_CNT Then
+                    FetchFileDecChkDec = False
+                    Exit Function
+                End If
+                Array.Copy(chN68, gbytMcuFlashTmp, Math.Min(chN68.Length, gbytMcuFlashTmp.Length))
             Else
                 chN68 = My.Computer.FileSystem.ReadAllBytes(strFilePath)
                 ' Undo the page mask first: subtract each page's first byte from its other 255
@@ -517,7 +521,7 @@ Err_Handle_:
         Dim Str_flash() As String
         Dim l As Integer
         Dim GL_address As Integer
-        Str_flash = VB.Split(My.Computer.FileSystem.ReadAllText(strFilePath), vbCrLf)
+        Str_flash = VB.Split(My.Computer.FileSystem.ReadAllText(strFilePath).Replace(vbCr, ""), vbLf)
 
         ' With this box checked, every address the HEX file leaves out holds a random byte instead
         ' of the previous image.
@@ -530,9 +534,10 @@ Err_Handle_:
 
         i = 0
         GL_address = 0
-        ' Lines are split on CR LF, and the loop ends only at a line exactly equal to the
-        ' end-of-file record. Record types other than 00 and 04 are skipped.
-        Do Until Str_flash(i) = ":00000001FF"
+        ' Lines are split on LF with CR removed, and the loop ends at the end-of-file record or
+        ' after the last line. Blank lines and record types other than 00 and 04 are skipped.
+        Do Until i >= Str_flash.Length OrElse Str_flash(i).Trim() = ":00000001FF"
+            If Str_flash(i).Trim() = "" Then i = i + 1 : Continue Do
             ' Mid$ is 1-based: count at 2, address at 4, type at 8, and data from 10, after the
             ' leading colon.
             num_byte = CInt("&H" & Mid$(Str_flash(i), 2, 2))
@@ -566,8 +571,7 @@ Err_Handle_:
         With SaveFile
             .Filter = "bin(*.bin)|*.bin"
             .FilterIndex = 1
-            ' This is the parent folder of the Desktop, not the Desktop itself.
-            .InitialDirectory = System.IO.Path.GetDirectoryName(System.Environment.GetFolderPath(Environment.SpecialFolder.Desktop))
+            .InitialDirectory = System.Environment.GetFolderPath(Environment.SpecialFolder.Desktop)
         End With
 
 
@@ -600,7 +604,7 @@ Err_Handle_:
                 ByBufTmp(i) = gbytMcuFlash(i)
             Next
 
-            Call SaveDatToBin(ByBufTmp, gstrSaveFileAddr(0))
+            If Not SaveDatToBin(ByBufTmp, gstrSaveFileAddr(0)) Then Return False
             gstrStatusFilePath = gstrSaveFileAddr(0) & "    "
             frmSoftAdj.lblSoftAdj_4.Text = mstrSoftFace(43) & gstrSaveFileAddr(0) & "    "
             frmAdjMode.lblAdjMode_8.Text = gstrSaveFileAddr(0)
