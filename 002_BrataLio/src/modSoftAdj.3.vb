@@ -143,9 +143,10 @@ Partial Module modSoftAdj
             ' untouched.
             If ((strFileDir <> "") And (IO.File.Exists(strFileDir) = True)) Then
 
-                ' ReadAllBytes replaces the pre-sized array, so the chosen file must hold at least
-                ' &H400000 bytes for the copy loop.
+                ' ReadAllBytes replaces the pre-sized array, so it is sized back to &H400000 bytes
+                ' for the copy loop. A shorter file is padded with zeros.
                 bytRdFlashData = My.Computer.FileSystem.ReadAllBytes(strFileDir)
+                ReDim Preserve bytRdFlashData(&H3FFFFF)
 
                 For i = 0 To &H3FFFFF
 
