@@ -337,7 +337,7 @@ Partial Module modSoftAdj
                             ShowComStatus(mstrSoftFace(127) & FormatString_Left(CStr(iRdWrAddrIdx * 100 / iRdWrTotalAddr), " ", 5) & " %")
                         End If
 
-                        If iAddrTmp >= iEndAddr Then
+                        If iAddrTmp > iEndAddr Then
                             iRdWrGrpNum = iRdWrGrpNum + 1
                             ' A row with equal start and end ends the list. A one-byte group
                             ' therefore cannot be listed, and when no groups were set row 1 must
@@ -629,7 +629,7 @@ L0_WriteFlash:
                         sm = "Error: 007"
                         ' After the last page iStartAddr has passed iEndAddr, and the next row of
                         ' giRdWrGrpAddr is taken.
-                        If iStartAddr >= iEndAddr Then
+                        If iStartAddr > iEndAddr Then
                             '
                             k = k + 1
 
@@ -816,7 +816,7 @@ L0_WriteFlash:
 
                         '
                         sm = "Error: 007"
-                        If iStartAddr >= iEndAddr Then
+                        If iStartAddr > iEndAddr Then
                             '
                             k = k + 1
 
@@ -892,8 +892,10 @@ L0_WriteFlash:
 
             sm = "Error: 012" '2021-04-12
 
-            HintComProcess("写入FLASH:成功!")
-            ShowComStatus(mstrSoftFace(76))
+            If bln Then
+                HintComProcess("写入FLASH:成功!")
+                ShowComStatus(mstrSoftFace(76))
+            End If
 
         Else
             ' The 2-second pause on failure gives the radio time before the port is closed.
