@@ -48,13 +48,14 @@ Partial Module modSoftAdj
             RdWrGrpAddrOp_ClrBuf()
         End If
 
-        If WriteFlash(System.Convert.ToInt32(frmSoftAdj.txtSoftAdj_26.Text, 16), System.Convert.ToInt32(frmSoftAdj.txtSoftAdj_27.Text, 16)) Then
+        Dim bOK As Boolean = WriteFlash(System.Convert.ToInt32(frmSoftAdj.txtSoftAdj_26.Text, 16), System.Convert.ToInt32(frmSoftAdj.txtSoftAdj_27.Text, 16))
+        If bOK Then
             frmSoftAdj.lblSoftAdj_18.Text = "写入成功!"
         Else
             frmSoftAdj.lblSoftAdj_18.Text = "写入失败!"
         End If
 
-        TxtAddr_WriteFlash = True
+        TxtAddr_WriteFlash = bOK
 
     End Function
 #End Region
