@@ -226,8 +226,12 @@ Partial Module modSoftFace
                 mstrModelName(133) = "未知"
                 mstrModelName(134) = "未知"
                 mstrModelName(135) = "未知"
+                mstrModelName(136) = "未知"
+                mstrModelName(137) = "未知"
+                mstrModelName(138) = "未知"
+                mstrModelName(139) = "未知"
 
-                ' The indexes written here follow straight on from 135 to 140. The other two
+                ' The indexes written here run on without a gap from 135 to 140. The other two
                 ' branches use the same sequence, which keeps all three covering identical
                 ' indexes.
                 mstrModelName(140) = "未知"
@@ -514,6 +518,10 @@ Partial Module modSoftFace
                 mstrModelName(133) = "未知"
                 mstrModelName(134) = "未知"
                 mstrModelName(135) = "未知"
+                mstrModelName(136) = "未知"
+                mstrModelName(137) = "未知"
+                mstrModelName(138) = "未知"
+                mstrModelName(139) = "未知"
 
                 mstrModelName(140) = "未知"
                 mstrModelName(141) = "未知"
@@ -800,6 +808,10 @@ Partial Module modSoftFace
                 mstrModelName(133) = "No Define"
                 mstrModelName(134) = "No Define"
                 mstrModelName(135) = "No Define"
+                mstrModelName(136) = "No Define"
+                mstrModelName(137) = "No Define"
+                mstrModelName(138) = "No Define"
+                mstrModelName(139) = "No Define"
 
                 mstrModelName(140) = "No Define"
                 mstrModelName(141) = "No Define"
