@@ -133,7 +133,7 @@ _Error:
         Try
             If usbcdcSerialPort.IsOpen Then
                 ' Read returns how many bytes arrived, which may be fewer than iRxTotalCnt.
-                iRxCntByte = usbcdcSerialPort.Read(arrbytRxBuf, 0, iRxTotalCnt)
+                iRxCntByte = usbcdcSerialPort.Read(arrbytRxBuf, iBufArr, iRxTotalCnt)
             Else
                 Return 0
             End If
@@ -194,7 +194,7 @@ _Error:
         End Try
 
         ' 获取用时（秒）和计算速度
-        seconds = elapsedMs / 1000.0
+        seconds = Max(sw.Elapsed.TotalSeconds, 1.0 / Stopwatch.Frequency)
         bytesPerSecond = txLength / seconds
 
         strUsb_CdcComSpeed_KB_Sec = String.Format("{0:F3}", bytesPerSecond)
@@ -240,10 +240,11 @@ _Error:
         Try
             ' 创建一个ManagementObjectSearcher实例，用于检索Win32_PnPEntity类中的对象
             ' Win32_PnPEntity类包含本地计算机上安装的设备的信息
-            Dim searcher As New ManagementObjectSearcher("SELECT * FROM Win32_PnPEntity WHERE Description LIKE '%USB%'")
+            Using searcher As New ManagementObjectSearcher("SELECT * FROM Win32_PnPEntity WHERE Description LIKE '%USB%'")
 
             ' 遍历所有找到的设备对象
-            For Each device As ManagementObject In searcher.Get()
+            Using results As ManagementObjectCollection = searcher.Get()
+            For Each device As ManagementObject In results
                 ' 从每个ManagementObject中检索"DeviceID"和"Description"属性
                 ' "DeviceID"为设备指定唯一标识符，而"Description"则是描述设备的文本
                 Dim deviceID As String = device("DeviceID")?.ToString() ' 获取DeviceID属性，如果不存在，则赋空
@@ -255,6 +256,8 @@ _Error:
                     usbDevices.Add(New Tuple(Of String, String, String)(deviceID, description, ""))
                 End If
             Next
+            End Using
+            End Using
         Catch ex As Exception
             ' 处理在枚举设备过程中可能发生的任何异常
             Console.WriteLine("An error occurred: 240810_105010" & ex.Message)
@@ -284,14 +287,15 @@ _Error:
     Private Function UsbCdcPort_FindSerialPortNumbersByVidPid(ByVal strVid As String, ByVal strPid As String) As List(Of String)
         ' The LIKE pattern needs the VID before the PID in DeviceID, e.g. '%VID_0483%PID_5740%'.
         Dim strQuery As String = "SELECT * FROM Win32_PnPEntity WHERE DeviceID LIKE '%" & strVid & "%" & strPid & "%'"
-        Dim searcher As New ManagementObjectSearcher(strQuery)
+        Using searcher As New ManagementObjectSearcher(strQuery)
         ' Every "COM" and digits run in a caption is collected, so one device can add more than
         ' one entry.
         Dim regex As New Regex("COM(\d+)") ' 正则表达式来匹配 COM 和数字
         Dim strComPortNumbersList As New List(Of String)
 
         ' 遍历匹配到的设备
-        For Each device As ManagementObject In searcher.Get()
+        Using results As ManagementObjectCollection = searcher.Get()
+        For Each device As ManagementObject In results
             Dim strCaption As String = device("Caption").ToString()
 
             ' 查找所有匹配的串口号
@@ -301,8 +305,10 @@ _Error:
                 strComPortNumbersList.Add(match.Groups(1).Value)
             Next
         Next
+        End Using
 
         Return strComPortNumbersList
+        End Using
     End Function
 
 
