@@ -913,9 +913,9 @@ Partial Module modSoftAdj
         Dim bln As Boolean
         Dim byt As Byte
 
+        Dim randObj As New Random(System.DateTime.UtcNow.Ticks Mod Integer.MaxValue)
         For i = iStartArr To iEndArr
             bln = True
-            Dim randObj As New Random(System.DateTime.UtcNow.Ticks Mod Integer.MaxValue)
 
             Do While bln
                 byt = randObj.Next(0, &H10000) Mod 256
