@@ -80,8 +80,13 @@ ErrGo:
         Next
         frmTblDatOp.txtTblDatOp_2.Text = str2D.TrimEnd(Environment.NewLine.ToCharArray())   '200720_083426
 
-        nBlockTot = frmTblDatOp.txtTblDatOp_0.Text
-        nNum_2 = frmTblDatOp.txtTblDatOp_1.Text   '200718_225338
+        Try
+            nBlockTot = frmTblDatOp.txtTblDatOp_0.Text
+            nNum_2 = frmTblDatOp.txtTblDatOp_1.Text   '200718_225338
+        Catch
+            MsgBox("组数或组内字节数输入不合法!")
+            Return False
+        End Try
         ReDim nBlockUnitNum(0 To frmTblDatOp.txtTblDatOp_2.Lines.Length - 1)
         nBlockIndex = 0
         nPosAmended = -1
