@@ -17,7 +17,7 @@ Partial Class frmAdjPara
         'Label295
         '
         Me.Label295.ForeColor = System.Drawing.Color.Black
-        Me.Label295.Location = New System.Drawing.Point(1, 231)
+        Me.Label295.Location = New System.Drawing.Point(1, 200)
         Me.Label295.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
         Me.Label295.Name = "Label295"
         Me.Label295.Size = New System.Drawing.Size(248, 24)
