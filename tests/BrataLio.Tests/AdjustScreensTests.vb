@@ -23,7 +23,7 @@ Public Class AdjustScreensTests
 
         frmSoft.txtSoftAdj_26.Text = Hex(iAddr)
         frmSoft.txtSoftAdj_27.Text = Hex(iAddr + 255)
-        For i As Integer = iAddr To iAddr + 255
+        For i As Integer = iAddr To iAddr + 1024
             gbytMcuFlash(i) = 0
         Next
         Using objLine As New RadioLine(True)
@@ -34,6 +34,10 @@ Public Class AdjustScreensTests
             Assert.Equal(CByte(0), arrbytMem(iAddr))
             Assert.Equal(CByte(0), arrbytMem(iAddr + 255))
             Assert.Equal(CByte(&HFF), arrbytMem(iAddr + 256))
+            ' One byte past a whole 1024-byte page: the last byte is written too.
+            frmSoft.txtSoftAdj_27.Text = Hex(iAddr + 1024)
+            Assert.True(TxtAddr_WriteFlash(True))
+            Assert.Equal(CByte(0), objLine.Memory()(iAddr + 1024))
         End Using
         Assert.Equal("写入成功!", frmSoft.lblSoftAdj_18.Text)
         frmSoft.Hide()
