@@ -224,14 +224,15 @@ Partial Module Adj4816FormText
         nudAdjPwrLow(66) = frmAdj4816.nudAdj4819_PwrLow_66
 
         ' Option Compare Text makes these matches case-insensitive, so "h" counts as "H". For any
-        ' other band the value stays 0 and no control is updated, but 0 is still sent, marked as
-        ' the low band in the frame.
+        ' other band no control is updated and nothing is sent.
         If PowerBand = "H" Then
             iPwrAdjDat = nudAdjPwrHigh(BandIndex).Value
         ElseIf PowerBand = "M" Then
             iPwrAdjDat = nudAdjPwrMid(BandIndex).Value
         ElseIf PowerBand = "L" Then
             iPwrAdjDat = nudAdjPwrLow(BandIndex).Value
+        Else
+            Return False
         End If
 
         ' iUd 0 steps down and stops at 0. iUd 1 steps up and stops at 255. iUd 2 keeps the value
