@@ -112,4 +112,21 @@ Public Class AdjustTests
         Assert.Equal(CByte(&HDE), gbytMcuFlash(iAddr))
     End Sub
 
+    ''' <summary>
+    ''' A wheel turn on the adjust screen before an online item is chosen steps no power value.
+    ''' </summary>
+    <Fact>
+    Public Sub WheelWithNoOnlineItemChosenStepsNoPower()
+        Dim frmAdj As frmAdj4816 = Global.BrataLio.My.MyProject.Forms.frmAdj4816
+        gstrOnLineAdjPowerHml = ""
+        gbPwrOnLineAdjEnable = False
+        frmAdj.lblAdj4816_OnLineAdj_2.Text = ""
+        frmAdj.tmrAdj4816_OnLineAdj_3.Enabled = False
+
+        frmAdj.GetType().GetMethod("OnMouseWheel", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frmAdj, {New MouseEventArgs(MouseButtons.None, 0, 0, 0, 120)})
+
+        Assert.Equal("", frmAdj.lblAdj4816_OnLineAdj_2.Text)
+        Assert.False(frmAdj.tmrAdj4816_OnLineAdj_3.Enabled)
+    End Sub
+
 End Class
