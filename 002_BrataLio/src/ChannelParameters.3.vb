@@ -97,7 +97,7 @@ Partial Module ChannelParameters
                 ' low six. A version byte of &H13 passes the test (VersionByte And &HF0) =
                 ' &H10.
                 If DeviceId.ModelByte = &H71 And (DeviceId.VersionByte And &HF0) = &H10 Then
-                    frmChannel.dgvChInfo.Columns(int2).Width = 0
+                    frmChannel.dgvChInfo.Columns(int2).Visible = False
                 Else
                     If RadioMain.ChannelLimit <= 16 Then
                         frmChannel.dgvChInfo.Columns(int2).Width = 115
