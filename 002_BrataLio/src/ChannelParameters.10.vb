@@ -290,10 +290,9 @@ Partial Module ChannelParameters
                         If bNoRx = True Then frmChannel.dgvChInfo.Item(iCount, iIndex).Value = "" : GoTo L_End
                         RadioMain.ChannelInfoTable(iIndex, iCount) = frmChannel.cboChannel_18.Text
                         Call RadioInfoScreen.SetScanGroup(RadioMain.ChannelInfoTable(iIndex, iCount), iIndex)
-                        ' Setting a group clears this row's scan frequency. This includes a
-                        ' frequency written by ScrFre earlier in the same pass, if ScrFre comes
-                        ' before ScrGrp in FieldNames.
-                        Call RadioInfoScreen.SetScanFrequency("", iIndex)
+                        ' Setting a group clears this row's scan frequency, unless ScrFre is
+                        ' checked and so written in this same pass.
+                        If frmChannel.chkChannel_30.Checked = False Then Call RadioInfoScreen.SetScanFrequency("", iIndex)
                         RadioMain.ChannelInfoTable(iIndex, iCount) = RadioInfoScreen.GetScanGroup(iIndex)
                         frmChannel.dgvChInfo.Item(iCount, iIndex).Value = RadioMain.ChannelInfoTable(iIndex, iCount)
                     End If
