@@ -379,9 +379,10 @@ Partial Module RadioConfig
                         Else
                             DelayUtil.ChannelValues(iChInfo, iChInfoIndex) = frmChannel.cboChannel_18.Text
                             AppStartup.WriteScrambleGroup(DelayUtil.ChannelValues(iChInfo, iChInfoIndex), iChInfo)
-                            ' Setting a scramble group clears the channel's scramble frequency.
-                            ' The group is read back only after both writes.
-                            AppStartup.WriteScrambleFrequency("", iChInfo)
+                            ' Setting a scramble group clears the channel's scramble frequency,
+                            ' unless ScrFre is checked and so written in this same pass. The
+                            ' group is read back only after both writes.
+                            If frmChannel.chkChannel_30.Checked = False Then AppStartup.WriteScrambleFrequency("", iChInfo)
                             DelayUtil.ChannelValues(iChInfo, iChInfoIndex) = AppStartup.ReadScrambleGroup(iChInfo)
                             frmChannel.dgvChInfo(iChInfoIndex, iChInfo).Value = DelayUtil.ChannelValues(iChInfo, iChInfoIndex)
                         End If
