@@ -157,7 +157,7 @@ Partial Module ChannelParameters
                     ' record.
                     iSrc = iSrc + (SoftAdjModule.FlashImage(iRow * RowStride + MANUFACTURER_CHAR_CNT + iAddr) And &H7)
                     RadioMain.ChannelInfoTable(iRow, iCol) = CStr(iSrc)
-                    ' Only 0 to 12 have display text; 13 to 15 leave the grid cell as it was.
+                    ' 0 and 12 have display text; 1 to 11 and 13 to 15 show as plain digits.
                     If RadioMain.ChannelInfoTable(iRow, iCol) = "0" Then
                         frmChannel.dgvChInfo.Item(iCol, iRow).Value = StringTable.Texts(400)
                     End If
@@ -196,6 +196,9 @@ Partial Module ChannelParameters
                     End If
                     If RadioMain.ChannelInfoTable(iRow, iCol) = "12" Then
                         frmChannel.dgvChInfo.Item(iCol, iRow).Value = StringTable.Texts(1487)
+                    End If
+                    If iSrc > 12 Then
+                        frmChannel.dgvChInfo.Item(iCol, iRow).Value = CStr(iSrc)
                     End If
                 Else
                     bPara = SoftAdjModule.FlashImage(iRow * RowStride + CHANNEL_GROUP_CH_CNT_14 + iAddr)
