@@ -145,7 +145,7 @@ L0:
         strTmpFre = CStr(lngFre)
         ' Pads short values to at least eight digits, e.g. 5000000 gives "05000000"; a nine-digit
         ' value becomes ten digits, so FrequencyBytes must hold five bytes.
-        If lngFre < 10000000 Then strTmpFre = "0" + strTmpFre
+        If lngFre < 10000000 Then strTmpFre = Format(lngFre, "00000000")
         If Len(strTmpFre) Mod 2 <> 0 Then strTmpFre = "0" + strTmpFre
         For I% = 0 To Len(strTmpFre) - 1 Step 2
             DelayUtil.FrequencyBytes(I% / 2) = Val("&H" + Mid(strTmpFre, I% + 1, 2))
@@ -330,6 +330,7 @@ L0:
 
         If IsNumeric(strInFre) Then
             If CInt(strInFre) < CTCSS_FRE_MIN1 Then strInFre = "0" + strInFre
+            If CDbl(strInFre) < 10 Then strInFre = "0" + strInFre
         End If
 
         ' Pads with zeros so short input fills all nine positions.
