@@ -1471,6 +1471,7 @@ wErrorHandler:
         Exit Function
 
 wErrorHandler:
+        frmMultiMain.tvMultiMain.EndUpdate()
         ProgramOptMask_Dec()
         ShowErr("modMultiMain->MultiMainInitTreeView")
         MultiMainInitTreeView = False
@@ -1550,6 +1551,7 @@ wErrorHandler:
         Exit Function
 
 wErrorHandler:
+        frmMultiMain.tvMultiMain.EndUpdate()
         ProgramOptMask_Dec()
         ShowErr("modMultiMain->MultiMainTvShowCh")
         MultiMainTvShowCh = False
