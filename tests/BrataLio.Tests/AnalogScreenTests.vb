@@ -73,6 +73,24 @@ Public Class AnalogScreenTests
         Assert.Equal("", CStr(frm.dgvChInfo(giRxFreqColArr, 2).Value))
     End Sub
 
+    ''' <summary>
+    ''' Model 113 with ID high nibble 1 keeps the TxFreq column in the channel grid, hidden, so the
+    ''' other columns keep their places.
+    ''' </summary>
+    <Fact>
+    Public Sub ChannelGridOfModel113HidesTxFreq()
+        Dim frm As frmChannel = Global.BrataLio.My.MyProject.Forms.frmChannel
+        WriteIni("Soft_Cfg", "Radio_Model", "113")
+        Try
+            EditSaveAndReopen(Sub()
+                              End Sub)
+        Finally
+            WriteIni("Soft_Cfg", "Radio_Model", "102")
+        End Try
+        Assert.False(frm.dgvChInfo.Columns(giTxFreqColArr).Visible)
+        Assert.True(frm.dgvChInfo.Columns(giRxFreqColArr).Visible)
+    End Sub
+
     <Fact>
     Public Sub FskCfgEditIsSavedAndShownAfterReopening()
         Dim frm As frmFskCfg = Global.BrataLio.My.MyProject.Forms.frmFskCfg
