@@ -12,6 +12,15 @@ Public Class SettingsAndFileTests
     End Sub
 
     <Fact>
+    Public Sub SettingOfAGroupMissingFromTheStoreIsReadBackAfterAReload()
+        WriteIni("OnLineAdj", "Fre_1", "3")
+        gbAlreReadExtCfg = False
+
+        Assert.Equal("3", ReadIni("OnLineAdj", "Fre_1"))
+        Assert.Equal("102", ReadIni("Soft_Cfg", "Radio_Model"))
+    End Sub
+
+    <Fact>
     Public Sub MissingRadioIdLowFallsBackToHex11()
         WriteIni("Soft_Cfg", "Radio_Id_Low", "x")
 
