@@ -74,6 +74,33 @@ Public Class AnalogScreenTests
     End Sub
 
     ''' <summary>
+    ''' Model 101 with ID &amp;H12 has the OnlyRx column. Byte 12 of a channel holds OnlyRx in bit 7
+    ''' and SpMute in bits 5-6: switching OnlyRx on and off keeps SpMute.
+    ''' </summary>
+    <Fact>
+    Public Sub ChannelOnlyRxEditKeepsSpMute()
+        Dim frm As frmChannel = Global.BrataLio.My.MyProject.Forms.frmChannel
+        Dim iAddr As Integer
+        WriteIni("Soft_Cfg", "Radio_Model", "101")
+        WriteIni("Soft_Cfg", "Radio_Id_Low", "18")
+        Try
+            EditSaveAndReopen(Sub()
+                                  EditChannelCell(frm, 1, giRxFreqColArr, Sub() frm.txtChannel_500.Text = "150.125", "txtChannel_ChInfo_LostFocus", frm.txtChannel_500)
+                                  iAddr = giCHINFO_ADDR_START + 32 + 12
+                                  gbytMcuFlash(iAddr) = &H40
+                                  EditChannelCell(frm, 1, giOnlyRxColArr, Sub()
+                                                                              frm.cboChannel_500.SelectedIndex = 1
+                                                                              frm.cboChannel_500.SelectedIndex = 0
+                                                                          End Sub, "", Nothing)
+                              End Sub)
+        Finally
+            WriteIni("Soft_Cfg", "Radio_Model", "102")
+            WriteIni("Soft_Cfg", "Radio_Id_Low", "17")
+        End Try
+        Assert.Equal(CByte(&H40), gbytMcuFlash(iAddr))
+    End Sub
+
+    ''' <summary>
     ''' Model 113 with ID high nibble 1 keeps the TxFreq column in the channel grid, hidden, so the
     ''' other columns keep their places.
     ''' </summary>
