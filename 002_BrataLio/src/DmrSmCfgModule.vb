@@ -1074,7 +1074,7 @@ err1:
             frmDmrSmCfg.lblDmrSmCfg_47.Text = mstrSoftFace(463)
             frmDmrSmCfg.lblDmrSmCfg_48.Text = mstrSoftFace(464)
             frmDmrSmCfg.lblDmrSmCfg_49.Text = mstrSoftFace(1836) ' system alarm tone
-            frmDmrSmCfg.lblDmrSmCfg_50.Text = mstrSoftFace(1837) & "可去掉的,温度采用165"
+            frmDmrSmCfg.lblDmrSmCfg_50.Text = mstrSoftFace(1837)
             frmDmrSmCfg.lblDmrSmCfg_51.Text = mstrSoftFace(1838) ' flip前后边黑设定
             frmDmrSmCfg.lblDmrSmCfg_52.Text = mstrSoftFace(1839) ' two saved setting in smc
             frmDmrSmCfg.lblDmrSmCfg_53.Text = mstrSoftFace(1170)
