@@ -469,12 +469,13 @@ err1:
 
         frmDmrSmCfg.cboDmrSmCfg_48.SelectedIndex = gbytMcuFlash(ConfigBase + 191)
 
-        ' Byte 35 also drives cboDmrSmCfg_14 above. After both checks it is below both item
-        ' counts, and 0 if either check reset it.
+        ' Byte 35 also drives cboDmrSmCfg_14 above, so a value past this list is shown as 0
+        ' and left as it is.
         If (gbytMcuFlash(ConfigBase + 35) >= frmDmrSmCfg.cboDmrSmCfg_54.Items.Count) Then
-            gbytMcuFlash(ConfigBase + 35) = 0
+            frmDmrSmCfg.cboDmrSmCfg_54.SelectedIndex = 0
+        Else
+            frmDmrSmCfg.cboDmrSmCfg_54.SelectedIndex = gbytMcuFlash(ConfigBase + 35)
         End If
-        frmDmrSmCfg.cboDmrSmCfg_54.SelectedIndex = gbytMcuFlash(ConfigBase + 35)
 
         If (gbytMcuFlash(ConfigBase + 225) >= frmDmrSmCfg.cboDmrSmCfg_55.Items.Count) Then
             gbytMcuFlash(ConfigBase + 225) = 0
