@@ -71,6 +71,7 @@ L0:
 		Dim sTmp As String
 		
 		ProgramOptMask_Inc()
+		Try
 		' SelectedIndex throws for an index past the end of the list. A stored value out of range
 		' is therefore first reset to 0 in the image itself, not only on screen.
 		If gbytMcuFlash(giADDR_FIR_ONLY_COMPANY_MODIFY_PARA + 0) >= frmSmRwCode.cboDealerPsd.Items.Count Then gbytMcuFlash(giADDR_FIR_ONLY_COMPANY_MODIFY_PARA + 0) = 0
@@ -365,7 +366,9 @@ L0:
 		End If
 		
 		SmRwCodeShowRwCode()
-		ProgramOptMask_Dec()
+		Finally
+			ProgramOptMask_Dec()
+		End Try
 		Return True
 	End Function
 	
