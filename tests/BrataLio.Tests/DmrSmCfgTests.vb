@@ -22,14 +22,18 @@ Public Class DmrSmCfgTests
                               Assert.NotEqual(7, frm.cboDmrSmCfg_12.SelectedIndex)
                               frm.cboDmrSmCfg_12.SelectedIndex = 7
                               frm.chkDmrSmCfg_61.Checked = Not frm.chkDmrSmCfg_61.Checked
+                              frm.cboDmrSmCfg_14.SelectedIndex = 10
                           End Sub)
         Dim bChk As Boolean = frm.chkDmrSmCfg_61.Checked
         ProgramOptMask_Inc()
         frm.cboDmrSmCfg_12.SelectedIndex = 0
         frm.chkDmrSmCfg_61.Checked = Not bChk
+        frm.cboDmrSmCfg_14.SelectedIndex = 0
         ProgramOptMask_Dec()
         Raise(frm, "Load")
         Assert.Equal(7, frm.cboDmrSmCfg_12.SelectedIndex)
+        Assert.Equal(10, frm.cboDmrSmCfg_14.SelectedIndex)
+        Assert.Equal(CByte(10), gbytMcuFlash(DmrSmCfgModule.ConfigBase + 35))
         Assert.Equal(bChk, frm.chkDmrSmCfg_61.Checked)
         Assert.Equal(iErr, giErrCntTotal)
     End Sub
