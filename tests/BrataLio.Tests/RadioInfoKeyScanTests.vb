@@ -6,9 +6,11 @@ Public Class RadioInfoKeyScanTests
         Dim frm As frmRadioInfo = Global.BrataLio.My.MyProject.Forms.frmRadioInfo
         EditSaveAndReopen(Sub()
                               frm.txtRadioInfo_13.Text = "HELLO 7"
+                              frm.txtRadioInfo_14.Text = "HI，7"
                               frm.cboRadioInfo_0.SelectedIndex = 13
                           End Sub)
         Assert.Equal("HELLO 7", frm.txtRadioInfo_13.Text)
+        Assert.Equal("HI", frm.txtRadioInfo_14.Text)
         Assert.Equal("400.00000 - 470.00000 MHz", frm.cboRadioInfo_0.Text)
     End Sub
 
