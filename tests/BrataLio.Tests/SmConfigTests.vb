@@ -44,4 +44,20 @@ Public Class SmConfigTests
         Assert.Equal(7, frm.cboSmConfig_33.SelectedIndex)
     End Sub
 
+    <Fact>
+    Public Sub SmConfigListKeepsItsLengthWhenOpenedAgainOnLycg003()
+        Dim frm As frmSmConfig = Global.BrataLio.My.MyProject.Forms.frmSmConfig
+        Dim strMcuSort As String = gstrMcuSort
+        Dim iErr As Integer = giErrCntTotal
+        Try
+            gstrMcuSort = "LYCG003"
+            Raise(frm, "Load")
+            Raise(frm, "Load")
+            Assert.Equal(3, frm.cboSmConfig_3.Items.Count)
+            Assert.Equal(iErr, giErrCntTotal)
+        Finally
+            gstrMcuSort = strMcuSort
+        End Try
+    End Sub
+
 End Class
