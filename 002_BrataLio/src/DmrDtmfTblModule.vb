@@ -29,10 +29,13 @@ PROC_ERR:
 
     Public Function BuildTable() As Boolean
         ProgramOptMask_Inc()
-        ConfigureGrid()
-        FillCellValues()
-        ApplyRowHeight(frmDmrDtmfTbl.dgvDmrDtmfTbl_0)
-        ProgramOptMask_Dec()
+        Try
+            ConfigureGrid()
+            FillCellValues()
+            ApplyRowHeight(frmDmrDtmfTbl.dgvDmrDtmfTbl_0)
+        Finally
+            ProgramOptMask_Dec()
+        End Try
         Return True
     End Function
 
@@ -96,12 +99,13 @@ PROC_ERR:
 
     Public Function FillCellValues() As Boolean
         ProgramOptMask_Inc()
-
-        For X As Integer = 0 To 15
-            frmDmrDtmfTbl.dgvDmrDtmfTbl_0(0, X).Value = ReadCodeString(DMR_DTMF_LIST_FIR + X)
-        Next X
-
-        ProgramOptMask_Dec()
+        Try
+            For X As Integer = 0 To 15
+                frmDmrDtmfTbl.dgvDmrDtmfTbl_0(0, X).Value = ReadCodeString(DMR_DTMF_LIST_FIR + X)
+            Next X
+        Finally
+            ProgramOptMask_Dec()
+        End Try
 
         Return True
     End Function
