@@ -146,6 +146,8 @@ Public Class DmrPart2Tests
                                       frm.DmrSelCallTbl_EntEdit(frm.FrequencyGrid, 1, iCol)
                                       frm.EditCombo.Text = "1234"
                                       frm.DmrSelCallTbl_EndEdit()
+                                      ' Scrolling the grid afterwards clears only the editor, no stored code.
+                                      GetType(DataGridView).GetMethod("OnScroll", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.FrequencyGrid, {New ScrollEventArgs(ScrollEventType.SmallIncrement, 1)})
                                   End Sub)
         Assert.Equal("1234", CStr(frm.FrequencyGrid.Item(iCol, 1).Value))
     End Sub
