@@ -55,6 +55,26 @@ Public Class DmrScreenTests
     End Sub
 
     <Fact>
+    Public Sub VfoCopiedIntoANewChannelGivesTheVfoRecord()
+        Dim frm As frmDmrChannel = Global.BrataLio.My.MyProject.Forms.frmDmrChannel
+        Dim miMenu As MethodInfo = GetType(frmDmrChannel).GetMethod("ChannelContextMenu_ItemClicked", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Dim bytVfo(DmrChannelModule.RecordLength - 1) As Byte
+        Dim bytNew(DmrChannelModule.RecordLength - 1) As Byte
+        DmrEditSaveAndReopen(frm, "Activated", Sub()
+                                                   AddChannel()
+                                                   ' On the VFO list: Copy, then Copy to a new channel.
+                                                   frm.cboDmrChannel_4000.SelectedIndex = 1
+                                                   DmrChannelModule.ReadRecordAt(DmrChannelModule.VfoAddress(DmrChannelFace.CurrentChannel), bytVfo)
+                                                   For Each strTag As String In {"1", "4"}
+                                                       miMenu.Invoke(frm, {frm.cmsDmrCh, New ToolStripItemClickedEventArgs(New ToolStripMenuItem() With {.Tag = strTag})})
+                                                   Next
+                                                   frm.cboDmrChannel_4000.SelectedIndex = 0
+                                               End Sub)
+        DmrChannelModule.GetChannelRecord(DmrChannelModule.FindMaxChannelNo(), bytNew)
+        Assert.Equal(bytVfo, bytNew)
+    End Sub
+
+    <Fact>
     Public Sub ChannelPutIntoANewZoneShowsAfterReopening()
         Dim frm As frmDmrZoneList = Global.BrataLio.My.MyProject.Forms.frmDmrZoneList
         Dim strShown As String = ""
