@@ -97,8 +97,12 @@ Public Class DmrPart2Tests
                                       Raise(frm, "Load")
                                       iPick = OtherIndex(frm.cboDmrDtmfDec_0)
                                       frm.cboDmrDtmfDec_0.SelectedIndex = iPick
+                                      ' A disable code shorter than six characters is refused when the box is left.
+                                      frm.txtDmrDtmfDec_1.Text = "12345"
+                                      GetType(Control).GetMethod("OnLostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.txtDmrDtmfDec_1, {EventArgs.Empty})
                                   End Sub)
         Assert.Equal(iPick, frm.cboDmrDtmfDec_0.SelectedIndex)
+        Assert.Equal("", frm.txtDmrDtmfDec_1.Text)
     End Sub
 
     <Fact>
