@@ -85,6 +85,7 @@ Public Class frmSelCallDec
             Next
             If Out_Same = True Then txt.Text = ""
         End If
+        If txt.Text = "" Then SelCallStrToCode(iSlot, txt.Text)
         If txt.Text <> "" Then
             For Each txtOther As TextBox In {txtSelCallDec_0, txtSelCallDec_1, txtSelCallDec_2}
                 If txtOther IsNot txt AndAlso txt.Text = txtOther.Text Then
