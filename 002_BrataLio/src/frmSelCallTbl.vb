@@ -17,7 +17,9 @@ Public Class frmSelCallTbl
     Private Sub dgvSelCallTbl_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles dgvSelCallTbl_0.Scroll
 
         cboSelCallTbl_0.Visible = False
+        Call ProgramOptMask_Inc()
         cboSelCallTbl_0.Text = ""
+        Call ProgramOptMask_Dec()
     End Sub
 
     ''' <summary>
