@@ -568,11 +568,12 @@ ErrHand:
 
         strErrMsg = strErrMsg & "5;"
 
-        ' Offsets 12 to 15 come from the lengths alone: they start at &H29 and are shifted by &H11
-        ' further down. For example, account "1234" with code "56" gives 41, 48, 59, 62 before the
-        ' shift and 58, 65, 76, 79 after it. An empty account adds 10 instead of 11 for offset 14,
-        ' and an empty field keeps its end equal to its start.
-        gbytMcuFlash(lngAddr + 12) = &H29
+        ' Offsets 12 to 15 come from the lengths: the account starts after the 19-byte prefix, the
+        ' IP (2 bytes a character, 14 for the placeholder) and 8 separator bytes, and all four are
+        ' shifted by &H11 further down. For example, IP "1.2.3.4", account "1234" and code "56" give
+        ' 41, 48, 59, 62 before the shift and 58, 65, 76, 79 after it. An empty account adds 10
+        ' instead of 11 for offset 14, and an empty field keeps its end equal to its start.
+        gbytMcuFlash(lngAddr + 12) = IIf(bTmp, 27 + Len(strTmpOne) * 2, &H29)
         If Len(strAccount) <> 0 Then
             gbytMcuFlash(lngAddr + 13) = (gbytMcuFlash(lngAddr + 12) + Len(strAccount) * 2 - 1)
         Else
