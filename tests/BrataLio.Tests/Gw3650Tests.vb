@@ -21,4 +21,21 @@ Public Class Gw3650Tests
         Assert.Equal(AscW("5"), CInt(gbytMcuFlash(giPOC_EQ_EXT_ADDR_FIR + 3 * 16 + 7)))
     End Sub
 
+    <Fact>
+    Public Sub Gw3650AccountAndPasswordOffsetsFollowALongIp()
+        Dim frm As frmGw3650 = Global.BrataLio.My.MyProject.Forms.frmGw3650
+        EditSaveAndReopen(Sub()
+                              frm.txtGw3650_13.Text = "192.168.1.10"
+                              frm.txtGw3650_0.Text = "a"
+                              frm.txtGw3650_1.Text = "1"
+                          End Sub)
+        ' Each character is stored as the two hex digits of its code: "a" as "61", "1" as "31".
+        Dim iStart As Integer = giPOC_ACCOUNT_ADDR_FIR + gbytMcuFlash(giPOC_ACCOUNT_ADDR_FIR + 12)
+        Assert.Equal(AscW("6"), CInt(gbytMcuFlash(iStart)))
+        Assert.Equal(AscW("1"), CInt(gbytMcuFlash(iStart + 1)))
+        iStart = giPOC_ACCOUNT_ADDR_FIR + gbytMcuFlash(giPOC_ACCOUNT_ADDR_FIR + 14)
+        Assert.Equal(AscW("3"), CInt(gbytMcuFlash(iStart)))
+        Assert.Equal(AscW("1"), CInt(gbytMcuFlash(iStart + 1)))
+    End Sub
+
 End Class

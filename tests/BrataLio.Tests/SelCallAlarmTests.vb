@@ -28,6 +28,24 @@ Public Class SelCallAlarmTests
     End Sub
 
     <Fact>
+    Public Sub SelCallDecStoredSignalTypeSixteenShowsTheFirstEntry()
+        Dim frm As frmSelCallDec = Global.BrataLio.My.MyProject.Forms.frmSelCallDec
+        EditSaveAndReopen(Sub() gbytMcuFlash(giSETMOMDE_ADDR_START + 485) = 16)
+        Assert.Equal(0, frm.cboSelCallDec_0.SelectedIndex)
+    End Sub
+
+    <Fact>
+    Public Sub SelCallDecShortStunCodeClearedOnLeavingIsNotKept()
+        Dim frm As frmSelCallDec = Global.BrataLio.My.MyProject.Forms.frmSelCallDec
+        EditSaveAndReopen(Sub()
+                              frm.txtSelCallDec_1.Text = "12345"
+                              GetType(Control).GetMethod("OnLostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.txtSelCallDec_1, {EventArgs.Empty})
+                          End Sub)
+        Assert.Equal("", frm.txtSelCallDec_1.Text)
+        Assert.Equal("", SelCallCodeToStr(3))
+    End Sub
+
+    <Fact>
     Public Sub SelCallTblCellEditIsSavedAndShownAfterReopening()
         Dim frm As frmSelCallTbl = Global.BrataLio.My.MyProject.Forms.frmSelCallTbl
         EditSaveAndReopen(Sub()
