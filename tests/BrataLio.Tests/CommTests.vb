@@ -246,6 +246,25 @@ Public Class CommTests
     End Sub
 
     ''' <summary>
+    ''' A range of 1024 addresses and one more: the read takes one full chunk, then the range's last
+    ''' byte on its own.
+    ''' </summary>
+    <Fact>
+    Public Sub ReadOfAFullChunkAndOneByteBringsTheRangesLastByte()
+        MainWindowBehindTheGate()
+        Dim iAddr As Integer = giCHINFO_ADDR_START + 1024
+        Dim arrbytMem() As Byte = CType(gbytMcuFlash.Clone(), Byte())
+        arrbytMem(iAddr) = &H5A
+        gbytMcuFlash(iAddr) = &HA5
+
+        Using objLine As New RadioLine(True, , arrbytMem)
+            Assert.True(PcReadFlashAddrDat(giCHINFO_ADDR_START, iAddr, False, False))
+        End Using
+
+        Assert.Equal(CByte(&H5A), gbytMcuFlashTmp(iAddr))
+    End Sub
+
+    ''' <summary>
     ''' MCU_SORT=MCU_LYC: the voice update screen's Load (FetchFileExtCfgSize, ApplyFileExtCfg) takes
     ''' it into gstrMcuSort, and the main window's Write then speaks the LYC frames, whose coding
     ''' needs no EncDecCore table: the radio's ID bytes come through. The model check then refuses
