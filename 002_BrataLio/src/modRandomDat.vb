@@ -1,4 +1,5 @@
 Module modRandomDat
+    Private ReadOnly sharedRandom As New Random()
 
     ''' <summary>
     ''' 生成随机字符串
@@ -11,9 +12,12 @@ Module modRandomDat
         ' valid. A length of 0 or less returns "".
         Dim charMap As String = "ABCDEFGHIJKLMNOPQRSTUVWXYZabcdefghijklmnopqrstuvwxyz0123456789!#$%&'()*+,-./:;<=>?@[\]^_`{|}~"
         Dim length As Integer = iStringLen
-        Dim random As New Random()
+        Dim random As Random = sharedRandom
         For i As Integer = 1 To length
-            Dim index As Integer = random.Next(0, charMap.Length)
+            Dim index As Integer
+            SyncLock random
+                index = random.Next(0, charMap.Length)
+            End SyncLock
             builder.Append(charMap(index))
         Next
         Return builder.ToString()
