@@ -14,7 +14,15 @@ Module modNAudio
                 ' 读取ADPCM数据到内存
                 Dim length As Integer = CInt(Math.Min(converter.Length, Integer.MaxValue))
                 ReDim arrbytAdpcmData(length - 1)
-                converter.Read(arrbytAdpcmData, 0, arrbytAdpcmData.Length)
+                Dim nRead As Integer = 0
+                Do While nRead < length
+                    Dim nChunk As Integer = converter.Read(arrbytAdpcmData, nRead, length - nRead)
+                    If nChunk <= 0 Then Exit Do
+                    nRead += nChunk
+                Loop
+                If nRead < length Then
+                    ReDim Preserve arrbytAdpcmData(nRead - 1)
+                End If
 
                 ' 写入输出文件
                 Using fs As New FileStream(strOutputFilePath, FileMode.Create)
