@@ -103,6 +103,7 @@ Module FunctionTreeModule
     Exit Function
 
 errHandle:
+    frmMultiMain.tvMultiMain.EndUpdate()
     ShowErr("modDmrFunc->DmrFunc_Init_FrmTreeView  261001_110810")
 End Function
 
