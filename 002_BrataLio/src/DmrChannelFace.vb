@@ -5068,9 +5068,9 @@ EH:
         ' bytes iRec+0 to iRec+3. It is then split into abSeq low byte first for the CRC.
         iSeq = CLng(Val("&H" & Hex(gbytMcuFlash(iRec + 3)).PadLeft(2, "0"c) & Hex(gbytMcuFlash(iRec + 2)).PadLeft(2, "0"c) & Hex(gbytMcuFlash(iRec + 1)).PadLeft(2, "0"c) & Hex(gbytMcuFlash(iRec + 0)).PadLeft(2, "0"c)))
         abSeq(0) = CByte(iSeq And &HFF)
-        abSeq(1) = CByte(CInt(iSeq / 256) And &HFF)
-        abSeq(2) = CByte(CInt(iSeq / 65536) And &HFF)
-        abSeq(3) = CByte(CInt(iSeq / 16777216) And &HFF)
+        abSeq(1) = CByte((iSeq >> 8) And &HFF)
+        abSeq(2) = CByte((iSeq >> 16) And &HFF)
+        abSeq(3) = CByte((iSeq >> 24) And &HFF)
 
         Dim abD() As Byte = DatCrc16Chk(abSeq)
         ' Seed byte 1 is the xor of the two CRC bytes. A special code therefore depends on the
