@@ -299,8 +299,9 @@ LbJalnovexComOp_PcRead_Err:
 
             bResult = WriteFlash(giDATTEMP_ADDR_START, giDATTEMP_ADDR_END) '写入
 
-            ' Success is reported from whether the radio answers a fresh connect after the write.
-            bResult = RdIapAppIdShowVer(3)
+            ' Success is reported only when WriteFlash succeeded and the radio answers a fresh
+            ' connect after the write.
+            bResult = RdIapAppIdShowVer(3) AndAlso bResult
             If bResult = True Then
                 HintComProcess("写入FLASH:成功!")
                 ShowComStatus(mstrSoftFace(76))
@@ -553,7 +554,7 @@ LbJalnovexComOp_AdjRead_Err:
 
             bResult = WriteFlash(giDATTEMP_ADDR_START, giDATTEMP_ADDR_END) '写入
 
-            bResult = RdIapAppIdShowVer(3)
+            bResult = RdIapAppIdShowVer(3) AndAlso bResult
             If bResult = True Then
                 HintComProcess("写入FLASH:成功!")
                 ShowComStatus(mstrSoftFace(76))
@@ -612,10 +613,11 @@ LbJalnovexComOp_AdjWrite_Err:
 
     ''' <summary>
     ''' Reads the radio's voice chip type bytes and points the combo boxes at the matching entries.
-    ''' Returns the result of the flash read; the write paths abort when it is False.
+    ''' Returns the result of the flash read, or True when no read applies; the write paths abort
+    ''' when it is False.
     ''' </summary>
     Public Function ModuJalnovexComOp_SyncSmConfigSelection() As Boolean
-        Dim bReadOEMFlag As Boolean
+        Dim bReadOEMFlag As Boolean = True
         Dim i As Integer
 
         ' The other family takes this branch while its voice chip config address (read from a
