@@ -91,7 +91,7 @@ err_:
         Select Case CInt(CType(sender, TextBox).Tag)
             Case 0
                 ' The ID: in the 16-bit form bytes 96 (low) and 97 (high, 0..7), else one
-                ' decimal digit per byte 96..98, right-padded with zeros ("5" stores 5, 0, 0).
+                ' decimal digit per byte 96..98, left-padded with zeros ("5" stores 0, 0, 5).
                 strText = Trim(txtDmrFskCfg_0.Text)
                 If IsNumeric(strText) AndAlso InStr(strText, ".") = 0 AndAlso InStr(strText, "-") = 0 Then
                     If gbytMcuFlash(iBase + 230) And &H40 Then
@@ -101,7 +101,7 @@ err_:
                         gbytMcuFlash(iBase + 97) = iVal \ 256
                         gbytMcuFlash(iBase + 98) = 0
                     Else
-                        strText = Mid(strText & "000", 1, 3)
+                        strText = FormatString_Left(strText, "0", 3)
                         For i = 0 To 2
                             gbytMcuFlash(iBase + 96 + i) = CInt(Mid(strText, i + 1, 1))
                         Next
