@@ -145,6 +145,7 @@ Public Class frmDmrSelCallDec
                         Next
                         If bTheSame Then txtDmrSelCallDec_1.Text = ""
                     End If
+                    If txtDmrSelCallDec_1.Text = "" Then Call DmrSelCallEncoder.StoreDigitString(3, txtDmrSelCallDec_1.Text)
                     If txtDmrSelCallDec_1.Text <> "" Then
                         If txtDmrSelCallDec_1.Text = txtDmrSelCallDec_0.Text Or txtDmrSelCallDec_1.Text = txtDmrSelCallDec_2.Text Then
                             MsgBox(mstrSoftFace(1264) + mstrSoftFace(288), , mstrSoftFace(70))
@@ -168,6 +169,7 @@ Public Class frmDmrSelCallDec
                         Next
                         If bTheSame Then txtDmrSelCallDec_2.Text = ""
                     End If
+                    If txtDmrSelCallDec_2.Text = "" Then Call DmrSelCallEncoder.StoreDigitString(4, txtDmrSelCallDec_2.Text)
                     If txtDmrSelCallDec_2.Text <> "" Then
                         If txtDmrSelCallDec_2.Text = txtDmrSelCallDec_0.Text Or txtDmrSelCallDec_2.Text = txtDmrSelCallDec_1.Text Then
                             MsgBox(mstrSoftFace(1265) + mstrSoftFace(288), , mstrSoftFace(70))
