@@ -1,4 +1,0 @@
-Partial Class frmAdjPara
-    Inherits System.Windows.Forms.Form
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class frmAutoTest
-    Inherits System.Windows.Forms.Form
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class frmGwConfig
-    Inherits System.Windows.Forms.Form
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class frmTrainConfig
-    Inherits System.Windows.Forms.Form
-
-End Class
