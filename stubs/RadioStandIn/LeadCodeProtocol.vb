@@ -1,5 +1,5 @@
 ' Stand-in for the radio, a device (not the product's radio): the lead-code frames, which the
-' program speaks for every MCU_SORT but MCU_LYC (SoftAdjModule.7.vb/.8.vb: TryHandshake,
+' program speaks for every MCU_SORT but MCU_LYC (SoftAdjModule.FlashWriteAndComFrames.vb and SoftAdjModule.ComCommandsAndRadioControl.vb: TryHandshake,
 ' WriteScrambledTx, ReceiveResponse, ReadFlash, WriteFlash, RebootRadio).
 '
 ' Every frame, both ways, is one key byte K (1..255) and then the plain bytes, each plus

@@ -1,6 +1,6 @@
 ' Stand-in for the radio, a device (not the product's radio): the frames that the program speaks
-' when its settings say MCU_SORT=MCU_LYC (ModelCode "LYCG003": SoftAdjModule.8.vb TryHandshake,
-' modRwCom.4.vb PcReadFlashAddrDat, SoftAdjModule.7.vb WriteFlash and ScrambleBuffer).
+' when its settings say MCU_SORT=MCU_LYC (ModelCode "LYCG003": SoftAdjModule.ComCommandsAndRadioControl.vb TryHandshake,
+' modRwCom.VoiceWriteAndFlashRead.vb PcReadFlashAddrDat, SoftAdjModule.FlashWriteAndComFrames.vb WriteFlash and ScrambleBuffer).
 '
 '   PC -> radio                                      radio -> PC
 '   E0 E0 F8 F8 E6 E6 FE FE E6 E6 F8 F8  (230400 bd)  A6

@@ -218,8 +218,8 @@ Module RadioStandIn
     End Sub
 
     ' Puts the model and ID from the settings into the IAP and APP ID blocks, at the addresses
-    ' that the program's AddrInitOp (modChannel.4.vb) takes for this model. The program reads
-    ' them in RdIapAppIdShowVer (modRwCom.5.vb): bytes 0 and 1 are the ID, low then high; 2 to 4
+    ' that the program's AddrInitOp (modChannel.AddressInit.vb) takes for this model. The program reads
+    ' them in RdIapAppIdShowVer (modRwCom.VersionAndRadioChecks.vb): bytes 0 and 1 are the ID, low then high; 2 to 4
     ' a valid version and date (V1.0, 2011-1-1); 6 the model, which RwComWriteFlash compares
     ' with Radio_Model.
     Private Sub StampIdentity()
