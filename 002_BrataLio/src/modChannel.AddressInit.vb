@@ -609,7 +609,7 @@ Partial Module modChannel
             giADDR_FIR_POWON_BMP = ADDR_FIR_POWON_BMP_64K
             giADDR_LAST_POWON_BMP = ADDR_LAST_POWON_BMP_64K
             giADDR_FIR_POWON_ENG_JPG = ADDR_FIR_POWON_ENG_JPG_64K
-            giADDR_LAST_POWON_CHS_JPG = ADDR_FIR_POWON_CHS_JPG_64K
+            giADDR_FIR_POWON_CHS_JPG = ADDR_FIR_POWON_CHS_JPG_64K
             giADDR_FIR_TEMP_FLAG = 256 * 1024
             giADDR_FIR_TEMP_BUF = 260 * 1024
             ' *****************************************************************************************************

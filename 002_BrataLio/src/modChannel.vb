@@ -699,7 +699,7 @@ Partial Module modChannel
     Public giADDR_FIR_POWON_BMP As Integer
     Public giADDR_LAST_POWON_BMP As Integer
     Public giADDR_FIR_POWON_ENG_JPG As Integer
-    Public giADDR_LAST_POWON_CHS_JPG As Integer
+    Public giADDR_FIR_POWON_CHS_JPG As Integer
     Public giADDR_FIR_TEMP_FLAG As Integer
     Public giADDR_FIR_TEMP_BUF As Integer
     Public giADDR_FIR_ASCII_8_16 As Integer

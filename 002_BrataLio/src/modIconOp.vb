@@ -79,7 +79,7 @@ Public Function IconImage_FetchDat() As Boolean
     RdWrGrpAddrOp_SetAddr(giADDR_FIR_ICON_IMAGE, giADDR_LAST_ICON_IMAGE)
     RdWrGrpAddrOp_SetAddr(giADDR_FIR_POWON_BMP, giADDR_LAST_POWON_BMP)
     RdWrGrpAddrOp_SetAddr(giADDR_FIR_POWON_ENG_JPG, giADDR_FIR_POWON_ENG_JPG + arrgbytJpgFileBuf_160_128.Count - 1)
-    RdWrGrpAddrOp_SetAddr(giADDR_LAST_POWON_CHS_JPG, giADDR_LAST_POWON_CHS_JPG + arrgbytJpgFileBuf_160_128.Count - 1)
+    RdWrGrpAddrOp_SetAddr(giADDR_FIR_POWON_CHS_JPG, giADDR_FIR_POWON_CHS_JPG + arrgbytJpgFileBuf_160_128.Count - 1)
     Return True
 Err_:
     ShowErr("modIconOp->IconImage_FetchDat")

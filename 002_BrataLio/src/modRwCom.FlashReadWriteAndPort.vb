@@ -1436,7 +1436,7 @@ Partial Module modRwCom
                         Next
 
                         For W2 = gi_Zero To (arrgbytJpgFileBuf_160_128.Count - gi_One)
-                            gbytMcuFlash(W2 + giADDR_LAST_POWON_CHS_JPG) = arrgbytJpgFileBuf_160_128(W2)
+                            gbytMcuFlash(W2 + giADDR_FIR_POWON_CHS_JPG) = arrgbytJpgFileBuf_160_128(W2)
                         Next
                     End If
 
@@ -1446,7 +1446,7 @@ Partial Module modRwCom
                         Next
 
                         For W2 = gi_Zero To (arrgbytJpgFileBuf_128_128.Count - gi_One)
-                            gbytMcuFlash(W2 + giADDR_LAST_POWON_CHS_JPG) = arrgbytJpgFileBuf_128_128(W2)
+                            gbytMcuFlash(W2 + giADDR_FIR_POWON_CHS_JPG) = arrgbytJpgFileBuf_128_128(W2)
                         Next
                     End If
                 End If
