@@ -1,6 +1,5 @@
 Partial Module modChannel
     Public Function ChannelInitChInfoGrid() As Boolean
-        Dim bRet As Boolean
         Dim r As Integer
         Dim c As Integer
         Dim cc As Integer
@@ -771,9 +770,7 @@ Partial Module modChannel
             gbAlreSaveHeaderCellBkColor = True
         End If
 
-        ' Every path that reaches here returns True.
-        bRet = True
-        Return bRet
+        Return True
     End Function
 
 End Module

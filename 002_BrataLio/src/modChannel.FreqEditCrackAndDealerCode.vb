@@ -303,7 +303,7 @@ LabErr:
             str2 = HexFormat(gbytMcuFlash(iAddr + 2))
             ' Joins the bytes as hex text, most significant first, so packed digits read back as
             ' the decimal frequency.
-            strFre = CStr(HexFormat(gbytMcuFlash(iAddr + 3)) & str2 & str1 & str0)
+            strFre = HexFormat(gbytMcuFlash(iAddr + 3)) & str2 & str1 & str0
 
             dblFreValue = CDbl(strFre)
             DetChannelFreqInRange = DetFreInRange(CLng(dblFreValue))

@@ -14,7 +14,7 @@ Partial Module modSoftAdj
         Dim strTmp As String
         '显示系统IAP编程器生产版本
         If gstrMcuSort = "LYCG003" Then
-            strTmp = "V" & (CByte(gbytRdIapIdVer_LYC(9)) \ 16) & "." & (gbytRdIapIdVer_LYC(9) And &HF&)
+            strTmp = "V" & (gbytRdIapIdVer_LYC(9) \ 16) & "." & (gbytRdIapIdVer_LYC(9) And &HF&)
             If (gbytRdIapIdVer_LYC(11) And 32) Then
 
                 strTmp = strTmp & "  20" & (gbytRdIapIdVer_LYC(10) \ 16 + 20) & "-" _
@@ -32,7 +32,7 @@ Partial Module modSoftAdj
             '系统编程器生产版本号，月为12月	 1-9，A-C 对应	生产编程时间	显示，如
             'iap_source_h	iap_data_h	iap_data_l	Show_ProduceIapProgrammer
 
-            strTmp = "V" & (CByte(gbytRdIapIdVer(2)) \ 16) & "." & (gbytRdIapIdVer(2) And &HF&)
+            strTmp = "V" & (gbytRdIapIdVer(2) \ 16) & "." & (gbytRdIapIdVer(2) And &HF&)
             If (gbytRdIapIdVer(4) And 32) Then
 
                 strTmp = strTmp & "  20" & (gbytRdIapIdVer(3) \ 16 + 20) & "-" & (gbytRdIapIdVer(3) And &HF&) & "-" & (gbytRdIapIdVer(4) And &HDF)
@@ -74,7 +74,7 @@ Partial Module modSoftAdj
     Public Function ShowQfn32Ver() As Boolean
         Dim strTmp As String
 
-        strTmp = "V" & (CByte(gbytShowQfn32Ver(2)) \ 16) & "." & (gbytShowQfn32Ver(2) And &HF&)
+        strTmp = "V" & (gbytShowQfn32Ver(2) \ 16) & "." & (gbytShowQfn32Ver(2) And &HF&)
 
         strTmp = strTmp & "  20" & (gbytShowQfn32Ver(3) \ 16 + 10) & "-" & (gbytShowQfn32Ver(3) And &HF&) & "-" & (gbytShowQfn32Ver(4))
 
@@ -91,7 +91,7 @@ Partial Module modSoftAdj
             frmRadioInfo.txtRadioInfo_20.Visible = True
             ' Version, date and UID come from fixed buffer addresses &H1FFF7 to &H1FFFB, always
             ' with offset 20 and bit 5 masked off the day.
-            strTmp = "V" & (CByte(gbytMcuFlash(&H1FFF9)) \ 16) & "." & (gbytMcuFlash(&H1FFF9) And &HF&)
+            strTmp = "V" & (gbytMcuFlash(&H1FFF9) \ 16) & "." & (gbytMcuFlash(&H1FFF9) And &HF&)
 
             strTmp = strTmp & "  20" & (gbytMcuFlash(&H1FFFA) \ 16 + 20) & "-" & (gbytMcuFlash(&H1FFFA) And &HF&) & "-" & (gbytMcuFlash(&H1FFFB) And &HDF)
 
