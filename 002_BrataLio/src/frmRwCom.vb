@@ -46,8 +46,8 @@ Public Class frmRwCom
                 gbPcComRw = True
                 chkRwCom_2.Checked = False
 
-                ' A giComReadWriteFlag of 0 reads from the radio; any other value writes to it.
-                If giComReadWriteFlag = 0 Then
+                ' A giComReadWriteFlag of COM_READ reads from the radio; any other value writes to it.
+                If giComReadWriteFlag = COM_READ Then
                     If gstrMcuSort = "01A" Then
                         btnRwCom_2.Visible = False
                         blFailFlag = Modu01AUpdate_RdFreCfg()

@@ -1762,9 +1762,8 @@ wErrorHandler:
 
         strThisCfgTxt = ReadIni("Soft_Cfg", "BPS")
         If strThisCfgTxt = "Error" Or Not IsNumeric(strThisCfgTxt) Then
-            ' &H1C200 is 115200. It is used when BPS is absent, reads as "Error" or is not
-            ' numeric.
-            giComBps = &H1C200
+            ' The default rate is used when BPS is absent, reads as "Error" or is not numeric.
+            giComBps = COM_BPS_DEF
         Else
             giComBps = CInt(strThisCfgTxt)
         End If

@@ -691,14 +691,14 @@ errHandle:
                 iCntHT = iCntHT + 1
                 If iCntHT >= iMaxCnt Then bFlgRd = False
 
-            ElseIf (gbytMcuFlash(iAddr) >= &H9E) And (gbytMcuFlash(iAddr) <= &HEF) Then
+            ElseIf (gbytMcuFlash(iAddr) >= CHS1616_SFT_HIGH_MIN) And (gbytMcuFlash(iAddr) <= CHS1616_SFT_HIGH_MAX) Then
                 ' Lead bytes &H9E to &HEF map to high bytes &H4E to &H9F. The &H9FA5 cap keeps
                 ' decoded characters within U+4E00 to U+9FA5; anything above it ends the text.
-                If (CLng(gbytMcuFlash(iAddr + 1) + ((gbytMcuFlash(iAddr) - &H50) * 256)) > &H9FA5) Then
+                If (CLng(gbytMcuFlash(iAddr + 1) + ((gbytMcuFlash(iAddr) - CHS1616_SFT_ADD_BASE) * 256)) > CHS1616_LAST_ADDR) Then
                     bFlgRd = False
                 Else
                     byTL(0) = gbytMcuFlash(iAddr + 1)
-                    byTL(1) = gbytMcuFlash(iAddr) - &H50
+                    byTL(1) = gbytMcuFlash(iAddr) - CHS1616_SFT_ADD_BASE
                     strInfoTmp = Unicode.GetString(byTL, 0, 2)
                     strRetInfo = strRetInfo & strInfoTmp
                     iAddr = iAddr + 2
@@ -745,12 +745,12 @@ errHandle:
                     bFlgRd = False
                 End If
 
-            ElseIf (arrbytBuf(iAddr) >= &H9E) And (arrbytBuf(iAddr) <= &HEF) Then
-                If CLng(arrbytBuf(iAddr + 1) + ((arrbytBuf(iAddr) - &H50) * 256)) > &H9FA5 Then
+            ElseIf (arrbytBuf(iAddr) >= CHS1616_SFT_HIGH_MIN) And (arrbytBuf(iAddr) <= CHS1616_SFT_HIGH_MAX) Then
+                If CLng(arrbytBuf(iAddr + 1) + ((arrbytBuf(iAddr) - CHS1616_SFT_ADD_BASE) * 256)) > CHS1616_LAST_ADDR Then
                     bFlgRd = False
                 Else
                     byTL(0) = arrbytBuf(iAddr + 1)
-                    byTL(1) = arrbytBuf(iAddr) - &H50
+                    byTL(1) = arrbytBuf(iAddr) - CHS1616_SFT_ADD_BASE
                     strInfoTmp = Unicode.GetString(byTL, 0, 2)
                     strRetInfo = strRetInfo & strInfoTmp
                     iAddr = iAddr + 2
@@ -806,7 +806,7 @@ errHandle:
                 Else
                     If iJ + 16 > iMaxColCnt Then Exit For
                     If byTmp(1) >= &HB0 Then Exit For
-                    gbytMcuFlash(iAddr) = byTmp(1) + &H50
+                    gbytMcuFlash(iAddr) = byTmp(1) + CHS1616_SFT_ADD_BASE
                     gbytMcuFlash(iAddr + 1) = byTmp(0)
                     iAddr = iAddr + 2
                     iJ = iJ + 16

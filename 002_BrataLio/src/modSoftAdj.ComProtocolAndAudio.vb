@@ -1773,7 +1773,7 @@ ErrTag:
         ' PcComModule.IsBusy keeps an already confirmed baud rate. Otherwise the search starts at 230400.
         If (gstrMcuSort = "LYCG003") Then
             If PcComModule.IsBusy = False Then
-                giComBps = 230400
+                giComBps = COM_BPS_230400
                 frmPcCom.comCommun.BaudRate = giComBps
             End If
             iErrBaudCnt = 0
@@ -1788,7 +1788,7 @@ ErrTag:
                     Exit For
                 End If
                 ' Each baud rate has its own fixed probe.
-                If (giComBps = 230400) Then
+                If (giComBps = COM_BPS_230400) Then
                     gbytComTx(0) = &HE0
                     gbytComTx(1) = &HE0
                     gbytComTx(2) = &HF8
@@ -1818,10 +1818,10 @@ ErrTag:
                     ' lock it, and since the counts are never cleared, the hits need not be in a
                     ' row.
                     If (gbytComRx(0) = &HA6) Then
-                        If (giComBps = 115200) Then
+                        If (giComBps = COM_BPS_115200) Then
                             bErrBaud = True
                             iErrBaud115200Cnt += 1
-                        ElseIf (giComBps = 230400) Then
+                        ElseIf (giComBps = COM_BPS_230400) Then
                             bErrBaud1 = True
                             iErrBaud230400Cnt += 1
                         End If
@@ -1846,20 +1846,20 @@ ErrTag:
                             ' With auto-write ticked, the rate changes after every 25 failures in
                             ' a row; otherwise it changes after every failure.
                             If (iErrBaudCnt Mod 25 = 0) Then
-                                If giComBps = 115200 Then
-                                    giComBps = 230400
+                                If giComBps = COM_BPS_115200 Then
+                                    giComBps = COM_BPS_230400
                                 Else
-                                    giComBps = 115200
+                                    giComBps = COM_BPS_115200
                                 End If
                                 frmPcCom.comCommun.BaudRate = giComBps
                             End If
 
                         Else
 
-                            If giComBps = 115200 Then
-                                giComBps = 230400
+                            If giComBps = COM_BPS_115200 Then
+                                giComBps = COM_BPS_230400
                             Else
-                                giComBps = 115200
+                                giComBps = COM_BPS_115200
                             End If
                             frmPcCom.comCommun.BaudRate = giComBps
                         End If
