@@ -98,15 +98,7 @@ Module modMain
     Public Const PF_AN_CHNO As Integer = 12
     Public Const PF_SWITCH_AN As Integer = 13
     Public Const PF_SWITCH_RADIO As Integer = 14
-    ''' <summary>
-    ''' PF_EMERGENCY_ALARM (15) also serves as the last index of the 16-character loops here.
-    ''' </summary>
     Public Const PF_EMERGENCY_ALARM As Integer = 15
-    ''' <summary>
-    ''' PF_SQL_INSPECT (16) is also used in this module as a plain number: file header length,
-    ''' 16-byte text slot size, fallback channel total and the &amp;H10 value in model ID checks.
-    ''' Changing it changes all of those.
-    ''' </summary>
     Public Const PF_SQL_INSPECT As Integer = 16
     Public Const PF_ADJUST_SQL As Integer = 17
     Public Const PF_ADJUST_VOXLEVEL As Integer = 18
@@ -317,7 +309,7 @@ Module modMain
     ''' </summary>
     Public Function ReadFileOp(ByVal strFilePath As String) As Boolean
         ' 16-byte file header plus the 65536-byte image: 65552 bytes.
-        Dim bytFileTemp(gbytFlashData.Count - 1 + PF_SQL_INSPECT) As Byte
+        Dim bytFileTemp(gbytFlashData.Count - 1 + 16) As Byte
         Dim bytFile() As Byte
         Dim i As Integer
         Dim Sum As Integer
@@ -348,13 +340,13 @@ Module modMain
 
         ' Grows the buffer to 16 + 65536 bytes. Bytes past the end of a shorter file become zero,
         ' so the reads below stay in range.
-        ReDim Preserve bytFile(gbytFlashData.Count - 1 + PF_SQL_INSPECT)
+        ReDim Preserve bytFile(gbytFlashData.Count - 1 + 16)
 
         ' Drops the 16-byte header by shifting everything down 16 places. The 8192-byte layout
         ' starts at offset 0 and is not shifted.
         If bIs20Diff = False Then
             For i = 0 To gbytFlashData.Count - 1
-                bytFile(i) = bytFile(i + PF_SQL_INSPECT)
+                bytFile(i) = bytFile(i + 16)
             Next
         End If
 
@@ -419,7 +411,7 @@ Module modMain
     ''' at 0xFFD..0xFFF.
     ''' </summary>
     Public Function SaveFileOp(ByVal strFilePath As String) As Boolean
-        Dim bytFile(gbytFlashData.Count - 1 + PF_SQL_INSPECT) As Byte
+        Dim bytFile(gbytFlashData.Count - 1 + 16) As Byte
         Dim i As Integer
         Dim Sum As Integer
 
@@ -458,7 +450,7 @@ Module modMain
         ' Shifts the image up 16 places to make room for the header. It runs from the top down so
         ' no byte is overwritten before it has been moved.
         For i = gbytFlashData.Count - 1 To 0 Step -1
-            bytFile(i + PF_SQL_INSPECT) = bytFile(i)
+            bytFile(i + 16) = bytFile(i)
         Next
         ' Fixed 16-byte header: six set bytes, then ten 0xFF. ReadFileOp discards it without
         ' checking it.
@@ -850,14 +842,13 @@ ErrHandle:
         arrglBitSet(7) = &H80
         arrglBitSet(8) = &H100
         arrglBitSet(9) = &H200
-        ' The PF_ constants here are just the bit numbers 10..15. Example: bit 10 gives set mask
-        ' &H400 and clear mask &HFBFF, which always add up to &HFFFF.
-        arrglBitSet(PF_CHANNEL_LOCK) = &H400
-        arrglBitSet(PF_BATVOL_SHOW) = &H800
-        arrglBitSet(PF_AN_CHNO) = &H1000
-        arrglBitSet(PF_SWITCH_AN) = &H2000
-        arrglBitSet(PF_SWITCH_RADIO) = &H4000
-        arrglBitSet(PF_EMERGENCY_ALARM) = &H8000
+        ' Example: bit 10 gives set mask &H400 and clear mask &HFBFF, which always add up to &HFFFF.
+        arrglBitSet(10) = &H400
+        arrglBitSet(11) = &H800
+        arrglBitSet(12) = &H1000
+        arrglBitSet(13) = &H2000
+        arrglBitSet(14) = &H4000
+        arrglBitSet(15) = &H8000
 
         arrglBitClr(0) = &HFFFE
         arrglBitClr(1) = &HFFFD
@@ -869,12 +860,12 @@ ErrHandle:
         arrglBitClr(7) = &HFF7F
         arrglBitClr(8) = &HFEFF
         arrglBitClr(9) = &HFDFF
-        arrglBitClr(PF_CHANNEL_LOCK) = &HFBFF
-        arrglBitClr(PF_BATVOL_SHOW) = &HF7FF
-        arrglBitClr(PF_AN_CHNO) = &HEFFF
-        arrglBitClr(PF_SWITCH_AN) = &HDFFF
-        arrglBitClr(PF_SWITCH_RADIO) = &HBFFF
-        arrglBitClr(PF_EMERGENCY_ALARM) = &H7FFF
+        arrglBitClr(10) = &HFBFF
+        arrglBitClr(11) = &HF7FF
+        arrglBitClr(12) = &HEFFF
+        arrglBitClr(13) = &HDFFF
+        arrglBitClr(14) = &HBFFF
+        arrglBitClr(15) = &H7FFF
 
         Return True
     End Function
@@ -928,124 +919,123 @@ ErrHandle:
         StringSeqCodeConvToCharStr()
 
         ' The first matching branch wins, so order matters where cases overlap. And &HF0 compares
-        ' the high nibble and And &H3F the low six bits. The PF_ constants here stand only for
-        ' their numbers, e.g. PF_SQL_INSPECT = &H10 and PF_ADJUST_VOXLEVEL = 18.
-        If gi_RADIO_MODEL = 113 And (gbytRadioIdLow_Cfg And &HF0) = PF_SQL_INSPECT Then
+        ' the high nibble and And &H3F the low six bits.
+        If gi_RADIO_MODEL = 113 And (gbytRadioIdLow_Cfg And &HF0) = &H10 Then
             gstrGridChInfoCfgDef = {"RxFreq", "TxFreq", "CtdcsDec", "CtdcsEnc", "Wn", "Scan", "Scr", "Comp", "ChName"}
-        ElseIf gi_RADIO_MODEL = 115 And (((gbytRadioIdLow_Cfg And &HF0) = PF_SQL_INSPECT) Or ((gbytRadioIdLow_Cfg And &HF0) = &H20)) Then
+        ElseIf gi_RADIO_MODEL = 115 And (((gbytRadioIdLow_Cfg And &HF0) = &H10) Or ((gbytRadioIdLow_Cfg And &HF0) = &H20)) Then
             gstrGridChInfoCfgDef = {"RxFreq", "TxFreq", "CtdcsDec", "CtdcsEnc"}
-        ElseIf gi_RADIO_MODEL = 101 And gbytRadioIdLow_Cfg = PF_ADJUST_VOXLEVEL Then
+        ElseIf gi_RADIO_MODEL = 101 And gbytRadioIdLow_Cfg = &H12 Then
             gstrGridChInfoCfgDef = {"RxFreq", "TxFreq", "CtdcsDec", "CtdcsEnc", "Power", "Wn", "Scan", "Bcl", "Vox", "Scr", "Comp", "OnlyRx", "ChName"}
-        ElseIf gi_RADIO_MODEL = 191 And (gbytRadioIdLow_Cfg And &H3F) = PF_ADJUST_VOXLEVEL Then
+        ElseIf gi_RADIO_MODEL = 191 And (gbytRadioIdLow_Cfg And &H3F) = 18 Then
             gstrGridChInfoCfgDef = {"RxFreq", "TxFreq", "CtdcsDec", "CtdcsEnc", "Power", "Wn", "Scan", "Bcl", "Vox", "Scr", "Comp", "ChName"}
-        ElseIf (gi_RADIO_MODEL = 102 And gbytRadioIdLow_Cfg = PF_SWITCH_OPTSIG) Or (gi_RADIO_MODEL = 102 And gbytRadioIdLow_Cfg = &H89) Then
+        ElseIf (gi_RADIO_MODEL = 102 And gbytRadioIdLow_Cfg = &H16) Or (gi_RADIO_MODEL = 102 And gbytRadioIdLow_Cfg = &H89) Then
             gstrGridChInfoCfgDef = {"RxFreq", "TxFreq", "CtdcsDec", "CtdcsEnc", "Wn", "Scan", "Bcl", "Vox", "Scr", "Comp"}
-        ElseIf (gi_RADIO_MODEL = 191 And ((gbytRadioIdLow_Cfg And &H3F) = PF_SWITCH_PTTID)) _
+        ElseIf (gi_RADIO_MODEL = 191 And ((gbytRadioIdLow_Cfg And &H3F) = 19)) _
             Or (gi_RADIO_MODEL = 196 And ((gbytRadioIdLow_Cfg And &H3F) = 33)) _
-            Or (gi_RADIO_MODEL = 176 And ((gbytRadioIdLow_Cfg And &H3F) = PF_ADJUST_VOXLEVEL)) Then
+            Or (gi_RADIO_MODEL = 176 And ((gbytRadioIdLow_Cfg And &H3F) = 18)) Then
             ' Model 176 with low six bits 18 stops here. This comes before the later model 176
             ' branch, whose &H30 test would also match 18.
             gstrGridChInfoCfgDef = {"RxFreq", "TxFreq", "CtdcsDec", "CtdcsEnc", "Wn", "Scan", "Rev", "ChName"}
-        ElseIf (gi_RADIO_MODEL = 196 And ((gbytRadioIdLow_Cfg And &H3F) = PF_SWITCH_PTTID)) _
-            Or (gi_RADIO_MODEL = 196 And ((gbytRadioIdLow_Cfg And &H3F) = PF_VOL_DEC)) Then
+        ElseIf (gi_RADIO_MODEL = 196 And ((gbytRadioIdLow_Cfg And &H3F) = 19)) _
+            Or (gi_RADIO_MODEL = 196 And ((gbytRadioIdLow_Cfg And &H3F) = 28)) Then
             gstrGridChInfoCfgDef = {"RxFreq", "TxFreq", "CtdcsDec", "CtdcsEnc", "Scan", "Bcl", "Vox", "Comp", "ChName"}
-        ElseIf (gi_RADIO_MODEL = 196 And ((gbytRadioIdLow_Cfg And &H3F) = PF_SWITCH_2TDEC)) Then
+        ElseIf (gi_RADIO_MODEL = 196 And ((gbytRadioIdLow_Cfg And &H3F) = 24)) Then
             gstrGridChInfoCfgDef = {"RxFreq", "TxFreq", "CtdcsDec", "CtdcsEnc", "Power", "Wn", "Scan", "Bcl", "Vox", "Comp", "ChName"}
-        ElseIf (gi_RADIO_MODEL = 196 And ((gbytRadioIdLow_Cfg And &H3F) = PF_VOL_INC)) Then
+        ElseIf (gi_RADIO_MODEL = 196 And ((gbytRadioIdLow_Cfg And &H3F) = 27)) Then
             gstrGridChInfoCfgDef = {"RxFreq", "TxFreq", "CtdcsDec", "CtdcsEnc", "Power", "Wn", "Scan", "Bcl", "Vox", "Comp", "ChName"}
         ElseIf (gi_RADIO_MODEL = 196 And ((gbytRadioIdLow_Cfg And &H3F) = 45)) Then
             gstrGridChInfoCfgDef = {"RxFreq", "TxFreq", "CtdcsDec", "CtdcsEnc", "Power", "Wn", "Scan", "Bcl", "Vox", "Comp", "ChName"}
         ElseIf (gi_RADIO_MODEL = 196 And ((gbytRadioIdLow_Cfg And &H3F) = 34)) Then
             gstrGridChInfoCfgDef = {"RxFreq", "TxFreq", "CtdcsDec", "CtdcsEnc", "Power", "Wn", "Scan", "Bcl", "Vox", "Comp", "ChName"}
-        ElseIf (gi_RADIO_MODEL = 196 And ((gbytRadioIdLow_Cfg And &H3F) = PF_SWITCH_SPUNMUTE)) _
-            Or (gi_RADIO_MODEL = 196 And ((gbytRadioIdLow_Cfg And &H3F) = PF_LAMP)) Then
+        ElseIf (gi_RADIO_MODEL = 196 And ((gbytRadioIdLow_Cfg And &H3F) = 21)) _
+            Or (gi_RADIO_MODEL = 196 And ((gbytRadioIdLow_Cfg And &H3F) = 29)) Then
             gstrGridChInfoCfgDef = {"RxFreq", "TxFreq", "CtdcsDec", "CtdcsEnc", "RandomFre", "Power", "Wn", "Scan", "Bcl", "Vox", "Scr", "Comp", "ChName"}
-        ElseIf (gi_RADIO_MODEL = 191 And ((gbytRadioIdLow_Cfg And &H3F) = PF_SWITCH_SPUNMUTE)) Then
+        ElseIf (gi_RADIO_MODEL = 191 And ((gbytRadioIdLow_Cfg And &H3F) = 21)) Then
             gstrGridChInfoCfgDef = {"RxFreq", "TxFreq", "CtdcsDec", "CtdcsEnc", "Wn", "Scan", "Bcl", "Vox", "Scr", "Comp", "ChName"}
-        ElseIf (gi_RADIO_MODEL = 191 And ((gbytRadioIdLow_Cfg And &H3F) = PF_SWITCH_TAILDELMODE)) Then
+        ElseIf (gi_RADIO_MODEL = 191 And ((gbytRadioIdLow_Cfg And &H3F) = 26)) Then
             gstrGridChInfoCfgDef = {"RxFreq", "TxFreq", "CtdcsDec", "CtdcsEnc", "Power", "Wn", "Scan", "Bcl", "Vox", "Scr", "Comp", "ChName"}
-        ElseIf (gi_RADIO_MODEL = 101 And (gbytRadioIdLow_Cfg And &HF0) = PF_SQL_INSPECT) _
-            Or (gi_RADIO_MODEL = 102 And (gbytRadioIdLow_Cfg And &HF0) = PF_SQL_INSPECT) _
-            Or (gi_RADIO_MODEL = 104 And (gbytRadioIdLow_Cfg And &HF0) = PF_SQL_INSPECT) _
-            Or (gi_RADIO_MODEL = 107 And (gbytRadioIdLow_Cfg And &HF0) = PF_SQL_INSPECT) _
-            Or (gi_RADIO_MODEL = 110 And (gbytRadioIdLow_Cfg And &HF0) = PF_SQL_INSPECT) _
-            Or (gi_RADIO_MODEL = 111 And (gbytRadioIdLow_Cfg And &HF0) = PF_SQL_INSPECT) _
-            Or (gi_RADIO_MODEL = 105 And (gbytRadioIdLow_Cfg And &HF0) = PF_SQL_INSPECT) _
-            Or (gi_RADIO_MODEL = 106 And (gbytRadioIdLow_Cfg And &HF0) = PF_SQL_INSPECT) _
-            Or (gi_RADIO_MODEL = 118 And (gbytRadioIdLow_Cfg And &HF0) = PF_SQL_INSPECT) Then
+        ElseIf (gi_RADIO_MODEL = 101 And (gbytRadioIdLow_Cfg And &HF0) = &H10) _
+            Or (gi_RADIO_MODEL = 102 And (gbytRadioIdLow_Cfg And &HF0) = &H10) _
+            Or (gi_RADIO_MODEL = 104 And (gbytRadioIdLow_Cfg And &HF0) = &H10) _
+            Or (gi_RADIO_MODEL = 107 And (gbytRadioIdLow_Cfg And &HF0) = &H10) _
+            Or (gi_RADIO_MODEL = 110 And (gbytRadioIdLow_Cfg And &HF0) = &H10) _
+            Or (gi_RADIO_MODEL = 111 And (gbytRadioIdLow_Cfg And &HF0) = &H10) _
+            Or (gi_RADIO_MODEL = 105 And (gbytRadioIdLow_Cfg And &HF0) = &H10) _
+            Or (gi_RADIO_MODEL = 106 And (gbytRadioIdLow_Cfg And &HF0) = &H10) _
+            Or (gi_RADIO_MODEL = 118 And (gbytRadioIdLow_Cfg And &HF0) = &H10) Then
             gstrGridChInfoCfgDef = {"RxFreq", "TxFreq", "CtdcsDec", "CtdcsEnc", "RandomFre", "Power", "Wn", "Scan", "Bcl", "Vox", "Scr", "Comp", "ChName"}
         ElseIf gi_RADIO_MODEL = 105 And (gbytRadioIdLow_Cfg And &HF0) = &H20 Then
             gstrGridChInfoCfgDef = {"RxFreq", "TxFreq", "CtdcsDec", "CtdcsEnc", "Wn", "Scan", "Bcl", "Rev"}
-        ElseIf (gi_RADIO_MODEL = 103 And (gbytRadioIdLow_Cfg And &HF0) = PF_SQL_INSPECT) _
-            Or (gi_RADIO_MODEL = 108 And (gbytRadioIdLow_Cfg And &HF0) = PF_SQL_INSPECT) _
-            Or (gi_RADIO_MODEL = 109 And (gbytRadioIdLow_Cfg And &HF0) = PF_SQL_INSPECT) _
-            Or (gi_RADIO_MODEL = 114 And (gbytRadioIdLow_Cfg And &HF0) = PF_SQL_INSPECT) Or (gi_RADIO_MODEL = 189 And (gbytRadioIdLow_Cfg And &HF0) = PF_SQL_INSPECT) Then
+        ElseIf (gi_RADIO_MODEL = 103 And (gbytRadioIdLow_Cfg And &HF0) = &H10) _
+            Or (gi_RADIO_MODEL = 108 And (gbytRadioIdLow_Cfg And &HF0) = &H10) _
+            Or (gi_RADIO_MODEL = 109 And (gbytRadioIdLow_Cfg And &HF0) = &H10) _
+            Or (gi_RADIO_MODEL = 114 And (gbytRadioIdLow_Cfg And &HF0) = &H10) Or (gi_RADIO_MODEL = 189 And (gbytRadioIdLow_Cfg And &HF0) = &H10) Then
             gstrGridChInfoCfgDef = {"RxFreq", "TxFreq", "CtdcsDec", "CtdcsEnc", "RandomFre", "Power", "Wn", "Scan", "Bcl", "Vox", "Scr", "Comp", "ChName"}
         ElseIf (gi_RADIO_MODEL = 189 And gbytRadioIdLow_Cfg = &H21) _
             Or (gi_RADIO_MODEL = 189 And gbytRadioIdLow_Cfg = &H22) Then
             gstrGridChInfoCfgDef = {"RxFreq", "TxFreq", "CtdcsDec", "CtdcsEnc", "Power", "Wn", "Scan", "Bcl", "Vox", "Comp", "ChName"}
-        ElseIf gi_RADIO_MODEL = 116 And (gbytRadioIdLow_Cfg And &HF0) = PF_SQL_INSPECT Then
+        ElseIf gi_RADIO_MODEL = 116 And (gbytRadioIdLow_Cfg And &HF0) = &H10 Then
             gstrGridChInfoCfgDef = {"RxFreq", "TxFreq", "CtdcsDec", "CtdcsEnc", "RandomFre", "Power", "Wn", "Scan", "Bcl", "Vox", "Scr", "Comp", "ChName"}
-        ElseIf (gi_RADIO_MODEL = 194 And (gbytRadioIdLow_Cfg And &HF0) = PF_SQL_INSPECT) _
+        ElseIf (gi_RADIO_MODEL = 194 And (gbytRadioIdLow_Cfg And &HF0) = &H10) _
             Or (gi_RADIO_MODEL = 194 And (gbytRadioIdLow_Cfg And &HF0) = &H20) Then
             gstrGridChInfoCfgDef = {"RxFreq", "TxFreq", "CtdcsDec", "CtdcsEnc", "RandomFre", "Power", "PttId", "Wn", "Scan", "Bcl", "Vox", "Scr", "ScrGrp", "Comp", "ChName"}
-        ElseIf (gi_RADIO_MODEL = 170 And (gbytRadioIdLow_Cfg And &HF0) = PF_SQL_INSPECT) _
-            Or (gi_RADIO_MODEL = 171 And (gbytRadioIdLow_Cfg And &HF0) = PF_SQL_INSPECT) _
-            Or (gi_RADIO_MODEL = 172 And (gbytRadioIdLow_Cfg And &HF0) = PF_SQL_INSPECT) _
-            Or (gi_RADIO_MODEL = 173 And (gbytRadioIdLow_Cfg = PF_ADJUST_SQL)) _
-            Or (gi_RADIO_MODEL = 173 And (gbytRadioIdLow_Cfg = PF_ADJUST_VOXLEVEL)) _
+        ElseIf (gi_RADIO_MODEL = 170 And (gbytRadioIdLow_Cfg And &HF0) = &H10) _
+            Or (gi_RADIO_MODEL = 171 And (gbytRadioIdLow_Cfg And &HF0) = &H10) _
+            Or (gi_RADIO_MODEL = 172 And (gbytRadioIdLow_Cfg And &HF0) = &H10) _
+            Or (gi_RADIO_MODEL = 173 And (gbytRadioIdLow_Cfg = &H11)) _
+            Or (gi_RADIO_MODEL = 173 And (gbytRadioIdLow_Cfg = &H12)) _
             Or (gi_RADIO_MODEL = 173 And (gbytRadioIdLow_Cfg = &H21)) _
-            Or (gi_RADIO_MODEL = 174 And (gbytRadioIdLow_Cfg And &HF0) = PF_SQL_INSPECT) _
+            Or (gi_RADIO_MODEL = 174 And (gbytRadioIdLow_Cfg And &HF0) = &H10) _
             Or (gi_RADIO_MODEL = 174 And (gbytRadioIdLow_Cfg And &HF0) = &H20) _
             Or (gi_RADIO_MODEL = 174 And (gbytRadioIdLow_Cfg And &HF0) = &H30) _
             Or (gi_RADIO_MODEL = 174 And (gbytRadioIdLow_Cfg And &HF0) = &H40) _
             Or (gi_RADIO_MODEL = 171 And (gbytRadioIdLow_Cfg = &H21)) _
             Or (gi_RADIO_MODEL = 170 And (gbytRadioIdLow_Cfg And &HF0) = &H20) Then
             gstrGridChInfoCfgDef = {"RxFreq", "TxFreq", "CtdcsDec", "CtdcsEnc", "RandomFre", "Power", "Wn", "Scan", "Bcl", "Vox", "Scr", "Comp", "ChName"}
-        ElseIf gi_RADIO_MODEL = 41 And ((gbytRadioIdLow_Cfg And &H3F) = PF_SWITCH_PTTID) Then
+        ElseIf gi_RADIO_MODEL = 41 And ((gbytRadioIdLow_Cfg And &H3F) = 19) Then
             gstrGridChInfoCfgDef = {"RxFreq", "TxFreq", "CtdcsDec", "CtdcsEnc", "Power", "Scan", "Bcl", "Vox", "ChName"}
-        ElseIf (gi_RADIO_MODEL = 39 And (gbytRadioIdLow_Cfg And &HF0) = PF_SQL_INSPECT) _
-            Or (gi_RADIO_MODEL = 41 And (gbytRadioIdLow_Cfg And &HF0) = PF_SQL_INSPECT) Then
+        ElseIf (gi_RADIO_MODEL = 39 And (gbytRadioIdLow_Cfg And &HF0) = &H10) _
+            Or (gi_RADIO_MODEL = 41 And (gbytRadioIdLow_Cfg And &HF0) = &H10) Then
             gstrGridChInfoCfgDef = {"RxFreq", "TxFreq", "CtdcsDec", "CtdcsEnc", "RandomFre", "Rev", "Power", "Wn", "Scan", "Bcl", "Vox", "Scr", "Comp", "ChName"}
-        ElseIf (gi_RADIO_MODEL = 176 And ((gbytRadioIdLow_Cfg And &H3F) = PF_SWITCH_PTTID)) Then
+        ElseIf (gi_RADIO_MODEL = 176 And ((gbytRadioIdLow_Cfg And &H3F) = 19)) Then
             gstrGridChInfoCfgDef = {"RxFreq", "TxFreq", "CtdcsDec", "CtdcsEnc", "Power", "Scan", "Bcl", "Vox", "Scr", "ScrGrp", "Comp", "ChName"}
-        ElseIf gi_RADIO_MODEL = 202 And ((gbytRadioIdLow_Cfg And &H3F And &HF0) = PF_SQL_INSPECT) Then
+        ElseIf gi_RADIO_MODEL = 202 And ((gbytRadioIdLow_Cfg And &H3F And &HF0) = &H10) Then
             ' (x And &H3F And &HF0) equals (x And &H30), so only bits 4 and 5 decide. Values
             ' &H10..&H1F, &H50..&H5F and so on all match.
             gstrGridChInfoCfgDef = {"RxFreq", "TxFreq", "CtdcsDec", "CtdcsEnc", "Power", "Wn", "Scan", "Bcl", "Vox", "Scr", "Comp", "CtDegree", "RandomFre", "JmpPwd", "ChName"}
-        ElseIf gi_RADIO_MODEL = 200 And ((gbytRadioIdLow_Cfg And &H3F And &HF0) = PF_SQL_INSPECT) Then
+        ElseIf gi_RADIO_MODEL = 200 And ((gbytRadioIdLow_Cfg And &H3F And &HF0) = &H10) Then
             gstrGridChInfoCfgDef = {"RxFreq", "TxFreq", "CtdcsDec", "CtdcsEnc", "Power", "Wn", "Scan", "Bcl", "Vox", "Scr", "Comp", "CtDegree", "RandomFre", "JmpPwd", "ChName"}
-        ElseIf gi_RADIO_MODEL = 181 And ((gbytRadioIdLow_Cfg And &H3F And &HF0) = PF_SQL_INSPECT) Then
+        ElseIf gi_RADIO_MODEL = 181 And ((gbytRadioIdLow_Cfg And &H3F And &HF0) = &H10) Then
             gstrGridChInfoCfgDef = {"RxFreq", "TxFreq", "CtdcsDec", "CtdcsEnc", "Power", "Wn", "Scan", "Bcl", "Scr", "Comp", "CtDegree", "RandomFre", "JmpPwd", "ChName"}
-        ElseIf gi_RADIO_MODEL = 184 And ((gbytRadioIdLow_Cfg And &H3F And &HF0) = PF_SQL_INSPECT) Then
+        ElseIf gi_RADIO_MODEL = 184 And ((gbytRadioIdLow_Cfg And &H3F And &HF0) = &H10) Then
             gstrGridChInfoCfgDef = {"RxFreq", "TxFreq", "CtdcsDec", "CtdcsEnc", "Power", "Wn", "Scan", "Bcl", "Vox", "Scr", "Comp", "CtDegree", "RandomFre", "JmpPwd", "ChName"}
-        ElseIf gi_RADIO_MODEL = 196 And ((gbytRadioIdLow_Cfg And &H3F) = PF_SWITCH_2TENC) Then
+        ElseIf gi_RADIO_MODEL = 196 And ((gbytRadioIdLow_Cfg And &H3F) = 25) Then
             gstrGridChInfoCfgDef = {"RxFreq", "TxFreq", "CtdcsDec", "CtdcsEnc", "Power", "Wn", "Scan", "Bcl", "Vox", "Scr", "Comp", "CtDegree", "RandomFre", "JmpPwd", "ChName"}
-        ElseIf gi_RADIO_MODEL = 208 And ((gbytRadioIdLow_Cfg And &H3F) = PF_ADJUST_VOXLEVEL) Then
+        ElseIf gi_RADIO_MODEL = 208 And ((gbytRadioIdLow_Cfg And &H3F) = 18) Then
             ' Model 208 with low six bits 18 stops here; the next branch's &H30 test would match
             ' it too.
             gstrGridChInfoCfgDef = {"RxFreq", "TxFreq", "CtdcsDec", "CtdcsEnc", "Power", "Scan", "Bcl", "Vox", "Comp", "ChName"}
-        ElseIf gi_RADIO_MODEL = 208 And ((gbytRadioIdLow_Cfg And &H3F And &HF0) = PF_SQL_INSPECT) Then
+        ElseIf gi_RADIO_MODEL = 208 And ((gbytRadioIdLow_Cfg And &H3F And &HF0) = &H10) Then
             gstrGridChInfoCfgDef = {"RxFreq", "TxFreq", "CtdcsDec", "CtdcsEnc", "Power", "Wn", "Scan", "Bcl", "Vox", "Scr", "Comp", "CtDegree", "RandomFre", "JmpPwd", "ChName"}
         ElseIf gi_RADIO_MODEL = 196 And ((gbytRadioIdLow_Cfg And &H3F And &HF0) = &H30) Then
             gstrGridChInfoCfgDef = {"RxFreq", "TxFreq", "CtdcsDec", "CtdcsEnc", "Power", "Wn", "Scan", "Bcl", "Vox", "Scr", "Comp", "CtDegree", "RandomFre", "JmpPwd", "ChName"}
-        ElseIf gi_RADIO_MODEL = 176 And ((gbytRadioIdLow_Cfg And &H3F) = PF_SWITCH_DIALLIST) Then
+        ElseIf gi_RADIO_MODEL = 176 And ((gbytRadioIdLow_Cfg And &H3F) = 20) Then
             gstrGridChInfoCfgDef = {"RxFreq", "TxFreq", "CtdcsDec", "CtdcsEnc", "Power", "Wn", "Scan", "Bcl", "Vox", "Scr", "Comp", "ChName"}
-        ElseIf gi_RADIO_MODEL = 176 And ((gbytRadioIdLow_Cfg And &H3F) = PF_SWITCH_SPUNMUTE) Then
+        ElseIf gi_RADIO_MODEL = 176 And ((gbytRadioIdLow_Cfg And &H3F) = 21) Then
             gstrGridChInfoCfgDef = {"RxFreq", "TxFreq", "CtdcsDec", "CtdcsEnc", "Power", "Wn", "Scan", "Bcl", "Vox", "JmpPwd", "ChName"}
-        ElseIf gi_RADIO_MODEL = 176 And ((gbytRadioIdLow_Cfg And &H3F) = PF_SWITCH_PTTIDPUASE) Then
+        ElseIf gi_RADIO_MODEL = 176 And ((gbytRadioIdLow_Cfg And &H3F) = 23) Then
             gstrGridChInfoCfgDef = {"RxFreq", "TxFreq", "CtdcsDec", "CtdcsEnc", "Power", "Scan", "Bcl", "Vox", "ChName"}
-        ElseIf gi_RADIO_MODEL = 176 And ((gbytRadioIdLow_Cfg And &H3F And &HF0) = PF_SQL_INSPECT) Then
+        ElseIf gi_RADIO_MODEL = 176 And ((gbytRadioIdLow_Cfg And &H3F And &HF0) = &H10) Then
             gstrGridChInfoCfgDef = {"RxFreq", "TxFreq", "CtdcsDec", "CtdcsEnc", "Power", "Wn", "Scan", "Bcl", "Vox", "Scr", "Comp", "CtDegree", "RandomFre", "JmpPwd", "ChName"}
-        ElseIf gi_RADIO_MODEL = 177 And ((gbytRadioIdLow_Cfg And &H3F And &HF0) = PF_SQL_INSPECT) Then
+        ElseIf gi_RADIO_MODEL = 177 And ((gbytRadioIdLow_Cfg And &H3F And &HF0) = &H10) Then
             gstrGridChInfoCfgDef = {"RxFreq", "TxFreq", "CtdcsDec", "CtdcsEnc", "Power", "Wn", "Scan", "Bcl", "Vox", "Scr", "Comp", "CtDegree", "RandomFre", "JmpPwd", "ChName"}
-        ElseIf gi_RADIO_MODEL = 178 And ((gbytRadioIdLow_Cfg And &H3F And &HF0) = PF_SQL_INSPECT) Then
+        ElseIf gi_RADIO_MODEL = 178 And ((gbytRadioIdLow_Cfg And &H3F And &HF0) = &H10) Then
             gstrGridChInfoCfgDef = {"RxFreq", "TxFreq", "CtdcsDec", "CtdcsEnc", "Power", "Wn", "Scan", "Bcl", "Vox", "Scr", "Comp", "CtDegree", "RandomFre", "JmpPwd", "ChName"}
-        ElseIf gi_RADIO_MODEL = 205 And ((gbytRadioIdLow_Cfg And &H3F And &HF0) = PF_SQL_INSPECT) Then
+        ElseIf gi_RADIO_MODEL = 205 And ((gbytRadioIdLow_Cfg And &H3F And &HF0) = &H10) Then
             gstrGridChInfoCfgDef = {"RxFreq", "TxFreq", "CtdcsDec", "CtdcsEnc", "Power", "Wn", "Scan", "Bcl", "Vox", "Scr", "Comp", "CtDegree", "RandomFre", "JmpPwd", "ChName"}
-        ElseIf gi_RADIO_MODEL = 199 And ((gbytRadioIdLow_Cfg And &H3F And &HF0) = PF_SQL_INSPECT) Then
+        ElseIf gi_RADIO_MODEL = 199 And ((gbytRadioIdLow_Cfg And &H3F And &HF0) = &H10) Then
             gstrGridChInfoCfgDef = {"RxFreq", "TxFreq", "CtdcsDec", "CtdcsEnc", "Power", "Wn", "Scan", "Bcl", "Vox", "Scr", "Comp", "CtDegree", "RandomFre", "JmpPwd", "ChName"}
-        ElseIf gi_RADIO_MODEL = 175 And ((gbytRadioIdLow_Cfg And &H3F And &HF0) = PF_SQL_INSPECT) Then
+        ElseIf gi_RADIO_MODEL = 175 And ((gbytRadioIdLow_Cfg And &H3F And &HF0) = &H10) Then
             gstrGridChInfoCfgDef = {"RxFreq", "TxFreq", "CtdcsDec", "CtdcsEnc", "RandomFre", "Power", "Wn", "Scan", "Bcl", "Vox", "Scr", "Comp", "ChName"}
         Else
             gstrGridChInfoCfgDef = {"RxFreq", "TxFreq", "CtdcsDec", "CtdcsEnc", "RandomFre", "Power", "Wn", "Scan", "Bcl", "Vox", "Scr", "Comp", "ChName"}
@@ -1232,7 +1222,7 @@ ErrHandle:
 
         ' Totals outside 1..999 fall back to 16 channels.
         If giChTotal <= 0 Or giChTotal >= 1000 Then
-            giChTotal = PF_SQL_INSPECT
+            giChTotal = 16
         End If
         giChannelNumTotal = giChTotal
 
@@ -1456,7 +1446,7 @@ ErrHandle:
         ' Forty spaces of padding make Mid return a space instead of an empty string for short
         ' input, so short text is stored space-filled.
         strTemp = strInfo + "                                        "
-        For i = 0 To PF_EMERGENCY_ALARM
+        For i = 0 To 15
             strTemp_1 = Strings.Mid(strTemp, i + 1, 1)
             For j = 0 To &H558D
                 If strTemp_1 = gstrGbkHanZi(j) Then
@@ -1487,7 +1477,7 @@ ErrHandle:
 
         For j = 0 To 1
             strTemp = ""
-            For i = 0 To PF_EMERGENCY_ALARM
+            For i = 0 To 15
                 iXYCode = gbytFlashData(CH_IICADDR_FIR_CH80 + j * &H20 + i * 2 + 1) * 256 + _
                     gbytFlashData(CH_IICADDR_FIR_CH80 + j * &H20 + i * 2 + 0)
                 If iXYCode <= &H558D Then
@@ -1569,7 +1559,7 @@ ErrHandle:
         Dim strTemp As String
         Dim i As Integer
         strTemp = ""
-        For i = 0 To PF_EMERGENCY_ALARM
+        For i = 0 To 15
             Select Case gbytTxtToAscii(i)
                 Case &H30 To &H39
                     strTemp = strTemp + CStr(gbytTxtToAscii(i) - &H30)
@@ -1643,8 +1633,8 @@ ErrHandle:
             Case Else
         End Select
 
-        For i = 0 To PF_EMERGENCY_ALARM
-            gbytFlashData(&H3A00 + PF_SQL_INSPECT * iAutoMemArr + i) = gbytTxtToAscii(i)
+        For i = 0 To 15
+            gbytFlashData(&H3A00 + 16 * iAutoMemArr + i) = gbytTxtToAscii(i)
         Next
         Return True
     End Function
@@ -1792,17 +1782,17 @@ ErrHandle:
         strTemp = ""
         iCnt = 5
         For i = 0 To 2
-            ' Reads the same positions NewCodeShowToDat writes (5, 6, 7, then 11 via
-            ' PF_BATVOL_SHOW, 12, 13); the two must change together.
+            ' Reads the same positions NewCodeShowToDat writes (5, 6, 7, 11, 12, 13); the two
+            ' must change together.
             iXYCode = gbytNewRdWrCode(iCnt)
             iCnt += 1
             If iCnt = 8 Then
-                iCnt = PF_BATVOL_SHOW
+                iCnt = 11
             End If
             iXYCode = iXYCode + gbytNewRdWrCode(iCnt) * 256L
             iCnt += 1
             If iCnt = 8 Then
-                iCnt = PF_BATVOL_SHOW
+                iCnt = 11
             End If
             If iXYCode <= &H558D Then
                 strTemp = strTemp + gstrGbkHanZi(iXYCode)
