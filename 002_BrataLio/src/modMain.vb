@@ -1227,7 +1227,7 @@ ErrHandle:
         giChannelNumTotal = giChTotal
 
         giComTryCnt = mcnCom_Try_Cnt_Def
-        giComRxMode = MODE_SLEEP
+        giComRxMode = RX_LEAD_CODE
 
         If gintLangSel = 1 Then
             gstrSct3258DpmrFiledir = "C:\生产文件\全点阵\"
