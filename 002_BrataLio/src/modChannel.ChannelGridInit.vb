@@ -366,7 +366,7 @@ Partial Module modChannel
                           (gi_RADIO_MODEL = 111 And (gbytRadioIdLow_Cfg And &HF0) = &H10) Or
                           (gi_RADIO_MODEL = 105 And (gbytRadioIdLow_Cfg And &HF0) = &H10) Or
                             (gi_RADIO_MODEL = 105 And (gbytRadioIdLow_Cfg And &HF0) = &H20) Or
-                          (gi_RADIO_MODEL = CHANNEL_GROUP_CH_CNT_108 And (gbytRadioIdLow_Cfg And &HF0) = &H10) Or
+                          (gi_RADIO_MODEL = 108 And (gbytRadioIdLow_Cfg And &HF0) = &H10) Or
                           (gi_RADIO_MODEL = 106 And (gbytRadioIdLow_Cfg And &HF0) = &H10) Or
                           (gi_RADIO_MODEL = 109 And (gbytRadioIdLow_Cfg And &HF0) = &H10) Or
                           (gi_RADIO_MODEL = 112 And (gbytRadioIdLow_Cfg And &HF0) = &H10) Or
@@ -386,18 +386,18 @@ Partial Module modChannel
                           (gi_RADIO_MODEL = 173 And (gbytRadioIdLow_Cfg = &H21)) Or
                           (gi_RADIO_MODEL = 174 And (gbytRadioIdLow_Cfg And &HF0) = &H10) Or
                           (gi_RADIO_MODEL = 174 And (gbytRadioIdLow_Cfg And &HF0) = &H20) Or
-                          (gi_RADIO_MODEL = 174 And (gbytRadioIdLow_Cfg And &HF0) = ENCRYPT_GRP_CNT) Or
-                          (gi_RADIO_MODEL = 174 And (gbytRadioIdLow_Cfg And &HF0) = CONTACT_GRP_CNT) Or
+                          (gi_RADIO_MODEL = 174 And (gbytRadioIdLow_Cfg And &HF0) = &H30) Or
+                          (gi_RADIO_MODEL = 174 And (gbytRadioIdLow_Cfg And &HF0) = &H40) Or
                           (gi_RADIO_MODEL = 171 And gbytRadioIdLow_Cfg = &H21) Or
                           (gi_RADIO_MODEL = 170 And (gbytRadioIdLow_Cfg And &HF0) = &H20) Or
                           (gi_RADIO_MODEL = 196 And (gbytRadioIdLow_Cfg And &H3F) = &H21) Or
                           (gi_RADIO_MODEL = 196 And (gbytRadioIdLow_Cfg And &H3F) = &H22) Or
                           (gi_RADIO_MODEL = 196 And (gbytRadioIdLow_Cfg And &H3F) = &H13) Or
                           (gi_RADIO_MODEL = 196 And (gbytRadioIdLow_Cfg And &H3F) = &H1C) Or
-                          (gi_RADIO_MODEL = 196 And (gbytRadioIdLow_Cfg And &H3F) = CH_INFO_NAME_FIR) Or
+                          (gi_RADIO_MODEL = 196 And (gbytRadioIdLow_Cfg And &H3F) = 20) Or
                           (gi_RADIO_MODEL = 191 And (gbytRadioIdLow_Cfg And &H3F) = &H18) Or
                           (gi_RADIO_MODEL = 176 And (gbytRadioIdLow_Cfg And &H3F) = &H12) Or
-                          (gi_RADIO_MODEL = 176 And (gbytRadioIdLow_Cfg And &H3F) = CH_INFO_NAME_FIR) Or
+                          (gi_RADIO_MODEL = 176 And (gbytRadioIdLow_Cfg And &H3F) = 20) Or
                           (gi_RADIO_MODEL = 176 And (gbytRadioIdLow_Cfg And &H3F) = &H13) Or
                           (gi_RADIO_MODEL = 176 And (gbytRadioIdLow_Cfg And &H3F) = &H15) Or
                           (gi_RADIO_MODEL = 196 And (gbytRadioIdLow_Cfg And &H3F) = &H2D) Or
@@ -405,8 +405,8 @@ Partial Module modChannel
                               (gi_RADIO_MODEL = 196 And (gbytRadioIdLow_Cfg And &H3F) = &H1B) Or
                               (gi_RADIO_MODEL = 176 And (gbytRadioIdLow_Cfg And &H3F) = &H17) Or
                               (gi_RADIO_MODEL = 191 And (gbytRadioIdLow_Cfg And &H3F) = &H1A) Or
-                              (gi_RADIO_MODEL = 196 And (gbytRadioIdLow_Cfg And &H3F And &HF0) = ENCRYPT_GRP_CNT) Or
-                              (gi_RADIO_MODEL = CHANNEL_GROUP_CH_CNT_200 And (gbytRadioIdLow_Cfg And &H3F And &HF0) = &H10) Then
+                              (gi_RADIO_MODEL = 196 And (gbytRadioIdLow_Cfg And &H3F And &HF0) = &H30) Or
+                              (gi_RADIO_MODEL = 200 And (gbytRadioIdLow_Cfg And &H3F And &HF0) = &H10) Then
                         str_rowdesc = (r + 1) & ""
                     ElseIf (gi_RADIO_MODEL = 41 And (gbytRadioIdLow_Cfg And &H3F) = &H13) Or (gi_RADIO_MODEL = 208 And (gbytRadioIdLow_Cfg And &H3F) = &H12) Then
                         str_rowdesc = "CH " & (r + 1) & ""
@@ -424,7 +424,7 @@ Partial Module modChannel
                         ' Row 250 is the VFO A row, and row 506 is the VFO B row. The hide steps
                         ' below address them by these fixed indexes.
                         If r = 250 Then
-                            If gi_RADIO_MODEL = 176 And (gbytRadioIdLow_Cfg And &H3F) = CH_INFO_NAME_FIR Then
+                            If gi_RADIO_MODEL = 176 And (gbytRadioIdLow_Cfg And &H3F) = 20 Then
                                 str_rowdesc = "VFO"
                             Else
                                 str_rowdesc = "VFO" & " A"
@@ -453,7 +453,7 @@ Partial Module modChannel
                 ' For model 102 with these IDs, the first 96 rows take their names from
                 ' gstrChSeqName. This check comes first, so the group-list naming is never applied
                 ' to those rows.
-                If (gi_RADIO_MODEL = 102 And gbytRadioIdLow_Cfg = CHANNEL_GROUP_CH_CNT_22 And r < 96) Or (gi_RADIO_MODEL = 102 And gbytRadioIdLow_Cfg = &H89 And r < 96) Then
+                If (gi_RADIO_MODEL = 102 And gbytRadioIdLow_Cfg = &H16 And r < 96) Or (gi_RADIO_MODEL = 102 And gbytRadioIdLow_Cfg = &H89 And r < 96) Then
                     frmChannel.dgvChInfo.Rows(r).HeaderCell.Value = gstrChSeqName(r)
                 ElseIf giRegionChListName_ExtCnt > 0 Then
                     ' Same group-list lookup as the fixed-layout path: boundaries in column 0 must
@@ -521,7 +521,7 @@ Partial Module modChannel
             ' after the hide, or the VFO row stays hidden. These loops index rows up to 506, so
             ' giChTotal must be at least 507 for these models, or Rows(r) throws.
             If (gi_RADIO_MODEL = 101 And (gbytRadioIdLow_Cfg And &HF0) = &H10) Or
-                (gi_RADIO_MODEL = CHANNEL_GROUP_CH_CNT_108 And (gbytRadioIdLow_Cfg And &HF0) = &H10) Or
+                (gi_RADIO_MODEL = 108 And (gbytRadioIdLow_Cfg And &HF0) = &H10) Or
                           (gi_RADIO_MODEL = 109 And (gbytRadioIdLow_Cfg And &HF0) = &H10) Or
                           (gi_RADIO_MODEL = 173 And (gbytRadioIdLow_Cfg = &H11)) Then
                 For r = CHANNEL_GROUP_CH_CNT_99 To 506 Step 1
@@ -558,13 +558,13 @@ Partial Module modChannel
                   (gi_RADIO_MODEL = 172 And (gbytRadioIdLow_Cfg And &HF0) = &H10) Or
                   (gi_RADIO_MODEL = 174 And (gbytRadioIdLow_Cfg And &HF0) = &H10) Or
                   (gi_RADIO_MODEL = 174 And (gbytRadioIdLow_Cfg And &HF0) = &H20) Or
-                  (gi_RADIO_MODEL = 174 And (gbytRadioIdLow_Cfg And &HF0) = ENCRYPT_GRP_CNT) Or
-                  (gi_RADIO_MODEL = 174 And (gbytRadioIdLow_Cfg And &HF0) = CONTACT_GRP_CNT) Or
+                  (gi_RADIO_MODEL = 174 And (gbytRadioIdLow_Cfg And &HF0) = &H30) Or
+                  (gi_RADIO_MODEL = 174 And (gbytRadioIdLow_Cfg And &HF0) = &H40) Or
                   (gi_RADIO_MODEL = 171 And gbytRadioIdLow_Cfg = &H21) Or
                   (gi_RADIO_MODEL = 173 And (gbytRadioIdLow_Cfg = &H12)) Or
                   (gi_RADIO_MODEL = 173 And (gbytRadioIdLow_Cfg = &H21)) Or
                   (gi_RADIO_MODEL = 170 And (gbytRadioIdLow_Cfg And &HF0) = &H20) Or
-                  (gi_RADIO_MODEL = 196 And (gbytRadioIdLow_Cfg And &H3F) = CH_INFO_NAME_FIR) Or
+                  (gi_RADIO_MODEL = 196 And (gbytRadioIdLow_Cfg And &H3F) = 20) Or
                   (gi_RADIO_MODEL = 191 And (gbytRadioIdLow_Cfg And &H3F) = &H18) Then
                 For r = 16 To 506 Step 1
                     frmChannel.dgvChInfo.Rows(r).Visible = False
@@ -633,16 +633,16 @@ Partial Module modChannel
                 For r = 384 To 506 Step 1
                     frmChannel.dgvChInfo.Rows(r).Visible = False
                 Next
-            ElseIf (gi_RADIO_MODEL = CHANNEL_GROUP_CH_CNT_200 And (gbytRadioIdLow_Cfg And &H3F And &HF0) = &H10) Then
+            ElseIf (gi_RADIO_MODEL = 200 And (gbytRadioIdLow_Cfg And &H3F And &HF0) = &H10) Then
                 For r = 199 To 506 Step 1
                     frmChannel.dgvChInfo.Rows(r).Visible = False
                 Next
-            ElseIf (gi_RADIO_MODEL = 102 And gbytRadioIdLow_Cfg = CHANNEL_GROUP_CH_CNT_22) Or (gi_RADIO_MODEL = 102 And gbytRadioIdLow_Cfg = &H89) Then
+            ElseIf (gi_RADIO_MODEL = 102 And gbytRadioIdLow_Cfg = &H16) Or (gi_RADIO_MODEL = 102 And gbytRadioIdLow_Cfg = &H89) Then
                 For r = 96 To 506 Step 1
                     frmChannel.dgvChInfo.Rows(r).Visible = False
                 Next
 
-            ElseIf (gi_RADIO_MODEL = 176 And (gbytRadioIdLow_Cfg And &H3F) = CH_INFO_NAME_FIR) Then
+            ElseIf (gi_RADIO_MODEL = 176 And (gbytRadioIdLow_Cfg And &H3F) = 20) Then
                 For r = CHANNEL_GROUP_CH_CNT_160 To 506 Step 1
                     frmChannel.dgvChInfo.Rows(r).Visible = False
                 Next
@@ -673,7 +673,7 @@ Partial Module modChannel
                 For r = 250 To 506 Step 1
                     frmChannel.dgvChInfo.Rows(r).Visible = False
                 Next
-            ElseIf (gi_RADIO_MODEL = 196 And (gbytRadioIdLow_Cfg And &H3F And &HF0) = ENCRYPT_GRP_CNT) Then
+            ElseIf (gi_RADIO_MODEL = 196 And (gbytRadioIdLow_Cfg And &H3F And &HF0) = &H30) Then
                 For r = 250 To 506 Step 1
                     frmChannel.dgvChInfo.Rows(r).Visible = False
                 Next

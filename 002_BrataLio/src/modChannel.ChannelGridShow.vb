@@ -350,7 +350,7 @@ LabErr:
 
         ' &H3F And &HF0 leaves only bits 4 and 5, so this branch needs those bits to be 01 on this
         ' model. It accepts the plain range 580 to 2600 instead of 100 to 2950.
-        If gi_RADIO_MODEL = ADJ_MODE_01A_RSSI_WIDE_ADDR_FIR And (gbytRadioIdLow_Cfg And &H3F And &HF0) = &H10 Then
+        If gi_RADIO_MODEL = 202 And (gbytRadioIdLow_Cfg And &H3F And &HF0) = &H10 Then
 
             If 580 <= lngDat And lngDat <= 2600 Then  ' 58.0Mhz ~ 260.0Mhz
 

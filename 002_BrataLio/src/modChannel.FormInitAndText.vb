@@ -391,7 +391,7 @@ ErrorHandler:
             ' And 63 keeps only the low six bits of the ID byte, so 146 (128 + 18) matches 18. The
             ' model 102 tests below compare the whole byte instead, so 137 must match exactly and
             ' is not masked.
-            If ((gi_RADIO_MODEL = 176) And ((gbytRadioIdLow_Cfg And 63) = CHANNEL_GROUP_CH_CNT_22)) Then
+            If ((gi_RADIO_MODEL = 176) And ((gbytRadioIdLow_Cfg And 63) = 22)) Then
                 For i = 0 To gstrCtdcsItem_5.Count - 1
                     frmChannel.cboChannel_5.Items.Add(gstrCtdcsItem_5(i))
                 Next
@@ -407,7 +407,7 @@ ErrorHandler:
                 For i = 0 To gstrCtdcsItem_2.Count - 1
                     frmChannel.cboChannel_5.Items.Add(gstrCtdcsItem_2(i))
                 Next
-            ElseIf (gi_RADIO_MODEL = 102 And (gbytRadioIdLow_Cfg = CHANNEL_GROUP_CH_CNT_22)) Or
+            ElseIf (gi_RADIO_MODEL = 102 And (gbytRadioIdLow_Cfg = &H16)) Or
                 (gi_RADIO_MODEL = 102 And (gbytRadioIdLow_Cfg = 137)) Or
                 (gi_RADIO_MODEL = 102 And (gbytRadioIdLow_Cfg = 23)) Or
                 (gi_RADIO_MODEL = 191 And ((gbytRadioIdLow_Cfg And 63) = 19)) Or
@@ -549,7 +549,7 @@ ErrorHandler:
                     ' 47 matches. Matching radios get two choices and all others get three, so the
                     ' default index has a different range in each case.
                     If ((gi_RADIO_MODEL = 105) And ((gbytRadioIdLow_Cfg And 240) = 32)) _
-                        Or (gi_RADIO_MODEL = 102 And (gbytRadioIdLow_Cfg = CHANNEL_GROUP_CH_CNT_22)) _
+                        Or (gi_RADIO_MODEL = 102 And (gbytRadioIdLow_Cfg = &H16)) _
                         Or (gi_RADIO_MODEL = 102 And (gbytRadioIdLow_Cfg = 137)) _
                         Or (gi_RADIO_MODEL = 191 And ((gbytRadioIdLow_Cfg And 63) = 19)) _
                         Or (gi_RADIO_MODEL = 196 And ((gbytRadioIdLow_Cfg And 63) = 33)) _

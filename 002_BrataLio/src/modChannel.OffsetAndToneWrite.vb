@@ -133,7 +133,7 @@ ErrHandle:
 
             ' &H3F And &HF0 leaves &H30, so only bits 4 and 5 of the ID byte are tested, and they
             ' must read 01.
-            If (gi_RADIO_MODEL = ADJ_MODE_01A_RSSI_WIDE_ADDR_FIR) And (gbytRadioIdLow_Cfg And &H3F And &HF0) = &H10 Then
+            If (gi_RADIO_MODEL = 202) And (gbytRadioIdLow_Cfg And &H3F And &HF0) = &H10 Then
                 ' lngTemp counts tenths, so this model accepts tones from 58.0 to 260.0; the other
                 ' branch accepts 10.0 to 295.0.
                 If lngTemp >= 580 And lngTemp <= 2600 Then

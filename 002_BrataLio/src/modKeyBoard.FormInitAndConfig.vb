@@ -130,7 +130,7 @@ Err_KeyBoardShowEnable:
             End If
 
 
-        ElseIf gi_RADIO_MODEL = PF_KEY_CTL_FUNC_3 And (gbytRadioIdLow_Cfg And &HF0) = &H10 Or gi_RADIO_MODEL = PF_KEY_CTL_FUNC_4 And (gbytRadioIdLow_Cfg And &HF0) = &H10 Or gi_RADIO_MODEL = PF_KEY_PWR_HML_SWI And (gbytRadioIdLow_Cfg And &HF0) = &H10 Or gi_RADIO_MODEL = PF_KEY_PTT_Func And (gbytRadioIdLow_Cfg And &HF0) = &H10 Or gi_RADIO_MODEL = PF_KEY_Rev_Func And (gbytRadioIdLow_Cfg And &HF0) = &H10 Or gi_RADIO_MODEL = PF_KEY_CTL_FUNC_5 And (gbytRadioIdLow_Cfg And &HF0) = &H10 Or gi_RADIO_MODEL = PF_KEY_CTL_FUNC_9 And (gbytRadioIdLow_Cfg And &HF0) = &H10 Or gi_RADIO_MODEL = &HBB And (gbytRadioIdLow_Cfg And &HF0) = &H10 Or gi_RADIO_MODEL = PF_Cyc_Swi_Lig And (gbytRadioIdLow_Cfg And &HF0) = &H10 Or gi_RADIO_MODEL = PF_Call_Func_Sel And (gbytRadioIdLow_Cfg And &HF0) = &H10 Or gi_RADIO_MODEL = &HC3 And (gbytRadioIdLow_Cfg And &HF0) = &H10 Or gi_RADIO_MODEL = &HAA And (gbytRadioIdLow_Cfg And &HF0) = &H10 Or gi_RADIO_MODEL = &HAA And (gbytRadioIdLow_Cfg And &HF0) = &H20 Or gi_RADIO_MODEL = &HAD And gbytRadioIdLow_Cfg = &H11 Or gi_RADIO_MODEL = &HAD And gbytRadioIdLow_Cfg = &H12 Or gi_RADIO_MODEL = &HAD And gbytRadioIdLow_Cfg = &H21 Or gi_RADIO_MODEL = &HAC And (gbytRadioIdLow_Cfg And &HF0) = &H10 Or gi_RADIO_MODEL = &HC0 And gbytRadioIdLow_Cfg = &H12 Or gi_RADIO_MODEL = &HC1 And gbytRadioIdLow_Cfg = &H12 Then
+        ElseIf gi_RADIO_MODEL = &H67 And (gbytRadioIdLow_Cfg And &HF0) = &H10 Or gi_RADIO_MODEL = &H68 And (gbytRadioIdLow_Cfg And &HF0) = &H10 Or gi_RADIO_MODEL = &H6E And (gbytRadioIdLow_Cfg And &HF0) = &H10 Or gi_RADIO_MODEL = &H6F And (gbytRadioIdLow_Cfg And &HF0) = &H10 Or gi_RADIO_MODEL = &H70 And (gbytRadioIdLow_Cfg And &HF0) = &H10 Or gi_RADIO_MODEL = &H69 And (gbytRadioIdLow_Cfg And &HF0) = &H10 Or gi_RADIO_MODEL = &H6D And (gbytRadioIdLow_Cfg And &HF0) = &H10 Or gi_RADIO_MODEL = &HBB And (gbytRadioIdLow_Cfg And &HF0) = &H10 Or gi_RADIO_MODEL = &H74 And (gbytRadioIdLow_Cfg And &HF0) = &H10 Or gi_RADIO_MODEL = &H72 And (gbytRadioIdLow_Cfg And &HF0) = &H10 Or gi_RADIO_MODEL = &HC3 And (gbytRadioIdLow_Cfg And &HF0) = &H10 Or gi_RADIO_MODEL = &HAA And (gbytRadioIdLow_Cfg And &HF0) = &H10 Or gi_RADIO_MODEL = &HAA And (gbytRadioIdLow_Cfg And &HF0) = &H20 Or gi_RADIO_MODEL = &HAD And gbytRadioIdLow_Cfg = &H11 Or gi_RADIO_MODEL = &HAD And gbytRadioIdLow_Cfg = &H12 Or gi_RADIO_MODEL = &HAD And gbytRadioIdLow_Cfg = &H21 Or gi_RADIO_MODEL = &HAC And (gbytRadioIdLow_Cfg And &HF0) = &H10 Or gi_RADIO_MODEL = &HC0 And gbytRadioIdLow_Cfg = &H12 Or gi_RADIO_MODEL = &HC1 And gbytRadioIdLow_Cfg = &H12 Then
             ' In the condition above, "=" binds tighter than And and And tighter than Or, so each
             ' product/version pair is tested as a unit. Masking with &HF0 compares only the high
             ' nibble, so &H12 and &H1F both equal &H10. Tests without the mask need an exact
@@ -142,37 +142,37 @@ Err_KeyBoardShowEnable:
         ElseIf gi_RADIO_MODEL = &HAE And (gbytRadioIdLow_Cfg And &HF0) = &H10 Or gi_RADIO_MODEL = &HAE And (gbytRadioIdLow_Cfg And &HF0) = &H20 Or gi_RADIO_MODEL = &HAE And (gbytRadioIdLow_Cfg And &HF0) = &H30 Or gi_RADIO_MODEL = &HAE And (gbytRadioIdLow_Cfg And &HF0) = &H40 Then
             frmKeyBoard.grbKeyBoard_0.Visible = True
             frmKeyBoard.grbKeyBoard_1.Visible = True
-        ElseIf gi_RADIO_MODEL = &HBA And (gbytRadioIdLow_Cfg And PF_KEY_ZONE And &HF0) = &H10 Or gi_RADIO_MODEL = PF_OneTouchCall_1 And (gbytRadioIdLow_Cfg And &HF0) = &H10 Then
-            ' Here the mask is PF_KEY_ZONE And &HF0 = 63 And &HF0 = &H30, so only bits 4 and 5
+        ElseIf gi_RADIO_MODEL = &HBA And (gbytRadioIdLow_Cfg And &H3F And &HF0) = &H10 Or gi_RADIO_MODEL = &H76 And (gbytRadioIdLow_Cfg And &HF0) = &H10 Then
+            ' Here the mask is &H3F And &HF0 = &H30, so only bits 4 and 5
             ' count. Versions &H12 and &H52 both give &H10.
             frmKeyBoard.grbKeyBoard_0.Visible = True
             frmKeyBoard.grbKeyBoard_1.Visible = True
             frmKeyBoard.grbKeyBoard_2.Visible = True
-        ElseIf gi_RADIO_MODEL = &HBF And (gbytRadioIdLow_Cfg And PF_KEY_ZONE And &HF0) = &H10 Then
+        ElseIf gi_RADIO_MODEL = &HBF And (gbytRadioIdLow_Cfg And &H3F And &HF0) = &H10 Then
             frmKeyBoard.grbKeyBoard_0.Visible = True
             frmKeyBoard.grbKeyBoard_1.Visible = True
-        ElseIf gi_RADIO_MODEL = &HB0 And (gbytRadioIdLow_Cfg And PF_KEY_ZONE And &HF0) = &H10 Or gi_RADIO_MODEL = &HB0 And (gbytRadioIdLow_Cfg And PF_KEY_ZONE And &HF0) = &H20 Or gi_RADIO_MODEL = &HB0 And (gbytRadioIdLow_Cfg And PF_KEY_ZONE And &HF0) = &H30 Then
+        ElseIf gi_RADIO_MODEL = &HB0 And (gbytRadioIdLow_Cfg And &H3F And &HF0) = &H10 Or gi_RADIO_MODEL = &HB0 And (gbytRadioIdLow_Cfg And &H3F And &HF0) = &H20 Or gi_RADIO_MODEL = &HB0 And (gbytRadioIdLow_Cfg And &H3F And &HF0) = &H30 Then
             frmKeyBoard.grbKeyBoard_0.Visible = True
-        ElseIf gi_RADIO_MODEL = &HC8 And (gbytRadioIdLow_Cfg And PF_KEY_ZONE And &HF0) = &H10 Then
-            frmKeyBoard.grbKeyBoard_0.Visible = True
-            frmKeyBoard.grbKeyBoard_1.Visible = True
-        ElseIf gi_RADIO_MODEL = &HB8 And (gbytRadioIdLow_Cfg And PF_KEY_ZONE And &HF0) = &H10 Then
+        ElseIf gi_RADIO_MODEL = &HC8 And (gbytRadioIdLow_Cfg And &H3F And &HF0) = &H10 Then
             frmKeyBoard.grbKeyBoard_0.Visible = True
             frmKeyBoard.grbKeyBoard_1.Visible = True
-        ElseIf gi_RADIO_MODEL = &HAF And (gbytRadioIdLow_Cfg And PF_KEY_ZONE And &HF0) = &H10 Then
+        ElseIf gi_RADIO_MODEL = &HB8 And (gbytRadioIdLow_Cfg And &H3F And &HF0) = &H10 Then
+            frmKeyBoard.grbKeyBoard_0.Visible = True
+            frmKeyBoard.grbKeyBoard_1.Visible = True
+        ElseIf gi_RADIO_MODEL = &HAF And (gbytRadioIdLow_Cfg And &H3F And &HF0) = &H10 Then
             frmKeyBoard.grbKeyBoard_0.Visible = True
             frmKeyBoard.grbKeyBoard_1.Visible = True
             frmKeyBoard.grbKeyBoard_2.Visible = True
-        ElseIf gi_RADIO_MODEL = &HB2 And (gbytRadioIdLow_Cfg And PF_KEY_ZONE And &HF0) = &H10 Then
+        ElseIf gi_RADIO_MODEL = &HB2 And (gbytRadioIdLow_Cfg And &H3F And &HF0) = &H10 Then
             frmKeyBoard.grbKeyBoard_0.Visible = True
 
-        ElseIf gi_RADIO_MODEL = &HC4 And (gbytRadioIdLow_Cfg And PF_KEY_ZONE) = &H19 Then
+        ElseIf gi_RADIO_MODEL = &HC4 And (gbytRadioIdLow_Cfg And &H3F) = &H19 Then
             ' And 63 keeps the low six bits, so versions &H19 and &H59 both match.
             frmKeyBoard.grbKeyBoard_0.Visible = True
             frmKeyBoard.grbKeyBoard_1.Visible = True
-        ElseIf gi_RADIO_MODEL = &HC4 And (gbytRadioIdLow_Cfg And PF_KEY_ZONE) = &H21 Then
+        ElseIf gi_RADIO_MODEL = &HC4 And (gbytRadioIdLow_Cfg And &H3F) = &H21 Then
 
-        ElseIf gi_RADIO_MODEL = &HC4 And (gbytRadioIdLow_Cfg And PF_KEY_ZONE And &HF0) = &H10 Or gi_RADIO_MODEL = &HC4 And (gbytRadioIdLow_Cfg And PF_KEY_ZONE And &HF0) = &H20 Or gi_RADIO_MODEL = &HC4 And (gbytRadioIdLow_Cfg And PF_KEY_ZONE And &HF0) = &H30 Then
+        ElseIf gi_RADIO_MODEL = &HC4 And (gbytRadioIdLow_Cfg And &H3F And &HF0) = &H10 Or gi_RADIO_MODEL = &HC4 And (gbytRadioIdLow_Cfg And &H3F And &HF0) = &H20 Or gi_RADIO_MODEL = &HC4 And (gbytRadioIdLow_Cfg And &H3F And &HF0) = &H30 Then
             ' Branches are tried in order. A &HC4 version whose low six bits are &H21 stops at the
             ' empty branch above and shows no panel. If it reached this test, &H21 And &H30 = &H20
             ' would match and show two panels.
@@ -184,7 +184,7 @@ Err_KeyBoardShowEnable:
             frmKeyBoard.grbKeyBoard_0.Visible = True
             frmKeyBoard.grbKeyBoard_1.Visible = True
             frmKeyBoard.grbKeyBoard_2.Visible = True
-        ElseIf gi_RADIO_MODEL = PF_KEY_CTL_FUNC_7 And (gbytRadioIdLow_Cfg And &HF0) = &H10 Or gi_RADIO_MODEL = &HBC And (gbytRadioIdLow_Cfg And &HF0) = &H10 Then
+        ElseIf gi_RADIO_MODEL = &H6B And (gbytRadioIdLow_Cfg And &HF0) = &H10 Or gi_RADIO_MODEL = &HBC And (gbytRadioIdLow_Cfg And &HF0) = &H10 Then
             frmKeyBoard.grbKeyBoard_0.Visible = True
             frmKeyBoard.grbKeyBoard_1.Visible = True
             frmKeyBoard.grbKeyBoard_2.Visible = True
@@ -193,7 +193,7 @@ Err_KeyBoardShowEnable:
 
         ' One of the listed model/version pairs selects default 19; every other case uses 39.
         ' OrElse stops at the first true term.
-        If gi_RADIO_MODEL = &HB0 And (gbytRadioIdLow_Cfg And PF_KEY_ZONE) = &H11 OrElse gi_RADIO_MODEL = &HB0 And (gbytRadioIdLow_Cfg And PF_KEY_ZONE) = &H18 OrElse gi_RADIO_MODEL = &HC4 And (gbytRadioIdLow_Cfg And PF_KEY_ZONE) = &H11 OrElse gi_RADIO_MODEL = &HC4 And (gbytRadioIdLow_Cfg And PF_KEY_ZONE) = &H16 OrElse gi_RADIO_MODEL = &HC4 And (gbytRadioIdLow_Cfg And PF_KEY_ZONE) = &H1A Then
+        If gi_RADIO_MODEL = &HB0 And (gbytRadioIdLow_Cfg And &H3F) = &H11 OrElse gi_RADIO_MODEL = &HB0 And (gbytRadioIdLow_Cfg And &H3F) = &H18 OrElse gi_RADIO_MODEL = &HC4 And (gbytRadioIdLow_Cfg And &H3F) = &H11 OrElse gi_RADIO_MODEL = &HC4 And (gbytRadioIdLow_Cfg And &H3F) = &H16 OrElse gi_RADIO_MODEL = &HC4 And (gbytRadioIdLow_Cfg And &H3F) = &H1A Then
             ' A stored key-lock value is kept only when it is 5 to 199. Anything else is replaced
             ' by the default.
             If gbytMcuFlash(giSETMOMDE_ADDR_START + PF_KEY_KEY_LOCK) < 5 Then

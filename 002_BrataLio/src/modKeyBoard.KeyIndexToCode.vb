@@ -17,7 +17,7 @@ Partial Module modKeyBoard
         ' The exact id 18 (&H12) is tested before the next branch because 18 And &HF0 is &H10,
         ' which that branch also accepts. Moving this test below it would give id 18 the shorter
         ' tables without PF_KEY_CH_GRP_SWITCH.
-        If gi_RADIO_MODEL = PF_KEY_CTL_FUNC_3 And gbytRadioIdLow_Cfg = 18 Then ' New AN8627S
+        If gi_RADIO_MODEL = 103 And gbytRadioIdLow_Cfg = 18 Then ' New AN8627S
             ' Only 0 selects the short-press table. Both 1 and 2 reach the Else table, so a
             ' delayed long press stores the long-press codes.
             If iShortLong = 0 Then
@@ -66,7 +66,7 @@ Partial Module modKeyBoard
                 If iIndex = 15 Then i = PF_KEY_ALL_CALL
                 If iIndex = 16 Then i = PF_KEY_CH_GRP_SWITCH
             End If
-        ElseIf gi_RADIO_MODEL = PF_KEY_CTL_FUNC_3 And ((gbytRadioIdLow_Cfg And &HF0) = &H10 Or (gbytRadioIdLow_Cfg And &HF0) = &H80) Then ''AN8255C AN603C AN8827C
+        ElseIf gi_RADIO_MODEL = 103 And ((gbytRadioIdLow_Cfg And &HF0) = &H10 Or (gbytRadioIdLow_Cfg And &HF0) = &H80) Then ''AN8255C AN603C AN8827C
             ' (x And &HF0) keeps the high nibble, so this accepts ids &H10 to &H1F and &H80 to
             ' &H8F. Id 18 is the exception, because the branch above takes it. These tables end at
             ' PF_KEY_ALL_CALL, one position shorter than the ones above.
@@ -106,10 +106,10 @@ Partial Module modKeyBoard
                 If iIndex = 14 Then i = PF_KEY_GROUP_CALL
                 If iIndex = 15 Then i = PF_KEY_ALL_CALL
             End If
-        ElseIf gi_RADIO_MODEL = PF_KEY_CTL_FUNC_4 And (gbytRadioIdLow_Cfg And &HF0) = &H10 Or
-                            gi_RADIO_MODEL = PF_KEY_PWR_HML_SWI And (gbytRadioIdLow_Cfg And &HF0) = &H10 Or
-                            gi_RADIO_MODEL = PF_KEY_PTT_Func And (gbytRadioIdLow_Cfg And &HF0) = &H10 Or
-                            gi_RADIO_MODEL = PF_KEY_CTL_FUNC_5 And (gbytRadioIdLow_Cfg And &HF0) = &H10 Or
+        ElseIf gi_RADIO_MODEL = 104 And (gbytRadioIdLow_Cfg And &HF0) = &H10 Or
+                            gi_RADIO_MODEL = 110 And (gbytRadioIdLow_Cfg And &HF0) = &H10 Or
+                            gi_RADIO_MODEL = 111 And (gbytRadioIdLow_Cfg And &HF0) = &H10 Or
+                            gi_RADIO_MODEL = 105 And (gbytRadioIdLow_Cfg And &HF0) = &H10 Or
                             gi_RADIO_MODEL = 170 And (gbytRadioIdLow_Cfg And &HF0) = &H10 Then ''AN8401E AN8400 AN6838C AN6820S
             ' And binds tighter than Or, so each line of the condition reads as one model paired
             ' with its own nibble test, and a new model line needs the same form. Model 170 is
@@ -324,7 +324,7 @@ Partial Module modKeyBoard
                 If iIndex = 15 Then i = PF_KEY_CH_GRP_SWITCH
                 If iIndex = 16 Then i = PF_KEY_SWI_WORK_MODE
             End If
-        ElseIf gi_RADIO_MODEL = PF_KEY_CTL_FUNC_7 And (gbytRadioIdLow_Cfg And &HF0) = &H10 Or
+        ElseIf gi_RADIO_MODEL = 107 And (gbytRadioIdLow_Cfg And &HF0) = &H10 Or
             gi_RADIO_MODEL = 116 And (gbytRadioIdLow_Cfg And &HF0) = &H10 Then
             ' These tables hold the same codes in the same order as the branch for models 171 to
             ' 174. They are separate copies, so a change to one doesn't reach the other.
@@ -366,9 +366,9 @@ Partial Module modKeyBoard
                 If iIndex = 14 Then i = PF_KEY_ALL_CALL
                 If iIndex = 15 Then i = PF_KEY_RADIO
             End If
-        ElseIf gi_RADIO_MODEL = PF_KEY_CTL_FUNC_9 And (gbytRadioIdLow_Cfg And &HF0) = &H10 Or
+        ElseIf gi_RADIO_MODEL = 109 And (gbytRadioIdLow_Cfg And &HF0) = &H10 Or
             gi_RADIO_MODEL = 114 And (gbytRadioIdLow_Cfg And &HF0) = &H10 Then
-            ' The tables for PF_KEY_CTL_FUNC_9 and model 114 stop at PF_KEY_SCR, position 11 short
+            ' The tables for models 109 and 114 stop at PF_KEY_SCR, position 11 short
             ' and 12 long.
             If iShortLong = 0 Then
                 'AN8558S AN8658S AN6888 AN668

@@ -1,9 +1,8 @@
 Partial Module modKeyBoard
     ''' <summary>
-    ''' Function codes for programmable keys. Several also act as plain numbers in
-    ''' ApplyKeyBoardSettings: some as product codes, PF_KEY_ZONE as a version mask, and
-    ''' PF_KEY_KEY_LOCK, ROGER, LCD_SHOW, BAT_SHOW and ZONE as memory offsets. Changing a value
-    ''' changes those checks and addresses too.
+    ''' Function codes for programmable keys. PF_KEY_KEY_LOCK, ROGER, LCD_SHOW, BAT_SHOW and ZONE
+    ''' also act as memory offsets in ApplyKeyBoardSettings. Changing a value changes those
+    ''' addresses too.
     ''' </summary>
     Public Const PF_KEY_OFF As Integer = 0
     Public Const PF_KEY_SCAN As Integer = 3
@@ -99,11 +98,8 @@ Partial Module modKeyBoard
 
         i_Index = 0
         ' The branches form one If/ElseIf chain. The first radio match wins and no later branch is
-        ' tested, so order matters wherever two conditions overlap. Here the model is compared
-        ' with the numeric value of PF_KEY_CTL_FUNC_3, and later branches compare it with other
-        ' PF_KEY_ constants. Renumbering such a constant therefore also changes which radios take
-        ' the branch.
-        If gi_RADIO_MODEL = PF_KEY_CTL_FUNC_3 And gbytRadioIdLow_Cfg = 18 Then '  液晶定制 GM338
+        ' tested, so order matters wherever two conditions overlap.
+        If gi_RADIO_MODEL = 103 And gbytRadioIdLow_Cfg = 18 Then '  液晶定制 GM338
             ' This exact test on 18 must stay ahead of the next branch. 18 is &H12, and &H12 And
             ' &HF0 = &H10, so if it were moved below, these radios would get the list that lacks
             ' PF_KEY_CH_GRP_SWITCH. That function would then map to 0.
@@ -159,7 +155,7 @@ Partial Module modKeyBoard
                 If iKeyDat = PF_KEY_CH_GRP_SWITCH Then i_Index = 16 '组合
             End If
 
-        ElseIf gi_RADIO_MODEL = PF_KEY_CTL_FUNC_3 And (gbytRadioIdLow_Cfg And &HF0) = &H10 Then '  液晶定制，网络中定制
+        ElseIf gi_RADIO_MODEL = 103 And (gbytRadioIdLow_Cfg And &HF0) = &H10 Then '  液晶定制，网络中定制
             ' Any other ID with high nibble 1 on this model, e.g. &H15 And &HF0 = &H10. The list
             ' stops at PF_KEY_ALL_CALL, with short positions 0 to 14 and long 0 to 15.
             ' PF_KEY_CH_GRP_SWITCH is not in it and maps to 0.
@@ -200,7 +196,7 @@ Partial Module modKeyBoard
                 If iKeyDat = PF_KEY_ALL_CALL Then i_Index = 15
             End If
 
-        ElseIf gi_RADIO_MODEL = PF_KEY_CTL_FUNC_4 And (gbytRadioIdLow_Cfg And &HF0) = &H10 Or gi_RADIO_MODEL = PF_KEY_PWR_HML_SWI And (gbytRadioIdLow_Cfg And &HF0) = &H10 Or gi_RADIO_MODEL = PF_KEY_PTT_Func And (gbytRadioIdLow_Cfg And &HF0) = &H10 Or gi_RADIO_MODEL = PF_KEY_CTL_FUNC_5 And (gbytRadioIdLow_Cfg And &HF0) = &H10 Or gi_RADIO_MODEL = 170 And (gbytRadioIdLow_Cfg And &HF0) = &H10 Then '  液晶定制，网络中定制（分离按键）
+        ElseIf gi_RADIO_MODEL = 104 And (gbytRadioIdLow_Cfg And &HF0) = &H10 Or gi_RADIO_MODEL = 110 And (gbytRadioIdLow_Cfg And &HF0) = &H10 Or gi_RADIO_MODEL = 111 And (gbytRadioIdLow_Cfg And &HF0) = &H10 Or gi_RADIO_MODEL = 105 And (gbytRadioIdLow_Cfg And &HF0) = &H10 Or gi_RADIO_MODEL = 170 And (gbytRadioIdLow_Cfg And &HF0) = &H10 Then '  液晶定制，网络中定制（分离按键）
             ' And binds tighter than Or, so the condition is five separate model-and-ID pairs, and
             ' any one of them selects this branch. Each pair masks the ID with &HF0, so IDs &H10
             ' to &H1F all match. These lists add PF_KEY_RADIO after PF_KEY_ALL_CALL, at 15 (short)
@@ -320,7 +316,7 @@ Partial Module modKeyBoard
                 If iKeyDat = PF_KEY_RADIO Then i_Index = 13
             End If
 
-        ElseIf gi_RADIO_MODEL = PF_KEY_CTL_FUNC_7 And (gbytRadioIdLow_Cfg And &HF0) = &H10 Or gi_RADIO_MODEL = 116 And (gbytRadioIdLow_Cfg And &HF0) = &H10 Then '  液晶定制，消防定制
+        ElseIf gi_RADIO_MODEL = 107 And (gbytRadioIdLow_Cfg And &HF0) = &H10 Or gi_RADIO_MODEL = 116 And (gbytRadioIdLow_Cfg And &HF0) = &H10 Then '  液晶定制，消防定制
             ' Same positions as the branch for models 171 to 174, without PF_KEY_LCD_SHOW. Short
             ' positions run 0 to 14 and long 0 to 15.
             If iShortLong = 0 Then
@@ -359,7 +355,7 @@ Partial Module modKeyBoard
                 If iKeyDat = PF_KEY_ALL_CALL Then i_Index = 14
                 If iKeyDat = PF_KEY_RADIO Then i_Index = 15
             End If
-        ElseIf gi_RADIO_MODEL = PF_KEY_CTL_FUNC_9 And (gbytRadioIdLow_Cfg And &HF0) = &H10 Or gi_RADIO_MODEL = 114 And (gbytRadioIdLow_Cfg And &HF0) = &H10 Then '  液晶定制
+        ElseIf gi_RADIO_MODEL = 109 And (gbytRadioIdLow_Cfg And &HF0) = &H10 Or gi_RADIO_MODEL = 114 And (gbytRadioIdLow_Cfg And &HF0) = &H10 Then '  液晶定制
             ' The lists end at PF_KEY_SCR, with short positions 0 to 11 and long 0 to 12.
             ' Functions that come after PF_KEY_SCR in other radios' lists map to 0 here.
             If iShortLong = 0 Then
@@ -422,8 +418,8 @@ Partial Module modKeyBoard
                 If iKeyDat = PF_KEY_SCR Then i_Index = 9
                 If iKeyDat = PF_KEY_LAMP Then i_Index = 10
             End If
-        ElseIf gi_RADIO_MODEL = 196 And (gbytRadioIdLow_Cfg And &HFF) = &H13 Or gi_RADIO_MODEL = 196 And (gbytRadioIdLow_Cfg And &HFF) = PF_KEY_CH_DEC Then  'A14-BVT   'A50-BVT
-            ' Model 196 with an ID of exactly &H13, or exactly the value of PF_KEY_CH_DEC. &H13
+        ElseIf gi_RADIO_MODEL = 196 And (gbytRadioIdLow_Cfg And &HFF) = &H13 Or gi_RADIO_MODEL = 196 And (gbytRadioIdLow_Cfg And &HFF) = &H1C Then  'A14-BVT   'A50-BVT
+            ' Model 196 with an ID of exactly &H13, or exactly &H1C. &H13
             ' has high nibble 1, so this test must stay above the general model 196 high-nibble-1
             ' branch further down; the same applies to every other exact-ID branch for this model.
             ' Code 4 is absent from both lists here, so code 3 sits at 3 (short) and 4 (long)
@@ -461,8 +457,8 @@ Partial Module modKeyBoard
                 If iKeyDat = PF_KEY_LAMP Then i_Index = 13
             End If
 
-        ElseIf gi_RADIO_MODEL = 196 And (gbytRadioIdLow_Cfg And &HFF) = &H15 Or gi_RADIO_MODEL = 196 And (gbytRadioIdLow_Cfg And &HFF) = PF_KEY_LAMP Then  '  液晶定制，调用蓝牙编码144A688 - A3N3
-            ' Matches ID exactly &H15, or exactly the value of PF_KEY_LAMP. &H15 has high nibble
+        ElseIf gi_RADIO_MODEL = 196 And (gbytRadioIdLow_Cfg And &HFF) = &H15 Or gi_RADIO_MODEL = 196 And (gbytRadioIdLow_Cfg And &HFF) = &H1D Then  '  液晶定制，调用蓝牙编码144A688 - A3N3
+            ' Matches ID exactly &H15, or exactly &H1D. &H15 has high nibble
             ' 1, so this branch must stay above the general model 196 branch. The short list runs
             ' 0 to 19 and the long list 0 to 20.
             If iShortLong = 0 Then
@@ -512,10 +508,9 @@ Partial Module modKeyBoard
                 If iKeyDat = PF_KEY_LAMP Then i_Index = 20
             End If
 
-        ElseIf gi_RADIO_MODEL = 196 And (gbytRadioIdLow_Cfg And &HFF) = PF_KEY_CH_INC Then
-            ' The ID is compared with the value of PF_KEY_CH_INC. If that value has high nibble 1,
-            ' moving this branch below the general model 196 branch would send these radios to the
-            ' longer list there.
+        ElseIf gi_RADIO_MODEL = 196 And (gbytRadioIdLow_Cfg And &HFF) = &H1B Then
+            ' &H1B has high nibble 1, so moving this branch below the general model 196 branch
+            ' would send these radios to the longer list there.
             If iShortLong = 0 Then
                 i_Index = 0
                 If iKeyDat = 0 Then i_Index = 0
