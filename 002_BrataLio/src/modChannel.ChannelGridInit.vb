@@ -27,7 +27,7 @@ Partial Module modChannel
         frmChannel.dgvChInfo.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
 
         gbackcolor = 0
-        ' The "LYCG003" layout always builds rows 0 through COMPANY_MODIFY_REGION_TOTAL inclusive,
+        ' The "LYCG003" layout always builds rows 0 through 255 inclusive,
         ' whatever giChTotal is. Other layouts build exactly giChTotal rows.
         If gstrMcuSort = "LYCG003" Then
             If gstrChGrpNum = "2" Then
@@ -37,14 +37,14 @@ Partial Module modChannel
                 frmChannel.dgvChInfo.ColumnHeadersHeight = 34
                 frmChannel.dgvChInfo.RowTemplate.Height = 28
             End If
-            frmChannel.dgvChInfo.BackgroundColor = Color.FromArgb(COMPANY_MODIFY_REGION_TOTAL, COMPANY_MODIFY_REGION_TOTAL - gbackcolor, COMPANY_MODIFY_REGION_TOTAL - gbackcolor, COMPANY_MODIFY_REGION_TOTAL - gbackcolor)
+            frmChannel.dgvChInfo.BackgroundColor = Color.FromArgb(&HFF, &HFF - gbackcolor, &HFF - gbackcolor, &HFF - gbackcolor)
 
             ' With 16 or fewer channels, vsChannel_0 is hidden.
             If giChTotal <= 16 Then
                 frmChannel.vsChannel_0.Visible = False
             End If
         Else
-            frmChannel.dgvChInfo.BackgroundColor = Color.FromArgb(COMPANY_MODIFY_REGION_TOTAL, COMPANY_MODIFY_REGION_TOTAL - gbackcolor, COMPANY_MODIFY_REGION_TOTAL - gbackcolor, COMPANY_MODIFY_REGION_TOTAL - gbackcolor)
+            frmChannel.dgvChInfo.BackgroundColor = Color.FromArgb(&HFF, &HFF - gbackcolor, &HFF - gbackcolor, &HFF - gbackcolor)
             frmChannel.dgvChInfo.ColumnHeadersHeight = 34
             frmChannel.dgvChInfo.RowTemplate.Height = 28
         End If
@@ -93,16 +93,16 @@ Partial Module modChannel
                     End If
                 Case "CtdcsDec"
                     frmChannel.dgvChInfo.Columns.Add("colCtdcsDec", mstrSoftFace(744))
-                    frmChannel.dgvChInfo.Columns(cc).Width = CTCSS_FRE_MIN1
+                    frmChannel.dgvChInfo.Columns(cc).Width = 100
                 Case "CtdcsEnc"
                     frmChannel.dgvChInfo.Columns.Add("colCtdcsEnc", mstrSoftFace(745))
                     ' For these model/ID pairs the column is still added and only hidden. That
                     ' keeps cc and the column order matching gstrGridChInfoCfgDef.
                     If (gi_RADIO_MODEL = 113 And (gbytRadioIdLow_Cfg And &HF0) = &H10) Or (gi_RADIO_MODEL = 191 And (gbytRadioIdLow_Cfg And &H3F) = &H12) Or (gi_RADIO_MODEL = 191 And (gbytRadioIdLow_Cfg And &H3F) = &H13) Or (gi_RADIO_MODEL = 196 And (gbytRadioIdLow_Cfg And &H3F) = &H21) Or (gi_RADIO_MODEL = 176 And (gbytRadioIdLow_Cfg And &H3F) = &H12) Then
-                        frmChannel.dgvChInfo.Columns(cc).Width = CTCSS_FRE_MIN1
+                        frmChannel.dgvChInfo.Columns(cc).Width = 100
                         frmChannel.dgvChInfo.Columns(cc).Visible = False
                     Else
-                        frmChannel.dgvChInfo.Columns(cc).Width = CTCSS_FRE_MIN1
+                        frmChannel.dgvChInfo.Columns(cc).Width = 100
                     End If
 
                 Case "RandomFre"
@@ -125,7 +125,7 @@ Partial Module modChannel
                     If (gi_RADIO_MODEL = 191 And (gbytRadioIdLow_Cfg And &H3F) = &H13) Or (gi_RADIO_MODEL = 196 And (gbytRadioIdLow_Cfg And &H3F) = &H21) Or (gi_RADIO_MODEL = 176 And (gbytRadioIdLow_Cfg And &H3F) = &H12) Then
                         ' This header is a fixed English text, not taken from mstrSoftFace.
                         frmChannel.dgvChInfo.Columns.Add("colScan", "Scan-OS")
-                        frmChannel.dgvChInfo.Columns(cc).Width = CHANNEL_GROUP_CH_CNT_80
+                        frmChannel.dgvChInfo.Columns(cc).Width = 80
                     Else
                         frmChannel.dgvChInfo.Columns.Add("colScan", mstrSoftFace(707))
                         frmChannel.dgvChInfo.Columns(cc).Width = 50
@@ -161,15 +161,15 @@ Partial Module modChannel
 
                 Case "ScrGrp"
                     frmChannel.dgvChInfo.Columns.Add("colScrGrp", mstrSoftFace(726))
-                    frmChannel.dgvChInfo.Columns(cc).Width = CHANNEL_GROUP_CH_CNT_80
+                    frmChannel.dgvChInfo.Columns(cc).Width = 80
 
                 Case "OnlyRx"
                     frmChannel.dgvChInfo.Columns.Add("OnlyRx", mstrSoftFace(733))
-                    frmChannel.dgvChInfo.Columns(cc).Width = CHANNEL_GROUP_CH_CNT_80
+                    frmChannel.dgvChInfo.Columns(cc).Width = 80
 
                 Case "OffsetFre"
                     frmChannel.dgvChInfo.Columns.Add("OffsetFre", mstrSoftFace(734))
-                    frmChannel.dgvChInfo.Columns(cc).Width = CTCSS_FRE_MIN1
+                    frmChannel.dgvChInfo.Columns(cc).Width = 100
 
                 Case "Sft"
                     frmChannel.dgvChInfo.Columns.Add("Sft", mstrSoftFace(737))
@@ -183,7 +183,7 @@ Partial Module modChannel
                     Else
                         If (gi_RADIO_MODEL = 191 And (gbytRadioIdLow_Cfg And &H3F) = &H13) Or (gi_RADIO_MODEL = 196 And (gbytRadioIdLow_Cfg And &H3F) = &H21) Or (gi_RADIO_MODEL = 176 And (gbytRadioIdLow_Cfg And &H3F) = &H12) Then
                             frmChannel.dgvChInfo.Columns.Add("Rev", "Scan-GS")
-                            frmChannel.dgvChInfo.Columns(cc).Width = CHANNEL_GROUP_CH_CNT_80
+                            frmChannel.dgvChInfo.Columns(cc).Width = 80
                         Else
                             frmChannel.dgvChInfo.Columns.Add("Rev", mstrSoftFace(735))
                             frmChannel.dgvChInfo.Columns(cc).Width = 50
@@ -200,7 +200,7 @@ Partial Module modChannel
 
                 Case "SignalSel"
                     frmChannel.dgvChInfo.Columns.Add("SignalSel", mstrSoftFace(1852))
-                    frmChannel.dgvChInfo.Columns(cc).Width = CTCSS_FRE_MIN1
+                    frmChannel.dgvChInfo.Columns(cc).Width = 100
 
                 Case "SignalDec"
                     frmChannel.dgvChInfo.Columns.Add("SignalDec", mstrSoftFace(1853))
@@ -216,7 +216,7 @@ Partial Module modChannel
 
                 Case "ScrFre"
                     frmChannel.dgvChInfo.Columns.Add("ScrFre", mstrSoftFace(1450))
-                    frmChannel.dgvChInfo.Columns(cc).Width = CHANNEL_GROUP_CH_CNT_80
+                    frmChannel.dgvChInfo.Columns(cc).Width = 80
 
                 Case "CtdcsCode"
                     frmChannel.dgvChInfo.Columns.Add("CtdcsCode", mstrSoftFace(1451))
@@ -224,7 +224,7 @@ Partial Module modChannel
 
                 Case "SpeCode"
                     frmChannel.dgvChInfo.Columns.Add("SpeCode", mstrSoftFace(1452))
-                    frmChannel.dgvChInfo.Columns(cc).Width = CTCSS_FRE_MIN1
+                    frmChannel.dgvChInfo.Columns(cc).Width = 100
 
             End Select
 
@@ -232,7 +232,7 @@ Partial Module modChannel
         Next
 
         If gstrMcuSort = "LYCG003" Then
-            For r = 0 To COMPANY_MODIFY_REGION_TOTAL
+            For r = 0 To 255
                 frmChannel.dgvChInfo.Rows.Add()
 
                 str_rowdesc = ""
@@ -277,11 +277,11 @@ Partial Module modChannel
                         ' Odd and even groups alternate header shades. Even groups use &HE8, &HF2,
                         ' &HF2 less 30, which gives &HCA, &HD4, &HD4.
                         If iGrp_ Mod 2 = 1 Then
-                            width_ = MANUFACTURER_CHAR_CNT
-                            h_sty.BackColor = Color.FromArgb(COMPANY_MODIFY_REGION_TOTAL, COMPANY_MODIFY_REGION_TOTAL - width_, COMPANY_MODIFY_REGION_TOTAL - width_, COMPANY_MODIFY_REGION_TOTAL - width_)
+                            width_ = 15
+                            h_sty.BackColor = Color.FromArgb(&HFF, &HFF - width_, &HFF - width_, &HFF - width_)
                         Else
                             width_ = 30
-                            h_sty.BackColor = Color.FromArgb(COMPANY_MODIFY_REGION_TOTAL, &HE8 - width_, &HF2 - width_, &HF2 - width_)
+                            h_sty.BackColor = Color.FromArgb(&HFF, &HE8 - width_, &HF2 - width_, &HF2 - width_)
                         End If
                         frmChannel.dgvChInfo.Rows(r).HeaderCell.Style = h_sty
                     Else
@@ -297,54 +297,54 @@ Partial Module modChannel
                     ' the per-group shade.
                     Dim h_sty As New DataGridViewCellStyle
                     If r < 128 Then
-                        width_ = MANUFACTURER_CHAR_CNT
-                        h_sty.BackColor = Color.FromArgb(COMPANY_MODIFY_REGION_TOTAL, COMPANY_MODIFY_REGION_TOTAL - width_, COMPANY_MODIFY_REGION_TOTAL - width_, COMPANY_MODIFY_REGION_TOTAL - width_)
+                        width_ = 15
+                        h_sty.BackColor = Color.FromArgb(&HFF, &HFF - width_, &HFF - width_, &HFF - width_)
                     Else
                         width_ = 30
-                        h_sty.BackColor = Color.FromArgb(COMPANY_MODIFY_REGION_TOTAL, &HE8 - width_, &HF2 - width_, &HF2 - width_)
+                        h_sty.BackColor = Color.FromArgb(&HFF, &HE8 - width_, &HF2 - width_, &HF2 - width_)
                     End If
                     frmChannel.dgvChInfo.Rows(r).HeaderCell.Style = h_sty
 
                     If r < 128 Then
                         If r Mod 2 <> 0 Then
-                            frmChannel.dgvChInfo.Rows(r).DefaultCellStyle.BackColor = Color.FromArgb(COMPANY_MODIFY_REGION_TOTAL, COMPANY_MODIFY_REGION_TOTAL, COMPANY_MODIFY_REGION_TOTAL, COMPANY_MODIFY_REGION_TOTAL)
+                            frmChannel.dgvChInfo.Rows(r).DefaultCellStyle.BackColor = Color.FromArgb(&HFF, &HFF, &HFF, &HFF)
                         Else
-                            frmChannel.dgvChInfo.Rows(r).DefaultCellStyle.BackColor = Color.FromArgb(COMPANY_MODIFY_REGION_TOTAL, &HE8, &HF2, &HF2)
+                            frmChannel.dgvChInfo.Rows(r).DefaultCellStyle.BackColor = Color.FromArgb(&HFF, &HE8, &HF2, &HF2)
                         End If
                     Else
                         width_ = 0
                         If r Mod 2 <> 0 Then
-                            frmChannel.dgvChInfo.Rows(r).DefaultCellStyle.BackColor = Color.FromArgb(COMPANY_MODIFY_REGION_TOTAL, COMPANY_MODIFY_REGION_TOTAL - width_, COMPANY_MODIFY_REGION_TOTAL - width_, COMPANY_MODIFY_REGION_TOTAL - width_)
+                            frmChannel.dgvChInfo.Rows(r).DefaultCellStyle.BackColor = Color.FromArgb(&HFF, &HFF - width_, &HFF - width_, &HFF - width_)
                         Else
-                            frmChannel.dgvChInfo.Rows(r).DefaultCellStyle.BackColor = Color.FromArgb(COMPANY_MODIFY_REGION_TOTAL, &HE8 - width_, &HF2 - width_, &HF2 - width_)
+                            frmChannel.dgvChInfo.Rows(r).DefaultCellStyle.BackColor = Color.FromArgb(&HFF, &HE8 - width_, &HF2 - width_, &HF2 - width_)
                         End If
                     End If
 
 
                 Else
                     If r Mod 2 <> 0 Then
-                        frmChannel.dgvChInfo.Rows(r).DefaultCellStyle.BackColor = Color.FromArgb(COMPANY_MODIFY_REGION_TOTAL, COMPANY_MODIFY_REGION_TOTAL, COMPANY_MODIFY_REGION_TOTAL, COMPANY_MODIFY_REGION_TOTAL)
+                        frmChannel.dgvChInfo.Rows(r).DefaultCellStyle.BackColor = Color.FromArgb(&HFF, &HFF, &HFF, &HFF)
                     Else
-                        frmChannel.dgvChInfo.Rows(r).DefaultCellStyle.BackColor = Color.FromArgb(COMPANY_MODIFY_REGION_TOTAL, &HE8, &HF2, &HF2)
+                        frmChannel.dgvChInfo.Rows(r).DefaultCellStyle.BackColor = Color.FromArgb(&HFF, &HE8, &HF2, &HF2)
                     End If
                 End If
             Next
 
             If gstrChGrpNum = "2" Then
                 ' Hiding runs only when giExtChTotal is below 128. Example: 100 hides rows 100-127
-                ' and rows 228 to COMPANY_MODIFY_REGION_TOTAL.
+                ' and rows 228 to 255.
                 If giExtChTotal < 128 Then
                     For r = giExtChTotal To 127 Step 1
                         frmChannel.dgvChInfo.Rows(r).Visible = False
                     Next
-                    For r = 128 + giExtChTotal To COMPANY_MODIFY_REGION_TOTAL Step 1
+                    For r = 128 + giExtChTotal To 255 Step 1
                         frmChannel.dgvChInfo.Rows(r).Visible = False
                     Next
                 End If
             Else
                 ' With one group, every row from giExtChTotal on is hidden. Rows 0 to giExtChTotal
                 ' - 1 stay visible.
-                For r = giExtChTotal To COMPANY_MODIFY_REGION_TOTAL Step 1
+                For r = giExtChTotal To 255 Step 1
                     frmChannel.dgvChInfo.Rows(r).Visible = False
                 Next
             End If
@@ -473,11 +473,11 @@ Partial Module modChannel
 
                         Dim h_sty As New DataGridViewCellStyle
                         If iGrp_ Mod 2 = 1 Then
-                            width_ = MANUFACTURER_CHAR_CNT
-                            h_sty.BackColor = Color.FromArgb(COMPANY_MODIFY_REGION_TOTAL, COMPANY_MODIFY_REGION_TOTAL - width_, COMPANY_MODIFY_REGION_TOTAL - width_, COMPANY_MODIFY_REGION_TOTAL - width_)
+                            width_ = 15
+                            h_sty.BackColor = Color.FromArgb(&HFF, &HFF - width_, &HFF - width_, &HFF - width_)
                         Else
                             width_ = 30
-                            h_sty.BackColor = Color.FromArgb(COMPANY_MODIFY_REGION_TOTAL, &HE8 - width_, &HF2 - width_, &HF2 - width_)
+                            h_sty.BackColor = Color.FromArgb(&HFF, &HE8 - width_, &HF2 - width_, &HF2 - width_)
                         End If
                         frmChannel.dgvChInfo.Rows(r).HeaderCell.Style = h_sty
                     Else
@@ -489,26 +489,26 @@ Partial Module modChannel
 
                 '隔行变色
                 If r Mod 2 <> 0 Then
-                    frmChannel.dgvChInfo.Rows(r).DefaultCellStyle.BackColor = Color.FromArgb(COMPANY_MODIFY_REGION_TOTAL, COMPANY_MODIFY_REGION_TOTAL, COMPANY_MODIFY_REGION_TOTAL, COMPANY_MODIFY_REGION_TOTAL)
+                    frmChannel.dgvChInfo.Rows(r).DefaultCellStyle.BackColor = Color.FromArgb(&HFF, &HFF, &HFF, &HFF)
                 Else
-                    frmChannel.dgvChInfo.Rows(r).DefaultCellStyle.BackColor = Color.FromArgb(COMPANY_MODIFY_REGION_TOTAL, &HE8, &HF2, &HF2)
+                    frmChannel.dgvChInfo.Rows(r).DefaultCellStyle.BackColor = Color.FromArgb(&HFF, &HE8, &HF2, &HF2)
                 End If
                 ' For model 189 with these IDs, the header shade marks the group. Rows below 256
                 ' get one colour and rows from 256 the other.
                 If (gi_RADIO_MODEL = 189 And gbytRadioIdLow_Cfg = &H21) Or (gi_RADIO_MODEL = 189 And gbytRadioIdLow_Cfg = &H22) Then
                     If r < 256 Then
-                        frmChannel.dgvChInfo.Rows(r).HeaderCell.Style.BackColor = Color.FromArgb(COMPANY_MODIFY_REGION_TOTAL, COMPANY_MODIFY_REGION_TOTAL, COMPANY_MODIFY_REGION_TOTAL, COMPANY_MODIFY_REGION_TOTAL)
+                        frmChannel.dgvChInfo.Rows(r).HeaderCell.Style.BackColor = Color.FromArgb(&HFF, &HFF, &HFF, &HFF)
                     Else
-                        frmChannel.dgvChInfo.Rows(r).HeaderCell.Style.BackColor = Color.FromArgb(COMPANY_MODIFY_REGION_TOTAL, &HE8, &HF2, &HF2)
+                        frmChannel.dgvChInfo.Rows(r).HeaderCell.Style.BackColor = Color.FromArgb(&HFF, &HE8, &HF2, &HF2)
                     End If
                 End If
             Next
 
 
-            ' Hides every row from CHANNEL_GROUP_CH_CNT_251 through COMPANY_MODIFY_REGION_TOTAL
+            ' Hides every row from CHANNEL_GROUP_CH_CNT_251 through 255
             ' for every model. The group-call row is shown again just below only when
             ' gbCh_Group_Call_0 is set.
-            For r = CHANNEL_GROUP_CH_CNT_251 To COMPANY_MODIFY_REGION_TOTAL Step 1
+            For r = CHANNEL_GROUP_CH_CNT_251 To 255 Step 1
                 frmChannel.dgvChInfo.Rows(r).Visible = False
             Next
             If gbCh_Group_Call_0 = True Then
@@ -539,7 +539,7 @@ Partial Module modChannel
             ' Model 115 keeps only row 0 and row 256 visible. They are labelled "1" and "2": row
             ' 256 is labelled r + 1 - 256 + 1.
             If gi_RADIO_MODEL = 115 And ((gbytRadioIdLow_Cfg And &HF0) = &H10 Or (gbytRadioIdLow_Cfg And &HF0) = &H20) Then
-                For r = 1 To COMPANY_MODIFY_REGION_TOTAL Step 1
+                For r = 1 To 255 Step 1
                     frmChannel.dgvChInfo.Rows(r).Visible = False
                 Next
                 For r = 257 To 506 Step 1
@@ -612,21 +612,21 @@ Partial Module modChannel
                 Next
             End If
             If (gi_RADIO_MODEL = 189 And gbytRadioIdLow_Cfg = &H21) Then
-                For r = 16 To COMPANY_MODIFY_REGION_TOTAL Step 1
+                For r = 16 To 255 Step 1
                     frmChannel.dgvChInfo.Rows(r).Visible = False
                 Next
                 For r = 272 To 506 Step 1
                     frmChannel.dgvChInfo.Rows(r).Visible = False
                 Next
             ElseIf (gi_RADIO_MODEL = 189 And gbytRadioIdLow_Cfg = &H22) Then
-                For r = CHANNEL_GROUP_CH_CNT_22 To COMPANY_MODIFY_REGION_TOTAL Step 1
+                For r = CHANNEL_GROUP_CH_CNT_22 To 255 Step 1
                     frmChannel.dgvChInfo.Rows(r).Visible = False
                 Next
                 For r = 278 To 506 Step 1
                     frmChannel.dgvChInfo.Rows(r).Visible = False
                 Next
             ElseIf (gi_RADIO_MODEL = 103 And gbytRadioIdLow_Cfg = &H12) Then
-                For r = 128 To COMPANY_MODIFY_REGION_TOTAL Step 1
+                For r = 128 To 255 Step 1
                     frmChannel.dgvChInfo.Rows(r).Visible = False
                 Next
 
@@ -726,7 +726,7 @@ Partial Module modChannel
                         frmChannel.dgvChInfo.Rows(250).Visible = True
                     End If
                 ElseIf giChGrpTotal_ExtGrp_Cnt = 2 Then '2组
-                    For r = arrgiChGrpTotal_ExtGrp_ChNoList(0) To COMPANY_MODIFY_REGION_TOTAL Step 1
+                    For r = arrgiChGrpTotal_ExtGrp_ChNoList(0) To 255 Step 1
                         frmChannel.dgvChInfo.Rows(r).Visible = False
                     Next
                     If arrgiChGrpTotal_ExtGrp_VfoList(0) = 1 Then

@@ -34,16 +34,16 @@ Partial Module modChannel
             blnInRangeRx = True
 
             ' Each frequency byte must hold two BCD digits. Values above 153 (&H99) are rejected,
-            ' and so is any byte whose low nibble (And 15 here) is 10 to 15. Byte 3 must also be
+            ' and so is any byte whose low nibble (And 15) is 10 to 15. Byte 3 must also be
             ' non-zero. Every high nibble from A to F gives at least 160, so the first tests
             ' already catch those.
             If gbytMcuFlash(lngDatArr + 0) > 153 Or gbytMcuFlash(lngDatArr + 1) > 153 _
              Or gbytMcuFlash(lngDatArr + 2) > 153 Or gbytMcuFlash(lngDatArr + 3) > 153 Or _
                 gbytMcuFlash(lngDatArr + 3) <= 0 Or _
-                (10 <= (gbytMcuFlash(lngDatArr + 0) And MANUFACTURER_CHAR_CNT) And (gbytMcuFlash(lngDatArr + 0) And MANUFACTURER_CHAR_CNT) <= MANUFACTURER_CHAR_CNT) Or _
-                (10 <= (gbytMcuFlash(lngDatArr + 1) And MANUFACTURER_CHAR_CNT) And (gbytMcuFlash(lngDatArr + 1) And MANUFACTURER_CHAR_CNT) <= MANUFACTURER_CHAR_CNT) Or _
-                (10 <= (gbytMcuFlash(lngDatArr + 2) And MANUFACTURER_CHAR_CNT) And (gbytMcuFlash(lngDatArr + 2) And MANUFACTURER_CHAR_CNT) <= MANUFACTURER_CHAR_CNT) Or _
-                (10 <= (gbytMcuFlash(lngDatArr + 3) And MANUFACTURER_CHAR_CNT) And (gbytMcuFlash(lngDatArr + 3) And MANUFACTURER_CHAR_CNT) <= MANUFACTURER_CHAR_CNT) Then
+                (10 <= (gbytMcuFlash(lngDatArr + 0) And 15) And (gbytMcuFlash(lngDatArr + 0) And 15) <= 15) Or _
+                (10 <= (gbytMcuFlash(lngDatArr + 1) And 15) And (gbytMcuFlash(lngDatArr + 1) And 15) <= 15) Or _
+                (10 <= (gbytMcuFlash(lngDatArr + 2) And 15) And (gbytMcuFlash(lngDatArr + 2) And 15) <= 15) Or _
+                (10 <= (gbytMcuFlash(lngDatArr + 3) And 15) And (gbytMcuFlash(lngDatArr + 3) And 15) <= 15) Then
                 blnInRangeRx = False
             Else
                 strAa00 = HexFormat(gbytMcuFlash(lngDatArr + 0))
@@ -252,10 +252,10 @@ LabErr:
             If gbytMcuFlash(lngDatArr + 4 + 0) > 153 Or gbytMcuFlash(lngDatArr + 4 + 1) > 153 _
              Or gbytMcuFlash(lngDatArr + 4 + 2) > 153 Or gbytMcuFlash(lngDatArr + 4 + 3) > 153 Or _
                 gbytMcuFlash(lngDatArr + 4 + 3) <= 0 Or _
-                (10 <= (gbytMcuFlash(lngDatArr + 4 + 0) And MANUFACTURER_CHAR_CNT) And (gbytMcuFlash(lngDatArr + 4 + 0) And MANUFACTURER_CHAR_CNT) <= MANUFACTURER_CHAR_CNT) Or _
-                (10 <= (gbytMcuFlash(lngDatArr + 4 + 1) And MANUFACTURER_CHAR_CNT) And (gbytMcuFlash(lngDatArr + 4 + 1) And MANUFACTURER_CHAR_CNT) <= MANUFACTURER_CHAR_CNT) Or _
-                (10 <= (gbytMcuFlash(lngDatArr + 4 + 2) And MANUFACTURER_CHAR_CNT) And (gbytMcuFlash(lngDatArr + 4 + 2) And MANUFACTURER_CHAR_CNT) <= MANUFACTURER_CHAR_CNT) Or _
-                (10 <= (gbytMcuFlash(lngDatArr + 4 + 3) And MANUFACTURER_CHAR_CNT) And (gbytMcuFlash(lngDatArr + 4 + 3) And MANUFACTURER_CHAR_CNT) <= MANUFACTURER_CHAR_CNT) Then
+                (10 <= (gbytMcuFlash(lngDatArr + 4 + 0) And 15) And (gbytMcuFlash(lngDatArr + 4 + 0) And 15) <= 15) Or _
+                (10 <= (gbytMcuFlash(lngDatArr + 4 + 1) And 15) And (gbytMcuFlash(lngDatArr + 4 + 1) And 15) <= 15) Or _
+                (10 <= (gbytMcuFlash(lngDatArr + 4 + 2) And 15) And (gbytMcuFlash(lngDatArr + 4 + 2) And 15) <= 15) Or _
+                (10 <= (gbytMcuFlash(lngDatArr + 4 + 3) And 15) And (gbytMcuFlash(lngDatArr + 4 + 3) And 15) <= 15) Then
                 gstrChInfo(iRow, iCol) = ""
                 frmChannel.dgvChInfo(iCol, iRow).Value = gstrChInfo(iRow, iCol)
             Else

@@ -439,9 +439,8 @@ ErrorHandler:
         frmChannel.cboChannel_6.SelectedIndex = 3
 
         Dim iFstColLeft, iSecColLeft, iThdColLeft, iTopNext As Integer
-        ' The label column starts at the value of MANUFACTURER_CHAR_CNT, and the picker and check
-        ' box columns start at fixed x positions 116 and 221.
-        iFstColLeft = MANUFACTURER_CHAR_CNT
+        ' The label, picker and check box columns start at fixed x positions 15, 116 and 221.
+        iFstColLeft = 15
         iSecColLeft = 116
         iThdColLeft = 221
         ' Each shown option takes one row at iTopNext and then adds 28, so row k (from 0) sits at

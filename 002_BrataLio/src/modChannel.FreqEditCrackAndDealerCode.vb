@@ -149,19 +149,19 @@ Partial Module modChannel
                 ' record is reset to defaults.
                 If Not IsNumeric(strPrevFre) Then
                     For i = 8 To 31
-                        gbytMcuFlash(iRow * 32 + giCHINFO_ADDR_START + i) = COMPANY_MODIFY_REGION_TOTAL
+                        gbytMcuFlash(iRow * 32 + giCHINFO_ADDR_START + i) = &HFF
                     Next i
                     ' Byte 13 starts at 48 (&H30). Band "N" clears bit 4. Power "L" clears bits
                     ' 5-6, and "M" clears them and then sets bit 6. Resulting values: L = &H10, M
                     ' = &H50, N+L = &H00, N+M = &H40.
                     gbytMcuFlash(iRow * 32 + giCHINFO_ADDR_START + 12) = 0
-                    gbytMcuFlash(iRow * 32 + giCHINFO_ADDR_START + 13) = ENCRYPT_GRP_CNT
+                    gbytMcuFlash(iRow * 32 + giCHINFO_ADDR_START + 13) = &H30
                     gbytMcuFlash(iRow * 32 + giCHINFO_ADDR_START + 14) = 8
                     gbytMcuFlash(iRow * 32 + giCHINFO_ADDR_START + 15) = 0
 
                     iAddr = giADDR_FIR_SCR_CTDCS_SPE + (iRow * 16)
                     For i = 0 To 15
-                        gbytMcuFlash(iAddr + i) = COMPANY_MODIFY_REGION_TOTAL
+                        gbytMcuFlash(iAddr + i) = &HFF
                     Next
 
                     If gstrChDef_ChBand = "N" Then
@@ -249,10 +249,10 @@ Herr:
         If gbytMcuFlash(lngDatArr + 0) > 153 Or gbytMcuFlash(lngDatArr + 1) > 153 _
          Or gbytMcuFlash(lngDatArr + 2) > 153 Or gbytMcuFlash(lngDatArr + 3) > 153 Or _
             gbytMcuFlash(lngDatArr + 3) <= 0 Or _
-            (10 <= (gbytMcuFlash(lngDatArr + 0) And MANUFACTURER_CHAR_CNT) And (gbytMcuFlash(lngDatArr + 0) And MANUFACTURER_CHAR_CNT) <= MANUFACTURER_CHAR_CNT) Or _
-            (10 <= (gbytMcuFlash(lngDatArr + 1) And MANUFACTURER_CHAR_CNT) And (gbytMcuFlash(lngDatArr + 1) And MANUFACTURER_CHAR_CNT) <= MANUFACTURER_CHAR_CNT) Or _
-            (10 <= (gbytMcuFlash(lngDatArr + 2) And MANUFACTURER_CHAR_CNT) And (gbytMcuFlash(lngDatArr + 2) And MANUFACTURER_CHAR_CNT) <= MANUFACTURER_CHAR_CNT) Or _
-            (10 <= (gbytMcuFlash(lngDatArr + 3) And MANUFACTURER_CHAR_CNT) And (gbytMcuFlash(lngDatArr + 3) And MANUFACTURER_CHAR_CNT) <= MANUFACTURER_CHAR_CNT) Then
+            (10 <= (gbytMcuFlash(lngDatArr + 0) And 15) And (gbytMcuFlash(lngDatArr + 0) And 15) <= 15) Or _
+            (10 <= (gbytMcuFlash(lngDatArr + 1) And 15) And (gbytMcuFlash(lngDatArr + 1) And 15) <= 15) Or _
+            (10 <= (gbytMcuFlash(lngDatArr + 2) And 15) And (gbytMcuFlash(lngDatArr + 2) And 15) <= 15) Or _
+            (10 <= (gbytMcuFlash(lngDatArr + 3) And 15) And (gbytMcuFlash(lngDatArr + 3) And 15) <= 15) Then
             blnInRangeRx = False
         Else
             blnInRangeRx = DetFreInRange(CDbl(HexFormat(gbytMcuFlash(lngDatArr + 3)) & HexFormat(gbytMcuFlash(lngDatArr + 2)) & _
@@ -325,26 +325,26 @@ LabErr:
                 If Not DetChannelFreqInRange(iChAddr) Then
                     iAddr = giCHINFO_ADDR_START + (j * 32)
                     For i = 0 To 31
-                        gbytMcuFlash(iAddr + i) = COMPANY_MODIFY_REGION_TOTAL
+                        gbytMcuFlash(iAddr + i) = &HFF
                     Next i
 
                     iAddr = giADDR_FIR_SCR_CTDCS_SPE + (j * 16)
                     For i = 0 To 15
-                        gbytMcuFlash(iAddr + i) = COMPANY_MODIFY_REGION_TOTAL
+                        gbytMcuFlash(iAddr + i) = &HFF
                     Next
 
                     ' Only channels 0-15 (area A) and 256-271 (area B) own a 512-byte wave block.
                     If j <= 15 Then
                         iAddr = giADDR_A_FIR_CTDCS_WAVE + j * 512
                         For i = 0 To 511
-                            gbytMcuFlash(iAddr + i) = COMPANY_MODIFY_REGION_TOTAL
+                            gbytMcuFlash(iAddr + i) = &HFF
                         Next
                     End If
 
                     If j >= 256 And j <= 271 Then
                         iAddr = giADDR_B_FIR_CTDCS_WAVE + (j - 256) * 512
                         For i = 0 To 511
-                            gbytMcuFlash(iAddr + i) = COMPANY_MODIFY_REGION_TOTAL
+                            gbytMcuFlash(iAddr + i) = &HFF
                         Next
                     End If
                 Else
@@ -352,7 +352,7 @@ LabErr:
                     ' The 16-byte block is kept if either byte 3 or byte 8 carries &H5A.
                     If gbytMcuFlash(iAddr + 3) <> &H5A And gbytMcuFlash(iAddr + 8) <> &H5A Then
                         For i = 0 To 15
-                            gbytMcuFlash(iAddr + i) = COMPANY_MODIFY_REGION_TOTAL
+                            gbytMcuFlash(iAddr + i) = &HFF
                         Next
                     End If
 
@@ -362,7 +362,7 @@ LabErr:
                         ' nibble of its last byte is 3.
                         If gbytMcuFlash(iAddr + 512 - 2) <> &H5A Or (gbytMcuFlash(iAddr + 512 - 2 + 1) And &HF0) <> &H30 Then
                             For i = 0 To 511
-                                gbytMcuFlash(iAddr + i) = COMPANY_MODIFY_REGION_TOTAL
+                                gbytMcuFlash(iAddr + i) = &HFF
                             Next
 
 
@@ -373,7 +373,7 @@ LabErr:
                         iAddr = giADDR_B_FIR_CTDCS_WAVE + (j - 256) * 512
                         If gbytMcuFlash(iAddr + 512 - 2) <> &H5A Or (gbytMcuFlash(iAddr + 512 - 2 + 1) And &HF0) <> &H30 Then
                             For i = 0 To 511
-                                gbytMcuFlash(iAddr + i) = COMPANY_MODIFY_REGION_TOTAL
+                                gbytMcuFlash(iAddr + i) = &HFF
                             Next
 
                         End If
@@ -388,25 +388,25 @@ LabErr:
                 If Not DetChannelFreqInRange(iChAddr) Then
                     iAddr = giCHINFO_ADDR_START + (j * 32)
                     For i = 0 To 31
-                        gbytMcuFlash(iAddr + i) = COMPANY_MODIFY_REGION_TOTAL
+                        gbytMcuFlash(iAddr + i) = &HFF
                     Next i
 
                     iAddr = giADDR_FIR_SCR_CTDCS_SPE + (j * 16)
                     For i = 0 To 15
-                        gbytMcuFlash(iAddr + i) = COMPANY_MODIFY_REGION_TOTAL
+                        gbytMcuFlash(iAddr + i) = &HFF
                     Next
 
                     If j <= 15 Then
                         iAddr = giADDR_A_FIR_CTDCS_WAVE + j * 256
                         For i = 0 To 255
-                            gbytMcuFlash(iAddr + i) = COMPANY_MODIFY_REGION_TOTAL
+                            gbytMcuFlash(iAddr + i) = &HFF
                         Next
                     End If
 
                     If j >= 128 And j <= 143 Then
                         iAddr = giADDR_B_FIR_CTDCS_WAVE + (j - 128) * 256
                         For i = 0 To 255
-                            gbytMcuFlash(iAddr + i) = COMPANY_MODIFY_REGION_TOTAL
+                            gbytMcuFlash(iAddr + i) = &HFF
                         Next
                     End If
 
@@ -416,7 +416,7 @@ LabErr:
                         ' Bytes 0-2 of the 16-byte block are left as they are here. In the "01A"
                         ' branch all 16 bytes are filled.
                         For i = 3 To 15
-                            gbytMcuFlash(iAddr + i) = COMPANY_MODIFY_REGION_TOTAL
+                            gbytMcuFlash(iAddr + i) = &HFF
                         Next
 
                     End If
@@ -426,7 +426,7 @@ LabErr:
 
                         If gbytMcuFlash(iAddr + 0) <> &H5A Then
                             For i = 0 To 255
-                                gbytMcuFlash(iAddr + i) = COMPANY_MODIFY_REGION_TOTAL
+                                gbytMcuFlash(iAddr + i) = &HFF
                             Next
                         End If
 
@@ -437,7 +437,7 @@ LabErr:
 
                         If gbytMcuFlash(iAddr + 0) <> &H5A Then
                             For i = 0 To 255
-                                gbytMcuFlash(iAddr + i) = COMPANY_MODIFY_REGION_TOTAL
+                                gbytMcuFlash(iAddr + i) = &HFF
                             Next
                         End If
                     End If
@@ -450,32 +450,32 @@ LabErr:
                 If Not DetChannelFreqInRange(iChAddr) Then
                     iAddr = giCHINFO_ADDR_START + (j * 32)
                     For i = 0 To 31
-                        gbytMcuFlash(iAddr + i) = COMPANY_MODIFY_REGION_TOTAL
+                        gbytMcuFlash(iAddr + i) = &HFF
                     Next i
 
                     iAddr = giADDR_FIR_SCR_CTDCS_SPE + (j * 16)
                     For i = 0 To 15
-                        gbytMcuFlash(iAddr + i) = COMPANY_MODIFY_REGION_TOTAL
+                        gbytMcuFlash(iAddr + i) = &HFF
                     Next
 
                     If j <= 15 Then
                         iAddr = giADDR_A_FIR_CTDCS_WAVE + j * 512
                         For i = 0 To 511
-                            gbytMcuFlash(iAddr + i) = COMPANY_MODIFY_REGION_TOTAL
+                            gbytMcuFlash(iAddr + i) = &HFF
                         Next
                     End If
 
                     If j >= 256 And j <= 271 Then
                         iAddr = giADDR_B_FIR_CTDCS_WAVE + (j - 256) * 512
                         For i = 0 To 511
-                            gbytMcuFlash(iAddr + i) = COMPANY_MODIFY_REGION_TOTAL
+                            gbytMcuFlash(iAddr + i) = &HFF
                         Next
                     End If
                 Else
                     iAddr = giADDR_FIR_SCR_CTDCS_SPE + (j * 16)
                     If gbytMcuFlash(iAddr + 3) <> &H5A And gbytMcuFlash(iAddr + 8) <> &H5A Then
                         For i = 3 To 15
-                            gbytMcuFlash(iAddr + i) = COMPANY_MODIFY_REGION_TOTAL
+                            gbytMcuFlash(iAddr + i) = &HFF
                         Next
                     End If
 
@@ -483,7 +483,7 @@ LabErr:
                         iAddr = giADDR_A_FIR_CTDCS_WAVE + j * 512
                         If gbytMcuFlash(iAddr + 512 - 2) <> &H5A Or (gbytMcuFlash(iAddr + 512 - 2 + 1) And &HF0) <> &H30 Then
                             For i = 0 To 511
-                                gbytMcuFlash(iAddr + i) = COMPANY_MODIFY_REGION_TOTAL
+                                gbytMcuFlash(iAddr + i) = &HFF
                             Next
 
 
@@ -494,7 +494,7 @@ LabErr:
                         iAddr = giADDR_B_FIR_CTDCS_WAVE + (j - 256) * 512
                         If gbytMcuFlash(iAddr + 512 - 2) <> &H5A Or (gbytMcuFlash(iAddr + 512 - 2 + 1) And &HF0) <> &H30 Then
                             For i = 0 To 511
-                                gbytMcuFlash(iAddr + i) = COMPANY_MODIFY_REGION_TOTAL
+                                gbytMcuFlash(iAddr + i) = &HFF
                             Next
 
                         End If
@@ -546,7 +546,7 @@ LabErr:
                 ElseIf iGs = 1 Then
                     ' Writing 255 over the &H5A flag also makes the next ChannelNoRxFeDefFf pass
                     ' fill this whole block with 255.
-                    gbytMcuFlash(iAddr + 0) = COMPANY_MODIFY_REGION_TOTAL
+                    gbytMcuFlash(iAddr + 0) = &HFF
                 Else
                     gbytMcuFlash(iAddr + 0) = &H5A
                 End If

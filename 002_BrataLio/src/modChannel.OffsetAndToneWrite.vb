@@ -277,11 +277,10 @@ ErrHandle:
             End If
         End If
 
-        ' Empty entries and the mstrSoftFace(746) text both store 255 in both bytes;
-        ' COMPANY_MODIFY_REGION_TOTAL is used only for that value.
+        ' Empty entries and the mstrSoftFace(746) text both store 255 in both bytes.
         If strChar = mstrSoftFace(746) Or strChar = "" Then
-            gbytSeqChar(0) = COMPANY_MODIFY_REGION_TOTAL
-            gbytSeqChar(1) = COMPANY_MODIFY_REGION_TOTAL
+            gbytSeqChar(0) = &HFF
+            gbytSeqChar(1) = &HFF
         Else
             If str1(2) = "." Or str1(3) = "." Or str1(2) = "," Or str1(3) = "," Then
                 If Not IsNumeric(str1(3)) Then
@@ -329,7 +328,7 @@ ErrHandle:
                 If str1(4) = "N" Then
                     gbytSeqChar(1) = gbytSeqChar(1) + &H20
                 Else
-                    gbytSeqChar(1) = gbytSeqChar(1) + CHANNEL_GROUP_CH_CNT_160
+                    gbytSeqChar(1) = gbytSeqChar(1) + &HA0
                 End If
             End If
         End If
