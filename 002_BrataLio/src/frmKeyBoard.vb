@@ -28,16 +28,16 @@ Public Class frmKeyBoard
             Case 1 : gbytMcuFlash(giSETMOMDE_ADDR_START + 57) = CByte(KeyIndexToDat(1, cboKeyBoard_1.SelectedIndex))
             Case 2 : gbytMcuFlash(giSETMOMDE_ADDR_START + 58) = CByte(KeyIndexToDat(0, cboKeyBoard_2.SelectedIndex))
             Case 3 : gbytMcuFlash(giSETMOMDE_ADDR_START + 59) = CByte(KeyIndexToDat(1, cboKeyBoard_3.SelectedIndex))
-            Case 4 : gbytMcuFlash(giSETMOMDE_ADDR_START + PF_KEY_ROGER) = CByte(KeyIndexToDat(0, cboKeyBoard_4.SelectedIndex))
-            Case 5 : gbytMcuFlash(giSETMOMDE_ADDR_START + PF_KEY_LCD_SHOW) = CByte(KeyIndexToDat(1, cboKeyBoard_5.SelectedIndex))
-            Case 6 : gbytMcuFlash(giSETMOMDE_ADDR_START + PF_KEY_BAT_SHOW) = CByte(KeyIndexToDat(0, cboKeyBoard_6.SelectedIndex))
-            Case 7 : gbytMcuFlash(giSETMOMDE_ADDR_START + PF_KEY_ZONE) = CByte(KeyIndexToDat(1, cboKeyBoard_7.SelectedIndex))
+            Case 4 : gbytMcuFlash(giSETMOMDE_ADDR_START + 60) = CByte(KeyIndexToDat(0, cboKeyBoard_4.SelectedIndex))
+            Case 5 : gbytMcuFlash(giSETMOMDE_ADDR_START + 61) = CByte(KeyIndexToDat(1, cboKeyBoard_5.SelectedIndex))
+            Case 6 : gbytMcuFlash(giSETMOMDE_ADDR_START + 62) = CByte(KeyIndexToDat(0, cboKeyBoard_6.SelectedIndex))
+            Case 7 : gbytMcuFlash(giSETMOMDE_ADDR_START + 63) = CByte(KeyIndexToDat(1, cboKeyBoard_7.SelectedIndex))
             Case 8 : gbytMcuFlash(giSETMOMDE_ADDR_START + &HC2) = CByte(KeyIndexToDat(0, cboKeyBoard_8.SelectedIndex))
             Case 9 : gbytMcuFlash(giSETMOMDE_ADDR_START + &HC3) = CByte(KeyIndexToDat(1, cboKeyBoard_9.SelectedIndex))
             Case 10 : gbytMcuFlash(giSETMOMDE_ADDR_START + &HC4) = CByte(KeyIndexToDat(0, cboKeyBoard_10.SelectedIndex))
             Case 11 : gbytMcuFlash(giSETMOMDE_ADDR_START + &HC5) = CByte(KeyIndexToDat(1, cboKeyBoard_11.SelectedIndex))
             ' The key-lock byte is the list index plus 5; index 0 writes 5.
-            Case 20 : gbytMcuFlash(giSETMOMDE_ADDR_START + PF_KEY_KEY_LOCK) = CByte(cboKeyBoard_20.SelectedIndex + 5)
+            Case 20 : gbytMcuFlash(giSETMOMDE_ADDR_START + 64) = CByte(cboKeyBoard_20.SelectedIndex + 5)
         End Select
     End Sub
 

@@ -196,18 +196,18 @@ Err_KeyBoardShowEnable:
         If gi_RADIO_MODEL = &HB0 And (gbytRadioIdLow_Cfg And &H3F) = &H11 OrElse gi_RADIO_MODEL = &HB0 And (gbytRadioIdLow_Cfg And &H3F) = &H18 OrElse gi_RADIO_MODEL = &HC4 And (gbytRadioIdLow_Cfg And &H3F) = &H11 OrElse gi_RADIO_MODEL = &HC4 And (gbytRadioIdLow_Cfg And &H3F) = &H16 OrElse gi_RADIO_MODEL = &HC4 And (gbytRadioIdLow_Cfg And &H3F) = &H1A Then
             ' A stored key-lock value is kept only when it is 5 to 199. Anything else is replaced
             ' by the default.
-            If gbytMcuFlash(giSETMOMDE_ADDR_START + PF_KEY_KEY_LOCK) < 5 Then
-                gbytMcuFlash(giSETMOMDE_ADDR_START + PF_KEY_KEY_LOCK) = 19
+            If gbytMcuFlash(giSETMOMDE_ADDR_START + 64) < 5 Then
+                gbytMcuFlash(giSETMOMDE_ADDR_START + 64) = 19
             End If
-            If gbytMcuFlash(giSETMOMDE_ADDR_START + PF_KEY_KEY_LOCK) >= 200 Then
-                gbytMcuFlash(giSETMOMDE_ADDR_START + PF_KEY_KEY_LOCK) = 19
+            If gbytMcuFlash(giSETMOMDE_ADDR_START + 64) >= 200 Then
+                gbytMcuFlash(giSETMOMDE_ADDR_START + 64) = 19
             End If
         Else
-            If gbytMcuFlash(giSETMOMDE_ADDR_START + PF_KEY_KEY_LOCK) < 5 Then
-                gbytMcuFlash(giSETMOMDE_ADDR_START + PF_KEY_KEY_LOCK) = 39
+            If gbytMcuFlash(giSETMOMDE_ADDR_START + 64) < 5 Then
+                gbytMcuFlash(giSETMOMDE_ADDR_START + 64) = 39
             End If
-            If gbytMcuFlash(giSETMOMDE_ADDR_START + PF_KEY_KEY_LOCK) >= 200 Then
-                gbytMcuFlash(giSETMOMDE_ADDR_START + PF_KEY_KEY_LOCK) = 39
+            If gbytMcuFlash(giSETMOMDE_ADDR_START + 64) >= 200 Then
+                gbytMcuFlash(giSETMOMDE_ADDR_START + 64) = 39
             End If
         End If
 
@@ -215,7 +215,7 @@ Err_KeyBoardShowEnable:
         ' The index is the value minus 5: 5 gives 0, 19 gives 14, 39 gives 34, 199 gives 194.
         ' cboKeyBoard_20 needs at least 195 items, or setting SelectedIndex throws
         ' ArgumentOutOfRangeException.
-        frmKeyBoard.cboKeyBoard_20.SelectedIndex = gbytMcuFlash(giSETMOMDE_ADDR_START + PF_KEY_KEY_LOCK) - 5
+        frmKeyBoard.cboKeyBoard_20.SelectedIndex = gbytMcuFlash(giSETMOMDE_ADDR_START + 64) - 5
         Dim autoOpenAdjMode As String
         ' Compared with "True" below.
         autoOpenAdjMode = ReadIni("Soft_Cfg", "AutoOpenAdjMode")
@@ -227,10 +227,10 @@ Err_KeyBoardShowEnable:
         KeyBoardShowKey(frmKeyBoard.cboKeyBoard_1, giSETMOMDE_ADDR_START + 57, 1, 4, 4, autoOpenAdjMode)
         KeyBoardShowKey(frmKeyBoard.cboKeyBoard_2, giSETMOMDE_ADDR_START + 58, 0, 0, 0, autoOpenAdjMode)
         KeyBoardShowKey(frmKeyBoard.cboKeyBoard_3, giSETMOMDE_ADDR_START + 59, 1, 5, 5, autoOpenAdjMode)
-        KeyBoardShowKey(frmKeyBoard.cboKeyBoard_4, giSETMOMDE_ADDR_START + PF_KEY_ROGER, 0, 2, 2, autoOpenAdjMode)
-        KeyBoardShowKey(frmKeyBoard.cboKeyBoard_5, giSETMOMDE_ADDR_START + PF_KEY_LCD_SHOW, 1, 3, 3, autoOpenAdjMode)
-        KeyBoardShowKey(frmKeyBoard.cboKeyBoard_6, giSETMOMDE_ADDR_START + PF_KEY_BAT_SHOW, 0, 2, 2, autoOpenAdjMode)
-        KeyBoardShowKey(frmKeyBoard.cboKeyBoard_7, giSETMOMDE_ADDR_START + PF_KEY_ZONE, 1, 3, 3, autoOpenAdjMode)
+        KeyBoardShowKey(frmKeyBoard.cboKeyBoard_4, giSETMOMDE_ADDR_START + 60, 0, 2, 2, autoOpenAdjMode)
+        KeyBoardShowKey(frmKeyBoard.cboKeyBoard_5, giSETMOMDE_ADDR_START + 61, 1, 3, 3, autoOpenAdjMode)
+        KeyBoardShowKey(frmKeyBoard.cboKeyBoard_6, giSETMOMDE_ADDR_START + 62, 0, 2, 2, autoOpenAdjMode)
+        KeyBoardShowKey(frmKeyBoard.cboKeyBoard_7, giSETMOMDE_ADDR_START + 63, 1, 3, 3, autoOpenAdjMode)
         KeyBoardShowKey(frmKeyBoard.cboKeyBoard_8, giSETMOMDE_ADDR_START + &HC2, 0, 2, 2, autoOpenAdjMode)
         KeyBoardShowKey(frmKeyBoard.cboKeyBoard_9, giSETMOMDE_ADDR_START + &HC3, 1, 3, 3, autoOpenAdjMode)
         KeyBoardShowKey(frmKeyBoard.cboKeyBoard_10, giSETMOMDE_ADDR_START + &HC4, 0, 2, 2, autoOpenAdjMode)

@@ -1,8 +1,6 @@
 Partial Module modKeyBoard
     ''' <summary>
-    ''' Function codes for programmable keys. PF_KEY_KEY_LOCK, ROGER, LCD_SHOW, BAT_SHOW and ZONE
-    ''' also act as memory offsets in ApplyKeyBoardSettings. Changing a value changes those
-    ''' addresses too.
+    ''' Function codes for programmable keys.
     ''' </summary>
     Public Const PF_KEY_OFF As Integer = 0
     Public Const PF_KEY_SCAN As Integer = 3
