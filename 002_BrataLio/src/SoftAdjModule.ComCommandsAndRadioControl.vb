@@ -164,7 +164,7 @@ Partial Module SoftAdjModule
         ' expected reply, and "EN" or any unknown token ends the run. The other tokens are hex
         ' bytes. The first failed receive, or an empty block, stops the run with False.
         Dim iStrIdx As Integer
-        Dim iTxDatIdx As Integer, iRxDatIdx As Integer, iNow As Boolean
+        Dim iTxDatIdx As Integer, iRxDatIdx As Integer, blnOk As Boolean
         Dim strSort As String, strDat As String, i As Integer
 
         ' The port is opened here if needed and left open; callers close it.
@@ -178,7 +178,7 @@ Partial Module SoftAdjModule
         PcComModule.ParseCommandSequence(strCom)
 
         '扫描协议:发送、接收
-        iNow = True
+        blnOk = True
         iStrIdx = 0
         While (1)
             strSort = PcComModule.CommandStream(iStrIdx)
@@ -215,9 +215,9 @@ Partial Module SoftAdjModule
                     End While
                     ' An RX block with no bytes counts as failure.
                     If iRxDatIdx > 0 Then
-                        iNow = ReceiveExpected(iRxDatIdx, COM_RX_DONE_TIME)
+                        blnOk = ReceiveExpected(iRxDatIdx, COM_RX_DONE_TIME)
                     Else
-                        iNow = False
+                        blnOk = False
                     End If
 
                 Case "TX"
@@ -254,7 +254,7 @@ Partial Module SoftAdjModule
                         ' The block goes out scrambled, one byte longer than iTxDatIdx.
                         WriteScrambledTx(iTxDatIdx)
                     Else
-                        iNow = False
+                        blnOk = False
                     End If
 
                 Case "EN"
@@ -262,9 +262,9 @@ Partial Module SoftAdjModule
                 Case Else
                     Exit While
             End Select
-            If Not iNow Then Exit While
+            If Not blnOk Then Exit While
         End While
-        ExecuteProtocol = iNow
+        ExecuteProtocol = blnOk
 
     End Function
 
@@ -689,7 +689,7 @@ ErrTag:
         ' Same grammar as ExecuteProtocol, but bytes are sent and compared as they are, and a
         ' reply may take up to 2400 ms.
         Dim iStrIdx As Integer
-        Dim iTxDatIdx As Integer, iRxDatIdx As Integer, iNow As Boolean
+        Dim iTxDatIdx As Integer, iRxDatIdx As Integer, blnOk As Boolean
         Dim strSort As String, strDat As String, intTmp As Integer
 
         If (frmPcCom.comCommun.IsOpen = False) Then
@@ -702,7 +702,7 @@ ErrTag:
         PcComModule.ParseCommandSequence(strCom)
 
         '扫描协议:发送、接收
-        iNow = True
+        blnOk = True
         iStrIdx = 0
         While (1)
             strSort = PcComModule.CommandStream(iStrIdx)
@@ -731,9 +731,9 @@ ErrTag:
                         End Select
                     End While
                     If iRxDatIdx > 0 Then
-                        iNow = ReceiveRaw(iRxDatIdx, 2400)
+                        blnOk = ReceiveRaw(iRxDatIdx, 2400)
                     Else
-                        iNow = False
+                        blnOk = False
                     End If
 
                 Case "TX"
@@ -766,7 +766,7 @@ ErrTag:
                     If iTxDatIdx > 0 Then
                         WriteRawTx(iTxDatIdx)
                     Else
-                        iNow = False
+                        blnOk = False
                     End If
 
                 Case "EN"
@@ -774,9 +774,9 @@ ErrTag:
                 Case Else
                     Exit While
             End Select
-            If Not iNow Then Exit While
+            If Not blnOk Then Exit While
         End While
-        ExecuteRawProtocol = iNow
+        ExecuteRawProtocol = blnOk
 
     End Function
 

@@ -10,9 +10,8 @@ Partial Module modChannel
         Dim bln_return As Boolean
         Dim strMCU_ChipSort As String
         Dim bln32KBootFlag As Boolean
-        ' This is a Boolean despite its prefix. It starts False, so a live ID byte matching no
-        ' variant reads as non-DMR.
-        Dim bytDmrFlag As Boolean
+        ' It starts False, so a live ID byte matching no variant reads as non-DMR.
+        Dim blnDmrFlag As Boolean
 
         '"LYCG003" External Memory Structure（8Mb Bytes）
 
@@ -289,13 +288,13 @@ Partial Module modChannel
             ' The boot flag is set only when the model, config high byte and config low byte all
             ' match. The live low byte then picks the variant; the DMR one is the config value
             ' with bit 7 set (17 = &H11 becomes &H81). A live byte matching neither leaves
-            ' bytDmrFlag unchanged.
+            ' blnDmrFlag unchanged.
             If gi_RADIO_MODEL = 102 And gbytRadioIdHigh_Cfg = 60 And gbytRadioIdLow_Cfg = 17 Then
                 bln32KBootFlag = True
                 If gbytRadioIdLow = 17 Then
-                    bytDmrFlag = False
+                    blnDmrFlag = False
                 ElseIf gbytRadioIdLow = &H81 Then
-                    bytDmrFlag = True
+                    blnDmrFlag = True
                 End If
             End If
 
@@ -303,9 +302,9 @@ Partial Module modChannel
             If gi_RADIO_MODEL = 102 And gbytRadioIdHigh_Cfg = 60 And gbytRadioIdLow_Cfg = 22 Then
                 bln32KBootFlag = True
                 If gbytRadioIdLow = 22 Then
-                    bytDmrFlag = False
+                    blnDmrFlag = False
                 ElseIf gbytRadioIdLow = &H86 Then
-                    bytDmrFlag = True
+                    blnDmrFlag = True
                 End If
             End If
 
@@ -313,9 +312,9 @@ Partial Module modChannel
             If gi_RADIO_MODEL = 102 And gbytRadioIdHigh_Cfg = 60 And gbytRadioIdLow_Cfg = 24 Then
                 bln32KBootFlag = True
                 If gbytRadioIdLow = 24 Then
-                    bytDmrFlag = False
+                    blnDmrFlag = False
                 ElseIf gbytRadioIdLow = &H88 Then
-                    bytDmrFlag = True
+                    blnDmrFlag = True
                 End If
             End If
 
@@ -323,9 +322,9 @@ Partial Module modChannel
             If gi_RADIO_MODEL = 103 And gbytRadioIdHigh_Cfg = 101 And gbytRadioIdLow_Cfg = 17 Then
                 bln32KBootFlag = True
                 If gbytRadioIdLow = 17 Then
-                    bytDmrFlag = False
+                    blnDmrFlag = False
                 ElseIf gbytRadioIdLow = &H81 Then
-                    bytDmrFlag = True
+                    blnDmrFlag = True
                 End If
             End If
 
@@ -333,27 +332,27 @@ Partial Module modChannel
             If gi_RADIO_MODEL = 103 And gbytRadioIdHigh_Cfg = 101 And gbytRadioIdLow_Cfg = 18 Then
                 bln32KBootFlag = True
                 If gbytRadioIdLow = 18 Then
-                    bytDmrFlag = False
+                    blnDmrFlag = False
                 ElseIf gbytRadioIdLow = &H82 Then
-                    bytDmrFlag = True
+                    blnDmrFlag = True
                 End If
             End If
 
             If gi_RADIO_MODEL = 110 And gbytRadioIdHigh_Cfg = 108 And gbytRadioIdLow_Cfg = 17 Then
                 bln32KBootFlag = True
                 If gbytRadioIdLow = 17 Then
-                    bytDmrFlag = False
+                    blnDmrFlag = False
                 ElseIf gbytRadioIdLow = &H81 Then
-                    bytDmrFlag = True
+                    blnDmrFlag = True
                 End If
             End If
 
             If gi_RADIO_MODEL = 116 And gbytRadioIdHigh_Cfg = 116 And gbytRadioIdLow_Cfg = 17 Then
                 bln32KBootFlag = True
                 If gbytRadioIdLow = 17 Then
-                    bytDmrFlag = False
+                    blnDmrFlag = False
                 ElseIf gbytRadioIdLow = &H81 Then
-                    bytDmrFlag = True
+                    blnDmrFlag = True
                 End If
             End If
 
@@ -363,18 +362,18 @@ Partial Module modChannel
             ' gbytMcuFlash already holding the radio's flash data when this runs.
             If (gi_RADIO_MODEL = 102 And (Not (gbytRadioIdLow_Cfg = 137))) Or gi_RADIO_MODEL = 103 Or gi_RADIO_MODEL = 110 Or gi_RADIO_MODEL = 116 Then
                 If gbytMcuFlash(IAP_ID_ADDR_START_36K) >= &H80 Then
-                    bytDmrFlag = True
+                    blnDmrFlag = True
                 Else
-                    bytDmrFlag = False
+                    blnDmrFlag = False
                 End If
             End If
             ' This is reached only after a matched ID entry. It replaces the range default with
             ' 36K for non-DMR and 64K for DMR; the two branches cover both Boolean values, so one
             ' always applies.
             If bln32KBootFlag Then
-                If Not bytDmrFlag Then
+                If Not blnDmrFlag Then
                     strMCU_ChipSort = "36K" '强制停止检测
-                ElseIf bytDmrFlag Then
+                ElseIf blnDmrFlag Then
                     strMCU_ChipSort = "64K" '强制停止检测
                 End If
             End If

@@ -1438,7 +1438,7 @@ l_ContinueIt: '
         ' expected reply, and "EN" or any unknown token ends the run. The other tokens are hex
         ' bytes. The first failed receive, or an empty block, stops the run with False.
         Dim iStrIdx As Integer
-        Dim iTxDatIdx As Integer, iRxDatIdx As Integer, iNow As Boolean
+        Dim iTxDatIdx As Integer, iRxDatIdx As Integer, blnOk As Boolean
         Dim strSort As String, strDat As String, i As Integer
 
         ' The port is opened here if needed and left open; callers close it.
@@ -1452,7 +1452,7 @@ l_ContinueIt: '
         ConvComCode(strCom)
 
         '扫描协议:发送、接收
-        iNow = True
+        blnOk = True
         iStrIdx = 0
         While (1)
             strSort = mstrComCodeTbl(iStrIdx)
@@ -1489,9 +1489,9 @@ l_ContinueIt: '
                     End While
                     ' An RX block with no bytes counts as failure.
                     If iRxDatIdx > 0 Then
-                        iNow = RxSetComDat(iRxDatIdx, COM_RX_DONE_TIME)
+                        blnOk = RxSetComDat(iRxDatIdx, COM_RX_DONE_TIME)
                     Else
-                        iNow = False
+                        blnOk = False
                     End If
 
                 Case "TX"
@@ -1528,7 +1528,7 @@ l_ContinueIt: '
                         ' The block goes out scrambled, one byte longer than iTxDatIdx.
                         ComProtTxDat(iTxDatIdx)
                     Else
-                        iNow = False
+                        blnOk = False
                     End If
 
                 Case "EN"
@@ -1536,9 +1536,9 @@ l_ContinueIt: '
                 Case Else
                     Exit While
             End Select
-            If Not iNow Then Exit While
+            If Not blnOk Then Exit While
         End While
-        ProcComSeq = iNow
+        ProcComSeq = blnOk
 
     End Function
 
