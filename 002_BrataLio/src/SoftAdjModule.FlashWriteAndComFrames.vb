@@ -839,7 +839,7 @@ ErrHandle:
 
         Dim i As Integer, n As Integer, iLen As Integer
         Dim bIsOpenCom As Boolean
-        Dim bln As Boolean, iTimeOut As Boolean
+        Dim bln As Boolean, blnTimeOut As Boolean
         Dim tBeg As Long
 
         Dim iTmpCmd As Integer
@@ -881,7 +881,7 @@ ErrHandle:
 
         comNumRec = 0
         comMax = 0
-        iTimeOut = False
+        blnTimeOut = False
         bln = True
         Dim iLenChar As Integer
         iLenChar = 0
@@ -938,14 +938,14 @@ ErrHandle:
                         'One Protocol
                         If &HFF = iTmpCmd Then
                             bln = False
-                            iTimeOut = True
+                            blnTimeOut = True
                             frmPcCom.comCommun.DiscardInBuffer()
                             ShowComProcess(0, 0, 6)
                             LogToListOne("接收引导码-->协议未知")
                         ElseIf 4 = iTmpCmd Then  '单片机发送过来数据的长度有问题!
                             ' Protocol row 4 is always rejected.
                             bln = False
-                            iTimeOut = True
+                            blnTimeOut = True
                             frmPcCom.comCommun.DiscardInBuffer()
                             ShowComProcess(0, 0, 6)
                             LogToListOne("接收:引导码-->非法协议")
@@ -965,7 +965,7 @@ ErrHandle:
                         End If
                     Else
                         bln = False
-                        iTimeOut = True
+                        blnTimeOut = True
                         frmPcCom.comCommun.DiscardInBuffer()
                         ShowComProcess(0, 0, 6)
                         LogToListOne("接收:引导码-->协议非法")
@@ -977,7 +977,7 @@ ErrHandle:
                     ' 这样设置 100, 2发2收的复杂操作时,100有可能不够
                     If comNumRec >= waitTime Then
                         bln = False
-                        iTimeOut = True
+                        blnTimeOut = True
                         frmPcCom.comCommun.DiscardInBuffer()
                         LogToListOne("接收引导码-->通信超时")
                     End If
@@ -997,7 +997,7 @@ ErrHandle:
 
                     If iLen = &HFFFF1 Then
                         bln = False
-                        iTimeOut = True
+                        blnTimeOut = True
                         frmPcCom.comCommun.DiscardInBuffer()
 
                     ElseIf iLen = 0 Then
@@ -1014,7 +1014,7 @@ ErrHandle:
                     ' 这样设置 100, 2发2收的复杂操作时,100有可能不够
                     If comNumRec >= waitTime Then
                         bln = False
-                        iTimeOut = True
+                        blnTimeOut = True
                         frmPcCom.comCommun.DiscardInBuffer()
                         LogToListOne("接收:相关个数-->通信超时")
                     End If
@@ -1037,7 +1037,7 @@ ErrHandle:
 
                     ' A decode result of &HFFFF1 makes the call return False.
                     If DecodeFlashData(iTmpCmd) = &HFFFF1 Then
-                        iTimeOut = True
+                        blnTimeOut = True
                     Else
 
                         If iTmpCmd = 2 Then '协议类型2,查看版本号
@@ -1051,7 +1051,7 @@ ErrHandle:
                     ' 这样设置 100, 2发2收的复杂操作时,100有可能不够
                     If comNumRec >= waitTime Then
                         bln = False
-                        iTimeOut = True
+                        blnTimeOut = True
                         frmPcCom.comCommun.DiscardInBuffer()
                         LogToListOne("接收:数据码-->通信超时")
                     End If
@@ -1061,7 +1061,7 @@ ErrHandle:
 
             If frmSoftAdj.chkSoftAdj_2.Checked Then
                 bln = False
-                iTimeOut = True
+                blnTimeOut = True
                 frmPcCom.comCommun.DiscardInBuffer()
                 LogTimestamped("退出接收")
             ElseIf frmSoftAdj.chkSoftAdj_0.Checked Then
@@ -1072,8 +1072,8 @@ ErrHandle:
                 ' wait, so only chkSoftAdj_2 ends the loop.
                 comNumRec = 0
 
-                If iTimeOut Or (Not bln) Then
-                    iTimeOut = False
+                If blnTimeOut Or (Not bln) Then
+                    blnTimeOut = False
                     bln = True
                     iLenChar = 0
                     comMax = 0
@@ -1084,7 +1084,7 @@ ErrHandle:
         Loop
         '
 
-        If (iTimeOut) Then
+        If (blnTimeOut) Then
             LogToListOne(StringTable.Texts(100))
         End If
         '
@@ -1092,7 +1092,7 @@ ErrHandle:
             PcComModule.ClosePort()
         End If
         '
-        If (iTimeOut) Then
+        If (blnTimeOut) Then
             ReceiveResponse = False
         Else
             ReceiveResponse = True

@@ -13,17 +13,17 @@ Partial Module modChannel
         On Error GoTo error_handle
         Dim iChFre, iTotCount As Integer
         Dim iChCtdcs, iTotCtdcs, iCtdcsIndex As Integer
-        Dim iTxFreReduce As Boolean
+        Dim blnTxFreReduce As Boolean
         Dim lStartFre_RECV, lStartFre_SEND, lKeepFre As Long
         Dim i, l, n As Integer
         Dim sTemp As String
         Dim blFlgCfg As Boolean
-        Dim iFirFlg As Boolean
+        Dim blnFirFlg As Boolean
         Dim firIndex As Integer
-        Dim iTxFreNull, iTxFreNull_TX As Boolean
-        iFirFlg = True
-        iTxFreNull = False
-        iTxFreNull_TX = False
+        Dim blnTxFreNull, blnTxFreNull_TX As Boolean
+        blnFirFlg = True
+        blnTxFreNull = False
+        blnTxFreNull_TX = False
         ' First and last channel rows, both inclusive. If the last is below the first, the loop
         ' does nothing and True is still returned.
         iTotCount = frmChannel.cboChannel_0.SelectedIndex
@@ -32,14 +32,14 @@ Partial Module modChannel
         ' blanks the grid cells of the other checked columns, except encode tone, which follows
         ' the transmit box.
         If frmChannel.cboChannel_2.Text = "" Then
-            iTxFreNull = True
+            blnTxFreNull = True
             lStartFre_RECV = 0
         Else
             ' Frequency text is scaled by 100000 into a Long, e.g. "438.50000" gives 43850000.
             lStartFre_RECV = CDbl(frmChannel.cboChannel_2.Text) * 100000#
         End If
         If frmChannel.cboChannel_3.Text = "" Then
-            iTxFreNull_TX = True
+            blnTxFreNull_TX = True
             lStartFre_SEND = 0
         Else
             ' An empty transmit frequency writes 0 and blanks only the encode tone cell.
@@ -51,9 +51,9 @@ Partial Module modChannel
         lKeepFre = CDbl(frmChannel.cboChannel_4.Text) * 100#
         If frmChannel.radChannel_10.Checked = True Then
             ' True adds lKeepFre to both frequencies after each channel; False subtracts it.
-            iTxFreReduce = True
+            blnTxFreReduce = True
         Else
-            iTxFreReduce = False
+            blnTxFreReduce = False
         End If
         iChCtdcs = frmChannel.cboChannel_5.SelectedIndex
         iCtdcsIndex = frmChannel.cboChannel_6.SelectedIndex
@@ -87,8 +87,8 @@ Partial Module modChannel
             End If
 
             ' Keeps the first written row so the grid can scroll to it at the end.
-            If iFirFlg = True Then
-                iFirFlg = False
+            If blnFirFlg = True Then
+                blnFirFlg = False
                 firIndex = iChFre
             End If
 
@@ -123,8 +123,8 @@ Partial Module modChannel
 
                             ' Each frequency steps once per channel, wherever its column sits in
                             ' the list.
-                            If iTxFreNull = False Then
-                                If iTxFreReduce = True Then
+                            If blnTxFreNull = False Then
+                                If blnTxFreReduce = True Then
                                     lStartFre_RECV = lStartFre_RECV + lKeepFre
                                 Else
                                     lStartFre_RECV = lStartFre_RECV - lKeepFre
@@ -141,8 +141,8 @@ Partial Module modChannel
                             ChannelDatToChFreShow(iChFre, l, gstrGridChInfoCfgDef(l))
                             ' Transmit steps only when both boxes were filled. With receive empty
                             ' and transmit given, every channel gets the same transmit value.
-                            If iTxFreNull = False And iTxFreNull_TX = False Then
-                                If iTxFreReduce = True Then
+                            If blnTxFreNull = False And blnTxFreNull_TX = False Then
+                                If blnTxFreReduce = True Then
                                     lStartFre_SEND = lStartFre_SEND + lKeepFre
                                 Else
                                     lStartFre_SEND = lStartFre_SEND - lKeepFre
@@ -154,7 +154,7 @@ Partial Module modChannel
                             ' Decode tone is written only when radChannel_12 is checked; encode
                             ' tone has no such condition.
                             If frmChannel.radChannel_12.Checked = True Then
-                                If iTxFreNull = True Then
+                                If blnTxFreNull = True Then
                                     ' Blanking changes only the grid cell. gstrChInfo and the
                                     ' stored data for this field keep their old values; the same
                                     ' holds for every blanking branch below.
@@ -172,7 +172,7 @@ Partial Module modChannel
                         End If
                     Case "CtdcsEnc"
                         If frmChannel.chkChannel_2.Checked = True Then
-                            If iTxFreNull_TX = True Then
+                            If blnTxFreNull_TX = True Then
                                 frmChannel.dgvChInfo.Item(l, iChFre).Value = ""
                             Else
                                 modMain.gstrChInfo(iChFre, l) = CStr(frmChannel.cboChannel_5.Items(iChCtdcs))
@@ -183,7 +183,7 @@ Partial Module modChannel
                         End If
                     Case "RandomFre"
                         If frmChannel.chkChannel_7.Checked = True Then
-                            If iTxFreNull = True Then
+                            If blnTxFreNull = True Then
                                 frmChannel.dgvChInfo.Item(l, iChFre).Value = ""
                             Else
                                 modMain.gstrChInfo(iChFre, l) = CStr(frmChannel.cboChannel_7.SelectedIndex)
@@ -192,7 +192,7 @@ Partial Module modChannel
                         End If
                     Case "Power"
                         If frmChannel.chkChannel_8.Checked = True Then
-                            If iTxFreNull = True Then
+                            If blnTxFreNull = True Then
                                 frmChannel.dgvChInfo.Item(l, iChFre).Value = ""
                             Else
                                 modMain.gstrChInfo(iChFre, l) = CStr(frmChannel.cboChannel_8.SelectedIndex)
@@ -201,7 +201,7 @@ Partial Module modChannel
                         End If
                     Case "Wn"
                         If frmChannel.chkChannel_9.Checked = True Then
-                            If iTxFreNull = True Then
+                            If blnTxFreNull = True Then
                                 frmChannel.dgvChInfo.Item(l, iChFre).Value = ""
                             Else
                                 modMain.gstrChInfo(iChFre, l) = CStr(frmChannel.cboChannel_9.SelectedIndex)
@@ -210,7 +210,7 @@ Partial Module modChannel
                         End If
                     Case "Scan"
                         If frmChannel.chkChannel_10.Checked = True Then
-                            If iTxFreNull = True Then
+                            If blnTxFreNull = True Then
                                 frmChannel.dgvChInfo.Item(l, iChFre).Value = ""
                             Else
                                 modMain.gstrChInfo(iChFre, l) = CStr(frmChannel.cboChannel_10.SelectedIndex)
@@ -219,7 +219,7 @@ Partial Module modChannel
                         End If
                     Case "Bcl"
                         If frmChannel.chkChannel_11.Checked = True Then
-                            If iTxFreNull = True Then
+                            If blnTxFreNull = True Then
                                 frmChannel.dgvChInfo.Item(l, iChFre).Value = ""
                             Else
                                 modMain.gstrChInfo(iChFre, l) = CStr(frmChannel.cboChannel_11.SelectedIndex)
@@ -228,7 +228,7 @@ Partial Module modChannel
                         End If
                     Case "Vox"
                         If frmChannel.chkChannel_12.Checked = True Then
-                            If iTxFreNull = True Then
+                            If blnTxFreNull = True Then
                                 frmChannel.dgvChInfo.Item(l, iChFre).Value = ""
                             Else
                                 modMain.gstrChInfo(iChFre, l) = CStr(frmChannel.cboChannel_12.SelectedIndex)
@@ -237,7 +237,7 @@ Partial Module modChannel
                         End If
                     Case "CtdcsCrack"
                         If frmChannel.chkChannel_25.Checked = True Then
-                            If iTxFreNull = True Then
+                            If blnTxFreNull = True Then
                                 frmChannel.dgvChInfo.Item(l, iChFre).Value = ""
                             Else
                                 modMain.gstrChInfo(iChFre, l) = CStr(frmChannel.cboChannel_25.SelectedIndex)
@@ -246,7 +246,7 @@ Partial Module modChannel
                         End If
                     Case "JmpPwd"
                         If frmChannel.chkChannel_24.Checked = True Then
-                            If iTxFreNull = True Then
+                            If blnTxFreNull = True Then
                                 frmChannel.dgvChInfo.Item(l, iChFre).Value = ""
                             Else
                                 modMain.gstrChInfo(iChFre, l) = CStr(frmChannel.cboChannel_24.SelectedIndex)
@@ -255,7 +255,7 @@ Partial Module modChannel
                         End If
                     Case "Scr"
                         If frmChannel.chkChannel_13.Checked = True Then
-                            If iTxFreNull = True Then
+                            If blnTxFreNull = True Then
                                 frmChannel.dgvChInfo.Item(l, iChFre).Value = ""
                             Else
                                 modMain.gstrChInfo(iChFre, l) = CStr(frmChannel.cboChannel_13.SelectedIndex)
@@ -264,7 +264,7 @@ Partial Module modChannel
                         End If
                     Case "Comp"
                         If frmChannel.chkChannel_14.Checked = True Then
-                            If iTxFreNull = True Then
+                            If blnTxFreNull = True Then
                                 frmChannel.dgvChInfo.Item(l, iChFre).Value = ""
                             Else
                                 modMain.gstrChInfo(iChFre, l) = CStr(frmChannel.cboChannel_14.SelectedIndex)
@@ -273,7 +273,7 @@ Partial Module modChannel
                         End If
                     Case "OnlyRx"
                         If frmChannel.chkChannel_15.Checked = True Then
-                            If iTxFreNull = True Then
+                            If blnTxFreNull = True Then
                                 frmChannel.dgvChInfo.Item(l, iChFre).Value = ""
                             Else
                                 modMain.gstrChInfo(iChFre, l) = CStr(frmChannel.cboChannel_15.SelectedIndex)
@@ -282,7 +282,7 @@ Partial Module modChannel
                         End If
                     Case "ChName"
                         If frmChannel.chkChannel_16.Checked = True Then
-                            If iTxFreNull = True Then
+                            If blnTxFreNull = True Then
                                 frmChannel.dgvChInfo.Item(l, iChFre).Value = ""
                             Else
                                 ' Numbering uses i, not iChFre, so channels in the offset group
@@ -301,7 +301,7 @@ Partial Module modChannel
                         End If
                     Case "ScrFre"
                         If frmChannel.chkChannel_30.Checked = True Then
-                            If iTxFreNull = True Then
+                            If blnTxFreNull = True Then
                                 frmChannel.dgvChInfo.Item(l, iChFre).Value = ""
                             Else
                                 modMain.gstrChInfo(iChFre, l) = frmChannel.cboChannel_30.Text
@@ -316,7 +316,7 @@ Partial Module modChannel
                         End If
                     Case "ScrGrp"
                         If frmChannel.chkChannel_18.Checked = True Then
-                            If iTxFreNull = True Then
+                            If blnTxFreNull = True Then
                                 frmChannel.dgvChInfo.Item(l, iChFre).Value = ""
                             Else
                                 modMain.gstrChInfo(iChFre, l) = frmChannel.cboChannel_18.Text
@@ -333,7 +333,7 @@ Partial Module modChannel
                         End If
                     Case "CtdcsCode"
                         If frmChannel.chkChannel_19.Checked = True Then
-                            If iTxFreNull = True Then
+                            If blnTxFreNull = True Then
                                 frmChannel.dgvChInfo.Item(l, iChFre).Value = ""
                             Else
                                 modMain.gstrChInfo(iChFre, l) = frmChannel.cboChannel_19.Text
@@ -345,7 +345,7 @@ Partial Module modChannel
                         End If
                     Case "SpeCode"
                         If frmChannel.chkChannel_20.Checked = True Then
-                            If iTxFreNull = True Then
+                            If blnTxFreNull = True Then
                                 frmChannel.dgvChInfo.Item(l, iChFre).Value = ""
                             Else
                                 modMain.gstrChInfo(iChFre, l) = frmChannel.cboChannel_20.Text
@@ -358,7 +358,7 @@ Partial Module modChannel
                         End If
                     Case "DigCall"
                         If frmChannel.chkChannel_17.Checked = True Then
-                            If iTxFreNull = True Then
+                            If blnTxFreNull = True Then
                                 frmChannel.dgvChInfo.Item(l, iChFre).Value = ""
                             Else
                                 modMain.gstrChInfo(iChFre, l) = CStr(frmChannel.cboChannel_17.SelectedIndex)
@@ -367,7 +367,7 @@ Partial Module modChannel
                         End If
                     Case "PttId"
                         If frmChannel.chkChannel_21.Checked = True Then
-                            If iTxFreNull = True Then
+                            If blnTxFreNull = True Then
                                 frmChannel.dgvChInfo.Item(l, iChFre).Value = ""
                             Else
                                 modMain.gstrChInfo(iChFre, l) = CStr(frmChannel.cboChannel_21.SelectedIndex)
@@ -376,7 +376,7 @@ Partial Module modChannel
                         End If
                     Case "Rev"
                         If frmChannel.chkChannel_22.Checked = True Then
-                            If iTxFreNull = True Then
+                            If blnTxFreNull = True Then
                                 frmChannel.dgvChInfo.Item(l, iChFre).Value = ""
                             Else
                                 modMain.gstrChInfo(iChFre, l) = CStr(frmChannel.cboChannel_22.SelectedIndex)
@@ -385,7 +385,7 @@ Partial Module modChannel
                         End If
                     Case "CtDegree"
                         If frmChannel.chkChannel_23.Checked = True Then
-                            If iTxFreNull = True Then
+                            If blnTxFreNull = True Then
                                 frmChannel.dgvChInfo.Item(l, iChFre).Value = ""
                             Else
                                 modMain.gstrChInfo(iChFre, l) = CStr(frmChannel.cboChannel_23.SelectedIndex)

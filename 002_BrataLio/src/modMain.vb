@@ -1812,14 +1812,14 @@ ErrHandle:
 
             Case MODE_DOEVENTS  ' 1 处理 Windows 系统消息方式
                 Dim lngEnd As Long
-                Dim lngStart As Date
+                Dim dtStart As Date
 
                 ' 10000 ticks per millisecond, e.g. 50 ms waits for 500000 ticks. DoEvents lets UI
                 ' events, including user clicks, run during the wait.
                 lngEnd = iDlyNms * 10000L
-                lngStart = Date.Now()
+                dtStart = Date.Now()
                 '循环直到指定的时间过去为止
-                Do Until Date.Now().Ticks - lngStart.Ticks >= lngEnd
+                Do Until Date.Now().Ticks - dtStart.Ticks >= lngEnd
                     Application.DoEvents()
                 Loop
 

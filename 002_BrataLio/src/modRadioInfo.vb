@@ -1486,31 +1486,31 @@ errHandle:
                 gbytMcuFlash(iAddr + 18) = Asc("0") + CByte(Mid$(strWrTime, 20, 1))
                 'End----2011-10-31 为了走私管理软件
 
-                Dim strHour, strMinute, strSecond As Byte
-                strHour = ((gbytMcuFlash(iAddr + 11) - &H30) * 10) + (gbytMcuFlash(iAddr + 12) - &H30)
-                strMinute = ((gbytMcuFlash(iAddr + 14) - &H30) * 10) + (gbytMcuFlash(iAddr + 15) - &H30)
-                strSecond = ((gbytMcuFlash(iAddr + 17) - &H30) * 10) + (gbytMcuFlash(iAddr + 18) - &H30)
+                Dim bytHour, bytMinute, bytSecond As Byte
+                bytHour = ((gbytMcuFlash(iAddr + 11) - &H30) * 10) + (gbytMcuFlash(iAddr + 12) - &H30)
+                bytMinute = ((gbytMcuFlash(iAddr + 14) - &H30) * 10) + (gbytMcuFlash(iAddr + 15) - &H30)
+                bytSecond = ((gbytMcuFlash(iAddr + 17) - &H30) * 10) + (gbytMcuFlash(iAddr + 18) - &H30)
                 ' Adds 9 seconds, carrying into minutes and hours. The step is skipped only at
                 ' 23:59:49 or later, so the hour never reaches 24, and the date digits are never
                 ' changed. For example, 10:59:55 becomes 11:00:04.
-                If strHour < 23 Or strMinute < 59 Or strSecond < 49 Then
-                    strSecond = strSecond + 9
-                    If strSecond >= 60 Then
-                        strSecond = strSecond - 60
-                        strMinute = strMinute + 1
-                        If strMinute >= 60 Then
-                            strMinute = strMinute - 60
-                            strHour = strHour + 1
+                If bytHour < 23 Or bytMinute < 59 Or bytSecond < 49 Then
+                    bytSecond = bytSecond + 9
+                    If bytSecond >= 60 Then
+                        bytSecond = bytSecond - 60
+                        bytMinute = bytMinute + 1
+                        If bytMinute >= 60 Then
+                            bytMinute = bytMinute - 60
+                            bytHour = bytHour + 1
                         End If
                     End If
 
-                    gbytMcuFlash(iAddr + 11) = (strHour \ 10) + &H30
-                    gbytMcuFlash(iAddr + 12) = (strHour Mod 10) + &H30
-                    gbytMcuFlash(iAddr + 14) = (strMinute \ 10) + &H30
-                    gbytMcuFlash(iAddr + 15) = (strMinute Mod 10) + &H30
+                    gbytMcuFlash(iAddr + 11) = (bytHour \ 10) + &H30
+                    gbytMcuFlash(iAddr + 12) = (bytHour Mod 10) + &H30
+                    gbytMcuFlash(iAddr + 14) = (bytMinute \ 10) + &H30
+                    gbytMcuFlash(iAddr + 15) = (bytMinute Mod 10) + &H30
 
-                    gbytMcuFlash(iAddr + 17) = (strSecond \ 10) + &H30
-                    gbytMcuFlash(iAddr + 18) = (strSecond Mod 10) + &H30
+                    gbytMcuFlash(iAddr + 17) = (bytSecond \ 10) + &H30
+                    gbytMcuFlash(iAddr + 18) = (bytSecond Mod 10) + &H30
                 End If
 
                 'End----2011-10-31 为了走私管理软件

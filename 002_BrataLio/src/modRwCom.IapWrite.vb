@@ -9,7 +9,7 @@ Partial Module modRwCom
     Public Function RwComWriteFlashIap() As Boolean
         On Error GoTo ERR_RwComWriteFlashIap
         '--------------------------------------------------------------------------------
-        Dim nRelt As Boolean            '函数返回值
+        Dim blnRelt As Boolean            '函数返回值
         Dim nCycle As Integer
         Dim nDatAbsAdd As Integer        '进度计算的总字节数
         Dim nTxDatAdd As Integer         '发送数据的相对地址
@@ -19,12 +19,12 @@ Partial Module modRwCom
         '--------------------------------------------------------------------------------
         HintOtherOp("更新IAP")
         '--------------------------------------------------------------------------------
-        nRelt = True
+        blnRelt = True
         If Not frmPcCom.comCommun.IsOpen AndAlso Not OpenPort() Then
             HintComProcess("FLASH:写入:打开串口失败!")
             ShowComStatus(mstrSoftFace(54))
-            nRelt = False
-            Return nRelt
+            blnRelt = False
+            Return blnRelt
         End If
         '--------------------------------------------------------------------------------
         ShowComStatus("更新IAP时: 尝试连接...")
@@ -64,7 +64,7 @@ EXIT_WR_PC_CMD:
         Next
         If bolRxAckComm = False Then
             Call ShowComStatus("更新IAP时: 尝试连接失败!")
-            nRelt = False
+            blnRelt = False
         Else
             Call DelayNms(100, 1)
             '--------------------------------------------------------------------------------
@@ -98,7 +98,7 @@ EXIT_WR_PC_CMD:
                         ' ends the update.
                         If gbytComRx(0) <> &H78 Or gbytComRx(1) <> &H9A Or gbytComRx(2) <> CByte(nCycle \ 256) Or gbytComRx(3) <> CByte(nCycle Mod 256) Then
                             ShowComStatus(mstrSoftFace(77))
-                            nRelt = False
+                            blnRelt = False
                             GoTo EXIT_FileRead
                         Else '成功的话则继续写下一个地址
                             nCycleTxByteCnt = nCycleTxByteCnt + 16
@@ -113,7 +113,7 @@ EXIT_WR_PC_CMD:
                 ' Reached only when no 4-byte reply came within 126 polls, which aborts the
                 ' update.
                 Call ShowComStatus(mstrSoftFace(77))
-                nRelt = False
+                blnRelt = False
                 GoTo EXIT_FileRead
 EXIT_WriteDatEnd:
                 Call DelayNms(12, 1)             '延时
@@ -124,7 +124,7 @@ EXIT_WriteDatEnd:
 EXIT_FileRead:
         ClosePort()
         '--------------------------------------------------------------------------------
-        Return nRelt
+        Return blnRelt
 ' Any runtime error jumps here, closes the port and returns False.
 ERR_RwComWriteFlashIap:
         ShowErr("modRwCom->RwComWriteFlashIap")

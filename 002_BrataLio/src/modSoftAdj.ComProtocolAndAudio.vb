@@ -938,7 +938,7 @@ Partial Module modSoftAdj
 
         Dim i As Integer, n As Integer, iLen As Integer
         Dim bIsOpenCom As Boolean
-        Dim bln As Boolean, iTimeOut As Boolean
+        Dim bln As Boolean, blnTimeOut As Boolean
         Dim tBeg As Long
 
         Dim iTmpCmd As Integer
@@ -980,7 +980,7 @@ Partial Module modSoftAdj
 
         comNumRec = 0
         comMax = 0
-        iTimeOut = False
+        blnTimeOut = False
         bln = True
         Dim iLenChar As Integer
         iLenChar = 0
@@ -1037,14 +1037,14 @@ Partial Module modSoftAdj
                         'One Protocol
                         If &HFF = iTmpCmd Then
                             bln = False
-                            iTimeOut = True
+                            blnTimeOut = True
                             frmPcCom.comCommun.DiscardInBuffer()
                             ShowComProcess(0, 0, 6)
                             HintComProcess("接收引导码-->协议未知")
                         ElseIf 4 = iTmpCmd Then  '单片机发送过来数据的长度有问题!
                             ' Protocol row 4 is always rejected.
                             bln = False
-                            iTimeOut = True
+                            blnTimeOut = True
                             frmPcCom.comCommun.DiscardInBuffer()
                             ShowComProcess(0, 0, 6)
                             HintComProcess("接收:引导码-->非法协议")
@@ -1064,7 +1064,7 @@ Partial Module modSoftAdj
                         End If
                     Else
                         bln = False
-                        iTimeOut = True
+                        blnTimeOut = True
                         frmPcCom.comCommun.DiscardInBuffer()
                         ShowComProcess(0, 0, 6)
                         HintComProcess("接收:引导码-->协议非法")
@@ -1076,7 +1076,7 @@ Partial Module modSoftAdj
                     ' 这样设置 100, 2发2收的复杂操作时,100有可能不够
                     If comNumRec >= waitTime Then
                         bln = False
-                        iTimeOut = True
+                        blnTimeOut = True
                         frmPcCom.comCommun.DiscardInBuffer()
                         HintComProcess("接收引导码-->通信超时")
                     End If
@@ -1096,7 +1096,7 @@ Partial Module modSoftAdj
 
                     If iLen = &HFFFF1 Then
                         bln = False
-                        iTimeOut = True
+                        blnTimeOut = True
                         frmPcCom.comCommun.DiscardInBuffer()
 
                     ElseIf iLen = 0 Then
@@ -1113,7 +1113,7 @@ Partial Module modSoftAdj
                     ' 这样设置 100, 2发2收的复杂操作时,100有可能不够
                     If comNumRec >= waitTime Then
                         bln = False
-                        iTimeOut = True
+                        blnTimeOut = True
                         frmPcCom.comCommun.DiscardInBuffer()
                         HintComProcess("接收:相关个数-->通信超时")
                     End If
@@ -1136,7 +1136,7 @@ Partial Module modSoftAdj
 
                     ' A decode result of &HFFFF1 makes the call return False.
                     If RxComDatCode(iTmpCmd) = &HFFFF1 Then
-                        iTimeOut = True
+                        blnTimeOut = True
                     Else
 
                         If iTmpCmd = 2 Then '协议类型2,查看版本号
@@ -1150,7 +1150,7 @@ Partial Module modSoftAdj
                     ' 这样设置 100, 2发2收的复杂操作时,100有可能不够
                     If comNumRec >= waitTime Then
                         bln = False
-                        iTimeOut = True
+                        blnTimeOut = True
                         frmPcCom.comCommun.DiscardInBuffer()
                         HintComProcess("接收:数据码-->通信超时")
                     End If
@@ -1160,7 +1160,7 @@ Partial Module modSoftAdj
 
             If frmSoftAdj.chkSoftAdj_2.Checked Then
                 bln = False
-                iTimeOut = True
+                blnTimeOut = True
                 frmPcCom.comCommun.DiscardInBuffer()
                 HintOtherOp("退出接收")
             ElseIf frmSoftAdj.chkSoftAdj_0.Checked Then
@@ -1171,8 +1171,8 @@ Partial Module modSoftAdj
                 ' wait, so only chkSoftAdj_2 ends the loop.
                 comNumRec = 0
 
-                If iTimeOut Or (Not bln) Then
-                    iTimeOut = False
+                If blnTimeOut Or (Not bln) Then
+                    blnTimeOut = False
                     bln = True
                     iLenChar = 0
                     comMax = 0
@@ -1183,7 +1183,7 @@ Partial Module modSoftAdj
         Loop
         '
 
-        If (iTimeOut) Then
+        If (blnTimeOut) Then
             HintComProcess(mstrSoftFace(100))
         End If
         '
@@ -1191,7 +1191,7 @@ Partial Module modSoftAdj
             ClosePort()
         End If
         '
-        If (iTimeOut) Then
+        If (blnTimeOut) Then
             ComProtRxDat = False
         Else
             ComProtRxDat = True
