@@ -694,7 +694,7 @@ errHandle:
             ElseIf (gbytMcuFlash(iAddr) >= CHS1616_SFT_HIGH_MIN) And (gbytMcuFlash(iAddr) <= CHS1616_SFT_HIGH_MAX) Then
                 ' Lead bytes &H9E to &HEF map to high bytes &H4E to &H9F. The &H9FA5 cap keeps
                 ' decoded characters within U+4E00 to U+9FA5; anything above it ends the text.
-                If (CLng(gbytMcuFlash(iAddr + 1) + ((gbytMcuFlash(iAddr) - CHS1616_SFT_ADD_BASE) * 256)) > CHS1616_LAST_ADDR) Then
+                If (gbytMcuFlash(iAddr + 1) + ((gbytMcuFlash(iAddr) - CHS1616_SFT_ADD_BASE) * 256)) > CHS1616_LAST_ADDR Then
                     bFlgRd = False
                 Else
                     byTL(0) = gbytMcuFlash(iAddr + 1)
@@ -746,7 +746,7 @@ errHandle:
                 End If
 
             ElseIf (arrbytBuf(iAddr) >= CHS1616_SFT_HIGH_MIN) And (arrbytBuf(iAddr) <= CHS1616_SFT_HIGH_MAX) Then
-                If CLng(arrbytBuf(iAddr + 1) + ((arrbytBuf(iAddr) - CHS1616_SFT_ADD_BASE) * 256)) > CHS1616_LAST_ADDR Then
+                If arrbytBuf(iAddr + 1) + ((arrbytBuf(iAddr) - CHS1616_SFT_ADD_BASE) * 256) > CHS1616_LAST_ADDR Then
                     bFlgRd = False
                 Else
                     byTL(0) = arrbytBuf(iAddr + 1)
