@@ -66,8 +66,8 @@ Partial Module modChannel
             giSETMOMDE_ADDR_END = SETMOMDE_ADDR_END_64_512K
 
             ' 用于存放中间数据，此处临时作为处理exe处理速度故此设置
-            giDATTEMP_ADDR_START = &H81000
-            giDATTEMP_ADDR_END = &H81FFF
+            giDATTEMP_ADDR_START = DATTEMP_ADDR_START_64_512K
+            giDATTEMP_ADDR_END = DATTEMP_ADDR_END_64_512K
 
             ' 信道信息的前32信道的信息---存放不要设置的参数
             giCHINFO_EXTRA_PARA_ADDR_START = &H81000
@@ -85,7 +85,7 @@ Partial Module modChannel
             giADDR_FIR_TEMP_FLAG = ADDR_FIR_TEMP_FLAG_64_512K
 
             ' 非主程序暂存区
-            giADDR_FIR_TEMP_BUF = &H81000
+            giADDR_FIR_TEMP_BUF = ADDR_FIR_TEMP_BUF_64_512K
 
             ' 读写区
             giADDR_FIR_READ_WRITE_CODE = ADDR_FIR_READ_WRITE_CODE_64_512K
@@ -95,13 +95,13 @@ Partial Module modChannel
             giADDR_FIR_ONLY_COMPANY_MODIFY_PARA = ADDR_FIR_ONLY_COMPANY_MODIFY_PARA_64_512K
 
             ' 扰码代码存放地方
-            giADDR_FIR_SCR_CTDCS_SPE = &H84000
+            giADDR_FIR_SCR_CTDCS_SPE = ADDR_FIR_SCR_CTDCS_SPE_64_512K
 
             '控亚音扰码
             giADDR_LAST_SCR_CTDCS_SPE = ADDR_LAST_SCR_CTDCS_SPE_64_512K
 
             '控亚音扰码
-            giADDR_A_FIR_SCR_CTDCS_SPE = &H84000
+            giADDR_A_FIR_SCR_CTDCS_SPE = ADDR_A_FIR_SCR_CTDCS_SPE_64_512K
             giADDR_B_FIR_SCR_CTDCS_SPE = ADDR_B_FIR_SCR_CTDCS_SPE_64_512K
 
             '------------------------------------------------------------------------------------------------------
@@ -175,8 +175,8 @@ Partial Module modChannel
             giSETMOMDE_BK_ADDR_END = SETMOMDE_BK_ADDR_END_400K
 
             ' 用于存放中间数据
-            giDATTEMP_ADDR_START = 1052672
-            giDATTEMP_ADDR_END = 1056767
+            giDATTEMP_ADDR_START = DATTEMP_ADDR_START_400K
+            giDATTEMP_ADDR_END = DATTEMP_ADDR_END_400K
 
             ' 信道信息的前32信道的信息---存放不要设置的参数
             giCHINFO_EXTRA_PARA_ADDR_START = CHINFO_EXTRA_PARA_ADDR_FIR_400K
@@ -187,22 +187,22 @@ Partial Module modChannel
             giCHINFO_ADDR_END = CHINFO_ADDR_END_400K
 
             ' 备份的信道信息
-            giCHINFO_BK_ADDR_START = 1114112
+            giCHINFO_BK_ADDR_START = CHINFO_BK_ADDR_START_400K
             giCHINFO_BK_ADDR_END = CHINFO_BK_ADDR_END_400K
 
             ' 1048576 = &H100000 (1 MB), which is 4 KB before the temp block.
-            giADDR_FIR_TEMP_FLAG = 1048576
-            giADDR_FIR_TEMP_BUF = 1052672
+            giADDR_FIR_TEMP_FLAG = ADDR_FIR_TEMP_FLAG_400K
+            giADDR_FIR_TEMP_BUF = ADDR_FIR_TEMP_BUF_400K
 
             ' 字库
-            giADDR_FIR_ASCII_8_16 = 1179648
+            giADDR_FIR_ASCII_8_16 = ADDR_FIR_ASCII_8_16_400K
             giADDR_LAST_ASCII_8_16 = ADDR_LAST_ASCII_8_16_400K
 
             ' 读写区
             giADDR_FIR_READ_WRITE_CODE = ADDR_FIR_READ_WRITE_CODE_400K
 
             ' 厂家修改区
-            giADDR_FIR_ONLY_COMPANY_MODIFY_REGION = 1187840
+            giADDR_FIR_ONLY_COMPANY_MODIFY_REGION = ADDR_FIR_ONLY_COMPANY_MODIFY_REGION_400K
             giADDR_FIR_ONLY_COMPANY_MODIFY_PARA = ADDR_FIR_ONLY_COMPANY_MODIFY_PARA_400K
 
             ' 语言区域
@@ -210,9 +210,9 @@ Partial Module modChannel
             giADDR_LAST_ZM_UNICODE = ADDR_LAST_ZM_UNICODE_400K
 
             ' 扰码代码存放地方
-            giADDR_FIR_SCR_CTDCS_SPE = 1146880
+            giADDR_FIR_SCR_CTDCS_SPE = ADDR_FIR_SCR_CTDCS_SPE_400K
             giADDR_LAST_SCR_CTDCS_SPE = ADDR_LAST_SCR_CTDCS_SPE_400K
-            giADDR_A_FIR_SCR_CTDCS_SPE = 1146880
+            giADDR_A_FIR_SCR_CTDCS_SPE = ADDR_A_FIR_SCR_CTDCS_SPE_400K
             giADDR_B_FIR_SCR_CTDCS_SPE = ADDR_B_FIR_SCR_CTDCS_SPE_400K
 
             giADDR_HZ1616_ASC816_SEQ_FIR = ADDR_HZ1616_ASC816_SEQ_FIR_400K
@@ -224,34 +224,34 @@ Partial Module modChannel
             giADDR_A_FIR_CTDCS_WAVE_BK = ADDR_A_FIR_CTDCS_WAVE_BK_400K
             giADDR_B_FIR_CTDCS_WAVE_BK = ADDR_B_FIR_CTDCS_WAVE_BK_400K
 
-            giPOC_EQ_EXT_ADDR_FIR = 1052672
-            giPOC_EQ_EXT_ADDR_LAST = 1056767
+            giPOC_EQ_EXT_ADDR_FIR = POC_EQ_EXT_ADDR_FIR_400K
+            giPOC_EQ_EXT_ADDR_LAST = POC_EQ_EXT_ADDR_LAST_400K
 
-            giPOC_SETMODE_ADDR_FIR = 1052672
+            giPOC_SETMODE_ADDR_FIR = POC_SETMODE_ADDR_FIR_400K
             giPOC_SETMODE_ADDR_LAST = POC_SETMODE_ADDR_LAST_400K
 
-            giPOC_ACCOUNT_ADDR_FIR = 1052672
-            giPOC_ACCOUNT_ADDR_LAST = 1056767
+            giPOC_ACCOUNT_ADDR_FIR = POC_ACCOUNT_ADDR_FIR_400K
+            giPOC_ACCOUNT_ADDR_LAST = POC_ACCOUNT_ADDR_LAST_400K
 
-            giX18_QFN32_DATA_ADDR_FIR = 1052672
-            giX18_QFN32_DATA_ADDR_LAST = 1056767
+            giX18_QFN32_DATA_ADDR_FIR = X18_QFN32_DATA_ADDR_FIR_400K
+            giX18_QFN32_DATA_ADDR_LAST = X18_QFN32_DATA_ADDR_LAST_400K
 
-            giADDR_FIR_SP_FIXED_CODE_ADDR = 1052672
-            giADDR_FIR_SP_VAR_CODE_ADDR = 1052672
-            giADDR_LAST_SP_CODE_ADDR = 1052672
+            giADDR_FIR_SP_FIXED_CODE_ADDR = ADDR_FIR_SP_FIXED_CODE_ADDR_400K
+            giADDR_FIR_SP_VAR_CODE_ADDR = ADDR_FIR_SP_VAR_CODE_ADDR_400K
+            giADDR_LAST_SP_CODE_ADDR = ADDR_LAST_SP_CODE_ADDR_400K
 
-            giADDR_FIR_SP_FIXED_STARTEND_ADDR = 1052672
-            giADDR_FIR_VOICE_CHIP_SORT_ADDR = 1052672
-            giADDR_LAST_VOICE_CHIP_SORT_ADDR = 1052672
-            giADDR_FIR_SP_VAR_STARTEND_ADDR = 1052672
-            giADDR_LAST_SP_STARTEND_ADDR = 1052672
+            giADDR_FIR_SP_FIXED_STARTEND_ADDR = ADDR_FIR_SP_FIXED_STARTEND_ADDR_400K
+            giADDR_FIR_VOICE_CHIP_SORT_ADDR = ADDR_FIR_VOICE_CHIP_SORT_ADDR_400K
+            giADDR_LAST_VOICE_CHIP_SORT_ADDR = ADDR_LAST_VOICE_CHIP_SORT_ADDR_400K
+            giADDR_FIR_SP_VAR_STARTEND_ADDR = ADDR_FIR_SP_VAR_STARTEND_ADDR_400K
+            giADDR_LAST_SP_STARTEND_ADDR = ADDR_LAST_SP_STARTEND_ADDR_400K
 
-            giADDR_FIR_SP_FIXED_DAT_ADDR = 1052672
-            giADDR_FIR_SP_VAR_DAT_ADDR = 1052672
-            giADDR_LAST_SP_DAT_W25Q32_ADDR = 1052672
+            giADDR_FIR_SP_FIXED_DAT_ADDR = ADDR_FIR_SP_FIXED_DAT_ADDR_400K
+            giADDR_FIR_SP_VAR_DAT_ADDR = ADDR_FIR_SP_VAR_DAT_ADDR_400K
+            giADDR_LAST_SP_DAT_W25Q32_ADDR = ADDR_LAST_SP_DAT_W25Q32_ADDR_400K
 
             ' 4456447 = &H43FFFF.
-            giADDR_LAST_W25Q16_ADDR = 4456447
+            giADDR_LAST_W25Q16_ADDR = ADDR_LAST_W25Q16_ADDR_400K
 
             ' 语音合成区
             giSPEECH_SYN_ADDR_FIR_01A = 1359872
@@ -600,7 +600,7 @@ Partial Module modChannel
             ' 租用台地址
             giADDR_FIR_RENT_TIME = ADDR_FIR_RENT_TIME_64K
             ' 409599 = 400 * 1024 - 1.
-            giADDR_LAST_RENT_TIME = 409599
+            giADDR_LAST_RENT_TIME = ADDR_LAST_RENT_TIME_64K
             ' *****************************************************************************************************
 
             ' *****************************************************************************************************
@@ -634,10 +634,10 @@ Partial Module modChannel
 
             ' *****************************************************************************************************
             ' 扰码代码存放地方
-            giADDR_FIR_SCR_CTDCS_SPE = 1114112
+            giADDR_FIR_SCR_CTDCS_SPE = ADDR_FIR_SCR_CTDCS_SPE_64K
             '控亚音扰码
             giADDR_LAST_SCR_CTDCS_SPE = ADDR_LAST_SCR_CTDCS_SPE_64K
-            giADDR_A_FIR_SCR_CTDCS_SPE = 1114112
+            giADDR_A_FIR_SCR_CTDCS_SPE = ADDR_A_FIR_SCR_CTDCS_SPE_64K
             giADDR_B_FIR_SCR_CTDCS_SPE = ADDR_B_FIR_SCR_CTDCS_SPE_64K
             ' *****************************************************************************************************
 
@@ -646,8 +646,8 @@ Partial Module modChannel
 
             ' *****************************************************************************************************
             ' 给了1个Block 用于存放控亚音 开机亚音的波形表
-            giADDR_A_FIR_CTDCS_WAVE = 1179648
-            giADDR_B_FIR_CTDCS_WAVE = 1187840
+            giADDR_A_FIR_CTDCS_WAVE = ADDR_A_FIR_CTDCS_WAVE_64K
+            giADDR_B_FIR_CTDCS_WAVE = ADDR_B_FIR_CTDCS_WAVE_64K
             giADDR_A_FIR_CTDCS_WAVE_BK = ADDR_A_FIR_CTDCS_WAVE_BK_64K
             giADDR_B_FIR_CTDCS_WAVE_BK = ADDR_B_FIR_CTDCS_WAVE_BK_64K
 
@@ -678,9 +678,9 @@ Partial Module modChannel
             giADDR_FIR_SP_FIXED_DAT_ADDR = ADDR_FIR_SP_FIXED_DAT_ADDR_64K
             giADDR_FIR_SP_VAR_DAT_ADDR = ADDR_FIR_SP_VAR_DAT_ADDR_64K
             ' 4456447 = &H43FFFF; the W25Q16 end below, 2359295, is &H23FFFF.
-            giADDR_LAST_SP_DAT_W25Q32_ADDR = 4456447
+            giADDR_LAST_SP_DAT_W25Q32_ADDR = ADDR_LAST_SP_DAT_W25Q32_ADDR_64K
 
-            giADDR_LAST_W25Q16_ADDR = 2359295
+            giADDR_LAST_W25Q16_ADDR = ADDR_LAST_W25Q16_ADDR_64K
         End If
 
         ' The function always returns True; no branch reports an unknown chip or model.
