@@ -129,8 +129,8 @@ Read_Power_err:
     End Function
     Public Function Gpib_CtlReset() As Boolean
         Try
-            ' 0 is CODE_DEVICE_INIT, which sends *RST and then waits 1250 ms.
-            Return Gpib_CtlDeviceCommunication(0)
+            ' Sends *RST and then waits 1250 ms.
+            Return Gpib_CtlDeviceCommunication(CODE_DEVICE_INIT)
         Catch ex As Exception
             MessageBox.Show("接收数据出错: " & ex.Message & "  240801_100101")
         End Try
@@ -154,8 +154,7 @@ Read_Power_err:
     End Function
     Public Function Gpib_EntCtlRxStatusEnt() As Boolean
         Try
-            ' 12 is CODE_ENT_RX.
-            Return Gpib_CtlDeviceCommunication(12)
+            Return Gpib_CtlDeviceCommunication(CODE_ENT_RX)
         Catch ex As Exception
             MessageBox.Show("接收数据出错: " & ex.Message & "  240801_100101")
         End Try
@@ -228,8 +227,8 @@ Read_Power_err:
 
         giGpib_TmrReadSort = CODE_SET_RXFRE
         Try
-            ' 5 is CODE_READ_PWR, so the reply lands in gstrRxDev(CODE_READ_PWR, 0).
-            If Not Gpib_CtlDeviceCommunication(5) Then Return False
+            ' The reply lands in gstrRxDev(CODE_READ_PWR, 0).
+            If Not Gpib_CtlDeviceCommunication(CODE_READ_PWR) Then Return False
             ' CDbl raises on an empty or non-numeric reply. The Catch then shows the message box,
             ' and the function still returns True.
             Dim dblPwr As Double = CDbl(gstrRxDev(CODE_READ_PWR, 0))
