@@ -1060,21 +1060,19 @@ Err_:
 
         If gstrMcuSort = "LYCG003" Then
             ' Three fixed 16-byte orders at &HFDB0..&HFDBF map to entries 0, 1 and 2, and any
-            ' other content gives -1. One slot in each order is compared with
-            ' ON_LINE_ADJ_PWR_COM_FAIL_MAX_CNT, so that constant's value decides whether an image
-            ' matches. For other models this combo is left untouched.
+            ' other content gives -1. For other models this combo is left untouched.
             If gbytMcuFlash(&HFDB0) = 10 And gbytMcuFlash(&HFDB1) = 11 And gbytMcuFlash(&HFDB2) = 5 And gbytMcuFlash(&HFDB3) = 4 And _
                gbytMcuFlash(&HFDB4) = 9 And gbytMcuFlash(&HFDB5) = 8 And gbytMcuFlash(&HFDB6) = 6 And gbytMcuFlash(&HFDB7) = 7 And _
-               gbytMcuFlash(&HFDB8) = 13 And gbytMcuFlash(&HFDB9) = ON_LINE_ADJ_PWR_COM_FAIL_MAX_CNT And gbytMcuFlash(&HFDBA) = 2 And gbytMcuFlash(&HFDBB) = 3 And _
+               gbytMcuFlash(&HFDB8) = 13 And gbytMcuFlash(&HFDB9) = 12 And gbytMcuFlash(&HFDBA) = 2 And gbytMcuFlash(&HFDBB) = 3 And _
                gbytMcuFlash(&HFDBC) = 14 And gbytMcuFlash(&HFDBD) = 15 And gbytMcuFlash(&HFDBE) = 1 And gbytMcuFlash(&HFDBF) = 0 Then
                 frmAdj4816.cboAdj4816_EncKeySort.SelectedIndex = 0
             ElseIf gbytMcuFlash(&HFDB0) = 10 And gbytMcuFlash(&HFDB1) = 13 And gbytMcuFlash(&HFDB2) = 5 And gbytMcuFlash(&HFDB3) = 4 And _
-               gbytMcuFlash(&HFDB4) = 11 And gbytMcuFlash(&HFDB5) = 3 And gbytMcuFlash(&HFDB6) = 2 And gbytMcuFlash(&HFDB7) = ON_LINE_ADJ_PWR_COM_FAIL_MAX_CNT And _
+               gbytMcuFlash(&HFDB4) = 11 And gbytMcuFlash(&HFDB5) = 3 And gbytMcuFlash(&HFDB6) = 2 And gbytMcuFlash(&HFDB7) = 12 And _
                gbytMcuFlash(&HFDB8) = 1 And gbytMcuFlash(&HFDB9) = 0 And gbytMcuFlash(&HFDBA) = 14 And gbytMcuFlash(&HFDBB) = 9 And _
                gbytMcuFlash(&HFDBC) = 6 And gbytMcuFlash(&HFDBD) = 7 And gbytMcuFlash(&HFDBE) = 15 And gbytMcuFlash(&HFDBF) = 8 Then
                 frmAdj4816.cboAdj4816_EncKeySort.SelectedIndex = 1
             ElseIf gbytMcuFlash(&HFDB0) = 10 And gbytMcuFlash(&HFDB1) = 13 And gbytMcuFlash(&HFDB2) = 9 And gbytMcuFlash(&HFDB3) = 14 And _
-               gbytMcuFlash(&HFDB4) = 11 And gbytMcuFlash(&HFDB5) = ON_LINE_ADJ_PWR_COM_FAIL_MAX_CNT And gbytMcuFlash(&HFDB6) = 8 And gbytMcuFlash(&HFDB7) = 15 And _
+               gbytMcuFlash(&HFDB4) = 11 And gbytMcuFlash(&HFDB5) = 12 And gbytMcuFlash(&HFDB6) = 8 And gbytMcuFlash(&HFDB7) = 15 And _
                gbytMcuFlash(&HFDB8) = 5 And gbytMcuFlash(&HFDB9) = 2 And gbytMcuFlash(&HFDBA) = 6 And gbytMcuFlash(&HFDBB) = 1 And _
                gbytMcuFlash(&HFDBC) = 4 And gbytMcuFlash(&HFDBD) = 3 And gbytMcuFlash(&HFDBE) = 7 And gbytMcuFlash(&HFDBF) = 0 Then
                 frmAdj4816.cboAdj4816_EncKeySort.SelectedIndex = 2
