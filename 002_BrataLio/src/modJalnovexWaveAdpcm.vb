@@ -206,7 +206,7 @@ modErr:
                                     iArrWavValue = bytOneWaveFileArr(iByteOneWaveSum + 0) + (CInt(bytOneWaveFileArr(iByteOneWaveSum + 1)) << 8)
                                     If iArrWavValue = 0 Then
                                         iSilenceCnt += 1
-                                        If iSilenceCnt > XFS_VOICE_AD_AVERAGE Then
+                                        If iSilenceCnt > 128 Then
                                             iSilenceEndArr = iByteOneWaveSum
                                             Exit Do
                                         End If
@@ -222,7 +222,7 @@ modErr:
                                     iArrWavValue = bytOneWaveFileArr(iByteOneWaveSum + 0) + (CInt(bytOneWaveFileArr(iByteOneWaveSum + 1)) << 8)
                                     If iArrWavValue = 0 Or iArrWavValue = 65535 Then
                                         iSilenceCnt += 1
-                                        If iSilenceCnt > XFS_VOICE_AD_AVERAGE Then
+                                        If iSilenceCnt > 128 Then
                                             iSilenceEndArr = iByteOneWaveSum
                                             Exit Do
                                         End If
