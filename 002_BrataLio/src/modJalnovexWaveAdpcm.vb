@@ -154,7 +154,7 @@ modErr:
             If Count(strArrCh) < 1 And (strEngPinYin = "Eng") Then
                 ModuHbmWaveAdpcm_SetOpStatus("####没有英文的Wave文件名!!!")
             Else
-                iByteOneWaveSum = 44
+                iByteOneWaveSum = WAVE_FILE_HEADER_CNT
                 iArrMax = Count(strArrCh) - 1
                 Dim iVolumeStartArr, iVolumeEndArr As Integer
                 Dim iArrWavValue As Integer
@@ -251,10 +251,10 @@ modErr:
                         iVolumeEndArr = iByteOneWaveSum - 1
 
                         For i = iVolumeStartArr To iVolumeEndArr
-                            bytOneWaveFileBuf(44 + i - iVolumeStartArr) = bytOneWaveFileArr(i)
+                            bytOneWaveFileBuf(WAVE_FILE_HEADER_CNT + i - iVolumeStartArr) = bytOneWaveFileArr(i)
                         Next
 
-                        ReDim Preserve bytOneWaveFileBuf(44 + (iVolumeEndArr - iVolumeStartArr + 1) - 1)
+                        ReDim Preserve bytOneWaveFileBuf(WAVE_FILE_HEADER_CNT + (iVolumeEndArr - iVolumeStartArr + 1) - 1)
                         '把文件字节数改写入,文件总字节数-44
                         Dim iHead As Integer
                         iHead = iVolumeEndArr - iVolumeStartArr + 1
@@ -816,7 +816,7 @@ modErr:
                         My.Computer.FileSystem.DeleteFile(strFilePathOut)
                     End If
 
-                    ModuHbmWaveAdpcm_WaveByteToAdpcmEncodeInBuf(44, Count(bytBuf1) - 44, bytBuf1)
+                    ModuHbmWaveAdpcm_WaveByteToAdpcmEncodeInBuf(WAVE_FILE_HEADER_CNT, Count(bytBuf1) - WAVE_FILE_HEADER_CNT, bytBuf1)
                     iLineCnt = 0
                     iArrMax = giHbmAdpcm_EncodeInBufCnt - 1
                     ' Output starts at index 1, so the first converted sample is not written. The
@@ -1395,7 +1395,7 @@ modErr:
                 End If
             End If
 
-            ModuHbmWaveAdpcm_WaveByteToAdpcmEncodeInBuf(44, Count(bytBuf1) - 44, bytBuf1)
+            ModuHbmWaveAdpcm_WaveByteToAdpcmEncodeInBuf(WAVE_FILE_HEADER_CNT, Count(bytBuf1) - WAVE_FILE_HEADER_CNT, bytBuf1)
 
             giHbmAdpcm_EncodeOutBufCnt = ModuHbmWaveAdpcm_Encode(giHbmAdpcm_EncodeInBufCnt)
             If bFrOutAdpcmTxt = True Then
@@ -1612,7 +1612,7 @@ modErr:
 
         gi01AAdpcm_EncodeOutBufCnt = 0
         bytWave = My.Computer.FileSystem.ReadAllBytes(strWavPath)
-        ModuHbmWaveAdpcm_WaveByteToAdpcmEncodeInBuf(44, Count(bytWave) - 44, bytWave)
+        ModuHbmWaveAdpcm_WaveByteToAdpcmEncodeInBuf(WAVE_FILE_HEADER_CNT, Count(bytWave) - WAVE_FILE_HEADER_CNT, bytWave)
         iAdpcmCnt = ModuHbmWaveAdpcm_Encode(giHbmAdpcm_EncodeInBufCnt)
 
         If bLenHead = True Then iHead = 3 Else iHead = 0
