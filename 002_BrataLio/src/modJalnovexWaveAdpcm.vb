@@ -256,20 +256,20 @@ modErr:
 
                         ReDim Preserve bytOneWaveFileBuf(WAVE_FILE_HEADER_CNT + (iVolumeEndArr - iVolumeStartArr + 1) - 1)
                         '把文件字节数改写入,文件总字节数-44
-                        Dim iHead As Integer
-                        iHead = iVolumeEndArr - iVolumeStartArr + 1
+                        Dim iDatLen As Integer
+                        iDatLen = iVolumeEndArr - iVolumeStartArr + 1
 
                         ' The standard 44-byte WAV header is patched: bytes 40..43 get the data
                         ' size and bytes 4..7 get the data size + 36.
-                        bytOneWaveFileBuf(40) = (iHead) And 255
-                        bytOneWaveFileBuf(41) = (iHead >> 8) And 255
-                        bytOneWaveFileBuf(42) = (iHead >> 16) And 255
-                        bytOneWaveFileBuf(43) = (iHead >> 24) And 255
+                        bytOneWaveFileBuf(40) = (iDatLen) And 255
+                        bytOneWaveFileBuf(41) = (iDatLen >> 8) And 255
+                        bytOneWaveFileBuf(42) = (iDatLen >> 16) And 255
+                        bytOneWaveFileBuf(43) = (iDatLen >> 24) And 255
 
-                        bytOneWaveFileBuf(4) = (iHead + 36) And 255
-                        bytOneWaveFileBuf(5) = ((iHead + 36) >> 8) And 255
-                        bytOneWaveFileBuf(6) = ((iHead + 36) >> 16) And 255
-                        bytOneWaveFileBuf(7) = ((iHead + 36) >> 24) And 255
+                        bytOneWaveFileBuf(4) = (iDatLen + 36) And 255
+                        bytOneWaveFileBuf(5) = ((iDatLen + 36) >> 8) And 255
+                        bytOneWaveFileBuf(6) = ((iDatLen + 36) >> 16) And 255
+                        bytOneWaveFileBuf(7) = ((iDatLen + 36) >> 24) And 255
 
                         ModuHbmWaveAdpcm_SetOpStatus(Trim(strFileName) & ".wav")
                         Dim strWaveFilePathName1 As String
