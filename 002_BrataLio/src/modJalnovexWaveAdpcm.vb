@@ -1075,7 +1075,7 @@ modErr:
                 Return (False)
             End If
 
-            ' This undoes step 949 in reverse order: XOR with key3, with j Mod 256 and with key2,
+            ' This undoes the encoding in reverse order: XOR with key3, with j Mod 256 and with key2,
             ' then subtract key1 modulo 256. Adding 256 before subtracting keeps the value from
             ' going negative. Example: a stored 5 with a key1 byte of 10 gives (5 + 256 - 10) Mod
             ' 256 = 251.
