@@ -218,7 +218,7 @@ Module modAnChNameOp
 
         ReDim Preserve arrbytDet(AN_NAME_CHAR_DAT_SIZE - 1)
         If iDetBytLen < AN_NAME_CHAR_DAT_SIZE Then
-            For iIndex = iDetBytLen To 48 - 1
+            For iIndex = iDetBytLen To AN_NAME_CHAR_DAT_SIZE - 1
                 arrbytDet(iIndex) = &HFF
             Next iIndex
         End If
@@ -255,7 +255,7 @@ Module modAnChNameOp
 
         ReDim Preserve arrbytDet(AN_NAME_CHAR_DAT_SIZE - 1)
         If iDetBytLen < AN_NAME_CHAR_DAT_SIZE Then
-            For iCnt = iDetBytLen To 48 - 1
+            For iCnt = iDetBytLen To AN_NAME_CHAR_DAT_SIZE - 1
                 arrbytDet(iCnt) = &HFF
             Next iCnt
         End If
