@@ -76,8 +76,8 @@ Module modAnChNameOp
             AnChNameOp_AnChipFile_Init()
         Else
             arrbytAnChNameOp_FileBuf = My.Computer.FileSystem.ReadAllBytes(strFilePath)
-            iFileLen = CType(arrbytAnChNameOp_FileBuf.Count, Integer)
-            If (CType(iFileLen, Integer) Mod (KB_SIZE)) <> 0 Then
+            iFileLen = arrbytAnChNameOp_FileBuf.Count
+            If (iFileLen Mod (KB_SIZE)) <> 0 Then
                 AnChNameOp_AnChipFile_Init()
             Else
                 AnChNameOp_AnChipFile_Dec()
@@ -164,7 +164,7 @@ Module modAnChNameOp
         Next iFileLen
         lngZzk = &H123456L
         For iFileLen = KB_SIZE To arrbytAnChNameOp_FileBuf.Count - 1
-            lngZzk += CType(arrbytAnChNameOp_FileBuf(iFileLen), Long)
+            lngZzk += arrbytAnChNameOp_FileBuf(iFileLen)
         Next iFileLen
         lngZzk = lngZzk Mod (&H100000000L)
         arrbytAnChNameOp_FileBuf(KB_SIZE - 1) = CType(((lngZzk \ 16777216) Mod 256) And &HFF, Byte)
@@ -210,10 +210,10 @@ Module modAnChNameOp
         Dim iDetBytLen As Integer
         Dim arrbytDet() As Byte
         arrbytDet = UnicodeEncoding.Unicode.GetBytes(strCharStr)
-        iDetBytLen = CType(arrbytDet.Count, Integer)
+        iDetBytLen = arrbytDet.Count
         If iDetBytLen > AN_NAME_CHAR_DAT_SIZE Then
             arrbytDet = UnicodeEncoding.Unicode.GetBytes("Hello")
-            iDetBytLen = CType(arrbytDet.Count, Integer)
+            iDetBytLen = arrbytDet.Count
         End If
 
         ReDim Preserve arrbytDet(AN_NAME_CHAR_DAT_SIZE - 1)
@@ -247,10 +247,10 @@ Module modAnChNameOp
         Dim iDetBytLen As Integer
         Dim arrbytDet() As Byte
         arrbytDet = UnicodeEncoding.Unicode.GetBytes(strCharStr)
-        iDetBytLen = CType(arrbytDet.Count, Integer)
+        iDetBytLen = arrbytDet.Count
         If iDetBytLen > AN_NAME_CHAR_DAT_SIZE Then
             arrbytDet = UnicodeEncoding.Unicode.GetBytes("Hello")
-            iDetBytLen = CType(arrbytDet.Count, Integer)
+            iDetBytLen = arrbytDet.Count
         End If
 
         ReDim Preserve arrbytDet(AN_NAME_CHAR_DAT_SIZE - 1)
@@ -307,7 +307,7 @@ Module modAnChNameOp
 
 
         AnChNameOp_CharStr_SaveToBuf(strCharStr)
-        If CType(arrbytAnChNameOp_FileBuf.Count, Integer) < giAnChNameOp_AnDatAddrArr + AN_NAME_ONE_FILE_SIZE_MAX - 1 Then
+        If arrbytAnChNameOp_FileBuf.Count < giAnChNameOp_AnDatAddrArr + AN_NAME_ONE_FILE_SIZE_MAX - 1 Then
             ReDim Preserve arrbytAnChNameOp_FileBuf(arrbytAnChNameOp_FileBuf.Count - 1 + AN_NAME_ONE_FILE_SIZE_MAX)
         End If
 
@@ -480,7 +480,7 @@ Module modAnChNameOp
                 strTempSeq = "    " & "1: 可变语音数据的个数: " & giAnChNameOp_FlashBuf_VarAnCodeCnt & "  "
                 ModuHbmWaveAdpcm_SetOpStatus(strTempSeq)
 
-                strTempChNameEn = "    " & "2: 可变语音数据末地址为: " & "0xFFFFF" & "  " & "起始地址: " & Hex(giAnChNameOp_FlashBuf_VarAnDatAddr) & "     已用时间:" & CType((((CType(&HFFFFF, Integer) - giAnChNameOp_FlashBuf_VarAnDatAddr) / 5) / 1024), String) & "秒)"
+                strTempChNameEn = "    " & "2: 可变语音数据末地址为: " & "0xFFFFF" & "  " & "起始地址: " & Hex(giAnChNameOp_FlashBuf_VarAnDatAddr) & "     已用时间:" & CType((((&HFFFFF - giAnChNameOp_FlashBuf_VarAnDatAddr) / 5) / 1024), String) & "秒)"
                 ModuHbmWaveAdpcm_SetOpStatus(strTempChNameEn)
 
                 If gstrShowHbmMcu_AnChipStatus = "ShowHbmMcu_AnChipStatus" Then
