@@ -1769,7 +1769,7 @@ ErrorHandler: '  自定义错误处理程序。
         Dim iAdd As Integer = (5 * 16) + 10
         For iCnt = 1 To 53
 
-            iAdd += CType(arrgbytBatAdParaSort(iSort, iCnt), Integer)
+            iAdd += arrgbytBatAdParaSort(iSort, iCnt)
         Next
         arrgbytBatAdParaSort(iSort, 0) = CType((iAdd Mod &H100), Byte)
         Return True
@@ -2086,7 +2086,7 @@ Err_:
         ElseIf iUd >= 256 And iUd <= 511 Then
             ' 256 maps to 0 and 511 to 255, so one argument carries either a step command or an
             ' absolute value.
-            i = CType(iUd - 256, Integer)
+            i = iUd - 256
         End If
         ' The label is set before the send, so it shows the requested value even when the exchange
         ' fails.

@@ -121,15 +121,15 @@ HexToBin_FetchParaCfg_Error:
             '版本日期: byte[4]高半字节加20为年, 低半字节为月, byte[5]去掉bit5为日
             arrgbytDeltaHwVer(4) = arrgbytHexToBin_BinFileBuf(5114)
             arrgbytDeltaHwVer(5) = arrgbytHexToBin_BinFileBuf(5115)
-            strVerDescribe = CType((arrgbytDeltaHwVer(4) \ 16 + &H14).ToString.PadLeft(2, "0"c), String)
-            strVerDescribe = strVerDescribe + CType(CByte(arrgbytDeltaHwVer(4) And &HF).ToString.PadLeft(2, "0"c), String)
-            strVerDescribe = strVerDescribe + CType(CByte(arrgbytDeltaHwVer(5) And &HDF).ToString.PadLeft(2, "0"c), String)
+            strVerDescribe = (arrgbytDeltaHwVer(4) \ 16 + &H14).ToString.PadLeft(2, "0"c)
+            strVerDescribe = strVerDescribe + CByte(arrgbytDeltaHwVer(4) And &HF).ToString.PadLeft(2, "0"c)
+            strVerDescribe = strVerDescribe + CByte(arrgbytDeltaHwVer(5) And &HDF).ToString.PadLeft(2, "0"c)
 
             arrgbytHwVerDescribeStr(6) = arrgbytHexToBin_BinFileBuf(131066)
             arrgbytHwVerDescribeStr(7) = arrgbytHexToBin_BinFileBuf(131067)
-            str_BinFileVer = CType(((arrgbytHwVerDescribeStr(6) \ 16) + &H14).ToString.PadLeft(2, "0"c), String)
-            str_BinFileVer = str_BinFileVer + CType(CByte(arrgbytHwVerDescribeStr(6) And &HF).ToString.PadLeft(2, "0"c), String)
-            str_BinFileVer = str_BinFileVer + CType(CByte(arrgbytHwVerDescribeStr(7) And &HDF).ToString.PadLeft(2, "0"c), String)
+            str_BinFileVer = ((arrgbytHwVerDescribeStr(6) \ 16) + &H14).ToString.PadLeft(2, "0"c)
+            str_BinFileVer = str_BinFileVer + CByte(arrgbytHwVerDescribeStr(6) And &HF).ToString.PadLeft(2, "0"c)
+            str_BinFileVer = str_BinFileVer + CByte(arrgbytHwVerDescribeStr(7) And &HDF).ToString.PadLeft(2, "0"c)
 
             Dim strIAP_CompileTime As String, strAPP_CompileTime As String
             Dim strIAP_UidStr As String
