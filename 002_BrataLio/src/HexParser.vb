@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Small text and byte helpers that frmTblDatOp and its voice pack builder (VoicePackBuilder) call
 ''' under these names. TableDataOperations.vb, the other copy of that builder, calls the same jobs
-''' ByteCodec.ToHexByteList, ToHexByte, GetFolderCode, ListFiles, ReadFileBytes and ToTimeStamp.
+''' under the same names on ByteCodec.
 ''' </summary>
 Partial Module HexParser
 
@@ -21,7 +21,7 @@ Partial Module HexParser
     ''' characters with its ", ", so Mid(text &amp; ", ", 1, n * 6) keeps the n low bytes: 13 gives
     ''' "0x0D, 0x00, 0x00, 0x00".
     ''' </summary>
-    Public Function _BDC(ByVal iValue As Integer) As String
+    Public Function ToHexByteList(ByVal iValue As Integer) As String
         Dim arrbytDat() As Byte = BitConverter.GetBytes(iValue)
         Dim strOut As String = ""
         Dim i As Integer
@@ -36,7 +36,7 @@ Partial Module HexParser
     ''' <summary>
     ''' One byte as "0xHH": 3 gives "0x03".
     ''' </summary>
-    Public Function _BDD(ByVal iValue As Integer) As String
+    Public Function ToHexByte(ByVal iValue As Integer) As String
         Return "0x" & HexFormat(CByte(iValue And &HFF))
     End Function
 
@@ -45,7 +45,7 @@ Partial Module HexParser
     ''' its first four hex digits are the pack's two id bytes and its first 11 characters name
     ''' the output file, as in ModuHbmWaveAdpcm_ConvAdpcmToLib. A trailing "\" is ignored.
     ''' </summary>
-    Public Function _BE0(ByVal strDir As String) As String
+    Public Function GetFolderCode(ByVal strDir As String) As String
         Dim strPath As String = Replace(strDir, "/", "\").TrimEnd("\"c)
 
         Return Mid(strPath, InStrRev(strPath, "\") + 1)
@@ -55,7 +55,7 @@ Partial Module HexParser
     ''' The names (without folder) of the files in strDir whose extension is strExt (with the dot),
     ''' in name order, in strFiles; returns their count.
     ''' </summary>
-    Public Function _BE2(ByVal strDir As String, ByVal strExt As String, ByRef strFiles() As String) As Integer
+    Public Function ListFiles(ByVal strDir As String, ByVal strExt As String, ByRef strFiles() As String) As Integer
         Dim lstFiles As New List(Of String)
         Dim strName As String
 
@@ -76,7 +76,7 @@ Partial Module HexParser
     ''' reads them: up to 16 a line, the hex digits of cell j at column 3 + 6 * j, and the first
     ''' blank cell ends the line.
     ''' </summary>
-    Public Function _BE3(ByVal strFilePath As String, ByRef arrbytDat() As Byte) As Integer
+    Public Function ReadFileBytes(ByVal strFilePath As String, ByRef arrbytDat() As Byte) As Integer
         Dim lstDat As New List(Of Byte)
         Dim strArr() As String
         Dim strLine As String
@@ -101,7 +101,7 @@ Partial Module HexParser
     ''' <summary>
     ''' dtTime as Unix seconds (UTC), the form the program keeps time stamps in (see DmrPsdCrypto).
     ''' </summary>
-    Public Function _BE4(ByVal dtTime As Date) As Integer
+    Public Function ToTimeStamp(ByVal dtTime As Date) As Integer
         Return CInt((dtTime.ToUniversalTime() - New DateTime(1970, 1, 1, 0, 0, 0, DateTimeKind.Utc)).TotalSeconds)
     End Function
 

@@ -130,9 +130,9 @@ ErrGo:
         str2 = ""
         str2 = "            /*索引*/" & vbCrLf
         str2 = str2 & "              /*组数 (数据为8位的)*/" & vbCrLf
-        str2 = str2 & "                   " & HexParser._BDC(nBlockTot) & ",          //  0 -   3: 组数" & vbCrLf
+        str2 = str2 & "                   " & HexParser.ToHexByteList(nBlockTot) & ",          //  0 -   3: 组数" & vbCrLf
         str2 = str2 & "              /*相关参数*/" & vbCrLf
-        str2 = str2 & "                   " & HexParser._BDD(nNum_2) & ",                            //  4 -   4: 组占用的字节数, 如:0x03: 表示占用3个字节" & vbCrLf
+        str2 = str2 & "                   " & HexParser.ToHexByte(nNum_2) & ",                            //  4 -   4: 组占用的字节数, 如:0x03: 表示占用3个字节" & vbCrLf
         str2 = str2 & "              /*起始 (数据为8位的)*/" & vbCrLf
         If nNum_2 = 1 Then
             strSpace = "                           "
@@ -159,7 +159,7 @@ ErrGo:
             End If
             ' Keeps nNum_2 * 6 characters. strSpace is 6 shorter for each extra byte, so every row
             ' is 33 characters wide before the // column.
-            str2 = str2 & "                   " & Mid(HexParser._BDC(nBack) & ", ", 1, nNum_2 * 6) & strSpace & "//第" & str2D & "组" & vbCrLf
+            str2 = str2 & "                   " & Mid(HexParser.ToHexByteList(nBack) & ", ", 1, nNum_2 * 6) & strSpace & "//第" & str2D & "组" & vbCrLf
             nBack = nBack + nBlockUnitNum(n)
         Next
 
@@ -232,7 +232,7 @@ ErrGo:
         '分配空间, 注意: 分配过小空间会导致写入部分数据直接崩溃, 因为只有回调函数被调用时才是写入.
         '200715_003156
         ReDim bBuf(0 To 32768 - 1)
-        strH = HexParser._BE0(strDir)
+        strH = HexParser.GetFolderCode(strDir)
         bBuf(0) = Val("&H" & Mid(strH, 1, 2))   '主标识
         bBuf(1) = Val("&H" & Mid(strH, 3, 2))   '次标识
 
@@ -242,7 +242,7 @@ ErrGo:
         bBuf(3) = nChipFlag
 
         '写入时间
-        arBlock = BitConverter.GetBytes(HexParser._BE4(Date.Now))
+        arBlock = BitConverter.GetBytes(HexParser.ToTimeStamp(Date.Now))
         Array.Copy(arBlock, 0, bBuf, 12, arBlock.Count)
 
         strTime = Format(Date.Now, "yyyy-MM-dd--HH-mm-ss")
@@ -261,7 +261,7 @@ ErrGo:
                 strExt = ".g726"
         End Select
         Dim strFiles() As String = Nothing
-        Dim nCount As Integer = HexParser._BE2(strSrcDir, strExt, strFiles)
+        Dim nCount As Integer = HexParser.ListFiles(strSrcDir, strExt, strFiles)
 
         If nCount = 0 Then
             AppendStatus("出错: 目录下没有找到 " & strExt & " 文件! 请按当前压缩算法准备对应数据源!")
@@ -317,7 +317,7 @@ ErrGo:
                         End If
 
                     Else
-                        nSize = HexParser._BE3(Path.Combine(strDir, strDir2), arTemp)
+                        nSize = HexParser.ReadFileBytes(Path.Combine(strDir, strDir2), arTemp)
                     End If
                 Else
                     nSize = 1
