@@ -39,7 +39,7 @@ ErrGo:
         Dim str1 As String, str2 As String
         Dim nBlockTot, nBlockUnitNum() As Integer
         Dim nBlockIndex, nPosAmended, nNum_2, nNum_3, nSpaceNum, nBack As Integer
-        Dim str2D As String, strD As Integer
+        Dim str2D As String, nUnitNum As Integer
         Dim strSpace As String
         Dim n As Integer
         Dim nPos As Integer
@@ -90,7 +90,7 @@ ErrGo:
         ReDim nBlockUnitNum(0 To frmTblDatOp.txtTblDatOp_2.Lines.Length - 1)
         nBlockIndex = 0
         nPosAmended = -1
-        strD = 0
+        nUnitNum = 0
         For Each str1 In frmTblDatOp.txtTblDatOp_2.Lines
             nNum_3 = str1.Split(","c).Length
             nSpaceNum = CountLeadingSpaces(str1)  ' 获取左边空格数
@@ -98,18 +98,18 @@ ErrGo:
             ' closes the running group and opens a new one, and any other indent adds to the
             ' running group. Indents 4 (3 items), 8 (2 items), 4 (3 items) give groups of 5 and 3.
             If (nPosAmended <> -1 AndAlso nSpaceNum = nPosAmended) Then
-                nBlockUnitNum(nBlockIndex) = strD
+                nBlockUnitNum(nBlockIndex) = nUnitNum
                 nBlockIndex = nBlockIndex + 1
-                strD = nNum_3
+                nUnitNum = nNum_3
             Else
-                strD = strD + nNum_3
+                nUnitNum = nUnitNum + nNum_3
             End If
             If (nPosAmended = -1) Then
                 nPosAmended = nSpaceNum
             End If
         Next
-        If (strD > 0) Then    '200714_231334
-            nBlockUnitNum(nBlockIndex) = strD
+        If (nUnitNum > 0) Then    '200714_231334
+            nBlockUnitNum(nBlockIndex) = nUnitNum
             nBlockIndex = nBlockIndex + 1
         End If
         If nBlockIndex >= 1 Then    '200714_231320
