@@ -4,8 +4,7 @@ Imports System.Text
 Module BoolHelpers
 
     Public Function AlwaysTrue() As Boolean
-        Dim b As Boolean = True
-        Return b
+        Return True
     End Function
 
 End Module
