@@ -37,7 +37,7 @@ Partial Public Class frmAutoTest
                 ' lint_F is reused as the row counter only after the byte loop has finished with
                 ' it as an address. The rows are processed after the bytes are set, so each call
                 ' for rows 0–69 runs against the new flash contents.
-                For lint_F = 0 To 69
+                For lint_F = 0 To AUTO_TEST_ITEM_TOTAL - 1
                     AutoTest_SaveConvOpt_SqlFreSelStatus(lint_F)
                 Next
             Case 2
@@ -49,12 +49,12 @@ Partial Public Class frmAutoTest
                     gbytMcuFlash(lint_J) = &H0
                 Next
                 ' Same as tag 1 but clears the nine bytes to &H00 before the per-row calls.
-                For lint_F = 0 To 69
+                For lint_F = 0 To AUTO_TEST_ITEM_TOTAL - 1
                     AutoTest_SaveConvOpt_SqlFreSelStatus(lint_F)
                 Next
             Case 3
                 Dim lint_J As Integer
-                For lint_J = 0 To 69
+                For lint_J = 0 To AUTO_TEST_ITEM_TOTAL - 1
                     ' Unchecking raises CheckedChanged only for boxes that were checked. Where
                     ' that event is handled, each such row is saved on its own, and boxes already
                     ' clear are left untouched.
@@ -62,14 +62,14 @@ Partial Public Class frmAutoTest
                 Next
             Case 4
                 Dim lint_J As Integer
-                For lint_J = 0 To 69
+                For lint_J = 0 To AUTO_TEST_ITEM_TOTAL - 1
                     ' Power boxes are indexed in blocks of 100: rows 0–69, 100–169 and 200–269.
                     ' Tag 4 clears the second block.
                     gchkAutoTest_Power(100 + lint_J).Checked = False
                 Next
             Case 5
                 Dim lint_J As Integer
-                For lint_J = 0 To 69
+                For lint_J = 0 To AUTO_TEST_ITEM_TOTAL - 1
                     ' Tag 5 clears the third block, indices 200–269.
                     gchkAutoTest_Power(200 + lint_J).Checked = False
                 Next
@@ -242,7 +242,7 @@ Partial Public Class frmAutoTest
                 ' value, then copies its text to every row of its block.
                 If CInt(CType(sender, ComboBox).Tag) = 270 Or CInt(CType(sender, ComboBox).Tag) = 271 Or CInt(CType(sender, ComboBox).Tag) = 272 Then
                     lint_ItemIndex = CInt(CType(sender, ComboBox).Tag)
-                    For lint_J = 0 To 69
+                    For lint_J = 0 To AUTO_TEST_ITEM_TOTAL - 1
                         ' Writing Text here raises TextChanged on each row combo whose text
                         ' actually changes. Those rows carry tags 0–269, so this handler runs
                         ' again for each of them and saves each row on its own; it never loops
@@ -311,7 +311,7 @@ Partial Public Class frmAutoTest
                 AutoTest_OptConvSave_PwrRangeMax(CInt(CType(sender, ComboBox).Tag))
                 If CInt(CType(sender, ComboBox).Tag) = 270 Or CInt(CType(sender, ComboBox).Tag) = 271 Or CInt(CType(sender, ComboBox).Tag) = 272 Then
                     lint_ItemIndex = CInt(CType(sender, ComboBox).Tag)
-                    For lint_J = 0 To 69
+                    For lint_J = 0 To AUTO_TEST_ITEM_TOTAL - 1
                         ' Same fan-out as the Min handler. Each Max row combo whose text changes
                         ' raises its own TextChanged and is saved through the 0–269 path of this
                         ' handler.

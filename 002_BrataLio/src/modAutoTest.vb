@@ -794,7 +794,7 @@ ErrHandler:
 
         Dim iItemArr_Begin As Integer = 0
         ' 70 items (0..69), matching the grid columns and the squelch checkbox array.
-        Dim iItemArr_End As Integer = 1 * (69 + 1) - 1 '1倍的数组.增加调节速度
+        Dim iItemArr_End As Integer = 1 * AUTO_TEST_ITEM_TOTAL - 1 '1倍的数组.增加调节速度
         Dim bGpibCmdStatus As Boolean
         For iItemSort = iItemSort_Begin To iItemSort_End
             ' Checked before each band and each item, so a stop takes effect between measurements,
