@@ -478,9 +478,6 @@ Module modDatVisual
                             If DatVisual_FetchPrevAssignRxDat(bytBufPrev, iTempBufEndOne - 1 - 0) = &H1D _
                             AndAlso DatVisual_FetchPrevAssignRxDat(bytBufPrev, iTempBufEndOne - 1 - 1) = &H1A _
                             AndAlso DatVisual_FetchPrevAssignRxDat(bytBufPrev, iTempBufEndOne - 1 - 2) = &H17 Then
-                                Dim iTempBufEndThree As Integer = DatVisual_FetchPrevAssignRxDat(bytBufPrev, iTempBufEndOne - 1 - 3)
-                                Dim iTempBufEndFour As Integer = DatVisual_FetchPrevAssignRxDat(bytBufPrev, iTempBufEndOne - 1 - 4)
-                                Dim iTempBufEndFive As Integer = DatVisual_FetchPrevAssignRxDat(bytBufPrev, iTempBufEndOne - 1 - 5)
                                 Dim iTempBufTime0 As Integer = DatVisual_FetchPrevAssignRxDat(bytBufPrev, iTempBufEndOne - 1 - 6)
                                 Dim iTempBufTime1 As Integer = DatVisual_FetchPrevAssignRxDat(bytBufPrev, iTempBufEndOne - 1 - 7)
                                 Dim iTempBufTime2 As Integer = DatVisual_FetchPrevAssignRxDat(bytBufPrev, iTempBufEndOne - 1 - 8)
