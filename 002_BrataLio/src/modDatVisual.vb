@@ -6,8 +6,7 @@ Imports BrataLio.modSoftFace
 Module modDatVisual
     
     ''' <summary>
-    ''' These are byte offsets within a frame, counted from its first byte. The receive loop uses
-    ''' the literals 6, 7 and 11, matching SORT, TIME and DAT.
+    ''' These are byte offsets within a frame, counted from its first byte.
     ''' </summary>
     Public Const DAT_VISUAL_CRC_CHK_ARR As Integer = 3
     Public Const DAT_VISUAL_ADD_CHK_ARR As Integer = 4
@@ -478,8 +477,8 @@ Module modDatVisual
                             If DatVisual_FetchPrevAssignRxDat(bytBufPrev, iTempBufEndOne - 1 - 0) = &H1D _
                             AndAlso DatVisual_FetchPrevAssignRxDat(bytBufPrev, iTempBufEndOne - 1 - 1) = &H1A _
                             AndAlso DatVisual_FetchPrevAssignRxDat(bytBufPrev, iTempBufEndOne - 1 - 2) = &H17 Then
-                                Dim iTempBufTime0 As Integer = DatVisual_FetchPrevAssignRxDat(bytBufPrev, iTempBufEndOne - 1 - 6)
-                                Dim iTempBufTime1 As Integer = DatVisual_FetchPrevAssignRxDat(bytBufPrev, iTempBufEndOne - 1 - 7)
+                                Dim iTempBufTime0 As Integer = DatVisual_FetchPrevAssignRxDat(bytBufPrev, iTempBufEndOne - 1 - DAT_VISUAL_SORT_ARR)
+                                Dim iTempBufTime1 As Integer = DatVisual_FetchPrevAssignRxDat(bytBufPrev, iTempBufEndOne - 1 - DAT_VISUAL_TIME_ARR)
                                 Dim iTempBufTime2 As Integer = DatVisual_FetchPrevAssignRxDat(bytBufPrev, iTempBufEndOne - 1 - 8)
                                 Dim iTempBufTime3 As Integer = DatVisual_FetchPrevAssignRxDat(bytBufPrev, iTempBufEndOne - 1 - 9)
 
@@ -494,7 +493,7 @@ Module modDatVisual
                                 ' below is the ring index of frame byte 11, where the payload
                                 ' starts.
                                 Dim iTempBufDatCnt As Integer = DatVisual_FetchPrevAssignBufArr(bytBufPrev, iTempBufEndOne - 1)
-                                Dim iTempBufArr As Integer = DatVisual_FetchPrevAssignBufArr(bytBufPrev, iTempBufEndOne - 1 - 11)
+                                Dim iTempBufArr As Integer = DatVisual_FetchPrevAssignBufArr(bytBufPrev, iTempBufEndOne - 1 - DAT_VISUAL_DAT_ARR)
                                 ' The timer and the hint count are rearmed on every frame that
                                 ' passes the checks, whatever its kind.
                                 frmDatVisual.tmrDatVisual_0.Enabled = True
