@@ -473,27 +473,27 @@ Module modDatVisual
                 If arrgbytDatVisual_RxDatBuf(bytBufPrev) = &HC Then
                     If DatVisual_FetchPrevAssignRxDat(bytBufPrev, 1) = &HB Then
                         If DatVisual_FetchPrevAssignRxDat(bytBufPrev, 2) = &H15 Then
-                            Dim iTempBufEndOne = DatVisual_FetchPrevAssignRxDat(bytBufPrev, 3)
-                            If DatVisual_FetchPrevAssignRxDat(bytBufPrev, iTempBufEndOne - 1 - 0) = &H1D _
-                            AndAlso DatVisual_FetchPrevAssignRxDat(bytBufPrev, iTempBufEndOne - 1 - 1) = &H1A _
-                            AndAlso DatVisual_FetchPrevAssignRxDat(bytBufPrev, iTempBufEndOne - 1 - 2) = &H17 Then
-                                Dim iTempBufTime0 As Integer = DatVisual_FetchPrevAssignRxDat(bytBufPrev, iTempBufEndOne - 1 - DAT_VISUAL_SORT_ARR)
-                                Dim iTempBufTime1 As Integer = DatVisual_FetchPrevAssignRxDat(bytBufPrev, iTempBufEndOne - 1 - DAT_VISUAL_TIME_ARR)
-                                Dim iTempBufTime2 As Integer = DatVisual_FetchPrevAssignRxDat(bytBufPrev, iTempBufEndOne - 1 - 8)
-                                Dim iTempBufTime3 As Integer = DatVisual_FetchPrevAssignRxDat(bytBufPrev, iTempBufEndOne - 1 - 9)
+                            Dim iTempBufLen = DatVisual_FetchPrevAssignRxDat(bytBufPrev, 3)
+                            If DatVisual_FetchPrevAssignRxDat(bytBufPrev, iTempBufLen - 1 - 0) = &H1D _
+                            AndAlso DatVisual_FetchPrevAssignRxDat(bytBufPrev, iTempBufLen - 1 - 1) = &H1A _
+                            AndAlso DatVisual_FetchPrevAssignRxDat(bytBufPrev, iTempBufLen - 1 - 2) = &H17 Then
+                                Dim iTempBufSort As Integer = DatVisual_FetchPrevAssignRxDat(bytBufPrev, iTempBufLen - 1 - DAT_VISUAL_SORT_ARR)
+                                Dim iTempBufTime1 As Integer = DatVisual_FetchPrevAssignRxDat(bytBufPrev, iTempBufLen - 1 - DAT_VISUAL_TIME_ARR)
+                                Dim iTempBufTime2 As Integer = DatVisual_FetchPrevAssignRxDat(bytBufPrev, iTempBufLen - 1 - 8)
+                                Dim iTempBufTime3 As Integer = DatVisual_FetchPrevAssignRxDat(bytBufPrev, iTempBufLen - 1 - 9)
 
                                 ' Frame bytes 7 to 10 form a little-endian 32-bit time, with byte
                                 ' 7 lowest. For example, 10 27 00 00 gives 0x2710 = 10000.
-                                giSeqDatNowRxTime = (DatVisual_FetchPrevAssignRxDat(bytBufPrev, iTempBufEndOne - 1 - 10) << 24) + _
+                                giSeqDatNowRxTime = (DatVisual_FetchPrevAssignRxDat(bytBufPrev, iTempBufLen - 1 - 10) << 24) + _
                                                 (iTempBufTime3 << 16) + _
                                                 (iTempBufTime2 << 8) + _
                                                 iTempBufTime1
 
-                                ' This is the ring index of frame byte 0, not a count. iTempBufArr
+                                ' This is the ring index of frame byte 0. iTempBufArr
                                 ' below is the ring index of frame byte 11, where the payload
                                 ' starts.
-                                Dim iTempBufDatCnt As Integer = DatVisual_FetchPrevAssignBufArr(bytBufPrev, iTempBufEndOne - 1)
-                                Dim iTempBufArr As Integer = DatVisual_FetchPrevAssignBufArr(bytBufPrev, iTempBufEndOne - 1 - DAT_VISUAL_DAT_ARR)
+                                Dim iTempBufFrameArr As Integer = DatVisual_FetchPrevAssignBufArr(bytBufPrev, iTempBufLen - 1)
+                                Dim iTempBufArr As Integer = DatVisual_FetchPrevAssignBufArr(bytBufPrev, iTempBufLen - 1 - DAT_VISUAL_DAT_ARR)
                                 ' The timer and the hint count are rearmed on every frame that
                                 ' passes the checks, whatever its kind.
                                 frmDatVisual.tmrDatVisual_0.Enabled = True
@@ -502,15 +502,15 @@ Module modDatVisual
                                 ' from frame byte 0 are copied into ShowBuf, so ShowBuf offsets
                                 ' equal frame offsets. 0x30 carries prompt text. Other values only
                                 ' rearm the timer and hint count.
-                                If iTempBufTime0 <= &H2F Then
+                                If iTempBufSort <= &H2F Then
                                     'real-time show lcd display
-                                    DatVisual_FetchShowBufDat(iTempBufDatCnt, iTempBufEndOne)
+                                    DatVisual_FetchShowBufDat(iTempBufFrameArr, iTempBufLen)
                                     If frmDatVisual.chkDatVisual_1.Checked Then
                                         frmDatVisual.btnDatVisual_100.PerformClick()
                                     End If
-                                ElseIf iTempBufTime0 = &H30 Then
+                                ElseIf iTempBufSort = &H30 Then
                                     'real-time show prompt info
-                                    Dim strTempBufAllDat = DatVisual_FetchPromptInfo(iTempBufArr, iTempBufEndOne - 15)
+                                    Dim strTempBufAllDat = DatVisual_FetchPromptInfo(iTempBufArr, iTempBufLen - 15)
                                     ' The text runs from frame byte 11 up to four bytes before the
                                     ' end. The 11 header bytes plus the 4 trailing bytes (L, 0x15,
                                     ' 0x0B, 0x0C) make the 15 subtracted. With L = 20 that leaves
