@@ -135,7 +135,7 @@ Module modAdpcm
 
             Adpcm_Decode() 'ADPCM==>WAVE = DECODE
 
-            For idx = 0 To 43
+            For idx = 0 To WAVE_FILE_HEADER_CNT - 1
                 arrgbytWaveFileBuf(idx) = arrgbytAdpcm_Head(idx)
             Next idx
 
