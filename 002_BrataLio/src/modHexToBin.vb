@@ -21,7 +21,7 @@ Module modHexToBin
     Public giHexToBin_ImgNoAddrLast As Integer      '编译获取
 
     Public arrgbytHexToBin_BinFileBuf(524287) As Byte
-    Public arrgstrHexToBin_HexFileName(99) As String
+    Public arrgstrHexToBin_HexFileName(HEX_FILE_NAME_CNT - 1) As String
 
     Public Function HexToBin_FetchParaCfg() As Boolean
 
