@@ -499,7 +499,7 @@ Partial Public Class frmAdj4816
             ' giADJMOMDE_ADDR_START + giADJ_MODE_ADDR_FIR. Example: tag 58603 copies row 3. Any
             ' other tag copies nothing and does not call Adj4816FetchConfig.
             Case 58600 To 58631
-                For i As Integer = 0 To 53
+                For i As Integer = 0 To ADJ_MODE_01A_BAT_AD_PARA_CNT - 1
                     gbytMcuFlash(giADJMOMDE_ADDR_START + giADJ_MODE_ADDR_FIR + 512 + i) = arrgbytBatAdParaSort(RegAddr - 58600, i)
                 Next i
                 ' This runs only for the battery rows, and only after all 54 bytes are in place.

@@ -1334,7 +1334,7 @@ Err_:
         ' Checksum over the 53 bytes +513..+565, seeded with &H5A and compared mod 256 with byte
         ' +512. For bytes summing to 300: 90 + 300 = 390, and 390 mod 256 = 134, so +512 must hold
         ' 134 for a battery option to be selected.
-        For Temp = 1 To 53
+        For Temp = 1 To ADJ_MODE_01A_BAT_AD_PARA_CNT - 1
             chec_sum = chec_sum + gbytMcuFlash(giADJMOMDE_ADDR_START + giADJ_MODE_ADDR_FIR + 512 + Temp)
         Next
         ' The low nibble of +513 is the battery profile number. It is taken before the checksum
@@ -1767,7 +1767,7 @@ ErrorHandler: '  自定义错误处理程序。
         ' tag included, and the low byte of the total goes to index 0. The tag must therefore be
         ' written before this call.
         Dim iAdd As Integer = (5 * 16) + 10
-        For iCnt = 1 To 53
+        For iCnt = 1 To ADJ_MODE_01A_BAT_AD_PARA_CNT - 1
 
             iAdd += arrgbytBatAdParaSort(iSort, iCnt)
         Next
