@@ -282,7 +282,7 @@ Partial Public Class frmAdj4816
 
     End Sub
 
-    Private Sub ComboBox6_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboAdj4819_ShowRange_7.SelectedIndexChanged
+    Private Sub cboAdj4819_ShowRange_7_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboAdj4819_ShowRange_7.SelectedIndexChanged
 
     End Sub
 
