@@ -113,7 +113,7 @@ SetOpStatus_err:
 Read_Power_err:
     End Function
     Public Function Gpib_Read_SqlStatus() As Boolean
-        On Error GoTo Read_Power_err
+        On Error GoTo Read_SqlStatus_err
         Dim tmpi As Integer
         Gpib_Read_SqlStatus = False
         DelayNms(20, 1)
@@ -125,7 +125,7 @@ Read_Power_err:
             Gpib_Read_SqlStatus = False
         End If
         Exit Function
-Read_Power_err:
+Read_SqlStatus_err:
     End Function
     Public Function Gpib_CtlReset() As Boolean
         Try
