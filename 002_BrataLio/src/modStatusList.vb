@@ -22,9 +22,7 @@ Module modStatusList
             ' status.
             frmStatusList.tmrStatusList_0.Enabled = False
         End If
-        ' Each new status resets the hide countdown to the same value as
-        ' STATUS_LIST_FORM_HIDE_TMR_CNT.
-        giStatusList_FormHideTmrCnt = 8
+        giStatusList_FormHideTmrCnt = STATUS_LIST_FORM_HIDE_TMR_CNT
         frmStatusList.tmrStatusList_0.Interval = 1000  '一秒钟
         frmStatusList.tmrStatusList_0.Enabled = True
 
