@@ -420,11 +420,11 @@ ErrHand:
         ' 获取选项对应的加密方案(1:ARC、4:AES-128、5:AES-256,20:自定义算法)
         Select Case iIndex
             Case 0
-                Return 1    '"ARC"
+                Return DMR_VE_ALGO_ARC    '"ARC"
             Case 1
-                Return 4    '"AES-128"
+                Return DMR_VE_ALGO_AES128    '"AES-128"
             Case 2
-                Return 5    '"AES-256"
+                Return DMR_VE_ALGO_AES256    '"AES-256"
             Case 3
                 Return DMR_VE_ALGO_CUSTOM    '"自定义"
             Case Else
@@ -441,9 +441,9 @@ ErrHand:
             Return -1
         End If
         Select Case CInt(Val(m_Entries(iRow, 2)))
-            Case 1, 4
+            Case DMR_VE_ALGO_ARC, DMR_VE_ALGO_AES128
                 Return CInt(Val(m_Entries(iRow, 2)))
-            Case 5, 20
+            Case DMR_VE_ALGO_AES256, DMR_VE_ALGO_CUSTOM
                 Return CInt(Val(m_Entries(iRow, 2)))
             Case Else
                 Return -1
@@ -580,7 +580,7 @@ Bye:
         End If
         iRow = m_EntryCount  '末端
         m_Entries(iRow, 1) = mstrSoftFace(3146) & " " & GetNextNameNumber()
-        m_Entries(iRow, 2) = CStr(5) 'AES-256
+        m_Entries(iRow, 2) = CStr(DMR_VE_ALGO_AES256) 'AES-256
         m_Entries(iRow, 3) = GenerateRandomKey(DMR_VE_RECORD_CNT)    '生成随机密码64字符
 
         m_EntryCount += 1
@@ -637,7 +637,7 @@ ErrHand:
             m_Entries(iRow + 1, 3) = m_Entries(iRow, 3)
         Next
         m_Entries(iInsertRow, 1) = mstrSoftFace(3146) & " " & iNum
-        m_Entries(iInsertRow, 2) = CStr(5) 'AES-256
+        m_Entries(iInsertRow, 2) = CStr(DMR_VE_ALGO_AES256) 'AES-256
         m_Entries(iInsertRow, 3) = GenerateRandomKey(DMR_VE_RECORD_CNT)    '生成随机密码64字符
         m_EntryCount += 1
         SaveEntriesToBuffer()   '清空数值区原来数据,并依照列表数据填充数据区
@@ -788,12 +788,12 @@ ErrHand:
             Dim bKeepAlgo As Boolean = False
             If bKeep AndAlso iRow < iOldCnt Then
                 Select Case iAlgo
-                    Case 1, 4, 5, 20
+                    Case DMR_VE_ALGO_ARC, DMR_VE_ALGO_AES128, DMR_VE_ALGO_AES256, DMR_VE_ALGO_CUSTOM
                         bKeepAlgo = True
                 End Select
             End If
             If Not bKeepAlgo Then
-                m_Entries(iRow, 2) = CStr(5)    'AES-256
+                m_Entries(iRow, 2) = CStr(DMR_VE_ALGO_AES256)    'AES-256
             End If
             '加密密码:随机码
             m_Entries(iRow, 3) = GenerateRandomKey(GetMaxKeyLength(CInt(Val(m_Entries(iRow, 2)))))
@@ -842,7 +842,7 @@ ErrHand:
                 Return False
             End If
             m_Entries(0, 1) = mstrSoftFace(3146) & " " & GetNextNameNumber()
-            m_Entries(0, 2) = CStr(5)
+            m_Entries(0, 2) = CStr(DMR_VE_ALGO_AES256)
             m_Entries(0, 3) = GenerateRandomKey(DMR_VE_RECORD_CNT)    '64字符0-F随机
             m_EntryCount = 1
             bNewRow = True
