@@ -324,7 +324,7 @@ EH:
             Dim iNo As Integer = LastVfoChannel
             ' In channel mode the clipboard goes into the last VFO, or into VFO 1 when that number
             ' is outside 1..128. In VFO mode a new channel is created instead.
-            If iNo < 1 OrElse iNo > 128 Then
+            If iNo < 1 OrElse iNo > DmrChannelModule.DMRCH_VFO_CNT Then
                 iNo = 1
             End If
             If DmrChannelModule.WriteRecordAt(DmrChannelModule.VfoAddress(iNo), _clipboard) = False Then
@@ -1481,7 +1481,7 @@ EH:
         Dim iR As Integer
 
         If ObjectMode = 1 Then
-            iR = 128
+            iR = DmrChannelModule.DMRCH_VFO_CNT
         Else
             iR = DmrChannelModule.ChannelCount
         End If
@@ -1697,7 +1697,7 @@ EH:
         End If
 
         ' Both numbers must name used entries; the hint says which one is missing.
-        If iVfo < 1 OrElse iVfo > 128 OrElse DmrChannelModule.IsVfoEmpty(iVfo) = True Then
+        If iVfo < 1 OrElse iVfo > DmrChannelModule.DMRCH_VFO_CNT OrElse DmrChannelModule.IsVfoEmpty(iVfo) = True Then
             ShowHint(mstrSoftFace(3674))
             Return False
         End If
@@ -1740,7 +1740,7 @@ EH:
             iVfo = CurrentChannel
         End If
 
-        If iVfo < 1 OrElse iVfo > 128 OrElse DmrChannelModule.IsVfoEmpty(iVfo) = True Then
+        If iVfo < 1 OrElse iVfo > DmrChannelModule.DMRCH_VFO_CNT OrElse DmrChannelModule.IsVfoEmpty(iVfo) = True Then
             ShowHint(mstrSoftFace(3674))
             Return False
         End If
@@ -1835,7 +1835,7 @@ EH:
         Next i
 
         If ObjectMode = 1 Then
-            frmDmrChannel.lblDmrChannel_0000.Text = String.Format(mstrSoftFace(3661), DmrChannelModule.CountUsedVfos(), 128)
+            frmDmrChannel.lblDmrChannel_0000.Text = String.Format(mstrSoftFace(3661), DmrChannelModule.CountUsedVfos(), DmrChannelModule.DMRCH_VFO_CNT)
         Else
             frmDmrChannel.lblDmrChannel_0000.Text = String.Format(mstrSoftFace(3506), frmDmrChannel.dgvDmrChannel_0000.Rows.Count, DmrChannelModule.ChannelCount)
         End If

@@ -65,7 +65,7 @@ Module DmrChannelModule
 
 #Region "Variables"
 
-   Public RecordLength As Integer = 128          ' def record length
+   Public RecordLength As Integer = DMRCH_REC_LEN          ' def record length
 
    Public ChannelStartAddr As Integer = 0        ' first addr     (addr / offset)
    Public ChannelLastAddr As Integer = 0         ' last addr      (0=don't verify last)
@@ -73,8 +73,8 @@ Module DmrChannelModule
    Public VfoStartAddr As Integer = 7249920      ' &H6EA000  first addr for Vfo object
 
    Public ChannelCount As Integer = 2048         ' ch count
-   Public ActiveRecordLength As Integer = 128    ' ch record -> buffer
-   Public VfoCount As Integer = 128              ' vfo count
+   Public ActiveRecordLength As Integer = DMRCH_REC_LEN    ' ch record -> buffer
+   Public VfoCount As Integer = DMRCH_VFO_CNT              ' vfo count
 
    Public IsLoaded As Boolean = False            ' region config valid ?
 
