@@ -58,7 +58,7 @@ Module DmrChannelFace
     Private _paramMax() As Integer
     Private _paramEnums() As String
     Public CurrentChannel As Integer = 0 '当前通道号
-    Public ObjectMode As Integer = 0 '0 Channel 1 Vfo
+    Public ObjectMode As Integer = DmrChannelModule.DMROBJ_CH '0 Channel 1 Vfo
     Public LastChannel As Integer = 0
     Public LastVfoChannel As Integer = 0
     Public _editRow As Integer = -1 '参数改变行
@@ -149,7 +149,7 @@ Module DmrChannelFace
 
         DmrZoneList.LoadZonesFromMemory()
 
-        If ObjectMode = 1 Then
+        If ObjectMode = DmrChannelModule.DMROBJ_VFO Then
             EnsureVfoOne()
         End If
 
@@ -231,7 +231,7 @@ EH:
             Return False
         End If
 
-        If ObjectMode = 0 Then
+        If ObjectMode = DmrChannelModule.DMROBJ_CH Then
             If DmrChannelModule.GetChannelRecord(iNo, _clipboard) = False Then
                 Return False
             End If
@@ -262,7 +262,7 @@ EH:
             Return False
         End If
 
-        If ObjectMode = 0 Then
+        If ObjectMode = DmrChannelModule.DMROBJ_CH Then
             If DmrChannelModule.SetChannelRecord(iNo, _clipboard) = False Then
                 Return False
             End If
@@ -288,7 +288,7 @@ EH:
 
         Dim iNewNo As Integer
 
-        If ObjectMode = 0 Then
+        If ObjectMode = DmrChannelModule.DMROBJ_CH Then
             iNewNo = DmrChannelModule.AddChannel()
             If iNewNo < 1 Then
                 Return 0
@@ -320,7 +320,7 @@ EH:
             Return False
         End If
 
-        If ObjectMode = 0 Then
+        If ObjectMode = DmrChannelModule.DMROBJ_CH Then
             Dim iNo As Integer = LastVfoChannel
             ' In channel mode the clipboard goes into the last VFO, or into VFO 1 when that number
             ' is outside 1..128. In VFO mode a new channel is created instead.
@@ -355,7 +355,7 @@ EH:
 
         Dim cms As New ContextMenuStrip
 
-        If ObjectMode = 0 Then
+        If ObjectMode = DmrChannelModule.DMROBJ_CH Then
             ' Menu tags "1" to "5" identify the action; the VFO menu has no "3" or "5".
             AddMenuItem(cms, mstrSoftFace(3319), "1", True)
             AddMenuItem(cms, mstrSoftFace(3338), "2", HasClipboard())
@@ -1447,7 +1447,7 @@ EH:
         frmDmrChannel.cboDmrChannel_4000.Items.Add(mstrSoftFace(3659))
         frmDmrChannel.cboDmrChannel_4000.Items.Add(mstrSoftFace(3660))
         frmDmrChannel.cboDmrChannel_4000.SelectedIndex = ObjectMode
-        frmDmrChannel.cboDmrChannel_2000.Enabled = (ObjectMode = 0)
+        frmDmrChannel.cboDmrChannel_2000.Enabled = (ObjectMode = DmrChannelModule.DMROBJ_CH)
         _suppressComboEvents = False
 
         Dim iCtlZ As Integer = frmDmrChannel.lblDmrChannel_0003.Left + frmDmrChannel.lblDmrChannel_0003.Width + 6
@@ -1480,7 +1480,7 @@ EH:
     Friend Function GetMaxChannelCount() As Integer
         Dim iR As Integer
 
-        If ObjectMode = 1 Then
+        If ObjectMode = DmrChannelModule.DMROBJ_VFO Then
             iR = DmrChannelModule.DMRCH_VFO_CNT
         Else
             iR = DmrChannelModule.ChannelCount
@@ -1491,7 +1491,7 @@ EH:
     Friend Function IsChannelEmpty(ByVal iNo As Integer) As Boolean
         Dim bBlank As Boolean
 
-        If ObjectMode = 1 Then
+        If ObjectMode = DmrChannelModule.DMROBJ_VFO Then
             bBlank = DmrChannelModule.IsVfoEmpty(iNo)
         Else
             bBlank = DmrChannelModule.IsChannelEmpty(iNo)
@@ -1518,7 +1518,7 @@ EH:
 
     Friend Function ShouldShowChannel(ByVal iNo As Integer) As Boolean
         ' VFOs ignore the zone filter.
-        If ObjectMode = 1 Then  'Vfo
+        If ObjectMode = DmrChannelModule.DMROBJ_VFO Then  'Vfo
             Return True
         Else
             Return IsInZone(iNo)
@@ -1568,7 +1568,7 @@ EH:
     Friend Function ChangeObjectMode(ByVal iObjNew As Integer) As Boolean
         On Error GoTo EH
 
-        If iObjNew <> 0 AndAlso iObjNew <> 1 Then
+        If iObjNew <> DmrChannelModule.DMROBJ_CH AndAlso iObjNew <> DmrChannelModule.DMROBJ_VFO Then
             Return False
         End If
 
@@ -1586,20 +1586,20 @@ EH:
         ExitEditMode(False)
 
         ' Each mode remembers its own last number to come back to.
-        If ObjectMode = 1 Then
+        If ObjectMode = DmrChannelModule.DMROBJ_VFO Then
             LastVfoChannel = CurrentChannel
         Else
             LastChannel = CurrentChannel
         End If
 
         ObjectMode = iObjNew
-        If ObjectMode = 1 Then
+        If ObjectMode = DmrChannelModule.DMROBJ_VFO Then
             EnsureVfoOne()
         End If
 
         Dim iNewCh As Integer
 
-        If ObjectMode = 1 Then
+        If ObjectMode = DmrChannelModule.DMROBJ_VFO Then
             iNewCh = LastVfoChannel
         Else
             iNewCh = LastChannel
@@ -1615,12 +1615,12 @@ EH:
         ' are forced to rebuild.
         _currentLayout = -1
 
-        frmDmrChannel.cboDmrChannel_2000.Enabled = (ObjectMode = 0)
+        frmDmrChannel.cboDmrChannel_2000.Enabled = (ObjectMode = DmrChannelModule.DMROBJ_CH)
         RefreshChannelList()
         RefreshParamGrid()
         SyncChannelCombo()
 
-        If ObjectMode = 1 Then
+        If ObjectMode = DmrChannelModule.DMROBJ_VFO Then
             ShowHint(mstrSoftFace(3669))
             ShowVfoZoneHint()
         Else
@@ -1657,7 +1657,7 @@ EH:
 
         Dim i As Integer
 
-        If ObjectMode <> 1 Then
+        If ObjectMode <> DmrChannelModule.DMROBJ_VFO Then
             Return False
         End If
 
@@ -1687,12 +1687,12 @@ EH:
         On Error GoTo EH
 
         iVfo = LastVfoChannel
-        If ObjectMode = 1 Then
+        If ObjectMode = DmrChannelModule.DMROBJ_VFO Then
             iVfo = CurrentChannel
         End If
 
         Dim iCh As Integer = LastChannel
-        If ObjectMode = 0 Then
+        If ObjectMode = DmrChannelModule.DMROBJ_CH Then
             iCh = CurrentChannel
         End If
 
@@ -1736,7 +1736,7 @@ EH:
         On Error GoTo EH
 
         iVfo = LastVfoChannel
-        If ObjectMode = 1 Then
+        If ObjectMode = DmrChannelModule.DMROBJ_VFO Then
             iVfo = CurrentChannel
         End If
 
@@ -1763,7 +1763,7 @@ EH:
 
         SetDefaultChannelName(iNewNo)
 
-        If ObjectMode = 0 Then
+        If ObjectMode = DmrChannelModule.DMROBJ_CH Then
             CurrentChannel = iNewNo
             LastChannel = iNewNo
         End If
@@ -1834,7 +1834,7 @@ EH:
 
         Next i
 
-        If ObjectMode = 1 Then
+        If ObjectMode = DmrChannelModule.DMROBJ_VFO Then
             frmDmrChannel.lblDmrChannel_0000.Text = String.Format(mstrSoftFace(3661), DmrChannelModule.CountUsedVfos(), DmrChannelModule.DMRCH_VFO_CNT)
         Else
             frmDmrChannel.lblDmrChannel_0000.Text = String.Format(mstrSoftFace(3506), frmDmrChannel.dgvDmrChannel_0000.Rows.Count, DmrChannelModule.ChannelCount)
@@ -2614,7 +2614,7 @@ EH:
         SyncChannelCombo()
 
         ShowHint("")
-        If ObjectMode = 1 Then
+        If ObjectMode = DmrChannelModule.DMROBJ_VFO Then
             ShowVfoZoneHint()
         End If
 
@@ -2699,7 +2699,7 @@ EH:
             End If
 
             iArr(iCount) = i
-            If ObjectMode = 1 Then
+            If ObjectMode = DmrChannelModule.DMROBJ_VFO Then
                 v(iCount) = mstrSoftFace(3660) & " " & CStr(i) & " " & GetChannelName(i)
             Else
                 v(iCount) = CStr(i) & " " & GetChannelName(i)
@@ -2845,7 +2845,7 @@ EH:
         End If
 
         _suppressComboEvents = True
-        If ObjectMode = 1 Then
+        If ObjectMode = DmrChannelModule.DMROBJ_VFO Then
             frmDmrChannel.cboDmrChannel_3000.Items(iIdx) = mstrSoftFace(3660) & " " & CStr(iChNo) & " " & GetChannelName(iChNo)
         Else
             frmDmrChannel.cboDmrChannel_3000.Items(iIdx) = CStr(iChNo) & " " & GetChannelName(iChNo)

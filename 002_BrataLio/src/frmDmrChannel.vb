@@ -54,7 +54,7 @@ Public Class frmDmrChannel
 
         Select Case nTag
             Case 0  ' 新增
-                If DmrChannelFace.ObjectMode = 1 Then  ' 编辑对象 0 - Channel，1 - Vfo
+                If DmrChannelFace.ObjectMode = DmrChannelModule.DMROBJ_VFO Then  ' 编辑对象 0 - Channel，1 - Vfo
                     ' nSNWD becomes 1 only when the current VFO is not digital (it holds analog
                     ' data). It is passed to ApplyDefaults as the set and picks tip 3664
                     ' instead of 3663.
@@ -81,7 +81,7 @@ Public Class frmDmrChannel
                         ' CurrentChannel is set before the template write because
                         ' ApplyDefaults takes no channel number.
                         DmrChannelFace.CurrentChannel = nNewChNo
-                        DmrChannelFace.ObjectMode = 1 ' 编辑对象 0 - Channel，1 - Vfo
+                        DmrChannelFace.ObjectMode = DmrChannelModule.DMROBJ_VFO ' 编辑对象 0 - Channel，1 - Vfo
                         Call DmrChannelFace.ApplyDefaults(nSNWD)
                         Call DmrChannelFace.SetChannelName(nNewChNo, String.Format(mstrSoftFace(3675), CStr(nNewChNo)))
                         nChNo1 = nChNo1 + 1
@@ -159,7 +159,7 @@ Public Class frmDmrChannel
                 End If
 
             Case 1  ' 删除信道
-                If DmrChannelFace.ObjectMode = 1 Then  ' 编辑对象 0 - Channel，1 - Vfo
+                If DmrChannelFace.ObjectMode = DmrChannelModule.DMROBJ_VFO Then  ' 编辑对象 0 - Channel，1 - Vfo
                     nChNo = DmrChannelFace.CurrentChannel
                     If nChNo < 1 OrElse DmrChannelModule.IsVfoEmpty(nChNo) Then
                         Call DmrChannelFace.ShowHint(mstrSoftFace(3666), -1) ' 当前未选定信道！
@@ -207,7 +207,7 @@ Public Class frmDmrChannel
                 Exit Sub
 
             Case 2  ' 删除全部信道
-                If DmrChannelFace.ObjectMode = 1 Then  ' 编辑对象 0 - Channel，1 - Vfo
+                If DmrChannelFace.ObjectMode = DmrChannelModule.DMROBJ_VFO Then  ' 编辑对象 0 - Channel，1 - Vfo
                     nChCount = DmrChannelModule.CountUsedVfos()
                     If nChCount < 1 Then
                         Call DmrChannelFace.ShowHint(mstrSoftFace(3667), -1) ' 没有信道可以删除！
@@ -328,9 +328,9 @@ Public Class frmDmrChannel
     Private Sub cboDmrChannel_ObjChanged(sender As Object, e As EventArgs) Handles cboDmrChannel_4000.SelectedIndexChanged
         If DmrChannelFace.IsFaceEnabled = False Then Exit Sub
         If DmrChannelFace._suppressComboEvents = True Then Exit Sub
-        Dim iObj As Integer = 0 ' 0 - Channel, 1 - Vfo
+        Dim iObj As Integer = DmrChannelModule.DMROBJ_CH
         ' Index 1 selects the VFOs; any other index, including -1, selects the channels.
-        If cboDmrChannel_4000.SelectedIndex = 1 Then iObj = 1
+        If cboDmrChannel_4000.SelectedIndex = 1 Then iObj = DmrChannelModule.DMROBJ_VFO
         Call DmrChannelFace.ChangeObjectMode(iObj)
     End Sub
 
