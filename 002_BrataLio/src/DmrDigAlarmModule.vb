@@ -579,7 +579,7 @@ ErrorHandler:
         For iTmpIdx = 1 To DmrChannelModule.ChannelCount
             If DmrDigAlarm_ChEnable(iTmpIdx) Then                           '跟随呼叫使用的有效信道
                 '添加其项
-                strChName = DatToShowInfo((iTmpIdx - 1) * DmrChannelModule.ActiveRecordLength + giCHINFO_ADDR_START + 48, DMR_DA_ALIAS_CNT)
+                strChName = DatToShowInfo((iTmpIdx - 1) * DmrChannelModule.ActiveRecordLength + giCHINFO_ADDR_START + DmrChannelModule.DMRCH_OFF_NAME, DMR_DA_ALIAS_CNT)
                 strChName = strChName.Trim()
                 If strChName = "" Then
                     m_iarrsDa_ChIdxItm(iDa_ChIdx) = CStr(iTmpIdx)                               '无名称,则显示序号

@@ -316,7 +316,7 @@ DMD_Err:
         End If
 
         '信道记录偏移 48 处为 16 字节的别名
-        Return DatToShowInfo((iCh - 1) * DmrChannelModule.ActiveRecordLength + giCHINFO_ADDR_START + 48, 16)
+        Return DatToShowInfo((iCh - 1) * DmrChannelModule.ActiveRecordLength + giCHINFO_ADDR_START + DmrChannelModule.DMRCH_OFF_NAME, DmrChannelModule.DMRCH_NAME_CHAR_CNT)
 
 DMD_Err:
         Return ""
