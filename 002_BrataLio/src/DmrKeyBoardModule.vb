@@ -261,7 +261,7 @@ Module DmrKeyBoardModule
     ''' </summary>
     Friend KeyTableBaseAddress As Integer = &H84000
 
-    Friend OtFirstAddress As Integer = &H56E000
+    Friend OtFirstAddress As Integer = DMR_OT_ADDR_FIR_DEF
 
     ''' <summary>
     ''' Once True, the INI is not read again and OtFirstAddress keeps its value. Reset this to False
@@ -1472,8 +1472,8 @@ L0:
             iCnt = 100
         End If
         ' The count is capped at 96, the highest message number a one-touch record may hold.
-        If iCnt > 96 Then
-            iCnt = 96
+        If iCnt > DMR_OT_MSG_MAX Then
+            iCnt = DMR_OT_MSG_MAX
         End If
         If iAddrFirst + iCnt * OT_MSG_RECORD_CNT > gbytMcuFlash.Length Then
             Return True
