@@ -1552,8 +1552,8 @@ EH:
         ' A VFO that is still blank after the defaults gets 400000000 at both frequency offsets, 0
         ' and 4.
         If DmrChannelModule.IsVfoEmpty(iNewNo) = True Then
-            DmrChannelModule.WriteFrequency(400000000L, DmrChannelModule.VfoAddress(iNewNo) + 0)
-            DmrChannelModule.WriteFrequency(400000000L, DmrChannelModule.VfoAddress(iNewNo) + 4)
+            DmrChannelModule.WriteFrequency(DmrChannelModule.DMRCH_DEF_FRE_HZ, DmrChannelModule.VfoAddress(iNewNo) + DmrChannelModule.DMRCH_OFF_RX)
+            DmrChannelModule.WriteFrequency(DmrChannelModule.DMRCH_DEF_FRE_HZ, DmrChannelModule.VfoAddress(iNewNo) + DmrChannelModule.DMRCH_OFF_TX)
         End If
 
         SetChannelName(iNewNo, String.Format(mstrSoftFace(3675), CStr(iNewNo)))
@@ -2094,20 +2094,20 @@ EH:
                         Return mstrSoftFace(3505)
                     End If
                 ElseIf iCode = 4 Then
-                    iV = gbytMcuFlash(iKey + 65)
+                    iV = gbytMcuFlash(iKey + DmrChannelModule.DMRCH_OFF_SLOT)
                     If iV = 2 Then
                         Return "2"
                     Else
                         Return "1"
                     End If
                 ElseIf iCode = 7 Then
-                    If gbytMcuFlash(iKey + 70) = 1 Then
+                    If gbytMcuFlash(iKey + DmrChannelModule.DMRCH_OFF_POLITE) = 1 Then
                         Return mstrSoftFace(3514)
                     Else
                         Return mstrSoftFace(3515)
                     End If
                 ElseIf iCode = 11 Then
-                    Return GetCallTypeText(gbytMcuFlash(iKey + 81))
+                    Return GetCallTypeText(gbytMcuFlash(iKey + DmrChannelModule.DMRCH_OFF_CALLTYPE))
                 ElseIf iCode = 12 OrElse iCode = 13 OrElse iCode = 14 Then
                     iByte = gbytMcuFlash(iKey + _paramOffsets(iRow))
                     If (iByte And 1) = 1 Then
@@ -2121,7 +2121,7 @@ EH:
                     ' Code 15 is a 16-bit value at offsets 95 and 96, low byte first. All other
                     ' numbers are single bytes, where 255 means unset and bit 7 is ignored on
                     ' read.
-                    iV = gbytMcuFlash(iKey + 95) + gbytMcuFlash(iKey + 95 + 1) * 256
+                    iV = gbytMcuFlash(iKey + DmrChannelModule.DMRCH_OFF_TOT) + gbytMcuFlash(iKey + DmrChannelModule.DMRCH_OFF_TOT + 1) * 256
                 Else
                     iByte = gbytMcuFlash(iKey + _paramOffsets(iRow))
                     If iByte = 255 Then
@@ -2353,10 +2353,10 @@ EH:
                     ' Editing Rx writes the same frequency to Tx as well; editing Tx changes only
                     ' Tx.
                     If iCode = 1 Then
-                        DmrChannelModule.WriteFrequency(fV, iKey + 0)
-                        DmrChannelModule.WriteFrequency(fV, iKey + 4)
+                        DmrChannelModule.WriteFrequency(fV, iKey + DmrChannelModule.DMRCH_OFF_RX)
+                        DmrChannelModule.WriteFrequency(fV, iKey + DmrChannelModule.DMRCH_OFF_TX)
                     Else
-                        DmrChannelModule.WriteFrequency(fV, iKey + 4)
+                        DmrChannelModule.WriteFrequency(fV, iKey + DmrChannelModule.DMRCH_OFF_TX)
                     End If
 
                     Return 0
@@ -2474,15 +2474,15 @@ EH:
             Case DMRCHF_TYP_ENUM
                 If iCode = 3 Then  '类型
                     If strValue = mstrSoftFace(3504) Then  'VFO
-                        gbytMcuFlash(iKey + 64) = 1
+                        gbytMcuFlash(iKey + DmrChannelModule.DMRCH_OFF_DMRFLAG) = 1
                         ' Changing the type fills in defaults only when the target mode's area
                         ' still holds &HFF, so values set earlier are kept. ApplyDefaults skips
                         ' code 3, so this does not recurse.
-                        If gbytMcuFlash(iKey + 65) = 255 Then
+                        If gbytMcuFlash(iKey + DmrChannelModule.DMRCH_OFF_SLOT) = 255 Then
                             ApplyDefaults(0)
                         End If
                     ElseIf strValue = mstrSoftFace(3505) Then
-                        gbytMcuFlash(iKey + 64) = 255
+                        gbytMcuFlash(iKey + DmrChannelModule.DMRCH_OFF_DMRFLAG) = 255
                         If gbytMcuFlash(iKey + 12) = 255 Then
                             ApplyDefaults(1)
                         End If
@@ -2493,25 +2493,25 @@ EH:
                     Return 0
                 ElseIf iCode = 4 Then
                     If strValue = "1" Then
-                        gbytMcuFlash(iKey + 65) = 1
+                        gbytMcuFlash(iKey + DmrChannelModule.DMRCH_OFF_SLOT) = 1
                     ElseIf strValue = "2" Then
-                        gbytMcuFlash(iKey + 65) = 2
+                        gbytMcuFlash(iKey + DmrChannelModule.DMRCH_OFF_SLOT) = 2
                     Else
                         Return 2
                     End If
                     Return 0
                 ElseIf iCode = 7 Then
                     If strValue = mstrSoftFace(3514) Then
-                        gbytMcuFlash(iKey + 70) = 1
+                        gbytMcuFlash(iKey + DmrChannelModule.DMRCH_OFF_POLITE) = 1
                     ElseIf strValue = mstrSoftFace(3515) Then
-                        gbytMcuFlash(iKey + 70) = 0
+                        gbytMcuFlash(iKey + DmrChannelModule.DMRCH_OFF_POLITE) = 0
                     Else
                         Return 2
                     End If
                     Return 0
                 ElseIf iCode = 11 Then
                     ' Text that matches no call-type entry is written as 0.
-                    gbytMcuFlash(iKey + 81) = CByte(GetCallTypeCode(strValue))
+                    gbytMcuFlash(iKey + DmrChannelModule.DMRCH_OFF_CALLTYPE) = CByte(GetCallTypeCode(strValue))
                     Return 0
                 ElseIf iCode = 12 OrElse iCode = 13 OrElse iCode = 14 Then
                     If strValue = mstrSoftFace(3507) Then
@@ -2528,8 +2528,8 @@ EH:
                 ' GetParamValue shows as empty.
                 If strValue = "" Then
                     If iCode = 15 Then
-                        gbytMcuFlash(iKey + 95) = 0
-                        gbytMcuFlash(iKey + 95 + 1) = 0
+                        gbytMcuFlash(iKey + DmrChannelModule.DMRCH_OFF_TOT) = 0
+                        gbytMcuFlash(iKey + DmrChannelModule.DMRCH_OFF_TOT + 1) = 0
                     Else
                         gbytMcuFlash(iKey + _paramOffsets(iRow)) = 255
                     End If
@@ -2551,8 +2551,8 @@ EH:
                 End If
 
                 If iCode = 15 Then
-                    gbytMcuFlash(iKey + 95) = CByte(iV And &HFF)
-                    gbytMcuFlash(iKey + 95 + 1) = CByte((iV >> 8) And &HFF)
+                    gbytMcuFlash(iKey + DmrChannelModule.DMRCH_OFF_TOT) = CByte(iV And &HFF)
+                    gbytMcuFlash(iKey + DmrChannelModule.DMRCH_OFF_TOT + 1) = CByte((iV >> 8) And &HFF)
                 Else
                     gbytMcuFlash(iKey + _paramOffsets(iRow)) = CByte(iV)
                 End If
@@ -4061,7 +4061,7 @@ EH:
             frmDmrChannel.txtDmrChannel_1000.Text = GetChannelFrequency(CurrentChannel, True)
         ElseIf iCode = 15 Then
             ' Code 15 is edited as its raw 16-bit value.
-            frmDmrChannel.txtDmrChannel_1000.Text = CStr(gbytMcuFlash(ResolveSlot(CurrentChannel) + 95) + gbytMcuFlash(ResolveSlot(CurrentChannel) + 95 + 1) * 256)
+            frmDmrChannel.txtDmrChannel_1000.Text = CStr(gbytMcuFlash(ResolveSlot(CurrentChannel) + DmrChannelModule.DMRCH_OFF_TOT) + gbytMcuFlash(ResolveSlot(CurrentChannel) + DmrChannelModule.DMRCH_OFF_TOT + 1) * 256)
         Else
             frmDmrChannel.txtDmrChannel_1000.Text = GetParamValue(iR)
         End If
@@ -4769,7 +4769,7 @@ EH:
         ' Byte 65 (digital area) or byte 12 (analog area) still holding &HFF means that area was
         ' never set.
         If iSet = 0 Then
-            If gbytMcuFlash(iKey + 65) = &HFF Then
+            If gbytMcuFlash(iKey + DmrChannelModule.DMRCH_OFF_SLOT) = &HFF Then
                 Return True
             End If
         Else
@@ -4795,9 +4795,9 @@ EH:
         If iSet = 0 Then
             ' The type byte at offset 64 is written first and the layout forced, so the defaults
             ' go to the rows of the mode just chosen.
-            gbytMcuFlash(ResolveSlot(CurrentChannel) + 64) = 1
+            gbytMcuFlash(ResolveSlot(CurrentChannel) + DmrChannelModule.DMRCH_OFF_DMRFLAG) = 1
         Else
-            gbytMcuFlash(ResolveSlot(CurrentChannel) + 64) = &HFF
+            gbytMcuFlash(ResolveSlot(CurrentChannel) + DmrChannelModule.DMRCH_OFF_DMRFLAG) = &HFF
         End If
 
         _currentLayout = -1
