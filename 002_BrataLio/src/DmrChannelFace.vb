@@ -2193,17 +2193,17 @@ EH:
 
     Private Function GetRefValidOffset(ByVal iRef As Integer) As Integer
         Select Case iRef
-            Case 0
+            Case DMRCHF_REF_CONTACT
                 Return 32 - 1
-            Case 1
+            Case DMRCHF_REF_RXGRP
                 Return 128 - 1
-            Case 2
+            Case DMRCHF_REF_SCAN
                 Return 128 - 1
-            Case 3
+            Case DMRCHF_REF_ENC
                 Return 64 - 1
-            Case 4
+            Case DMRCHF_REF_RADIOID
                 Return 20 - 1
-            Case 5
+            Case DMRCHF_REF_EMG
                 Return 48 - 1
             Case Else
                 Return -1
@@ -2230,7 +2230,7 @@ EH:
 
         ' Table 6 holds a longer text. It counts only when byte 127 holds 90, and the text is cut
         ' to 32 width units.
-        If iRef = 6 Then
+        If iRef = DMRCHF_REF_MSG Then
             If gbytMcuFlash(iAddr + 127) <> 90 Then
                 Return ""
             Else
