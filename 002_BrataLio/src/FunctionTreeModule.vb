@@ -45,16 +45,16 @@ Module FunctionTreeModule
                 ' Entries with fewer than five underscore-separated fields are skipped; a
                 ' non-numeric tag or text field jumps to errHandle instead.
                 If asTmp.Length >= 5 Then
-                    Dim sTreitNodeType As String = asTmp(0)
-                    Dim sTreeNodeTag As Integer = CInt(asTmp(1))
-                    Dim sTreeNodeText As Integer = CInt(asTmp(2))
+                    Dim sTreeNodeType As String = asTmp(0)
+                    Dim iTreeNodeTag As Integer = CInt(asTmp(1))
+                    Dim iTreeNodeText As Integer = CInt(asTmp(2))
                     Dim sImageIndex As String = asTmp(3)
                     Dim sSelectedImageIndex As String = asTmp(4)
 
                     Dim TvNode As New TreeNode
-                    TvNode.Tag = sTreeNodeTag
-                    TvNode.Name = CStr(sTreeNodeTag)
-                    TvNode.Text = mstrSoftFace(sTreeNodeText)
+                    TvNode.Tag = iTreeNodeTag
+                    TvNode.Name = CStr(iTreeNodeTag)
+                    TvNode.Text = mstrSoftFace(iTreeNodeText)
                     ' "NONE" leaves that image index unset.
                     If sImageIndex <> "NONE" Then
                         TvNode.ImageIndex = CInt(sImageIndex)
@@ -62,7 +62,7 @@ Module FunctionTreeModule
                     If sSelectedImageIndex <> "NONE" Then
                         TvNode.SelectedImageIndex = CInt(sSelectedImageIndex)
                     End If
-                    Select Case sTreitNodeType
+                    Select Case sTreeNodeType
                         ' A MasterRoot entry becomes the parent for the BranchRoot entries that
                         ' follow it.
                         Case "MasterRoot"
