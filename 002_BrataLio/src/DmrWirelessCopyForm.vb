@@ -237,26 +237,26 @@ Module DmrWirelessCopyForm
     End Function
 
     Public Function ApplyCaptions() As Boolean
-        frmDmrWirelessCopy.Text = CStr(mstrSoftFace(2570))
+        frmDmrWirelessCopy.Text = mstrSoftFace(2570)
 
-        frmDmrWirelessCopy.chkDmrWirelessCopy_3.Text = CStr(mstrSoftFace(2577))
-        frmDmrWirelessCopy.chkDmrWirelessCopy_4.Text = CStr(mstrSoftFace(2578))
-        frmDmrWirelessCopy.chkDmrWirelessCopy_5.Text = CStr(mstrSoftFace(2579))
-        frmDmrWirelessCopy.lblDmrWirelessCopy_0.Text = CStr(mstrSoftFace(2571))
-        frmDmrWirelessCopy.chkDmrWirelessCopy_0.Text = CStr(mstrSoftFace(2575))
-        frmDmrWirelessCopy.lblDmrWirelessCopy_5.Text = CStr(mstrSoftFace(2580))
+        frmDmrWirelessCopy.chkDmrWirelessCopy_3.Text = mstrSoftFace(2577)
+        frmDmrWirelessCopy.chkDmrWirelessCopy_4.Text = mstrSoftFace(2578)
+        frmDmrWirelessCopy.chkDmrWirelessCopy_5.Text = mstrSoftFace(2579)
+        frmDmrWirelessCopy.lblDmrWirelessCopy_0.Text = mstrSoftFace(2571)
+        frmDmrWirelessCopy.chkDmrWirelessCopy_0.Text = mstrSoftFace(2575)
+        frmDmrWirelessCopy.lblDmrWirelessCopy_5.Text = mstrSoftFace(2580)
 
         ' A value above 1 shows the A/B channel pairs and hides the ID box. Otherwise the second
         ' pair is hidden and the group is shortened.
         If giChannelGrpCnt > 1 Then
             frmDmrWirelessCopy.lblDmrWirelessCopy_0.Visible = False
             frmDmrWirelessCopy.txtDmrWirelessCopy_0.Visible = False
-            frmDmrWirelessCopy.lblDmrWirelessCopy_1.Text = CStr(mstrSoftFace(2573))
-            frmDmrWirelessCopy.lblDmrWirelessCopy_2.Text = CStr(mstrSoftFace(2574))
-            frmDmrWirelessCopy.lblDmrWirelessCopy_3.Text = CStr(mstrSoftFace(2573))
-            frmDmrWirelessCopy.lblDmrWirelessCopy_4.Text = CStr(mstrSoftFace(2574))
-            frmDmrWirelessCopy.chkDmrWirelessCopy_1.Text = CStr(mstrSoftFace(2576)) + "A"
-            frmDmrWirelessCopy.chkDmrWirelessCopy_2.Text = CStr(mstrSoftFace(2576)) + "B"
+            frmDmrWirelessCopy.lblDmrWirelessCopy_1.Text = mstrSoftFace(2573)
+            frmDmrWirelessCopy.lblDmrWirelessCopy_2.Text = mstrSoftFace(2574)
+            frmDmrWirelessCopy.lblDmrWirelessCopy_3.Text = mstrSoftFace(2573)
+            frmDmrWirelessCopy.lblDmrWirelessCopy_4.Text = mstrSoftFace(2574)
+            frmDmrWirelessCopy.chkDmrWirelessCopy_1.Text = mstrSoftFace(2576) + "A"
+            frmDmrWirelessCopy.chkDmrWirelessCopy_2.Text = mstrSoftFace(2576) + "B"
             frmDmrWirelessCopy.grbDmrWirelessCopy_0.Height = 198
         Else
             frmDmrWirelessCopy.chkDmrWirelessCopy_2.Visible = False
@@ -264,9 +264,9 @@ Module DmrWirelessCopyForm
             frmDmrWirelessCopy.lblDmrWirelessCopy_4.Visible = False
             frmDmrWirelessCopy.cboDmrWirelessCopy_3.Visible = False
             frmDmrWirelessCopy.cboDmrWirelessCopy_4.Visible = False
-            frmDmrWirelessCopy.lblDmrWirelessCopy_1.Text = CStr(mstrSoftFace(2573))
-            frmDmrWirelessCopy.lblDmrWirelessCopy_2.Text = CStr(mstrSoftFace(2574))
-            frmDmrWirelessCopy.chkDmrWirelessCopy_1.Text = CStr(mstrSoftFace(2576))
+            frmDmrWirelessCopy.lblDmrWirelessCopy_1.Text = mstrSoftFace(2573)
+            frmDmrWirelessCopy.lblDmrWirelessCopy_2.Text = mstrSoftFace(2574)
+            frmDmrWirelessCopy.chkDmrWirelessCopy_1.Text = mstrSoftFace(2576)
             frmDmrWirelessCopy.grbDmrWirelessCopy_0.Height = 160
         End If
         Return True
