@@ -17,10 +17,10 @@ Module DmrZoneGroup
     Const DMRZG_OFF_ZONE As Integer = 134
     Const DMRZG_OFF_CH As Integer = 135
     Friend Function ZoneOffset(ByVal iGrp As Integer) As Integer
-        ZoneOffset = DMRZG_OFF_ZONE + iGrp * 3
+        ZoneOffset = DMRZG_OFF_ZONE + iGrp * DMRZG_STEP
     End Function
     Friend Function ChannelOffset(ByVal iGrp As Integer) As Integer
-        ChannelOffset = DMRZG_OFF_CH + iGrp * 3
+        ChannelOffset = DMRZG_OFF_CH + iGrp * DMRZG_STEP
     End Function
     '-- 读 cfg 里的分组设置
     Friend Function LoadExtConfig() As Boolean
