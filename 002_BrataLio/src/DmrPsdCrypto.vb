@@ -38,7 +38,7 @@ Module DmrPsdCrypto
     Public Function DeriveKey(strPsd As String, ByRef arrSalt As Byte()) As Byte()
         ' A salt shorter than 8 bytes gives Nothing; a null password counts as empty and still
         ' yields a key.
-        If arrSalt Is Nothing OrElse arrSalt.Length < 8 Then
+        If arrSalt Is Nothing OrElse arrSalt.Length < DMR_PSD_SALT_LEN Then
             Return Nothing
         End If
         If strPsd Is Nothing Then
@@ -46,7 +46,7 @@ Module DmrPsdCrypto
         End If
         Dim arrPsd As Byte() = Encoding.UTF8.GetBytes(strPsd)
         Dim kdf As New Rfc2898DeriveBytes(arrPsd, arrSalt, DMR_PSD_PBKDF2_IT)
-        Dim arrKey As Byte() = kdf.GetBytes(8)
+        Dim arrKey As Byte() = kdf.GetBytes(DMR_PSD_HASH_LEN)
         kdf.Dispose()
         Return arrKey
     End Function
@@ -72,8 +72,8 @@ Module DmrPsdCrypto
         If arrKey Is Nothing Then
             Return Nothing
         End If
-        Array.Copy(arrSalt, 0, arrBlock, 0, 8)
-        Array.Copy(arrKey, 0, arrBlock, 8, 8)
+        Array.Copy(arrSalt, 0, arrBlock, 0, DMR_PSD_SALT_LEN)
+        Array.Copy(arrKey, 0, arrBlock, DMR_PSD_SALT_LEN, DMR_PSD_HASH_LEN)
         Dim arrChk As Byte() = ComputeChecksum(arrBlock)
         arrBlock(16) = arrChk(0)
         arrBlock(17) = arrChk(1)
