@@ -1200,78 +1200,78 @@ EH:
 
         ' What _paramMax means depends on the type: the maximum for numbers, the bit number for
         ' bits, the mask for enum bits, and the table index for references.
-        SetParamDefinition(iCodeX, 3, mstrSoftFace(3448), DMRCHF_TYP_ENUM, 64, -1, mstrSoftFace(3449))
+        SetParamDefinition(iCodeX, 3, mstrSoftFace(3448), DMRCHF_TYP_ENUM, DmrChannelModule.DMRCH_OFF_DMRFLAG, -1, mstrSoftFace(3449))
         iCodeX += 1
 
-        SetParamDefinition(iCodeX, 0, mstrSoftFace(3440), DMRCHF_TYP_TEXT, 48, 16, "")
+        SetParamDefinition(iCodeX, 0, mstrSoftFace(3440), DMRCHF_TYP_TEXT, DmrChannelModule.DMRCH_OFF_NAME, 16, "")
         iCodeX += 1
 
-        SetParamDefinition(iCodeX, 1, mstrSoftFace(3442), DMRCHF_TYP_TEXT, 0, 0, "")
+        SetParamDefinition(iCodeX, 1, mstrSoftFace(3442), DMRCHF_TYP_TEXT, DmrChannelModule.DMRCH_OFF_RX, 0, "")
         iCodeX += 1
 
-        SetParamDefinition(iCodeX, 2, mstrSoftFace(3443), DMRCHF_TYP_TEXT, 4, 0, "")
+        SetParamDefinition(iCodeX, 2, mstrSoftFace(3443), DMRCHF_TYP_TEXT, DmrChannelModule.DMRCH_OFF_TX, 0, "")
         iCodeX += 1
 
         If iOneVfo = 0 Then
 
-            SetParamDefinition(iCodeX, 4, mstrSoftFace(3450), DMRCHF_TYP_ENUM, 65, -1, "1|2")
+            SetParamDefinition(iCodeX, 4, mstrSoftFace(3450), DMRCHF_TYP_ENUM, DmrChannelModule.DMRCH_OFF_SLOT, -1, "1|2")
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 5, mstrSoftFace(3451), DMRCHF_TYP_NUM, 66, 15, "")
+            SetParamDefinition(iCodeX, 5, mstrSoftFace(3451), DMRCHF_TYP_NUM, DmrChannelModule.DMRCH_OFF_CC_TX, 15, "")
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 6, mstrSoftFace(3452), DMRCHF_TYP_NUM, 67, 15, "")
+            SetParamDefinition(iCodeX, 6, mstrSoftFace(3452), DMRCHF_TYP_NUM, DmrChannelModule.DMRCH_OFF_CC_RX, 15, "")
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 7, mstrSoftFace(3453), DMRCHF_TYP_ENUM, 70, -1, mstrSoftFace(3454))
+            SetParamDefinition(iCodeX, 7, mstrSoftFace(3453), DMRCHF_TYP_ENUM, DmrChannelModule.DMRCH_OFF_POLITE, -1, mstrSoftFace(3454))
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 8, mstrSoftFace(3455), DMRCHF_TYP_NUM, 89, 16, "")
+            SetParamDefinition(iCodeX, 8, mstrSoftFace(3455), DMRCHF_TYP_NUM, DmrChannelModule.DMRCH_OFF_RXSQL, 16, "")
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 9, mstrSoftFace(3456), DMRCHF_TYP_NUM, 90, &HFF, "")
+            SetParamDefinition(iCodeX, 9, mstrSoftFace(3456), DMRCHF_TYP_NUM, DmrChannelModule.DMRCH_OFF_HOLDPV, &HFF, "")
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 10, mstrSoftFace(3457), DMRCHF_TYP_NUM, 91, &HFF, "")
+            SetParamDefinition(iCodeX, 10, mstrSoftFace(3457), DMRCHF_TYP_NUM, DmrChannelModule.DMRCH_OFF_HOLDGP, &HFF, "")
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 11, mstrSoftFace(3458), DMRCHF_TYP_ENUM, 81, -1, mstrSoftFace(3459))
+            SetParamDefinition(iCodeX, 11, mstrSoftFace(3458), DMRCHF_TYP_ENUM, DmrChannelModule.DMRCH_OFF_CALLTYPE, -1, mstrSoftFace(3459))
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 12, mstrSoftFace(3460), DMRCHF_TYP_ENUM, 86, 0, mstrSoftFace(3461))
+            SetParamDefinition(iCodeX, 12, mstrSoftFace(3460), DMRCHF_TYP_ENUM, DmrChannelModule.DMRCH_OFF_SMS, 0, mstrSoftFace(3461))
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 13, "GPS", DMRCHF_TYP_ENUM, 87, 0, mstrSoftFace(3461))
+            SetParamDefinition(iCodeX, 13, "GPS", DMRCHF_TYP_ENUM, DmrChannelModule.DMRCH_OFF_GPS, 0, mstrSoftFace(3461))
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 14, mstrSoftFace(3462), DMRCHF_TYP_ENUM, 88, 0, mstrSoftFace(3461))
+            SetParamDefinition(iCodeX, 14, mstrSoftFace(3462), DMRCHF_TYP_ENUM, DmrChannelModule.DMRCH_OFF_STUN, 0, mstrSoftFace(3461))
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 15, mstrSoftFace(3463), DMRCHF_TYP_NUM, 95, 495, "")
+            SetParamDefinition(iCodeX, 15, mstrSoftFace(3463), DMRCHF_TYP_NUM, DmrChannelModule.DMRCH_OFF_TOT, 495, "")
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 16, mstrSoftFace(3464), DMRCHF_TYP_NUM, 97, 60, "")
+            SetParamDefinition(iCodeX, 16, mstrSoftFace(3464), DMRCHF_TYP_NUM, DmrChannelModule.DMRCH_OFF_TOTPRE, 60, "")
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 17, mstrSoftFace(3465), DMRCHF_TYP_NUM, 98, 60, "")
+            SetParamDefinition(iCodeX, 17, mstrSoftFace(3465), DMRCHF_TYP_NUM, DmrChannelModule.DMRCH_OFF_TOTREKEY, 60, "")
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 18, mstrSoftFace(3466), DMRCHF_TYP_REF, 68, DMRCHF_REF_CONTACT, "")
+            SetParamDefinition(iCodeX, 18, mstrSoftFace(3466), DMRCHF_TYP_REF, DmrChannelModule.DMRCH_OFF_TXCONTACT, DMRCHF_REF_CONTACT, "")
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 19, mstrSoftFace(3467), DMRCHF_TYP_REF, 69, DMRCHF_REF_RXGRP, "")
+            SetParamDefinition(iCodeX, 19, mstrSoftFace(3467), DMRCHF_TYP_REF, DmrChannelModule.DMRCH_OFF_RXGRP, DMRCHF_REF_RXGRP, "")
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 20, mstrSoftFace(3468), DMRCHF_TYP_REF, 92, DMRCHF_REF_SCAN, "")
+            SetParamDefinition(iCodeX, 20, mstrSoftFace(3468), DMRCHF_TYP_REF, DmrChannelModule.DMRCH_OFF_SCAN, DMRCHF_REF_SCAN, "")
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 21, mstrSoftFace(3469), DMRCHF_TYP_REF, 80, DMRCHF_REF_ENC, "")
+            SetParamDefinition(iCodeX, 21, mstrSoftFace(3469), DMRCHF_TYP_REF, DmrChannelModule.DMRCH_OFF_ENC, DMRCHF_REF_ENC, "")
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 22, mstrSoftFace(3470), DMRCHF_TYP_REF, 99, DMRCHF_REF_RADIOID, "")
+            SetParamDefinition(iCodeX, 22, mstrSoftFace(3470), DMRCHF_TYP_REF, DmrChannelModule.DMRCH_OFF_RADIOID, DMRCHF_REF_RADIOID, "")
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 23, mstrSoftFace(3471), DMRCHF_TYP_REF, 71, DMRCHF_REF_EMG, "")
+            SetParamDefinition(iCodeX, 23, mstrSoftFace(3471), DMRCHF_TYP_REF, DmrChannelModule.DMRCH_OFF_EMG, DMRCHF_REF_EMG, "")
             iCodeX += 1
 
             ' The type row also writes offset 64 as a whole byte (1 or 255); these bit rows share
@@ -1297,7 +1297,7 @@ EH:
             SetParamDefinition(iCodeX, 30, mstrSoftFace(3473), DMRCHF_TYP_BIT, 12, 7, "")
             iCodeX += 1
 
-            SetParamDefinition(iCodeX, 31, mstrSoftFace(3647), DMRCHF_TYP_REF, 94, DMRCHF_REF_MSG, "")
+            SetParamDefinition(iCodeX, 31, mstrSoftFace(3647), DMRCHF_TYP_REF, DmrChannelModule.DMRCH_OFF_SMSTPL, DMRCHF_REF_MSG, "")
             iCodeX += 1
         Else
 
