@@ -1188,7 +1188,7 @@ LABEL_ERR:
 
         '越界检查
         If contactsFirAddr + iTotalCnt * DMR_RXG_CT_RECORD_CNT > gbytMcuFlash.Length Then Return True
-        If remarkBaseAddr + iTotalCnt * 16 > gbytMcuFlash.Length Then Return True
+        If remarkBaseAddr + iTotalCnt * DMR_RXG_CT_REMARK_CNT > gbytMcuFlash.Length Then Return True
 
         ReDim poolIds(iTotalCnt - 1)
         ReDim poolNames(iTotalCnt - 1)
@@ -1214,7 +1214,7 @@ LABEL_ERR:
                     ' Remarks are 16 bytes each in a separate area. The index is the record number
                     ' idx, not poolCount, so each remark stays with its record even when earlier
                     ' records were skipped.
-                    poolRemarks(poolCount) = DatToShowInfo(remarkBaseAddr + idx * 16, 16)
+                    poolRemarks(poolCount) = DatToShowInfo(remarkBaseAddr + idx * DMR_RXG_CT_REMARK_CNT, DMR_RXG_CT_REMARK_CNT)
                     poolCount += 1
                 End If
             End If
