@@ -431,7 +431,7 @@ DMD_Err:
                 If (Not bIsErr) Then
                     g_objSLBufValid(iSlot) = True
                     g_intSLBufChCnt(iSlot) = iChNo
-                    g_strSLBufAlias(iSlot) = DatToShowInfo(iAdr, 16)
+                    g_strSLBufAlias(iSlot) = DatToShowInfo(iAdr, DMR_SL_ALIAS_CNT)
 
                     iPaNo = CInt(gbytMcuFlash(iAdr + DMR_SL_OFF_PA)) Or (CInt(gbytMcuFlash(iAdr + DMR_SL_OFF_PA + 1)) << 8)
                     iPbNo = CInt(gbytMcuFlash(iAdr + DMR_SL_OFF_PB)) Or (CInt(gbytMcuFlash(iAdr + DMR_SL_OFF_PB + 1)) << 8)
@@ -493,7 +493,7 @@ DMD_Err:
                 Next
 
                 '列表名
-                ShowInfoToDat(DmrScanList_MixString(g_strSLBufAlias(i)), iMemBase, 16, DMR_SL_RECORD_CNT)
+                ShowInfoToDat(DmrScanList_MixString(g_strSLBufAlias(i)), iMemBase, DMR_SL_ALIAS_CNT, DMR_SL_RECORD_CNT)
                 For iMemNo = 0 To g_intSLBufChCnt(i) - 1
                     iMemChNo = g_intSL_Dmr_Mem(i, iMemNo)
                     ' A member outside 1..2048 is stored as 0. On the next load a 0 member is out
