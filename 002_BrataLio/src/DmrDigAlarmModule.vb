@@ -1578,7 +1578,7 @@ ErrorHandler:
         ' 高度
         iNewHei = frmDmrDigAlarm.dgvDmrDigAlarm_0000.ColumnHeadersHeight +
                   Math.Max(frmDmrDigAlarm.dgvDmrDigAlarm_0000.Rows.GetRowsHeight(DataGridViewElementStates.None),
-                           6 * frmDmrDigAlarm.dgvDmrDigAlarm_0000.RowTemplate.Height)                             '内容至少显示6行
+                           DMR_DA_MIN_ROW_CNT * frmDmrDigAlarm.dgvDmrDigAlarm_0000.RowTemplate.Height)                             '内容至少显示6行
         ' Height is the header plus the larger of all rows or six template rows. Example: header
         ' 34 and row 28 give at least 34 + 6*28 = 202. It is then capped by the room above the
         ' form bottom less 10, but never below header plus one row, 62.
