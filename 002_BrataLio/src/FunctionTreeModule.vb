@@ -14,34 +14,34 @@ Module FunctionTreeModule
 
     frmMultiMain.tvMultiMain.Nodes.Clear()
 
-    Dim Tmp1 As String
+    Dim strEntry As String
 
-    Dim tnTmp As TreeNode
-    tnTmp = New TreeNode
+    Dim tnRoot As TreeNode
+    tnRoot = New TreeNode
     ' Name holds the tag as text, so a node can be looked up by its tag through the Nodes key.
-    tnTmp.Tag = 30000
-    tnTmp.Name = CStr(tnTmp.Tag)
-    tnTmp.Text = mstrSoftFace(1608)
-    frmMultiMain.tvMultiMain.Nodes.Add(tnTmp)
+    tnRoot.Tag = 30000
+    tnRoot.Name = CStr(tnRoot.Tag)
+    tnRoot.Text = mstrSoftFace(1608)
+    frmMultiMain.tvMultiMain.Nodes.Add(tnRoot)
 
     Dim tnBranchRoot As TreeNode = Nothing
     Dim tnBeforeRoot As TreeNode = Nothing
 
     ' Keys FormTv_000 to FormTv_079 are read in order, and that order decides each entry's parent.
     For iCnt_f As Integer = 0 To 79
-        Tmp1 = ReadIni("DMR_FormTreeView", "FormTv_" & FormatString_Left(CStr(iCnt_f), "0", 3))
-        If Not String.IsNullOrEmpty(Tmp1) Then
+        strEntry = ReadIni("DMR_FormTreeView", "FormTv_" & FormatString_Left(CStr(iCnt_f), "0", 3))
+        If Not String.IsNullOrEmpty(strEntry) Then
             Dim lIndexLabel As Integer
             ' Anything after the first ";" is dropped, so a value can carry a trailing note.
-            lIndexLabel = Tmp1.IndexOf(";")
+            lIndexLabel = strEntry.IndexOf(";")
             If lIndexLabel >= 0 Then
-                Tmp1 = Tmp1.Substring(0, lIndexLabel).Trim()
+                strEntry = strEntry.Substring(0, lIndexLabel).Trim()
             Else
-                Tmp1 = Tmp1.Trim()
+                strEntry = strEntry.Trim()
             End If
-            If Not String.IsNullOrEmpty(Tmp1) Then
+            If Not String.IsNullOrEmpty(strEntry) Then
                 'MasterRoot_30000_1608_32_32
-                Dim asTmp() As String = Tmp1.Split("_"c)
+                Dim asTmp() As String = strEntry.Split("_"c)
                 ' Entries with fewer than five underscore-separated fields are skipped; a
                 ' non-numeric tag or text field jumps to errHandle instead.
                 If asTmp.Length >= 5 Then
@@ -66,13 +66,13 @@ Module FunctionTreeModule
                         ' A MasterRoot entry becomes the parent for the BranchRoot entries that
                         ' follow it.
                         Case "MasterRoot"
-                            tnTmp.Nodes.Add(TvNode)
+                            tnRoot.Nodes.Add(TvNode)
                             tnBranchRoot = TvNode
                         Case "BranchRoot"
                             If tnBranchRoot IsNot Nothing Then
                                 tnBranchRoot.Nodes.Add(TvNode)
                             Else
-                                tnTmp.Nodes.Add(TvNode)
+                                tnRoot.Nodes.Add(TvNode)
                             End If
                         ' BeforeRoot makes the entry a sibling of the entry just before it, so
                         ' only the first entry falls back.
@@ -83,11 +83,11 @@ Module FunctionTreeModule
                                 If tnBranchRoot IsNot Nothing Then
                                     tnBranchRoot.Nodes.Add(TvNode)
                                 Else
-                                    tnTmp.Nodes.Add(TvNode)
+                                    tnRoot.Nodes.Add(TvNode)
                                 End If
                             End If
                         Case Else
-                            tnTmp.Nodes.Add(TvNode)
+                            tnRoot.Nodes.Add(TvNode)
                     End Select
                     tnBeforeRoot = TvNode
                 End If
