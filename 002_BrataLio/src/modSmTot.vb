@@ -53,21 +53,21 @@ eh:
         frmSmTot.cboSmTot_3.Items.Add(mstrSoftFace(1158))
 
 
-        For num_mati As Integer = 1 To 250
-            frmSmTot.cboSmTot_0.Items.Add(CStr(num_mati))
+        For iNum As Integer = 1 To 250
+            frmSmTot.cboSmTot_0.Items.Add(CStr(iNum))
         Next
 
 
-        For num_matw As Integer = 1 To 15
-            frmSmTot.cboSmTot_1.Items.Add(CStr(num_matw))
+        For iNum As Integer = 1 To 15
+            frmSmTot.cboSmTot_1.Items.Add(CStr(iNum))
         Next
 
-        For num_mats As Integer = 1 To 60
-            frmSmTot.cboSmTot_2.Items.Add(CStr(num_mats))
+        For iNum As Integer = 1 To 60
+            frmSmTot.cboSmTot_2.Items.Add(CStr(iNum))
         Next
 
-        For num_smw As Integer = 1 To 30
-            frmSmTot.cboSmTot_3.Items.Add(CStr(num_smw))
+        For iNum As Integer = 1 To 30
+            frmSmTot.cboSmTot_3.Items.Add(CStr(iNum))
         Next
 
         SmTotShowFace = True
