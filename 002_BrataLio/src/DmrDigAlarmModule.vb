@@ -333,11 +333,11 @@ ErrorHandler:
             Exit Function
         End If
 
-        Dim iNumge As Integer
-        iNumge = CInt(Val(strVal))
-        If iNumge < 0 Then iNumge = 0
-        If iNumge > iMax Then iNumge = iMax
-        DmrDigAlarm_NumParse = iNumge
+        Dim iNum As Integer
+        iNum = CInt(Val(strVal))
+        If iNum < 0 Then iNum = 0
+        If iNum > iMax Then iNum = iMax
+        DmrDigAlarm_NumParse = iNum
     End Function
 
     ''' <summary>

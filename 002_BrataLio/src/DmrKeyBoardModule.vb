@@ -405,7 +405,7 @@ L0:
 
     Friend Function ShowControlHint(ctl As Control) As Boolean
         Dim iTagVal As Integer
-        Dim strPrice As String = ""
+        Dim strHint As String = ""
 
         On Error GoTo L0
         If ctl Is Nothing Then
@@ -419,23 +419,23 @@ L0:
         ' The one-touch group is tested before the generic grbDmrKeyBoard_ prefix, so it gets its
         ' own text. Swapping these branches would give it the generic hint.
         If ctl.Name = "grbDmrKeyBoard_Ot" Then
-            strPrice = ctl.Text & ": " & mstrSoftFace(3692)
+            strHint = ctl.Text & ": " & mstrSoftFace(3692)
         ElseIf ctl.Name.StartsWith("grbDmrKeyBoard_") Then
-            strPrice = ctl.Text & ": " & mstrSoftFace(3682)
+            strHint = ctl.Text & ": " & mstrSoftFace(3682)
         ElseIf ctl.Name = "chkDmrKeyBoard_0" Then
-            strPrice = ctl.Text & ": " & mstrSoftFace(3691)
+            strHint = ctl.Text & ": " & mstrSoftFace(3691)
         ElseIf ctl.Name = "cboDmrKeyBoard_20" OrElse ctl.Name = "lblDmrKeyBoard_20" Then
-            strPrice = mstrSoftFace(1398) & ": " & mstrSoftFace(3690)
+            strHint = mstrSoftFace(1398) & ": " & mstrSoftFace(3690)
         ElseIf ctl.Name.Contains("DmrKeyBoard_") Then
             ' Tags 0..5 and 6..11 select the two key-kind hints. A missing, non-numeric or
             ' out-of-range tag gives no hint, and the method returns False.
             If iTagVal >= 0 AndAlso iTagVal <= 5 Then
-                strPrice = mstrSoftFace(1396) & ": " & mstrSoftFace(3683)
+                strHint = mstrSoftFace(1396) & ": " & mstrSoftFace(3683)
             ElseIf iTagVal >= 6 AndAlso iTagVal <= 11 Then
-                strPrice = mstrSoftFace(1397) & ": " & mstrSoftFace(3684)
+                strHint = mstrSoftFace(1397) & ": " & mstrSoftFace(3684)
             End If
         End If
-        If strPrice = "" Then
+        If strHint = "" Then
             Return False
         End If
 
@@ -447,7 +447,7 @@ L0:
         Else
             iLeft = ctl.Left
         End If
-        ShowHint(strPrice, iLeft)
+        ShowHint(strHint, iLeft)
 
         Return True
 L0:
@@ -735,28 +735,28 @@ L0:
         If (gstrKeySort = "KEY_SORT_000" Or Mid(gstrKeySort, 1, 9) = "KEY_SORT_") Then
             Dim i As Integer
             iKeyIndex = 0
-            Dim fifrmount As Integer = 0
+            Dim iMatchCnt As Integer = 0
             For i = 0 To arrgiKeyCfg.GetLength(0) - 1
                 If iShortLong = 0 And arrgiKeyCfg(i, 1) = 1 Then
-                    If iIndex = fifrmount Then
+                    If iIndex = iMatchCnt Then
                         iKeyIndex = arrgiKeyCfg(i, 0)
                         Exit For
                     Else
-                        fifrmount += 1
+                        iMatchCnt += 1
                     End If
                 ElseIf iShortLong = 1 And arrgiKeyCfg(i, 1) = 2 Then
-                    If iIndex = fifrmount Then
+                    If iIndex = iMatchCnt Then
                         iKeyIndex = arrgiKeyCfg(i, 0)
                         Exit For
                     Else
-                        fifrmount += 1
+                        iMatchCnt += 1
                     End If
                 ElseIf arrgiKeyCfg(i, 1) = 3 Then
-                    If iIndex = fifrmount Then
+                    If iIndex = iMatchCnt Then
                         iKeyIndex = arrgiKeyCfg(i, 0)
                         Exit For
                     Else
-                        fifrmount += 1
+                        iMatchCnt += 1
                     End If
                 End If
             Next

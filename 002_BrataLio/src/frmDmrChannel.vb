@@ -48,21 +48,21 @@ Public Class frmDmrChannel
         Dim nNewChNo As Integer
         Dim nChNo1 As Integer
         Dim nChCount As Integer
-        Dim nSNWD As Integer
+        Dim nSet As Integer
         If DmrChannelFace.IsFaceEnabled = False Then Exit Sub
         If DmrChannelFace.HasPendingChanges = True Then Exit Sub
 
         Select Case nTag
             Case 0  ' 新增
                 If DmrChannelFace.ObjectMode = DmrChannelModule.DMROBJ_VFO Then  ' 编辑对象 0 - Channel，1 - Vfo
-                    ' nSNWD becomes 1 only when the current VFO is not digital (it holds analog
+                    ' nSet becomes 1 only when the current VFO is not digital (it holds analog
                     ' data). It is passed to ApplyDefaults as the set and picks tip 3664
                     ' instead of 3663.
-                    nSNWD = 0
+                    nSet = 0
                     If DmrChannelFace.CurrentChannel >= 1 Then
                         If DmrChannelModule.IsVfoEmpty(DmrChannelFace.CurrentChannel) = False Then
                             If DmrChannelFace.IsDigitalChannel(DmrChannelFace.CurrentChannel) = False Then
-                                nSNWD = 1
+                                nSet = 1
                             End If
                         End If
                     End If
@@ -82,7 +82,7 @@ Public Class frmDmrChannel
                         ' ApplyDefaults takes no channel number.
                         DmrChannelFace.CurrentChannel = nNewChNo
                         DmrChannelFace.ObjectMode = DmrChannelModule.DMROBJ_VFO ' 编辑对象 0 - Channel，1 - Vfo
-                        Call DmrChannelFace.ApplyDefaults(nSNWD)
+                        Call DmrChannelFace.ApplyDefaults(nSet)
                         Call DmrChannelFace.SetChannelName(nNewChNo, String.Format(mstrSoftFace(3675), CStr(nNewChNo)))
                         nChNo1 = nChNo1 + 1
                     Next
@@ -94,16 +94,16 @@ Public Class frmDmrChannel
                     Call DmrChannelFace.RefreshChannelList()
                     Call DmrChannelFace.RefreshParamGrid()
                     Call DmrChannelFace.SelectChannelRow(nChNo)
-                    If nSNWD = 0 Then
+                    If nSet = 0 Then
                         Call DmrChannelFace.ShowHint(String.Format(mstrSoftFace(3663), nChNo1, nChNo), -1)
                     Else
                         Call DmrChannelFace.ShowHint(String.Format(mstrSoftFace(3664), nChNo1, nChNo), -1)
                     End If
                 Else
-                    nSNWD = 0
+                    nSet = 0
                     If DmrChannelFace.CurrentChannel >= 1 Then
                         If DmrChannelFace.IsChannelAreaBlank(DmrChannelFace.CurrentChannel, 1) = False Then
-                            nSNWD = 1
+                            nSet = 1
                         End If
                     End If
 
@@ -126,7 +126,7 @@ Public Class frmDmrChannel
                         nChNo = nNewChNo
                         DmrChannelFace.CurrentChannel = nNewChNo
                         If bXOk = False Then
-                            Call DmrChannelFace.ApplyDefaults(nSNWD)
+                            Call DmrChannelFace.ApplyDefaults(nSet)
                             bXOk = DmrChannelModule.GetChannelRecord(nNewChNo, abBuf)  ' 创建新 信道
                         Else
                             DmrChannelModule.SetChannelRecord(nNewChNo, abBuf)
@@ -142,7 +142,7 @@ Public Class frmDmrChannel
                     Call DmrChannelFace.RefreshChannelList()
                     Call DmrChannelFace.RefreshParamGrid()
                     Call DmrChannelFace.SelectChannelRow(nChNo)
-                    If nSNWD = 0 Then
+                    If nSet = 0 Then
                         Call DmrChannelFace.ShowHint(String.Format(mstrSoftFace(3416), nChNo1, nChNo), -1)
                     Else
                         Call DmrChannelFace.ShowHint(String.Format(mstrSoftFace(3417), nChNo1, nChNo), -1)
@@ -415,11 +415,11 @@ Public Class frmDmrChannel
     ''' </summary>
     Private Sub dgvDmrChannel_CurCellChanged(sender As Object, e As EventArgs) Handles dgvDmrChannel_0000.CurrentCellChanged, dgvDmrChannel_0001.CurrentCellChanged
         If DmrChannelFace.IsFaceEnabled = True Then
-            Dim dgvPara51 As DataGridView = TryCast(sender, DataGridView)
-            If dgvPara51 Is Nothing Then Exit Sub
+            Dim dgv As DataGridView = TryCast(sender, DataGridView)
+            If dgv Is Nothing Then Exit Sub
             Dim nRowIdx As Integer = -1
-            If dgvPara51.CurrentCell IsNot Nothing Then nRowIdx = dgvPara51.CurrentCell.RowIndex
-            Call DmrChannelFace.OnCurrentCellChanged(dgvPara51, nRowIdx)
+            If dgv.CurrentCell IsNot Nothing Then nRowIdx = dgv.CurrentCell.RowIndex
+            Call DmrChannelFace.OnCurrentCellChanged(dgv, nRowIdx)
         End If
     End Sub
 

@@ -439,7 +439,7 @@ Proc_Err:
     ''' </summary>
     Private Function DmrSelCallDec_GlossOfCtl(ByVal ctl As Control) As String
         On Error GoTo Proc_Err
-        Dim iMapVubaMsgId As Integer
+        Dim iTextId As Integer
         Dim iCtlTag As Integer
         If ctl Is Nothing Then Return ""
         If ctl.Tag Is Nothing Then Return ""
@@ -447,14 +447,14 @@ Proc_Err:
         iCtlTag = CInt(ctl.Tag)
         If iCtlTag < 0 OrElse iCtlTag > 15 Then Return ""
         If TypeOf ctl Is CheckBox Then
-            iMapVubaMsgId = 4210 + iCtlTag
-            Return mstrSoftFace(iMapVubaMsgId)
+            iTextId = 4210 + iCtlTag
+            Return mstrSoftFace(iTextId)
         ElseIf TypeOf ctl Is ComboBox Then
-            iMapVubaMsgId = 4220 + iCtlTag
-            Return mstrSoftFace(iMapVubaMsgId)
+            iTextId = 4220 + iCtlTag
+            Return mstrSoftFace(iTextId)
         ElseIf TypeOf ctl Is TextBox Then
-            iMapVubaMsgId = 4230 + iCtlTag
-            Return mstrSoftFace(iMapVubaMsgId)
+            iTextId = 4230 + iCtlTag
+            Return mstrSoftFace(iTextId)
         End If
         Return ""
 Proc_Err:
