@@ -2395,23 +2395,23 @@ DMD_Err:
         ' Positions from left to right: grid 1 after grid 0, buttons 3 and 4 after grid 1, grid 2
         ' after the buttons, each separated by its captured gap.
         Dim iMid As Integer = dgvArray(0).Left + dgvArray(0).Width + g_intSL_Dgv_0_Spt_01
-        Dim iRigthBtn As Integer = iMid + dgvArray(1).Width + g_intSL_Dgv_0_Spt_13
-        Dim iRigthPool As Integer = iRigthBtn + frmDmrScanList.btnDmrScanList_0003.Width + g_intSL_Dgv_0_Spt_23
+        Dim iRightBtn As Integer = iMid + dgvArray(1).Width + g_intSL_Dgv_0_Spt_13
+        Dim iRightPool As Integer = iRightBtn + frmDmrScanList.btnDmrScanList_0003.Width + g_intSL_Dgv_0_Spt_23
 
         If (dgvArray(1).Left <> iMid) Then
             dgvArray(1).Left = iMid
         End If
 
-        If (frmDmrScanList.btnDmrScanList_0003.Left <> iRigthBtn) Then
-            frmDmrScanList.btnDmrScanList_0003.Left = iRigthBtn
+        If (frmDmrScanList.btnDmrScanList_0003.Left <> iRightBtn) Then
+            frmDmrScanList.btnDmrScanList_0003.Left = iRightBtn
         End If
 
-        If (frmDmrScanList.btnDmrScanList_0004.Left <> iRigthBtn) Then
-            frmDmrScanList.btnDmrScanList_0004.Left = iRigthBtn
+        If (frmDmrScanList.btnDmrScanList_0004.Left <> iRightBtn) Then
+            frmDmrScanList.btnDmrScanList_0004.Left = iRightBtn
         End If
 
-        If (dgvArray(2).Left <> iRigthPool) Then
-            dgvArray(2).Left = iRigthPool
+        If (dgvArray(2).Left <> iRightPool) Then
+            dgvArray(2).Left = iRightPool
         End If
 
         ' The whole form is repainted only when something moved.

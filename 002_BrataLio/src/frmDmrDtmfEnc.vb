@@ -162,21 +162,21 @@ bad:
 
         lblDmrDtmfEnc_1000.TextAlign = ContentAlignment.MiddleLeft
 
-        Dim iLeftFlile As Integer
+        Dim iLabelLeft As Integer
         If iLeft < 0 Then
-            iLeftFlile = lblDmrDtmfEnc_1000.Left
+            iLabelLeft = lblDmrDtmfEnc_1000.Left
         Else
-            iLeftFlile = iLeft
+            iLabelLeft = iLeft
         End If
         ' Left is clamped to 8 through ClientWidth minus 208, which leaves at least 200 pixels for
         ' text. At the designer width of 576 the largest left is 368. On a client narrower than
         ' 216, the lower bound of 8 wins.
-        iLeftFlile = Math.Max(8, Math.Min(iLeftFlile, Me.ClientSize.Width - 8 - 200))
-        lblDmrDtmfEnc_1000.Left = iLeftFlile
+        iLabelLeft = Math.Max(8, Math.Min(iLabelLeft, Me.ClientSize.Width - 8 - 200))
+        lblDmrDtmfEnc_1000.Left = iLabelLeft
 
         ' The label stretches to 8 pixels short of the right edge. A left of 217 on a 576-wide
         ' client gives a width of 351.
-        lblDmrDtmfEnc_1000.Width = Math.Max(16, Me.ClientSize.Width - 8 - iLeftFlile) ' 最小宽度 16
+        lblDmrDtmfEnc_1000.Width = Math.Max(16, Me.ClientSize.Width - 8 - iLabelLeft) ' 最小宽度 16
         lblDmrDtmfEnc_1000.Text = strText
         lblDmrDtmfEnc_1000.Visible = True
 
