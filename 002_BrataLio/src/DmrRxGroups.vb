@@ -1608,7 +1608,7 @@ LABEL_ERR:
         ' position stays selected. validGroupCount must equal the number of valid slots before the
         ' call, because rowToSlot is sized from it.
         Dim iIdx0, iRow As Integer
-        Dim iFirVisibleRow_iIdx0 As Integer = 0
+        Dim iKeepRow As Integer = 0
         On Error GoTo LABEL_ERR
 
         Dim iColAlias As Integer = ColumnIndexBySuffix("RxGrpAlias")            '名称列
@@ -1621,7 +1621,7 @@ LABEL_ERR:
 
         ' 保留当前行号
         If frmDmrRxGroups.dgvDmrRxGroups_0000.CurrentCell IsNot Nothing AndAlso frmDmrRxGroups.dgvDmrRxGroups_0000.CurrentCell.RowIndex >= 0 AndAlso frmDmrRxGroups.dgvDmrRxGroups_0000.CurrentCell.RowIndex < frmDmrRxGroups.dgvDmrRxGroups_0000.Rows.Count Then
-            iFirVisibleRow_iIdx0 = frmDmrRxGroups.dgvDmrRxGroups_0000.CurrentCell.RowIndex
+            iKeepRow = frmDmrRxGroups.dgvDmrRxGroups_0000.CurrentCell.RowIndex
         End If
 
         ' 清空
@@ -1661,11 +1661,11 @@ LABEL_ERR:
         ' 群组表行总数
         groupRowCount = frmDmrRxGroups.dgvDmrRxGroups_0000.Rows.Count
 
-        If iFirVisibleRow_iIdx0 < 0 OrElse iFirVisibleRow_iIdx0 >= frmDmrRxGroups.dgvDmrRxGroups_0000.Rows.Count Then iFirVisibleRow_iIdx0 = 0
+        If iKeepRow < 0 OrElse iKeepRow >= frmDmrRxGroups.dgvDmrRxGroups_0000.Rows.Count Then iKeepRow = 0
 
         If frmDmrRxGroups.dgvDmrRxGroups_0000.Rows.Count > 0 Then
-            frmDmrRxGroups.dgvDmrRxGroups_0000.CurrentCell = frmDmrRxGroups.dgvDmrRxGroups_0000(0, iFirVisibleRow_iIdx0)
-            frmDmrRxGroups.dgvDmrRxGroups_0000.Rows(iFirVisibleRow_iIdx0).Selected = True
+            frmDmrRxGroups.dgvDmrRxGroups_0000.CurrentCell = frmDmrRxGroups.dgvDmrRxGroups_0000(0, iKeepRow)
+            frmDmrRxGroups.dgvDmrRxGroups_0000.Rows(iKeepRow).Selected = True
         End If
 
         frmDmrRxGroups.dgvDmrRxGroups_0000.PerformLayout()
@@ -1677,7 +1677,7 @@ LABEL_ERR:
         suppressSelection = False
 
         ' 刷新详情表 & 布局
-        ShowRowDetails(iFirVisibleRow_iIdx0)
+        ShowRowDetails(iKeepRow)
         AdjustGridLayout()
         Return True
 

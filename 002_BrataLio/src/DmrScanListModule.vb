@@ -1390,18 +1390,18 @@ DMD_Err:
 
         RefreshSlotGrid()
 
-        Dim iSw As Integer = iDelRow
-        If (iSw >= frmDmrScanList.dgvDmrScanList_0000.Rows.Count) Then
-            iSw = frmDmrScanList.dgvDmrScanList_0000.Rows.Count - 1
+        Dim iSelRow As Integer = iDelRow
+        If (iSelRow >= frmDmrScanList.dgvDmrScanList_0000.Rows.Count) Then
+            iSelRow = frmDmrScanList.dgvDmrScanList_0000.Rows.Count - 1
         End If
 
-        If (iSw >= 0) Then
-            frmDmrScanList.dgvDmrScanList_0000.CurrentCell = frmDmrScanList.dgvDmrScanList_0000.Item(0, iSw)
-            frmDmrScanList.dgvDmrScanList_0000.Rows(iSw).Selected = True
+        If (iSelRow >= 0) Then
+            frmDmrScanList.dgvDmrScanList_0000.CurrentCell = frmDmrScanList.dgvDmrScanList_0000.Item(0, iSelRow)
+            frmDmrScanList.dgvDmrScanList_0000.Rows(iSelRow).Selected = True
         End If
 
-        If (iSw >= 0) Then
-            RefreshLinkedGrids(iSw)
+        If (iSelRow >= 0) Then
+            RefreshLinkedGrids(iSelRow)
         End If
 
         Return True
