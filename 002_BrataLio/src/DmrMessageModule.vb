@@ -106,7 +106,7 @@ Module DmrMessageModule
 
         ' 获取最大地址
         strAddr = ReadIni("DMR_ExtSet", "DmrDigContacts_Dgv_0_FirAddr")
-        ' Returns 0 for a missing, wrongly sized or unparsable value. DmrMsg_VarifyRegion treats 0
+        ' Returns 0 for a missing, wrongly sized or unparsable value. DmrMsg_VerifyRegion treats 0
         ' as "no upper bound".
         If strAddr = "Error" Then
             Return 0
@@ -125,7 +125,7 @@ CatchDo:
     End Function
 
     ' 验证起始地址, 消息缓冲区大小, 行数量等
-    Private Function DmrMsg_VarifyRegion() As Boolean
+    Private Function DmrMsg_VerifyRegion() As Boolean
 
         ' 验证
         If DmrMsg_RegionBeginSect < 0 OrElse _
@@ -163,7 +163,7 @@ CatchDo:
         Dim iFrom As Integer
 
         ' 先验证缓冲中信息是否合法
-        If DmrMsg_VarifyRegion() = False Then
+        If DmrMsg_VerifyRegion() = False Then
             gDmrMsg_CfgCnt = 0
             Return False
         End If
@@ -201,7 +201,7 @@ CatchDo:
         Dim iEntOff As Integer
 
         ' 先验证缓冲中信息是否合法
-        If DmrMsg_VarifyRegion() = False Then
+        If DmrMsg_VerifyRegion() = False Then
             Return False
         End If
 
