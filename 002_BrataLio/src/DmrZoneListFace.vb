@@ -24,7 +24,7 @@ Module DmrZoneListFace
     Private lastHintText As String = ""                     '~ Cache the last hint text so repeated text is not repositioned again. | 记忆上一次提示栏文字，已显示且文字未变时不重复定位
     Private lastHintLeft As Integer = -999                  '~ Cache the last hint Left for the repositioning logic. | 记忆上一次提示栏 Left，供重定位判断
     Private hintShown As Boolean = False                    '~ Mirror the actually displayed state of the hint label. | 镜像提示栏是否已实际显示状态
-    Private ReadOnly rowHeaderBackColor As System.Drawing.Color = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(240, Byte), Integer), CType(CType(240, Byte), Integer), CType(CType(240, Byte), Integer))  '~ Left row-header background gray. | 左行头背景灰
+    Private ReadOnly rowHeaderBackColor As System.Drawing.Color = System.Drawing.Color.FromArgb(255, 240, 240, 240)  '~ Left row-header background gray. | 左行头背景灰
 
     Friend Function OpenFace() As Boolean
         On Error GoTo L0
@@ -92,7 +92,7 @@ L0:
         dgv.SelectionMode = DataGridViewSelectionMode.FullRowSelect                            '//整行选中
         dgv.MultiSelect = False
         '// 整行蓝底选中+深字 行头黄底红字做提示
-        dgv.DefaultCellStyle.SelectionBackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(146, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(243, Byte), Integer))
+        dgv.DefaultCellStyle.SelectionBackColor = System.Drawing.Color.FromArgb(255, 146, 192, 243)
         dgv.DefaultCellStyle.SelectionForeColor = System.Drawing.Color.Black
         dgv.RowHeadersDefaultCellStyle.SelectionBackColor = System.Drawing.Color.Yellow
         dgv.RowHeadersDefaultCellStyle.SelectionForeColor = System.Drawing.Color.Red
@@ -166,9 +166,9 @@ L0:
         ' The Mod result is taken as a Boolean: odd rows get white and even rows the tint, so row
         ' 0 is tinted.
         If iRow Mod 2 Then
-            dgv.Rows(iRow).DefaultCellStyle.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer))
+            dgv.Rows(iRow).DefaultCellStyle.BackColor = System.Drawing.Color.FromArgb(255, 255, 255, 255)
         Else
-            dgv.Rows(iRow).DefaultCellStyle.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(232, Byte), Integer), CType(CType(242, Byte), Integer), CType(CType(242, Byte), Integer))
+            dgv.Rows(iRow).DefaultCellStyle.BackColor = System.Drawing.Color.FromArgb(255, 232, 242, 242)
         End If
     End Sub
 

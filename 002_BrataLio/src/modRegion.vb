@@ -117,9 +117,9 @@ InitOpErr:
                 ' Odd indices (shown rows 2, 4, ...) are opaque white; even indices (shown rows 1,
                 ' 3, ...) use 232, 242, 242.
                 If iLoop Mod 2 <> 0 Then                                        '设置单行与双行的颜色
-                    .Rows(iLoop).DefaultCellStyle.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer))
+                    .Rows(iLoop).DefaultCellStyle.BackColor = System.Drawing.Color.FromArgb(255, 255, 255, 255)
                 Else
-                    .Rows(iLoop).DefaultCellStyle.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(232, Byte), Integer), CType(CType(242, Byte), Integer), CType(CType(242, Byte), Integer))
+                    .Rows(iLoop).DefaultCellStyle.BackColor = System.Drawing.Color.FromArgb(255, 232, 242, 242)
                 End If
 
             Next iLoop
@@ -165,9 +165,9 @@ InitOpErr:
                 End If
 
                 If iLoop Mod 2 <> 0 Then                                        '设置单行与双行的颜色
-                    .Rows(iLoop).DefaultCellStyle.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer))
+                    .Rows(iLoop).DefaultCellStyle.BackColor = System.Drawing.Color.FromArgb(255, 255, 255, 255)
                 Else
-                    .Rows(iLoop).DefaultCellStyle.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(232, Byte), Integer), CType(CType(242, Byte), Integer), CType(CType(242, Byte), Integer))
+                    .Rows(iLoop).DefaultCellStyle.BackColor = System.Drawing.Color.FromArgb(255, 232, 242, 242)
                 End If
 
             Next iLoop
