@@ -42,9 +42,9 @@ PROC_ERR:
         ProgramOptMask_Inc()
 
         ' These read encode-module slots 2, 3 and 4 from the same block.
-        frmDmrDtmfDec.txtDmrDtmfDec_0.Text = ReadCodeString(2)
-        frmDmrDtmfDec.txtDmrDtmfDec_1.Text = ReadCodeString(3)
-        frmDmrDtmfDec.txtDmrDtmfDec_2.Text = ReadCodeString(4)
+        frmDmrDtmfDec.txtDmrDtmfDec_0.Text = ReadCodeString(DMR_DTMF_ID)
+        frmDmrDtmfDec.txtDmrDtmfDec_1.Text = ReadCodeString(DMR_DTMF_STUN)
+        frmDmrDtmfDec.txtDmrDtmfDec_2.Text = ReadCodeString(DMR_DTMF_ACTIVE)
 
         ' Out-of-range bytes are repaired in the image, not only in the control, so a later
         ' write-back keeps the corrected value. This combo holds 17 items, index 0 to 16.

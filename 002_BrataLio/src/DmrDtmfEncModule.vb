@@ -64,8 +64,8 @@ PROC_ERR:
         frmDmrDtmfEnc.cboDmrDtmfEnc_2.SelectedIndex = gbytMcuFlash(DmrDtmfEncBase + 81) - 4
 
         ' txtDmrDtmfEnc_0
-        frmDmrDtmfEnc.txtDmrDtmfEnc_0.Text = ReadCodeString(0)
-        frmDmrDtmfEnc.txtDmrDtmfEnc_1.Text = ReadCodeString(1)
+        frmDmrDtmfEnc.txtDmrDtmfEnc_0.Text = ReadCodeString(DMR_DTMF_BOT)
+        frmDmrDtmfEnc.txtDmrDtmfEnc_1.Text = ReadCodeString(DMR_DTMF_EOT)
 
         ' chkDmrDtmfEnc_0
         If gbytMcuFlash(DmrDtmfEncBase + 78) <> 0 Then

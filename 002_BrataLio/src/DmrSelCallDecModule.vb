@@ -52,9 +52,9 @@ errExit:
         '
 
         ProgramOptMask_Inc()
-        My.Forms.frmDmrSelCallDec.txtDmrSelCallDec_0.Text = DmrSelCallEncoder.BuildDigitString(2)
-        My.Forms.frmDmrSelCallDec.txtDmrSelCallDec_1.Text = DmrSelCallEncoder.BuildDigitString(3)
-        My.Forms.frmDmrSelCallDec.txtDmrSelCallDec_2.Text = DmrSelCallEncoder.BuildDigitString(4)
+        My.Forms.frmDmrSelCallDec.txtDmrSelCallDec_0.Text = DmrSelCallEncoder.BuildDigitString(DMR_SELCALL_ID)
+        My.Forms.frmDmrSelCallDec.txtDmrSelCallDec_1.Text = DmrSelCallEncoder.BuildDigitString(DMR_SELCALL_STUN)
+        My.Forms.frmDmrSelCallDec.txtDmrSelCallDec_2.Text = DmrSelCallEncoder.BuildDigitString(DMR_SELCALL_ACTIVE)
 
         'Own ID
         If gbytMcuFlash(SelCallBaseOffset + 485) >= 16 Then gbytMcuFlash(SelCallBaseOffset + 485) = 0

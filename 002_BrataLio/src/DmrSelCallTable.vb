@@ -165,7 +165,7 @@ O_DmrSelCallTblInitOp_Error:
         For iNum = 0 To 15
             ' Grid row i shows encoder entry 8 + i, so rows 0..15 map to entries 8..23.
             ' SetCallIdText must use the same mapping.
-            frmDmrSelCallTbl.FrequencyGrid(0, iNum).Value = DmrSelCallEncoder.BuildDigitString(8 + iNum)
+            frmDmrSelCallTbl.FrequencyGrid(0, iNum).Value = DmrSelCallEncoder.BuildDigitString(DMR_SELCALL_LIST_FIR + iNum)
         Next
 
         ProgramOptMask_Dec()
@@ -395,12 +395,12 @@ DmrSelCallTblApplyRowHeight_Error:
         If iRow < 0 Or iRow >= 16 Then Return False
 
         ' 1) Commit the value through the encoder (table entry 8 + iRow).
-        Call DmrSelCallEncoder.StoreDigitString(8 + iRow, strText)
+        Call DmrSelCallEncoder.StoreDigitString(DMR_SELCALL_LIST_FIR + iRow, strText)
 
         ' 2) Mirror the committed value back to the grid by reading it back
         '    from the encoder, so the grid always reflects the stored content.
         If iRow < frmDmrSelCallTbl.FrequencyGrid.Rows.Count AndAlso frmDmrSelCallTbl.FrequencyGrid.Columns.Count > 0 Then
-            frmDmrSelCallTbl.FrequencyGrid(0, iRow).Value = DmrSelCallEncoder.BuildDigitString(8 + iRow)
+            frmDmrSelCallTbl.FrequencyGrid(0, iRow).Value = DmrSelCallEncoder.BuildDigitString(DMR_SELCALL_LIST_FIR + iRow)
         End If
 
         Return True

@@ -110,7 +110,7 @@ Public Class frmDmrDtmfDec
             Case 0 ' ID码
                 ' Code slots 2, 3 and 4 hold the ID, disable and enable codes. They must match the
                 ' slots written in the TextChanged handler.
-                txtDmrDtmfDec_0.Text = DmrDtmfEncModule.ReadCodeString(2)
+                txtDmrDtmfDec_0.Text = DmrDtmfEncModule.ReadCodeString(DMR_DTMF_ID)
                 ' An empty ID code is never treated as a clash, so two blank fields do not trigger
                 ' the message.
                 If (txtDmrDtmfDec_0.Text <> "") AndAlso (((txtDmrDtmfDec_0.Text = txtDmrDtmfDec_1.Text) Or (txtDmrDtmfDec_0.Text = txtDmrDtmfDec_2.Text))) Then
@@ -118,12 +118,12 @@ Public Class frmDmrDtmfDec
                     txtDmrDtmfDec_0.Text = ""
                     ' Store the blanked code and return focus so the user has to enter a different
                     ' value.
-                    Call DmrDtmfEncModule.WriteCodeString(2, txtDmrDtmfDec_0.Text)
+                    Call DmrDtmfEncModule.WriteCodeString(DMR_DTMF_ID, txtDmrDtmfDec_0.Text)
                     txtDmrDtmfDec_0.Focus()
                 End If
 
             Case 1 ' 遥毙码 - 限定码至少6位，且不准相同码值
-                txtDmrDtmfDec_1.Text = DmrDtmfEncModule.ReadCodeString(3)
+                txtDmrDtmfDec_1.Text = DmrDtmfEncModule.ReadCodeString(DMR_DTMF_STUN)
                 ' Codes shorter than six characters are blanked. The read-back on the line above
                 ' means this check applies to the stored code, not only to what was typed.
                 If (Len(txtDmrDtmfDec_1.Text) < 6) Then txtDmrDtmfDec_1.Text = ""
@@ -143,19 +143,19 @@ Public Class frmDmrDtmfDec
                     Next
                     If SameChar Then txtDmrDtmfDec_1.Text = ""
                 End If
-                If txtDmrDtmfDec_1.Text = "" Then Call DmrDtmfEncModule.WriteCodeString(3, txtDmrDtmfDec_1.Text)
+                If txtDmrDtmfDec_1.Text = "" Then Call DmrDtmfEncModule.WriteCodeString(DMR_DTMF_STUN, txtDmrDtmfDec_1.Text)
 
                 ' The disable code must differ from both the ID code and the enable code. The
                 ' enable code is checked the same way against the other two.
                 If (txtDmrDtmfDec_1.Text <> "") AndAlso (((txtDmrDtmfDec_1.Text = txtDmrDtmfDec_0.Text) Or (txtDmrDtmfDec_1.Text = txtDmrDtmfDec_2.Text))) Then
                     Call MsgBox(mstrSoftFace(1264) & mstrSoftFace(288), , mstrSoftFace(70))
                     txtDmrDtmfDec_1.Text = ""
-                    Call DmrDtmfEncModule.WriteCodeString(3, txtDmrDtmfDec_1.Text)
+                    Call DmrDtmfEncModule.WriteCodeString(DMR_DTMF_STUN, txtDmrDtmfDec_1.Text)
                     txtDmrDtmfDec_1.Focus()
                 End If
 
             Case 2 ' 激活码
-                txtDmrDtmfDec_2.Text = DmrDtmfEncModule.ReadCodeString(4)
+                txtDmrDtmfDec_2.Text = DmrDtmfEncModule.ReadCodeString(DMR_DTMF_ACTIVE)
                 If (Len(txtDmrDtmfDec_2.Text) < 6) Then txtDmrDtmfDec_2.Text = ""
 
                 ' 至少6位,且不准相同码值
@@ -170,12 +170,12 @@ Public Class frmDmrDtmfDec
                     Next
                     If SameChar Then txtDmrDtmfDec_2.Text = ""
                 End If
-                If txtDmrDtmfDec_2.Text = "" Then Call DmrDtmfEncModule.WriteCodeString(4, txtDmrDtmfDec_2.Text)
+                If txtDmrDtmfDec_2.Text = "" Then Call DmrDtmfEncModule.WriteCodeString(DMR_DTMF_ACTIVE, txtDmrDtmfDec_2.Text)
 
                 If (txtDmrDtmfDec_2.Text <> "") AndAlso (((txtDmrDtmfDec_2.Text = txtDmrDtmfDec_0.Text) Or (txtDmrDtmfDec_2.Text = txtDmrDtmfDec_1.Text))) Then
                     Call MsgBox(mstrSoftFace(1265) & mstrSoftFace(288), , mstrSoftFace(70))
                     txtDmrDtmfDec_2.Text = ""
-                    Call DmrDtmfEncModule.WriteCodeString(4, txtDmrDtmfDec_2.Text)
+                    Call DmrDtmfEncModule.WriteCodeString(DMR_DTMF_ACTIVE, txtDmrDtmfDec_2.Text)
                     txtDmrDtmfDec_2.Focus()
                 End If
         End Select
@@ -190,13 +190,13 @@ Public Class frmDmrDtmfDec
         Select Case CInt(CType(sender, TextBox).Tag)
 
             Case 0
-                Call DmrDtmfEncModule.WriteCodeString(2, txtDmrDtmfDec_0.Text)
+                Call DmrDtmfEncModule.WriteCodeString(DMR_DTMF_ID, txtDmrDtmfDec_0.Text)
 
             Case 1
-                Call DmrDtmfEncModule.WriteCodeString(3, txtDmrDtmfDec_1.Text)
+                Call DmrDtmfEncModule.WriteCodeString(DMR_DTMF_STUN, txtDmrDtmfDec_1.Text)
 
             Case 2
-                Call DmrDtmfEncModule.WriteCodeString(4, txtDmrDtmfDec_2.Text)
+                Call DmrDtmfEncModule.WriteCodeString(DMR_DTMF_ACTIVE, txtDmrDtmfDec_2.Text)
 
         End Select
 

@@ -97,8 +97,8 @@ Public Class frmDmrDtmfEnc
         If giPcProgramOptMask <> 0 Then Exit Sub
         Dim iParaKey As Integer = CType(CType(sender, TextBox).Tag, Integer)
         Select Case iParaKey
-            Case 0 : txtDmrDtmfEnc_0.Text = DmrDtmfEncModule.ReadCodeString(0)
-            Case 1 : txtDmrDtmfEnc_1.Text = DmrDtmfEncModule.ReadCodeString(1)
+            Case 0 : txtDmrDtmfEnc_0.Text = DmrDtmfEncModule.ReadCodeString(DMR_DTMF_BOT)
+            Case 1 : txtDmrDtmfEnc_1.Text = DmrDtmfEncModule.ReadCodeString(DMR_DTMF_EOT)
         End Select
     End Sub
     ''' <summary>
@@ -109,8 +109,8 @@ Public Class frmDmrDtmfEnc
         If giPcProgramOptMask <> 0 Then Exit Sub
         Dim iParaKey As Integer = CType(CType(sender, TextBox).Tag, Integer)
         Select Case iParaKey
-            Case 0 : DmrDtmfEncModule.WriteCodeString(0, txtDmrDtmfEnc_0.Text)
-            Case 1 : DmrDtmfEncModule.WriteCodeString(1, txtDmrDtmfEnc_1.Text)
+            Case 0 : DmrDtmfEncModule.WriteCodeString(DMR_DTMF_BOT, txtDmrDtmfEnc_0.Text)
+            Case 1 : DmrDtmfEncModule.WriteCodeString(DMR_DTMF_EOT, txtDmrDtmfEnc_1.Text)
         End Select
     End Sub
 

@@ -114,7 +114,7 @@ Public Class frmDmrSelCallDec
             Call ProgramOptMask_Inc()
             Select Case CInt(CType(sender, TextBox).Tag)
                 Case 0
-                    txtDmrSelCallDec_0.Text = DmrSelCallEncoder.BuildDigitString(2)
+                    txtDmrSelCallDec_0.Text = DmrSelCallEncoder.BuildDigitString(DMR_SELCALL_ID)
                     If txtDmrSelCallDec_0.Text <> "" Then
                         ' Option Compare Text makes these comparisons case-insensitive. An empty
                         ' other field can't match, because this one is not empty. A match clears
@@ -123,12 +123,12 @@ Public Class frmDmrSelCallDec
                         If txtDmrSelCallDec_0.Text = txtDmrSelCallDec_1.Text Or txtDmrSelCallDec_0.Text = txtDmrSelCallDec_2.Text Then
                             MsgBox(mstrSoftFace(1258) + mstrSoftFace(288), , mstrSoftFace(70))
                             txtDmrSelCallDec_0.Text = ""
-                            Call DmrSelCallEncoder.StoreDigitString(2, txtDmrSelCallDec_0.Text)
+                            Call DmrSelCallEncoder.StoreDigitString(DMR_SELCALL_ID, txtDmrSelCallDec_0.Text)
                             txtDmrSelCallDec_0.Focus()
                         End If
                     End If
                 Case 1
-                    txtDmrSelCallDec_1.Text = DmrSelCallEncoder.BuildDigitString(3)
+                    txtDmrSelCallDec_1.Text = DmrSelCallEncoder.BuildDigitString(DMR_SELCALL_STUN)
                     ' A disable code shorter than 6 characters, or made of one repeated character,
                     ' is blanked in the field. For example, "AAAAAA" is blanked and "AAAAAB" is
                     ' kept.
@@ -145,17 +145,17 @@ Public Class frmDmrSelCallDec
                         Next
                         If bTheSame Then txtDmrSelCallDec_1.Text = ""
                     End If
-                    If txtDmrSelCallDec_1.Text = "" Then Call DmrSelCallEncoder.StoreDigitString(3, txtDmrSelCallDec_1.Text)
+                    If txtDmrSelCallDec_1.Text = "" Then Call DmrSelCallEncoder.StoreDigitString(DMR_SELCALL_STUN, txtDmrSelCallDec_1.Text)
                     If txtDmrSelCallDec_1.Text <> "" Then
                         If txtDmrSelCallDec_1.Text = txtDmrSelCallDec_0.Text Or txtDmrSelCallDec_1.Text = txtDmrSelCallDec_2.Text Then
                             MsgBox(mstrSoftFace(1264) + mstrSoftFace(288), , mstrSoftFace(70))
                             txtDmrSelCallDec_1.Text = ""
-                            Call DmrSelCallEncoder.StoreDigitString(3, txtDmrSelCallDec_1.Text)
+                            Call DmrSelCallEncoder.StoreDigitString(DMR_SELCALL_STUN, txtDmrSelCallDec_1.Text)
                             txtDmrSelCallDec_1.Focus()
                         End If
                     End If
                 Case 2
-                    txtDmrSelCallDec_2.Text = DmrSelCallEncoder.BuildDigitString(4)
+                    txtDmrSelCallDec_2.Text = DmrSelCallEncoder.BuildDigitString(DMR_SELCALL_ACTIVE)
                     ' The enable code follows the same length and repeated-character rules as the
                     ' disable code.
                     If Len(txtDmrSelCallDec_2.Text) < 6 Then txtDmrSelCallDec_2.Text = ""
@@ -169,12 +169,12 @@ Public Class frmDmrSelCallDec
                         Next
                         If bTheSame Then txtDmrSelCallDec_2.Text = ""
                     End If
-                    If txtDmrSelCallDec_2.Text = "" Then Call DmrSelCallEncoder.StoreDigitString(4, txtDmrSelCallDec_2.Text)
+                    If txtDmrSelCallDec_2.Text = "" Then Call DmrSelCallEncoder.StoreDigitString(DMR_SELCALL_ACTIVE, txtDmrSelCallDec_2.Text)
                     If txtDmrSelCallDec_2.Text <> "" Then
                         If txtDmrSelCallDec_2.Text = txtDmrSelCallDec_0.Text Or txtDmrSelCallDec_2.Text = txtDmrSelCallDec_1.Text Then
                             MsgBox(mstrSoftFace(1265) + mstrSoftFace(288), , mstrSoftFace(70))
                             txtDmrSelCallDec_2.Text = ""
-                            Call DmrSelCallEncoder.StoreDigitString(4, txtDmrSelCallDec_2.Text)
+                            Call DmrSelCallEncoder.StoreDigitString(DMR_SELCALL_ACTIVE, txtDmrSelCallDec_2.Text)
                             txtDmrSelCallDec_2.Focus()
                         End If
                     End If
@@ -191,11 +191,11 @@ Public Class frmDmrSelCallDec
         If giPcProgramOptMask = 0 Then
             Select Case CInt(CType(sender, TextBox).Tag)
                 Case 0
-                    Call DmrSelCallEncoder.StoreDigitString(2, txtDmrSelCallDec_0.Text)
+                    Call DmrSelCallEncoder.StoreDigitString(DMR_SELCALL_ID, txtDmrSelCallDec_0.Text)
                 Case 1
-                    Call DmrSelCallEncoder.StoreDigitString(3, txtDmrSelCallDec_1.Text)
+                    Call DmrSelCallEncoder.StoreDigitString(DMR_SELCALL_STUN, txtDmrSelCallDec_1.Text)
                 Case 2
-                    Call DmrSelCallEncoder.StoreDigitString(4, txtDmrSelCallDec_2.Text)
+                    Call DmrSelCallEncoder.StoreDigitString(DMR_SELCALL_ACTIVE, txtDmrSelCallDec_2.Text)
 
             End Select
         End If

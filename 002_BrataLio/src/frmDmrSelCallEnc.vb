@@ -153,9 +153,9 @@ Public Class frmDmrSelCallEnc
                 ' Assigning Text raises TextChanged, which hands GetCodeText's result back to
                 ' StoreDigitString unless giPcProgramOptMask is nonzero. The box then shows the stored form of
                 ' the code, not the keystrokes.
-                txtDmrSelCallEnc_0.Text = DmrSelCallEncoder.BuildDigitString(0)
+                txtDmrSelCallEnc_0.Text = DmrSelCallEncoder.BuildDigitString(DMR_SELCALL_BOT)
             Case 1
-                txtDmrSelCallEnc_1.Text = DmrSelCallEncoder.BuildDigitString(1)
+                txtDmrSelCallEnc_1.Text = DmrSelCallEncoder.BuildDigitString(DMR_SELCALL_EOT)
             Case Else
         End Select
     End Sub
@@ -174,9 +174,9 @@ Public Class frmDmrSelCallEnc
             '2音&5音类型[01-09]
             Case 0
                 ' Called on every edit, not only when focus leaves.
-                DmrSelCallEncoder.StoreDigitString(0, txtDmrSelCallEnc_0.Text)
+                DmrSelCallEncoder.StoreDigitString(DMR_SELCALL_BOT, txtDmrSelCallEnc_0.Text)
             Case 1
-                DmrSelCallEncoder.StoreDigitString(1, txtDmrSelCallEnc_1.Text)
+                DmrSelCallEncoder.StoreDigitString(DMR_SELCALL_EOT, txtDmrSelCallEnc_1.Text)
             Case Else
 
         End Select

@@ -174,10 +174,10 @@ Public Class frmDmrSelCallTbl
 
                 ' Storage index is 8 + grid row; EntEdit reads with the same offset, so both must
                 ' change together. The row and column are those of the cell being edited.
-                Call DmrSelCallEncoder.StoreDigitString(8 + giDmrSelCallTbl_EditRow, Me.EditCombo.Text)
+                Call DmrSelCallEncoder.StoreDigitString(DMR_SELCALL_LIST_FIR + giDmrSelCallTbl_EditRow, Me.EditCombo.Text)
 
                 Me.FrequencyGrid.Item(giDmrSelCallTbl_EditCol, giDmrSelCallTbl_EditRow).Value = _
-                        DmrSelCallEncoder.BuildDigitString(8 + giDmrSelCallTbl_EditRow)
+                        DmrSelCallEncoder.BuildDigitString(DMR_SELCALL_LIST_FIR + giDmrSelCallTbl_EditRow)
 
         End Select
     End Sub
@@ -678,7 +678,7 @@ errExit:
         Call DmrSelCallTbl_PlaceEditor(dgv, iRow, iCol)
 
         '写入当前值，并显示编辑控件
-        EditCombo.Text = DmrSelCallEncoder.BuildDigitString(8 + iRow)
+        EditCombo.Text = DmrSelCallEncoder.BuildDigitString(DMR_SELCALL_LIST_FIR + iRow)
         EditCombo.BackColor = DMRSELCALLTBL_SELECT_ROW_COLOR
         EditCombo.Visible = True
         ' Focus is needed so that losing it later raises LostFocus, which ends the edit.

@@ -91,20 +91,20 @@ Public Class frmDtmfDec
                 Case 0 'ID码
                     ' The ID code only has to differ from the other two codes; it gets no length
                     ' or repeated-digit check.
-                    txtDtmfDec_0.Text = DtmfCodeToStr(2)
+                    txtDtmfDec_0.Text = DtmfCodeToStr(DTMF_ID)
                     If txtDtmfDec_0.Text <> "" Then
                         If txtDtmfDec_0.Text = txtDtmfDec_1.Text Or txtDtmfDec_0.Text = txtDtmfDec_2.Text Then
                             MsgBox(mstrSoftFace(1258) & mstrSoftFace(288), MsgBoxStyle.OkOnly, mstrSoftFace(70))
                             txtDtmfDec_0.Text = ""
                             ' TextChanged is suppressed at this point, so the cleared code has to
                             ' be written to slot 2 explicitly.
-                            DtmfStrToCode(2, txtDtmfDec_0.Text)
+                            DtmfStrToCode(DTMF_ID, txtDtmfDec_0.Text)
                             txtDtmfDec_0.Focus()
                         End If
                     End If
 
                 Case 1
-                    txtDtmfDec_1.Text = DtmfCodeToStr(3)
+                    txtDtmfDec_1.Text = DtmfCodeToStr(DTMF_STUN)
                     ' Codes shorter than six digits are cleared; for example, "12345" becomes
                     ' empty.
                     If Len(txtDtmfDec_1.Text) < 6 Then
@@ -123,21 +123,21 @@ Public Class frmDtmfDec
                         Next
                         If Out_Same = True Then txtDtmfDec_1.Text = ""
                     End If
-                    If txtDtmfDec_1.Text = "" Then DtmfStrToCode(3, txtDtmfDec_1.Text)
+                    If txtDtmfDec_1.Text = "" Then DtmfStrToCode(DTMF_STUN, txtDtmfDec_1.Text)
                     ' An empty code is never treated as a duplicate, so several empty boxes don't
                     ' conflict.
                     If txtDtmfDec_1.Text <> "" Then
                         If txtDtmfDec_1.Text = txtDtmfDec_0.Text Or txtDtmfDec_1.Text = txtDtmfDec_2.Text Then
                             MsgBox(mstrSoftFace(1264) & mstrSoftFace(288), MsgBoxStyle.OkOnly, mstrSoftFace(70))
                             txtDtmfDec_1.Text = ""
-                            DtmfStrToCode(3, txtDtmfDec_1.Text)
+                            DtmfStrToCode(DTMF_STUN, txtDtmfDec_1.Text)
                             txtDtmfDec_1.Focus()
                         End If
                     End If
 
                 ' The revive code follows the same rules as the stun code, stored in slot 4.
                 Case 2
-                    txtDtmfDec_2.Text = DtmfCodeToStr(4)
+                    txtDtmfDec_2.Text = DtmfCodeToStr(DTMF_ACTIVE)
                     If Len(txtDtmfDec_2.Text) < 6 Then
                         txtDtmfDec_2.Text = ""
                     End If
@@ -152,12 +152,12 @@ Public Class frmDtmfDec
                         Next
                         If Out_Same = True Then txtDtmfDec_2.Text = ""
                     End If
-                    If txtDtmfDec_2.Text = "" Then DtmfStrToCode(4, txtDtmfDec_2.Text)
+                    If txtDtmfDec_2.Text = "" Then DtmfStrToCode(DTMF_ACTIVE, txtDtmfDec_2.Text)
                     If txtDtmfDec_2.Text <> "" Then
                         If txtDtmfDec_2.Text = txtDtmfDec_0.Text Or txtDtmfDec_2.Text = txtDtmfDec_1.Text Then
                             MsgBox(mstrSoftFace(1265) & mstrSoftFace(288), MsgBoxStyle.OkOnly, mstrSoftFace(70))
                             txtDtmfDec_2.Text = ""
-                            DtmfStrToCode(4, txtDtmfDec_2.Text)
+                            DtmfStrToCode(DTMF_ACTIVE, txtDtmfDec_2.Text)
                             txtDtmfDec_2.Focus()
                         End If
                     End If
@@ -175,11 +175,11 @@ Public Class frmDtmfDec
             Select Case CInt(CType(sender, TextBox).Tag)
 
                 Case 0
-                    DtmfStrToCode(2, txtDtmfDec_0.Text)
+                    DtmfStrToCode(DTMF_ID, txtDtmfDec_0.Text)
                 Case 1
-                    DtmfStrToCode(3, txtDtmfDec_1.Text)
+                    DtmfStrToCode(DTMF_STUN, txtDtmfDec_1.Text)
                 Case 2
-                    DtmfStrToCode(4, txtDtmfDec_2.Text)
+                    DtmfStrToCode(DTMF_ACTIVE, txtDtmfDec_2.Text)
             End Select
         End If
     End Sub

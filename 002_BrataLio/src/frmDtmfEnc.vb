@@ -89,8 +89,8 @@ Public Class frmDtmfEnc
         Select Case Index
             ' Setting Text raises TextChanged again, so the rewritten string goes back through
             ' DtmfStrToCode.
-            Case 0 : txtDtmfEnc_0.Text = DtmfCodeToStr(0)
-            Case 1 : txtDtmfEnc_1.Text = DtmfCodeToStr(1)
+            Case 0 : txtDtmfEnc_0.Text = DtmfCodeToStr(DTMF_BOT)
+            Case 1 : txtDtmfEnc_1.Text = DtmfCodeToStr(DTMF_EOT)
         End Select
     End Sub
 
@@ -104,8 +104,8 @@ Public Class frmDtmfEnc
         Index = CInt(CType(sender, TextBox).Tag)
         Select Case Index
             ' This runs on every edit, so the memory image follows each keystroke.
-            Case 0 : DtmfStrToCode(0, txtDtmfEnc_0.Text)
-            Case 1 : DtmfStrToCode(1, txtDtmfEnc_1.Text)
+            Case 0 : DtmfStrToCode(DTMF_BOT, txtDtmfEnc_0.Text)
+            Case 1 : DtmfStrToCode(DTMF_EOT, txtDtmfEnc_1.Text)
         End Select
     End Sub
 

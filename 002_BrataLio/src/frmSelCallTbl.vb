@@ -111,8 +111,8 @@ Public Class frmSelCallTbl
             Case 0
                 ' Grid row r is stored at entry 8 + r. The cell is then refilled from the stored
                 ' code, so it shows the converted form rather than the raw text.
-                Call SelCallStrToCode(8 + giSelCallListRowArr, cboSelCallTbl_0.Text)
-                dgvSelCallTbl_0.Item(giSelCallListColArr, giSelCallListRowArr).Value = CStr(SelCallCodeToStr(8 + giSelCallListRowArr))
+                Call SelCallStrToCode(SELCALL_LIST_FIR + giSelCallListRowArr, cboSelCallTbl_0.Text)
+                dgvSelCallTbl_0.Item(giSelCallListColArr, giSelCallListRowArr).Value = CStr(SelCallCodeToStr(SELCALL_LIST_FIR + giSelCallListRowArr))
 
         End Select
 

@@ -119,7 +119,7 @@ err_Inf:
         ' Row r shows code 8 + r, so rows 0 to 15 cover codes 8 to 23. The click handler uses the
         ' same offset.
         For CodeId = 0 To 15
-            frmDtmfTbl.dgvDtmfTbl_0(0, CodeId).Value = DtmfCodeToStr(8 + CodeId)
+            frmDtmfTbl.dgvDtmfTbl_0(0, CodeId).Value = DtmfCodeToStr(DTMF_LIST_FIR + CodeId)
         Next
 
         ProgramOptMask_Dec()

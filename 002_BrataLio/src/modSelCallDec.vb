@@ -38,9 +38,9 @@ ErrorProcess:
 		
 		ProgramOptMask_Inc()
         ' Slots 2, 3 and 4 are the ID, STUN and ACTIVE codes, each 8 bytes of packed 4-bit digits.
-        frmSelCallDec.txtSelCallDec_0.Text = SelCallCodeToStr(2)
-        frmSelCallDec.txtSelCallDec_1.Text = SelCallCodeToStr(3)
-        frmSelCallDec.txtSelCallDec_2.Text = SelCallCodeToStr(4)
+        frmSelCallDec.txtSelCallDec_0.Text = SelCallCodeToStr(SELCALL_ID)
+        frmSelCallDec.txtSelCallDec_1.Text = SelCallCodeToStr(SELCALL_STUN)
+        frmSelCallDec.txtSelCallDec_2.Text = SelCallCodeToStr(SELCALL_ACTIVE)
 
         ' Out-of-range bytes are rewritten in the memory image itself, not only on the form.
         If gbytMcuFlash(giSETMOMDE_ADDR_START + 485) > 15 Then

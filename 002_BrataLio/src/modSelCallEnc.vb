@@ -76,8 +76,8 @@ ErrorProcess:
 
         frmSelCallEnc.cboSelCallEnc_2.SelectedIndex = gbytMcuFlash(giSETMOMDE_ADDR_START + 483) - 4
 
-        frmSelCallEnc.txtSelCallEnc_0.Text = SelCallCodeToStr(0)
-        frmSelCallEnc.txtSelCallEnc_1.Text = SelCallCodeToStr(1)
+        frmSelCallEnc.txtSelCallEnc_0.Text = SelCallCodeToStr(SELCALL_BOT)
+        frmSelCallEnc.txtSelCallEnc_1.Text = SelCallCodeToStr(SELCALL_EOT)
 
         ' Any nonzero byte counts as checked.
         If gbytMcuFlash(giSETMOMDE_ADDR_START + 480) <> 0 Then
