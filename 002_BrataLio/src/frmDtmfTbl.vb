@@ -111,7 +111,7 @@ Public Class frmDtmfTbl
                 ' Grid row r is stored at entry 8 + r. The cell is then refilled from the stored
                 ' code, so it shows the converted form rather than the raw text.
                 Call DtmfStrToCode(DTMF_LIST_FIR + giDtmfListRowArr, cboDtmfTbl_0.Text)
-                dgvDtmfTbl_0.Item(giDtmfListColArr, giDtmfListRowArr).Value = CStr(DtmfCodeToStr(DTMF_LIST_FIR + giDtmfListRowArr))
+                dgvDtmfTbl_0.Item(giDtmfListColArr, giDtmfListRowArr).Value = DtmfCodeToStr(DTMF_LIST_FIR + giDtmfListRowArr)
 
         End Select
 

@@ -112,7 +112,7 @@ Public Class frmSelCallTbl
                 ' Grid row r is stored at entry 8 + r. The cell is then refilled from the stored
                 ' code, so it shows the converted form rather than the raw text.
                 Call SelCallStrToCode(SELCALL_LIST_FIR + giSelCallListRowArr, cboSelCallTbl_0.Text)
-                dgvSelCallTbl_0.Item(giSelCallListColArr, giSelCallListRowArr).Value = CStr(SelCallCodeToStr(SELCALL_LIST_FIR + giSelCallListRowArr))
+                dgvSelCallTbl_0.Item(giSelCallListColArr, giSelCallListRowArr).Value = SelCallCodeToStr(SELCALL_LIST_FIR + giSelCallListRowArr)
 
         End Select
 
