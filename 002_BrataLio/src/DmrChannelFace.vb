@@ -2346,7 +2346,7 @@ EH:
                     fV = DmrChannelModule.FixFrequencyRange(fV)
                     ' The upper limit is checked after FixFrequencyRange, so it tests the adjusted
                     ' value.
-                    If fV > 999999990 Then '超过最大值
+                    If fV > DmrChannelModule.DMRCH_FRE_MAX_HZ Then '超过最大值
                         Return 2
                     End If
 
