@@ -10,7 +10,7 @@
 #
 # MEMORY-FILE defaults to /tmp/RadioStandIn.mem; SETTINGS-FILE and TABLES-FILE are described at
 # the top of RadioStandIn.vb. RADIO_PC_LINK and RADIO_LINK name the two ends (defaults: COM1, the
-# port of the shipped settings, in the program's folder 002_BrataLio/src/bin/Debug/net48, for the
+# port of the shipped settings, in the program's folder BrataLio/src/bin/Debug/net48, for the
 # program; /tmp/ttyRadio for the stand-in). Mono opens a port name as a path, from the folder the
 # program runs in: the program end is named after the port setting, in that folder.
 set -e
@@ -18,7 +18,7 @@ TABLES="${3:+$(realpath "$3")}"
 cd "$(dirname "$0")"
 
 MEM="${1:-/tmp/RadioStandIn.mem}"
-PC_LINK="${RADIO_PC_LINK:-$(cd ../.. && pwd)/002_BrataLio/src/bin/Debug/net48/COM1}"
+PC_LINK="${RADIO_PC_LINK:-$(cd ../.. && pwd)/BrataLio/src/bin/Debug/net48/COM1}"
 RADIO_LINK="${RADIO_LINK:-/tmp/ttyRadio}"
 EXE=bin/Debug/net48/RadioStandIn.exe
 
