@@ -113,7 +113,7 @@ Public Class CommTests
         Dim frmKeyBoard As frmKeyBoard = Global.BrataLio.My.MyProject.Forms.frmKeyBoard
         Assert.True(DpmrOpenFile(Path.Combine(Application.StartupPath, "Data", "Blank_102.la102")))
         Dim arrbytMem() As Byte = CType(gbytMcuFlash.Clone(), Byte())
-        arrbytMem(giSETMOMDE_ADDR_START + PF_KEY_KEY_LOCK) = 55
+        arrbytMem(giSETMOMDE_ADDR_START + 64) = 55
         ' Channel 2 receives on 150.125 MHz: packed BCD, the lowest digits first.
         Array.Copy(New Byte() {&H0, &H25, &H1, &H15}, 0, arrbytMem, giCHINFO_ADDR_START + 32, 4)
 
@@ -134,7 +134,7 @@ Public Class CommTests
     Public Sub WriteFromTheToolbarPutsAnEditIntoTheStandInRadioAndReadBringsItBackAfterARestart()
         Dim frm As frmMultiMain = MainWindowBehindTheGate()
         Dim frmKeyBoard As frmKeyBoard = Global.BrataLio.My.MyProject.Forms.frmKeyBoard
-        Dim iAddr As Integer = giSETMOMDE_ADDR_START + PF_KEY_KEY_LOCK
+        Dim iAddr As Integer = giSETMOMDE_ADDR_START + 64
         Dim arrbytMem() As Byte
 
         Using objLine As New RadioLine(True)

@@ -19,7 +19,7 @@ Public Class RadioInfoKeyScanTests
         Dim frm As frmKeyBoard = Global.BrataLio.My.MyProject.Forms.frmKeyBoard
         EditSaveAndReopen(Sub() frm.cboKeyBoard_20.SelectedIndex = 50)
         Assert.Equal(50, frm.cboKeyBoard_20.SelectedIndex)
-        Assert.Equal(CByte(55), gbytMcuFlash(giSETMOMDE_ADDR_START + PF_KEY_KEY_LOCK))
+        Assert.Equal(CByte(55), gbytMcuFlash(giSETMOMDE_ADDR_START + 64))
     End Sub
 
     ''' <summary>
@@ -34,7 +34,7 @@ Public Class RadioInfoKeyScanTests
                               ClickNode(frmMain, 10512)
                               Assert.Contains(frm, frmMain.MdiChildren)
                               frm.cboKeyBoard_4.SelectedIndex = 5
-                              Assert.Equal(CByte(9), gbytMcuFlash(giSETMOMDE_ADDR_START + PF_KEY_ROGER))
+                              Assert.Equal(CByte(9), gbytMcuFlash(giSETMOMDE_ADDR_START + 60))
                           End Sub)
         Assert.Equal(5, frm.cboKeyBoard_4.SelectedIndex)
     End Sub
