@@ -99,7 +99,7 @@ Public Class DmrPart2Tests
                                       frm.cboDmrDtmfDec_0.SelectedIndex = iPick
                                       ' A disable code shorter than six characters is refused when the box is left.
                                       frm.txtDmrDtmfDec_1.Text = "12345"
-                                      GetType(Control).GetMethod("OnLostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.txtDmrDtmfDec_1, {EventArgs.Empty})
+                                      LeaveBox(frm.txtDmrDtmfDec_1)
                                   End Sub)
         Assert.Equal(iPick, frm.cboDmrDtmfDec_0.SelectedIndex)
         Assert.Equal("", frm.txtDmrDtmfDec_1.Text)

@@ -70,6 +70,11 @@ Public Module ScreenRoundTrip
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ctl, {EventArgs.Empty})
     End Sub
 
+    ''' <summary>Raises a control's LostFocus, as leaving the box does.</summary>
+    Public Sub LeaveBox(ByVal ctl As Control)
+        GetType(Control).GetMethod("OnLostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ctl, {EventArgs.Empty})
+    End Sub
+
     ''' <summary>The grid's row headers and cells as text, one row a line.</summary>
     Public Function GridText(ByVal dgv As DataGridView) As String
         Dim sb As New System.Text.StringBuilder

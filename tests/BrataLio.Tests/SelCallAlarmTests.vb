@@ -39,7 +39,7 @@ Public Class SelCallAlarmTests
         Dim frm As frmSelCallDec = Global.BrataLio.My.MyProject.Forms.frmSelCallDec
         EditSaveAndReopen(Sub()
                               frm.txtSelCallDec_1.Text = "12345"
-                              GetType(Control).GetMethod("OnLostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.txtSelCallDec_1, {EventArgs.Empty})
+                              LeaveBox(frm.txtSelCallDec_1)
                           End Sub)
         Assert.Equal("", frm.txtSelCallDec_1.Text)
         Assert.Equal("", SelCallCodeToStr(3))
