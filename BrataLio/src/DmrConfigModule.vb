@@ -212,6 +212,7 @@ Err251216_133008:
 
     ' 选项配置缓冲区数据更新到控件 ' 251216_123732
     Public Function LoadOptionsFromBuffer() As Boolean
+        On Error GoTo Err251216_123732
         InitControlArrays()
 
         If g_blDmrConfig_CtlArrayReady = False Then
@@ -348,6 +349,10 @@ Err251216_133008:
         End If
 
         Return True
+        Exit Function
+Err251216_123732:
+        ShowErr("modDmrConfig->DmrConfig_Opt_BufToCfg  251216_123732")
+        Return False
     End Function
 
     ' 复选框状态写回缓冲区 ' 251216_110156
@@ -674,7 +679,8 @@ Err251225_153208:
         End If
 
         ' There are nine fields per option (0-8). LoadOptionsFromBuffer and LayoutOptionRows
-        ' address rows 0-5 directly and expect at least six rows.
+        ' address rows 0-5 directly and expect at least six rows; with fewer, each reports an
+        ' error at the first missing row and returns False.
         ReDim g_strDmrConfig_Opt_HadExtCfg(g_iDmrConfig_Opt_HadExtCfg_ItemCnt - 1,
                                      8)
 

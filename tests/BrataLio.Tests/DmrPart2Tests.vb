@@ -243,4 +243,20 @@ Public Class DmrPart2Tests
         Assert.Equal(bCheck, frm.chkDmrConfig_0002.Checked)
     End Sub
 
+    <Fact>
+    Public Sub ConfigurationWithFiveOptionRowsOpensAndItsTickBoxIsStored()
+        Dim frm As frmDmrConfig = Global.BrataLio.My.MyProject.Forms.frmDmrConfig
+        WriteIni("DMR_ExtSet", "DmrConfig__Opt_ItemCnt", "5")
+        Try
+            MainWindowWithDmr()
+            Raise(frm, "Load")
+        Finally
+            WriteIni("DMR_ExtSet", "DmrConfig__Opt_ItemCnt", "6")
+        End Try
+        Assert.Equal(0, giPcProgramOptMask)
+        frm.chkDmrConfig_0002.Checked = Not frm.chkDmrConfig_0002.Checked
+        ' Tick box 2 is bit 2 of the byte at offset &HA.
+        Assert.Equal(frm.chkDmrConfig_0002.Checked, (gbytMcuFlash(&H30000A) And 4) <> 0)
+    End Sub
+
 End Class
