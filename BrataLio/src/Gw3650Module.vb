@@ -1581,8 +1581,9 @@ Label_Err:
                 End If
                 If tm <> "" Then
                     Vr = Val("&H" & tm)
-                    ' Range is 0 to 120; the default is 108 (hex "6c").
-                    If Vr > 120 Then Vr = 108
+                    ' Range is 0 to 120, with at most 24 within each range of 32; the default is
+                    ' 108 (hex "6c").
+                    If Vr > 120 Or (Vr Mod 32) > 24 Then Vr = 108
                 Else
                     Vr = 108
                 End If

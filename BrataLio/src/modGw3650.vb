@@ -1605,11 +1605,11 @@ ErrHand:
                         strList = ""
                     End If
                 End If
-                ' These values may go up to &H78; anything above that, or unparsable, becomes
-                ' &H6C.
+                ' These values may go up to &H78 with an index of at most &H18 in their band;
+                ' anything above that, between bands, or unparsable, becomes &H6C.
                 If (strList <> "") Then
                     lngTmp = Val("&H" + (strList))
-                    If (lngTmp > &H78) Then
+                    If (lngTmp > &H78) Or ((lngTmp And &H1F) > &H18) Then
                         lngTmp = &H6C
                     End If
                     ' 屏蔽掉 120K

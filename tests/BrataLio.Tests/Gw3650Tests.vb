@@ -22,6 +22,20 @@ Public Class Gw3650Tests
     End Sub
 
     <Fact>
+    Public Sub Gw3650EqValueStoredBetweenBandsIsShownAndStoredAsTheDefault()
+        Dim frm As frmGw3650 = Global.BrataLio.My.MyProject.Forms.frmGw3650
+        EditSaveAndReopen(Sub()
+                              gbytMcuFlash(giPOC_EQ_EXT_ADDR_FIR + 3 * 16 + 6) = AscW("1")
+                              gbytMcuFlash(giPOC_EQ_EXT_ADDR_FIR + 3 * 16 + 7) = AscW("c")
+                          End Sub)
+        ' &H1C lies between band 0 (up to &H18) and band 1 (from &H20), so the default &H6C is shown.
+        Assert.True(frm.rbEQ_3193.Checked)
+        Assert.Equal(12, frm.cboEQ_3192.SelectedIndex)
+        Assert.Equal(AscW("6"), CInt(gbytMcuFlash(giPOC_EQ_EXT_ADDR_FIR + 3 * 16 + 6)))
+        Assert.Equal(AscW("c"), CInt(gbytMcuFlash(giPOC_EQ_EXT_ADDR_FIR + 3 * 16 + 7)))
+    End Sub
+
+    <Fact>
     Public Sub Gw3650AccountAndPasswordOffsetsFollowALongIp()
         Dim frm As frmGw3650 = Global.BrataLio.My.MyProject.Forms.frmGw3650
         EditSaveAndReopen(Sub()
