@@ -1009,7 +1009,7 @@ ERR_RET_COM:            '判断处理
         IsSending = True
         Dim strStatus As String = frmMain.tstatusReady.Text
         ' An unset or out-of-range retry count falls back to 40.
-        If giComTryCnt < 0 Or giComTryCnt >= 16777215 Then
+        If giComTryCnt <= 0 Or giComTryCnt >= 16777215 Then
             giComTryCnt = mcnCom_Try_Cnt_Def
         End If
         Do
