@@ -441,7 +441,7 @@ ErrTag:
                             ' Captured bytes go into the ring at VADAT_RX_BASE_ADDR. AutoTxIndex
                             ' wraps at 768.
                             ArrayBuffer(VADAT_RX_BASE_ADDR + AutoTxIndex) = ComTxBuffer(i)
-                            ControlBuffer(iComRxCnt) = 0
+                            ControlBuffer(i) = 0
                             AutoTxIndex = AutoTxIndex + 1
                             If AutoTxIndex >= 768 Then
                                 AutoTxIndex = 0
@@ -833,7 +833,7 @@ ErrTag:
                 For i = 0 To iComRxCnt - 1
                     If ControlBuffer(i) = &H5A Then
                         ArrayBuffer(VADAT_RX_BASE_ADDR + AutoTxIndex) = ComTxBuffer(i)
-                        ControlBuffer(iComRxCnt) = 0
+                        ControlBuffer(i) = 0
                         AutoTxIndex = AutoTxIndex + 1
                         If AutoTxIndex >= 768 Then
                             AutoTxIndex = 0

@@ -208,7 +208,7 @@ Partial Module modSoftAdj
                     ' cursor wraps after &H300 bytes and keeps its place between calls.
                     If gbytVaDatFlag(i) = &H5A Then
                         gbytMcuArray(VADAT_RX_BASE_ADDR + giVaDatRxArr) = gbytComRx(i)
-                        gbytVaDatFlag(iComRxCnt) = 0
+                        gbytVaDatFlag(i) = 0
                         giVaDatRxArr = giVaDatRxArr + 1
                         If giVaDatRxArr >= &H300 Then
                             giVaDatRxArr = 0
@@ -1715,7 +1715,7 @@ ErrTag:
                             ' Captured bytes go into the ring at VADAT_RX_BASE_ADDR. giVaDatRxArr
                             ' wraps at 768.
                             gbytMcuArray(VADAT_RX_BASE_ADDR + giVaDatRxArr) = gbytComRx(i)
-                            gbytVaDatFlag(iComRxCnt) = 0
+                            gbytVaDatFlag(i) = 0
                             giVaDatRxArr = giVaDatRxArr + 1
                             If giVaDatRxArr >= 768 Then
                                 giVaDatRxArr = 0
