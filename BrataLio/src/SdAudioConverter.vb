@@ -303,15 +303,15 @@ Friend Module SdAudioConverter
                 t += 50
                 If sp.BytesToRead > 0 Then
                     got += sp.Read(buf, got, Math.Min(sp.BytesToRead, buf.Length - got))
-                    If got >= If(cmd = PC_CMD_RDSTATUS, 12, 5) Then Exit Do
+                    If got >= If(cmd = PC_CMD_RDSTATUS, 14, 5) Then Exit Do
                 End If
             Loop
             If got < 5 Then Return False
             For i As Integer = 0 To got - 5
                 If buf(i) = PC_LEAD0 AndAlso buf(i + 1) = PC_LEAD1 AndAlso buf(i + 2) = cmd Then
-                    ' A status reply is 12 bytes long, and other replies are 5 bytes. The final
+                    ' A status reply is 14 bytes long, and other replies are 5 bytes. The final
                     ' byte is the XOR of all the earlier bytes.
-                    Dim total = If(cmd = PC_CMD_RDSTATUS, 12, 5)
+                    Dim total = If(cmd = PC_CMD_RDSTATUS, 14, 5)
                     If i + total > got Then Return False
                     Dim x As Byte = 0
                     For k As Integer = 0 To total - 2
