@@ -2,7 +2,7 @@
 ''' Builds random strings from the 93-character set below: letters, digits and printable punctuation
 ''' except space and double quote.
 ''' </summary>
-Module RandomStringGenerator
+Partial Module RandomStringGenerator
     ' 产生随机密码
     Public Function GenerateRandomString(ByVal iStringLen As Int32) As String
         Dim validChars As String = "ABCDEFGHIJKLMNOPQRSTUVWXYZabcdefghijklmnopqrstuvwxyz0123456789!#$%&'()*+,-./:;<=>?@[\]^_`{|}~"

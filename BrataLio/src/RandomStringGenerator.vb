@@ -1,4 +1,4 @@
-Module RandomStringGenerator
+Partial Module RandomStringGenerator
     Private ReadOnly sharedRand As New Random()
 
     Public Function RandomString(iStringLen As Integer) As String
