@@ -163,10 +163,11 @@ Public Class frmDmrZoneList
     Private Sub txtDmrZoneList_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDmrZoneList_1000.LostFocus
         If DmrZoneListFace.FaceReady = False Then Exit Sub
 
-        ' In mode 2, leaving the box abandons the range. In any other mode, leaving it saves the
-        ' edit.
+        ' In mode 2, leaving the box abandons the range, unless focus goes to the range button:
+        ' its Click comes after this and commits the range. In any other mode, leaving it saves
+        ' the edit.
         If DmrZoneListFace.GetEditMode() = 2 Then
-            DmrZoneListFace.CancelEdit()
+            If Me.ActiveControl IsNot btnDmrZoneList_0005 Then DmrZoneListFace.CancelEdit()
         Else
             DmrZoneListFace.CommitEdit()
         End If

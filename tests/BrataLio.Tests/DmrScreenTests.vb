@@ -94,6 +94,27 @@ Public Class DmrScreenTests
     End Sub
 
     <Fact>
+    Public Sub RangeTypedIntoTheBoxIsAddedByTheRangeButton()
+        Dim frm As frmDmrZoneList = Global.BrataLio.My.MyProject.Forms.frmDmrZoneList
+        DmrEditSaveAndReopen(frm, "Activated", Sub()
+                                                   ' A new zone takes the first channel as its member; the range adds the other two.
+                                                   AddChannel()
+                                                   AddChannel()
+                                                   AddChannel()
+                                                   ' Shown, so that the box really takes and loses focus.
+                                                   frm.Show()
+                                                   Click(frm.btnDmrZoneList_0000)
+                                                   Click(frm.btnDmrZoneList_0005)
+                                                   frm.txtDmrZoneList_1000.Text = "1-3"
+                                                   ' A mouse click on the range button: focus goes to it from the box, then its Click.
+                                                   frm.btnDmrZoneList_0005.Focus()
+                                                   Click(frm.btnDmrZoneList_0005)
+                                                   frm.Hide()
+                                                   Assert.Equal(3, DmrZoneList.SelectedMemberCount)
+                                               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ContactAddedOnTheScreenShowsAfterReopening()
         Dim frm As frmDmrDigContacts = Global.BrataLio.My.MyProject.Forms.frmDmrDigContacts
         Dim strShown As String = ""
